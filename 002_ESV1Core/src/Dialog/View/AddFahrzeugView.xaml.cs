@@ -1,0 +1,14 @@
+namespace ESV1.Core.Dialog.View;
+
+using System.Windows.Controls;
+
+public partial class AddFahrzeugView : UserControl
+{
+    /// <summary>
+    /// View only; all behaviour lives in its view model.
+    /// </summary>
+    public AddFahrzeugView()
+    {
+        InitializeComponent();
+    }
+}

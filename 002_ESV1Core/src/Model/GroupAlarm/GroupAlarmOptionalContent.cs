@@ -1,0 +1,29 @@
+using Newtonsoft.Json;
+using Newtonsoft.Json.Linq;
+using System.Text.Json.Serialization;
+
+namespace ESV1.Core.Model.GroupAlarm;
+
+/// <summary>
+/// JToken takes any JSON value, so coordinates may be numbers or strings.
+/// </summary>
+public class GroupAlarmOptionalContent
+{
+	/// <summary>
+	/// Latitude
+	/// </summary>
+	[JsonProperty("latitude")]
+	public JToken Latitude { get; set; }
+
+	/// <summary>
+	/// Longitude
+	/// </summary>
+	[JsonProperty("longitude")]
+	public JToken Longitude { get; set; }
+
+	/// <summary>
+	/// Einsatzadresse
+	/// </summary>
+	[JsonProperty("address")]
+	public string Address { get; set; }
+}

@@ -1,0 +1,54 @@
+Partial Class Fahrzeugübersicht
+    Inherits System.Windows.Forms.UserControl
+
+    Friend WithEvents LV_Fahrzeugliste As ListView
+    Friend WithEvents Funkrufname As ColumnHeader
+    Friend WithEvents Typ As ColumnHeader
+    Friend WithEvents Stadt As ColumnHeader
+    Friend WithEvents Ortswehr As ColumnHeader
+    Friend WithEvents Kennzeichen As ColumnHeader
+    Friend WithEvents Status_CL As ColumnHeader
+    Friend WithEvents Besatzung As ColumnHeader
+    Friend WithEvents Standort As ColumnHeader
+    Friend WithEvents Bereitschaft As ColumnHeader
+    Friend WithEvents Orga As ColumnHeader
+    Friend WithEvents Panel_info_LBL As Label
+    Friend WithEvents FZ_bearbeitung_PNL As Panel
+    Friend WithEvents Trägerfahrzeug_Abfrage_CB As CheckBox
+    Friend WithEvents Trägerfahrzeug_CB As CheckBox
+    Friend WithEvents Bereitschaften_LBL As Label
+    Friend WithEvents Bereitschaften_CB As ComboBox
+    Friend WithEvents Nur_für_Einsatz_anlegen_CB As CheckBox
+    Friend WithEvents Organisationlist_CB As ComboBox
+    Friend WithEvents Fahrzeug_variabel_BTN As Button
+    Friend WithEvents StadLabel As Label
+    Friend WithEvents WehrOv As Label
+    Friend WithEvents Funkruflabel As Label
+    Friend WithEvents Kennzeichenlabel As Label
+    Friend WithEvents Typlabel As Label
+    Friend WithEvents Kennzeichen_txt As TextBox
+    Friend WithEvents Fahrzeugabbruch_BTN As Button
+    Friend WithEvents status_CB As ComboBox
+    Friend WithEvents StatusLabel As Label
+    Friend WithEvents standortlbl As Label
+    Friend WithEvents besatzunglbl As Label
+    Friend WithEvents standort_CB As TextBox
+    Friend WithEvents typ_CB As ComboBox
+    Friend WithEvents OrganisationLabel As Label
+    Friend WithEvents ortswehr_CB As ComboBox
+    Friend WithEvents besatzung_txt As MaskedTextBox
+    Friend WithEvents stadt_CB As ComboBox
+    Friend WithEvents FZ_EIN_AUS_PNL As Panel
+    Friend WithEvents FahrzeugStrip As ContextMenuStrip
+    Friend WithEvents StatusToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents Status1TSMI As ToolStripMenuItem
+    Friend WithEvents Status2TSMI As ToolStripMenuItem
+    Friend WithEvents Status3TSMI As ToolStripMenuItem
+    Friend WithEvents Status4TSMI As ToolStripMenuItem
+    Friend WithEvents Status5TSMI As ToolStripMenuItem
+    Friend WithEvents Status6TSMI As ToolStripMenuItem
+    Friend WithEvents Status7TSMI As ToolStripMenuItem
+    Friend WithEvents Status8TSMI As ToolStripMenuItem
+    Friend WithEvents Status9TSMI As ToolStripMenuItem
+    Friend WithEvents Status0TSMI As ToolStripMenuItem
+End Class

@@ -1,0 +1,50 @@
+Partial Class Funkruf
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents VerwaltungToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents NurStadtToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator7 As ToolStripSeparator
+    Friend WithEvents EinsätzeToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents EinsatzübersichtToolStripMenuItem1 As ToolStripMenuItem
+    Friend WithEvents EinsatzdatenÄndernToolStripMenuItem1 As ToolStripMenuItem
+    Friend WithEvents DatenbankWählenToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator5 As ToolStripSeparator
+    Friend WithEvents EinsatztagebuchToolStripMenuItem1 As ToolStripMenuItem
+    Friend WithEvents LöschenToolStripMenuItem1 As ToolStripMenuItem
+    Friend WithEvents TonAlarmierungToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents AlarmierteSchleifenLöchenToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents KonfigurationToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator3 As ToolStripSeparator
+    Friend WithEvents AnmeldenToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents MeldungenToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents MeldungenDruckenTSMI As ToolStripMenuItem
+    Friend WithEvents MeldungenVorschauTSMI As ToolStripMenuItem
+    Friend WithEvents DruckenToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents EinstellungenToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents Drucken_FuPro_StärkeToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents Drucken_FuPro_StandortToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents Drucken_FuPro_StatusToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents Drucken_FuPro_ASÜ_ToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents Drucken_FuPro_EinsatzinfoToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents Drucken_FuPro_InfoToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents StärkeDruckenTSMI As ToolStripMenuItem
+    Friend WithEvents StärkeVorschauTSMI As ToolStripMenuItem
+    Friend WithEvents DruckenToolStripMenuItem1 As ToolStripMenuItem
+    Friend WithEvents ModulverwaltungToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents Fahrzeugübersicht_TSMI As ToolStripMenuItem
+    Friend WithEvents Funkprotokoll_TSMI As ToolStripMenuItem
+    Friend WithEvents Einsatzübersicht_TSMI As ToolStripMenuItem
+    Friend WithEvents EinsatzkräfteRegistrierungTSMI As ToolStripMenuItem
+    Friend WithEvents Verbrauch_TSMI As ToolStripMenuItem
+    Friend WithEvents Durchsagen_TSMI As ToolStripMenuItem
+    Friend WithEvents ASÜ_TSMI As ToolStripMenuItem
+    Friend WithEvents Patientendokumentation_TSMI As ToolStripMenuItem
+    Friend WithEvents Betroffenendokumentation_TSMI As ToolStripMenuItem
+    Friend WithEvents Objektverzeichnis_TSMI As ToolStripMenuItem
+    Friend WithEvents Nachrichtenverlauf_TSMI As ToolStripMenuItem
+    Friend WithEvents Lagekarte_TSMI As ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator12 As ToolStripSeparator
+    Friend WithEvents NeuesFenster As ToolStripMenuItem
+    Friend WithEvents AbrollbehälterToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents GefahrstoffdatenbankToolStripMenuItem As ToolStripMenuItem
+End Class

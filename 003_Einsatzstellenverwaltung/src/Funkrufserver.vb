@@ -1,0 +1,3 @@
+Partial Public Class Funkruf
+    Inherits System.Windows.Forms.Form
+End Class

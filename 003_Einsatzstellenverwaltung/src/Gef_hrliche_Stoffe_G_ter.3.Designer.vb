@@ -1,0 +1,4 @@
+Partial Class Gefährliche_Stoffe_Güter
+    Inherits System.Windows.Forms.Form
+
+End Class

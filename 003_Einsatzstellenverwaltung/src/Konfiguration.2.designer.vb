@@ -1,0 +1,55 @@
+Partial Class Konfiguration
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Verbauch_TSM As System.Windows.Forms.MenuStrip
+    Friend WithEvents Verbrauch_TSM As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Verbrauch_Neu_TSM As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Verbrauch_Ändern_TSM As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Verbrauch_Löschen_TSM As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Verbrauch_ALLE_Löschen_TSM As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Unwetterwarnung As System.Windows.Forms.TabPage
+    Friend WithEvents DWD_Code_RTB As System.Windows.Forms.RichTextBox
+    Friend WithEvents UnwetterPN As System.Windows.Forms.Panel
+    Friend WithEvents DWD_Übernehmen_BTN As System.Windows.Forms.Button
+    Friend WithEvents DWD_abbruch_BTN As System.Windows.Forms.Button
+    Friend WithEvents DWDKonfiguration_BTN As System.Windows.Forms.Button
+    Friend WithEvents ton_Alarmierung As System.Windows.Forms.TabPage
+    Friend WithEvents Pausen_LBL As System.Windows.Forms.Label
+    Friend WithEvents pausenZeit_TXT As System.Windows.Forms.TextBox
+    Friend WithEvents AAO_Name_TXT As System.Windows.Forms.TextBox
+    Friend WithEvents vorlauf_CB As System.Windows.Forms.CheckBox
+    Friend WithEvents Funkstille_GB As System.Windows.Forms.GroupBox
+    Friend WithEvents Funkstille_löschen_BTN As System.Windows.Forms.Button
+    Friend WithEvents Funkstille_Pfad_TXT As System.Windows.Forms.TextBox
+    Friend WithEvents Browse_Funkstille_BTN As System.Windows.Forms.Button
+    Friend WithEvents Berechtigungen_GB As System.Windows.Forms.GroupBox
+    Friend WithEvents Berechtigungen2_LBL As System.Windows.Forms.Label
+    Friend WithEvents BerechtigungAlarm_CB As System.Windows.Forms.ComboBox
+    Friend WithEvents Schleife_LBL As System.Windows.Forms.Label
+    Friend WithEvents Name_LBL As System.Windows.Forms.Label
+    Friend WithEvents alarm_ansicht_GB As System.Windows.Forms.GroupBox
+    Friend WithEvents AAO_RB As System.Windows.Forms.RadioButton
+    Friend WithEvents Schleifen_RB As System.Windows.Forms.RadioButton
+    Friend WithEvents AAO_LBL As System.Windows.Forms.Label
+    Friend WithEvents AAO_abbrechen_BTN As System.Windows.Forms.Button
+    Friend WithEvents AAO_var_BTN As System.Windows.Forms.Button
+    Friend WithEvents Schleifenübersicht_LV As System.Windows.Forms.ListView
+    Friend WithEvents ColumnHeader1 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader2 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader3 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents Name_TXT As System.Windows.Forms.TextBox
+    Friend WithEvents Schleifen_TXT As System.Windows.Forms.TextBox
+    Friend WithEvents Alarmstichwort_CB As System.Windows.Forms.ComboBox
+    Friend WithEvents alarmierungsübersichtString As System.Windows.Forms.MenuStrip
+    Friend WithEvents SchleifeToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Schleife_Neu_ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Schleife_Ändern_ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Schleife_Löschen_ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Alle_Schleifen_löschen As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AAOToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AAO_HinzufügenToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AAO_ÄndernToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AAO_LöschenToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Alle_AAO_löschen As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents alarmierung_var_BTN As System.Windows.Forms.Button
+End Class

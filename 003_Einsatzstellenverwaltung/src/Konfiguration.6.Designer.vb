@@ -1,0 +1,56 @@
+Partial Class Konfiguration
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents HydrantenDurchmesserLBL As Label
+    Friend WithEvents Hydrantenübersicht_VAR_BTN As Button
+    Friend WithEvents HydrantenpositionLBL As Label
+    Friend WithEvents Hydrant_Typ_CB As ComboBox
+    Friend WithEvents HydrantenTyPLBL As Label
+    Friend WithEvents Hydrant_Bemerkung_TXT As TextBox
+    Friend WithEvents HydrantenübersichtString As MenuStrip
+    Friend WithEvents Hydrant_TSMI As ToolStripMenuItem
+    Friend WithEvents Hydranten_neu_TSMI As ToolStripMenuItem
+    Friend WithEvents Hydranten_ändern_TSMI As ToolStripMenuItem
+    Friend WithEvents Hydranten_löschen_TSMI As ToolStripMenuItem
+    Friend WithEvents Alle_Hydranten_löschen_TSMI As ToolStripMenuItem
+    Friend WithEvents Helfer As TabPage
+    Friend WithEvents Helfer_DGV As DataGridView
+    Friend WithEvents Helfer_bearbeitung_PNL As Panel
+    Friend WithEvents Helfer_Name_CB As ComboBox
+    Friend WithEvents Label37 As Label
+    Friend WithEvents Helfer_Organisation_CB As ComboBox
+    Friend WithEvents Helfer_Funktion_CB As ComboBox
+    Friend WithEvents Label36 As Label
+    Friend WithEvents Helfer_abberechen_BTN As Button
+    Friend WithEvents Helfer_var_BTN As Button
+    Friend WithEvents Label28 As Label
+    Friend WithEvents Helfer_TSM As MenuStrip
+    Friend WithEvents ToolStripMenuItem2 As ToolStripMenuItem
+    Friend WithEvents Helfer_Neu_ToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents Helfer_Ändern_ToolStripMenuItem4 As ToolStripMenuItem
+    Friend WithEvents Helfer_Löschen_ToolStripMenuItem5 As ToolStripMenuItem
+    Friend WithEvents Helfer_Alle_Löschen_ToolStripMenuItem6 As ToolStripMenuItem
+    Friend WithEvents Funktionen As TabPage
+    Friend WithEvents Funktion_DGV As DataGridView
+    Friend WithEvents Funktion_TSM As MenuStrip
+    Friend WithEvents ToolStripMenuItem3 As ToolStripMenuItem
+    Friend WithEvents Funktion_Neu_TSM As ToolStripMenuItem
+    Friend WithEvents Funktion_Ändern_TSM As ToolStripMenuItem
+    Friend WithEvents Funktion_löschen_TSM As ToolStripMenuItem
+    Friend WithEvents Alle_Funktionen_löschen_TSM As ToolStripMenuItem
+    Friend WithEvents Funktion_CB As ComboBox
+    Friend WithEvents Funktion_LBL As Label
+    Friend WithEvents Funktion_var_BTN As Button
+    Friend WithEvents Funktion_Abbrechen_BTN As Button
+    Friend WithEvents FMS As TabPage
+    Friend WithEvents FMS_Status5_CB As CheckBox
+    Friend WithEvents FMS_Suche_GB As GroupBox
+    Friend WithEvents FMS_Kennung_Suche_CB As ComboBox
+    Friend WithEvents FMS_Kennung_Suche_LBL As Label
+    Friend WithEvents Funkruflabel As Label
+    Friend WithEvents Funkruftxt_Suche_CB As ComboBox
+    Friend WithEvents FMS_Herstellerseite_LL As LinkLabel
+    Friend WithEvents FMS32ProverwendenCB As CheckBox
+    Friend WithEvents VerbindungsoptionGB As GroupBox
+    Friend WithEvents FMS_Port_TXT As TextBox
+End Class

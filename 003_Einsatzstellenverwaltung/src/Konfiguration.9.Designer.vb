@@ -1,0 +1,57 @@
+Partial Class Konfiguration
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents IP_TXT As System.Windows.Forms.TextBox
+    Friend WithEvents Benutzersystem_LBL As System.Windows.Forms.Label
+    Friend WithEvents Backup As System.Windows.Forms.TabPage
+    Friend WithEvents TreeView1 As System.Windows.Forms.TreeView
+    Friend WithEvents Backup_löschen_GB As System.Windows.Forms.GroupBox
+    Friend WithEvents Backup_löschen_BTN As System.Windows.Forms.Button
+    Friend WithEvents Alle_Backup_löschen_BTN As System.Windows.Forms.Button
+    Friend WithEvents Local_LBL As System.Windows.Forms.Label
+    Friend WithEvents Backup_interval_TXT As System.Windows.Forms.TextBox
+    Friend WithEvents Computer_GB As System.Windows.Forms.GroupBox
+    Friend WithEvents Zielpfad_LBL As System.Windows.Forms.Label
+    Friend WithEvents Computerpfad_TXT As System.Windows.Forms.TextBox
+    Friend WithEvents Computer_pfad_Browse_BTN As System.Windows.Forms.Button
+    Friend WithEvents Backup_deaktiviert_RB As System.Windows.Forms.RadioButton
+    Friend WithEvents Backup_interval_LBL As System.Windows.Forms.Label
+    Friend WithEvents Backup_übersicht_LBL As System.Windows.Forms.Label
+    Friend WithEvents Backup_Übersicht_neu_laden_BTN As System.Windows.Forms.Button
+    Friend WithEvents Backup_übersicht_LV As System.Windows.Forms.ListView
+    Friend WithEvents Backup_wiederherstellen_BTN As System.Windows.Forms.Button
+    Friend WithEvents Backupjetzt_BTN As System.Windows.Forms.Button
+    Friend WithEvents Local_RB As System.Windows.Forms.RadioButton
+    Friend WithEvents Computer_RB As System.Windows.Forms.RadioButton
+    Friend WithEvents Backup_verwenden_CB As System.Windows.Forms.CheckBox
+    Friend WithEvents Adminlog As System.Windows.Forms.TabPage
+    Friend WithEvents Adminlog_allelöschen_BTN As System.Windows.Forms.Button
+    Friend WithEvents Adminlog_zahl_LBL As System.Windows.Forms.Label
+    Friend WithEvents Adminlog_DGV As System.Windows.Forms.DataGridView
+    Friend WithEvents Label42 As System.Windows.Forms.Label
+    Friend WithEvents Stichworte As System.Windows.Forms.TabPage
+    Friend WithEvents Alarmstichworte_DGV As System.Windows.Forms.DataGridView
+    Friend WithEvents DataGridViewTextBoxColumn4 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn7 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Alarmstichwort_Bearbeitung_PNL As System.Windows.Forms.Panel
+    Friend WithEvents Alarmstichworte_CB As System.Windows.Forms.ComboBox
+    Friend WithEvents Alarmstichworte_variabel_BTN As System.Windows.Forms.Button
+    Friend WithEvents Alarmstichworte_Abbrechen_BTN As System.Windows.Forms.Button
+    Friend WithEvents Alarmstwstring As System.Windows.Forms.MenuStrip
+    Friend WithEvents Alarmstichworte_Menü As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NeuToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ÄndernToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents LöschenToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Alarmstichworte_ALLEEinträgeLöschenToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents abgeschlossene_Einsätze As System.Windows.Forms.TabPage
+    Friend WithEvents Einsatzliste_DGV As System.Windows.Forms.DataGridView
+    Friend WithEvents Einsatz_Abgeschlossen_Einsatzöffnen_BTN As System.Windows.Forms.Button
+    Friend WithEvents Einsatz_abgeschlossen_aktuell_LBL As System.Windows.Forms.Label
+    Friend WithEvents Einsatz_abgeschlossen_var_BTN As System.Windows.Forms.Button
+    Friend WithEvents r As System.Windows.Forms.GroupBox
+    Friend WithEvents abgeschlossene_Einsätze_RB As System.Windows.Forms.RadioButton
+    Friend WithEvents offene_Einsätze_RB As System.Windows.Forms.RadioButton
+    Friend WithEvents Informationen As System.Windows.Forms.TabPage
+    Friend WithEvents überprüfen_BTN As System.Windows.Forms.Button
+    Friend WithEvents EinstellungenGroupBox As System.Windows.Forms.GroupBox
+End Class

@@ -1,0 +1,77 @@
+Imports System.Windows.Forms
+
+Partial Class Konfiguration
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
+    Friend WithEvents Fahrzeugtypen_IL As ImageList
+    Friend WithEvents Betatester_Infolabel As Label
+    Friend WithEvents speichern_BTN As Button
+    Friend WithEvents unteresPNL As Panel
+    Friend WithEvents FolderBrowser_Computer_Pfad As FolderBrowserDialog
+    Friend WithEvents Funk_Funktionskontrolle_BTN As Button
+    Friend WithEvents Funk_Bytes_TXT As TextBox
+    Friend WithEvents Funk_Typ_TXT As TextBox
+    Friend WithEvents Funk_SRN_TXT As TextBox
+    Friend WithEvents Funk_Int_Anzahl_TXT As TextBox
+    Friend WithEvents Label21 As Label
+    Friend WithEvents Label20 As Label
+    Friend WithEvents Label16 As Label
+    Friend WithEvents Label15 As Label
+    Friend WithEvents TableLayoutPanel1 As TableLayoutPanel
+    Friend WithEvents Funkgerät3_aktiviert_CB As CheckBox
+    Friend WithEvents Funkgerät2_aktiviert_CB As CheckBox
+    Friend WithEvents Funkgerät1_aktiviert_CB As CheckBox
+    Friend WithEvents Funkgerät4_Kanal_TXT As TextBox
+    Friend WithEvents Funkgerät3_Kanal_TXT As TextBox
+    Friend WithEvents Funkgerät2_Kanal_TXT As TextBox
+    Friend WithEvents Funkgerät1_Kanal_TXT As TextBox
+    Friend WithEvents Funkgerät4_Typ_CB As ComboBox
+    Friend WithEvents Funkgerät3_Typ_CB As ComboBox
+    Friend WithEvents Funkgerät2_Typ_CB As ComboBox
+    Friend WithEvents Funkgerät1_Typ_CB As ComboBox
+    Friend WithEvents Funkgerät4_LBL As Label
+    Friend WithEvents Funkgerät3_LBL As Label
+    Friend WithEvents Funkgerät1_LBL As Label
+    Friend WithEvents Funkgerät2_LBL As Label
+    Friend WithEvents Funkgerät4_aktiviert_CB As CheckBox
+    Friend WithEvents Label13 As Label
+    Friend WithEvents Label11 As Label
+    Friend WithEvents Label12 As Label
+    Friend WithEvents Label14 As Label
+    Friend WithEvents Label22 As Label
+    Friend WithEvents Funkgerät4_Bemerkung_TXT As TextBox
+    Friend WithEvents Funkgerät3_Bemerkung_TXT As TextBox
+    Friend WithEvents Funkgerät2_Bemerkung_TXT As TextBox
+    Friend WithEvents Funkgerät1_Bemerkung_TXT As TextBox
+    Friend WithEvents GroupBox2 As GroupBox
+    Friend WithEvents verstanden_löschen_BTN As Button
+    Friend WithEvents verstanden_TXT As TextBox
+    Friend WithEvents verstanden_Browse_BTN As Button
+    Friend WithEvents verstanden_Ende_löschen_BTN As Button
+    Friend WithEvents verstanden_Ende_TXT As TextBox
+    Friend WithEvents verstanden_Ende_Browse_BTN As Button
+    Friend WithEvents kommen_löschen_BTN As Button
+    Friend WithEvents kommen_TXT As TextBox
+    Friend WithEvents kommen_Browse_BTN As Button
+    Friend WithEvents warten_löschen_BTN As Button
+    Friend WithEvents warten_TXT As TextBox
+    Friend WithEvents warten_Browse_BTN As Button
+    Friend WithEvents Label24 As Label
+    Friend WithEvents Label27 As Label
+    Friend WithEvents Label26 As Label
+    Friend WithEvents Label25 As Label
+    Friend WithEvents DB_import_OFD As OpenFileDialog
+    Friend WithEvents Koordinate_Hydranten_CMS As ContextMenuStrip
+    Friend WithEvents Hydranten_AufKoordinateWartenToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents DB_export_OFD As OpenFileDialog
+    Friend WithEvents Verbrauch As TabPage
+    Friend WithEvents Verbrauch_DGV As DataGridView
+    Friend WithEvents Verbrauch_bearbeitung_PNL As Panel
+    Friend WithEvents Verbrauch_Einheit_CB As ComboBox
+    Friend WithEvents Label43 As Label
+    Friend WithEvents Verbrauch_CB As ComboBox
+    Friend WithEvents Verbrauch_Abbrechen_BTN As Button
+    Friend WithEvents Verbrauch_var_BTN As Button
+    Friend WithEvents Verbrauch_LBL As Label
+End Class

@@ -1,0 +1,56 @@
+Partial Class Lagemeldung
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Meldungvon As Label
+    Friend WithEvents Lagewiegemeldet_CB As CheckBox
+    Friend WithEvents Uhrzeit As Label
+    Friend WithEvents Meldungzeit_MB As MaskedTextBox
+    Friend WithEvents Rettungsdienst_GB As GroupBox
+    Friend WithEvents tote_TXT As TextBox
+    Friend WithEvents Tote As Label
+    Friend WithEvents vermisst_TXT As TextBox
+    Friend WithEvents Vermisst As Label
+    Friend WithEvents verletzt_TXT As TextBox
+    Friend WithEvents Verletzte As Label
+    Friend WithEvents Alarmstichwortbox As GroupBox
+    Friend WithEvents Feuerwehr_CB As CheckBox
+    Friend WithEvents RD_CB As CheckBox
+    Friend WithEvents Polizei_CB As CheckBox
+    Friend WithEvents THW_CB As CheckBox
+    Friend WithEvents DLRG_CB As CheckBox
+    Friend WithEvents Energieversorger_CB As CheckBox
+    Friend WithEvents DBNot_CB As CheckBox
+    Friend WithEvents KMRD_CB As CheckBox
+    Friend WithEvents benötigteKräfte As GroupBox
+    Friend WithEvents GSGEinsatz_CB As CheckBox
+    Friend WithEvents Gefahrstoffnummer_txt As TextBox
+    Friend WithEvents UnNummer_txt As TextBox
+    Friend WithEvents Gefahrstoffnummerbox As GroupBox
+    Friend WithEvents Gefahrennummer As Label
+    Friend WithEvents UNnr As Label
+    Friend WithEvents Felder_leeren_BTN As Button
+    Friend WithEvents Lagemeldungdrucken_BTN As Button
+    Friend WithEvents Notfallseelsorge_CB As CheckBox
+    Friend WithEvents Sichtung_GB As GroupBox
+    Friend WithEvents erste_Sichtung_RB As RadioButton
+    Friend WithEvents sichtungtxt As Label
+    Friend WithEvents grün2_TXT As TextBox
+    Friend WithEvents rot2_TXT As TextBox
+    Friend WithEvents schwarz2_TXT As TextBox
+    Friend WithEvents gelb2_TXT As TextBox
+    Friend WithEvents zweite_Sichtung_RB As RadioButton
+    Friend WithEvents LNA_CB As CheckBox
+    Friend WithEvents grün2_LBL As Panel
+    Friend WithEvents gelb2_LBL As Panel
+    Friend WithEvents rot2_LBL As Panel
+    Friend WithEvents schwarz2_LBL As Panel
+    Friend WithEvents ToolTip1 As ToolTip
+    Friend WithEvents Lagemeldung_aufgenommen_von_LBL As Label
+    Friend WithEvents verm_gerett As Label
+    Friend WithEvents gerettet_TXT As TextBox
+    Friend WithEvents grün1_LBL As Panel
+    Friend WithEvents gelb1_LBL As Panel
+    Friend WithEvents rot1_LBL As Panel
+    Friend WithEvents schwarz1_LBL As Panel
+    Friend WithEvents gelb1_TXT As TextBox
+End Class

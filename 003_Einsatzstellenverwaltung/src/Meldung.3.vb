@@ -1,0 +1,465 @@
+Imports System.Data.OleDb
+Imports System.Drawing
+Imports System.Drawing.Drawing2D
+Imports System.Drawing.Printing
+Imports GMap.NET
+Imports GMap.NET.MapProviders
+Imports GMap.NET.WindowsForms
+Imports GMap.NET.WindowsForms.Markers
+Imports ESV1
+
+Partial Public Class Meldung
+    Inherits UserControl
+
+    ''' <summary>
+    ''' Runs once per printed page and draws the complete form each time. Only the overflow text and
+    ''' the page number change between pages.
+    ''' </summary>
+    Private Sub PrintDocumentBrief_PrintPage(sender As Object, e As PrintPageEventArgs) Handles PrintDocument1.PrintPage
+        ' With no button checked, Aufnahmevermerk keeps the value it already had.
+        If Auf_Fernmelder_RB.Checked Then
+            Aufnahmevermerk = "Fernmelder"
+        ElseIf Auf_Funker_RB.Checked Then
+            Aufnahmevermerk = "Funker"
+        ElseIf Auf_Melder_RB.Checked Then
+            Aufnahmevermerk = "Melder"
+        End If
+
+        ' With no button checked, Beförderungsvermerk keeps the value it already had.
+        If Bef_Fernmelder_RB.Checked Then
+            Beförderungsvermerk = "Fernmelder"
+        ElseIf Bef_Funker_RB.Checked Then
+            Beförderungsvermerk = "Funker"
+        ElseIf Bef_Melder_RB.Checked Then
+            Beförderungsvermerk = "Melder"
+        ElseIf Bef_Fax_RB.Checked Then
+            Beförderungsvermerk = "Fax"
+        End If
+
+        Dim Gesprächsnotiz As String = ""
+        If Gesprächsnotiz_CB.Checked Then
+            Gesprächsnotiz = "ja"
+        Else
+            Gesprächsnotiz = "nein"
+        End If
+
+        Dim g As Graphics = e.Graphics
+        Dim schrift As Font = New Font("Arial", 12)
+        Dim y As Integer = 100 ' Abstand Y-Achse
+
+        ' Margins in millimetres. The form's left edge at 24.69 mm follows the 25 mm left margin.
+        Dim Papierdaten As New Dictionary(Of String, Integer) From {
+            {"left", 25},
+            {"right", 20},
+            {"top", 20},
+            {"bottom", 20}
+           }
+
+        Dim Papierformat As New Dictionary(Of String, Integer) From {
+            {"x", 210}, ' DIN A4 horizontal
+            {"y", 297} ' DIN A4 vertikal
+           }
+
+        ' Width 210 - (25 + 20) = 165 mm and height 297 - (20 + 10 + 20 + 20) = 227 mm. These
+        ' match the outer box of 165.1 × 227.19 mm drawn below.
+        Dim Druckbereich As New Dictionary(Of String, Integer) From {
+            {"x", Papierformat("x") - (Papierdaten("left") + Papierdaten("right"))},
+            {"y", Papierformat("y") - (Papierdaten("top") + 10 + Papierdaten("bottom") + 20)}
+           }
+
+
+        ' StringFormat mittig
+        Dim formatCenter As StringFormat = New StringFormat()
+        formatCenter.Alignment = StringAlignment.Center
+        formatCenter.LineAlignment = StringAlignment.Center
+
+        ' Pageunits in Millimeter festlegen
+        g.PageUnit = GraphicsUnit.Millimeter
+        Dim FontInMillimeter As New Font("Arial", 20, FontStyle.Bold, GraphicsUnit.Millimeter)
+
+        Dim mx As New Matrix()
+        ' Alpha 128 makes the stripe half transparent.
+        Dim GrünerText As Color = Color.FromArgb(128, 96, 163, 31)
+        Dim RoterText As Color = Color.FromArgb(128, 255, 159, 159)
+        Dim GelberText As Color = Color.FromArgb(128, 251, 217, 0)
+
+        ' 54.75° is close to the A4 diagonal angle, atan(297/210) ≈ 54.7°. Rotating by the
+        ' negative value about the page centre makes the stripe run corner to corner.
+        mx.RotateAt(-54.75, New PointF(Papierformat("x") / 2, Papierformat("y") / 2))
+        g.Transform = mx
+
+        Dim FarbeText As Color
+
+
+        ' The copy number selects the stripe colour. Any value other than "1", "2" or "3" gives
+        ' white, which does not show on white paper.
+        Select Case durchschlag
+            Case "1"
+                FarbeText = GrünerText
+            Case "2"
+                FarbeText = RoterText
+            Case "3"
+                FarbeText = GelberText
+            Case Else
+                FarbeText = Color.White
+        End Select
+        Dim BrushU As New SolidBrush(FarbeText)
+        Dim PenU As New Pen(FarbeText, 10)
+        ' Pen width is 10 mm because PageUnit is millimetres. The line from x -150 to 500 at y
+        ' 148.5 is longer than the page diagonal (about 364 mm), so after rotation it reaches both
+        ' corners.
+        g.DrawLine(PenU, -150, Papierformat("y") / 2 - 0, 500, Papierformat("y") / 2 - 0)
+
+        ' The same angle in the opposite direction, about the same centre, cancels the stripe
+        ' rotation. The transform is reassigned so the form is drawn unrotated.
+        mx.RotateAt(54.75, New PointF(Papierformat("x") / 2, Papierformat("y") / 2))
+        g.Transform = mx
+        g.DrawString("Meldung ", New Font("Arial", 7.05, FontStyle.Regular, GraphicsUnit.Millimeter), Brushes.Black, Papierdaten("left"), 20)
+
+        g.DrawRectangle(New Pen(Color.Black, 0.1), 24.69, 29.99, 165.1, 227.19) ' Rechteck um die gesamte Seite
+
+        g.DrawRectangle(New Pen(Color.Black, 0.75), 24.69, 98.78, 165.1, 109.01) ' Inhalt
+
+        ' These two 0.75 mm lines bound the left margin strip that holds the rotated captions.
+        g.DrawLine(New Pen(Color.Black, 0.75), 14.69, 98.78, 24.69, 98.78) ' Obere Linie links neben der Tabelle Verkehr
+        g.DrawLine(New Pen(Color.Black, 0.75), 14.69, 207.79, 24.69, 207.79) ' Untere Linie links neben der Tabelle Verkehr
+        g.DrawRectangle(New Pen(Color.Black, 0.1), 24.69, 29.99, 33.51, 5.29) ' Eingang Vordruck
+        g.DrawRectangle(New Pen(Color.Black, 0.1), 58.21, 29.99, 94.54, 5.29) ' Ausgang Vordruck
+        g.DrawRectangle(New Pen(Color.Black, 0.1), 152.75, 29.99, 37.04, 25.04) ' Nachweisung-Nr.
+
+        g.DrawRectangle(New Pen(Color.Black, 0.1), 24.69, 35.28, 33.51, 15.52) ' Aufnahmevermerk
+        g.DrawRectangle(New Pen(Color.Black, 0.1), 58.21, 35.28, 47.63, 15.52) ' Annahmevermerk
+        g.DrawRectangle(New Pen(Color.Black, 0.1), 105.84, 35.28, 46.92, 15.52) ' Beförderungsvermerk
+
+        g.DrawRectangle(New Pen(Color.Black, 0.1), 24.69, 50.8, 33.51, 4.23) ' Aufnahmevermerk
+        g.DrawRectangle(New Pen(Color.Black, 0.1), 58.21, 50.8, 47.63, 4.23) ' Annahmevermerk
+        g.DrawRectangle(New Pen(Color.Black, 0.1), 105.84, 50.8, 46.92, 4.23) ' Beförderungsvermerk
+
+        g.DrawRectangle(New Pen(Color.Black, 0.1), 24.69, 55.03, 165.1, 14.11) ' Tabelle mit Absender, Ditsteladresse etc.
+
+        g.DrawRectangle(New Pen(Color.Black, 0.1), 24.69, 69.14, 25.75, 29.63) ' Vorrangstufe
+        g.DrawRectangle(New Pen(Color.Black, 0.1), 50.45, 69.14, 111.48, 29.63) ' Ditsteladresse
+        g.DrawRectangle(New Pen(Color.Black, 0.1), 161.92, 69.14, 27.87, 29.63) ' Gesprächsnotiz
+
+        g.DrawRectangle(New Pen(Color.Black, 0.1), 24.69, 185.56, 165.1, 9.17) ' Abfassungszeit
+
+        g.DrawRectangle(New Pen(Color.Black, 0.1), 24.69, 194.73, 95.96, 13.41) ' Absender
+        g.DrawRectangle(New Pen(Color.Black, 0.75), 121, 195.05, 68.79, 12.75) ' Verkehr
+
+        g.DrawRectangle(New Pen(Color.Black, 0.1), 24.69, 207.79, 96.31, 10.58) ' Quittung
+        g.DrawRectangle(New Pen(Color.Black, 0.1), 121, 207.79, 68.79, 49.38) ' Verkehr
+
+        g.DrawRectangle(New Pen(Color.Black, 0.1), 24.69, 218.37, 96.31, 5.64) ' Selektion
+
+        g.DrawRectangle(New Pen(Color.Black, 0.1), 24.69, 224.01, 96.31, 33.16) ' Zeilen für Zeichen
+
+        Dim font5 As Font = New Font("Arial", 2.82, FontStyle.Bold, GraphicsUnit.Millimeter)
+        Dim m As New Matrix
+        ' Rotates -90° about the page centre (105, 148.5) so the three captions run bottom to top
+        ' in the left margin. Drawing y = 148.5 - (105 - 25) - 5 = 63.5 lands at page x ≈ 20 mm,
+        ' between the lines at 14.69 and 24.69. Drawing x 15, 95 and 178 land near page y 238.5,
+        ' 158.5 and 75.5.
+        m.RotateAt(-90, New PointF(Papierformat("x") / 2, Papierformat("y") / 2))
+        g.Transform = m
+        g.DrawString("Sichter", font5, Brushes.Black, 15, Papierformat("y") / 2 - (Papierformat("x") / 2 - Papierdaten("left")) - 5)
+        g.DrawString("Verfasser", font5, Brushes.Black, Papierformat("x") / 2 - 10, Papierformat("y") / 2 - (Papierformat("x") / 2 - Papierdaten("left")) - 5)
+        g.DrawString("Fernmeldebetriebsstelle", font5, Brushes.Black, Papierformat("x") - 32, Papierformat("y") / 2 - (Papierformat("x") / 2 - Papierdaten("left")) - 5)
+
+
+        ' Rotating back by +90° about the same point restores the unrotated frame. The transform
+        ' is reassigned so every later field and caption is drawn upright.
+        m.RotateAt(90, New PointF(Papierformat("x") / 2, Papierformat("y") / 2))
+        g.Transform = m
+        g.DrawString("EINGANG", New Font("Courier New", 2.82, FontStyle.Bold, GraphicsUnit.Millimeter), Brushes.Black, 35.22, 31.04)
+        g.DrawString("AUSGANG", New Font("Courier New", 2.82, FontStyle.Bold, GraphicsUnit.Millimeter), Brushes.Black, 99.37, 31.04)
+        g.DrawString("4", New Font("Courier New", 1.41, GraphicsUnit.Millimeter), Brushes.Black, 153.81, 52.56)
+        g.DrawString("Nachweisung-Nr.", New Font("Courier New", 2.82, FontStyle.Bold, GraphicsUnit.Millimeter), Brushes.Black, 158.04, 31.04)
+        g.DrawString("Aufnahmevermerk", New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, 27.16, 35.63)
+        g.DrawString("Annahmevermerk", New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, 69.85, 35.63)
+        g.DrawString("Beförderungsvermerk", New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, 113.59, 35.63)
+
+        g.DrawString("5", New Font("Courier New", 1.41, GraphicsUnit.Millimeter), Brushes.Black, 25.75, 67.03)
+        g.DrawString("6", New Font("Courier New", 1.41, GraphicsUnit.Millimeter), Brushes.Black, 26.11, 97.01)
+        g.DrawString("Vorrangstufe", New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, 27.52, 70.56)
+        g.DrawString("7", New Font("Courier New", 1.41, GraphicsUnit.Millimeter), Brushes.Black, 51.86, 97.01)
+        g.DrawString("Anschrift", New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, 53.62, 70.56)
+        g.DrawString("8", New Font("Courier New", 1.41, GraphicsUnit.Millimeter), Brushes.Black, 163.34, 97.01)
+
+        g.DrawString("1", New Font("Courier New", 1.41, GraphicsUnit.Millimeter), Brushes.Black, 25.75, 52.56)
+        g.DrawString("Datum", New Font("Courier New", 2.12, GraphicsUnit.Millimeter), Brushes.Black, 27.87, 51.86)
+        g.DrawString("Uhrzeit", New Font("Courier New", 2.12, GraphicsUnit.Millimeter), Brushes.Black, 36.69, 51.86)
+        g.DrawString("Zeichen", New Font("Courier New", 2.12, GraphicsUnit.Millimeter), Brushes.Black, 47.27, 51.86)
+
+        g.DrawString("2", New Font("Courier New", 1.41, GraphicsUnit.Millimeter), Brushes.Black, 60.32, 52.56)
+        g.DrawString("Uhrzeit", New Font("Courier New", 2.12, GraphicsUnit.Millimeter), Brushes.Black, 67.03, 51.86)
+        g.DrawString("Zeichen", New Font("Courier New", 2.12, GraphicsUnit.Millimeter), Brushes.Black, 88.19, 51.86)
+
+        g.DrawString("3", New Font("Courier New", 1.41, GraphicsUnit.Millimeter), Brushes.Black, 107.6, 52.56)
+        g.DrawString("Datum", New Font("Courier New", 2.12, GraphicsUnit.Millimeter), Brushes.Black, 111.13, 51.86)
+        g.DrawString("Uhrzeit", New Font("Courier New", 2.12, GraphicsUnit.Millimeter), Brushes.Black, 125.94, 51.86)
+        g.DrawString("Zeichen", New Font("Courier New", 2.12, GraphicsUnit.Millimeter), Brushes.Black, 140.76, 51.86)
+
+        g.DrawString("INHALT:", New Font("Courier New", 2.82, FontStyle.Bold, GraphicsUnit.Millimeter), Brushes.Black, 27.52, 101.25)
+        g.DrawString("9", New Font("Courier New", 1.41, GraphicsUnit.Millimeter), Brushes.Black, 26.11, 192.62)
+        g.DrawString("Abfassungszeit", New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, 27.52, 189.44)
+        g.DrawString("10", New Font("Courier New", 1.41, GraphicsUnit.Millimeter), Brushes.Black, 26.46, 206.02)
+        g.DrawString("Absender", New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, 27.52, 197.91)
+        g.DrawString("Einheit / Einrichtung / Stelle", New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, 57.5, 204.26)
+        g.DrawString("11", New Font("Courier New", 1.41, GraphicsUnit.Millimeter), Brushes.Black, 122.41, 205.67)
+        g.DrawString("Zeichen", New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, 127.71, 204.26)
+        g.DrawString("Funktion", New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, 161.57, 204.26)
+        g.DrawString("Quittung", New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, 27.52, 209.9)
+        g.DrawString("12", New Font("Courier New", 1.41, GraphicsUnit.Millimeter), Brushes.Black, 26.81, 222.25)
+        g.DrawString("Uhrzeit", New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, 56.09, 220.13)
+        g.DrawString("Zeichen", New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, 95.25, 220.13)
+        g.DrawString("14", New Font("Courier New", 1.41, GraphicsUnit.Millimeter), Brushes.Black, 124.18, 255.41)
+        g.DrawString("Vermerke", New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, 123.82, 209.9)
+        g.DrawString("13", New Font("Courier New", 1.41, GraphicsUnit.Millimeter), Brushes.Black, 26.46, 255.41)
+
+        ' Aufnahmevermerk
+
+        g.DrawEllipse(New Pen(Color.Black, 0.1), 26.81, 39.19, 3.17, 3.17)
+        g.DrawString("Fe", New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, 30.34, 39.56)
+        If Auf_Fernmelder_RB.Checked Then
+            g.FillEllipse(Brushes.Black, 26.81, 39.19, 3.17, 3.17)
+        End If
+        g.DrawEllipse(New Pen(Color.Black, 0.1), 35.28, 39.16, 3.17, 3.17)
+        g.DrawString("Fu", New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, 39.16, 39.56)
+
+        If Auf_Funker_RB.Checked Then
+            g.FillEllipse(Brushes.Black, 35.28, 39.16, 3.17, 3.17)
+        End If
+        g.DrawEllipse(New Pen(Color.Black, 0.1), 45.16, 39.16, 3.17, 3.17)
+        g.DrawString("Me", New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, 49.04, 39.56)
+        If Auf_Melder_RB.Checked Then
+            g.FillEllipse(Brushes.Black, 45.16, 39.16, 3.17, 3.17)
+        End If
+
+        ' Beförderungsvermerk
+
+        g.DrawEllipse(New Pen(Color.Black, 0.1), 110.07, 39.16, 3.17, 3.17)
+        g.DrawString("Fe", New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, 113.59, 39.56)
+        If Bef_Fernmelder_RB.Checked Then
+            g.FillEllipse(Brushes.Black, 110.07, 39.16, 3.17, 3.17)
+        End If
+        g.DrawEllipse(New Pen(Color.Black, 0.1), 118.89, 39.16, 3.17, 3.17)
+        g.DrawString("Fu", New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, 122.41, 39.51)
+        If Bef_Funker_RB.Checked Then
+            g.FillEllipse(Brushes.Black, 118.89, 39.16, 3.17, 3.17)
+        End If
+        g.DrawEllipse(New Pen(Color.Black, 0.1), 128.41, 39.16, 3.17, 3.17)
+        g.DrawString("Me", New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, 132.64, 39.51)
+        If Bef_Melder_RB.Checked Then
+            g.FillEllipse(Brushes.Black, 128.41, 39.16, 3.17, 3.17)
+        End If
+        g.DrawEllipse(New Pen(Color.Black, 0.1), 137.93, 39.16, 3.17, 3.17)
+        g.DrawString("Fax", New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, 142.87, 39.51)
+        If Bef_Fax_RB.Checked Then
+            g.FillEllipse(Brushes.Black, 137.93, 39.16, 3.17, 3.17)
+        End If
+
+        ' Eingang Ausgang
+
+        g.DrawEllipse(New Pen(Color.Black, 0.1), 158.4, 39.16, 3.53, 3.53)
+        g.DrawString("E", New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, 162.98, 39.51)
+        ' The number is printed only beside the checked E or A marker, so at most one of the two
+        ' numbers appears when one button is checked.
+        If Eingang_RB.Checked Then
+            g.FillEllipse(Brushes.Black, 158.4, 39.16, 3.53, 3.53)
+            ' The 2.82 mm rectangle height equals the font size, so only one line of the number
+            ' shows within the 21.17 mm width.
+            g.DrawString(Eingang_NR_TXT.Text, New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, New RectangleF(166.16, 39.51, 21.17, 2.82))
+        End If
+
+        g.DrawEllipse(New Pen(Color.Black, 0.1), 158.4, 45.51, 3.53, 3.53)
+        g.DrawString("A", New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, 162.98, 45.86)
+        If Ausgang_RB.Checked Then
+            g.FillEllipse(Brushes.Black, 158.4, 45.51, 3.53, 3.53)
+            g.DrawString(Ausgang_NR_TXT.Text, New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, New RectangleF(166.16, 45.86, 21.17, 2.82))
+        End If
+
+        ' Rufname der Gegenstelle
+        g.DrawString("Rufname der Gegenstelle:", New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, 27.52, 57.15)
+        ' An item must be selected. SelectedItem is Nothing otherwise, this call throws, and the
+        ' page is not finished.
+        g.DrawString(Funkruf_txt.SelectedItem.ToString, New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, 70.2, 57.15)
+
+        g.DrawString("Spruchkopf:", New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, 27.52, 63.15)
+        g.DrawString(Spruchkopf_TXT.Text, New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, 48.33, 63.15)
+
+        ' Vorrangstufe
+        g.DrawString(Vorrangstufe_TXT.Text, New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, New RectangleF(26.11, 77.44, 22.93, 21.17))
+
+        ' Ditsteladresse
+        g.DrawString(Anschrift_TXT.Text, New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, New RectangleF(53.62, 77.52, 105.13, 21.52))
+
+        ' Gesprächsnotiz
+
+        g.DrawString("Gesprächsnotiz", New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, 163, 70.56)
+        g.DrawEllipse(New Pen(Color.Black, 0.1), 172.16, 81.84, 6.7, 6.7)
+        ' The circle is filled only when the checkbox is checked. The outline is always drawn.
+        If Gesprächsnotiz_CB.Checked Then
+            g.FillEllipse(Brushes.Black, 172.16, 81.84, 6.7, 6.7)
+        End If
+
+        ' Inhalt
+        g.DrawString(Inhalt_RTB.Text, New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, New RectangleF(26.46, 105.42, 161.22, 80.08))
+
+        ' Abfassungszeit
+        g.DrawString(Abfassungszeit_MB.Text, New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, New RectangleF(53.62, 189.44, 100.19, 2.82))
+
+        ' Absender
+        g.DrawString(Absender_TXT.Text, New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, New RectangleF(44.8, 197.91, 66.67, 2.82), formatCenter)
+        ' A label still showing its own caption counts as empty and is skipped. The same applies
+        ' to Funktion below.
+        If Zeichen_LBL.Text <> "Zeichen" Then
+            g.DrawString(Zeichen_LBL.Text, New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, New RectangleF(122.06, 197.91, 29.28, 2.82), formatCenter)
+        End If
+        If Funktion_LBL.Text <> "Funktion" Then
+            g.DrawString(Funktion_LBL.Text, New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, New RectangleF(154.54, 197.91, 26.46, 2.82), formatCenter)
+        End If
+
+        ' Quittung - Uhrzeit
+        If Quittung_Uhrzeit_LBL.Text <> "Uhrzeit" Then
+
+            Dim PR As DateTime = New DateTime
+            ' Parses with the current culture. Text that is not a date or time throws here, and
+            ' the rest of the page is not drawn.
+            PR = DateTime.Parse(Quittung_Uhrzeit_LBL.Text)
+            ' The backslash makes "#" a literal placeholder that is replaced below. "d" has no
+            ' leading zero. Example: 5 March 2024, 14:30 gives "51430#" + the culture's month
+            ' abbreviation + "24", so the day part is one or two digits long.
+            Dim DP As String = PR.ToString("dHHmm\#MMMyy")
+            ' The letter depends on whether the parsed time falls in daylight saving time in the
+            ' local time zone: B in summer time, A otherwise.
+            If PR.IsDaylightSavingTime() Then
+                DP = DP.Replace("#", "B")
+            Else
+                DP = DP.Replace("#", "A")
+            End If
+
+            ' Centred in the receipt time cell beside the Uhrzeit caption.
+            g.DrawString(DP, New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, New RectangleF(42.69, 213.78, 37.04, 2.82), formatCenter)
+        End If
+
+        ' Printed even when the label still shows its default text, unlike the receipt time.
+        g.DrawString(Quittung_Zeichen_LBL.Text, New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, New RectangleF(85.37, 213.78, 32.1, 2.82), formatCenter)
+
+        ' Einsatzstelle y 227.54 mm
+        ' Einsatzstelle text 229.65 mm
+        ' Textabstand 6.35 mm
+        ' Kreis y 226.84
+
+        ' Einsatzstelle x 33.16 mm
+        ' Einsatzstelle text 35.99 mm
+        ' Textabstand 22.58 mm
+        ' Kreis x 27.16
+
+        Dim Kreis_y As Double = 6.35
+        ' Kreis_y is the row step downwards and Kreis_x the column step to the right. S4 sits at x
+        ' 27.16 + 22.58 = 49.74 mm, and S3 at y 226.84 + 3 × 6.35 = 245.89 mm.
+        Dim Kreis_x As Double = 22.58
+
+        ' Leiter and S1 to S3 form the first column and S4 to S7 the second. Each caption is 6 mm
+        ' right of and 0.7 mm below its circle.
+        g.DrawEllipse(New Pen(Color.Black, 0.1), 27.16, 226.84, 4.23, 4.23)
+        g.DrawString("Leiter", New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, 33.16, 227.54)
+
+        g.DrawEllipse(New Pen(Color.Black, 0.1), 27.16, 226.84 + 1 * Kreis_y, 4.23, 4.23)
+        g.DrawString("S1", New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, 33.16, 227.54 + 1 * Kreis_y)
+
+        g.DrawEllipse(New Pen(Color.Black, 0.1), 27.16, 226.84 + 2 * Kreis_y, 4.23, 4.23)
+        g.DrawString("S2", New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, 33.16, 227.54 + 2 * Kreis_y)
+
+        g.DrawEllipse(New Pen(Color.Black, 0.1), 27.16, 226.84 + 3 * Kreis_y, 4.23, 4.23)
+        g.DrawString("S3", New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, 33.16, 227.54 + 3 * Kreis_y)
+
+
+        g.DrawEllipse(New Pen(Color.Black, 0.1), 27.16 + 1 * Kreis_x, 226.84 + 0 * Kreis_y, 4.23, 4.23)
+        g.DrawString("S4", New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, 33.16 + 1 * Kreis_x, 227.54 + 0 * Kreis_y)
+
+        g.DrawEllipse(New Pen(Color.Black, 0.1), 27.16 + 1 * Kreis_x, 226.84 + 1 * Kreis_y, 4.23, 4.23)
+        g.DrawString("S5", New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, 33.16 + 1 * Kreis_x, 227.54 + 1 * Kreis_y)
+
+        g.DrawEllipse(New Pen(Color.Black, 0.1), 27.16 + 1 * Kreis_x, 226.84 + 2 * Kreis_y, 4.23, 4.23)
+        g.DrawString("S6", New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, 33.16 + 1 * Kreis_x, 227.54 + 2 * Kreis_y)
+
+        g.DrawEllipse(New Pen(Color.Black, 0.1), 27.16 + 1 * Kreis_x, 226.84 + 3 * Kreis_y, 4.23, 4.23)
+        g.DrawString("S7", New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, 33.16 + 1 * Kreis_x, 227.54 + 3 * Kreis_y)
+
+        ' The fill positions must match the outline positions drawn above. Item texts other than
+        ' Leiter and S1 to S7 are ignored, and a duplicate just fills the same circle again.
+        For Each artikel As ListViewItem In zugeteilt_LV.Items
+            Select Case artikel.Text
+                Case "Leiter"
+                    g.FillEllipse(Brushes.Black, 27.16, 226.84, 4.23, 4.23)
+                Case "S1"
+                    g.FillEllipse(Brushes.Black, 27.16 + 0 * Kreis_x, 226.84 + 1 * Kreis_y, 4.23, 4.23)
+                Case "S2"
+                    g.FillEllipse(Brushes.Black, 27.16 + 0 * Kreis_x, 226.84 + 2 * Kreis_y, 4.23, 4.23)
+                Case "S3"
+                    g.FillEllipse(Brushes.Black, 27.16 + 0 * Kreis_x, 226.84 + 3 * Kreis_y, 4.23, 4.23)
+                Case "S4"
+                    g.FillEllipse(Brushes.Black, 27.16 + 1 * Kreis_x, 226.84 + 0 * Kreis_y, 4.23, 4.23)
+                Case "S5"
+                    g.FillEllipse(Brushes.Black, 27.16 + 1 * Kreis_x, 226.84 + 1 * Kreis_y, 4.23, 4.23)
+                Case "S6"
+                    g.FillEllipse(Brushes.Black, 27.16 + 1 * Kreis_x, 226.84 + 2 * Kreis_y, 4.23, 4.23)
+                Case "S7"
+                    g.FillEllipse(Brushes.Black, 27.16 + 1 * Kreis_x, 226.84 + 3 * Kreis_y, 4.23, 4.23)
+            End Select
+        Next
+
+        g.DrawString(Vermerke_RTB.Text, New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, New RectangleF(122.77, 213.78, 65.62, 41.27))
+
+        Dim FontGroesseY As Integer = 350
+        y = y + (FontGroesseY + 20)
+        Dim AnzahlZeilen As Integer = 0
+
+        ' For strings, VB treats Nothing and "" as equal, so both empty and unset text skip this
+        ' block.
+        If zuDruckenRTB <> Nothing Then
+
+            Dim font2 As Font = schrift
+            Dim x As Integer
+            Dim f As New StringFormat()
+            Dim rectf As New RectangleF(115, y + 15, 690, (1000 - y))
+            ' The \ operator rounds both operands to Long before dividing. The height therefore
+            ' becomes a whole number of rounded line heights.
+            rectf.Height = rectf.Height \ font2.GetHeight(e.Graphics) * font2.GetHeight(e.Graphics)
+
+            If (zuDruckenRTB.Length > 0) Then
+                f.Trimming = StringTrimming.Word
+                g.DrawString(zuDruckenRTB, font2, Brushes.Black, rectf, f)
+            End If
+
+            f.Trimming = StringTrimming.Word
+            ' x receives the number of characters that fit and AnzahlZeilen the number of lines
+            ' used. Both depend on the same rectangle and trimming that DrawString used.
+            g.MeasureString(zuDruckenRTB, font2, rectf.Size, f, x, AnzahlZeilen)
+            g.DrawRectangle(Pens.Black, 100, y, 700, AnzahlZeilen * 20 + 10)
+            g.DrawLine(Pens.White, 110, y, 164, y)
+            g.DrawString("Inhalt", schrift, Brushes.Black, 120, y - 8)
+
+            ' Drops the characters already printed. The remainder is what the next page starts
+            ' with.
+            zuDruckenRTB = zuDruckenRTB.Substring(x)
+
+            ' HasMorePages makes PrintPage run again. That run redraws the whole form, stripe and
+            ' footer as well as the remaining text.
+            If zuDruckenRTB.Length > 0 Then
+                e.HasMorePages = True
+            End If
+
+        End If
+
+        ' The footer is drawn on every page at y 259.64 mm, below the outer box that ends at 29.99
+        ' + 227.19 = 257.18 mm.
+        g.DrawString("Die Meldung wurden von " & Funkruf.Dispo_Name & " am " & DateTime.Now.ToString("dd.MM.yyyy") & " um " & DateTime.Now.ToString("HH:mm:ss") & " ausgedruckt", New Font("Arial", 2.82, GraphicsUnit.Millimeter), Brushes.Black, 41.57, 259.64)
+        g.DrawImage(Funkruf.Icon.ToBitmap(), 22.69, 259.64, 11.29, 12)
+        g.DrawString(Funkruf.Text, New Font("Arial", 2.82, GraphicsUnit.Millimeter), Brushes.Black, 41.57, 268.11)
+        g.DrawString("Seite " & nummer, New Font("Arial", 2.82, GraphicsUnit.Millimeter), Brushes.Blue, 170.16, 268.11)
+        ' nummer advances once per page, so the next page's footer shows the next number.
+        nummer += 1
+    End Sub
+End Class

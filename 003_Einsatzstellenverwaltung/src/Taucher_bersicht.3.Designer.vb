@@ -1,0 +1,64 @@
+Partial Class Taucherübersicht
+    Inherits System.Windows.Forms.UserControl
+
+    Friend WithEvents Tauchtiefe_TXT As TextBox
+    Friend WithEvents Label3 As Label
+    Friend WithEvents Strömung_TXT As TextBox
+    Friend WithEvents Label12 As Label
+    Friend WithEvents Signalmann3_CB As ComboBox
+    Friend WithEvents Label14 As Label
+    Friend WithEvents Tauchgerätegröße3_TXT As TextBox
+    Friend WithEvents Label7 As Label
+    Friend WithEvents Signalmann2_CB As ComboBox
+    Friend WithEvents Label8 As Label
+    Friend WithEvents Bar2_CB As ComboBox
+    Friend WithEvents Label9 As Label
+    Friend WithEvents Tauchgerätegröße2_TXT As TextBox
+    Friend WithEvents Sicherrungsboot_CB As ComboBox
+    Friend WithEvents Label19 As Label
+    Friend WithEvents Label17 As Label
+    Friend WithEvents Bar3_CB As ComboBox
+    Friend WithEvents Label20 As Label
+    Friend WithEvents Label16 As Label
+    Friend WithEvents Label21 As Label
+    Friend WithEvents Label22 As Label
+    Friend WithEvents Ende_LBL As Label
+    Friend WithEvents Zielereicht_LBL As Label
+    Friend WithEvents Anfang_LBL As Label
+    Friend WithEvents Label25 As Label
+    Friend WithEvents Label24 As Label
+    Friend WithEvents Label29 As Label
+    Friend WithEvents Timer1 As Timer
+    Friend WithEvents Einsatzstatus_GB As GroupBox
+    Friend WithEvents Einsatzstatus_CB As ComboBox
+    Friend WithEvents Label30 As Label
+    Friend WithEvents Label31 As Label
+    Friend WithEvents Sicherungstaucher_errechnete_Tauchdauer_LBL As Label
+    Friend WithEvents Einsatztaucher2_errechnete_Tauchdauer_LBL As Label
+    Friend WithEvents Einsatztaucher1_errechnete_Tauchdauer_LBL As Label
+    Friend WithEvents Label28 As Label
+    Friend WithEvents Timer3_LBL As Label
+    Friend WithEvents Label26 As Label
+    Friend WithEvents Timer2_LBL As Label
+    Friend WithEvents Label32 As Label
+    Friend WithEvents geplante_Tauchdauer3_TXT As TextBox
+    Friend WithEvents Label27 As Label
+    Friend WithEvents geplante_Tauchdauer2_TXT As TextBox
+    Friend WithEvents Label18 As Label
+    Friend WithEvents geplante_Tauchdauer1_TXT As TextBox
+
+    Friend WithEvents ST_PNL As Panel
+    Friend WithEvents ST_AussteigZeit_MB As MaskedTextBox
+    Friend WithEvents ST_einstiegZeit_MB As MaskedTextBox
+    Friend WithEvents ST_ausstieg_RB As RadioButton
+    Friend WithEvents ST_einstieg_RB As RadioButton
+    Friend WithEvents E2_PNL As Panel
+    Friend WithEvents E2_AussteigZeit_MB As MaskedTextBox
+    Friend WithEvents E2_einstiegZeit_MB As MaskedTextBox
+    Friend WithEvents E2_ausstieg_RB As RadioButton
+    Friend WithEvents E2_einstieg_RB As RadioButton
+    Friend WithEvents E1_PNL As Panel
+    Friend WithEvents E1_AussteigZeit_MB As MaskedTextBox
+    Friend WithEvents E1_einstiegZeit_MB As MaskedTextBox
+    Friend WithEvents E1_ausstieg_RB As RadioButton
+End Class

@@ -1,0 +1,3 @@
+Module Variable
+    Public Einsatz_aktuell As String = Nothing
+End Module

@@ -1,0 +1,97 @@
+Imports System.Management
+
+Public Class mehrfachverwendet
+
+
+    Public Sub New()
+        MyBase.New()
+    End Sub
+
+    Public Sub drucker(ByVal drucker_form As System.Drawing.Printing.PrintDocument)
+        If XML_Verarbeitung.XML_lesen("Standarddrucker", False) Then
+            drucker_form.Print()
+        Else
+            Dim print As New System.Windows.Forms.PrintDialog()
+            print.Document = drucker_form
+            print.AllowSomePages = False
+            If print.ShowDialog = DialogResult.OK Then
+                drucker_form.Print()
+            End If
+        End If
+    End Sub
+    Public Class Printers
+
+        ''' <summary>
+        ''' Sucht alle Drucker in der lokalen WMI-Datenbank
+        ''' </summary>
+        Public Shared Function GetPrinters() As Collections.Specialized.StringCollection
+            Dim NewStringCollection As New Collections.Specialized.StringCollection()
+            Dim SearchScope As String = "ROOT\CIMV2"
+            Dim SearchQuery As String = "Select * from Win32_Printer"
+            Dim searcher = New ManagementObjectSearcher(SearchScope, SearchQuery)
+            For Each WmiItem As ManagementObject In searcher.Get
+                Dim PrinterName As String = WmiItem.GetPropertyValue("Name")
+                NewStringCollection.Add(PrinterName)
+            Next
+            Return NewStringCollection
+        End Function
+    End Class
+
+    Public Class OS
+
+        ''' <summary>
+        ''' Gibt zurück, ob auf dem Rechner Windows XP oder höher läuft.
+        ''' </summary>
+        Public Shared Function IsWindowsXPOrHigher() As Boolean
+            If Environment.OSVersion.Platform <> PlatformID.Win32NT OrElse Environment.OSVersion.Version < New Version(5, 1) Then
+                Return False
+            End If
+            Return True
+        End Function
+    End Class
+
+    Public Class SetPrinter
+
+        ''' <summary>
+        ''' Change the standard-printer
+        ''' </summary>
+        ''' <param name="PrinterName">The Name of the printer which will set as standard-printer</param>
+        ''' <returns>True on success, in case of an error False</returns>
+        Public Shared Function ChangePrinter(ByVal PrinterName As String) As Boolean
+            Dim SearchScope As String = "ROOT\CIMV2"
+            Dim SearchQuery As String = "Select * from Win32_Printer"
+            Try
+                Dim searcher = New ManagementObjectSearcher(SearchScope, SearchQuery)
+                For Each WmiItem As ManagementObject In searcher.Get()
+                    Dim objPrinter As String = WmiItem.GetPropertyValue("Name")
+                    Dim i As Integer = [String].Compare(objPrinter, PrinterName, True)
+                    If i = 0 Then
+                        ' set this Printer as standard-printer
+                        Dim result As ManagementBaseObject = WmiItem.InvokeMethod("SetDefaultPrinter", Nothing, Nothing)
+                        If CInt(result.Properties("ReturnValue").Value) = 0 Then
+                            Return True
+                        End If
+                    End If
+                Next
+            Catch ex As Exception
+                MessageBox.Show(ex.Message.ToString(), "Info")
+            End Try
+            Return False
+        End Function
+
+        ''' <summary>
+        ''' Show a Message-Box
+        ''' </summary>
+        ''' <param name="State">The State of the Function ChangePrinter</param>
+        Public Shared Sub OutPutMessage(ByVal State As Boolean)
+            Dim Meldung As String = ""
+            Select Case State
+                Case True
+                    Meldung = "Der ausgewählte Drucker wurde als Standarddrucker gesetzt."
+                Case Else
+                    Meldung = "Der ausgewählte Drucker konnte nicht verwendet werden."
+            End Select
+            MessageBox.Show(Meldung, "Info")
+        End Sub
+    End Class
+End Class
