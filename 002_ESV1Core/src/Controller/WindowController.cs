@@ -39,12 +39,42 @@ public class WindowController : IWindowController
 		// model set as DataContext.
 		dialogViewModel.CurrentViewModel = viewModel;
 
-		dialogWindow.ShowDialog();
+		// Read only after the modal dialog has closed; null when it was cancelled.
+		return dialogWindow.ShowDialog() == true ? viewModel.Organisation : null;
 
-		// Read only after the modal dialog has closed. It is returned whichever way the dialog was
-		// closed.
-		return viewModel.Organisation;
+	}
 
+	public Wache ShowWacheWindow(bool isEditMode = false, Wache wache = null) =>
+		ShowEntityWindow(new WacheViewModel(isEditMode ? $"Wache bearbeiten - {wache.Name}" : "Wache anlegen"), isEditMode, wache);
+
+	public Fahrzeug ShowFahrzeugWindow(bool isEditMode = false, Fahrzeug fahrzeug = null) =>
+		ShowEntityWindow(new FahrzeugViewModel(isEditMode ? $"Fahrzeug bearbeiten - {fahrzeug.FunkrufnameLang}" : "Fahrzeug anlegen"), isEditMode, fahrzeug);
+
+	public Kontakt ShowKontaktWindow(bool isEditMode = false, Kontakt kontakt = null) =>
+		ShowEntityWindow(new KontaktViewModel(isEditMode ? $"Kontakt bearbeiten - {kontakt.Name}" : "Kontakt anlegen"), isEditMode, kontakt);
+
+	/// <summary>
+	/// Shows the base dialog with the view model as ShowOrganisationWindow does; returns the
+	/// entity, or null when the dialog was cancelled.
+	/// </summary>
+	private static T ShowEntityWindow<T>(EntityViewModel<T> viewModel, bool isEditMode, T entity) where T : class, new()
+	{
+		var dialogWindow = new BaseDialogWindow();
+		var dialogViewModel = new BaseDialogViewModel(viewModel.Title);
+		viewModel.OkDialogResultRequest += dialogWindow.OnOk;
+		viewModel.AbortDialogResultRequest += dialogWindow.OnAbort;
+
+		if (isEditMode)
+			viewModel.Entity = entity;
+
+		dialogWindow.SizeToContent = SizeToContent.WidthAndHeight;
+		dialogWindow.ResizeMode = ResizeMode.CanMinimize;
+		dialogWindow.WindowStartupLocation = WindowStartupLocation.CenterScreen;
+		dialogWindow.ShowInTaskbar = false;
+		dialogWindow.DataContext = dialogViewModel;
+		dialogViewModel.CurrentViewModel = viewModel;
+
+		return dialogWindow.ShowDialog() == true ? viewModel.Entity : null;
 	}
 
 	public void ShowStammdatenWindow()

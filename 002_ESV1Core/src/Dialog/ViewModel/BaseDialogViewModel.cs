@@ -4,15 +4,15 @@ namespace ESV1.Core.Dialog.ViewModel
 {
     public class BaseDialogViewModel: BaseViewModel
     {
-        /// <summary>
-        /// Changes to CurrentViewModel do not raise property-change notifications, so bound views
-        /// will not see a new value.
-        /// </summary>
         private BaseDialogViewModel _currentViewModel;
         public BaseDialogViewModel CurrentViewModel
         {
             get => _currentViewModel;
-            set => _currentViewModel = value;
+            set
+            {
+                _currentViewModel = value;
+                OnPropertyChanged();
+            }
         }
 
         /// <summary>

@@ -18,10 +18,6 @@ namespace ESV1.Core.Dialog.ViewModel
         
         #region Property
         
-        /// <summary>
-        /// Only Organisationen is created in the constructor; Fahrzeuge, Wachen and Kontakte stay
-        /// null until they are assigned.
-        /// </summary>
         ObservableCollection<Fahrzeug> _fahrzeuge;
         
         public ObservableCollection<Fahrzeug> Fahrzeuge
@@ -78,8 +74,10 @@ namespace ESV1.Core.Dialog.ViewModel
         {
             _windowController = new WindowController();
             Organisationen= new ObservableCollection<Organisation>();
-            // The Wache, Fahrzeug and Kontakt handlers are expected in another part of this
-            // partial class.
+            Wachen = new ObservableCollection<Wache>();
+            Fahrzeuge = new ObservableCollection<Fahrzeug>();
+            Kontakte = new ObservableCollection<Kontakt>();
+            // The Wache, Fahrzeug and Kontakt handlers are in StammdatenViewModel.Hinzufuegen.cs.
             OpenAddOrganisationWindowCommand = new RelayCommand(OpenAddOrganisationWindow);
             OpenAddWacheWindowCommand = new RelayCommand(OpenAddWacheWindow);
             OpenAddFahrzeugWindowCommand = new RelayCommand(OpenAddFahrzeugWindow);
