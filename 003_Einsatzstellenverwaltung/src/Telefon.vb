@@ -22,6 +22,13 @@ Public Class Telefon
         cmd.Connection = con
     End Sub
 
+    Private Sub Telefon1_Load(sender As Object, e As EventArgs)
+        AddHandler Funkruf.update_DB_Pfad, AddressOf db_connection
+        AddHandler Funkruf.Update_Event_Telefonbuch, AddressOf Nummern_laden
+        db_connection()
+        Nummern_laden()
+    End Sub
+
     ''' <summary>
     ''' The Funkruf events are unsubscribed so they no longer reach this control after it is
     ''' disposed.
@@ -140,7 +147,7 @@ Public Class Telefon
     ''' All control access here goes through the Invoke and BeginInvoke helpers, so the handler
     ''' works whether or not it is raised on the UI thread.
     ''' </summary>
-    Private Sub myPhoner_OnChangeState(CallId As Integer)
+    Private Sub myPhoner_OnChangeState(CallId As Integer) Handles myPhoner.OnChangeState
 
 
         Try

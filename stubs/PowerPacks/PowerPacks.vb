@@ -1,0 +1,65 @@
+' Stand-in for the Visual Basic Power Packs shapes (Microsoft.VisualBasic.PowerPacks.Vs.dll), which
+' are not available here. Only what the designer code sets: a ShapeContainer control that holds
+' the shapes and draws their lines in the control's fore colour.
+
+Namespace Microsoft.VisualBasic.PowerPacks
+
+    Public MustInherit Class Shape
+        Public Property Name As String
+
+        Friend Overridable Sub Zeichnen(g As Graphics, stift As Pen)
+        End Sub
+    End Class
+
+    Public Class LineShape
+        Inherits Shape
+        Public Property X1 As Integer
+        Public Property X2 As Integer
+        Public Property Y1 As Integer
+        Public Property Y2 As Integer
+
+        Friend Overrides Sub Zeichnen(g As Graphics, stift As Pen)
+            g.DrawLine(stift, X1, Y1, X2, Y2)
+        End Sub
+    End Class
+
+    ' Only declared by the client (Meldung.vb: Main_SHP), never given a position, so it draws nothing.
+    Public Class RectangleShape
+        Inherits Shape
+    End Class
+
+    ''' <summary>Control that draws its shapes on its own surface.</summary>
+    Public Class ShapeContainer
+        Inherits Control
+        Public ReadOnly Property Shapes As New List(Of Shape)
+
+        Public Sub New()
+            SetStyle(ControlStyles.SupportsTransparentBackColor, True)
+            BackColor = Color.Transparent
+        End Sub
+
+        Protected Overrides Sub OnPaint(e As PaintEventArgs)
+            MyBase.OnPaint(e)
+            Vs.ShapePainter.Zeichnen(e.Graphics, Shapes, ForeColor)
+        End Sub
+    End Class
+
+End Namespace
+
+Namespace Microsoft.VisualBasic.PowerPacks.Vs
+
+    ''' <summary>Draws a list of shapes with a one-pixel pen.</summary>
+    Public NotInheritable Class ShapePainter
+        Private Sub New()
+        End Sub
+
+        Public Shared Sub Zeichnen(g As Graphics, shapes As IEnumerable(Of Shape), farbe As Color)
+            Using stift As New Pen(farbe)
+                For Each s As Shape In shapes
+                    s.Zeichnen(g, stift)
+                Next
+            End Using
+        End Sub
+    End Class
+
+End Namespace
