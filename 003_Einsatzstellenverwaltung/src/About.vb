@@ -25,7 +25,7 @@ Public Class About
     Private Sub Abfrage_Vereinsmitgliedschaft()
         If Funkruf.gültige_Mitgliedschaft = True Then
             ' A true value switches the caption from add-on runtime to licence runtime.
-            If CBool(Seriennummer.key(Seriennummer.key.gewerblich)) Then
+            If CBool(Seriennummer.get_key(Seriennummer.key.gewerblich)) Then
                 Me.Vereinsmitglied_LBL.Text = "Laufzeit der Lizenz"
             Else
                 Me.Vereinsmitglied_LBL.Text = "Laufzeit der Zusatzfunktionen"
@@ -48,14 +48,14 @@ Public Class About
 
     Private Sub HPLinkLabel_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles HPLinkLabel.LinkClicked
         ' Den Standardbrowser aufrufen und damit die Homepage anzeigen
-        If internet(True) = True Then
+        If Netzwerk.internet(True) = True Then
             System.Diagnostics.Process.Start("https://www.projektseite.example")
         End If
 
     End Sub
     Private Sub MailLinkLabel_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles EmailLink.LinkClicked
         ' Zum aufrufen von E-Mailanwendungen
-        If internet(True) = True Then
+        If Netzwerk.internet(True) = True Then
             System.Diagnostics.Process.Start("mailto:support@projektseite.example")
         End If
 
@@ -63,7 +63,7 @@ Public Class About
 
     Private Sub TeamLink_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
         ' Den Standardbrowser aufrufen und damit die Teamseite anzeigen
-        If internet(True) = True Then
+        If Netzwerk.internet(True) = True Then
             System.Diagnostics.Process.Start("https://projektseite.example/ueber-uns/unser-team/")
         End If
     End Sub
@@ -75,10 +75,10 @@ Public Class About
     End Sub
 
     Private Sub ESV_PB_Click(sender As Object, e As EventArgs) Handles ESV_PB.Click
-        If internet(False) = True Then Process.Start("https://www.projektseite.example")
+        If Netzwerk.internet(False) = True Then Process.Start("https://www.projektseite.example")
     End Sub
 
     Private Sub Facebook_PB_Click_1(sender As Object, e As EventArgs) Handles Facebook_PB.Click
-        If internet(False) = True Then Process.Start("https://www.facebook.com/projektseite")
+        If Netzwerk.internet(False) = True Then Process.Start("https://www.facebook.com/projektseite")
     End Sub
 End Class

@@ -443,25 +443,25 @@ Public Class AlarmierungDialog
         For Each element As DataGridViewRow In dgv.Rows
             Select Case element.Cells(2).Value.ToString
                 Case "1"
-                    element.Cells(2).Style.BackColor = Fahrzeuge.farbe("1")
+                    element.Cells(2).Style.BackColor = Fahrzeuge.get_farbe("1")
                 Case "2"
-                    element.Cells(2).Style.BackColor = Fahrzeuge.farbe("2")
+                    element.Cells(2).Style.BackColor = Fahrzeuge.get_farbe("2")
                 Case "3"
-                    element.Cells(2).Style.BackColor = Fahrzeuge.farbe("3")
+                    element.Cells(2).Style.BackColor = Fahrzeuge.get_farbe("3")
                 Case "4"
-                    element.Cells(2).Style.BackColor = Fahrzeuge.farbe("4")
+                    element.Cells(2).Style.BackColor = Fahrzeuge.get_farbe("4")
                 Case "5"
-                    element.Cells(2).Style.BackColor = Fahrzeuge.farbe("5")
+                    element.Cells(2).Style.BackColor = Fahrzeuge.get_farbe("5")
                 Case "6"
-                    element.Cells(2).Style.BackColor = Fahrzeuge.farbe("6")
+                    element.Cells(2).Style.BackColor = Fahrzeuge.get_farbe("6")
                 Case "7"
-                    element.Cells(2).Style.BackColor = Fahrzeuge.farbe("7")
+                    element.Cells(2).Style.BackColor = Fahrzeuge.get_farbe("7")
                 Case "8"
-                    element.Cells(2).Style.BackColor = Fahrzeuge.farbe("8")
+                    element.Cells(2).Style.BackColor = Fahrzeuge.get_farbe("8")
                 Case "9"
-                    element.Cells(2).Style.BackColor = Fahrzeuge.farbe("9")
+                    element.Cells(2).Style.BackColor = Fahrzeuge.get_farbe("9")
                 Case "0"
-                    element.Cells(2).Style.BackColor = Fahrzeuge.farbe("0")
+                    element.Cells(2).Style.BackColor = Fahrzeuge.get_farbe("0")
             End Select
         Next
         dgv.Sort(dgv.Columns(0), System.ComponentModel.ListSortDirection.Ascending)

@@ -618,7 +618,7 @@ Partial Public Class Betroffenendokumentation
         If e.KeyCode = Keys.Enter Then
             ' The postal code lookup runs only when internet(False) returns True and street and
             ' town are filled in.
-            If internet(False) Then
+            If Netzwerk.internet(False) Then
 
                 If e.KeyCode = Keys.Enter And PatStrTB.Text <> "" And PatOrtTB.Text <> "" Then
 

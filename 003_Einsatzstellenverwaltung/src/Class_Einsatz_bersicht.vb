@@ -5,8 +5,6 @@ Imports updateSystemDotNet.Controller
 Partial Public Class Einsatzübersicht
     Inherits System.Windows.Forms.UserControl
 
-    Private Delegate Sub setProgressCallback(e As String)
-
 #Region "Load und Timer"
 
 #Region "DGV_Haupteinsatzlst"
@@ -95,6 +93,10 @@ Partial Public Class Einsatzübersicht
             e.Handled = True
         End If
     End Sub
+
+    Private Function IsBetween(value As Integer, low As Integer, high As Integer) As Boolean
+        Return value >= low AndAlso value <= high
+    End Function
 
 
     Private Sub DGV_Fahrzeuge_MouseDown(sender As Object, e As MouseEventArgs) Handles DGV_Fahrzeuge.MouseDown ' Drag der Fahrzeuge

@@ -25,11 +25,11 @@ Public Class Download
 
         Dim Architektur As String = GetArchitecture.GetAssemblyArchitecture
         Dim uri_dll As String
-        Dim uri_common As String = "http://update.example/V1/common"
+        Dim uri_common As String = Netzwerk.Adresse("URL_Download_common", "http://update.example/V1/common")
         If Architektur = "x64" Then
-            uri_dll = "http://update.example/V1/x64/dll"
+            uri_dll = Netzwerk.Adresse("URL_Download_x64", "http://update.example/V1/x64/dll")
         ElseIf Architektur = "x86" Then
-            uri_dll = "http://update.example/V1/x86/dll"
+            uri_dll = Netzwerk.Adresse("URL_Download_x86", "http://update.example/V1/x86/dll")
         Else
             Throw New ArgumentException("Architektur nicht bekannt")
         End If
@@ -103,7 +103,7 @@ Public Class Download
 
         End Select
 
-        If internet(True) And Remote_uri <> "" And local_URI <> "" Then
+        If Netzwerk.internet(True) And Remote_uri <> "" And local_URI <> "" Then
 
             Dim download As New downloader(Remote_uri, local_URI)
             download.ShowDialog()

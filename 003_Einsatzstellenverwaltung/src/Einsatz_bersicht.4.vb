@@ -276,7 +276,7 @@ Partial Public Class Einsatzübersicht
     End Sub
 
     Private Sub Einsatz_VoranmeldungAufnehmenTSMI_Click(sender As Object, e As EventArgs) Handles Einsatz_VoranmeldungAufnehmenTSMI.Click
-        Voranmeldung(DGV_Fahrzeuge.SelectedRows(0).Cells(0).Value.ToString())
+        Fahrzeuge.Voranmeldung(DGV_Fahrzeuge.SelectedRows(0).Cells(0).Value.ToString())
     End Sub
 
     Private Sub Einsatz_FunksprücheMarkierenTSMI_Click(sender As Object, e As EventArgs) Handles Einsatz_FunksprücheMarkierenTSMI.Click
@@ -288,10 +288,10 @@ Partial Public Class Einsatzübersicht
 
     End Sub
     Private Sub RückmeldungToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles RückmeldungToolStripMenuItem.Click
-        Rückmeldung(DGV_Fahrzeuge.SelectedRows(0).Cells(0).Value.ToString(), "", False)
+        Fahrzeuge.Rückmeldung(DGV_Fahrzeuge.SelectedRows(0).Cells(0).Value.ToString(), "", False)
     End Sub
     Private Sub Einsatz_LagemeldungendungAufnehmenTSMI_Click(sender As Object, e As EventArgs) Handles Einsatz_LagemeldungendungAufnehmenTSMI.Click
-        Lagemeldung(DGV_Fahrzeuge.SelectedRows(0).Cells(0).Value.ToString())
+        Fahrzeuge.Lagemeldung(DGV_Fahrzeuge.SelectedRows(0).Cells(0).Value.ToString())
     End Sub
 
     Private Sub neuerEinsatz_Click(sender As Object, e As EventArgs) Handles neuerEinsatz_BTN.Click

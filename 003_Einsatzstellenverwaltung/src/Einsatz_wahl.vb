@@ -88,7 +88,7 @@ Public Class Einsatz_wahl
             If Fahrzeug = "Karte" Then
                 ' Without internet only rows with both coordinates are listed, so übernehmen can
                 ' move the map by coordinate.
-                If internet(False) Then
+                If Netzwerk.internet(False) Then
                     cmd.CommandText = "select * from " & Einsatz_aktuell & "_Einsatz where Einsatzart <> 'Transportauftrag' order by ENR"
                 Else
                     cmd.CommandText = "select * from " & Einsatz_aktuell & "_Einsatz where lat <>'' and lng <> '' and Einsatzart <> 'Transportauftrag' order by ENR"
@@ -225,16 +225,16 @@ Public Class Einsatz_wahl
         If mode <> "Select" Then
 
             If Fahrzeug = "Karte" Then
-                If (internet(False) = False) Then
+                If (Netzwerk.internet(False) = False) Then
                     ' Cells 8 and 9 hold lat and lng, and cells 2 and 3 hold street and place.
                     Funkruf.Karte_GeheZu_Koordinate(DGV_Einsatzliste.SelectedRows(0).Cells(8).Value.ToString, DGV_Einsatzliste.SelectedRows(0).Cells(9).Value.ToString)
                 End If
-                If (internet(False) = True And DGV_Einsatzliste.SelectedRows(0).Cells(8).Value.ToString <> "" And DGV_Einsatzliste.SelectedRows(0).Cells(9).Value.ToString <> "") Then
+                If (Netzwerk.internet(False) = True And DGV_Einsatzliste.SelectedRows(0).Cells(8).Value.ToString <> "" And DGV_Einsatzliste.SelectedRows(0).Cells(9).Value.ToString <> "") Then
                     Funkruf.Karte_GeheZu_Koordinate(DGV_Einsatzliste.SelectedRows(0).Cells(8).Value.ToString, DGV_Einsatzliste.SelectedRows(0).Cells(9).Value.ToString)
                 End If
                 ' When online, the address is always passed. When offline, it is passed only if a
                 ' coordinate is blank.
-                If internet(False) Or DGV_Einsatzliste.SelectedRows(0).Cells(8).Value.ToString() = "" Or DGV_Einsatzliste.SelectedRows(0).Cells(9).Value.ToString() = "" Then
+                If Netzwerk.internet(False) Or DGV_Einsatzliste.SelectedRows(0).Cells(8).Value.ToString() = "" Or DGV_Einsatzliste.SelectedRows(0).Cells(9).Value.ToString() = "" Then
                     Funkruf.Karte_GeheZu_Adresse(DGV_Einsatzliste.SelectedRows(0).Cells(2).Value.ToString(), DGV_Einsatzliste.SelectedRows(0).Cells(3).Value.ToString())
                 End If
 

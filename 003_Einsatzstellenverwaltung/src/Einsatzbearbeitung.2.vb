@@ -157,19 +157,6 @@ Partial Public Class Einsatzbearbeitung
     End Sub
 
     ''' <summary>
-    ''' Holds one assigned vehicle as needed for its tactical sign: call sign, type,
-    ''' organisation and crew strength.
-    ''' </summary>
-    Structure Fahrzeuge1
-
-        Dim Funkruf As String
-        Dim Typ As String
-        Dim bos As String
-        Dim Stärke As String
-
-    End Structure
-
-    ''' <summary>
     ''' Rebuilds the damage tab from scratch: the symbol templates, the saved damage entries,
     ''' and the assigned units grouped by organisation.
     ''' </summary>
@@ -451,7 +438,7 @@ Partial Public Class Einsatzbearbeitung
     End Sub
 
     ''' <summary>
-    ''' Colours the status cell of each row using the colour that Fahrzeuge.farbe gives for its
+    ''' Colours the status cell of each row using the colour that Fahrzeuge.get_farbe gives for its
     ''' digit.
     ''' </summary>
     Public Sub Status_einfärben(dgv As DataGridView)
@@ -461,25 +448,25 @@ Partial Public Class Einsatzbearbeitung
             ' keeps the cell's current colour.
             Select Case Dgridrow.Cells(2).Value.ToString()
                 Case ("1")
-                    Dgridrow.Cells(2).Style.BackColor = Fahrzeuge.farbe("1")
+                    Dgridrow.Cells(2).Style.BackColor = Fahrzeuge.get_farbe("1")
                 Case ("2")
-                    Dgridrow.Cells(2).Style.BackColor = Fahrzeuge.farbe("2")
+                    Dgridrow.Cells(2).Style.BackColor = Fahrzeuge.get_farbe("2")
                 Case ("3")
-                    Dgridrow.Cells(2).Style.BackColor = Fahrzeuge.farbe("3")
+                    Dgridrow.Cells(2).Style.BackColor = Fahrzeuge.get_farbe("3")
                 Case ("4")
-                    Dgridrow.Cells(2).Style.BackColor = Fahrzeuge.farbe("4")
+                    Dgridrow.Cells(2).Style.BackColor = Fahrzeuge.get_farbe("4")
                 Case ("5")
-                    Dgridrow.Cells(2).Style.BackColor = Fahrzeuge.farbe("5")
+                    Dgridrow.Cells(2).Style.BackColor = Fahrzeuge.get_farbe("5")
                 Case ("6")
-                    Dgridrow.Cells(2).Style.BackColor = Fahrzeuge.farbe("6")
+                    Dgridrow.Cells(2).Style.BackColor = Fahrzeuge.get_farbe("6")
                 Case ("7")
-                    Dgridrow.Cells(2).Style.BackColor = Fahrzeuge.farbe("7")
+                    Dgridrow.Cells(2).Style.BackColor = Fahrzeuge.get_farbe("7")
                 Case ("8")
-                    Dgridrow.Cells(2).Style.BackColor = Fahrzeuge.farbe("8")
+                    Dgridrow.Cells(2).Style.BackColor = Fahrzeuge.get_farbe("8")
                 Case ("9")
-                    Dgridrow.Cells(2).Style.BackColor = Fahrzeuge.farbe("9")
+                    Dgridrow.Cells(2).Style.BackColor = Fahrzeuge.get_farbe("9")
                 Case ("0")
-                    Dgridrow.Cells(2).Style.BackColor = Fahrzeuge.farbe("0")
+                    Dgridrow.Cells(2).Style.BackColor = Fahrzeuge.get_farbe("0")
             End Select
         Next
 

@@ -563,7 +563,7 @@ Partial Public Class Einsatzbearbeitung
                 End If
 
                 ' Formular schließen
-                Close()
+                Me.Close()
             End If
 
             ' The refresh messages are sent after every successful save, including saves where the

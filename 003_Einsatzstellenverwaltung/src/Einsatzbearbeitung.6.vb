@@ -416,7 +416,7 @@ Partial Public Class Einsatzbearbeitung
 
 
                     ' Looking up an address needs an internet connection.
-                    If internet(False) Then 'GM nur einbinden, wenn mit dem Internet verbunden!
+                    If Netzwerk.internet(False) Then 'GM nur einbinden, wenn mit dem Internet verbunden!
                         If Einsatzort_txt.Text = "-" Or Straße_TXT.Text = "-" Or Einsatzort_txt.Text = "" Or Straße_TXT.Text = "" Then
                             Dim dialog As New Info_Dialog("Straße / Ort nicht hinterlegt", Color.Red)
                             dialog.Show()

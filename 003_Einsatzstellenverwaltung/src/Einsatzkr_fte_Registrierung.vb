@@ -738,7 +738,7 @@ Public Class Einsatzkräfte_Registrierung
     Private Sub Wecker_Alarm_pruefen(_WeckerID As String, ID As String)
         ' Only alarm keys created by this control (see gesperrt_id) are handled here.
         If _WeckerID.Contains("Einsatzkräfte_Registrierung") Then
-            Wecker_alarm(_WeckerID, ID, False)
+            Wecker_code.Wecker_alarm(_WeckerID, ID, False)
         End If
     End Sub
 

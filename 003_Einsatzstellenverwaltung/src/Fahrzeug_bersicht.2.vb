@@ -35,6 +35,11 @@ Partial Public Class Fahrzeugübersicht
         angemeldet()
     End Sub
 
+    Private Sub Wecker_Alarm(_WeckerID As String, ID As String)
+        ' Only alarms created in this list ("Fahrzeug" + call sign) belong here.
+        If _WeckerID.Contains("Fahrzeug") Then Wecker_code.Wecker_alarm(_WeckerID, ID, False)
+    End Sub
+
     ''' <summary>
     ''' Takes the main window's current connection text; also runs on update_DB_Pfad so a changed
     ''' database path reaches this panel.

@@ -159,24 +159,24 @@ Partial Public Class Fahrzeugübersicht
             ' field, keeps the default background.
             Select Case item.SubItems(5).Text.ToString
                 Case "1"
-                    item.SubItems(5).BackColor = Fahrzeuge.farbe("1")
+                    item.SubItems(5).BackColor = Fahrzeuge.get_farbe("1")
 
                 Case "2"
-                    item.SubItems(5).BackColor = Fahrzeuge.farbe("2")
+                    item.SubItems(5).BackColor = Fahrzeuge.get_farbe("2")
                 Case "3"
-                    item.SubItems(5).BackColor = Fahrzeuge.farbe("3")
+                    item.SubItems(5).BackColor = Fahrzeuge.get_farbe("3")
                 Case "4"
-                    item.SubItems(5).BackColor = Fahrzeuge.farbe("4")
+                    item.SubItems(5).BackColor = Fahrzeuge.get_farbe("4")
                 Case "6"
-                    item.SubItems(5).BackColor = Fahrzeuge.farbe("6")
+                    item.SubItems(5).BackColor = Fahrzeuge.get_farbe("6")
                 Case "7"
-                    item.SubItems(5).BackColor = Fahrzeuge.farbe("7")
+                    item.SubItems(5).BackColor = Fahrzeuge.get_farbe("7")
                 Case "8"
-                    item.SubItems(5).BackColor = Fahrzeuge.farbe("8")
+                    item.SubItems(5).BackColor = Fahrzeuge.get_farbe("8")
                 Case "9"
-                    item.SubItems(5).BackColor = Fahrzeuge.farbe("9")
+                    item.SubItems(5).BackColor = Fahrzeuge.get_farbe("9")
                 Case "0"
-                    item.SubItems(5).BackColor = Fahrzeuge.farbe("0")
+                    item.SubItems(5).BackColor = Fahrzeuge.get_farbe("0")
             End Select
 
             LV_Fahrzeugliste.Items.Add(item)
@@ -244,23 +244,23 @@ Partial Public Class Fahrzeugübersicht
                 ' with it.
                 Select Case Eintrag.SubItems(5).Text.ToString
                     Case "1"
-                        Eintrag.SubItems(5).BackColor = Fahrzeuge.farbe("1")
+                        Eintrag.SubItems(5).BackColor = Fahrzeuge.get_farbe("1")
                     Case "2"
-                        Eintrag.SubItems(5).BackColor = Fahrzeuge.farbe("2")
+                        Eintrag.SubItems(5).BackColor = Fahrzeuge.get_farbe("2")
                     Case "3"
-                        Eintrag.SubItems(5).BackColor = Fahrzeuge.farbe("3")
+                        Eintrag.SubItems(5).BackColor = Fahrzeuge.get_farbe("3")
                     Case "4"
-                        Eintrag.SubItems(5).BackColor = Fahrzeuge.farbe("4")
+                        Eintrag.SubItems(5).BackColor = Fahrzeuge.get_farbe("4")
                     Case "6"
-                        Eintrag.SubItems(5).BackColor = Fahrzeuge.farbe("6")
+                        Eintrag.SubItems(5).BackColor = Fahrzeuge.get_farbe("6")
                     Case "7"
-                        Eintrag.SubItems(5).BackColor = Fahrzeuge.farbe("7")
+                        Eintrag.SubItems(5).BackColor = Fahrzeuge.get_farbe("7")
                     Case "8"
-                        Eintrag.SubItems(5).BackColor = Fahrzeuge.farbe("8")
+                        Eintrag.SubItems(5).BackColor = Fahrzeuge.get_farbe("8")
                     Case "9"
-                        Eintrag.SubItems(5).BackColor = Fahrzeuge.farbe("9")
+                        Eintrag.SubItems(5).BackColor = Fahrzeuge.get_farbe("9")
                     Case "0"
-                        Eintrag.SubItems(5).BackColor = Fahrzeuge.farbe("0")
+                        Eintrag.SubItems(5).BackColor = Fahrzeuge.get_farbe("0")
                 End Select
 
                 ' The entry is regrouped only when get_spalte returns more than 0. If no group
@@ -499,6 +499,7 @@ Partial Public Class Fahrzeugübersicht
         karte.Status_changed = True
 
     End Sub
+    Private Delegate Sub setProgressCallback(Fahrzeuge As String)
     ''' <summary>
     ''' Runs on the worker thread and re-invokes itself on the UI thread. After Invoke returns,
     ''' InvokeRequired is still true on the worker, so only the UI-thread call sends the update
@@ -627,5 +628,10 @@ Partial Public Class Fahrzeugübersicht
         Dim item = LV_Fahrzeugliste.SelectedItems.Item(0)
         Fahrzeuge.FMS_Auswertung_ändern(item.Text, "ja")
 
+    End Sub
+
+    Private Sub FMS_NeinToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles FMS_NeinToolStripMenuItem.Click
+        Dim item = LV_Fahrzeugliste.SelectedItems.Item(0)
+        Fahrzeuge.FMS_Auswertung_ändern(item.Text, "nein")
     End Sub
 End Class

@@ -318,8 +318,8 @@ Public Property Standort As String
             Dim sf As New StringFormat
             sf.Alignment = StringAlignment.Center
             sf.LineAlignment = StringAlignment.Center
-            ' The box colour comes from Fahrzeuge.farbe for the status text.
-            pe.Graphics.FillRectangle(New SolidBrush(Fahrzeuge.farbe(p_Status)), rect)
+            ' The box colour comes from Fahrzeuge.get_farbe for the status text.
+            pe.Graphics.FillRectangle(New SolidBrush(Fahrzeuge.get_farbe(p_Status)), rect)
             pe.Graphics.DrawRectangle(New Pen(Brushes.Black, 1), rect)
             pe.Graphics.DrawString(p_Status, font_Status, Brushes.Black, rect, sf)
         Else

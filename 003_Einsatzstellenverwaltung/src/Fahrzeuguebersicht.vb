@@ -251,6 +251,110 @@ Partial Public Class Fahrzeugübersicht
         LV_Fahrzeugliste.Enabled = True
     End Sub
 
+    ''' <summary>
+    ''' Colours the fields FahrzeugvariabelBTN_Click requires: organisation, call sign, type, unit
+    ''' and town.
+    ''' </summary>
+    Private Sub Pflichtfelder_einfärben(ByRef _background As Color)
+        Organisationlist_CB.BackColor = _background
+        Funkruf_CB.BackColor = _background
+        typ_CB.BackColor = _background
+        ortswehr_CB.BackColor = _background
+        stadt_CB.BackColor = _background
+    End Sub
+
+    ''' <summary>
+    ''' Opens the edit panel; the button caption sets the mode FahrzeugvariabelBTN_Click runs.
+    ''' </summary>
+    Private Sub NeuToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles NeuToolStripMenuItem.Click, ÄndernToolStripMenuItem.Click
+        If sender Is ÄndernToolStripMenuItem Then
+            If LV_Fahrzeugliste.SelectedItems.Count <> 1 Then
+                Dim Fehler As New Info_Dialog("Fahrzeug wählen und dann auf ""Ändern""", Color.Red)
+                Fehler.Show()
+                Exit Sub
+            End If
+            fz_daten_anzeigen(LV_Fahrzeugliste.SelectedItems(0).Text)
+            Fahrzeug_variabel_BTN.Text = "Ändern"
+        Else
+            FZlist_leeren()
+            Fahrzeug_variabel_BTN.Text = "Hinzufügen"
+        End If
+        Nur_für_Einsatz_anlegen_CB.Visible = sender Is NeuToolStripMenuItem
+        Fahrzeug_variabel_BTN.Visible = True
+        Fahrzeugabbruch_BTN.Visible = True
+        FZ_bearbeitung2_PNL.Visible = True
+        FMS_GB.Visible = True
+        LV_Fahrzeugliste.Enabled = False
+        Pflichtfelder_einfärben(Funkruf.Pflichtfeldbackground)
+    End Sub
+
+    Private Sub LöschenToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles LöschenToolStripMenuItem.Click
+        If LV_Fahrzeugliste.SelectedItems.Count = 0 Then
+            Dim Fehler As New Info_Dialog("Fahrzeug wählen und dann auf ""Löschen""", Color.Red)
+            Fehler.Show()
+            Exit Sub
+        End If
+        If MsgBox("Wollen Sie die ausgewählten Fahrzeuge wirklich löschen?", vbYesNo) = MsgBoxResult.No Then Exit Sub
+        For Each item As ListViewItem In LV_Fahrzeugliste.SelectedItems
+            con.Close()
+            con.Open()
+            Parameter_setzen(item.Text)
+            cmd.CommandText = "delete from Funkruf where Funkruf = ?"
+            cmd.ExecuteNonQuery()
+            cmd.CommandText = "delete from " & Einsatz_aktuell & "_Fahrzeuge where Funkruf = ?"
+            cmd.ExecuteNonQuery()
+            cmd.Parameters.Clear()
+            con.Close()
+            Log.Adminlog(Name.ToString, "Fahrzeug " + item.Text + " gelöscht")
+        Next
+        Funkruf.DB_Update_Senden("fahrzeugübersicht/funkprotokoll")
+    End Sub
+
+    Private Sub AlleEintägeLöschenToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles AlleEintägeLöschenToolStripMenuItem.Click
+        If MessageBox.Show("Wollen Sie ALLE Fahrzeuge wirklich löschen?", "Fahrzeuge löschen?", MessageBoxButtons.YesNo, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button2) = DialogResult.No Then Exit Sub
+        con.Close()
+        con.Open()
+        cmd.Parameters.Clear()
+        cmd.CommandText = "delete from Funkruf"
+        cmd.ExecuteNonQuery()
+        cmd.CommandText = "delete from " & Einsatz_aktuell & "_Fahrzeuge"
+        cmd.ExecuteNonQuery()
+        con.Close()
+        Log.Adminlog(Name.ToString, "Alle Fahrzeuge gelöscht")
+        Funkruf.DB_Update_Senden("fahrzeugübersicht/funkprotokoll")
+    End Sub
+
+    Private Sub AlleBesatzungenLöschenToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles AlleBesatzungenLöschenToolStripMenuItem.Click
+        con.Close()
+        con.Open()
+        cmd.Parameters.Clear()
+        cmd.CommandText = "update " & Einsatz_aktuell & "_Fahrzeuge set Besatzung = ''"
+        cmd.ExecuteNonQuery()
+        con.Close()
+        Funkruf.DB_Update_Senden("fahrzeugübersicht/funkprotokoll")
+    End Sub
+
+    ''' <summary>
+    ''' Runs the list's own status change (StatusTSMI_Click) for every vehicle not yet in status 2.
+    ''' </summary>
+    Private Sub AlleStatus2ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles AlleStatus2ToolStripMenuItem.Click
+        For Each item As ListViewItem In LV_Fahrzeugliste.Items
+            item.Selected = item.SubItems(5).Text <> "2"
+        Next
+        StatusTSMI_Click(Status2TSMI, e)
+    End Sub
+
+    Private Sub mehrereAnlegenToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles mehrereAnlegenToolStripMenuItem.Click
+        Dim bearbeitung As New Fahrzeugbearbeitung
+        bearbeitung.Show()
+    End Sub
+
+    Private Sub Trägerfahrzeug_CB_CheckedChanged(sender As Object, e As EventArgs) Handles Trägerfahrzeug_CB.CheckedChanged
+        ' As in Fahrzeugbearbeitung: the trailer query needs a towing vehicle.
+        Trägerfahrzeug_Abfrage_CB.Enabled = Trägerfahrzeug_CB.Checked
+        If Not Trägerfahrzeug_CB.Checked Then Trägerfahrzeug_Abfrage_CB.Checked = False
+    End Sub
+
     Private Sub BTN_Gruppieren_Click(sender As Object, e As EventArgs) Handles BTN_Gruppieren.Click
         items_gruppe_zuordnen()
     End Sub

@@ -580,7 +580,7 @@ Partial Public Class Funkruf
 
     Private Sub SupportAnfragenToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles SupportAnfragenToolStripMenuItem.Click
         ' The support form opens only when internet(True) returns True.
-        If internet(True) = True Then
+        If Netzwerk.internet(True) = True Then
             Ticket_anlegen.Show()
         Else
             MsgBox("Server Einsatzstellenverwaltung nicht erreichbar.")

@@ -37,7 +37,7 @@ Partial Public Class Funkruf
                 MsgBox("Fehlerhafte Lizenz." & vbNewLine & "Bitte wenden Sie sich an den Support.", , "Lizenzfehler")
                 Exit Sub
             Else
-                Text = "Einsatzstellenverwaltung " & Seriennummer.key(Seriennummer.key.orga_typname)
+                Text = "Einsatzstellenverwaltung " & Seriennummer.get_key(Seriennummer.key.orga_typname)
                 Demo = False
                 HinweisAngemeldet.Visible = False
                 AnmeldenToolStripMenuItem.Text = "Anmelden"
@@ -54,7 +54,7 @@ Partial Public Class Funkruf
             Else
                 If Not pfad(_pfad.Einzelbenutzer) Then Application.Exit()
             End If
-        ElseIf XML_Verarbeitung.XML_lesen("Pfadeb", False) = Nothing Or Not IO.File.Exists(XML_Verarbeitung.XML_lesen("Pfadeb", False)) Or Not Datenbank.Try_connect("Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & XML_Verarbeitung.XML_lesen("Pfadeb", False) & ";Persist Security Info=False;Jet OLEDB:Database Password=" & Seriennummer.key(Seriennummer.key.datenbankPW) & "") Then
+        ElseIf XML_Verarbeitung.XML_lesen("Pfadeb", False) = Nothing Or Not IO.File.Exists(XML_Verarbeitung.XML_lesen("Pfadeb", False)) Or Not Datenbank.Try_connect("Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & XML_Verarbeitung.XML_lesen("Pfadeb", False) & ";Persist Security Info=False;Jet OLEDB:Database Password=" & Seriennummer.get_key(Seriennummer.key.datenbankPW) & "") Then
             If Not pfad(_pfad.Einzelbenutzer) Then Application.Exit()
         End If
 
@@ -75,14 +75,14 @@ Partial Public Class Funkruf
 
         con.Close()
 
-        con.ConnectionString = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & XML_Verarbeitung.XML_lesen("Pfadeb", False) & ";Persist Security Info=False;Jet OLEDB:Database Password=" & Seriennummer.key(Seriennummer.key.datenbankPW) & ""
+        con.ConnectionString = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & XML_Verarbeitung.XML_lesen("Pfadeb", False) & ";Persist Security Info=False;Jet OLEDB:Database Password=" & Seriennummer.get_key(Seriennummer.key.datenbankPW) & ""
 
         cmd.Connection = con
         con_text = con.ConnectionString.ToString
         ' Die Datenbank sofern notwendig updaten
         If Datenbank.Try_connect(con.ConnectionString) Then
             Dim dt As New Datenbank
-            If Not neueVersion = "0.0.0.0" Then dt.version = neueVersion
+            If Not neueVersion = "0.0.0.0" Then dt.set_version(neueVersion)
             dt.DB_Update("-1")
         Else
             RemoveHandler FormClosing, AddressOf Form_FormClosing
@@ -149,22 +149,22 @@ Partial Public Class Funkruf
 
                     DB_IP = userinput(1)
 
-                    Dim erg As String = Server_sync(DB_IP, Data.get_Data, "")
+                    Dim erg As String = Netzwerk.Server_sync(DB_IP, Netzwerk.Data.get_Data, "")
 
                     Select Case erg
                         Case "set_database"
-                            Server_sync(DB_IP, Data.set_Database, "$" & XML_Verarbeitung.XML_lesen("Pfadmb", False))
+                            Netzwerk.Server_sync(DB_IP, Netzwerk.Data.set_Database, "$" & XML_Verarbeitung.XML_lesen("Pfadmb", False))
                         Case "set_password"
-                            Server_sync(DB_IP, Data.set_Password, "$" & XML_Verarbeitung.XML_ENCode(Seriennummer.key(Seriennummer.key.datenbankPW)))
+                            Netzwerk.Server_sync(DB_IP, Netzwerk.Data.set_Password, "$" & XML_Verarbeitung.XML_ENCode(Seriennummer.get_key(Seriennummer.key.datenbankPW)))
                         Case "set_database/password"
-                            Server_sync(DB_IP, Data.set_Database, "$" & XML_Verarbeitung.XML_lesen("Pfadmb", False))
-                            Server_sync(DB_IP, Data.set_Password, "$" & XML_Verarbeitung.XML_ENCode(Seriennummer.key(Seriennummer.key.datenbankPW)))
+                            Netzwerk.Server_sync(DB_IP, Netzwerk.Data.set_Database, "$" & XML_Verarbeitung.XML_lesen("Pfadmb", False))
+                            Netzwerk.Server_sync(DB_IP, Netzwerk.Data.set_Password, "$" & XML_Verarbeitung.XML_ENCode(Seriennummer.get_key(Seriennummer.key.datenbankPW)))
 
                     End Select
 
-                    DB_Path = Server_sync(DB_IP, Data.get_Database, "")
-                    DB_Password = XML_Verarbeitung.XML_DECode(Server_sync(DB_IP, Data.get_Password, ""))
-                    DB_Einsatz = Server_sync(DB_IP, Data.get_Einsatz, "")
+                    DB_Path = Netzwerk.Server_sync(DB_IP, Netzwerk.Data.get_Database, "")
+                    DB_Password = XML_Verarbeitung.XML_DECode(Netzwerk.Server_sync(DB_IP, Netzwerk.Data.get_Password, ""))
+                    DB_Einsatz = Netzwerk.Server_sync(DB_IP, Netzwerk.Data.get_Einsatz, "")
                 End If
 
 
@@ -175,7 +175,7 @@ Partial Public Class Funkruf
                     con.ConnectionString = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & DB_Path & ";Persist Security Info=False;Jet OLEDB:Database Password=" & DB_Password & ""
                 Else
 
-                    con.ConnectionString = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & XML_Verarbeitung.XML_lesen("Pfadeb", False) & ";Persist Security Info=False;Jet OLEDB:Database Password=" & Seriennummer.key(Seriennummer.key.datenbankPW) & ""
+                    con.ConnectionString = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & XML_Verarbeitung.XML_lesen("Pfadeb", False) & ";Persist Security Info=False;Jet OLEDB:Database Password=" & Seriennummer.get_key(Seriennummer.key.datenbankPW) & ""
                 End If
 
 
@@ -222,7 +222,7 @@ Partial Public Class Funkruf
                 'wenn Server an denn neue Einsatznummer an die Server zurückgeben 
                 Select Case userinput(0)
                     Case "1", "2"
-                        Server_sync(DB_IP, Data.set_Einsatz, "$" & Strasse.Result)
+                        Netzwerk.Server_sync(DB_IP, Netzwerk.Data.set_Einsatz, "$" & Strasse.Result)
                 End Select
 
             End If
@@ -234,7 +234,7 @@ Partial Public Class Funkruf
             FuPro_Druckeinstellungen()
 
             'Neuste Nachrichten suchen und einblenden, wenn internet verinbdung besteht
-            If internet(True) Then suche_news()
+            If Netzwerk.internet(True) Then suche_news()
 
             'Backupeinstellungen
             Backup_einstellungen()
@@ -286,27 +286,27 @@ Partial Public Class Funkruf
 
         Dim internetV As Boolean = False
 
-        If Seriennummer.key(Seriennummer.key.ID) = "0" Then
+        If Seriennummer.get_key(Seriennummer.key.ID) = "0" Then
             Return "01.01.0001"
         End If
 
         Dim mitglied As String = ""
 
-        If Seriennummer.key(Seriennummer.key.gewerblich) And Not internet(True) Then
+        If Seriennummer.get_key(Seriennummer.key.gewerblich) And Not Netzwerk.internet(True) Then
             internetV = True
 
             XML_Verarbeitung.XML_Speichern("internet", True)
-            internet(True)
+            Netzwerk.internet(True)
 
         End If
 
-        If internet(True) Then
+        If Netzwerk.internet(True) Then
             Using wC As New Net.WebClient()
                 wC.Encoding = System.Text.Encoding.UTF8
 
-                mitglied = wC.DownloadString("http://www.mitgliederdienst.example/mitglieder.php" +
+                mitglied = wC.DownloadString(Netzwerk.Adresse("URL_Mitgliedschaft", "http://www.mitgliederdienst.example/mitglieder.php" +
                                                  "?action=abfrage" +
-                                                 "&id=" & Seriennummer.key(Seriennummer.key.ID) & "").Trim
+                                                 "&id=") & Seriennummer.get_key(Seriennummer.key.ID) & "").Trim
             End Using
         Else
             Dim vList As String = XML_Verarbeitung.XML_lesen("mitglied", False)
@@ -316,7 +316,7 @@ Partial Public Class Funkruf
 
                 mitglieder = vList.ToString.Split("/")
 
-                If Seriennummer.key(Seriennummer.key.ID) = mitglieder(0) Then
+                If Seriennummer.get_key(Seriennummer.key.ID) = mitglieder(0) Then
                     mitglied = mitglieder(1)
                 Else
                     mitglied = "01.01.0001"
@@ -329,7 +329,7 @@ Partial Public Class Funkruf
 
         Ablaufdatum = mitglied
 
-        XML_Verarbeitung.XML_Speichern("mitglied", Seriennummer.key(Seriennummer.key.ID) & "/" & mitglied)
+        XML_Verarbeitung.XML_Speichern("mitglied", Seriennummer.get_key(Seriennummer.key.ID) & "/" & mitglied)
 
         If DateTime.Compare(DateTime.Parse(mitglied), DateTime.Today) >= 0 Then
             gültige_Mitgliedschaft = True
@@ -340,7 +340,7 @@ Partial Public Class Funkruf
         Resttage = (DateTime.Parse(mitglied).Subtract(DateTime.Today)).Days
 
         'ist es ein gewerblicher Kunde muss die Mitgliedschaft überprüft werden
-        If Seriennummer.key(Seriennummer.key.gewerblich) Then
+        If Seriennummer.get_key(Seriennummer.key.gewerblich) Then
             If Resttage < 30 Then
                 LizenzToolStripMenuItem.Visible = True
                 LizenzToolStripMenuItem.Text = "Lizenz läuft in " & Resttage & " Tagen ab."
@@ -355,14 +355,14 @@ Partial Public Class Funkruf
 
         End If
 
-        If Seriennummer.key(Seriennummer.key.gewerblich) And Not gültige_Mitgliedschaft Then
+        If Seriennummer.get_key(Seriennummer.key.gewerblich) And Not gültige_Mitgliedschaft Then
             If Not gewerblich_Dialog.Created Then gewerblich_Dialog.ShowDialog()
         End If
 
         If internetV Then
 
             XML_Verarbeitung.XML_Speichern("internet", True)
-            internet(False)
+            Netzwerk.internet(False)
         End If
 
         Return mitglied
@@ -486,6 +486,7 @@ Partial Public Class Funkruf
         End If
     End Sub
 
+    Private Delegate Sub setProgressCallback(progress As Integer)
     ' Setzt den Progress der Datenbankfortschrittsleine
     Sub progressChange(progress As Integer)
         'Den Prozess ausführen 

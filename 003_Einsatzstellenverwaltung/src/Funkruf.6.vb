@@ -72,7 +72,7 @@ Partial Public Class Funkruf
                 End If
             End Using
 
-            Dim TestStr As String = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & neuerpfad & ";Persist Security Info=False;Jet OLEDB:Database Password=" & Seriennummer.key(Seriennummer.key.datenbankPW) & ""
+            Dim TestStr As String = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & neuerpfad & ";Persist Security Info=False;Jet OLEDB:Database Password=" & Seriennummer.get_key(Seriennummer.key.datenbankPW) & ""
             If Datenbank.Try_connect(TestStr) = True Then
                 ok = True
             Else
@@ -93,11 +93,11 @@ Partial Public Class Funkruf
                     ' builds its connection string from "Pfad" and not from the mode-specific key.
                     XML_Speichern("Pfadeb", neuerpfad)
                     XML_Speichern("Pfad", neuerpfad)
-                    con.ConnectionString = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & XML_lesen("Pfadeb", False) & ";Persist Security Info=False;Jet OLEDB:Database Password=" & Seriennummer.key(Seriennummer.key.datenbankPW) & ""
+                    con.ConnectionString = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & XML_lesen("Pfadeb", False) & ";Persist Security Info=False;Jet OLEDB:Database Password=" & Seriennummer.get_key(Seriennummer.key.datenbankPW) & ""
                 Case _pfad.Mehrbenutzer
                     XML_Speichern("Pfadmb", neuerpfad)
                     XML_Speichern("Pfad", neuerpfad)
-                    con.ConnectionString = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & XML_lesen("Pfadmb", False) & ";Persist Security Info=False;Jet OLEDB:Database Password=" & Seriennummer.key(Seriennummer.key.datenbankPW) & ""
+                    con.ConnectionString = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & XML_lesen("Pfadmb", False) & ";Persist Security Info=False;Jet OLEDB:Database Password=" & Seriennummer.get_key(Seriennummer.key.datenbankPW) & ""
             End Select
 
             cmd.Connection = con
@@ -105,7 +105,7 @@ Partial Public Class Funkruf
             RaiseEvent update_DB_Pfad()
             ' Makes sure the chosen file carries the key password before DB_Update runs against
             ' it.
-            datenbankPWändern(Seriennummer.key(Seriennummer.key.datenbankPW), False)
+            datenbankPWändern(Seriennummer.get_key(Seriennummer.key.datenbankPW), False)
             Dim db As New Datenbank
             db.DB_Update()
             con.Close()
@@ -122,7 +122,7 @@ Partial Public Class Funkruf
             ' Alternates the colour with even and odd seconds, for example 14 → status-5 colour
             ' and 15 → system colour. The two-digit "ss" text is converted implicitly for Mod.
             If DateTime.Now.ToString("ss") Mod 2 = 0 Then
-                SprechwunschToolStripMenuItem.BackColor = Fahrzeuge.farbe("5")
+                SprechwunschToolStripMenuItem.BackColor = Fahrzeuge.get_farbe("5")
             ElseIf CDbl(DateTime.Now.ToString("ss")) Mod 2 = 1 Then
                 SprechwunschToolStripMenuItem.BackColor = SystemColors.GradientInactiveCaption
             End If
@@ -421,7 +421,7 @@ Partial Public Class Funkruf
                         Dim ErfolgFrei As New Info_Dialog("Produkt erfolgreich freigeschaltet", Color.Green)
                         ErfolgFrei.Show()
                         Seriennummer.freischalten()
-                        Me.Text = "Einsatzstellenverwaltung " & Seriennummer.key(Seriennummer.key.orga_typname)
+                        Me.Text = "Einsatzstellenverwaltung " & Seriennummer.get_key(Seriennummer.key.orga_typname)
                         AnmeldenToolStripMenuItem.Text = "Anmelden"
                         HinweisAngemeldet.Text = ""
                         HinweisAngemeldet.Visible = False
@@ -522,10 +522,10 @@ Partial Public Class Funkruf
 
             End Try
             Try
-                con.ConnectionString = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & XML_lesen("Pfad", False) & ";Persist Security Info=False;Jet OLEDB:Database Password=" & Seriennummer.key(Seriennummer.key.datenbankPW) & ";Mode=Share Deny Read|Share Deny Write;"
+                con.ConnectionString = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & XML_lesen("Pfad", False) & ";Persist Security Info=False;Jet OLEDB:Database Password=" & Seriennummer.get_key(Seriennummer.key.datenbankPW) & ";Mode=Share Deny Read|Share Deny Write;"
                 cmd.Connection = con
                 con.Open()
-                cmd.CommandText = "ALTER Database Password [" & PWneu & "] [" & Seriennummer.key(Seriennummer.key.datenbankPW) & "]"
+                cmd.CommandText = "ALTER Database Password [" & PWneu & "] [" & Seriennummer.get_key(Seriennummer.key.datenbankPW) & "]"
                 cmd.ExecuteNonQuery()
                 con.Close()
             Catch ex As Exception

@@ -26,10 +26,10 @@ Partial Public Class Funkruf
                     streamr = New StreamReader(stream)
                     set_FMS(True)
                     Try
-                        If fms_thread.ThreadState = ThreadState.Stopped Then
+                        If fms_thread.ThreadState = Threading.ThreadState.Stopped Then
                             fms_thread = New Thread(AddressOf Listen)
                         End If
-                        If fms_thread.ThreadState = ThreadState.Unstarted Or fms_thread.ThreadState = ThreadState.Background + ThreadState.Unstarted + ThreadState.WaitSleepJoin + ThreadState.Suspended Then
+                        If fms_thread.ThreadState = Threading.ThreadState.Unstarted Or fms_thread.ThreadState = Threading.ThreadState.Background + Threading.ThreadState.Unstarted + Threading.ThreadState.WaitSleepJoin + Threading.ThreadState.Suspended Then
                             fms_thread.Start()
                         End If
                     Catch ex As Exception
@@ -91,7 +91,7 @@ Partial Public Class Funkruf
                         Invoke(New DAddItem(AddressOf FMS_Auswerten), line)
 
                     Catch ex As Exception
-                        If fms_thread.ThreadState <> ThreadState.AbortRequested Then
+                        If fms_thread.ThreadState <> Threading.ThreadState.AbortRequested Then
                             FMS_Connect()
                         End If
                     End Try
@@ -141,10 +141,11 @@ Partial Public Class Funkruf
         End Using
 
     End Sub
+    Private Delegate Sub setFahrzeugeCallback(Fahrzeuge As String)
 
     Private Sub progressChange(ByVal Fahrzeuge As String)
         If InvokeRequired Then
-            Dim d As New setProgressCallback(AddressOf progressChange)
+            Dim d As New setFahrzeugeCallback(AddressOf progressChange)
             Invoke(d, Fahrzeuge)
         End If
         If Not InvokeRequired Then
@@ -333,10 +334,10 @@ Partial Public Class Funkruf
     Public Sub Updatesuchen(Optional silent As Boolean = False)
         verein()
         If File.Exists(Application.StartupPath & "\updateSystemDotNet.Controller.dll") Then
-            If internet(True) Then
+            If Netzwerk.internet(True) Then
                 If get_key(key.ID) <> "0" Then
                     Using client As New Net.WebClient
-                        Dim erg As String = client.DownloadString("http://www.software-anbieter.example/abfrage.php?id=" & get_key(key.ID) & "&version=" & Application.ProductVersion.ToString)
+                        Dim erg As String = client.DownloadString(Netzwerk.Adresse("URL_Versionsabfrage", "http://www.software-anbieter.example/abfrage.php?id=") & get_key(key.ID) & "&version=" & Application.ProductVersion.ToString)
                     End Using
                 End If
                 update_ausführen(silent)
@@ -350,11 +351,11 @@ Partial Public Class Funkruf
     Public Sub update_ausführen(silent As Boolean)
         Dim updateController As New updateSystemDotNet.updateController()
         If GetArchitecture.GetAssemblyArchitecture = "x86" Then
-            updateController.updateUrl = "http://update.software-anbieter.example/V1/x86/update-data"
+            updateController.updateUrl = Netzwerk.Adresse("URL_Update_x86", "http://update.software-anbieter.example/V1/x86/update-data")
             updateController.projectId = "<UPDATE_PROJECT_ID_X86>" 'x86
             updateController.publicKey = "<UPDATE_PUBLIC_KEY_X86>" 'x86
         ElseIf GetArchitecture.GetAssemblyArchitecture = "x64" Then
-            updateController.updateUrl = "http://update.software-anbieter.example/V1/x64/update-data"
+            updateController.updateUrl = Netzwerk.Adresse("URL_Update_x64", "http://update.software-anbieter.example/V1/x64/update-data")
             updateController.projectId = "<UPDATE_PROJECT_ID_X64>" 'x64
             updateController.publicKey = "<UPDATE_PUBLIC_KEY_X64>" 'x64
         Else
@@ -395,8 +396,8 @@ Partial Public Class Funkruf
     Public Sub suche_news()
         Dim Webclient As New Net.WebClient
         Webclient.Proxy = Nothing
-        Dim newswann As String = Webclient.DownloadString("http://software-anbieter.example/Daten/News.txt").Substring(0, 16)
-        Dim E_Objektnachfolger As String = News.dekodieren(Webclient.DownloadString("http://software-anbieter.example/Daten/beta.txt")).Substring(0, 16)
+        Dim newswann As String = Webclient.DownloadString(Netzwerk.Adresse("URL_Newsabfrage", "http://software-anbieter.example/Daten/News.txt")).Substring(0, 16)
+        Dim E_Objektnachfolger As String = News.dekodieren(Webclient.DownloadString(Netzwerk.Adresse("URL_Betaabfrage", "http://software-anbieter.example/Daten/beta.txt"))).Substring(0, 16)
         Webclient.Dispose()
 
         If Not gültige_Mitgliedschaft Or Not XML_Verarbeitung.XML_lesen("betaupdate", True) Then
@@ -448,7 +449,7 @@ Partial Public Class Funkruf
             Info = MessageBox.Show("Internetverbindung deaktiviert" & vbNewLine & "Wollen Sie die Internetverbindung aktivieren?", "Internetverbindung aktivieren?", MessageBoxButtons.YesNo, MessageBoxIcon.Question)
             If Info = Windows.Forms.DialogResult.Yes Then
                 XML_Verarbeitung.XML_Speichern("internet", "True")
-                internet(False)
+                Netzwerk.internet(False)
             End If
         End If
     End Sub
@@ -469,7 +470,7 @@ Partial Public Class Funkruf
         If Not XML_Verarbeitung.XML_lesen("internet", True) Then
             MessageBox.Show("Internetverbindung deaktiviert")
         Else
-            If internet(False) Then
+            If Netzwerk.internet(False) Then
                 MessageBox.Show("Internetverbindung aktiv und funktionsfähig")
             Else
                 MessageBox.Show("Internetverbindung aktiv und NICHT funktionsfähig")
@@ -500,14 +501,14 @@ Partial Public Class Funkruf
 
     Private Sub HinweisAngemeldet_Click(sender As Object, e As EventArgs) Handles HinweisAngemeldet.Click
         If HinweisAngemeldet.Text = "Produktkey kostenlos anfordern" Then
-            If internet(True) Then
+            If Netzwerk.internet(True) Then
                 Process.Start("https://software-anbieter.example/software/lizenz-erwerben/")
             End If
         End If
     End Sub
 
     Public Sub DLL_Download_Lagekarte()
-        If internet(True) Then
+        If Netzwerk.internet(True) Then
             If File.Exists(Application.StartupPath & "\GMap.NET.WindowsForms.dll") = False Or File.Exists(Application.StartupPath & "\GMap.NET.Core.dll") = False Or File.Exists(Application.StartupPath & "\GeoUtility.dll") = False Then
                 If MessageBox.Show("DLL nicht gefunden, möchten Sie diese herunterladen?", "DLL nicht gefunden", MessageBoxButtons.YesNo, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button1) = Windows.Forms.DialogResult.Yes Then
 
@@ -534,7 +535,7 @@ Partial Public Class Funkruf
         End If
     End Sub
     Public Sub DLL_Download_Geo_Code()
-        If internet(True) Then
+        If Netzwerk.internet(True) Then
             If File.Exists(Application.StartupPath & "\GeoUtility.dll") = False Then
                 If MessageBox.Show("DLL nicht gefunden, möchten Sie diese herunterladen?", "DLL nicht gefunden", MessageBoxButtons.YesNo, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button1) = Windows.Forms.DialogResult.Yes Then
                     If Download.bo(Download.files_vorgabe.geoutility) Then

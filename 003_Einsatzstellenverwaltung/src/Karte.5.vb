@@ -211,9 +211,9 @@ Partial Public Class karte
 
                 Dim dia As New Lagekarte_GEO_werkzeug(Lagekarte_GEO_werkzeug.typ.Linie)
                 dia.ShowDialog()
-                _Beschreibung = dia.Beschreibung
-                _Backcolor = New SolidBrush(dia.füllung)
-                _Forecolor = dia.Linie
+                _Beschreibung = dia.get_Beschreibung
+                _Backcolor = New SolidBrush(dia.get_füllung)
+                _Forecolor = dia.get_Linie
                 ' Closing the dialog with X cancels line mode. Setting Checked to False fires this
                 ' handler again, and its Else branch resets the cursor and clears the Tag.
                 If dia.geschlossenX = True Then

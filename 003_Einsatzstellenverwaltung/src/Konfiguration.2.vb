@@ -199,14 +199,14 @@ Partial Public Class Konfiguration
         Besatzungen_laden()
         Arbeitsdiagnosen_laden()
         ' Offline, the contact panel is hidden and its data is not loaded.
-        If internet(True) Then
+        If Netzwerk.internet(True) Then
             Kontaktperson_laden()
             Ansprechpartner_PNL.Visible = True
         Else
             Ansprechpartner_PNL.Visible = False
         End If
         ' Offline, the feedback panel stays visible but is disabled.
-        If internet(True) Then
+        If Netzwerk.internet(True) Then
             Nutzermeinung_laden()
             Nutzermeinung_PNL.Enabled = True
         Else

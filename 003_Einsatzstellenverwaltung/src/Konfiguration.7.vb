@@ -127,7 +127,7 @@ Partial Public Class Konfiguration
                 Dim info As Info_Dialog = New Info_Dialog(" wird gestartet", Color.Black)
                 info.Show()
                 Dim sicherung As Backup = New Backup("computer", Computerpfad_TXT.Text, t1)
-                sicherung.Backup_software(True)
+                sicherung.av(True)
 
             ElseIf Computer_RB.Checked = True And Directory.Exists(Computerpfad_TXT.Text) = False Then
                 Dim info As Info_Dialog = New Info_Dialog("Pfad überprüfen !", Color.Red)
@@ -147,7 +147,7 @@ Partial Public Class Konfiguration
                 Dim info As Info_Dialog = New Info_Dialog("Backup wird gestartet", Color.Black)
                 info.Show()
                 Dim sicherung As Backup = New Backup("local", Application.StartupPath & "\Backup", t1)
-                sicherung.Backup_software(True)
+                sicherung.av(True)
 
             End If
             ' The tree is reloaded so that the date folder of a new backup appears.

@@ -428,7 +428,7 @@ Partial Public Class Konfiguration
 
 
         If Funkruf.gültige_Mitgliedschaft = True Then
-            If key(key.gewerblich) Then
+            If get_key(key.gewerblich) Then
                 Label3.Text = "Laufzeit der Lizenz"
                 Lizenzinfo_BTN.Visible = True
             Else
@@ -438,12 +438,12 @@ Partial Public Class Konfiguration
 
             gültig_Bis_LBL.ForeColor = Color.Green
             Vereinsmitgliedschaft_LBL.ForeColor = Color.Green
-            If key(key.gewerblich) = False Then GB_Updates.Visible = True
-            If key(key.gewerblich) = False Then CBX_Beta_Updates_laden.Checked = IO.XML_Verarbeitung.XML_lesen("betaupdate", True)
+            If get_key(key.gewerblich) = False Then GB_Updates.Visible = True
+            If get_key(key.gewerblich) = False Then CBX_Beta_Updates_laden.Checked = XML_Verarbeitung.XML_lesen("betaupdate", True)
             Sanitätswachdienst_CB.Enabled = True
-            Sanitätswachdienst_CB.Checked = IO.XML_Verarbeitung.XML_lesen("sanitätswachdienst", True)
+            Sanitätswachdienst_CB.Checked = XML_Verarbeitung.XML_lesen("sanitätswachdienst", True)
             Telefon_CB.Enabled = True
-            Telefon_CB.Checked = IO.XML_Verarbeitung.XML_lesen("telefon", True)
+            Telefon_CB.Checked = XML_Verarbeitung.XML_lesen("telefon", True)
             Testzugang_LBL.Visible = False
 
         Else
@@ -473,32 +473,32 @@ Partial Public Class Konfiguration
     Private Sub Menü_Verwaltung_laden()
         Dim modulname As String = ""
 
-        Modulverwaltung_CB.Checked = IO.XML_Verarbeitung.XML_lesen("modulverwaltung", True)
+        Modulverwaltung_CB.Checked = XML_Verarbeitung.XML_lesen("modulverwaltung", True)
 
-        Abrollbehälter_CB.Checked = IO.XML_Verarbeitung.XML_lesen("abrollbehälter", True)
-        Gefahrstoffdatenbank_CB.Checked = IO.XML_Verarbeitung.XML_lesen("gefahrstoffdatenbank", True)
-        Lagemeldung_CB.Checked = IO.XML_Verarbeitung.XML_lesen("lagemeldung", True)
-        Voranmeldung_RD_CB.Checked = IO.XML_Verarbeitung.XML_lesen("voranmeldungRD", True)
-        Telefonnummern_CB.Checked = IO.XML_Verarbeitung.XML_lesen("telefonnummern", True)
-        Rettungskarten_CB.Checked = IO.XML_Verarbeitung.XML_lesen("rettungskarten", True)
-        Unwetterwarnung_CB.Checked = IO.XML_Verarbeitung.XML_lesen("unwetterwarnung", True)
-        Fahrzeugübersicht_CB.Checked = IO.XML_Verarbeitung.XML_lesen("fahrzeuguebersicht", True)
-        Funkprotokoll_CB.Checked = IO.XML_Verarbeitung.XML_lesen("funkprotokoll", True)
-        Einsatzübersicht_CB.Checked = IO.XML_Verarbeitung.XML_lesen("einsatzübersicht", True)
+        Abrollbehälter_CB.Checked = XML_Verarbeitung.XML_lesen("abrollbehälter", True)
+        Gefahrstoffdatenbank_CB.Checked = XML_Verarbeitung.XML_lesen("gefahrstoffdatenbank", True)
+        Lagemeldung_CB.Checked = XML_Verarbeitung.XML_lesen("lagemeldung", True)
+        Voranmeldung_RD_CB.Checked = XML_Verarbeitung.XML_lesen("voranmeldungRD", True)
+        Telefonnummern_CB.Checked = XML_Verarbeitung.XML_lesen("telefonnummern", True)
+        Rettungskarten_CB.Checked = XML_Verarbeitung.XML_lesen("rettungskarten", True)
+        Unwetterwarnung_CB.Checked = XML_Verarbeitung.XML_lesen("unwetterwarnung", True)
+        Fahrzeugübersicht_CB.Checked = XML_Verarbeitung.XML_lesen("fahrzeuguebersicht", True)
+        Funkprotokoll_CB.Checked = XML_Verarbeitung.XML_lesen("funkprotokoll", True)
+        Einsatzübersicht_CB.Checked = XML_Verarbeitung.XML_lesen("einsatzübersicht", True)
 
-        Modul_verbrauch_CB.Checked = IO.XML_Verarbeitung.XML_lesen("verbrauch", True)
-        Alarmierung_CB.Checked = IO.XML_Verarbeitung.XML_lesen("alarmierung", True)
-        Durchsagen_CB.Checked = IO.XML_Verarbeitung.XML_lesen("durchsagen", True)
-        Atemschutzüberwachung_CB.Checked = IO.XML_Verarbeitung.XML_lesen("atemschutzüberwachung", True)
-        Patienetendokumentation_CB.Checked = IO.XML_Verarbeitung.XML_lesen("patientendokumentation", True)
-        Betroffenendokumentation_CB.Checked = IO.XML_Verarbeitung.XML_lesen("betroffenendokumentation", True)
-        Hunde_CB.Checked = IO.XML_Verarbeitung.XML_lesen("hunde", True)
-        Objektverzeichnis_CB.Checked = IO.XML_Verarbeitung.XML_lesen("objektverzeichnis", True)
-        Nachrichtenverlauf_CB.Checked = IO.XML_Verarbeitung.XML_lesen("nachrichtenverlauf", True)
-        Lagekarte_CB.Checked = IO.XML_Verarbeitung.XML_lesen("lagekarte", True)
-        Einsatzkräfte_Registrierung_CB.Checked = IO.XML_Verarbeitung.XML_lesen("einsatzkräfteregistrierung", True)
-        Wecker_CB.Checked = IO.XML_Verarbeitung.XML_lesen("wecker", True)
-        Taucher_CB.Checked = IO.XML_Verarbeitung.XML_lesen("taucher", True)
+        Modul_verbrauch_CB.Checked = XML_Verarbeitung.XML_lesen("verbrauch", True)
+        Alarmierung_CB.Checked = XML_Verarbeitung.XML_lesen("alarmierung", True)
+        Durchsagen_CB.Checked = XML_Verarbeitung.XML_lesen("durchsagen", True)
+        Atemschutzüberwachung_CB.Checked = XML_Verarbeitung.XML_lesen("atemschutzüberwachung", True)
+        Patienetendokumentation_CB.Checked = XML_Verarbeitung.XML_lesen("patientendokumentation", True)
+        Betroffenendokumentation_CB.Checked = XML_Verarbeitung.XML_lesen("betroffenendokumentation", True)
+        Hunde_CB.Checked = XML_Verarbeitung.XML_lesen("hunde", True)
+        Objektverzeichnis_CB.Checked = XML_Verarbeitung.XML_lesen("objektverzeichnis", True)
+        Nachrichtenverlauf_CB.Checked = XML_Verarbeitung.XML_lesen("nachrichtenverlauf", True)
+        Lagekarte_CB.Checked = XML_Verarbeitung.XML_lesen("lagekarte", True)
+        Einsatzkräfte_Registrierung_CB.Checked = XML_Verarbeitung.XML_lesen("einsatzkräfteregistrierung", True)
+        Wecker_CB.Checked = XML_Verarbeitung.XML_lesen("wecker", True)
+        Taucher_CB.Checked = XML_Verarbeitung.XML_lesen("taucher", True)
     End Sub
 
     Private Sub Testzugang_LBL_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles Testzugang_LBL.LinkClicked
@@ -513,10 +513,10 @@ Partial Public Class Konfiguration
         If result <> DialogResult.Yes Then Exit Sub
 
         Dim status As String = ""
-        If key(key.ID) <> "0" Then
+        If get_key(key.ID) <> "0" Then
             Using client As New WebClient
                 client.Encoding = System.Text.Encoding.UTF8
-                status = client.DownloadString("http://www.lizenzserver.example/mitglieder.php?action=demo&id=" & key(key.ID) & "").Trim
+                status = client.DownloadString(Netzwerk.Adresse("URL_Testlizenz", "http://www.lizenzserver.example/mitglieder.php?action=demo&id=") & get_key(key.ID) & "").Trim
             End Using
         End If
 

@@ -25,13 +25,14 @@ Public Class Netzwerk
         Dim google As Boolean = False
 
         Dim ping As New System.Net.NetworkInformation.Ping
+        Dim Server As String = Adresse("Server_Host", "leitstelle-server.example")
         If Nur_ESTV = True Then
             Try
-                If ping.Send("leitstelle-server.example").Status = Net.NetworkInformation.IPStatus.Success = True Then
+                If ping.Send(Server).Status = Net.NetworkInformation.IPStatus.Success = True Then
                     einsatzstellenverwaltung = True
                 Else
                     ' The own server gets one retry before it counts as unreachable.
-                    If ping.Send("leitstelle-server.example").Status = Net.NetworkInformation.IPStatus.Success = True Then
+                    If ping.Send(Server).Status = Net.NetworkInformation.IPStatus.Success = True Then
                         einsatzstellenverwaltung = True
                     Else
                         einsatzstellenverwaltung = False
@@ -45,7 +46,7 @@ Public Class Netzwerk
         ' And binds tighter than Or: Google is pinged unless the own server already answered.
         If Nur_ESTV And einsatzstellenverwaltung = False Or Nur_ESTV = False Then
             Try
-                If ping.Send("google.de").Status = Net.NetworkInformation.IPStatus.Success = True Then
+                If ping.Send(Adresse("Internet_Host", "google.de")).Status = Net.NetworkInformation.IPStatus.Success = True Then
                     google = True
                 Else
                     google = False
@@ -57,20 +58,28 @@ Public Class Netzwerk
 
         If google = False Then
         ElseIf einsatzstellenverwaltung = False And google = True And Nur_ESTV = True Then
-            MsgBox("Server von " & "leitstelle-server.example" & " nicht erreichbar." & vbNewLine & "Bitte versuchen Sie es später noch einmal")
+            MsgBox("Server von " & Server & " nicht erreichbar." & vbNewLine & "Bitte versuchen Sie es später noch einmal")
             Return False
         End If
 
 
         If einsatzstellenverwaltung = True Or google = True Then
-            Funkruf.internetstatus = True
+            Funkruf.set_internetstatus(True)
             Return True
         ElseIf einsatzstellenverwaltung = False And google = False Then
-            Funkruf.internetstatus = False
+            Funkruf.set_internetstatus(False)
             Return False
         Else
             Return False
         End If
+    End Function
+
+    ''' <summary>
+    ''' Address or host the program fetches from: the setting key if set, else the built-in one.
+    ''' </summary>
+    Public Shared Function Adresse(key As String, Standard As String) As String
+        Dim Wert As String = XML_Verarbeitung.XML_lesen(key, False)
+        Return If(Wert = "", Standard, Wert)
     End Function
 
     Public Shared Function Server_Tester(ByVal serverIP As String, ByVal port As Integer) As Boolean

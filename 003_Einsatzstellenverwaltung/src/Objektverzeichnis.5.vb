@@ -79,7 +79,7 @@ Partial Public Class Objektverzeichnis
     End Sub
 
     Private Sub PLZ_BTN_Click(sender As Object, e As EventArgs) Handles PLZ_BTN.Click
-        If internet(False) = False Then Exit Sub
+        If Netzwerk.internet(False) = False Then Exit Sub
         If Straße_TXT.Text <> "" And Ort_TXT.Text <> "" Then
             PLZ_TXT.Text = Geocoding.PLZ_suchen(Straße_TXT.Text, Ort_TXT.Text, PLZ_TXT.Text)
         Else
@@ -217,7 +217,7 @@ Partial Public Class Objektverzeichnis
 #Region "Geocoding"
     Private Sub AlleObjekteToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles AlleObjekteToolStripMenuItem.Click
         If File.Exists(Application.StartupPath & "\GeoUtility.dll") Then
-            If internet(False) = True Then
+            If Netzwerk.internet(False) = True Then
                 If MessageBox.Show("Wollen Sie von allen Objekten die Koordinaten ermitteln?" & vbCrLf & "Bitte beachten Sie, das Sie in dieser Zeit die Software NICHT nutzen können.", "Alle Koordinaten ermitteln ?", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = System.Windows.Forms.DialogResult.Yes Then
                     lbl_geocode_warning.Visible = True
                     ' One online lookup per listed object runs on the UI thread, so the control is
@@ -238,7 +238,7 @@ Partial Public Class Objektverzeichnis
 
     Private Sub AktuellesObjektToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles AktuellesObjektToolStripMenuItem.Click
         If File.Exists(Application.StartupPath & "\GeoUtility.dll") Then
-            If internet(False) = True Then
+            If Netzwerk.internet(False) = True Then
                 If Objekt_LV.SelectedItems.Count > 0 Then
                     If geocode(Objekt_LV.SelectedItems(0).SubItems(0).Text) = True Then
                         Objekt_LV.SelectedItems(0).SubItems(0).BackColor = Color.LimeGreen

@@ -80,7 +80,7 @@ Public Class PowerAlarmSchnittstelle
                     Dim Filter_Suche_ENR = FZ_ENR & EVT_ENR
                     ' The timestamp has two spaces between date and time, the same format used by
                     ' every entry in this class.
-                    meldungen.Meldung_Funkptrotokoll_eintragen("PowerAlarm", alarmierung.Fahrzeug, $"{alarmierung.Bezeichnung} - Alarmierung erfolgreich! Gruppenkürzel: {alarmierung.GroupShortname}", Date.Now.ToString("dd.MM.yyyy  HH:mm:ss"), Funkruf.Dispo_Kürzel, "Alarmierung", enr)
+                    meldungen.Meldung_Funkptrotokoll_eintragen("PowerAlarm", alarmierung.Fahrzeug, $"{alarmierung.Bezeichnung} - Alarmierung erfolgreich! Gruppenkürzel: {alarmierung.GroupShortname}", Date.Now.ToString("dd.MM.yyyy  HH:mm:ss"), Funkruf.Dispo_Kürzel, "Alarmierung", enr, False)
                     ' Saves the radio log right after each entry, before the dispatcher is
                     ' notified.
                     Funkruf.DB_Update_Senden("funkprotokoll")
@@ -91,7 +91,7 @@ Public Class PowerAlarmSchnittstelle
 
                     Return True
                 Else
-                    meldungen.Meldung_Funkptrotokoll_eintragen("PowerAlarm", Funkruf.Dispo_Kürzel, $"{alarmierung.Bezeichnung} - Alarmierung von {alarmierung.Fahrzeug} fehlgeschlagen! Grund: {_powerAlarmResponse.ErrorText} - Gruppenkürzel: {alarmierung.GroupShortname}", Date.Now.ToString("dd.MM.yyyy  HH:mm:ss"), Funkruf.Dispo_Kürzel, "Alarmierung", enr)
+                    meldungen.Meldung_Funkptrotokoll_eintragen("PowerAlarm", Funkruf.Dispo_Kürzel, $"{alarmierung.Bezeichnung} - Alarmierung von {alarmierung.Fahrzeug} fehlgeschlagen! Grund: {_powerAlarmResponse.ErrorText} - Gruppenkürzel: {alarmierung.GroupShortname}", Date.Now.ToString("dd.MM.yyyy  HH:mm:ss"), Funkruf.Dispo_Kürzel, "Alarmierung", enr, False)
                     Funkruf.DB_Update_Senden("funkprotokoll")
 
                     MsgBox("ACHTUNG: Die Alarmierung ist fehlgeschlagen, Details siehe Funkprotokoll!", MsgBoxStyle.Critical, "Warnung")
@@ -102,7 +102,7 @@ Public Class PowerAlarmSchnittstelle
 
                 ' Catches errors from parsing, serializing, sending and deserializing. Only
                 ' ex.Message is kept in the log.
-                meldungen.Meldung_Funkptrotokoll_eintragen("PowerAlarm", Funkruf.Dispo_Kürzel, $"PowerAlarm - Alarmierung fehlgeschlagen! Grund: {ex.Message}", Date.Now.ToString("dd.MM.yyyy  HH:mm:ss"), Funkruf.Dispo_Kürzel, "Alarmierung", enr)
+                meldungen.Meldung_Funkptrotokoll_eintragen("PowerAlarm", Funkruf.Dispo_Kürzel, $"PowerAlarm - Alarmierung fehlgeschlagen! Grund: {ex.Message}", Date.Now.ToString("dd.MM.yyyy  HH:mm:ss"), Funkruf.Dispo_Kürzel, "Alarmierung", enr, False)
                 Funkruf.DB_Update_Senden("funkprotokoll")
 
                 MsgBox("ACHTUNG: Die Alarmierung ist fehlgeschlagen, Details siehe Funkprotokoll!", MsgBoxStyle.Critical, "Warnung")
@@ -171,14 +171,14 @@ Public Class PowerAlarmSchnittstelle
                     Dim FZ_ENR = Fahrzeuge.get_FZ_ENR_from_Funkruf(alarmierung.Fahrzeug)
                     Dim EVT_ENR = EVT_abfragen.get_EVT_ENR_from_Funkruf(alarmierung.Fahrzeug)
                     Dim Filter_Suche_ENR = FZ_ENR & EVT_ENR
-                    meldungen.Meldung_Funkptrotokoll_eintragen("PowerAlarm", alarmierung.Fahrzeug, $"{alarmierung.Bezeichnung} - Alarmierung erfolgreich! Gruppenkürzel: {alarmierung.GroupShortname}", Date.Now.ToString("dd.MM.yyyy  HH:mm:ss"), Funkruf.Dispo_Kürzel, "Alarmierung", enr)
+                    meldungen.Meldung_Funkptrotokoll_eintragen("PowerAlarm", alarmierung.Fahrzeug, $"{alarmierung.Bezeichnung} - Alarmierung erfolgreich! Gruppenkürzel: {alarmierung.GroupShortname}", Date.Now.ToString("dd.MM.yyyy  HH:mm:ss"), Funkruf.Dispo_Kürzel, "Alarmierung", enr, False)
                     Funkruf.DB_Update_Senden("funkprotokoll")
                     Dim dialog As New Info_Dialog("Alarmierung erfolgreich übergeben!", Color.Green)
                     dialog.Show()
 
                     Return True
                 Else
-                    meldungen.Meldung_Funkptrotokoll_eintragen("PowerAlarm", Funkruf.Dispo_Kürzel, $"{alarmierung.Bezeichnung} - Alarmierung von {alarmierung.Fahrzeug} fehlgeschlagen! Grund: {_powerAlarmResponse.ErrorText} - Gruppenkürzel: {alarmierung.GroupShortname}", Date.Now.ToString("dd.MM.yyyy  HH:mm:ss"), Funkruf.Dispo_Kürzel, "Alarmierung", enr)
+                    meldungen.Meldung_Funkptrotokoll_eintragen("PowerAlarm", Funkruf.Dispo_Kürzel, $"{alarmierung.Bezeichnung} - Alarmierung von {alarmierung.Fahrzeug} fehlgeschlagen! Grund: {_powerAlarmResponse.ErrorText} - Gruppenkürzel: {alarmierung.GroupShortname}", Date.Now.ToString("dd.MM.yyyy  HH:mm:ss"), Funkruf.Dispo_Kürzel, "Alarmierung", enr, False)
                     Funkruf.DB_Update_Senden("funkprotokoll")
 
                     MsgBox("ACHTUNG: Die Alarmierung ist fehlgeschlagen, Details siehe Funkprotokoll!", MsgBoxStyle.Critical, "Warnung")
@@ -187,7 +187,7 @@ Public Class PowerAlarmSchnittstelle
 
             Catch ex As Exception
 
-                meldungen.Meldung_Funkptrotokoll_eintragen("PowerAlarm", Funkruf.Dispo_Kürzel, $"PowerAlarm - Alarmierung fehlgeschlagen! Grund: {ex.Message}", Date.Now.ToString("dd.MM.yyyy  HH:mm:ss"), Funkruf.Dispo_Kürzel, "Alarmierung", enr)
+                meldungen.Meldung_Funkptrotokoll_eintragen("PowerAlarm", Funkruf.Dispo_Kürzel, $"PowerAlarm - Alarmierung fehlgeschlagen! Grund: {ex.Message}", Date.Now.ToString("dd.MM.yyyy  HH:mm:ss"), Funkruf.Dispo_Kürzel, "Alarmierung", enr, False)
                 Funkruf.DB_Update_Senden("funkprotokoll")
 
                 MsgBox("ACHTUNG: Die Alarmierung ist fehlgeschlagen, Details siehe Funkprotokoll!", MsgBoxStyle.Critical, "Warnung")

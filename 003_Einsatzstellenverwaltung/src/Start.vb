@@ -28,7 +28,7 @@ Public Class Start
         ' Servers announce repeatedly, so an entry already in the list is not tested or added
         ' again.
         If Not IPAdressetxt.Items.Contains(angezeigter_Servername) Then
-            If Server_Tester(rep.Address.ToString, 8000) Then
+            If Netzwerk.Server_Tester(rep.Address.ToString, 8000) Then
                 IPAdressetxt.Items.Add(angezeigter_Servername)
                 IPAdressetxt.Text = angezeigter_Servername
             End If
@@ -84,7 +84,7 @@ Public Class Start
             If IPAdressetxt.Text.Contains("(") Then
                 zugriff = IPAdressetxt.Text.Substring(IPAdressetxt.Text.IndexOf("(") + 1, IPAdressetxt.Text.Length - IPAdressetxt.Text.IndexOf("(") - 2)
             End If
-            If Server_Tester(zugriff, 8000) Then
+            If Netzwerk.Server_Tester(zugriff, 8000) Then
                 IP_Adresse_PB.Image = My.Resources.harken
                 DB_PG.Image = My.Resources.harken
             Else

@@ -68,7 +68,7 @@ Public Class Ticket_anlegen
 
         ' Tickets can only be listed once the organisation id is known. Without it, the list stays
         ' empty.
-        OrganisationsID = APICall(New Uri($"https://api.helpdesk.example/api/v3/organizations/search"), ($"{{""lid"": {key(key.ID)}}}"), "id")
+        OrganisationsID = APICall(New Uri($"https://api.helpdesk.example/api/v3/organizations/search"), ($"{{""lid"": {get_key(key.ID)}}}"), "id")
 
         If OrganisationsID = -1 Then
             MsgBox("Organisation nicht verfügbar")
@@ -134,9 +134,9 @@ Public Class Ticket_anlegen
     ''' </summary>
     Private Sub btnAdd_Click(sender As Object, e As EventArgs) Handles btnAdd.Click
 
-        If internet(True) Then
+        If Netzwerk.internet(True) Then
 
-            If Not EmailAddressCheck(txtEMail.Text) Then
+            If Not Netzwerk.EmailAddressCheck(txtEMail.Text) Then
                 Dim d As New Info_Dialog("Bitte überprüfen Sie Ihre E-Mailadresse", Color.Red)
                 d.Show()
                 txtEMail.BackColor = Funkruf.Pflichtfeldhinweisrot
@@ -180,12 +180,12 @@ Public Class Ticket_anlegen
     Private Sub absenden()
 
         '@id das ist die organisations_id
-        OrganisationsID = APICall(New Uri($"https://api.helpdesk.example/api/v3/organizations/search"), ($"{{""lid"": {key(key.ID)}}}"), "id")
-        ' The organisation is searched by key(key.ID) and created only when the search yields -1,
+        OrganisationsID = APICall(New Uri($"https://api.helpdesk.example/api/v3/organizations/search"), ($"{{""lid"": {get_key(key.ID)}}}"), "id")
+        ' The organisation is searched by get_key(key.ID) and created only when the search yields -1,
         ' which stands for a 404.
         If OrganisationsID = -1 Then
             ' Neue Organisation mit Seriennummer + Name erstellen
-            OrganisationsID = APICall(New Uri($"https://api.helpdesk.example/api/v3/organizations"), $"{{""name"": ""{key(key.orga_typname)}"", ""lid"": {key(key.ID)}}}", "id")
+            OrganisationsID = APICall(New Uri($"https://api.helpdesk.example/api/v3/organizations"), $"{{""name"": ""{get_key(key.orga_typname)}"", ""lid"": {get_key(key.ID)}}}", "id")
             If OrganisationsID = -1 Then
                 Throw New Exception("Fehler bei der Erstellung der Organisation")
             End If
@@ -235,7 +235,7 @@ Public Class Ticket_anlegen
     End Sub
 
     Private Sub Support_LL_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles Support_LL.LinkClicked
-        If internet(True) Then
+        If Netzwerk.internet(True) Then
             Process.Start("https://portal.helpdesk.example")
         End If
     End Sub
@@ -341,7 +341,7 @@ Public Class Ticket_anlegen
     Private Sub Tickets_LV_MouseDoubleClick(sender As Object, e As MouseEventArgs) Handles Tickets_LV.MouseDoubleClick
         If Tickets_LV.SelectedItems.Count > 0 Then
 
-            If internet(True) Then
+            If Netzwerk.internet(True) Then
                 ' SubItems(2) holds the ticket id. The id and status columns have width 0, so they
                 ' are hidden but still stored in each item.
                 Process.Start("https://portal.helpdesk.example/#ticket/zoom/" & Tickets_LV.SelectedItems(0).SubItems(2).Text)

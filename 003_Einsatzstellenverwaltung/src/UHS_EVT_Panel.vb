@@ -372,7 +372,7 @@ Imports System.Data.OleDb
         Dim Einsatz As String = EVT_abfragen.get_EVT_ENR_from_Funkruf(EVT_Name_LBL.Tag.ToString())
         ' For a String, "= Nothing" is true for both Nothing and "".
         If Einsatz = Nothing Then
-            Dim info As New Info_Dialog("EVT nicht eingeteilt oder Einsatz abgeschlossen")
+            Dim info As New Info_Dialog("EVT nicht eingeteilt oder Einsatz abgeschlossen", Color.Red)
             info.Show()
         Else
             ' Einsatzbearbeitung Einsatzbearbeitung laden im gewählten Abschnitt

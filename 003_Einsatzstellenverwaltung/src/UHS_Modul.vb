@@ -335,8 +335,8 @@ End Property
             myFormat.Alignment = StringAlignment.Center
             myFormat.LineAlignment = StringAlignment.Center
 
-            ' The fill colour comes from Fahrzeuge.farbe for the current status text.
-            pe.Graphics.FillRectangle(New SolidBrush(Fahrzeuge.farbe(p_Status)), myRect)
+            ' The fill colour comes from Fahrzeuge.get_farbe for the current status text.
+            pe.Graphics.FillRectangle(New SolidBrush(Fahrzeuge.get_farbe(p_Status)), myRect)
             pe.Graphics.DrawRectangle(New Pen(Brushes.Black, 1), myRect)
             pe.Graphics.DrawString(p_Status, font_Status, Brushes.Black, myRect, myFormat)
         Else

@@ -62,11 +62,11 @@ Class einsatzkräfte_drucken
             Dim PrintAction As DialogResult = PrintDoc_sel.ShowDialog()
 
             ' Check what was the result of the user we Abort we do nothing
-            If PrintAction = DialogResult.Abort Then
+            If PrintAction = Windows.Forms.DialogResult.Abort Then
                 Return
-            ElseIf PrintAction = DialogResult.Cancel Then ' Same thing with Cancel
+            ElseIf PrintAction = Windows.Forms.DialogResult.Cancel Then ' Same thing with Cancel
                 Return
-            ElseIf PrintAction = DialogResult.Yes Then ' If Yes then set the print settings accordinly to what the user choose
+            ElseIf PrintAction = Windows.Forms.DialogResult.Yes Then ' If Yes then set the print settings accordinly to what the user choose
                 Me.m_PrintDoc.PrinterSettings = PrintDoc_sel.PrinterSettings
             End If
         End If

@@ -600,9 +600,9 @@ Partial Public Class karte
                 End Try
                 Dim form As Lagekarte_GEO_werkzeug = New Lagekarte_GEO_werkzeug(Lagekarte_GEO_werkzeug.typ.Polygon)
                 form.ShowDialog()
-                _Beschreibung = form.Beschreibung
-                _Backcolor = New SolidBrush(form.füllung)
-                _Forecolor = form.Linie
+                _Beschreibung = form.get_Beschreibung
+                _Backcolor = New SolidBrush(form.get_füllung)
+                _Forecolor = form.get_Linie
                 ' Closing the style dialog with X cancels the polygon. Unchecking the button fires
                 ' this handler again and runs the Else branch.
                 If form.geschlossenX = True Then

@@ -221,7 +221,7 @@ Partial Public Class karte
                             ' Coordinate mode is single-shot and is switched off after one
                             ' readout.
                             Koordinate_BTN.Checked = False
-                            Funkruf.koordinate(lato.ToString("0,0.00000")) = lngo.ToString("0,0.00000")
+                            Funkruf.set_koordinate(lato.ToString("0,0.00000"), lngo.ToString("0,0.00000"))
 
                         Case BTN_Abstand_Punkt_setzen.Checked
                             Dim lat As Double
@@ -315,15 +315,15 @@ Partial Public Class karte
 
                             ' Nothing is stored unless the dialog returns a numeric radius; in
                             ' that case the circle tool stays checked.
-                            If IsNumeric(LW_Kreis.Radius) Then
-                                radius = LW_Kreis.Radius
+                            If IsNumeric(LW_Kreis.get_Radius) Then
+                                radius = LW_Kreis.get_Radius
                                 Dim beschreibung As String
                                 Dim linie As Pen
                                 Dim füllung As Color
 
-                                beschreibung = LW_Kreis.Beschreibung
-                                linie = LW_Kreis.Linie
-                                füllung = LW_Kreis.füllung
+                                beschreibung = LW_Kreis.get_Beschreibung
+                                linie = LW_Kreis.get_Linie
+                                füllung = LW_Kreis.get_füllung
 
                                 'radius eingeben bei einsätzen
 

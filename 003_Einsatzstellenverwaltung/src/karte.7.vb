@@ -117,7 +117,7 @@ Partial Public Class karte
                 ' Einsatzort umrechnen sofern keine Koordinaten hinterlegt sind
 
                 If (i1.lat = "" Or i1.lng = "") And i1.straße <> "" And i1.ort <> "" Then
-                    If Netzwerk.internet = True Then
+                    If Netzwerk.internet(False) = True Then
                         Dim result = Geocoding.Geocode($"{i1.straße} {i1.ort}", $"{i1.ENR}")
                         If result.HasValue Then
                             aktuellerPunkt = result.Value
@@ -616,7 +616,7 @@ Partial Public Class karte
             Dim Adresse As PointLatLng
 
 
-            If Netzwerk.internet = True Then
+            If Netzwerk.internet(False) = True Then
                 ' Online, a stored address takes precedence and is geocoded with ", Germany"
                 ' appended. Only when it is empty are the stored coordinates used.
                 If XML_Verarbeitung.XML_lesen("karte") <> "" Then
@@ -672,7 +672,7 @@ Partial Public Class karte
             Exit Sub
         End If
         With Lagekarte_map
-            If Netzwerk.internet = True Then
+            If Netzwerk.internet(False) = True Then
 
                 Dim dlg As PointLatLng? = Geocoding.Geocode(straße & " " & ort, "")
                 ' If geocoding finds nothing, the position stays where it was, yet the zoom and

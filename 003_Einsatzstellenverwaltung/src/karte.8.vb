@@ -353,7 +353,7 @@ Partial Public Class karte
             If test.Contains(Fzg_4.Funkruf) = False Then
                 labStatus_4.Visible = True
                 FzgVorauswahl_PNL.Visible = True
-                labStatus_4.BackColor = Global.Einsatzstellenverwaltung.Fahrzeuge.farbe("4")
+                labStatus_4.BackColor = Global.Einsatzstellenverwaltung.Fahrzeuge.get_farbe("4")
                 ' Any exception, e.g. a missing organisation folder, drops this vehicle from the
                 ' suggestions without notice.
                 Try
@@ -407,7 +407,7 @@ Partial Public Class karte
             If test.Contains(Fzg_3.Funkruf) = False Then
                 labStatus_3.Visible = True
                 FzgVorauswahl_PNL.Visible = True
-                labStatus_3.BackColor = Global.Einsatzstellenverwaltung.Fahrzeuge.farbe("3")
+                labStatus_3.BackColor = Global.Einsatzstellenverwaltung.Fahrzeuge.get_farbe("3")
                 Try
                     If Directory.Exists("zeichen\einheiten\Wasserrettung\") Then
                         If Fzg_3.bos.ToString = "Wasserwacht" Or Fzg_3.bos.ToString = "DLRG" Then Fzg_3.bos = "Wasserrettung"

@@ -22,7 +22,7 @@ Public Class Statusbedeutung
       ' Without this, the sub-item BackColor is ignored and the item style paints the whole row.
       lvi.UseItemStyleForSubItems = False
       ' Sub-item 1 is the Status column; sub-item 0 sits under the zero-width column.
-      lvi.SubItems(1).BackColor = Fahrzeuge.farbe(lvi.SubItems(1).Text)
+      lvi.SubItems(1).BackColor = Fahrzeuge.get_farbe(lvi.SubItems(1).Text)
     Next
 
   End Sub

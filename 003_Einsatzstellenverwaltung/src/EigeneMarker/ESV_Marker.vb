@@ -72,9 +72,9 @@ Public Class Einheit
         ' Comparing with Nothing also treats an empty path as no image. The label color comes from
         ' the vehicle status; DarkBlue when none is set.
         If Me.cBild <> Nothing Then
-            Dim Status As String = Fahrzeuge.FZ_Status(p2)
+            Dim Status As String = Fahrzeuge.get_FZ_Status(p2)
             If Status <> "" Then
-                nFarbe = Fahrzeuge.farbe(Status)
+                nFarbe = Fahrzeuge.get_farbe(Status)
             Else
                 nFarbe = Color.DarkBlue
             End If
@@ -249,10 +249,10 @@ Public Class Behandlungsplatz
         Fläche.AddEllipse(New Rectangle(0, 0, Me.Size.Width, Me.Size.Height))
         P_1.FillMode = FillMode.Alternate
         P_1.AddEllipse(New Rectangle(0, 0, Me.Size.Width, Me.Size.Height))
-        P_1.AddLine(0, Me.Size.Height / 2, Me.Size.Width, Me.Size.Height / 2)
+        P_1.AddLine(0, Me.Size.Height / 2F, Me.Size.Width, Me.Size.Height / 2F)
         ' Keeps the vertical line a separate figure from the horizontal one.
         P_1.CloseFigure()
-        P_1.AddLine(Me.Size.Width / 2, 0, Me.Size.Width / 2, Me.Size.Height)
+        P_1.AddLine(Me.Size.Width / 2F, 0, Me.Size.Width / 2F, Me.Size.Height)
 
         m_translationMatrix.Translate(Me.LocalPosition.X, Me.LocalPosition.Y)
         P_1.Transform(m_translationMatrix)
@@ -297,9 +297,9 @@ Public Class Betreuungsstelle
         Dreieck.FillMode = FillMode.Alternate
         Dreieck.AddEllipse(New Rectangle(0, 0, Me.Size.Width, Me.Size.Height))
         ' Both legs start at the top centre and open downward; the circle closes the triangle.
-        Dreieck.AddLine(Me.Size.Width / 2, 0, Me.Size.Width / 2 - x, Me.Size.Height / 2 + y)
+        Dreieck.AddLine(Me.Size.Width / 2F, 0, Me.Size.Width / 2F - x, Me.Size.Height / 2F + y)
         Dreieck.CloseFigure()
-        Dreieck.AddLine(Me.Size.Width / 2, 0, Me.Size.Width / 2 + x, Me.Size.Height / 2 + y)
+        Dreieck.AddLine(Me.Size.Width / 2F, 0, Me.Size.Width / 2F + x, Me.Size.Height / 2F + y)
         m_translationMatrix.Translate(Me.LocalPosition.X, Me.LocalPosition.Y)
         Dreieck.Transform(m_translationMatrix)
         Fläche.Transform(m_translationMatrix)

@@ -39,15 +39,15 @@ Public Class Sucheinsatz
 
         ' Points are fractions of Size, so at 30 x 30 the diamond corners are (15,6), (6,15),
         ' (15,24) and (24,15).
-        path.AddLine(Me.Size.Width * 0.5, Me.Size.Height * 0.2, Me.Size.Width * 0.2, Me.Size.Height * 0.5)
-        path.AddLine(Me.Size.Width * 0.2, Me.Size.Height * 0.5, Me.Size.Width * 0.5, Me.Size.Height * 0.8)
-        path.AddLine(Me.Size.Width * 0.5, Me.Size.Height * 0.8, Me.Size.Width * 0.8, Me.Size.Height * 0.5)
-        path.AddLine(Me.Size.Width * 0.8, Me.Size.Height * 0.5, Me.Size.Width * 0.5, Me.Size.Height * 0.2)
+        path.AddLine(Me.Size.Width * 0.5F, Me.Size.Height * 0.2F, Me.Size.Width * 0.2F, Me.Size.Height * 0.5F)
+        path.AddLine(Me.Size.Width * 0.2F, Me.Size.Height * 0.5F, Me.Size.Width * 0.5F, Me.Size.Height * 0.8F)
+        path.AddLine(Me.Size.Width * 0.5F, Me.Size.Height * 0.8F, Me.Size.Width * 0.8F, Me.Size.Height * 0.5F)
+        path.AddLine(Me.Size.Width * 0.8F, Me.Size.Height * 0.5F, Me.Size.Width * 0.5F, Me.Size.Height * 0.2F)
         path.CloseFigure()
 
-        path.AddLine(Me.Size.Width * 0.4, Me.Size.Height * 0.1, Me.Size.Width * 0.1, Me.Size.Height * 0.4)
+        path.AddLine(Me.Size.Width * 0.4F, Me.Size.Height * 0.1F, Me.Size.Width * 0.1F, Me.Size.Height * 0.4F)
         path.CloseFigure()
-        path.AddLine(Me.Size.Width * 0.6, Me.Size.Height * 0.9, Me.Size.Width * 0.9, Me.Size.Height * 0.6)
+        path.AddLine(Me.Size.Width * 0.6F, Me.Size.Height * 0.9F, Me.Size.Width * 0.9F, Me.Size.Height * 0.6F)
 
         ' Both paths are built at the origin and only then moved to the marker's screen position.
         transform.Translate(Me.LocalPosition.X, Me.LocalPosition.Y)
