@@ -12,7 +12,7 @@ Public Class Einsatz
     Private einsatz_öffnen As Boolean = False
     Private Lat As String = "" 'Latitude des Einsatzortes
     Private Lng As String = "" 'Longitude des Einsatzortes
-    Private cmpFileListViewComparer As ListViewCompar
+    Private cmpFileListViewComparer As ListViewComparer
     Private anfangzeit_STR As String = ""
     Private ENR As Integer = 0
     Public Function Result() As String
@@ -27,7 +27,7 @@ Public Class Einsatz
     Public Sub New(Optional _Einsatz_ID As String = "", Optional _einsatz_öffnen As Boolean = False)
 
         InitializeComponent()
-        cmpFileListViewComparer = New ListViewCompar(Einsatzliste_LV)
+        cmpFileListViewComparer = New ListViewComparer(Einsatzliste_LV)
         Einsatz_ID = _Einsatz_ID
         einsatz_öffnen = _einsatz_öffnen
 

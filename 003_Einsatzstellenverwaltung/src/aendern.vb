@@ -14,7 +14,7 @@ Public Class aendern
     ''' operation's table name.
     ''' </summary>
     Dim var As Integer
-    Private cmpFileListViewComparer As ListViewCompar
+    Private cmpFileListViewComparer As ListViewComparer
 
 
     Private Sub übernehmen_Click(sender As Object, e As EventArgs) Handles übernehmen.Click
@@ -117,7 +117,7 @@ Public Class aendern
         InitializeComponent()
 
         ' Fügen Sie Initialisierungen nach dem InitializeComponent()-Aufruf hinzu.
-        cmpFileListViewComparer = New ListViewCompar(Einsatzliste)
+        cmpFileListViewComparer = New ListViewComparer(Einsatzliste)
         var = ENR
     End Sub
     Private Sub Einsatzliste_ColumnWidthChanged(sender As Object, e As ColumnWidthChangedEventArgs) Handles Einsatzliste.ColumnWidthChanged
