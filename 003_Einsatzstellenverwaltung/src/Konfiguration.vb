@@ -51,4 +51,231 @@ Partial Public Class Konfiguration
             MyBase.Dispose(disposing)
         End Try
     End Sub
+
+#Region "Alarmstichworte"
+
+    ''' <summary>
+    ''' Fills the keyword grid and combo box from Alarmstichworte, sorted by keyword. Grid column 0
+    ''' holds the ID and column 1 the keyword, and the handlers below read them by these indexes.
+    ''' </summary>
+    Private Sub Alarmstichworte_lesen()
+        Alarmstichworte_DGV.Rows.Clear()
+        Alarmstichworte_CB.Items.Clear()
+        con.Close()
+        con.Open()
+        cmd.CommandText = "select * from Alarmstichworte order by Alarmstichwort"
+        reader = cmd.ExecuteReader
+        Do While reader.Read = True
+            Alarmstichworte_DGV.Rows.Add(reader("ID").ToString, reader("Alarmstichwort").ToString)
+            If reader("Alarmstichwort").ToString <> "" And Alarmstichworte_CB.Items.Contains(reader("Alarmstichwort").ToString) = False Then Alarmstichworte_CB.Items.Add(reader("Alarmstichwort").ToString)
+        Loop
+        reader.Close()
+        con.Close()
+        Alarmstichworte_DGV.ClearSelection()
+    End Sub
+
+    Private Sub Alarmstichworte_Neu_Click(sender As Object, e As EventArgs) Handles NeuToolStripMenuItem.Click
+        modus = "New"
+        Alarmstichworte_variabel_BTN.Text = "Hinzufügen"
+        Alarmstichwort_Bearbeitung_PNL.Visible = True
+    End Sub
+
+    Private Sub Alarmstichworte_Ändern_Click(sender As Object, e As EventArgs) Handles ÄndernToolStripMenuItem.Click
+        If Alarmstichworte_DGV.SelectedRows.Count = 0 Then
+            Dim In_Dia As New Info_Dialog("Alarmstichwort auswählen und dann auf ""ändern"" klicken", Color.Red)
+            In_Dia.Show()
+        Else
+            modus = "change"
+            Alarmstichworte_variabel_BTN.Text = "Ändern"
+            Alarmstichworte_CB.Text = Alarmstichworte_DGV.SelectedRows(0).Cells(1).Value.ToString
+            ' The grid is locked so the row whose ID the update uses stays selected.
+            Alarmstichworte_DGV.Enabled = False
+            Alarmstichwort_Bearbeitung_PNL.Visible = True
+        End If
+    End Sub
+
+    Private Sub Alarmstichworte_Löschen_Click(sender As Object, e As EventArgs) Handles LöschenToolStripMenuItem.Click
+        If Alarmstichworte_DGV.SelectedRows.Count = 0 Then
+            Dim In_Dia As New Info_Dialog("Alarmstichwort auswählen und dann auf ""löschen"" klicken", Color.Red)
+            In_Dia.Show()
+            Exit Sub
+        End If
+        If MsgBox("Wollen Sie das ausgewählte Alarmstichwort wirklich löschen?", MsgBoxStyle.YesNo) = MsgBoxResult.No Then Exit Sub
+        con.Close()
+        con.Open()
+        cmd.Parameters.Clear()
+        cmd.CommandText = "delete from Alarmstichworte where ID = ?"
+        cmd.Parameters.AddWithValue("@ID", CInt(Alarmstichworte_DGV.SelectedRows(0).Cells(0).Value))
+        cmd.ExecuteNonQuery()
+        cmd.Parameters.Clear()
+        con.Close()
+        Dim In_Dia2 As New Info_Dialog("Alarmstichwort gelöscht", Color.Green)
+        In_Dia2.Show()
+        Alarmstichworte_lesen()
+        statistik_auslesen()
+    End Sub
+
+    Private Sub Alarmstichworte_ALLE_Löschen_Click(sender As Object, e As EventArgs) Handles Alarmstichworte_ALLEEinträgeLöschenToolStripMenuItem.Click
+        If MessageBox.Show("Wollen Sie ALLE Alarmstichworte wirklich löschen?", "Alarmstichworte löschen?", MessageBoxButtons.YesNo, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button2) = DialogResult.Yes Then
+            Dim Anmeldefenster As New Anmelden("Konfigurator", 0)
+            Anmeldefenster.ShowDialog()
+            If Anmeldefenster.Result = "False" Then
+                MessageBox.Show("Alle Alarmstichworte löschen nicht möglich!")
+                Exit Sub
+            End If
+            Dim r As Integer = 0
+            con.Close()
+            con.Open()
+            cmd.CommandText = "delete from Alarmstichworte"
+            r = cmd.ExecuteNonQuery
+            con.Close()
+            If r > 0 Then
+                Dim In_Dia As New Info_Dialog("Es wurden " & r & " Alarmstichworte gelöscht", Color.Green)
+                In_Dia.Show()
+            End If
+            Alarmstichworte_lesen()
+            statistik_auslesen()
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Saves the panel entry according to modus: "New" inserts a row, and "change" updates the
+    ''' selected row by its ID. A keyword already in the grid is refused, except the selected
+    ''' row's own keyword when changing.
+    ''' </summary>
+    Private Sub Alarmstichworte_variabel_BTN_Click(sender As Object, e As EventArgs) Handles Alarmstichworte_variabel_BTN.Click
+        If Alarmstichworte_CB.Text = "" Then
+            Dim In_Dia As New Info_Dialog("Alarmstichwort eintragen", Color.Red)
+            In_Dia.Show()
+            Exit Sub
+        End If
+        For i As Integer = 0 To Alarmstichworte_DGV.Rows.Count - 1
+            If Alarmstichworte_DGV.Rows(i).Cells(1).Value.ToString = Alarmstichworte_CB.Text And Not (modus = "change" And Alarmstichworte_DGV.Rows(i).Selected) Then
+                Dim In_Dia As New Info_Dialog("Alarmstichwort bereits vorhanden", Color.Red)
+                In_Dia.Show()
+                Exit Sub
+            End If
+        Next
+
+        If modus = "New" Then
+            con.Close()
+            con.Open()
+            cmd.Parameters.Clear()
+            cmd.CommandText = "insert into Alarmstichworte (Alarmstichwort) values (?)"
+            cmd.Parameters.AddWithValue("@Alarmstichwort", Alarmstichworte_CB.Text)
+            cmd.ExecuteNonQuery()
+            cmd.Parameters.Clear()
+            con.Close()
+            Dim In_Dia As New Info_Dialog("Alarmstichwort eingefügt", Color.Green)
+            In_Dia.Show()
+        End If
+
+        If modus = "change" Then
+            con.Close()
+            con.Open()
+            cmd.Parameters.Clear()
+            cmd.CommandText = "update Alarmstichworte set Alarmstichwort = ? where ID = ?"
+            cmd.Parameters.AddWithValue("@Alarmstichwort", Alarmstichworte_CB.Text)
+            cmd.Parameters.AddWithValue("@ID", CInt(Alarmstichworte_DGV.SelectedRows(0).Cells(0).Value))
+            cmd.ExecuteNonQuery()
+            cmd.Parameters.Clear()
+            con.Close()
+            Dim In_Dia As New Info_Dialog("Alarmstichwort geändert", Color.Green)
+            In_Dia.Show()
+        End If
+
+        Alarmstichworte_leeren()
+        Alarmstichworte_lesen()
+        statistik_auslesen()
+    End Sub
+
+    Private Sub Alarmstichworte_Abbrechen_BTN_Click(sender As Object, e As EventArgs) Handles Alarmstichworte_Abbrechen_BTN.Click
+        Alarmstichworte_leeren()
+        Alarmstichworte_DGV.ClearSelection()
+    End Sub
+
+    Private Sub Alarmstichworte_leeren()
+        modus = "read"
+        Alarmstichworte_CB.Text = ""
+        Alarmstichwort_Bearbeitung_PNL.Visible = False
+        Alarmstichworte_DGV.Enabled = True
+    End Sub
+
+#End Region
+
+#Region "Durchsagen der Tonalarmierung"
+
+    ''' <summary>
+    ''' Puts the chosen WAV file into the text box of the button's row, as Browse_Funkstille_BTN
+    ''' does for the Funkstille announcement.
+    ''' </summary>
+    Private Sub Durchsage_Browse_BTN_Click(sender As Object, e As EventArgs) Handles kommen_Browse_BTN.Click, warten_Browse_BTN.Click, verstanden_Browse_BTN.Click, verstanden_Ende_Browse_BTN.Click
+        Using openfile As OpenFileDialog = New OpenFileDialog()
+            openfile.Title = "Durchsage wählen"
+            openfile.Filter = "Wavedateien (*.wav)|*.wav"
+            openfile.FilterIndex = 1
+            openfile.RestoreDirectory = True
+            If openfile.ShowDialog() = Windows.Forms.DialogResult.OK Then
+                Durchsage_TXT(sender).Text = openfile.FileName
+            End If
+        End Using
+    End Sub
+
+    Private Sub Durchsage_löschen_BTN_Click(sender As Object, e As EventArgs) Handles kommen_löschen_BTN.Click, warten_löschen_BTN.Click, verstanden_löschen_BTN.Click, verstanden_Ende_löschen_BTN.Click
+        If MsgBox("Wollen Sie wirklich die Durchsage löschen?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
+            Durchsage_TXT(sender).Text = Nothing
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' The text box in the row of a Durchsuchen or Löschen button.
+    ''' </summary>
+    Private Function Durchsage_TXT(Knopf As Object) As TextBox
+        If Knopf Is kommen_Browse_BTN Or Knopf Is kommen_löschen_BTN Then Return kommen_TXT
+        If Knopf Is warten_Browse_BTN Or Knopf Is warten_löschen_BTN Then Return warten_TXT
+        If Knopf Is verstanden_Browse_BTN Or Knopf Is verstanden_löschen_BTN Then Return verstanden_TXT
+        Return verstanden_Ende_TXT
+    End Function
+
+#End Region
+
+    ''' <summary>
+    ''' Errors are reported through the support ticket form, as the main menu's support request
+    ''' does.
+    ''' </summary>
+    Private Sub Fehlermelden_BTN_Click(sender As Object, e As EventArgs) Handles Fehlermelden_BTN.Click
+        If Netzwerk.internet(True) = True Then
+            Ticket_anlegen.Show()
+        Else
+            MsgBox("Server Einsatzstellenverwaltung nicht erreichbar.")
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Chooses the program of the hazardous-substance database (key GSG, started from the main
+    ''' window's menu) or, when one is stored, removes it again. Button text and link list follow
+    ''' the key as in Konfiguraton_Load.
+    ''' </summary>
+    Private Sub Gefahrstoffdatenbank_BTN_Click(sender As Object, e As EventArgs) Handles Gefahrstoffdatenbank_BTN.Click
+        If XML_lesen("GSG", False) = Nothing Then
+            Using ofd As OpenFileDialog = New OpenFileDialog()
+                ofd.InitialDirectory = Application.StartupPath
+                ofd.Title = "Gefahrstoffdatenbank wählen"
+                ofd.RestoreDirectory = True
+                If ofd.ShowDialog() <> DialogResult.OK Then Exit Sub
+                XML_Speichern("GSG", ofd.FileName)
+            End Using
+            Gefahrstoffdatenbank_BTN.Text = "Gefahrstoffdatenbank löschen"
+            Linksammlung_Gefahrstoffdatenbank_LL.Visible = False
+        Else
+            If MsgBox("Wollen Sie die Gefahrstoffdatenbank wirklich entfernen?", MsgBoxStyle.YesNo) = MsgBoxResult.No Then Exit Sub
+            XML_Speichern("GSG", "")
+            Gefahrstoffdatenbank_BTN.Text = "Gefahrstoffdatenbank wählen"
+            Linksammlung_Gefahrstoffdatenbank_LL.Visible = True
+        End If
+    End Sub
+
+    Private Sub Seriennummer_entfernen_BTN_Click(sender As Object, e As EventArgs) Handles Seriennummer_entfernen_BTN.Click
+        Seriennummer.remove()
+    End Sub
 End Class
