@@ -292,7 +292,7 @@ Public Class Datenbank
         con.Open()
         Dim Anzahl As Integer = 1
         Dim i As Integer = 1
-        cmd.CommandText = "SELECT COUNT(*) FROM Einsatz'"
+        cmd.CommandText = "SELECT COUNT(*) FROM Einsatz"
         Anzahl = CInt(cmd.ExecuteScalar)
         ' Keeps the divisor in the progress calculation above zero, because integer division by
         ' zero throws.
@@ -368,7 +368,7 @@ Public Class Datenbank
             oColumns = Spalte_vorhanden_in_Tabelle(reader.Item("Einsatznummer").ToString & "_Fahrzeuge")
             If Not oColumns.Contains("Alarmadresse") Then
                 con_work.Open()
-                cmd_work.CommandText = "Alter TABLE " & reader.Item("Einsatznummer").ToString & "_Fahrzeuge ADD COLUMN Alarmadresse Varchar(255) ) "
+                cmd_work.CommandText = "Alter TABLE " & reader.Item("Einsatznummer").ToString & "_Fahrzeuge ADD COLUMN Alarmadresse Varchar(255) "
                 cmd_work.ExecuteNonQuery()
 
                 Log.Updatelog(reader.Item("Einsatznummer").ToString, "_Fahrzeuge", "Alarmadresse hinzugefügt")
@@ -397,7 +397,7 @@ Public Class Datenbank
         con.Open()
         Dim Anzahl As Integer = 1
         Dim i As Integer = 1
-        cmd.CommandText = "SELECT COUNT(*) FROM Einsatz'"
+        cmd.CommandText = "SELECT COUNT(*) FROM Einsatz"
         Anzahl = CInt(cmd.ExecuteScalar)
         If Anzahl = 0 Then
             Anzahl = 1
@@ -453,7 +453,7 @@ Public Class Datenbank
         con.Open()
         Dim Anzahl As Integer = 1
         Dim i As Integer = 1
-        cmd.CommandText = "SELECT COUNT(*) FROM Einsatz'"
+        cmd.CommandText = "SELECT COUNT(*) FROM Einsatz"
         Anzahl = CInt(cmd.ExecuteScalar)
         If Anzahl = 0 Then
             Anzahl = 1
@@ -505,7 +505,7 @@ Public Class Datenbank
             oColumns = Spalte_vorhanden_in_Tabelle(reader.Item("Einsatznummer").ToString & "_Einsatzkräfte")
             If Not oColumns.Contains("Helfer_ID") Then
                 con_work.Open()
-                cmd_work.CommandText = "Alter TABLE " & reader.Item("Einsatznummer").ToString & "_Einsatzkräfte ADD COLUMN Helfer_ID integer ) "
+                cmd_work.CommandText = "Alter TABLE " & reader.Item("Einsatznummer").ToString & "_Einsatzkräfte ADD COLUMN Helfer_ID integer "
                 cmd_work.ExecuteNonQuery()
 
                 Log.Updatelog(reader.Item("Einsatznummer").ToString, "_Einsatzkräfte", "Helfer_ID hinzugefügt")
@@ -531,7 +531,7 @@ Public Class Datenbank
         con.Open()
         Dim Anzahl As Integer = 1
         Dim i As Integer = 1
-        cmd.CommandText = "SELECT COUNT(*) FROM Einsatz'"
+        cmd.CommandText = "SELECT COUNT(*) FROM Einsatz"
         Anzahl = CInt(cmd.ExecuteScalar)
         If Anzahl = 0 Then
             Anzahl = 1

@@ -49,10 +49,10 @@ Partial Public Class Einsatzbearbeitung
         ' adds this operation's mobile medical teams, and the Art column tells the two kinds
         ' apart. @Einsatz_ID is added after the branch, so both queries receive it.
         If Funkruf.örtlich Then
-            cmd.CommandText = "SELECT [Funkruf],[Typ],[Status],[Bereitschaft],""Fahrzeug"" AS Art FROM [" & Einsatz_aktuell & "_Fahrzeuge] where Stadt = @Stadt order by Funkruf UNION SELECT [Rufname] AS Funkruf,""EVT"" AS Typ,[Status],"""" AS Bereitschaft,""EVT"" AS Art FROM [San_UHS_EVT] where Einsatz_ID = @Einsatz_ID and Typ ='EVT';"
+            cmd.CommandText = "SELECT [Funkruf],[Typ],[Status],[Bereitschaft],""Fahrzeug"" AS Art FROM [" & Einsatz_aktuell & "_Fahrzeuge] where Stadt = @Stadt UNION SELECT [Rufname] AS Funkruf,""EVT"" AS Typ,[Status],"""" AS Bereitschaft,""EVT"" AS Art FROM [San_UHS_EVT] where Einsatz_ID = @Einsatz_ID and Typ ='EVT' order by Funkruf;"
             cmd.Parameters.AddWithValue("@Stadt", XML_lesen("Stadt", False).ToString)
         Else
-            cmd.CommandText = "SELECT [Funkruf],[Typ],[Status],[Bereitschaft],""Fahrzeug"" AS Art FROM [" & Einsatz_aktuell & "_Fahrzeuge] order by Funkruf UNION SELECT [Rufname] AS Funkruf,""EVT"" AS Typ,[Status],"""" AS Bereitschaft,""EVT"" AS Art FROM [San_UHS_EVT] where Einsatz_ID = @Einsatz_ID and Typ ='EVT';"
+            cmd.CommandText = "SELECT [Funkruf],[Typ],[Status],[Bereitschaft],""Fahrzeug"" AS Art FROM [" & Einsatz_aktuell & "_Fahrzeuge] UNION SELECT [Rufname] AS Funkruf,""EVT"" AS Typ,[Status],"""" AS Bereitschaft,""EVT"" AS Art FROM [San_UHS_EVT] where Einsatz_ID = @Einsatz_ID and Typ ='EVT' order by Funkruf;"
         End If
         cmd.Parameters.AddWithValue("@Einsatz_ID", Einsatz_aktuell.ToString)
 

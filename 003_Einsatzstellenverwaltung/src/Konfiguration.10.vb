@@ -59,7 +59,7 @@ Partial Public Class Konfiguration
                 End If
 
                 If DB_Tabelle = "Verbrauch" Then
-                    check_befehl = "select Verbrauch from Verbrauch"
+                    check_befehl = "select Name as Verbrauch from Verbrauch"
                     vergleich1 = DB_in_export_DGV.Rows(0).Cells(2).Value.ToString()
                     vergleich1_feld = "Verbrauch"
                 End If

@@ -664,7 +664,7 @@ Partial Public Class Konfiguration
         con2.Open()
         ' con2 must point at the target database here, because the drop runs on con2.
         Try
-            cmd2.CommandText = "SELECT COUNT(*) FROM " & TargetTableName & "'"
+            cmd2.CommandText = "SELECT COUNT(*) FROM " & TargetTableName & ""
             If CInt(cmd2.ExecuteScalar) > 0 Then
                 cmd2.CommandText = " DROP TABLE " & TargetTableName & ""
                 cmd2.ExecuteNonQuery()

@@ -68,7 +68,7 @@ Public Class Telefonnummern
             ' Object rows are mapped onto the same five columns: Objekt becomes Name, Objektart
             ' becomes Organisation and Art is "Objekt". Objects whose Telefon, Telefon2, Handy and
             ' Fax are all empty strings are left out.
-            cmd.CommandText = "SELECT [Name],[Telefon],[Ort],[ID],[Organisation],""Telefon"" AS Art FROM [Telefon] order by Name UNION SELECT [Objekt],[Telefon],[Ort],[ID],[Objektart],""Objekt"" AS Art FROM [Objektverzeichnis] where (Telefon = '' and Telefon2 = '' and Handy = '' and Fax = '' ) = false"
+            cmd.CommandText = "SELECT [Name],[Telefon],[Ort],[ID],[Organisation],""Telefon"" AS Art FROM [Telefon] UNION SELECT [Objekt],[Telefon],[Ort],[ID],[Objektart],""Objekt"" AS Art FROM [Objektverzeichnis] where (Telefon = '' and Telefon2 = '' and Handy = '' and Fax = '' ) = false order by Name"
         End If
 
         con.Close()
