@@ -242,7 +242,7 @@ Partial Public Class Atemschutzüberwachung
         TM2_Ende_Txt.BackColor = SystemColors.Window
         TF_Ende_Txt.BackColor = SystemColors.Window
         Einsatz_CB.Text = Nothing
-        beginn_txt.Text = Nothing
+        beginn_txt.Text = ""
         Trupp_txt.Text = Nothing
         einsatzziel_TXT.Text = Nothing
         Kanal_Txt.Text = Nothing
@@ -264,10 +264,10 @@ Partial Public Class Atemschutzüberwachung
         Neu_BTN.BackColor = Color.Red
         Löschen_BTN.Enabled = False
 
-        Anfangzeit_TXt.Text = Nothing
-        Ziel_Zeit_TXT.Text = Nothing
-        Rückmarsch_Zeit_TXT.Text = Nothing
-        Ende_Zeit_TXT.Text = Nothing
+        Anfangzeit_TXt.Text = ""
+        Ziel_Zeit_TXT.Text = ""
+        Rückmarsch_Zeit_TXT.Text = ""
+        Ende_Zeit_TXT.Text = ""
 
 
         Bemerkungen_RTB.Text = Nothing

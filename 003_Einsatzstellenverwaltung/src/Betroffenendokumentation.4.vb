@@ -222,12 +222,12 @@ Partial Public Class Betroffenendokumentation
         Betr_Iden_TXT.Text = Nothing
         PatNameTB.Text = Nothing
         PatVornameTB.Text = Nothing
-        Geb_TXT.Text = Nothing
+        Geb_TXT.Text = ""
         GeschlMRB.Checked = False
         GeschlWRB.Checked = False
         PatStrTB.Text = Nothing
         PatOrtTB.Text = Nothing
-        PatPLZMTB.Text = Nothing
+        PatPLZMTB.Text = ""
         Natioanlität_CB.Text = Nothing
         erz_CB.Checked = False
         Bemerkung_RTB.Text = Nothing

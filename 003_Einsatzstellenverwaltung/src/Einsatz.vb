@@ -145,7 +145,7 @@ Public Class Einsatz
         'Ausgewähltes Textfensterchen wird auf "" gestellt
         Wetter_TXT.Text = Nothing
         Ort_TXT.Text = Nothing
-        ebeginn_TXT.Text = Nothing
+        ebeginn_TXT.Text = ""
         NeuerEinsatz_PNL.Enabled = False
         erstellenWählen_BTN.Text = "Wählen"
 

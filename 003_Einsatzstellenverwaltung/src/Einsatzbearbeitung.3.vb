@@ -246,7 +246,7 @@ Partial Public Class Einsatzbearbeitung
 
             If l = DialogResult.Yes Then
                 ' Clearing the end time makes Endzeit stay "", so the stored end is removed.
-                Ende_MB.Text = Nothing
+                Ende_MB.Text = ""
             Else
                 ' Declining reactivation aborts the whole save.
                 Return False

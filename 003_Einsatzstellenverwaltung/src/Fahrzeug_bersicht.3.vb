@@ -456,7 +456,7 @@ Partial Public Class Fahrzeugübersicht
         standort_CB.Text = ""
         Bereitschaften_CB.Text = ""
         status_CB.Text = Nothing
-        besatzung_txt.Text = Nothing
+        besatzung_txt.Text = ""
         standort_CB.Enabled = False
         status_CB.Enabled = False
         besatzung_txt.Enabled = False

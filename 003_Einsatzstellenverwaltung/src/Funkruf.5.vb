@@ -51,6 +51,7 @@ Partial Public Class Funkruf
         If IO.File.Exists(Application.StartupPath & "\Einsatzstellenverwaltung.mdb") And XML_Verarbeitung.XML_lesen("pfadeb", False) = Nothing Then
             If MessageBox.Show("Datenbank im vorgegebenen Pfad nicht gefunden!" & vbNewLine & "Möchten Sie die Datenbank aus dem Programmverzeichnis wählen?", "Datenbank nicht gefunden!", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1) = DialogResult.Yes Then
                 XML_Verarbeitung.XML_Speichern("Pfadeb", Application.StartupPath & "\Einsatzstellenverwaltung.mdb")
+                XML_Verarbeitung.XML_Speichern("Pfad", Application.StartupPath & "\Einsatzstellenverwaltung.mdb")
             Else
                 If Not pfad(_pfad.Einzelbenutzer) Then Application.Exit()
             End If

@@ -62,7 +62,7 @@ Public Class Notruf
 
         If antwort = DialogResult.Yes Then
             Try
-                Meldungvontxt.Text = Nothing
+                Meldungvontxt.Text = ""
                 Uhrzeit = Nothing
 
                 Funkverkehraufnehmen.Checked = False

@@ -272,7 +272,7 @@ Public Class Ticket_anlegen
             ' Only HTTP 404 is turned into "E404". Every other web error shows a message box and
             ' returns "error" instead.
             Dim response As HttpWebResponse = TryCast(wex.Response, HttpWebResponse)
-            If response.StatusCode = HttpStatusCode.NotFound Then
+            If response?.StatusCode = HttpStatusCode.NotFound Then
                 Return "E404"
             Else
                 MsgBox($"Die Ticketanfrage konnte nicht druchgeführt werden. Es ist ein Fehler aufgetreten: {wex.Message}", MsgBoxStyle.Critical, "Warnung")

@@ -56,8 +56,8 @@ Public Class Uhrzeit
     Private Sub abbruchBTN_Click(sender As Object, e As EventArgs) Handles abbruchBTN.Click
         Try
             ' Cancel clears only the boxes; fv and Datum keep "" because only ausführen sets them.
-            ZeitTXT.Text = Nothing
-            DatumTXT.Text = Nothing
+            ZeitTXT.Text = ""
+            DatumTXT.Text = ""
         Catch ex As Exception
             Log.Fehlerlog(ex.Message, System.Reflection.MethodBase.GetCurrentMethod().Name, Me.Name)
             If Funkruf.debug Then MsgBox("Fehler: """ & ex.Message.Replace(vbNewLine, "") & """ in """ & System.Reflection.MethodBase.GetCurrentMethod().Name & """")

@@ -201,7 +201,7 @@ Public Class Voranmeldung
         Tel_Nr1_TXT.Text = Nothing
         Funkschlüssel_TXT.Text = Nothing
         Funkschlüssel_LBL.Text = Nothing
-        Eintreffenzeit_TXT.Text = Nothing
+        Eintreffenzeit_TXT.Text = ""
         Diagnose_CB.Text = Nothing
         Intensiv_CB.Checked = False
         Atmung_CB.Text = ""
@@ -215,14 +215,14 @@ Public Class Voranmeldung
         männlich_RB.Checked = False
         weiblich_RB.Checked = False
         Alter_TXT.Text = Nothing
-        Geburtstag_TXT.Text = Nothing
+        Geburtstag_TXT.Text = ""
         Krankenhausbenachrichtigt_CB.Checked = False
-        benachrichtigtzeit_MB.Text = Nothing
+        benachrichtigtzeit_MB.Text = ""
         ankunftmin_TXT.Text = Nothing
         nimmtauf_RB.Checked = False
         nimmtnichtauf_RB.Checked = False
         RDMittelinfo_CB.Checked = False
-        RDMittelinfozeit_MB.Text = Nothing
+        RDMittelinfozeit_MB.Text = ""
         Funkruf.Infofeld.Text = Nothing
         Transportziel_Ort_CB.Text = ""
         Transportziel_Straße_CB.Text = ""

@@ -19,22 +19,32 @@ Module XML_Verarbeitung
     End Property
 
     ''' <summary>
-    ''' Creates the settings file if it is missing; an unreadable file is kept as .defekt and
-    ''' replaced by an empty one. x: the only caller passes Nothing.
+    ''' Text settings whose value the program uses as a String object (.ToString, .Replace, .ToLower)
+    ''' without a first write: the file holds them, empty, from the start.
+    ''' </summary>
+    Private ReadOnly Texteinstellungen As String() = {"fahrzeugegruppieren", "Stadt", "kartelat", "kartelng"}
+
+    ''' <summary>
+    ''' Creates the settings file if it is missing and adds the missing text settings; an
+    ''' unreadable file is kept as .defekt and replaced by an empty one. x: the only caller passes
+    ''' Nothing.
     ''' </summary>
     Public Sub XML_prüfen(x As Object)
         SyncLock Sperre
             Try
+                Dim doc As XDocument = Nothing
                 If File.Exists(Einstellungsdatei) Then
                     Try
-                        XDocument.Load(Einstellungsdatei)
-                        Exit Sub
+                        doc = XDocument.Load(Einstellungsdatei)
                     Catch ex As XmlException
                         File.Copy(Einstellungsdatei, Einstellungsdatei & ".defekt", True)
                     End Try
                 End If
-                Dim neu As New XDocument(New XElement("Einstellungen"))
-                neu.Save(Einstellungsdatei)
+                If doc Is Nothing Then doc = New XDocument(New XElement("Einstellungen"))
+                For Each key In Texteinstellungen
+                    If Suchen(doc, key) Is Nothing Then doc.Root.Add(New XElement("Einstellung", New XAttribute("Name", key), ""))
+                Next
+                doc.Save(Einstellungsdatei)
             Catch ex As Exception When TypeOf ex Is IOException Or TypeOf ex Is UnauthorizedAccessException
                 ' A folder without write access is reported by Benutzerrechte, the next step of
                 ' Funkruf_Load.

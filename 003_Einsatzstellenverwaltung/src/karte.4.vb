@@ -457,7 +457,7 @@ Partial Public Class karte
                         dd = New PointLatLng(Latitude_MGRS, Longitude_MGRS)
                         ' Only the MGRS path clears its inputs, the format choice and the pick
                         ' button after converting.
-                        txt_MGRS_Zone.Text = Nothing
+                        txt_MGRS_Zone.Text = ""
                         txt_MGRS_Ostwert.Text = ""
                         txt_MGRS_Nordwert.Text = ""
                         Koordinate_BTN.Checked = False
