@@ -2,6 +2,28 @@ Partial Public Class Gefährliche_Stoffe_Güter
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
+    ''' Opens the sheet for incident ENR (Lagemeldung). The overview lists the substances saved for
+    ''' that ENR.
+    ''' </summary>
+    Public Sub New(ENR As Integer)
+        InitializeComponent()
+        EinsatzNR = ENR
+        con.ConnectionString = Funkruf.con_text
+        cmd.Connection = con
+        AddHandler Funkruf.Ansicht, AddressOf Hintergrundfarbe
+        AddHandler Funkruf.Update_Stoffinfo, AddressOf Stoffinfo_laden
+        If Funkruf.NachtAnsichtToolStripMenuItem.Checked = True Then Hintergrundfarbe(Funkruf.Hintergrundsfarbe)
+        Einsätze_Laden()
+        Stoffinfo_laden()
+        leeren()
+    End Sub
+
+    Private Sub Gefährliche_Stoffe_Güter_Disposed(sender As Object, e As EventArgs) Handles Me.Disposed
+        RemoveHandler Funkruf.Ansicht, AddressOf Hintergrundfarbe
+        RemoveHandler Funkruf.Update_Stoffinfo, AddressOf Stoffinfo_laden
+    End Sub
+
+    ''' <summary>
     ''' Opens the rating editor only while it is hidden, so a second click on the diamond does not
     ''' reset choices the user has already made in the grids. Each grid is loaded with the diamond's
     ''' current value and tinted in its quadrant colour.

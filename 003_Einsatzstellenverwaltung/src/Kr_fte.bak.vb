@@ -149,6 +149,26 @@ Partial Public Class Gefährliche_Stoffe_Güter
         con.Close()
     End Sub
 
+    ''' <summary>
+    ''' Fills the overview with the substances of EinsatzNR; Cells(0) holds the ID that
+    ''' Übersicht_DGV_Click looks up.
+    ''' </summary>
+    Private Sub Stoffinfo_laden()
+        Übersicht_DGV.Rows.Clear()
+        con.Close()
+        con.Open()
+        cmd.Parameters.Clear()
+        cmd.CommandText = "select ID, Stoffname from " & Variable.Einsatz_aktuell & "_Stoffinfo where ENR = ? order by ID"
+        cmd.Parameters.AddWithValue("?", EinsatzNR.ToString)
+        reader = cmd.ExecuteReader
+        While reader.Read
+            Übersicht_DGV.Rows.Add(reader("ID"), reader("Stoffname").ToString)
+        End While
+        reader.Close()
+        con.Close()
+        cmd.Parameters.Clear()
+    End Sub
+
 
     Private Sub Felder_leeren_BTN_Click(sender As Object, e As EventArgs) Handles Felder_leeren_BTN.Click
         ' Button2 (No) is the default, so pressing Enter does not clear the form.

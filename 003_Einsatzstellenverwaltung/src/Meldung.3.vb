@@ -108,7 +108,7 @@ Partial Public Class Meldung
         ' Pen width is 10 mm because PageUnit is millimetres. The line from x -150 to 500 at y
         ' 148.5 is longer than the page diagonal (about 364 mm), so after rotation it reaches both
         ' corners.
-        g.DrawLine(PenU, -150, Papierformat("y") / 2 - 0, 500, Papierformat("y") / 2 - 0)
+        g.DrawLine(PenU, -150, Papierformat("y") / 2F - 0, 500, Papierformat("y") / 2F - 0)
 
         ' The same angle in the opposite direction, about the same centre, cancels the stripe
         ' rotation. The transform is reassigned so the form is drawn unrotated.
@@ -116,42 +116,42 @@ Partial Public Class Meldung
         g.Transform = mx
         g.DrawString("Meldung ", New Font("Arial", 7.05, FontStyle.Regular, GraphicsUnit.Millimeter), Brushes.Black, Papierdaten("left"), 20)
 
-        g.DrawRectangle(New Pen(Color.Black, 0.1), 24.69, 29.99, 165.1, 227.19) ' Rechteck um die gesamte Seite
+        g.DrawRectangle(New Pen(Color.Black, 0.1), 24.69F, 29.99F, 165.1F, 227.19F) ' Rechteck um die gesamte Seite
 
-        g.DrawRectangle(New Pen(Color.Black, 0.75), 24.69, 98.78, 165.1, 109.01) ' Inhalt
+        g.DrawRectangle(New Pen(Color.Black, 0.75), 24.69F, 98.78F, 165.1F, 109.01F) ' Inhalt
 
         ' These two 0.75 mm lines bound the left margin strip that holds the rotated captions.
-        g.DrawLine(New Pen(Color.Black, 0.75), 14.69, 98.78, 24.69, 98.78) ' Obere Linie links neben der Tabelle Verkehr
-        g.DrawLine(New Pen(Color.Black, 0.75), 14.69, 207.79, 24.69, 207.79) ' Untere Linie links neben der Tabelle Verkehr
-        g.DrawRectangle(New Pen(Color.Black, 0.1), 24.69, 29.99, 33.51, 5.29) ' Eingang Vordruck
-        g.DrawRectangle(New Pen(Color.Black, 0.1), 58.21, 29.99, 94.54, 5.29) ' Ausgang Vordruck
-        g.DrawRectangle(New Pen(Color.Black, 0.1), 152.75, 29.99, 37.04, 25.04) ' Nachweisung-Nr.
+        g.DrawLine(New Pen(Color.Black, 0.75), 14.69F, 98.78F, 24.69F, 98.78F) ' Obere Linie links neben der Tabelle Verkehr
+        g.DrawLine(New Pen(Color.Black, 0.75), 14.69F, 207.79F, 24.69F, 207.79F) ' Untere Linie links neben der Tabelle Verkehr
+        g.DrawRectangle(New Pen(Color.Black, 0.1), 24.69F, 29.99F, 33.51F, 5.29F) ' Eingang Vordruck
+        g.DrawRectangle(New Pen(Color.Black, 0.1), 58.21F, 29.99F, 94.54F, 5.29F) ' Ausgang Vordruck
+        g.DrawRectangle(New Pen(Color.Black, 0.1), 152.75F, 29.99F, 37.04F, 25.04F) ' Nachweisung-Nr.
 
-        g.DrawRectangle(New Pen(Color.Black, 0.1), 24.69, 35.28, 33.51, 15.52) ' Aufnahmevermerk
-        g.DrawRectangle(New Pen(Color.Black, 0.1), 58.21, 35.28, 47.63, 15.52) ' Annahmevermerk
-        g.DrawRectangle(New Pen(Color.Black, 0.1), 105.84, 35.28, 46.92, 15.52) ' Beförderungsvermerk
+        g.DrawRectangle(New Pen(Color.Black, 0.1), 24.69F, 35.28F, 33.51F, 15.52F) ' Aufnahmevermerk
+        g.DrawRectangle(New Pen(Color.Black, 0.1), 58.21F, 35.28F, 47.63F, 15.52F) ' Annahmevermerk
+        g.DrawRectangle(New Pen(Color.Black, 0.1), 105.84F, 35.28F, 46.92F, 15.52F) ' Beförderungsvermerk
 
-        g.DrawRectangle(New Pen(Color.Black, 0.1), 24.69, 50.8, 33.51, 4.23) ' Aufnahmevermerk
-        g.DrawRectangle(New Pen(Color.Black, 0.1), 58.21, 50.8, 47.63, 4.23) ' Annahmevermerk
-        g.DrawRectangle(New Pen(Color.Black, 0.1), 105.84, 50.8, 46.92, 4.23) ' Beförderungsvermerk
+        g.DrawRectangle(New Pen(Color.Black, 0.1), 24.69F, 50.8F, 33.51F, 4.23F) ' Aufnahmevermerk
+        g.DrawRectangle(New Pen(Color.Black, 0.1), 58.21F, 50.8F, 47.63F, 4.23F) ' Annahmevermerk
+        g.DrawRectangle(New Pen(Color.Black, 0.1), 105.84F, 50.8F, 46.92F, 4.23F) ' Beförderungsvermerk
 
-        g.DrawRectangle(New Pen(Color.Black, 0.1), 24.69, 55.03, 165.1, 14.11) ' Tabelle mit Absender, Ditsteladresse etc.
+        g.DrawRectangle(New Pen(Color.Black, 0.1), 24.69F, 55.03F, 165.1F, 14.11F) ' Tabelle mit Absender, Ditsteladresse etc.
 
-        g.DrawRectangle(New Pen(Color.Black, 0.1), 24.69, 69.14, 25.75, 29.63) ' Vorrangstufe
-        g.DrawRectangle(New Pen(Color.Black, 0.1), 50.45, 69.14, 111.48, 29.63) ' Ditsteladresse
-        g.DrawRectangle(New Pen(Color.Black, 0.1), 161.92, 69.14, 27.87, 29.63) ' Gesprächsnotiz
+        g.DrawRectangle(New Pen(Color.Black, 0.1), 24.69F, 69.14F, 25.75F, 29.63F) ' Vorrangstufe
+        g.DrawRectangle(New Pen(Color.Black, 0.1), 50.45F, 69.14F, 111.48F, 29.63F) ' Ditsteladresse
+        g.DrawRectangle(New Pen(Color.Black, 0.1), 161.92F, 69.14F, 27.87F, 29.63F) ' Gesprächsnotiz
 
-        g.DrawRectangle(New Pen(Color.Black, 0.1), 24.69, 185.56, 165.1, 9.17) ' Abfassungszeit
+        g.DrawRectangle(New Pen(Color.Black, 0.1), 24.69F, 185.56F, 165.1F, 9.17F) ' Abfassungszeit
 
-        g.DrawRectangle(New Pen(Color.Black, 0.1), 24.69, 194.73, 95.96, 13.41) ' Absender
-        g.DrawRectangle(New Pen(Color.Black, 0.75), 121, 195.05, 68.79, 12.75) ' Verkehr
+        g.DrawRectangle(New Pen(Color.Black, 0.1), 24.69F, 194.73F, 95.96F, 13.41F) ' Absender
+        g.DrawRectangle(New Pen(Color.Black, 0.75), 121, 195.05F, 68.79F, 12.75F) ' Verkehr
 
-        g.DrawRectangle(New Pen(Color.Black, 0.1), 24.69, 207.79, 96.31, 10.58) ' Quittung
-        g.DrawRectangle(New Pen(Color.Black, 0.1), 121, 207.79, 68.79, 49.38) ' Verkehr
+        g.DrawRectangle(New Pen(Color.Black, 0.1), 24.69F, 207.79F, 96.31F, 10.58F) ' Quittung
+        g.DrawRectangle(New Pen(Color.Black, 0.1), 121, 207.79F, 68.79F, 49.38F) ' Verkehr
 
-        g.DrawRectangle(New Pen(Color.Black, 0.1), 24.69, 218.37, 96.31, 5.64) ' Selektion
+        g.DrawRectangle(New Pen(Color.Black, 0.1), 24.69F, 218.37F, 96.31F, 5.64F) ' Selektion
 
-        g.DrawRectangle(New Pen(Color.Black, 0.1), 24.69, 224.01, 96.31, 33.16) ' Zeilen für Zeichen
+        g.DrawRectangle(New Pen(Color.Black, 0.1), 24.69F, 224.01F, 96.31F, 33.16F) ' Zeilen für Zeichen
 
         Dim font5 As Font = New Font("Arial", 2.82, FontStyle.Bold, GraphicsUnit.Millimeter)
         Dim m As New Matrix
@@ -218,63 +218,63 @@ Partial Public Class Meldung
 
         ' Aufnahmevermerk
 
-        g.DrawEllipse(New Pen(Color.Black, 0.1), 26.81, 39.19, 3.17, 3.17)
+        g.DrawEllipse(New Pen(Color.Black, 0.1), 26.81F, 39.19F, 3.17F, 3.17F)
         g.DrawString("Fe", New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, 30.34, 39.56)
         If Auf_Fernmelder_RB.Checked Then
-            g.FillEllipse(Brushes.Black, 26.81, 39.19, 3.17, 3.17)
+            g.FillEllipse(Brushes.Black, 26.81F, 39.19F, 3.17F, 3.17F)
         End If
-        g.DrawEllipse(New Pen(Color.Black, 0.1), 35.28, 39.16, 3.17, 3.17)
+        g.DrawEllipse(New Pen(Color.Black, 0.1), 35.28F, 39.16F, 3.17F, 3.17F)
         g.DrawString("Fu", New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, 39.16, 39.56)
 
         If Auf_Funker_RB.Checked Then
-            g.FillEllipse(Brushes.Black, 35.28, 39.16, 3.17, 3.17)
+            g.FillEllipse(Brushes.Black, 35.28F, 39.16F, 3.17F, 3.17F)
         End If
-        g.DrawEllipse(New Pen(Color.Black, 0.1), 45.16, 39.16, 3.17, 3.17)
+        g.DrawEllipse(New Pen(Color.Black, 0.1), 45.16F, 39.16F, 3.17F, 3.17F)
         g.DrawString("Me", New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, 49.04, 39.56)
         If Auf_Melder_RB.Checked Then
-            g.FillEllipse(Brushes.Black, 45.16, 39.16, 3.17, 3.17)
+            g.FillEllipse(Brushes.Black, 45.16F, 39.16F, 3.17F, 3.17F)
         End If
 
         ' Beförderungsvermerk
 
-        g.DrawEllipse(New Pen(Color.Black, 0.1), 110.07, 39.16, 3.17, 3.17)
+        g.DrawEllipse(New Pen(Color.Black, 0.1), 110.07F, 39.16F, 3.17F, 3.17F)
         g.DrawString("Fe", New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, 113.59, 39.56)
         If Bef_Fernmelder_RB.Checked Then
-            g.FillEllipse(Brushes.Black, 110.07, 39.16, 3.17, 3.17)
+            g.FillEllipse(Brushes.Black, 110.07F, 39.16F, 3.17F, 3.17F)
         End If
-        g.DrawEllipse(New Pen(Color.Black, 0.1), 118.89, 39.16, 3.17, 3.17)
+        g.DrawEllipse(New Pen(Color.Black, 0.1), 118.89F, 39.16F, 3.17F, 3.17F)
         g.DrawString("Fu", New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, 122.41, 39.51)
         If Bef_Funker_RB.Checked Then
-            g.FillEllipse(Brushes.Black, 118.89, 39.16, 3.17, 3.17)
+            g.FillEllipse(Brushes.Black, 118.89F, 39.16F, 3.17F, 3.17F)
         End If
-        g.DrawEllipse(New Pen(Color.Black, 0.1), 128.41, 39.16, 3.17, 3.17)
+        g.DrawEllipse(New Pen(Color.Black, 0.1), 128.41F, 39.16F, 3.17F, 3.17F)
         g.DrawString("Me", New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, 132.64, 39.51)
         If Bef_Melder_RB.Checked Then
-            g.FillEllipse(Brushes.Black, 128.41, 39.16, 3.17, 3.17)
+            g.FillEllipse(Brushes.Black, 128.41F, 39.16F, 3.17F, 3.17F)
         End If
-        g.DrawEllipse(New Pen(Color.Black, 0.1), 137.93, 39.16, 3.17, 3.17)
+        g.DrawEllipse(New Pen(Color.Black, 0.1), 137.93F, 39.16F, 3.17F, 3.17F)
         g.DrawString("Fax", New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, 142.87, 39.51)
         If Bef_Fax_RB.Checked Then
-            g.FillEllipse(Brushes.Black, 137.93, 39.16, 3.17, 3.17)
+            g.FillEllipse(Brushes.Black, 137.93F, 39.16F, 3.17F, 3.17F)
         End If
 
         ' Eingang Ausgang
 
-        g.DrawEllipse(New Pen(Color.Black, 0.1), 158.4, 39.16, 3.53, 3.53)
+        g.DrawEllipse(New Pen(Color.Black, 0.1), 158.4F, 39.16F, 3.53F, 3.53F)
         g.DrawString("E", New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, 162.98, 39.51)
         ' The number is printed only beside the checked E or A marker, so at most one of the two
         ' numbers appears when one button is checked.
         If Eingang_RB.Checked Then
-            g.FillEllipse(Brushes.Black, 158.4, 39.16, 3.53, 3.53)
+            g.FillEllipse(Brushes.Black, 158.4F, 39.16F, 3.53F, 3.53F)
             ' The 2.82 mm rectangle height equals the font size, so only one line of the number
             ' shows within the 21.17 mm width.
             g.DrawString(Eingang_NR_TXT.Text, New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, New RectangleF(166.16, 39.51, 21.17, 2.82))
         End If
 
-        g.DrawEllipse(New Pen(Color.Black, 0.1), 158.4, 45.51, 3.53, 3.53)
+        g.DrawEllipse(New Pen(Color.Black, 0.1), 158.4F, 45.51F, 3.53F, 3.53F)
         g.DrawString("A", New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, 162.98, 45.86)
         If Ausgang_RB.Checked Then
-            g.FillEllipse(Brushes.Black, 158.4, 45.51, 3.53, 3.53)
+            g.FillEllipse(Brushes.Black, 158.4F, 45.51F, 3.53F, 3.53F)
             g.DrawString(Ausgang_NR_TXT.Text, New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, New RectangleF(166.16, 45.86, 21.17, 2.82))
         End If
 
@@ -296,10 +296,10 @@ Partial Public Class Meldung
         ' Gesprächsnotiz
 
         g.DrawString("Gesprächsnotiz", New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, 163, 70.56)
-        g.DrawEllipse(New Pen(Color.Black, 0.1), 172.16, 81.84, 6.7, 6.7)
+        g.DrawEllipse(New Pen(Color.Black, 0.1), 172.16F, 81.84F, 6.7F, 6.7F)
         ' The circle is filled only when the checkbox is checked. The outline is always drawn.
         If Gesprächsnotiz_CB.Checked Then
-            g.FillEllipse(Brushes.Black, 172.16, 81.84, 6.7, 6.7)
+            g.FillEllipse(Brushes.Black, 172.16F, 81.84F, 6.7F, 6.7F)
         End If
 
         ' Inhalt
@@ -355,36 +355,36 @@ Partial Public Class Meldung
         ' Textabstand 22.58 mm
         ' Kreis x 27.16
 
-        Dim Kreis_y As Double = 6.35
+        Dim Kreis_y As Single = 6.35
         ' Kreis_y is the row step downwards and Kreis_x the column step to the right. S4 sits at x
         ' 27.16 + 22.58 = 49.74 mm, and S3 at y 226.84 + 3 × 6.35 = 245.89 mm.
-        Dim Kreis_x As Double = 22.58
+        Dim Kreis_x As Single = 22.58
 
         ' Leiter and S1 to S3 form the first column and S4 to S7 the second. Each caption is 6 mm
         ' right of and 0.7 mm below its circle.
-        g.DrawEllipse(New Pen(Color.Black, 0.1), 27.16, 226.84, 4.23, 4.23)
+        g.DrawEllipse(New Pen(Color.Black, 0.1), 27.16F, 226.84F, 4.23F, 4.23F)
         g.DrawString("Leiter", New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, 33.16, 227.54)
 
-        g.DrawEllipse(New Pen(Color.Black, 0.1), 27.16, 226.84 + 1 * Kreis_y, 4.23, 4.23)
+        g.DrawEllipse(New Pen(Color.Black, 0.1), 27.16F, 226.84F + 1 * Kreis_y, 4.23F, 4.23F)
         g.DrawString("S1", New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, 33.16, 227.54 + 1 * Kreis_y)
 
-        g.DrawEllipse(New Pen(Color.Black, 0.1), 27.16, 226.84 + 2 * Kreis_y, 4.23, 4.23)
+        g.DrawEllipse(New Pen(Color.Black, 0.1), 27.16F, 226.84F + 2 * Kreis_y, 4.23F, 4.23F)
         g.DrawString("S2", New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, 33.16, 227.54 + 2 * Kreis_y)
 
-        g.DrawEllipse(New Pen(Color.Black, 0.1), 27.16, 226.84 + 3 * Kreis_y, 4.23, 4.23)
+        g.DrawEllipse(New Pen(Color.Black, 0.1), 27.16F, 226.84F + 3 * Kreis_y, 4.23F, 4.23F)
         g.DrawString("S3", New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, 33.16, 227.54 + 3 * Kreis_y)
 
 
-        g.DrawEllipse(New Pen(Color.Black, 0.1), 27.16 + 1 * Kreis_x, 226.84 + 0 * Kreis_y, 4.23, 4.23)
+        g.DrawEllipse(New Pen(Color.Black, 0.1), 27.16F + 1 * Kreis_x, 226.84F + 0 * Kreis_y, 4.23F, 4.23F)
         g.DrawString("S4", New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, 33.16 + 1 * Kreis_x, 227.54 + 0 * Kreis_y)
 
-        g.DrawEllipse(New Pen(Color.Black, 0.1), 27.16 + 1 * Kreis_x, 226.84 + 1 * Kreis_y, 4.23, 4.23)
+        g.DrawEllipse(New Pen(Color.Black, 0.1), 27.16F + 1 * Kreis_x, 226.84F + 1 * Kreis_y, 4.23F, 4.23F)
         g.DrawString("S5", New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, 33.16 + 1 * Kreis_x, 227.54 + 1 * Kreis_y)
 
-        g.DrawEllipse(New Pen(Color.Black, 0.1), 27.16 + 1 * Kreis_x, 226.84 + 2 * Kreis_y, 4.23, 4.23)
+        g.DrawEllipse(New Pen(Color.Black, 0.1), 27.16F + 1 * Kreis_x, 226.84F + 2 * Kreis_y, 4.23F, 4.23F)
         g.DrawString("S6", New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, 33.16 + 1 * Kreis_x, 227.54 + 2 * Kreis_y)
 
-        g.DrawEllipse(New Pen(Color.Black, 0.1), 27.16 + 1 * Kreis_x, 226.84 + 3 * Kreis_y, 4.23, 4.23)
+        g.DrawEllipse(New Pen(Color.Black, 0.1), 27.16F + 1 * Kreis_x, 226.84F + 3 * Kreis_y, 4.23F, 4.23F)
         g.DrawString("S7", New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, 33.16 + 1 * Kreis_x, 227.54 + 3 * Kreis_y)
 
         ' The fill positions must match the outline positions drawn above. Item texts other than
@@ -392,21 +392,21 @@ Partial Public Class Meldung
         For Each artikel As ListViewItem In zugeteilt_LV.Items
             Select Case artikel.Text
                 Case "Leiter"
-                    g.FillEllipse(Brushes.Black, 27.16, 226.84, 4.23, 4.23)
+                    g.FillEllipse(Brushes.Black, 27.16F, 226.84F, 4.23F, 4.23F)
                 Case "S1"
-                    g.FillEllipse(Brushes.Black, 27.16 + 0 * Kreis_x, 226.84 + 1 * Kreis_y, 4.23, 4.23)
+                    g.FillEllipse(Brushes.Black, 27.16F + 0 * Kreis_x, 226.84F + 1 * Kreis_y, 4.23F, 4.23F)
                 Case "S2"
-                    g.FillEllipse(Brushes.Black, 27.16 + 0 * Kreis_x, 226.84 + 2 * Kreis_y, 4.23, 4.23)
+                    g.FillEllipse(Brushes.Black, 27.16F + 0 * Kreis_x, 226.84F + 2 * Kreis_y, 4.23F, 4.23F)
                 Case "S3"
-                    g.FillEllipse(Brushes.Black, 27.16 + 0 * Kreis_x, 226.84 + 3 * Kreis_y, 4.23, 4.23)
+                    g.FillEllipse(Brushes.Black, 27.16F + 0 * Kreis_x, 226.84F + 3 * Kreis_y, 4.23F, 4.23F)
                 Case "S4"
-                    g.FillEllipse(Brushes.Black, 27.16 + 1 * Kreis_x, 226.84 + 0 * Kreis_y, 4.23, 4.23)
+                    g.FillEllipse(Brushes.Black, 27.16F + 1 * Kreis_x, 226.84F + 0 * Kreis_y, 4.23F, 4.23F)
                 Case "S5"
-                    g.FillEllipse(Brushes.Black, 27.16 + 1 * Kreis_x, 226.84 + 1 * Kreis_y, 4.23, 4.23)
+                    g.FillEllipse(Brushes.Black, 27.16F + 1 * Kreis_x, 226.84F + 1 * Kreis_y, 4.23F, 4.23F)
                 Case "S6"
-                    g.FillEllipse(Brushes.Black, 27.16 + 1 * Kreis_x, 226.84 + 2 * Kreis_y, 4.23, 4.23)
+                    g.FillEllipse(Brushes.Black, 27.16F + 1 * Kreis_x, 226.84F + 2 * Kreis_y, 4.23F, 4.23F)
                 Case "S7"
-                    g.FillEllipse(Brushes.Black, 27.16 + 1 * Kreis_x, 226.84 + 3 * Kreis_y, 4.23, 4.23)
+                    g.FillEllipse(Brushes.Black, 27.16F + 1 * Kreis_x, 226.84F + 3 * Kreis_y, 4.23F, 4.23F)
             End Select
         Next
 
@@ -456,7 +456,7 @@ Partial Public Class Meldung
         ' The footer is drawn on every page at y 259.64 mm, below the outer box that ends at 29.99
         ' + 227.19 = 257.18 mm.
         g.DrawString("Die Meldung wurden von " & Funkruf.Dispo_Name & " am " & DateTime.Now.ToString("dd.MM.yyyy") & " um " & DateTime.Now.ToString("HH:mm:ss") & " ausgedruckt", New Font("Arial", 2.82, GraphicsUnit.Millimeter), Brushes.Black, 41.57, 259.64)
-        g.DrawImage(Funkruf.Icon.ToBitmap(), 22.69, 259.64, 11.29, 12)
+        g.DrawImage(Funkruf.Icon.ToBitmap(), 22.69F, 259.64F, 11.29F, 12)
         g.DrawString(Funkruf.Text, New Font("Arial", 2.82, GraphicsUnit.Millimeter), Brushes.Black, 41.57, 268.11)
         g.DrawString("Seite " & nummer, New Font("Arial", 2.82, GraphicsUnit.Millimeter), Brushes.Blue, 170.16, 268.11)
         ' nummer advances once per page, so the next page's footer shows the next number.

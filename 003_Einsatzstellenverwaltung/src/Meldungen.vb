@@ -89,4 +89,183 @@ Partial Public Class Meldung
         End Try
         con.Close()
     End Sub
+    ''' <summary>
+    ''' Lists the messages of the current incident, newest first. The ID column keys Übernehmen_BTN.
+    ''' </summary>
+    Private Sub Meldungen_laden()
+        Try
+            con.Close()
+            con.Open()
+            cmd.Parameters.Clear()
+            cmd.CommandText = "select ID, Abfassungszeit, Inhalt from " & Variable.Einsatz_aktuell & "_Meldung order by ID desc"
+            reader = cmd.ExecuteReader()
+            Meldungen_LV.Items.Clear()
+            Do While reader.Read()
+                Dim LI As New ListViewItem(reader("Abfassungszeit").ToString)
+                LI.SubItems.Add(reader("Inhalt").ToString)
+                LI.SubItems.Add(reader("ID").ToString)
+                Meldungen_LV.Items.Add(LI)
+            Loop
+            reader.Close()
+        Catch ex As Exception
+            If Funkruf.debug = True Then MsgBox(ex.Message)
+        End Try
+        con.Close()
+    End Sub
+
+    Private Sub Felder_leeren()
+        For Each RB As RadioButton In New RadioButton() {Auf_Fernmelder_RB, Auf_Funker_RB, Auf_Melder_RB, Bef_Fernmelder_RB, Bef_Funker_RB, Bef_Melder_RB, Bef_Fax_RB, Eingang_RB, Ausgang_RB}
+            RB.Checked = False
+        Next
+        For Each TXT As TextBoxBase In New TextBoxBase() {Eingang_NR_TXT, Ausgang_NR_TXT, Spruchkopf_TXT, Vorrangstufe_TXT, Anschrift_TXT, Inhalt_RTB, Abfassungszeit_MB, Absender_TXT, Vermerke_RTB}
+            TXT.Clear()
+        Next
+        Funkruf_txt.SelectedIndex = -1
+        Funkruf_txt.Text = ""
+        Gesprächsnotiz_CB.Checked = False
+        gelesen_CB.Checked = False
+        ' The print skips these labels while they show their captions.
+        Zeichen_LBL.Text = "Zeichen"
+        Funktion_LBL.Text = "Funktion"
+        Quittung_Uhrzeit_LBL.Text = "Uhrzeit"
+        Quittung_Zeichen_LBL.Text = "Zeichen"
+    End Sub
+
+    Private Sub Felder_leeren_BTN_Click(sender As Object, e As EventArgs) Handles Felder_leeren_BTN.Click
+        Felder_leeren()
+    End Sub
+
+    ''' <summary>
+    ''' Starts a new message: empty fields, every function available again, composed now.
+    ''' </summary>
+    Private Sub neu_BTN_Click(sender As Object, e As EventArgs) Handles neu_BTN.Click
+        Felder_leeren()
+        Meldung_ID = ""
+        gelesen_CB.Tag = Nothing
+        zugeteilt_LV.Items.Clear()
+        Funktion_laden()
+        Abfassungszeit_MB.Text = DateTime.Now.ToString("dd.MM.yyyy HH:mm")
+    End Sub
+
+    Private Sub verschieben_BTN_Click(sender As Object, e As EventArgs) Handles verschiebenrechts_BTN.Click, verschiebenlinks_BTN.Click
+        ' Rechts hands the selected functions to the message, links takes them back.
+        Dim von As ListView = If(sender Is verschiebenrechts_BTN, verfügbar_LV, zugeteilt_LV)
+        Dim nach As ListView = If(sender Is verschiebenrechts_BTN, zugeteilt_LV, verfügbar_LV)
+        For Each LI As ListViewItem In von.SelectedItems.Cast(Of ListViewItem).ToArray
+            von.Items.Remove(LI)
+            nach.Items.Add(LI)
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Loads the message selected in the list into the form, so it can be routed, marked as read
+    ''' and printed. Senden then saves it back under its ID.
+    ''' </summary>
+    Private Sub Übernehmen_BTN_Click(sender As Object, e As EventArgs) Handles Übernehmen_BTN.Click
+        If Meldungen_LV.SelectedItems.Count <> 1 Then Exit Sub
+        Felder_leeren()
+        zugeteilt_LV.Items.Clear()
+        Funktion_laden()
+        Meldung_ID = Meldungen_LV.SelectedItems(0).SubItems(2).Text
+        con.Close()
+        con.Open()
+        cmd.Parameters.Clear()
+        cmd.CommandText = "select * from " & Variable.Einsatz_aktuell & "_Meldung where ID = ?"
+        cmd.Parameters.AddWithValue("?", CInt(Meldung_ID))
+        reader = cmd.ExecuteReader()
+        If reader.Read() Then
+            Auf_Fernmelder_RB.Checked = reader("Aufnahmevermerk").ToString = "Fernmelder"
+            Auf_Funker_RB.Checked = reader("Aufnahmevermerk").ToString = "Funker"
+            Auf_Melder_RB.Checked = reader("Aufnahmevermerk").ToString = "Melder"
+            Bef_Fernmelder_RB.Checked = reader("Beförderungsvermerk").ToString = "Fernmelder"
+            Bef_Funker_RB.Checked = reader("Beförderungsvermerk").ToString = "Funker"
+            Bef_Melder_RB.Checked = reader("Beförderungsvermerk").ToString = "Melder"
+            Bef_Fax_RB.Checked = reader("Beförderungsvermerk").ToString = "Fax"
+            Eingang_RB.Checked = CBool(reader("Eingang_RB"))
+            Eingang_NR_TXT.Text = reader("Eingang_NR").ToString
+            Ausgang_RB.Checked = CBool(reader("Ausgang_RB"))
+            Ausgang_NR_TXT.Text = reader("Ausgang_NR").ToString
+            Funkruf_txt.Text = reader("Funkruf").ToString
+            Spruchkopf_TXT.Text = reader("Spruchkopf").ToString
+            Vorrangstufe_TXT.Text = reader("Vorrangstufe").ToString
+            Anschrift_TXT.Text = reader("Anschrift").ToString
+            Gesprächsnotiz_CB.Checked = CBool(reader("Gesprächsnotiz"))
+            Inhalt_RTB.Text = reader("Inhalt").ToString
+            Abfassungszeit_MB.Text = reader("Abfassungszeit").ToString
+            Absender_TXT.Text = reader("Absender").ToString
+            Quittung_Uhrzeit_LBL.Text = reader("Quittung_Uhrzeit").ToString
+            Quittung_Zeichen_LBL.Text = reader("Quittung_Zeichen").ToString
+            Vermerke_RTB.Text = reader("vermerke").ToString
+            Zeichen_LBL.Text = reader("Zeichen").ToString
+            Funktion_LBL.Text = reader("Funktion").ToString
+            ' Meldung_an and gelesen hold function names separated by ";".
+            For Each Eintrag As String In reader("Meldung_an").ToString.Split(";"c)
+                verfügbar_LV.Items.RemoveByKey(Eintrag)
+                If Eintrag <> "" Then zugeteilt_LV.Items.Add(Eintrag).Name = Eintrag
+            Next
+            gelesen_CB.Tag = reader("gelesen").ToString
+            gelesen_CB.Checked = reader("gelesen").ToString.Split(";"c).Contains(Funkruf.Dispo_Funktion)
+        End If
+        reader.Close()
+        con.Close()
+        cmd.Parameters.Clear()
+    End Sub
+
+    ''' <summary>
+    ''' Saves a new message (and enters it in the radio log) or, after Übernehmen, the loaded one;
+    ''' then tells every station to reload its list and starts a new message.
+    ''' </summary>
+    Private Sub senden_btn_Click(sender As Object, e As EventArgs) Handles senden_btn.Click
+        Aufnahmevermerk = If(Auf_Fernmelder_RB.Checked, "Fernmelder", If(Auf_Funker_RB.Checked, "Funker", If(Auf_Melder_RB.Checked, "Melder", "")))
+        Beförderungsvermerk = If(Bef_Fernmelder_RB.Checked, "Fernmelder", If(Bef_Funker_RB.Checked, "Funker", If(Bef_Melder_RB.Checked, "Melder", If(Bef_Fax_RB.Checked, "Fax", ""))))
+        If Meldung_ID = "" Then
+            Zeichen_LBL.Text = Funkruf.Dispo_Kürzel
+            Funktion_LBL.Text = Funkruf.Dispo_Funktion
+            Quittung_Uhrzeit_LBL.Text = DateTime.Now.ToString
+            Quittung_Zeichen_LBL.Text = Funkruf.Dispo_Kürzel
+        End If
+        Dim gelesen As String = If(CStr(gelesen_CB.Tag), "")
+        If gelesen_CB.Checked And Not gelesen.Split(";"c).Contains(Funkruf.Dispo_Funktion) Then gelesen = (gelesen & ";" & Funkruf.Dispo_Funktion).Trim(";"c)
+        Dim Spalten() As String = {"Aufnahmevermerk", "Beförderungsvermerk", "Eingang_RB", "Eingang_NR", "Ausgang_RB", "Ausgang_NR", "Funkruf", "Spruchkopf", "Vorrangstufe", "Anschrift",
+            "Gesprächsnotiz", "Inhalt", "Abfassungszeit", "Absender", "Quittung_Uhrzeit", "Quittung_Zeichen", "vermerke", "Meldung_an", "gelesen", "Zeichen", "Funktion"}
+        Dim Werte() As Object = {Aufnahmevermerk, Beförderungsvermerk, Eingang_RB.Checked, Eingang_NR_TXT.Text, Ausgang_RB.Checked, Ausgang_NR_TXT.Text, Funkruf_txt.Text, Spruchkopf_TXT.Text, Vorrangstufe_TXT.Text, Anschrift_TXT.Text,
+            Gesprächsnotiz_CB.Checked, Inhalt_RTB.Text, Abfassungszeit_MB.Text, Absender_TXT.Text, Quittung_Uhrzeit_LBL.Text, Quittung_Zeichen_LBL.Text, Vermerke_RTB.Text,
+            String.Join(";", zugeteilt_LV.Items.Cast(Of ListViewItem).Select(Function(LI) LI.Text)), gelesen, Zeichen_LBL.Text, Funktion_LBL.Text}
+        con.Close()
+        con.Open()
+        cmd.Parameters.Clear()
+        If Meldung_ID = "" Then
+            cmd.CommandText = "insert into " & Variable.Einsatz_aktuell & "_Meldung (" & String.Join(", ", Spalten) & ") values (" & String.Join(", ", Spalten.Select(Function(Spalte) "?")) & ")"
+        Else
+            cmd.CommandText = "update " & Variable.Einsatz_aktuell & "_Meldung set " & String.Join(" = ?, ", Spalten) & " = ? where ID = ?"
+        End If
+        For Each Wert As Object In Werte
+            cmd.Parameters.AddWithValue("?", Wert)
+        Next
+        If Meldung_ID <> "" Then cmd.Parameters.AddWithValue("?", CInt(Meldung_ID))
+        cmd.ExecuteNonQuery()
+        cmd.Parameters.Clear()
+        con.Close()
+        If Meldung_ID = "" Then meldungen.Meldung_Funkptrotokoll_eintragen(Absender_TXT.Text, Anschrift_TXT.Text, Inhalt_RTB.Text, DateTime.Now.ToString, Funkruf.Dispo_Kürzel, "Meldung", "", False)
+        Funkruf.DB_Update_Senden("meldungenlesen")
+        Funkruf.DB_Update_Senden("funkprotokoll")
+        neu_BTN_Click(neu_BTN, EventArgs.Empty)
+    End Sub
+
+    ''' <summary>
+    ''' Prints the four-part form: white original and the green, red and yellow copies
+    ''' (durchschlag 0 to 3, see PrintDocumentBrief_PrintPage).
+    ''' </summary>
+    Private Sub Meldung_Drucken_BTN_Click(sender As Object, e As EventArgs) Handles Meldung_Drucken_BTN.Click
+        If XML_Verarbeitung.XML_lesen("Standarddrucker", True) = False Then
+            Dim pdi As New PrintDialog
+            pdi.Document = PrintDocument1
+            If pdi.ShowDialog <> DialogResult.OK Then Exit Sub
+        End If
+        For i As Integer = 0 To 3
+            durchschlag = i.ToString
+            nummer = 1
+            PrintDocument1.Print()
+        Next
+    End Sub
 End Class
