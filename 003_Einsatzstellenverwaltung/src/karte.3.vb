@@ -138,7 +138,8 @@ Partial Public Class karte
 
         Lagekarte_map.Dispose()
 
-        MyBase.Dispose()
+        ' Already disposed here on Mono, where a second Dispose raises Disposed again.
+        If Not IsDisposed Then MyBase.Dispose()
 
     End Sub
 

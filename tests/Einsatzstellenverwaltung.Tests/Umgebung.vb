@@ -1,0 +1,144 @@
+Imports System.Globalization
+Imports System.Reflection
+Imports System.Threading
+Imports Mono.Data.Sqlite
+Imports Einsatzstellenverwaltung
+Imports Programm = Einsatzstellenverwaltung.My.MyProject
+
+''' <summary>
+''' Before each test: a fresh database from the shipped Schema.sql and no settings file, both where
+''' the program looks for them (Application.StartupPath); German culture, as the program's dates
+''' and numbers assume; and an answerer for modal windows. After each test every window is closed.
+''' </summary>
+Public MustInherit Class Umgebung
+    Implements IDisposable
+
+    Protected Shared ReadOnly Datenbankdatei As String = Path.Combine(Application.StartupPath, "Einsatzstellenverwaltung.mdb")
+
+    ''' <summary>Acts on each modal window of the program as it appears (Nothing: close it).</summary>
+    Protected Antwort As Action(Of Form)
+    ''' <summary>Exceptions that reached the message loop or came up in an answer.</summary>
+    Protected ReadOnly Ausnahmen As New List(Of Exception)
+
+    ''' <summary>A message box gets the first of these buttons that it has.</summary>
+    Private ReadOnly Knöpfe As String() = {"Yes", "OK", "Cancel", "Abort"}
+    Private ReadOnly Beantwortet As New Dictionary(Of Form, Integer)
+    Private WithEvents Takt As New Windows.Forms.Timer With {.Interval = 100, .Enabled = True}
+    Private ReadOnly Ausnahme As ThreadExceptionEventHandler = Sub(s, e) Ausnahmen.Add(e.Exception)
+
+    Protected Sub New()
+        Thread.CurrentThread.CurrentCulture = New CultureInfo("de-DE")
+        CultureInfo.DefaultThreadCurrentCulture = Thread.CurrentThread.CurrentCulture
+        ' What a new run of the program starts with: no incident, no dispatcher, no settings.
+        Variable.Einsatz_aktuell = Nothing
+        Funkruf.Dispo_Name = Nothing
+        Funkruf.Dispo_Kürzel = Nothing
+        Funkruf.Dispo_Funktion = Nothing
+        For Each Datei In {"Einstellungen.xml", "Code128.xml", "Einsatzstellenverwaltung.mdb"}
+            File.Delete(Path.Combine(Application.StartupPath, Datei))
+        Next
+        ' As stubs/OleDb/neue-datenbank.sh: the schema run on a new SQLite file.
+        Using s As New SqliteConnection("Data Source=" & Datenbankdatei)
+            s.Open()
+            Using c As New SqliteCommand(File.ReadAllText(Path.Combine(Application.StartupPath, "Schema.sql")), s)
+                c.ExecuteNonQuery()
+            End Using
+        End Using
+        AddHandler Application.ThreadException, Ausnahme
+    End Sub
+
+    ''' <summary>
+    ''' Only posts the answers: Mono's timer does not tick while its handler runs, and an answer may
+    ''' open the next dialog. An answered window still open after 5 s is closed, so no test hangs.
+    ''' </summary>
+    Private Sub Takt_Tick(sender As Object, e As EventArgs) Handles Takt.Tick
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+            If Beantwortet.ContainsKey(f) Then
+                Beantwortet(f) += 1
+                If Beantwortet(f) = 50 Then f.BeginInvoke(New Action(AddressOf f.Close))
+            ElseIf f.Modal Then
+                Beantwortet(f) = 0
+                If f.GetType().Name = "MessageBoxForm" Then
+                    Dim Knopf As Button = Knöpfe.Select(Function(k) f.Controls.OfType(Of Button).FirstOrDefault(Function(b) b.Text = k)).First(Function(b) b IsNot Nothing)
+                    f.BeginInvoke(New Action(AddressOf Knopf.PerformClick))
+                Else
+                    Dim Tun As Action(Of Form) = If(Antwort, Sub(x As Form) x.Close())
+                    f.BeginInvoke(New Action(Sub()
+                                                 Try
+                                                     Tun(f)
+                                                 Catch ex As Exception
+                                                     Ausnahmen.Add(ex)
+                                                 End Try
+                                             End Sub))
+                End If
+            End If
+        Next
+    End Sub
+
+    ''' <summary>The connection string as Funkruf_Load builds it (Funkruf.5.vb:78), set as Funkruf.6.vb:549 does; the fresh database has no password.</summary>
+    Protected Shared Sub Verbinden()
+        Programm.Forms.Funkruf.set_DB_CON_Text("Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & Datenbankdatei & ";Persist Security Info=False;Jet OLEDB:Database Password=")
+    End Sub
+
+    ''' <summary>A new incident as the incident dialog makes it (Einsatz.vb:266-285), here on this thread.</summary>
+    Protected Shared Function Einsatz_anlegen() As Create_Einsatz
+        Dim Neu As New Create_Einsatz With {._Con = Funkruf.con_text, .ENR = "1", .Straße = "Hauptstraße 1", .Ort = "Musterstadt",
+            .Anfangzeit = Date.Now.ToString("dd.MM.yyyy HH:mm"), .Einsatzleiter = "unbekannt", .Wetter = "trocken",
+            .Alarmstichwort = "undefinierties Alarmstichwort", .Disponent = "externer Disponent", .Lat = "", .Lng = "", .koord_abfrage = True}
+        Neu.create()
+        Return Neu
+    End Function
+
+    ''' <summary>
+    ''' Starts the program as My.Application does: the default instance of Funkruf is shown and its
+    ''' Load runs the start sequence. Answers: single user; the dispatcher the program offers, as
+    ''' "Leiter"; the incident made through Create_Einsatz once the incident dialog asks (the demo
+    ''' cannot make one there, Einsatz.vb:49).
+    ''' </summary>
+    Protected Sub Starten()
+        Antwort = Sub(f As Form)
+                      If TypeOf f Is Start Then
+                          DirectCast(f, Start).einzelbenutzersystemRB.Checked = True
+                          DirectCast(f, Start).BTN_Weiter.PerformClick()
+                      ElseIf TypeOf f Is Dispowechsel Then
+                          Dim d As Dispowechsel = f
+                          Klicken(d.Disponenten_DGV, d.Disponenten_DGV.GetCellDisplayRectangle(1, 0, False))
+                          d.Funktion_CB.Text = "Leiter"
+                          d.Auswählen_BTN.PerformClick()
+                      ElseIf TypeOf f Is Einsatz Then
+                          Einsatz_anlegen()
+                          DirectCast(f, Einsatz).Einsatzwählen_RB.Checked = True
+                          DirectCast(f, Einsatz).erstellenWählen_BTN.PerformClick()
+                      Else
+                          f.Close()
+                      End If
+                  End Sub
+        Try
+            Programm.Forms.Funkruf.Show()
+        Catch ex As ObjectDisposedException
+            ' Load ended the program (Application.Exit); the cause is in Ausnahmen.
+            Ausnahmen.Add(ex)
+        End Try
+        Antwort = Nothing
+    End Sub
+
+    ''' <summary>A left click into the middle of an area of the control, as the mouse gives it.</summary>
+    Protected Shared Sub Klicken(c As Control, Fläche As Rectangle)
+        For Each Ereignis In {"OnMouseDown", "OnMouseUp", "OnMouseClick"}
+            c.GetType().GetMethod(Ereignis, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {New MouseEventArgs(MouseButtons.Left, 1, Fläche.X + Fläche.Width \ 2, Fläche.Y + Fläche.Height \ 2, 0)})
+        Next
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Antwort = Nothing
+        ' Closing the main window asks whether to end the program; the answer is Yes.
+        For Each f As Form In Application.OpenForms.Cast(Of Form).Reverse().ToList()
+            f.Close()
+            f.Dispose()
+        Next
+        ' Takes up a quit message left by Application.Exit, which would end the next test's first dialog.
+        Application.DoEvents()
+        Takt.Dispose()
+        RemoveHandler Application.ThreadException, Ausnahme
+    End Sub
+End Class
