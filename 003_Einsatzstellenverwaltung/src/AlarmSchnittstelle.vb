@@ -350,7 +350,7 @@ Public Class AlarmSchnittstelle
             ElseIf Anbieter = "Divera24/7" Then
                 Try
                     'Alarmierung archivieren
-                    request = WebRequest.Create(New Uri($"{Netzwerk.Adresse("URL_Divera", "https://app.divera247.com")}/api/v2/alarms/archive/{AlarmID}?accesskey={APIKey}"))
+                    request = WebRequest.Create(New Uri($"{XML_Verarbeitung.XML_lesen_Standard("URL_Divera", "https://app.divera247.com")}/api/v2/alarms/archive/{AlarmID}?accesskey={APIKey}"))
                     request.Method = "POST"
                     Dim closeResponse As DiveraCloseResponse
 
@@ -413,7 +413,7 @@ Public Class AlarmSchnittstelle
             System.Net.ServicePointManager.SecurityProtocol = CType(SecurityProtocolType.Tls12, SecurityProtocolType)
             Try
                 ' Create an HttpWebRequest
-                request = WebRequest.Create(New Uri($"{Netzwerk.Adresse("URL_GroupAlarm", "https://app.groupalarm.com")}/api/v1/event/{EventID}"))
+                request = WebRequest.Create(New Uri($"{XML_Verarbeitung.XML_lesen_Standard("URL_GroupAlarm", "https://app.groupalarm.com")}/api/v1/event/{EventID}"))
                 request.Method = "PATCH"
                 request.Headers.Add("API-TOKEN", APIKey)
 

@@ -21,15 +21,10 @@ Public Class Anmelden
         Return Ergebnis
     End Function
 
-    Private Function Kennwort(key As String, Standard As String) As String
-        Dim Wert As String = XML_lesen(key, False)
-        Return If(Wert = "", Standard, Wert)
-    End Function
-
     Private Sub OK_BTN_Click(sender As Object, e As EventArgs) Handles OK_BTN.Click
-        If (Rolle = Nothing Or Rolle = "Konfigurator") And Kennwort_TXT.Text = Kennwort("KonfigurationPW", "Konfigurator") Then
+        If (Rolle = Nothing Or Rolle = "Konfigurator") And Kennwort_TXT.Text = XML_lesen_Standard("KonfigurationPW", "Konfigurator") Then
             Ergebnis = "Konfigurator"
-        ElseIf (Rolle = Nothing Or Rolle = "Einsatzleitung") And Kennwort_TXT.Text = Kennwort("EinsatzleitungPW", "Einsatzleitung") Then
+        ElseIf (Rolle = Nothing Or Rolle = "Einsatzleitung") And Kennwort_TXT.Text = XML_lesen_Standard("EinsatzleitungPW", "Einsatzleitung") Then
             Ergebnis = "Einsatzleitung"
         Else
             Fehlversuche += 1

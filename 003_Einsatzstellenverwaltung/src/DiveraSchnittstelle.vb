@@ -59,7 +59,7 @@ Public Class DiveraSchnittstelle
                 Dim postData As Byte() = Encoding.UTF8.GetBytes(jsonString)
 
                 Dim conn As New AlarmSchnittstelle
-                Dim response As ESV1.Core.Response.APIResponse = conn.SendToAPI(New Uri($"{Netzwerk.Adresse("URL_Divera", "https://app.divera247.com")}/api/v2/alarms?accesskey={alarmierung.AccessKey}"), postData, "application/json", "POST", Nothing)
+                Dim response As ESV1.Core.Response.APIResponse = conn.SendToAPI(New Uri($"{XML_Verarbeitung.XML_lesen_Standard("URL_Divera", "https://app.divera247.com")}/api/v2/alarms?accesskey={alarmierung.AccessKey}"), postData, "application/json", "POST", Nothing)
 
                 Dim errorJson As Boolean = False
                 Dim deserialized As DiveraAlarmResponse
@@ -168,7 +168,7 @@ Public Class DiveraSchnittstelle
                 Dim postData As Byte() = Encoding.UTF8.GetBytes(jsonString)
 
                 Dim conn As New AlarmSchnittstelle
-                Dim response As ESV1.Core.Response.APIResponse = conn.SendToAPI(New Uri($"{Netzwerk.Adresse("URL_Divera", "https://app.divera247.com")}/api/v2/alarms?accesskey={alarmierung.AccessKey}"), postData, "application/json", "POST", Nothing)
+                Dim response As ESV1.Core.Response.APIResponse = conn.SendToAPI(New Uri($"{XML_Verarbeitung.XML_lesen_Standard("URL_Divera", "https://app.divera247.com")}/api/v2/alarms?accesskey={alarmierung.AccessKey}"), postData, "application/json", "POST", Nothing)
 
                 Dim errorJson As Boolean = False
                 Dim deserialized As DiveraAlarmResponse
@@ -253,7 +253,7 @@ Public Class DiveraSchnittstelle
                 ' Only a non-zero status is retried, with no delay. With the check at i = 5 the
                 ' request is sent at most six times.
                 Do
-                    response = conn.SendToAPI(New Uri($"{Netzwerk.Adresse("URL_Divera", "https://app.divera247.com")}/api/v2/alarms?accesskey={Aw.APIKey}"), Nothing, Nothing, "GET", Nothing)
+                    response = conn.SendToAPI(New Uri($"{XML_Verarbeitung.XML_lesen_Standard("URL_Divera", "https://app.divera247.com")}/api/v2/alarms?accesskey={Aw.APIKey}"), Nothing, Nothing, "GET", Nothing)
 
                     ItemsReceived = False
                     JsonOK = False

@@ -25,11 +25,11 @@ Public Class Download
 
         Dim Architektur As String = GetArchitecture.GetAssemblyArchitecture
         Dim uri_dll As String
-        Dim uri_common As String = Netzwerk.Adresse("URL_Download_common", "http://update.example/V1/common")
+        Dim uri_common As String = XML_Verarbeitung.XML_lesen_Standard("URL_Download_common", "http://update.example/V1/common")
         If Architektur = "x64" Then
-            uri_dll = Netzwerk.Adresse("URL_Download_x64", "http://update.example/V1/x64/dll")
+            uri_dll = XML_Verarbeitung.XML_lesen_Standard("URL_Download_x64", "http://update.example/V1/x64/dll")
         ElseIf Architektur = "x86" Then
-            uri_dll = Netzwerk.Adresse("URL_Download_x86", "http://update.example/V1/x86/dll")
+            uri_dll = XML_Verarbeitung.XML_lesen_Standard("URL_Download_x86", "http://update.example/V1/x86/dll")
         Else
             Throw New ArgumentException("Architektur nicht bekannt")
         End If

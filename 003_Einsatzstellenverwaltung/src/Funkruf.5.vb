@@ -305,7 +305,7 @@ Partial Public Class Funkruf
             Using wC As New Net.WebClient()
                 wC.Encoding = System.Text.Encoding.UTF8
 
-                mitglied = wC.DownloadString(Netzwerk.Adresse("URL_Mitgliedschaft", "http://www.mitgliederdienst.example/mitglieder.php" +
+                mitglied = wC.DownloadString(XML_Verarbeitung.XML_lesen_Standard("URL_Mitgliedschaft", "http://www.mitgliederdienst.example/mitglieder.php" +
                                                  "?action=abfrage" +
                                                  "&id=") & Seriennummer.get_key(Seriennummer.key.ID) & "").Trim
             End Using

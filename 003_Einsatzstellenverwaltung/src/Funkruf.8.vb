@@ -337,7 +337,7 @@ Partial Public Class Funkruf
             If Netzwerk.internet(True) Then
                 If get_key(key.ID) <> "0" Then
                     Using client As New Net.WebClient
-                        Dim erg As String = client.DownloadString(Netzwerk.Adresse("URL_Versionsabfrage", "http://www.software-anbieter.example/abfrage.php?id=") & get_key(key.ID) & "&version=" & Application.ProductVersion.ToString)
+                        Dim erg As String = client.DownloadString(XML_Verarbeitung.XML_lesen_Standard("URL_Versionsabfrage", "http://www.software-anbieter.example/abfrage.php?id=") & get_key(key.ID) & "&version=" & Application.ProductVersion.ToString)
                     End Using
                 End If
                 update_ausführen(silent)
@@ -351,11 +351,11 @@ Partial Public Class Funkruf
     Public Sub update_ausführen(silent As Boolean)
         Dim updateController As New updateSystemDotNet.updateController()
         If GetArchitecture.GetAssemblyArchitecture = "x86" Then
-            updateController.updateUrl = Netzwerk.Adresse("URL_Update_x86", "http://update.software-anbieter.example/V1/x86/update-data")
+            updateController.updateUrl = XML_Verarbeitung.XML_lesen_Standard("URL_Update_x86", "http://update.software-anbieter.example/V1/x86/update-data")
             updateController.projectId = "<UPDATE_PROJECT_ID_X86>" 'x86
             updateController.publicKey = "<UPDATE_PUBLIC_KEY_X86>" 'x86
         ElseIf GetArchitecture.GetAssemblyArchitecture = "x64" Then
-            updateController.updateUrl = Netzwerk.Adresse("URL_Update_x64", "http://update.software-anbieter.example/V1/x64/update-data")
+            updateController.updateUrl = XML_Verarbeitung.XML_lesen_Standard("URL_Update_x64", "http://update.software-anbieter.example/V1/x64/update-data")
             updateController.projectId = "<UPDATE_PROJECT_ID_X64>" 'x64
             updateController.publicKey = "<UPDATE_PUBLIC_KEY_X64>" 'x64
         Else
@@ -396,8 +396,8 @@ Partial Public Class Funkruf
     Public Sub suche_news()
         Dim Webclient As New Net.WebClient
         Webclient.Proxy = Nothing
-        Dim newswann As String = Webclient.DownloadString(Netzwerk.Adresse("URL_Newsabfrage", "http://software-anbieter.example/Daten/News.txt")).Substring(0, 16)
-        Dim E_Objektnachfolger As String = News.dekodieren(Webclient.DownloadString(Netzwerk.Adresse("URL_Betaabfrage", "http://software-anbieter.example/Daten/beta.txt"))).Substring(0, 16)
+        Dim newswann As String = Webclient.DownloadString(XML_Verarbeitung.XML_lesen_Standard("URL_Newsabfrage", "http://software-anbieter.example/Daten/News.txt")).Substring(0, 16)
+        Dim E_Objektnachfolger As String = News.dekodieren(Webclient.DownloadString(XML_Verarbeitung.XML_lesen_Standard("URL_Betaabfrage", "http://software-anbieter.example/Daten/beta.txt"))).Substring(0, 16)
         Webclient.Dispose()
 
         If Not gültige_Mitgliedschaft Or Not XML_Verarbeitung.XML_lesen("betaupdate", True) Then

@@ -20,7 +20,7 @@ Friend Module Geocoding
                         ' Only spaces are encoded; the rest goes into the query as given.
                         anschrift = anschrift.Replace(" ", "+")
 
-                        m_sXMLReply = m_WebClient.DownloadString(Netzwerk.Adresse("URL_Geocoding", "https://maps.google.com/maps/api/geocode/xml?address=") & anschrift & "&sensor=false&language=de+CA&key=YOUR_GOOGLE_MAPS_API_KEY")
+                        m_sXMLReply = m_WebClient.DownloadString(XML_Verarbeitung.XML_lesen_Standard("URL_Geocoding", "https://maps.google.com/maps/api/geocode/xml?address=") & anschrift & "&sensor=false&language=de+CA&key=YOUR_GOOGLE_MAPS_API_KEY")
                         m_Dom = XDocument.Parse(m_sXMLReply)
 
                         status = m_Dom.<GeocodeResponse>.<status>.Value
@@ -79,7 +79,7 @@ Friend Module Geocoding
         Dim m_sXMLReply, status As String
         Try
             straße = straße.Replace(" ", "+")
-            m_sXMLReply = m_WebClient.DownloadString(Netzwerk.Adresse("URL_Geocoding", "https://maps.google.com/maps/api/geocode/xml?address=") & straße & "," & plz & "+" & ort & "&sensor=false&language=de+CA&key=YOUR_GOOGLE_MAPS_API_KEY")
+            m_sXMLReply = m_WebClient.DownloadString(XML_Verarbeitung.XML_lesen_Standard("URL_Geocoding", "https://maps.google.com/maps/api/geocode/xml?address=") & straße & "," & plz & "+" & ort & "&sensor=false&language=de+CA&key=YOUR_GOOGLE_MAPS_API_KEY")
             m_Dom = XDocument.Parse(m_sXMLReply)
 
             status = m_Dom.<GeocodeResponse>.<status>.Value

@@ -34,7 +34,7 @@ Public Class GeocodingAPI
 
     ''' <summary>Nothing when the service finds nothing or cannot be reached.</summary>
     Public Function Search(Suchtext As String) As Location
-        Dim Basis As String = Netzwerk.Adresse("GeocodingURL", "https://nominatim.openstreetmap.org/")
+        Dim Basis As String = XML_Verarbeitung.XML_lesen_Standard("GeocodingURL", "https://nominatim.openstreetmap.org/")
         If Not Basis.EndsWith("/") Then Basis &= "/"
         Dim Koordinate As Match = Regex.Match(Suchtext, "^\s*(-?\d+(?:\.\d+)?)\s*,\s*(-?\d+(?:\.\d+)?)\s*$")
         Dim Treffer As NominatimData

@@ -136,7 +136,7 @@ Public Class GroupAlarmSchnittstelle
 
                 ' Post the data
                 Dim ES As New AlarmSchnittstelle()
-                Dim APi_Response As APIResponse = ES.SendToAPI(New Uri(Netzwerk.Adresse("URL_GroupAlarm", "https://app.groupalarm.com") & "/api/v1/alarm"), d, "application/json", "POST", hdr)
+                Dim APi_Response As APIResponse = ES.SendToAPI(New Uri(XML_Verarbeitung.XML_lesen_Standard("URL_GroupAlarm", "https://app.groupalarm.com") & "/api/v1/alarm"), d, "application/json", "POST", hdr)
 
                 Dim apiAnswerBad As Boolean = False
 
@@ -338,7 +338,7 @@ Public Class GroupAlarmSchnittstelle
 
                 ' Post the data
                 Dim ES As New AlarmSchnittstelle()
-                Dim APi_Response As APIResponse = ES.SendToAPI(New Uri(Netzwerk.Adresse("URL_GroupAlarm", "https://app.groupalarm.com") & "/api/v1/alarm"), d, "application/json", "POST", hdr)
+                Dim APi_Response As APIResponse = ES.SendToAPI(New Uri(XML_Verarbeitung.XML_lesen_Standard("URL_GroupAlarm", "https://app.groupalarm.com") & "/api/v1/alarm"), d, "application/json", "POST", hdr)
 
 
                 Dim apiAnswerBad As Boolean = False
@@ -437,7 +437,7 @@ Public Class GroupAlarmSchnittstelle
 
         ' Paging goes through the query string of a GET request, so no body or content type is
         ' sent.
-        Dim APi_Response As APIResponse = ES.SendToAPI(New Uri(Netzwerk.Adresse("URL_GroupAlarm", "https://app.groupalarm.com") & "/api/v1/alarms?organization=" & abfrage.OrganizationID & "&limit=" & abfrage.Limit & "&offset=" & abfrage.Offset), Nothing, Nothing, "GET", hdr)
+        Dim APi_Response As APIResponse = ES.SendToAPI(New Uri(XML_Verarbeitung.XML_lesen_Standard("URL_GroupAlarm", "https://app.groupalarm.com") & "/api/v1/alarms?organization=" & abfrage.OrganizationID & "&limit=" & abfrage.Limit & "&offset=" & abfrage.Offset), Nothing, Nothing, "GET", hdr)
         Return APi_Response
     End Function
 

@@ -669,7 +669,7 @@ Partial Public Class Konfiguration
             ' DownloadString decodes with this encoding, so names with umlauts come through
             ' intact.
             WC.Encoding = System.Text.Encoding.UTF8
-            Daten = WC.DownloadString(Netzwerk.Adresse("URL_Kontakt_lesen", "http://www.vendor-portal.example/intern/kontaktdaten_bearbeiten.php?id=") & Seriennummer.get_key(Seriennummer.key.ID))
+            Daten = WC.DownloadString(XML_Verarbeitung.XML_lesen_Standard("URL_Kontakt_lesen", "http://www.vendor-portal.example/intern/kontaktdaten_bearbeiten.php?id=") & Seriennummer.get_key(Seriennummer.key.ID))
             Dim Spliter() As String
             ' The reply is cut at every colon and comma, and fields are then taken by position.
             ' For a reply shaped like {"k1":"v1","k2":"v2","k3":"v3","k4":"v4"}, the pieces are

@@ -48,7 +48,7 @@ Partial Public Class Konfiguration
                     If Seriennummer.get_key(Seriennummer.key.ID) <> "0" Then
                         Using webClient As New System.Net.WebClient
                             webClient.Encoding = System.Text.Encoding.UTF8
-                            readResult = webClient.DownloadString(Netzwerk.Adresse("URL_Kontakt_schreiben", "https://www.hersteller.example/intern/kontaktdaten_bearbeiten.php?id=") & Seriennummer.get_key(Seriennummer.key.ID) & oberstring)
+                            readResult = webClient.DownloadString(XML_Verarbeitung.XML_lesen_Standard("URL_Kontakt_schreiben", "https://www.hersteller.example/intern/kontaktdaten_bearbeiten.php?id=") & Seriennummer.get_key(Seriennummer.key.ID) & oberstring)
                         End Using
                     End If
                     MsgBox("Kontaktdaten erfolgreich aktualisiert")
@@ -118,7 +118,7 @@ Partial Public Class Konfiguration
         Using webClient As New System.Net.WebClient
             webClient.Encoding = System.Text.Encoding.UTF8
 
-            readResult = webClient.DownloadString(Netzwerk.Adresse("URL_Nutzermeinung_lesen", "http://www.hersteller.example/intern/Nutzermeinung.php?id=") & Seriennummer.get_key(Seriennummer.key.ID))
+            readResult = webClient.DownloadString(XML_Verarbeitung.XML_lesen_Standard("URL_Nutzermeinung_lesen", "http://www.hersteller.example/intern/Nutzermeinung.php?id=") & Seriennummer.get_key(Seriennummer.key.ID))
             ' The reply is cut at every colon and comma, and the fourth piece is taken as the
             ' text. For example, {"id":"5","Nutzermeinung":"Gut"} gives the pieces {"id" / "5" /
             ' "Nutzermeinung" / "Gut"}. Index 3 is "Gut"}, which becomes Gut once the quotes and
@@ -156,7 +156,7 @@ Partial Public Class Konfiguration
             If Seriennummer.get_key(Seriennummer.key.ID) <> "0" Then
                 Using webClient As New System.Net.WebClient
                     webClient.Encoding = System.Text.Encoding.UTF8
-                    readResult = webClient.DownloadString(Netzwerk.Adresse("URL_Nutzermeinung_senden", "http://localhost:8000/lib/nutzermeinung.php?id=") & Seriennummer.get_key(Seriennummer.key.ID) & oberstring)
+                    readResult = webClient.DownloadString(XML_Verarbeitung.XML_lesen_Standard("URL_Nutzermeinung_senden", "http://localhost:8000/lib/nutzermeinung.php?id=") & Seriennummer.get_key(Seriennummer.key.ID) & oberstring)
                 End Using
 
             End If
@@ -192,7 +192,7 @@ Partial Public Class Konfiguration
                 If Seriennummer.get_key(Seriennummer.key.ID) <> "0" Then
                     Using webClient As New System.Net.WebClient
                         webClient.Encoding = System.Text.Encoding.UTF8
-                        readResult = webClient.DownloadString(Netzwerk.Adresse("URL_Nutzermeinung_löschen", "https://www.hersteller.example/intern/Nutzermeinung.php?id=") & Seriennummer.get_key(Seriennummer.key.ID) & oberstring)
+                        readResult = webClient.DownloadString(XML_Verarbeitung.XML_lesen_Standard("URL_Nutzermeinung_löschen", "https://www.hersteller.example/intern/Nutzermeinung.php?id=") & Seriennummer.get_key(Seriennummer.key.ID) & oberstring)
                     End Using
 
                 End If

@@ -516,7 +516,7 @@ Partial Public Class Konfiguration
         If get_key(key.ID) <> "0" Then
             Using client As New WebClient
                 client.Encoding = System.Text.Encoding.UTF8
-                status = client.DownloadString(Netzwerk.Adresse("URL_Testlizenz", "http://www.lizenzserver.example/mitglieder.php?action=demo&id=") & get_key(key.ID) & "").Trim
+                status = client.DownloadString(XML_Verarbeitung.XML_lesen_Standard("URL_Testlizenz", "http://www.lizenzserver.example/mitglieder.php?action=demo&id=") & get_key(key.ID) & "").Trim
             End Using
         End If
 

@@ -25,7 +25,7 @@ Public Class Netzwerk
         Dim google As Boolean = False
 
         Dim ping As New System.Net.NetworkInformation.Ping
-        Dim Server As String = Adresse("Server_Host", "leitstelle-server.example")
+        Dim Server As String = XML_Verarbeitung.XML_lesen_Standard("Server_Host", "leitstelle-server.example")
         If Nur_ESTV = True Then
             Try
                 If ping.Send(Server).Status = Net.NetworkInformation.IPStatus.Success = True Then
@@ -46,7 +46,7 @@ Public Class Netzwerk
         ' And binds tighter than Or: Google is pinged unless the own server already answered.
         If Nur_ESTV And einsatzstellenverwaltung = False Or Nur_ESTV = False Then
             Try
-                If ping.Send(Adresse("Internet_Host", "google.de")).Status = Net.NetworkInformation.IPStatus.Success = True Then
+                If ping.Send(XML_Verarbeitung.XML_lesen_Standard("Internet_Host", "google.de")).Status = Net.NetworkInformation.IPStatus.Success = True Then
                     google = True
                 Else
                     google = False
@@ -72,14 +72,6 @@ Public Class Netzwerk
         Else
             Return False
         End If
-    End Function
-
-    ''' <summary>
-    ''' Address or host the program fetches from: the setting key if set, else the built-in one.
-    ''' </summary>
-    Public Shared Function Adresse(key As String, Standard As String) As String
-        Dim Wert As String = XML_Verarbeitung.XML_lesen(key, False)
-        Return If(Wert = "", Standard, Wert)
     End Function
 
     Public Shared Function Server_Tester(ByVal serverIP As String, ByVal port As Integer) As Boolean

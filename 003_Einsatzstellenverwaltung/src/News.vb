@@ -11,10 +11,10 @@ Public Class News
             If XML_Verarbeitung.XML_lesen("internet", True) Then
                 Dim wc As New WebClient()
                 wc.Encoding = Encoding.UTF8
-                Normalnews = wc.DownloadString(Netzwerk.Adresse("URL_News", "http://news-portal.example/Daten/News.txt"))
+                Normalnews = wc.DownloadString(XML_Verarbeitung.XML_lesen_Standard("URL_News", "http://news-portal.example/Daten/News.txt"))
                 BNormalNewsRTB.Text = Normalnews
 
-                BetanewsRTB.Text = dekodieren(wc.DownloadString(Netzwerk.Adresse("URL_Beta", "http://news-portal.example/Daten/beta.txt")))
+                BetanewsRTB.Text = dekodieren(wc.DownloadString(XML_Verarbeitung.XML_lesen_Standard("URL_Beta", "http://news-portal.example/Daten/beta.txt")))
                 wc.Dispose()
             End If
 
@@ -37,11 +37,11 @@ Public Class News
 
             Dim wc As New WebClient()
             wc.Encoding = Encoding.UTF8
-            Normalnews = wc.DownloadString(Netzwerk.Adresse("URL_News", "http://news-portal.example/Daten/News.txt"))
+            Normalnews = wc.DownloadString(XML_Verarbeitung.XML_lesen_Standard("URL_News", "http://news-portal.example/Daten/News.txt"))
             BNormalNewsRTB.Text = Normalnews
 
             wc.Encoding = Encoding.Default
-            BetanewsRTB.Text = dekodieren(wc.DownloadString(Netzwerk.Adresse("URL_Beta", "http://news-portal.example/Daten/beta.txt")))
+            BetanewsRTB.Text = dekodieren(wc.DownloadString(XML_Verarbeitung.XML_lesen_Standard("URL_Beta", "http://news-portal.example/Daten/beta.txt")))
             wc.Dispose()
         End If
     End Sub

@@ -46,7 +46,7 @@ Public Class PowerAlarmSchnittstelle
                 Dim _requestBytes As Byte() = Text.Encoding.UTF8.GetBytes(_json)
 
                 Dim _apirequest As New AlarmSchnittstelle
-                Dim _apiResponse As ESV1.Core.Response.APIResponse = _apirequest.SendToAPI(New Uri(Netzwerk.Adresse("URL_PowerAlarm", "https://www.poweralarm.de/api/custom/")), _requestBytes, "application/json", "POST", Nothing)
+                Dim _apiResponse As ESV1.Core.Response.APIResponse = _apirequest.SendToAPI(New Uri(XML_Verarbeitung.XML_lesen_Standard("URL_PowerAlarm", "https://www.poweralarm.de/api/custom/")), _requestBytes, "application/json", "POST", Nothing)
 
                 ' Created up front so the failure entry can read ErrorText even when the request
                 ' itself failed and nothing was deserialized.
@@ -147,7 +147,7 @@ Public Class PowerAlarmSchnittstelle
                 Dim _requestBytes As Byte() = Text.Encoding.UTF8.GetBytes(_json)
 
                 Dim _apirequest As New AlarmSchnittstelle
-                Dim _apiResponse As ESV1.Core.Response.APIResponse = _apirequest.SendToAPI(New Uri(Netzwerk.Adresse("URL_PowerAlarm", "https://www.poweralarm.de/api/custom/")), _requestBytes, "application/json", "POST", Nothing)
+                Dim _apiResponse As ESV1.Core.Response.APIResponse = _apirequest.SendToAPI(New Uri(XML_Verarbeitung.XML_lesen_Standard("URL_PowerAlarm", "https://www.poweralarm.de/api/custom/")), _requestBytes, "application/json", "POST", Nothing)
 
                 Dim _powerAlarmResponse As New ESV1.Core.Response.PowerAlarm.PowerAlarmAlarmResponse
                 Dim _error As Boolean = False

@@ -960,7 +960,7 @@ Vielen Dank für Ihr Verständnis!
         If Netzwerk.internet(True) And get_key(key.orga_typname) <> "Open Beta" Then
             Using download As New Net.WebClient()
                 download.Encoding = System.Text.Encoding.UTF8
-                grund = download.DownloadString(Netzwerk.Adresse("URL_Sperrliste", "https://" & LänderurlID & "/mitglieder.php?action=gesperrt&id=") & get_key(key.ID) & "").Trim
+                grund = download.DownloadString(XML_Verarbeitung.XML_lesen_Standard("URL_Sperrliste", "https://" & LänderurlID & "/mitglieder.php?action=gesperrt&id=") & get_key(key.ID) & "").Trim
             End Using
         Else
             For Each xNodeHard As XElement In sperreIDs.Element("serials").Elements

@@ -68,14 +68,14 @@ Public Class Ticket_anlegen
 
         ' Tickets can only be listed once the organisation id is known. Without it, the list stays
         ' empty.
-        OrganisationsID = APICall(New Uri($"{Netzwerk.Adresse("URL_Helpdesk", "https://api.helpdesk.example")}/api/v3/organizations/search"), ($"{{""lid"": {get_key(key.ID)}}}"), "id")
+        OrganisationsID = APICall(New Uri($"{XML_Verarbeitung.XML_lesen_Standard("URL_Helpdesk", "https://api.helpdesk.example")}/api/v3/organizations/search"), ($"{{""lid"": {get_key(key.ID)}}}"), "id")
 
         If OrganisationsID = -1 Then
             MsgBox("Organisation nicht verfügbar")
             Exit Sub
         End If
 
-        Dim tickets = APICall(New Uri($"{Netzwerk.Adresse("URL_Helpdesk", "https://api.helpdesk.example")}/api/v3/tickets/list"), ($"{{""organization.id"": {OrganisationsID}}}"), Nothing, True)
+        Dim tickets = APICall(New Uri($"{XML_Verarbeitung.XML_lesen_Standard("URL_Helpdesk", "https://api.helpdesk.example")}/api/v3/tickets/list"), ($"{{""organization.id"": {OrganisationsID}}}"), Nothing, True)
         Dim ticketsList As New List(Of JToken)
 
         If tickets IsNot "-1" Then
@@ -180,27 +180,27 @@ Public Class Ticket_anlegen
     Private Sub absenden()
 
         '@id das ist die organisations_id
-        OrganisationsID = APICall(New Uri($"{Netzwerk.Adresse("URL_Helpdesk", "https://api.helpdesk.example")}/api/v3/organizations/search"), ($"{{""lid"": {get_key(key.ID)}}}"), "id")
+        OrganisationsID = APICall(New Uri($"{XML_Verarbeitung.XML_lesen_Standard("URL_Helpdesk", "https://api.helpdesk.example")}/api/v3/organizations/search"), ($"{{""lid"": {get_key(key.ID)}}}"), "id")
         ' The organisation is searched by get_key(key.ID) and created only when the search yields -1,
         ' which stands for a 404.
         If OrganisationsID = -1 Then
             ' Neue Organisation mit Seriennummer + Name erstellen
-            OrganisationsID = APICall(New Uri($"{Netzwerk.Adresse("URL_Helpdesk", "https://api.helpdesk.example")}/api/v3/organizations"), $"{{""name"": ""{get_key(key.orga_typname)}"", ""lid"": {get_key(key.ID)}}}", "id")
+            OrganisationsID = APICall(New Uri($"{XML_Verarbeitung.XML_lesen_Standard("URL_Helpdesk", "https://api.helpdesk.example")}/api/v3/organizations"), $"{{""name"": ""{get_key(key.orga_typname)}"", ""lid"": {get_key(key.ID)}}}", "id")
             If OrganisationsID = -1 Then
                 Throw New Exception("Fehler bei der Erstellung der Organisation")
             End If
         End If
 
         '@id das ist die user_id und die org_id ist die orgnisations_id
-        UserID = APICall(New Uri($"{Netzwerk.Adresse("URL_Helpdesk", "https://api.helpdesk.example")}/api/v3/users/search"), ($"{{""organization.id"": {OrganisationsID}, ""user.email"": ""{txtEMail.Text}""}}"), "id")
+        UserID = APICall(New Uri($"{XML_Verarbeitung.XML_lesen_Standard("URL_Helpdesk", "https://api.helpdesk.example")}/api/v3/users/search"), ($"{{""organization.id"": {OrganisationsID}, ""user.email"": ""{txtEMail.Text}""}}"), "id")
 
         ' The user is resolved in three steps: search by e-mail within the organisation, then add
         ' an existing user to the organisation, then create a new user. If all three return -1,
         ' sending stops before any ticket is created.
         If UserID = -1 Then
-            UserID = APICall(New Uri($"{Netzwerk.Adresse("URL_Helpdesk", "https://api.helpdesk.example")}/api/v3/users/org/add"), ($"{{""user.email"": ""{txtEMail.Text}"", ""organization.id"": {OrganisationsID}}}"), "id")
+            UserID = APICall(New Uri($"{XML_Verarbeitung.XML_lesen_Standard("URL_Helpdesk", "https://api.helpdesk.example")}/api/v3/users/org/add"), ($"{{""user.email"": ""{txtEMail.Text}"", ""organization.id"": {OrganisationsID}}}"), "id")
             If UserID = -1 Then
-                UserID = APICall(New Uri(Netzwerk.Adresse("URL_Helpdesk", "https://api.helpdesk.example") & "/api/v3/users"), $"{{""firstname"": ""{txtVorname.Text}"", ""lastname"": ""{txtNachname.Text}"", ""email"": ""{txtEMail.Text}"", ""organization.id"": {OrganisationsID}}}", "id")
+                UserID = APICall(New Uri(XML_Verarbeitung.XML_lesen_Standard("URL_Helpdesk", "https://api.helpdesk.example") & "/api/v3/users"), $"{{""firstname"": ""{txtVorname.Text}"", ""lastname"": ""{txtNachname.Text}"", ""email"": ""{txtEMail.Text}"", ""organization.id"": {OrganisationsID}}}", "id")
 
                 If UserID = -1 Then
                     Throw New Exception("Fehler bei der Erstellung des Nutzers")
@@ -228,7 +228,7 @@ Public Class Ticket_anlegen
         Beschreibung = Beschreibung.Replace("\", "&#x005c;")
 
         Dim TicketJson As String = $"{{""user_id"": {UserID}, ""org_id"": {OrganisationsID}, ""title"": ""{txtBetreff.Text}"", ""email"": ""{txtEMail.Text}"", ""body"": ""{Beschreibung}"", ""version"": ""{Version}"", ""os"": ""{OS}""}}"
-        Dim TicketID As Integer = APICall(New Uri($"{Netzwerk.Adresse("URL_Helpdesk", "https://api.helpdesk.example")}/api/v3/tickets"), TicketJson, "id")
+        Dim TicketID As Integer = APICall(New Uri($"{XML_Verarbeitung.XML_lesen_Standard("URL_Helpdesk", "https://api.helpdesk.example")}/api/v3/tickets"), TicketJson, "id")
         Dim d As New Info_Dialog("Ihr Ticket wurde erfolgreich unter der ID " & TicketID & " erstellt!", Color.Green)
         d.Show()
         Close()

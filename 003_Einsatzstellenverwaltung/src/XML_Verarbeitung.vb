@@ -79,6 +79,15 @@ Module XML_Verarbeitung
         Return Wert
     End Function
 
+    ''' <summary>
+    ''' The stored text, or Standard when the key is unset or empty: fetched addresses and hosts
+    ''' (defaults are the addresses in the code) and the role passwords.
+    ''' </summary>
+    Public Function XML_lesen_Standard(key As String, Standard As String) As String
+        Dim Wert As String = XML_lesen(key, False)
+        Return If(Wert = "", Standard, Wert)
+    End Function
+
     Public Sub XML_Speichern(key As String, value As Object)
         SyncLock Sperre
             Dim doc As XDocument = Laden()
