@@ -141,14 +141,6 @@ Public Class ClientTests
         Assert.True(Fehler.Count = 0, String.Join(vbNewLine, Fehler))
     End Sub
 
-    ''' <summary>One value read straight from the database file.</summary>
-    Private Shared Function Wert(sql As String) As Object
-        Using s As New SqliteConnection("Data Source=" & Datenbankdatei), c As New SqliteCommand(sql, s)
-            s.Open()
-            Return c.ExecuteScalar()
-        End Using
-    End Function
-
     ''' <summary>
     ''' A scanner: bar and space widths along the middle row, in modules, looked up in the
     ''' program's Code 128 table; checks start code B, check value and stop code.

@@ -129,6 +129,14 @@ Public MustInherit Class Umgebung
         Next
     End Sub
 
+    ''' <summary>One value read straight from the database file.</summary>
+    Protected Shared Function Wert(sql As String) As Object
+        Using s As New SqliteConnection("Data Source=" & Datenbankdatei), c As New SqliteCommand(sql, s)
+            s.Open()
+            Return c.ExecuteScalar()
+        End Using
+    End Function
+
     Public Sub Dispose() Implements IDisposable.Dispose
         Antwort = Nothing
         ' Closing the main window asks whether to end the program; the answer is Yes.
