@@ -72,6 +72,10 @@ Public Class Checklist
 
 
         'Die Funkernamen mittels Combobox in der Dgv eintragen
+        ' Mono's DataGridView begins editing the new row (EditOnEnter) when its handle is made:
+        ' that adds an empty row, and its combo cell throws on Items.Clear while it edits.
+        Funker_DGV.EndEdit()
+        Funker_DGV.Rows.Clear()
         FunkerCol.Items.Clear()
         con.Close()
         con.Open()
@@ -598,6 +602,9 @@ Public Class Checklist
 
         'Funkernamen auslesen und anzeigen
         con.Close()
+        ' Mono's DataGridView begins editing (EditOnEnter) when its handle is made, before Load
+        ' has set the connection.
+        db_connection()
 
         cmd.CommandText = "select Name from  Disponent"
 

@@ -28,6 +28,9 @@ Public Class Dispowechsel
         AddHandler Funkruf.update_DB_Pfad, AddressOf db_connection
         db_connection()
         angemeldet()
+        ' Mono's DataGridView does not size rows for AutoSizeRowsMode.AllCells and draws no text
+        ' that is higher than the row: the rows get the height of the 12 pt cell font.
+        Disponenten_DGV.RowTemplate.Height = Disponenten_DGV.DefaultCellStyle.Font.Height + 8
         lesen()
     End Sub
 

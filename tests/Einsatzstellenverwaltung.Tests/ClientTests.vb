@@ -99,7 +99,6 @@ Public Class ClientTests
     Public Sub Jedes_Fenster_öffnet_sich()
         ' Left out, each with its reason.
         Dim Ausgelassen As New Dictionary(Of String, String) From {
-            {"Checklist", "Mono's DataGridView starts editing (EditOnEnter) when its handle is made, before Load sets the connection, and Mono's combo cell throws on Items.Clear"},
             {"Ticket_anlegen", "needs the helpdesk server; the program opens it only when online"}}
         Dim Fehlerlog As String = Path.Combine(Application.StartupPath, "Fehlerlog.log")
         Dim Fehler As New List(Of String)
