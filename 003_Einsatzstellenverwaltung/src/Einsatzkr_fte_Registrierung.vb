@@ -1,4 +1,4 @@
-Imports System.Data.OleDb
+﻿Imports System.Data.OleDb
 Imports System.Drawing.Text
 Imports System.Security.Cryptography
 Imports System.Windows.Forms.VisualStyles.VisualStyleElement
@@ -330,7 +330,7 @@ Public Class Einsatzkräfte_Registrierung
         con.Open()
         cmd.CommandText = "SELECT COUNT (*) FROM " & Einsatz_aktuell & "_Einsatzkräfte where Fahrzeug  =  ?"
         cmd.Parameters.Clear()
-        cmd.Parameters.AddWithValue("@Fahrzeug", Funkrufname.ToString & " ")
+        cmd.Parameters.AddWithValue("@Fahrzeug", Funkrufname.ToString)
         FZ_Eingetragene_Helfer.Text = (cmd.ExecuteScalar().ToString)
         con.Close()
         cmd.Parameters.Clear()
@@ -605,6 +605,8 @@ Public Class Einsatzkräfte_Registrierung
     End Sub
 
     Private Sub Einsatzkräfte_DGV_SelectionChanged(sender As Object, e As EventArgs) Handles Einsatzkräfte_DGV.SelectionChanged
+        ' Mono's Rows.Add selects the first row before it sets the row's values.
+        If Einsatzkräfte_DGV.SelectedRows.Count <> 0 AndAlso Einsatzkräfte_DGV.SelectedRows(0).Cells(0).Value Is Nothing Then Exit Sub
         If Einsatzkräfte_DGV.SelectedRows.Count <> 0 Then
             ' The "Einsatzkräfte_Registrierung" prefix from Me.Name is what Wecker_Alarm_pruefen
             ' matches on. Renaming the control would stop alarms from reaching this view.

@@ -112,6 +112,8 @@ Class einsatzkräfte_drucken
         m_intPageWidth = e.Graphics.VisibleClipBounds.Width
         ' The page's height
         m_intPageHeight = e.Graphics.VisibleClipBounds.Height
+        ' Mono's print Graphics has an empty VisibleClipBounds: the page from the margin bounds and margins.
+        If m_intPageHeight = 0 Then m_intPageWidth = e.MarginBounds.Right + e.PageSettings.Margins.Right : m_intPageHeight = e.MarginBounds.Bottom + e.PageSettings.Margins.Bottom
         AddHandler Funkruf.update_DB_Pfad, AddressOf db_connection
         db_connection()
         ' The query runs again on every page. If several rows match, the last one wins; if none
@@ -247,7 +249,7 @@ Class einsatzkräfte_drucken
 
             ' Loop on columns
             For Col = 1 To Columns
-                If Col <> 5 Then
+                If Col <> 6 Then
                     'Print the text
                     Dim _celltext As String = m_DataGridView.Rows(Row).Cells(Col).Value.ToString()
 

@@ -1,0 +1,206 @@
+Imports System.Reflection
+Imports Einsatzstellenverwaltung
+Imports Programm = Einsatzstellenverwaltung.My.MyProject
+
+''' <summary>Personnel, consumption, barcodes, patients, affected persons and hazardous goods (PPL).</summary>
+Public Class PersonenTests
+    Inherits Umgebung
+
+    Private ReadOnly Hauptfenster As Funkruf = Programm.Forms.Funkruf
+
+    ''' <summary>
+    ''' The database brought up to date by the program's upgrade chain; incident 1 (made through
+    ''' Create_Einsatz) with a fire engine and an ambulance; two helpers in the master list; prints go
+    ''' to the default printer (CUPS-PDF).
+    ''' </summary>
+    Public Sub New()
+        Verbinden()
+        Call New Datenbank().DB_Update()
+        Einsatz_anlegen()
+        Variable.Einsatz_aktuell = "1"
+        Funkruf.Dispo_Name = "Disponent"
+        Funkruf.Dispo_Kürzel = "ext"
+        XML_Verarbeitung.XML_Speichern("Standarddrucker", "True")
+        Wert("insert into [1_Fahrzeuge] (Funkruf, Stadt, Ortswehr, BOS, BOSTyp, Status, Besatzung) values ('HLF 1', 'Musterstadt', 'Mitte', 'Feuerwehr', 'FF', '3', '1 / 2 / 3 / [ 6 ]'), ('RTW 1', 'Musterstadt', '', 'Rettungsdienst', 'DRK', '4', '')")
+        Wert("insert into Helfer (Name, Funktion, Organisation, BOSTyp) values ('Meier', 'GF', 'Feuerwehr', 'FF'), ('Ahrens', 'NotSan', 'Rettungsdienst', 'DRK')")
+    End Sub
+
+    ''' <summary>A module in a window of its own, as the main window's tab holds it.</summary>
+    Private Shared Function Öffnen(Of T As {Control, New})() As T
+        Dim Modul As New T With {.Dock = DockStyle.Fill}
+        Dim Fenster As New Form With {.Width = 1200, .Height = 800}
+        Fenster.Controls.Add(Modul)
+        Fenster.Show()
+        Return Modul
+    End Function
+
+    ''' <summary>A key pressed in a control, to the handler that the control's KeyDown runs.</summary>
+    Private Shared Sub Taste(Modul As Control, Handler As String, Sender As Control, Optional Key As Keys = Keys.Enter)
+        Modul.GetType().GetMethod(Handler, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Modul, {Sender, New KeyEventArgs(Key)})
+    End Sub
+
+    ''' <summary>The message of the newest info box.</summary>
+    Private Shared Function Hinweis() As String
+        Return Application.OpenForms.OfType(Of Info_Dialog).Last().Info_LBL.Text
+    End Function
+
+    ''' <summary>The scanner types Code into the program's barcode prompt.</summary>
+    Private Sub Scanner(Code As String)
+        Antwort = Sub(f As Form)
+                      f.Controls.OfType(Of TextBox).Single().Text = Code
+                      CType(f.AcceptButton, Button).PerformClick()
+                  End Sub
+    End Sub
+
+    ''' <summary>
+    ''' Runs a print and returns the text of the PDF that CUPS-PDF makes of it: the new file in
+    ''' ~/PDF whose text holds Merkmal (other tests may print at the same time). CUPS works on its
+    ''' own; the wait for its file ends after 20 s.
+    ''' </summary>
+    Private Shared Function Gedruckt(Drucken As Action, Merkmal As String) As String
+        Dim Ordner As String = Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF")
+        Dim Vorher As New HashSet(Of String)(Directory.GetFiles(Ordner))
+        Drucken()
+        Dim Ende As Date = Date.Now.AddSeconds(20)
+        Do While Date.Now < Ende
+            For Each Datei In Directory.GetFiles(Ordner, "*.pdf").Where(Function(d) Not Vorher.Contains(d))
+                Dim Text As String = PdfText(Datei)
+                If Text.Contains(Merkmal) Then Return Text
+            Next
+            Threading.Thread.Sleep(100)
+        Loop
+        Throw New TimeoutException("Kein PDF mit """ & Merkmal & """")
+    End Function
+
+    Private Shared Function PdfText(Datei As String) As String
+        Dim p As Process = Process.Start(New ProcessStartInfo("pdftotext", "-layout -enc UTF-8 """ & Datei & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True, .StandardOutputEncoding = System.Text.Encoding.UTF8})
+        Dim Text As String = p.StandardOutput.ReadToEnd()
+        p.WaitForExit()
+        Return Text
+    End Function
+
+    ''' <summary>
+    ''' PPL-01/02/03/04: the lists load; a helper taken from the master list and one found by name
+    ''' are registered on the fire engine, whose crew label and registered count follow; an empty
+    ''' name, and a helper still registered, are refused.
+    ''' </summary>
+    <Fact>
+    Public Sub Einsatzkräfte_registrieren()
+        Dim R = Öffnen(Of Einsatzkräfte_Registrierung)()
+        Assert.Equal(2, R.Helfer_DGV.RowCount)
+        Assert.Equal({"HLF 1", "RTW 1"}, R.Fahrzeug_CB.Items.Cast(Of String))
+        R.Helfer_DGV.Rows(1).Selected = True
+        R.hinzufügen_BTN.PerformClick()
+        Assert.Equal("Meier/GF/Feuerwehr/FF", String.Join("/", R.Name_CB.Text, R.Funktion_CB.Text, R.Organisation_CB.Text, R.Organisation_Typ_CB.Text))
+        R.Fahrzeug_CB.Text = "HLF 1"
+        Taste(R, "Fahrzeug_CB_KeyDown", R.Fahrzeug_CB)
+        Assert.Equal("Mitte", R.Wehr_OV_CB.Text)
+        R.eintragen_BTN.PerformClick()
+        R.Name_CB.Text = "Ahrens"
+        Taste(R, "Name_CB_KeyDown", R.Name_CB)
+        Assert.Equal("NotSan", R.Funktion_CB.Text)
+        R.Fahrzeug_CB.Text = "HLF 1"
+        Taste(R, "Fahrzeug_CB_KeyDown", R.Fahrzeug_CB)
+        Assert.Equal("1 / 2 / 3 / [ 6 ]", R.Besatzung_LBL.Text)
+        Assert.Equal("1", R.FZ_Eingetragene_Helfer.Text)
+        R.eintragen_BTN.PerformClick()
+        Assert.Equal("2", R.Registriere_Einsatzkräfte_Zahl_LBL.Text)
+        Assert.Equal("2", R.Zahl_nochimEinsatz_LBL.Text)
+        Assert.Equal("Meier|GF|HLF 1|FF|ext|1;Ahrens|NotSan|HLF 1|FF|ext|2", Wert("select group_concat(Name||'|'||Funktion||'|'||Fahrzeug||'|'||Organisation||'|'||Disponent||'|'||Helfer_ID, ';') from [1_Einsatzkräfte]"))
+        R.Name_CB.Text = "Meier" : R.Funktion_CB.Text = "GF" : R.Fahrzeug_CB.Text = "HLF 1" : R.Organisation_CB.Text = "Feuerwehr"
+        R.eintragen_BTN.PerformClick()
+        Assert.Equal("Helfer wurde schon registriert", Hinweis())
+        R.Name_CB.Text = ""
+        R.eintragen_BTN.PerformClick()
+        Assert.Equal("Eingaben überprüfen", Hinweis())
+        Assert.Equal(Color.Red, R.Name_CB.BackColor)
+        Assert.Equal(2L, Wert("select count(*) from [1_Einsatzkräfte]"))
+    End Sub
+
+    ''' <summary>Two registrations made through the form (PPL-02), the form open on them.</summary>
+    Private Function Zwei_registriert() As Einsatzkräfte_Registrierung
+        Dim R = Öffnen(Of Einsatzkräfte_Registrierung)()
+        For Each Name In {"Meier", "Ahrens"}
+            R.Name_CB.Text = Name
+            Taste(R, "Name_CB_KeyDown", R.Name_CB)
+            R.Fahrzeug_CB.Text = "HLF 1"
+            Taste(R, "Fahrzeug_CB_KeyDown", R.Fahrzeug_CB)
+            R.eintragen_BTN.PerformClick()
+        Next
+        Return R
+    End Function
+
+    ''' <summary>
+    ''' PPL-07/05: a name found in the list is signed out, then all others at once; an incomplete
+    ''' end time is refused.
+    ''' </summary>
+    <Fact>
+    Public Sub Einsatzkraft_suchen_und_abmelden()
+        Dim R = Zwei_registriert()
+        R.Suche_Name_Einsatzkräfte_CB.Text = "Ahrens"
+        Taste(R, "Suche_Name_DGV_CB_KeyDown", R.Suche_Name_Einsatzkräfte_CB)
+        Assert.Equal("Ahrens", R.Einsatzkräfte_DGV.SelectedRows(0).Cells(2).Value)
+        R.Ende_txt.Text = "15.12.2026 18:30"
+        R.Endzeit_übernehmen_BTN.PerformClick()
+        Assert.Equal("1", R.Zahl_nochimEinsatz_LBL.Text)
+        Assert.Equal("15.12.2026 18:30:00", CDate(Wert("select Endzeit from [1_Einsatzkräfte] where Name = 'Ahrens'")).ToString())
+        R.Einsatzkräfte_DGV.Rows(0).Selected = True
+        R.Endzeit_allen_zuweisen_CB.Checked = True
+        R.Ende_txt.Text = "15.12.2026 1"
+        R.Endzeit_übernehmen_BTN.PerformClick()
+        Assert.Equal("Bitte Endzeit kontrollieren", Hinweis())
+        R.Ende_txt.Text = "15.12.2026 19:00"
+        R.Endzeit_übernehmen_BTN.PerformClick()
+        Assert.Equal("0", R.Zahl_nochimEinsatz_LBL.Text)
+        Assert.Equal(0L, Wert("select count(*) from [1_Einsatzkräfte] where Endzeit is null"))
+    End Sub
+
+    ''' <summary>
+    ''' PPL-10/06: a reminder on a registration is saved and, once the main window asks for it,
+    ''' raises its alarm; the logged-in user deletes the registration and with it the reminder.
+    ''' </summary>
+    <Fact>
+    Public Sub Einsatzkraft_Wecker_und_löschen()
+        Dim R = Zwei_registriert()
+        R.Einsatzkräfte_DGV.Rows(0).Selected = True
+        R.Wecker_BTN.PerformClick()
+        Dim W = Application.OpenForms.OfType(Of Wecker_anlegen).Single()
+        Assert.Equal("Wecker Einsatzkraft Meier", W.Text)
+        W.Weckerzeit_TXT.Text = Date.Now.ToString("dd.MM.yyyy HH:mm")
+        W.speichern_BTN.PerformClick()
+        Hauptfenster.set_Wecker_Abfrage("Einsatzkräfte_Registrierung1", "1")
+        Assert.Equal("Wecker Einsatzkraft Meier", Application.OpenForms.OfType(Of Wecker_alarm).Single().Text)
+        Hauptfenster.angemeldet = True
+        R.Einsatzkräfte_DGV.Rows(0).Selected = True
+        Assert.True(R.Löschen_BTN.Enabled)
+        R.Löschen_BTN.PerformClick()
+        Assert.Equal("Ahrens", Wert("select group_concat(Name) from [1_Einsatzkräfte]"))
+        Assert.Equal("deleteEinsatzkraft Meier [gelöscht]", Wert("select WeckerID from [1_Wecker]"))
+        Assert.Equal(1, R.Einsatzkräfte_DGV.RowCount)
+    End Sub
+
+    ''' <summary>PPL-08: the registration list printed on one landscape page, with the incident header.</summary>
+    <Fact>
+    Public Sub Einsatzkräfte_drucken()
+        Dim R = Zwei_registriert()
+        Dim Text As String = Gedruckt(AddressOf R.drucken_BTN.PerformClick, "Ahrens")
+        Assert.Contains("Einsatzort: Hauptstraße 1", Text)
+        Assert.Matches("Meier +GF +HLF 1 +Mitte +FF +ext", Text)
+        Assert.Matches("Ahrens +NotSan +HLF 1 +Mitte +FF +ext", Text)
+        Assert.Equal(1, Text.Count(Function(Zeichen) Zeichen = vbFormFeed))
+    End Sub
+
+    ''' <summary>PPL-09: a scanned helper code selects the helper in both lists; a code of another kind is refused.</summary>
+    <Fact>
+    Public Sub Einsatzkraft_per_Barcode_finden()
+        Dim R = Zwei_registriert()
+        Scanner("hel.0.2")
+        R.Barcode_BTN.PerformClick()
+        Assert.Equal("Ahrens", R.Einsatzkräfte_DGV.SelectedRows(0).Cells(2).Value)
+        Assert.Equal("Ahrens", R.Helfer_DGV.SelectedRows(0).Cells(1).Value)
+        R.Einsatzkräfte_DGV.ClearSelection()
+        Scanner("ver.0.2")
+        R.Barcode_BTN.PerformClick()
+        Assert.Empty(R.Einsatzkräfte_DGV.SelectedRows)
+    End Sub
+End Class
