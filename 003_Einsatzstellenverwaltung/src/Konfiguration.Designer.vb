@@ -1231,6 +1231,7 @@ Partial Class Konfiguration
         'Orga_LBL
         '
         Me.Orga_LBL.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold)
+        Me.Orga_LBL.AutoSize = True
         Me.Orga_LBL.Location = New System.Drawing.Point(5, 5)
         Me.Orga_LBL.Name = "Orga_LBL"
         Me.Orga_LBL.Size = New System.Drawing.Size(94, 20)
@@ -1239,6 +1240,7 @@ Partial Class Konfiguration
         '
         'Version_LBL
         '
+        Me.Version_LBL.AutoSize = True
         Me.Version_LBL.Location = New System.Drawing.Point(5, 31)
         Me.Version_LBL.Name = "Version_LBL"
         Me.Version_LBL.Size = New System.Drawing.Size(59, 20)
@@ -2104,6 +2106,7 @@ Partial Class Konfiguration
         Me.PW_Hinweis_CB.Name = "PW_Hinweis_CB"
         Me.PW_Hinweis_CB.Size = New System.Drawing.Size(142, 20)
         Me.PW_Hinweis_CB.TabIndex = 7
+        Me.PW_Hinweis_CB.Checked = True
         Me.PW_Hinweis_CB.Text = "Hinweis anzeigen"
         Me.PW_Hinweis_CB.UseVisualStyleBackColor = True
         '

@@ -278,4 +278,53 @@ Partial Public Class Konfiguration
     Private Sub Seriennummer_entfernen_BTN_Click(sender As Object, e As EventArgs) Handles Seriennummer_entfernen_BTN.Click
         Seriennummer.remove()
     End Sub
+
+#Region "Passwörter"
+
+    ''' <summary>
+    ''' As in the admin window (Admin.vb): holding Alt shows the password in plain text, letting go
+    ''' masks it again.
+    ''' </summary>
+    Private Sub PW_TXT_KeyDown(sender As Object, e As KeyEventArgs) Handles EinsatzleitungPW_TXT.KeyDown, KonfigPW_TXT.KeyDown
+        If e.KeyCode = Keys.Menu Then CType(sender, TextBox).UseSystemPasswordChar = False
+    End Sub
+
+    Private Sub PW_TXT_KeyUp(sender As Object, e As KeyEventArgs) Handles EinsatzleitungPW_TXT.KeyUp, KonfigPW_TXT.KeyUp
+        If e.KeyCode = Keys.Menu Then CType(sender, TextBox).UseSystemPasswordChar = True
+    End Sub
+
+    ''' <summary>
+    ''' The mark of a password box (red from Load, yellow from the save check when empty) goes as
+    ''' soon as a password is typed, as for the other checked fields.
+    ''' </summary>
+    Private Sub PW_TXT_TextChanged(sender As Object, e As EventArgs) Handles EinsatzleitungPW_TXT.TextChanged, KonfigPW_TXT.TextChanged
+        Dim Feld As TextBox = CType(sender, TextBox)
+        If Feld.Text <> "" Then
+            Feld.BackColor = SystemColors.Window
+            Feld.BorderStyle = BorderStyle.Fixed3D
+        End If
+    End Sub
+
+    Private Sub PW_Hinweis_CB_CheckedChanged(sender As Object, e As EventArgs) Handles PW_Hinweis_CB.CheckedChanged
+        HinweisLabel.Visible = PW_Hinweis_CB.Checked
+    End Sub
+
+#End Region
+
+    ''' <summary>
+    ''' Opens the collection of links to hazardous-substance databases on the maker's site, as the
+    ''' FMS tab's link opens its page.
+    ''' </summary>
+    Private Sub Linksammlung_Gefahrstoffdatenbank_LL_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles Linksammlung_Gefahrstoffdatenbank_LL.LinkClicked
+        If Netzwerk.internet(False) = True Then Process.Start("http://www.hersteller.example/gefahrstoffdatenbanken")
+    End Sub
+
+    ''' <summary>
+    ''' The window is My.Forms' default instance and is opened again later: what Load and the
+    ''' coordinate menus hooked onto the main window goes with it.
+    ''' </summary>
+    Private Sub Konfiguration_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+        RemoveHandler Funkruf.update_DB_Pfad, AddressOf db_connection
+        RemoveHandler Funkruf.Event_get_koordinate, AddressOf get_koordinate
+    End Sub
 End Class
