@@ -24,8 +24,8 @@ Public Class ESVImportResultDialog
         If targetTable = "Straßenverzeichnis" Then
             LBLSuccessContent.Text = $"{succededImports.Count} von {csvDataCount} Straßen wurden erfolgreich importiert. Weitere Details sind unten aufgelistet."
             columnHeads.Add("Stadt")
-            columnHeads.Add("Ortsteil")
             columnHeads.Add("Straße")
+            columnHeads.Add("Ortsteil")
             For Each col In columnHeads 'creating table headers for import table and for data grid view tables
                 dtSucceded.Columns.Add(col)
                 dtExisting.Columns.Add(col)

@@ -61,6 +61,8 @@ Partial Public Class Funkruf
 
         'DB aktualisieren
         Dim neueVersion As String = "0.0.0.0"
+        ' "-admin": the admin window, after the Konfigurator's login, once the database is ready.
+        Dim Adminfenster As Boolean = False
 
         For Each Argument As String In Environment.GetCommandLineArgs.ToArray
             Select Case Argument.ToLower
@@ -69,6 +71,7 @@ Partial Public Class Funkruf
                     Application.Exit()
                 Case "-admin"
                     Dim K As New Anmelden("Konfigurator", 0) : K.ShowDialog()
+                    Adminfenster = K.Result() = "Konfigurator"
                 Case "-version"
                     neueVersion = InputBox("Bitte neue Version eingeben!" & vbNewLine & "Format: 0.0.0.0")
             End Select
@@ -85,6 +88,7 @@ Partial Public Class Funkruf
             Dim dt As New Datenbank
             If Not neueVersion = "0.0.0.0" Then dt.set_version(neueVersion)
             dt.DB_Update("-1")
+            If Adminfenster Then Admin.Show()
         Else
             RemoveHandler FormClosing, AddressOf Form_FormClosing
             Application.Exit()

@@ -106,6 +106,113 @@ Public Class KonfigurationTests
     End Sub
 
     ''' <summary>
+    ''' CFG-10: the admin window (opened by "-admin" after the Konfigurator's login) shows the
+    ''' database version, saves a password on Enter and deletes every incident, logged, before
+    ''' it offers the incident dialog.
+    ''' </summary>
+    <Fact>
+    Public Sub Adminfenster_Kennwort_und_alle_Einsätze_löschen()
+        Vorbereiten()
+        Einsatz_anlegen()
+        Dim A As Admin = Programm.Forms.Admin
+        A.Show()
+        Assert.Equal("Aktuelle DB Version 1.2.1.1", A.DB_Version_LBL.Text)
+        A.KonfigPW.Text = "neues Kennwort"
+        Taste(A.KonfigPW, Keys.Enter)
+        Assert.Equal("neues Kennwort", XML_Verarbeitung.XML_lesen("KonfigurationPW"))
+        Dim Gefragt As Boolean = False
+        Antwort = Sub(f)
+                      Gefragt = TypeOf f Is Einsatz
+                      f.Close()
+                  End Sub
+        A.Alle_Einsätze_löschen_BTN.PerformClick()
+        Assert.True(Gefragt)
+        Assert.Equal(0L, Wert("SELECT COUNT(*) FROM Einsatz"))
+        Assert.Equal(0L, Wert("SELECT COUNT(*) FROM sqlite_master WHERE name = '1_Einsatz'"))
+        Assert.Equal("Alle Einsätze gelöscht.", Wert("SELECT Info FROM Adminlog"))
+    End Sub
+
+    ''' <summary>
+    ''' CFG-11: the logged-in Konfigurator maintains the dispatchers in the dispatcher change: two
+    ''' added (a third with a taken abbreviation refused), one renamed, one deleted; the open
+    ''' configuration window counts them.
+    ''' </summary>
+    <Fact>
+    Public Sub Disponenten_anlegen_ändern_löschen()
+        Vorbereiten()
+        Dim K As Konfiguration = Öffnen()
+        Dim H As Funkruf = Programm.Forms.Funkruf
+        H.angemeldet = True
+        H.Konfigurator = True
+        Antwort = Sub(f)
+                      Dim D As Dispowechsel = DirectCast(f, Dispowechsel)
+                      Dim Zeile = Function(Name As String) D.Disponenten_DGV.Rows.Cast(Of DataGridViewRow).Single(Function(r) r.Cells(1).Value.ToString = Name).Index
+                      For Each Neu In {({"Anna Alt", "AA"}), ({"Bernd Bau", "AA"}), ({"Bernd Bau", "BB"})}
+                          D.NeuToolStripMenuItem.PerformClick()
+                          D.Nametxt.Text = Neu(0)
+                          D.Kürzeltxt.Text = Neu(1)
+                          D.Funktiontxt.Text = "Disponent"
+                          D.variabel.PerformClick()
+                      Next
+                      Klicken(D.Disponenten_DGV, D.Disponenten_DGV.GetCellDisplayRectangle(1, Zeile("Bernd Bau"), False))
+                      D.ÄndernToolStripMenuItem.PerformClick()
+                      D.Nametxt.Text = "Bernd Berg"
+                      D.variabel.PerformClick()
+                      Klicken(D.Disponenten_DGV, D.Disponenten_DGV.GetCellDisplayRectangle(1, Zeile("Anna Alt"), False))
+                      D.LöschenToolStripMenuItem.PerformClick()
+                      D.Close()
+                  End Sub
+        H.DisponentenwechselToolStripMenuItem.PerformClick()
+        Assert.Equal("Bernd Berg|BB|Disponent", Wert("SELECT group_concat(Name || '|' || Kürzel || '|' || Funktion) FROM Disponent WHERE Name <> 'externer Disponent'"))
+        Assert.Equal(1L, Wert("SELECT COUNT(*) FROM Adminlog WHERE Info = 'Disponent Anna Alt gelöscht'"))
+        Assert.Equal(Wert("SELECT COUNT(*) FROM Disponent").ToString, K.DispoZahlLBL.Text)
+        Assert.Empty(Ausnahmen)
+    End Sub
+
+    ''' <summary>
+    ''' CFG-12: the data importer (for members; the flag is set here) refuses to open without a
+    ''' separator, then reads a CSV of streets, maps its columns, checks and imports it: the new
+    ''' street is added, the one already there is reported under its own columns.
+    ''' </summary>
+    <Fact>
+    Public Sub CSV_Import_der_Straßen()
+        Vorbereiten()
+        Wert("INSERT INTO Straßenverzeichnis (Straße, Ortsteil, Stadt) VALUES ('Hauptstraße', 'Mitte', 'Musterstadt')")
+        Dim Datei As String = Path.Combine(Application.StartupPath, "Straßen.csv")
+        File.WriteAllText(Datei, "Name;Teil;Ort" & vbCrLf & "Hauptstraße;Mitte;Musterstadt" & vbCrLf & "Bahnhofstraße;Nord;Musterstadt" & vbCrLf, Text.Encoding.UTF8)
+        Programm.Forms.Funkruf.gültige_Mitgliedschaft = True
+        Programm.Forms.Funkruf.DatenimporterToolStripMenuItem.PerformClick()
+        Dim D As DataImportDialog = Application.OpenForms.OfType(Of DataImportDialog).Single()
+        Dim Geöffnet As Boolean = False
+        Antwort = Sub(f)
+                      Geöffnet = True
+                      Datei_wählen(f, Datei)
+                  End Sub
+        D.TXBOXDelimiter.Text = ""
+        D.BTNOpenFile.PerformClick()
+        Assert.False(Geöffnet)
+        D.TXBOXDelimiter.Text = ";"
+        D.BTNOpenFile.PerformClick()
+        D.CMBBOXSelectImportTarget.SelectedItem = "Straßenverzeichnis"
+        For Each Zeile As DataGridViewRow In D.DGVAllocateCSVToDatabase.Rows
+            Zeile.Cells(1).Value = {"Straße", "Ortsteil", "Stadt"}(Zeile.Index)
+        Next
+        D.BTNCheckData.PerformClick()
+        Dim Ergebnis As New List(Of String)
+        Antwort = Sub(f)
+                      Dim E As ESVImportResultDialog = DirectCast(f, ESVImportResultDialog)
+                      Ergebnis.Add(E.LBLSuccess.Text)
+                      Ergebnis.Add(E.DGVSucceded.Rows(0).Cells("Straße").Value.ToString)
+                      Ergebnis.Add(E.DGVExisting.Rows(0).Cells("Ortsteil").Value.ToString)
+                      E.BTNOkImportMore.PerformClick()
+                  End Sub
+        D.BTNStartImport.PerformClick()
+        Assert.Equal({"Erfolgreich importiert: 1", "Bahnhofstraße", "Mitte"}, Ergebnis)
+        Assert.Equal("Bahnhofstraße|Nord|Musterstadt", Wert("SELECT Straße || '|' || Ortsteil || '|' || Stadt FROM Straßenverzeichnis WHERE Straße <> 'Hauptstraße'"))
+        Assert.Equal(2L, Wert("SELECT COUNT(*) FROM Straßenverzeichnis"))
+    End Sub
+
+    ''' <summary>
     ''' What the start leaves behind (Funkruf.5.vb:24-86): the settings file, the database at
     ''' Pfadeb and Pfad, connected and brought up to date.
     ''' </summary>
@@ -148,6 +255,13 @@ Public Class KonfigurationTests
                    A.OK_BTN.PerformClick()
                End Sub
     End Function
+
+    ''' <summary>A key pressed and let go in a control, as the keyboard gives it.</summary>
+    Private Shared Sub Taste(c As Control, k As Keys)
+        For Each Ereignis In {"OnKeyDown", "OnKeyUp"}
+            c.GetType().GetMethod(Ereignis, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {New KeyEventArgs(k)})
+        Next
+    End Sub
 
     ''' <summary>Answers Mono's file dialog: the name typed into its box and confirmed.</summary>
     Private Shared Sub Datei_wählen(f As Form, Datei As String)

@@ -57,9 +57,14 @@ namespace ESV1.Core.Helper
             }
             catch (Exception ex)
             {
-                MessageBox.Show(ex.Message);
+                Fehler_anzeigen(ex.Message);
                 return null;
             }
         }
+
+        // Mono has no WPF: the message box stands in a method of its own, so that reading a file
+        // does not need PresentationFramework, only showing an error does.
+        [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
+        private static void Fehler_anzeigen(string text) => MessageBox.Show(text);
     }
 }
