@@ -66,6 +66,10 @@ Partial Public Class Einsatzübersicht
             table.Locale = System.Globalization.CultureInfo.InvariantCulture
             dataAdapter_FZ.Fill(table)
             BindingSource_Fahrzeuge.DataSource = table
+            ' Mono's DataGridView makes no columns when the data source of its BindingSource
+            ' changes: it is bound to the BindingSource anew.
+            DGV_Fahrzeuge.DataSource = Nothing
+            DGV_Fahrzeuge.DataSource = BindingSource_Fahrzeuge
 
             ' Resize the master DataGridView columns to fit the newly loaded Data.
             DGV_Fahrzeuge.AutoResizeColumns(

@@ -142,6 +142,7 @@ Partial Public Class Funkruf
         WeckerToolStripMenuItem.Checked = False
         TaucherToolStripMenuItem.Checked = False
         Sanitätswachdienst_TSMI.Checked = False
+        TelefonToolStripMenuItem.Checked = False
 
         Hauptform.TabPages.Clear()
 

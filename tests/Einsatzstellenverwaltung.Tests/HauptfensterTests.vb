@@ -81,6 +81,127 @@ Public Class HauptfensterTests
         Assert.Equal("Dispo: AM", Hauptfenster.Dispo_LBL.Text)
     End Sub
 
+    ''' <summary>Each item of the Modulverwaltung menu, its settings key (as Konfiguration writes it) and the module it opens.</summary>
+    Private Shared Function Module_der_Modulverwaltung() As List(Of Tuple(Of ToolStripMenuItem, String, Type))
+        Dim h As Funkruf = Hauptfenster
+        Return New List(Of Tuple(Of ToolStripMenuItem, String, Type)) From {
+            Tuple.Create(h.Fahrzeugübersicht_TSMI, "fahrzeuguebersicht", GetType(Fahrzeugübersicht)),
+            Tuple.Create(h.KachelnToolStripMenuItem, "fahrzeuguebersicht", GetType(Fahrzeugpanel_Tabcontrol)),
+            Tuple.Create(h.Funkprotokoll_TSMI, "funkprotokoll", GetType(Funkprotokoll)),
+            Tuple.Create(h.Einsatzübersicht_TSMI, "einsatzübersicht", GetType(Einsatzübersicht)),
+            Tuple.Create(h.ASÜ_TSMI, "atemschutzüberwachung", GetType(Atemschutzüberwachung)),
+            Tuple.Create(h.Betroffenendokumentation_TSMI, "betroffenendokumentation", GetType(Betroffenendokumentation)),
+            Tuple.Create(h.Patientendokumentation_TSMI, "patientendokumentation", GetType(Patientendokumentation)),
+            Tuple.Create(h.Durchsagen_TSMI, "durchsagen", GetType(Durchsagen)),
+            Tuple.Create(h.EinsatzkräfteRegistrierungTSMI, "einsatzkräfteregistrierung", GetType(Einsatzkräfte_Registrierung)),
+            Tuple.Create(h.Hunde_TSMI, "hunde", GetType(Hundeübersicht)),
+            Tuple.Create(h.Lagekarte_TSMI, "lagekarte", GetType(karte)),
+            Tuple.Create(h.Nachrichtenverlauf_TSMI, "nachrichtenverlauf", GetType(Meldung)),
+            Tuple.Create(h.Objektverzeichnis_TSMI, "objektverzeichnis", GetType(Objektverzeichnis)),
+            Tuple.Create(h.Sanitätswachdienst_TSMI, "sanitätswachdienst", GetType(Sanitätswachdienst)),
+            Tuple.Create(h.Verbrauch_TSMI, "verbrauch", GetType(Verbrauch)),
+            Tuple.Create(h.TaucherToolStripMenuItem, "taucher", GetType(Taucherübersicht)),
+            Tuple.Create(h.TelefonToolStripMenuItem, "telefon", GetType(Telefon)),
+            Tuple.Create(h.WeckerToolStripMenuItem, "wecker", GetType(Wecker))}
+    End Function
+
+    ''' <summary>
+    ''' MAIN-13/14/15: with the modules switched on as Konfiguration saves them, each item of
+    ''' Modulverwaltung opens its module in a tab and closes it again; "Modul in neuem Fenster" moves
+    ''' the open module into a window of its own; a tab dragged onto another swaps places with it.
+    ''' A module switched off, and the membership modules without membership, are not offered.
+    ''' </summary>
+    <Fact>
+    Public Sub Modulverwaltung_öffnet_jedes_Modul_als_Reiter()
+        XML_Verarbeitung.XML_Speichern("modulverwaltung", True.ToString)
+        For Each m In Module_der_Modulverwaltung()
+            XML_Verarbeitung.XML_Speichern(m.Item2, True.ToString)
+        Next
+        Dim Fehlerlog As String = Path.Combine(Application.StartupPath, "Fehlerlog.log")
+        File.Delete(Fehlerlog)
+        Starten()
+        Dim h As Funkruf = Hauptfenster
+        Assert.True(h.ModulverwaltungToolStripMenuItem.Available)
+        Assert.False(h.TelefonToolStripMenuItem.Available)
+        h.gültige_Mitgliedschaft = True
+        XML_Verarbeitung.XML_Speichern("hunde", False.ToString)
+        h.Menü_und_Module_laden()
+        Assert.False(h.Hunde_TSMI.Available)
+        XML_Verarbeitung.XML_Speichern("hunde", True.ToString)
+        h.Menü_und_Module_laden()
+        ' After the start only the vehicle overview is open (Dispo_Module's fallback).
+        Assert.Equal({"Fahrzeugübersicht"}, h.Hauptform.TabPages.Cast(Of TabPage).Select(Function(t) t.Name))
+        For Each m In Module_der_Modulverwaltung()
+            Assert.True(m.Item1.Available, m.Item1.Text)
+            If Not m.Item1.Checked Then m.Item1.PerformClick()
+            Dim Reiter As TabPage = h.Hauptform.TabPages(h.Hauptform.TabPages.IndexOfKey(If(m.Item1 Is h.KachelnToolStripMenuItem, "Fahrzeugübersicht - Kacheln", m.Item1.Text)))
+            Assert.IsType(m.Item3, Reiter.Controls(0))
+            Assert.True(m.Item1.Checked)
+        Next
+        Assert.Equal(18, h.Hauptform.TabCount)
+        Assert.Empty(Ausnahmen)
+
+        ' MAIN-15: the tab Funkprotokoll dragged onto the tab Hunde.
+        Dim Von As TabPage = h.Hauptform.TabPages("Funkprotokoll"), Nach As TabPage = h.Hauptform.TabPages("Hunde")
+        Dim IndexNach As Integer = h.Hauptform.TabPages.IndexOf(Nach), IndexVon As Integer = h.Hauptform.TabPages.IndexOf(Von)
+        Dim Mitte As Point = h.Hauptform.PointToScreen(Center(h.Hauptform.GetTabRect(IndexNach)))
+        Cursor.Position = Mitte
+        Dim Ziehen As New DragEventArgs(New DataObject(Von), 0, Mitte.X, Mitte.Y, DragDropEffects.All, DragDropEffects.None)
+        h.Hauptform.GetType().GetMethod("OnDragOver", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(h.Hauptform, {Ziehen})
+        Assert.Equal(DragDropEffects.Move, Ziehen.Effect)
+        Assert.Equal(IndexNach, h.Hauptform.TabPages.IndexOf(Von))
+        Assert.Equal(IndexVon, h.Hauptform.TabPages.IndexOf(Nach))
+
+        ' MAIN-14: the selected module in a window of its own.
+        h.Hauptform.SelectedTab = h.Hauptform.TabPages("Funkprotokoll")
+        h.NeuesFenster.PerformClick()
+        Dim Fenster As Modulaufruf = Application.OpenForms.OfType(Of Modulaufruf).Single()
+        Assert.Equal("Funkprotokoll", Fenster.Text)
+        Assert.IsType(Of Funkprotokoll)(Fenster.Controls.OfType(Of Funkprotokoll).Single())
+        Assert.False(h.Hauptform.TabPages.ContainsKey("Funkprotokoll"))
+        Assert.False(h.Funkprotokoll_TSMI.Checked)
+
+        For Each m In Module_der_Modulverwaltung().Where(Function(x) x.Item1.Checked)
+            m.Item1.PerformClick()
+            Assert.False(m.Item1.Checked)
+        Next
+        Assert.Equal(0, h.Hauptform.TabCount)
+        Assert.Empty(Ausnahmen)
+        Assert.False(File.Exists(Fehlerlog))
+    End Sub
+
+    Private Shared Function Center(r As Rectangle) As Point
+        Return New Point(r.X + r.Width \ 2, r.Y + r.Height \ 2)
+    End Function
+
+    ''' <summary>
+    ''' MAIN-12: Verwaltung›"Modulverwaltung - Profil" stores the modules the dispatcher checks; at
+    ''' each dispatcher change (Dispo_Module) exactly those tabs are opened again.
+    ''' </summary>
+    <Fact>
+    Public Sub Modulprofil_öffnet_die_Module_des_Disponenten()
+        Einsatz_offen()
+        Wert("INSERT INTO Disponent (Name, Kürzel) VALUES ('Anna Muster', 'AM')")
+        Funkruf.Dispo_Name = "Anna Muster"
+        For Each Schlüssel In {"modulverwaltung", "funkprotokoll", "hunde", "telefon"}
+            XML_Verarbeitung.XML_Speichern(Schlüssel, True.ToString)
+        Next
+        Dim h As Funkruf = Hauptfenster
+        h.gültige_Mitgliedschaft = True
+        h.ModulverwaltungProfilToolStripMenuItem.PerformClick()
+        Dim Profil As Dispo_Profil = Application.OpenForms.OfType(Of Dispo_Profil).Single()
+        For Each Modul In {"Funkprotokoll", "Hunde", "Telefon"}
+            Profil.Module_CLB.SetItemChecked(Profil.Module_CLB.Items.IndexOf(Modul), True)
+        Next
+        Profil.Speichern_BTN.PerformClick()
+        Assert.Equal("Funkprotokoll/Hunde/Telefon", Wert("SELECT Modul FROM Disponent WHERE Name = 'Anna Muster'"))
+        For Each Wechsel In {1, 2}
+            h.Dispo_Module()
+            Assert.Equal({"Funkprotokoll", "Hunde", "Telefon"}, h.Hauptform.TabPages.Cast(Of TabPage).Select(Function(t) t.Name))
+        Next
+        Assert.True(h.TelefonToolStripMenuItem.Checked)
+    End Sub
+
     ''' <summary>
     ''' MAIN-23: Menü›Nachschlagewerk›Checklist: a ticked item without the leader's vehicle is
     ''' refused; with it, each item writes its log row and the checklist row, the crew is entered,
