@@ -96,7 +96,7 @@ Partial Public Class Funkruf
         End If
 
         'Menü laden
-        If XML_Verarbeitung.XML_lesen("örtlich", False) Then
+        If XML_Verarbeitung.XML_lesen("StadtaktCB", False) Then
             NurStadtToolStripMenuItem.Checked = True
         Else
             NurStadtToolStripMenuItem.Checked = False
@@ -108,7 +108,7 @@ Partial Public Class Funkruf
 
             NurStadtToolStripMenuItem.Enabled = False
         Else
-            NurStadtToolStripMenuItem.Enabled = XML_Verarbeitung.XML_lesen("örtlich", False)
+            NurStadtToolStripMenuItem.Enabled = XML_Verarbeitung.XML_lesen("StadtaktCB", False)
             Me.örtlich = XML_Verarbeitung.XML_lesen("StadtaktCB", False)
             NurStadtToolStripMenuItem.Visible = True
             NurStadtToolStripMenuItem.Text = "Nur Fahrzeuge aus " & XML_Verarbeitung.XML_lesen("Stadt", False) & " anzeigen"

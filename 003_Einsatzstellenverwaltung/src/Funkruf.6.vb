@@ -443,6 +443,7 @@ Partial Public Class Funkruf
                 anmeldDialog.ShowDialog()
                 ' Result is the role name on success and "False" on failure.
                 If anmeldDialog.Result <> "False" Then
+                    TonAlarmierungToolStripMenuItem.Visible = True
                     EinsatztagebuchToolStripMenuItem1.Visible = True
                     ToolStripSeparator3.Visible = True
                     AlleSperrenAufhebenToolStripMenuItem.Visible = True

@@ -81,6 +81,85 @@ Public Class HauptfensterTests
         Assert.Equal("Dispo: AM", Hauptfenster.Dispo_LBL.Text)
     End Sub
 
+    ''' <summary>
+    ''' MAIN-06/07/08: Verwaltung›Anmelden as Einsatzleitung offers "Alle Sperren aufheben", which
+    ''' frees every lock of the incident, and "5 Ton Alarmierung"›"Alle alarmierten Schleifen
+    ''' löschen", which asks for the password again (a wrong one deletes nothing), deletes the
+    ''' alarmed loops and logs it; Abmelden hides both again.
+    ''' </summary>
+    <Fact>
+    Public Sub Anmeldung_gibt_Sperren_und_Schleifen_frei()
+        Einsatz_offen()
+        Funkruf.Dispo_Kürzel = "ext"
+        Wert("UPDATE [1_Gesperrt] SET Name = 'Anna Muster', Status = -1")
+        Wert("INSERT INTO [1_alarmierteSchleifen] (Name, Schleife, Uhrzeit) VALUES ('FF Musterstadt', '12345', '10:00'), ('FF Nebenort', '23456', '10:01')")
+        Dim Kennwort As String = "Einsatzleitung"
+        Antwort = Sub(f As Form)
+                      Dim k As Anmelden = f
+                      k.Kennwort_TXT.Text = Kennwort
+                      k.OK_BTN.PerformClick()
+                      If k.Visible Then k.Abbrechen_BTN.PerformClick()
+                  End Sub
+        Dim h As Funkruf = Hauptfenster
+        h.AnmeldenToolStripMenuItem.PerformClick()
+        Assert.Equal("Sie sind als Einsatzleitung angemeldet!", h.HinweisAngemeldet.Text)
+        Assert.True(h.AlleSperrenAufhebenToolStripMenuItem.Available)
+        h.AlleSperrenAufhebenToolStripMenuItem.PerformClick()
+        Assert.Equal(0L, Wert("SELECT COUNT(*) FROM [1_Gesperrt] WHERE Name <> '' OR Status"))
+        Assert.Contains("Alle Sperren aufgehoben", Hinweise())
+
+        Assert.True(h.TonAlarmierungToolStripMenuItem.Available)
+        Kennwort = "Konfiguration"
+        h.AlarmierteSchleifenLöchenToolStripMenuItem.PerformClick()
+        Assert.Equal(2L, Wert("SELECT COUNT(*) FROM [1_alarmierteSchleifen]"))
+        Assert.Contains("Alarmierte Schleifen löschen nicht möglich", Hinweise())
+        Kennwort = "Einsatzleitung"
+        h.AlarmierteSchleifenLöchenToolStripMenuItem.PerformClick()
+        Assert.Equal(0L, Wert("SELECT COUNT(*) FROM [1_alarmierteSchleifen]"))
+        Assert.Equal("EL", Wert("SELECT Von FROM [1] WHERE Meldung = 'Alle Alarmierten Schleifen  gelöscht!' AND Disponent = 'ext'"))
+
+        h.AnmeldenToolStripMenuItem.PerformClick()
+        Assert.False(h.AlleSperrenAufhebenToolStripMenuItem.Available)
+        Assert.False(h.TonAlarmierungToolStripMenuItem.Available)
+        Assert.False(h.HinweisAngemeldet.Available)
+    End Sub
+
+    ''' <summary>
+    ''' MAIN-09/10/11: with the town filter switched on in Konfiguration, the main window starts
+    ''' with "Nur Fahrzeuge aus Musterstadt anzeigen" checked and the vehicle overview showing only
+    ''' the town's vehicles; unchecking it shows all again. "Nur registrierte Helfer anzeigen"
+    ''' toggles its filter; "Nacht Ansicht" turns the open modules olive and back.
+    ''' </summary>
+    <Fact>
+    Public Sub Stadtfilter_Helferfilter_und_Nachtansicht()
+        XML_Verarbeitung.XML_Speichern("Stadt", "Musterstadt")
+        XML_Verarbeitung.XML_Speichern("StadtaktCB", True.ToString)
+        Starten()
+        Wert("INSERT INTO [1_Fahrzeuge] (Stadt, Funkruf, Typ, Status) VALUES ('Musterstadt', 'Florian Musterstadt 1/10-1', 'ELW 1', '2'), ('Nebenort', 'Florian Nebenort 1/44-1', 'LF 10', '2')")
+        Dim h As Funkruf = Hauptfenster
+        Dim Übersicht As Fahrzeugübersicht = h.Hauptform.TabPages("Fahrzeugübersicht").Controls(0)
+        Dim Stadtfilter As ToolStripMenuItem = h.NurStadtToolStripMenuItem
+        Assert.Equal("Nur Fahrzeuge aus Musterstadt anzeigen", Stadtfilter.Text)
+        Assert.True(Stadtfilter.Available And Stadtfilter.Enabled And Stadtfilter.Checked)
+        h.Fahrzeugübersicht_laden()
+        Assert.Equal(1, Übersicht.LV_Fahrzeugliste.Items.Count)
+        Stadtfilter.PerformClick()
+        Assert.False(h.örtlich)
+        Assert.Equal(2, Übersicht.LV_Fahrzeugliste.Items.Count)
+
+        h.NurRegistrierteHelferAnzeigenToolStripMenuItem.PerformClick()
+        Assert.True(h.registrierete_Helfer And h.NurRegistrierteHelferAnzeigenToolStripMenuItem.Checked)
+        h.NurRegistrierteHelferAnzeigenToolStripMenuItem.PerformClick()
+        Assert.False(h.registrierete_Helfer Or h.NurRegistrierteHelferAnzeigenToolStripMenuItem.Checked)
+
+        h.NachtAnsichtToolStripMenuItem.PerformClick()
+        Assert.Equal(Color.Olive, Übersicht.BackColor)
+        Assert.Equal(Color.Olive, h.Hintergrundsfarbe)
+        h.NachtAnsichtToolStripMenuItem.PerformClick()
+        Assert.Equal(SystemColors.Control, Übersicht.BackColor)
+        Assert.Empty(Ausnahmen)
+    End Sub
+
     ''' <summary>Each item of the Modulverwaltung menu, its settings key (as Konfiguration writes it) and the module it opens.</summary>
     Private Shared Function Module_der_Modulverwaltung() As List(Of Tuple(Of ToolStripMenuItem, String, Type))
         Dim h As Funkruf = Hauptfenster
