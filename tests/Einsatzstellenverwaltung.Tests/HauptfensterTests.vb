@@ -160,6 +160,194 @@ Public Class HauptfensterTests
         Assert.Empty(Ausnahmen)
     End Sub
 
+    ''' <summary>Verwaltung›Anmelden with a role's password, as a user logs in.</summary>
+    Private Sub Anmelden_als(Kennwort As String)
+        Antwort = Sub(f As Form)
+                      Dim k As Anmelden = f
+                      k.Kennwort_TXT.Text = Kennwort
+                      k.OK_BTN.PerformClick()
+                  End Sub
+        Hauptfenster.AnmeldenToolStripMenuItem.PerformClick()
+        Antwort = Nothing
+    End Sub
+
+    ''' <summary>
+    ''' MAIN-18: Menü›Nachschlagewerk›Funkalphabet lists the shipped alphabet; a letter picked in
+    ''' the search gives its German and international word, an emptied search clears them.
+    ''' </summary>
+    <Fact>
+    Public Sub Funkalphabet_zeigt_und_sucht_Buchstaben()
+        Verbinden()
+        Hauptfenster.FunkalphabetToolStripMenuItem.PerformClick()
+        Dim f As Funkalphabet = Programm.Forms.Funkalphabet
+        Assert.Equal(29, f.Funkalphabetlist.Items.Count)
+        f.Such_Buchstabetxt.Text = "Q"
+        Assert.Equal("Quelle", f.Such_deutschtxt.Text)
+        Assert.Equal("Quebec", f.Such_internationaltxt.Text)
+        f.Such_Buchstabetxt.Text = "Ü"
+        Assert.Equal("Übermut", f.Such_deutschtxt.Text)
+        f.Such_Buchstabetxt.Text = ""
+        Assert.Equal("", f.Such_deutschtxt.Text & f.Such_internationaltxt.Text)
+    End Sub
+
+    ''' <summary>
+    ''' MAIN-19: Menü›Nachschlagewerk›"Funkschlüssel Rettungsdienst", logged in as Einsatzleitung:
+    ''' codes are added (a code already there is refused), changed and deleted, each with its admin
+    ''' log row; deleting all is left to the Konfigurator.
+    ''' </summary>
+    <Fact>
+    Public Sub Funkschlüssel_anlegen_ändern_löschen()
+        Verbinden()
+        Call New Datenbank().DB_Update()
+        Anmelden_als("Einsatzleitung")
+        Hauptfenster.FunkschlüsselRettungsdienstToolStripMenuItem.PerformClick()
+        Dim f As Funkschlüssel = Programm.Forms.Funkschlüssel
+        Assert.True(f.FunksschlüsselMenüStrip.Visible)
+        Assert.False(f.AlleEinträgeLöschenToolStripMenuItem.Enabled)
+        For Each Eintrag In {({"1", "Notarzt nachgefordert"}), ({"2", "Patient transportbereit"}), ({"1", "Rettungshubschrauber angefordert"})}
+            f.NeuToolStripMenuItem.PerformClick()
+            f.codetxt.Text = Eintrag(0)
+            f.bedeutungtxt.Text = Eintrag(1)
+            f.variabel.PerformClick()
+        Next
+        Assert.Contains("Code bereits Vorhanden", Hinweise())
+        Assert.Equal(2, f.Funkschlüssellist.Items.Count)
+        f.Funkschlüssellist.Items.Cast(Of ListViewItem).Single(Function(i) i.Text = "2").Selected = True
+        f.ÄndernToolStripMenuItem.PerformClick()
+        f.bedeutungtxt.Text = "Patient übergeben"
+        f.variabel.PerformClick()
+        f.Funkschlüssellist.Items.Cast(Of ListViewItem).Single(Function(i) i.Text = "1").Selected = True
+        f.LöschenToolStripMenuItem.PerformClick()
+        f.variabel.PerformClick()
+        Assert.Equal("2|Patient übergeben", Wert("SELECT group_concat(Code || '|' || Bedeutung) FROM Funkschlüssel"))
+        Assert.Equal({"2"}, f.Funkschlüssellist.Items.Cast(Of ListViewItem).Select(Function(i) i.Text))
+        Assert.Equal(4L, Wert("SELECT COUNT(*) FROM Adminlog WHERE Form = 'Funkschlüssel'"))
+    End Sub
+
+    ''' <summary>
+    ''' MAIN-20: Menü›Nachschlagewerk›Kanalübersicht, logged in: channel rows with their 4 m and 2 m
+    ''' columns are added (an abbreviation already there is refused), changed and deleted.
+    ''' </summary>
+    <Fact>
+    Public Sub Kanalübersicht_anlegen_ändern_löschen()
+        Verbinden()
+        Call New Datenbank().DB_Update()
+        Anmelden_als("Einsatzleitung")
+        Hauptfenster.OrganisationsbezogeneKennworteBOSToolStripMenuItem.PerformClick()
+        Dim f As Kennworte = Programm.Forms.Kennworte
+        Assert.True(f.OrgaMenüStrip.Visible)
+        For Each Eintrag In {({"Feuerwehr", "Florian", "4m FW", "465", "2m FW", "35"}), ({"Rettungsdienst", "Rotkreuz", "4m RD", "410", "2m RD", "36"}), ({"THW", "Florian", "", "", "", ""})}
+            f.NeuToolStripMenuItem.PerformClick()
+            f.Nametxt.Text = Eintrag(0) : f.Kürzeltxt.Text = Eintrag(1) : f.vierMtxt.Text = Eintrag(2)
+            f.Kanalviertxt.Text = Eintrag(3) : f.zweiMtxt.Text = Eintrag(4) : f.Kanalzweitxt.Text = Eintrag(5)
+            f.variabel.PerformClick()
+        Next
+        Assert.Contains("Kürzel bereits Vorhanden", Hinweise())
+        Assert.Equal(2, f.OrgaListe.Items.Count)
+        f.OrgaListe.Items.Cast(Of ListViewItem).Single(Function(i) i.Text = "Feuerwehr").Selected = True
+        Assert.Equal("465", f.Kanalviertxt.Text)
+        f.ÄndernToolStripMenuItem.PerformClick()
+        f.Kanalzweitxt.Text = "37"
+        f.variabel.PerformClick()
+        f.OrgaListe.Items.Cast(Of ListViewItem).Single(Function(i) i.Text = "Rettungsdienst").Selected = True
+        f.LöschenToolStripMenuItem.PerformClick()
+        f.variabel.PerformClick()
+        Assert.Equal("Feuerwehr|Florian|4m FW|465|2m FW|37", Wert("SELECT group_concat(Name || '|' || Kürzel || '|' || [4Meter] || '|' || Kanal4Meter || '|' || [2Meter] || '|' || Kanal2Meter) FROM KennworteFunk"))
+        Assert.Equal("Feuerwehr", f.OrgaListe.Items.Cast(Of ListViewItem).Single().Text)
+    End Sub
+
+    ''' <summary>A key pressed in the main window (its menu shortcuts, KeyPreview).</summary>
+    Private Shared Sub Taste(Tasten As Keys)
+        Dim h As Funkruf = Hauptfenster
+        Dim Nachricht As Message = Message.Create(h.Handle, &H100, IntPtr.Zero, IntPtr.Zero)
+        h.GetType().GetMethod("ProcessCmdKey", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(h, {Nachricht, Tasten})
+    End Sub
+
+    ''' <summary>
+    ''' MAIN-21/17/16: Menü›Nachschlagewerk›Tastenkombinationen lists the keys; F9 opens the phone
+    ''' book only while that module is switched on; F1 without a manual and offline says so;
+    ''' Ctrl+Shift+Alt+R (hidden item "Reset") closes the database connection.
+    ''' </summary>
+    <Fact>
+    Public Sub Tastenkürzel_Handbuch_und_Reset()
+        Einsatz_offen()
+        Dim h As Funkruf = Hauptfenster
+        h.TastenkombinationenToolStripMenuItem.PerformClick()
+        Dim Liste As ListView = Programm.Forms.Tastenkombinationen.TastenkombinationenLV
+        Assert.Equal({"F1", "F5", "F6", "F7", "F8", "F9", "F11", "F12", "STRG + M", "STRG + P", "STRG + S"}, Liste.Items.Cast(Of ListViewItem).Select(Function(i) i.Text.Trim()))
+
+        h.Menü_und_Module_laden()
+        Taste(Keys.F9)
+        Assert.Empty(Application.OpenForms.OfType(Of Telefonnummern))
+        XML_Verarbeitung.XML_Speichern("telefonnummern", True.ToString)
+        h.Menü_und_Module_laden()
+        Taste(Keys.F9)
+        Assert.Single(Application.OpenForms.OfType(Of Telefonnummern))
+
+        File.Delete(Path.Combine(Application.StartupPath, "Handbuch.pdf"))
+        Taste(Keys.F1)
+        Assert.Contains("Handbuch nicht gefunden", Hinweise())
+
+        Dim Verbindung As Object = GetType(Funkruf).GetField("con", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(h)
+        Verbindung.Open()
+        Taste(Keys.Control Or Keys.Shift Or Keys.Alt Or Keys.R)
+        Assert.Equal(ConnectionState.Closed, Verbindung.State)
+        Assert.Empty(Ausnahmen)
+    End Sub
+
+    ''' <summary>
+    ''' MAIN-22: Menü›Nachschlagewerk›"Status Bedeutung" lists the ten statuses, each in the colour
+    ''' that Konfiguration stored for it.
+    ''' </summary>
+    <Fact>
+    Public Sub Statusbedeutung_in_den_Statusfarben()
+        For Status As Integer = 0 To 9
+            XML_Verarbeitung.XML_Speichern("Status" & Status, Color.FromArgb(255, 20 * Status, 100, 200 - 10 * Status).ToArgb.ToString)
+        Next
+        Hauptfenster.StatusBedeutungToolStripMenuItem.PerformClick()
+        Dim Liste As ListView = Programm.Forms.Statusbedeutung.StatusbedeutungLV
+        Assert.Equal(10, Liste.Items.Count)
+        For Each Zeile As ListViewItem In Liste.Items
+            Dim Status As Integer = CInt(Zeile.SubItems(1).Text)
+            Assert.Equal(Color.FromArgb(255, 20 * Status, 100, 200 - 10 * Status).ToArgb, Zeile.SubItems(1).BackColor.ToArgb)
+        Next
+        Assert.Equal("Sprechwunsch", Liste.Items(5).SubItems(2).Text)
+    End Sub
+
+    ''' <summary>
+    ''' MAIN-24/25: Menü›About shows product, version, membership and architecture (no membership:
+    ''' "Kein Mitglied" in red; a valid one: its end date in green); a click on the version opens the
+    ''' changelog, as Menü›Changelog does.
+    ''' </summary>
+    <Fact>
+    Public Sub About_und_Changelog()
+        ' As the start does without a licence (Funkruf.5.vb:46).
+        Seriennummer.Prog_Sperren("Demo")
+        Dim h As Funkruf = Hauptfenster
+        h.AboutToolStripMenuItem.PerformClick()
+        Dim a As About = Programm.Forms.About
+        Assert.EndsWith("Einsatzstellenverwaltung", a.LabelProductName.Text)
+        Assert.EndsWith(GetType(Funkruf).Assembly.GetName().Version.ToString(), a.LabelVersion.Text)
+        Assert.Equal("Kein Mitglied", a.Vereinsmitgliedschaft_gültig_lbl.Text)
+        Assert.Equal(Color.Red, a.Vereinsmitgliedschaft_gültig_lbl.ForeColor)
+        Assert.Equal("Architektur  " & If(Environment.Is64BitProcess, "x64", "x86"), a.Lbl_Architektur.Text)
+        a.Close()
+        Application.DoEvents()
+        h.gültige_Mitgliedschaft = True
+        h.Ablaufdatum = "31.12.2099"
+        h.AboutToolStripMenuItem.PerformClick()
+        a = Programm.Forms.About
+        Assert.Equal("31.12.2099", a.Vereinsmitgliedschaft_gültig_lbl.Text)
+        Assert.Equal(Color.Green, a.Vereinsmitgliedschaft_gültig_lbl.ForeColor)
+        a.GetType().GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(a.LabelVersion, {EventArgs.Empty})
+        Dim c As Changelog = Application.OpenForms.OfType(Of Changelog).Single()
+        Assert.NotEqual("", c.Changelog_txt.Text)
+        c.Close()
+        h.ChangelogToolStripMenuItem.PerformClick()
+        Assert.Single(Application.OpenForms.OfType(Of Changelog))
+        Assert.Empty(Ausnahmen)
+    End Sub
+
     ''' <summary>Each item of the Modulverwaltung menu, its settings key (as Konfiguration writes it) and the module it opens.</summary>
     Private Shared Function Module_der_Modulverwaltung() As List(Of Tuple(Of ToolStripMenuItem, String, Type))
         Dim h As Funkruf = Hauptfenster
