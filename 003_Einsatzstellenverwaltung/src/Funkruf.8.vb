@@ -487,7 +487,7 @@ Partial Public Class Funkruf
     End Sub
 
     Private Sub FMS_Sound_ico_Click(sender As Object, e As EventArgs) Handles FMS_Sound_ico.Click
-        Dim FMS_Sound As Boolean = False
+        Static FMS_Sound As Boolean = False
         If FMS_Sound = True Then
             FMS_Sound_ico.Image = My.Resources.FMS_Sounds_aus
             FMS_Sound_ico.ToolTipText = "Wiedergabe FMS Statussounds (0 & 5) deaktiviert" & vbNewLine & " Durch Klick aktivieren"

@@ -348,6 +348,156 @@ Public Class HauptfensterTests
         Assert.Empty(Ausnahmen)
     End Sub
 
+    ''' <summary>
+    ''' MAIN-29/34: logged in, a right click on "Gesamtstärke" offers "Gesamtstärke ändern"; the
+    ''' number entered is stored and, with the vehicles' crews, shown in the header (not logged in,
+    ''' no menu).
+    ''' </summary>
+    <Fact>
+    Public Sub Gesamtstärke_ändern_und_Stärke_anzeigen()
+        Einsatz_offen()
+        Wert("INSERT INTO [1_Fahrzeuge] (Funkruf, Besatzung) VALUES ('Florian Musterstadt 1/10-1', '1 / 2 / 6'), ('Florian Musterstadt 1/44-1', '0 / 1 / 5')")
+        Dim h As Funkruf = Hauptfenster
+        Dim Rechtsklick = Sub() h.GeStärke_LBL.GetType().GetMethod("OnMouseUp", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(h.GeStärke_LBL, {New MouseEventArgs(MouseButtons.Right, 1, 5, 5, 0)})
+        Rechtsklick()
+        Assert.Null(h.GeStärke_LBL.ContextMenuStrip)
+        Anmelden_als("Einsatzleitung")
+        Rechtsklick()
+        Assert.Same(h.Stärke_CMS, h.GeStärke_LBL.ContextMenuStrip)
+        Antwort = Sub(f As Form)
+                      f.Controls.OfType(Of TextBox).Single().Text = "42"
+                      CType(f.AcceptButton, Button).PerformClick()
+                  End Sub
+        h.GesamtstärkeÄndernToolStripMenuItem.PerformClick()
+        Assert.Equal("42", Wert("SELECT Gesamtstärke FROM Einsatz WHERE Einsatznummer = 1"))
+        Assert.Equal("42", h.gesamtstärke_Zahl_LBL.Text)
+        Assert.Equal("1/3/11 [ 15  ] ", h.aktuelletstärke_Zahl_LBL.Text)
+        Assert.Contains("Gesamtstärke wurde geändert", Hinweise())
+    End Sub
+
+    ''' <summary>
+    ''' MAIN-28: Menü›Beenden, confirmed, deletes the map caches, frees this dispatcher's locks (not
+    ''' another's) and closes the main window.
+    ''' </summary>
+    <Fact>
+    Public Sub Beenden_gibt_Sperren_frei_und_schließt()
+        Starten()
+        Wert("INSERT INTO [1_Gesperrt] (ID, Name, Status) VALUES ('Fahrzeug1', 'externer Disponent', -1), ('Fahrzeug2', 'Anna Muster', -1)")
+        For Each Cache In {"GeocoderCache", "UrlCache"}
+            Directory.CreateDirectory(Path.Combine(Application.StartupPath, Cache, "1"))
+        Next
+        Dim h As Funkruf = Hauptfenster
+        h.BeendenToolStripMenuItem.PerformClick()
+        Assert.True(h.IsDisposed Or Not h.Visible)
+        Assert.False(Directory.Exists(Path.Combine(Application.StartupPath, "GeocoderCache")))
+        Assert.False(Directory.Exists(Path.Combine(Application.StartupPath, "UrlCache")))
+        Assert.Equal("Fahrzeug2", Wert("SELECT group_concat(ID) FROM [1_Gesperrt] WHERE Name <> '' OR Status"))
+    End Sub
+
+    ''' <summary>
+    ''' MAIN-30/31/32/33: the status bar. The FMS sound icon toggles on and off; a click on
+    ''' "! Atemschutznotfall !" opens the breathing-apparatus tab, and once open selects it; the
+    ''' clock shows date and time, blinks the speech request and clears a timed message after 5 s
+    ''' but not a priority one; the MANV level follows the situation report and the network line.
+    ''' </summary>
+    <Fact>
+    Public Sub Statusleiste()
+        Einsatz_offen()
+        Dim h As Funkruf = Hauptfenster
+        h.FMS_Sound_ico.PerformClick()
+        Assert.StartsWith("Wiedergabe FMS Statussounds (0 & 5) aktiviert", h.FMS_Sound_ico.ToolTipText)
+        h.FMS_Sound_ico.PerformClick()
+        Assert.StartsWith("Wiedergabe FMS Statussounds (0 & 5) deaktiviert", h.FMS_Sound_ico.ToolTipText)
+
+        h.Info_Meldung("! Atemschutznotfall !", True, Color.Red)
+        h.Infofeld.PerformClick()
+        Assert.True(h.ASÜ_TSMI.Checked)
+        h.Fahrzeugübersicht_TSMI.PerformClick()
+        h.Info_Meldung("! Atemschutznotfall !", True, Color.Red)
+        h.Infofeld.PerformClick()
+        Assert.Equal("Atemschutzüberwachung", h.Hauptform.SelectedTab.Name)
+        Assert.Equal(2, h.Hauptform.TabCount)
+
+        Dim Takt = Sub() GetType(Funkruf).GetMethod("Uhrzeittimer_Tick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(h, {Nothing, EventArgs.Empty})
+        XML_Verarbeitung.XML_Speichern("Status5", Color.Yellow.ToArgb.ToString)
+        Funkruf.status_5.Add("Florian Musterstadt 1/10-1", "10:00")
+        Try
+            Takt()
+            Assert.True(h.SprechwunschToolStripMenuItem.Available)
+            Assert.Contains(h.SprechwunschToolStripMenuItem.BackColor.ToArgb, {Color.Yellow.ToArgb, SystemColors.GradientInactiveCaption.ToArgb})
+        Finally
+            Funkruf.status_5.Clear()
+        End Try
+        Assert.Equal(Date.Now.ToString("dd.MM.yyyy"), h.Datumlbl.Text)
+        h.Info_Meldung("Die Hunde wurde vom Konfigurator nicht freigegeben.", False, Color.Red)
+        h.Infofeld.Tag = Date.Now.AddSeconds(-6).ToString
+        Takt()
+        Assert.Equal("", h.Infofeld.Text)
+        h.Info_Meldung("! Atemschutznotfall !", True, Color.Red)
+        Takt()
+        Assert.Equal("! Atemschutznotfall !", h.Infofeld.Text)
+
+        For Each Stufe In {5, 10, 20, 50}
+            XML_Verarbeitung.XML_Speichern("Manv" & ({5, 10, 20, 50}.ToList().IndexOf(Stufe) + 1), Stufe.ToString)
+        Next
+        Wert("INSERT INTO [1_Lagemeldung] (ENR, Verletzte, Vermgesucht, Vermgefunden, Tote) VALUES (0, '8', '3', '1', '2')")
+        h.manvAuslesen()
+        Assert.Equal("M A N V 1", h.Infofeld.Text)
+        XML_Verarbeitung.XML_Speichern("tote", True.ToString)
+        XML_Verarbeitung.XML_Speichern("vermisste", True.ToString)
+        h.manvAuslesen()
+        Assert.Equal("M A N V 2", h.Infofeld.Text)
+        Assert.Equal(Color.Orange, h.Infofeld.BackColor)
+        h.Befehl_auswerten("MANV4")
+        Assert.Equal("M A N V 4", h.Infofeld.Text)
+        h.Befehl_auswerten("MANV0")
+        Assert.Equal("", h.Infofeld.Text)
+        Assert.Empty(Ausnahmen)
+    End Sub
+
+    ''' <summary>
+    ''' MAIN-35/36: a reference from another module (Modulverweis) opens the target module's tab
+    ''' and passes the entry on, or, with the module switched off, says it is not released; errors
+    ''' go to Fehlerlog.log, which keeps its last 16 lines; a toast closes after its two seconds.
+    ''' </summary>
+    <Fact>
+    Public Sub Modulverweis_Fehlerlog_und_Hinweis()
+        Einsatz_offen()
+        Dim h As Funkruf = Hauptfenster
+        Dim Verweise As New List(Of String)
+        Dim Abfrage As Funkruf.Verweis_AbfrageEventHandler = Sub(n, id) Verweise.Add(n & "=" & id)
+        AddHandler h.Verweis_Abfrage, Abfrage
+        Try
+            Modulverweis.Verweis_ausführen("hunde", "Hunde", h.Hunde_TSMI, "7", "Hundeübersicht7")
+            Assert.Contains("Die Hunde wurde vom Konfigurator nicht freigegeben", Hinweise())
+            Assert.False(h.Hunde_TSMI.Checked)
+            XML_Verarbeitung.XML_Speichern("hunde", True.ToString)
+            Modulverweis.Verweis_ausführen("hunde", "Hunde", h.Hunde_TSMI, "7", "Hundeübersicht7")
+            Assert.True(h.Hauptform.TabPages.ContainsKey("Hunde"))
+            Assert.Equal({"Hundeübersicht7=7"}, Verweise)
+        Finally
+            RemoveHandler h.Verweis_Abfrage, Abfrage
+        End Try
+
+        Dim Fehlerlog As String = Path.Combine(Application.StartupPath, "Fehlerlog.log")
+        File.Delete(Fehlerlog)
+        For i As Integer = 1 To 20
+            Log.Fehlerlog("Fehler " & i, "Test", "Hauptfenster")
+        Next
+        Dim Zeilen As String() = File.ReadAllLines(Fehlerlog)
+        Assert.Equal(16, Zeilen.Length)
+        Assert.EndsWith("Fehler 20 @ Test in Hauptfenster", Zeilen.Last())
+        File.Delete(Fehlerlog)
+
+        Dim Hinweis As New Info_Dialog("Gespeichert", Color.Green)
+        Hinweis.Show()
+        Application.DoEvents()
+        For Each Sekunde In {1, 2}
+            GetType(Info_Dialog).GetMethod("Uhrzeittimer_Tick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Hinweis, {Nothing, EventArgs.Empty})
+        Next
+        Assert.True(Hinweis.IsDisposed Or Not Hinweis.Visible)
+    End Sub
+
     ''' <summary>Each item of the Modulverwaltung menu, its settings key (as Konfiguration writes it) and the module it opens.</summary>
     Private Shared Function Module_der_Modulverwaltung() As List(Of Tuple(Of ToolStripMenuItem, String, Type))
         Dim h As Funkruf = Hauptfenster
