@@ -118,6 +118,10 @@ Public Class Checklist
 
         Funkruf_TXT.BackColor = My.Forms.Funkruf.Pflichtfeldbackground
 
+        ' Mono sizes the auto-sized Besatzung box (its panel docked at the bottom) higher than the
+        ' room above the docked checklist panel, hiding the first item: the box gets that room.
+        BesatzungBox.AutoSize = False
+        BesatzungBox.Height = reseliche_Einstellungen_PNL.Top - BesatzungBox.Top
 
     End Sub
 

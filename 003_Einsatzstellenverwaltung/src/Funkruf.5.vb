@@ -68,7 +68,9 @@ Partial Public Class Funkruf
             Select Case Argument.ToLower
                 Case "-uninstall"
                     datenbankPWändern(Nothing, True, "AB-EL")
+                    RemoveHandler FormClosing, AddressOf Form_FormClosing
                     Application.Exit()
+                    Exit Sub
                 Case "-admin"
                     Dim K As New Anmelden("Konfigurator", 0) : K.ShowDialog()
                     Adminfenster = K.Result() = "Konfigurator"

@@ -620,17 +620,18 @@ Public Class HauptfensterTests
     End Sub
 
     ''' <summary>
-    ''' MAIN-23: Menü›Nachschlagewerk›Checklist: a ticked item without the leader's vehicle is
-    ''' refused; with it, each item writes its log row and the checklist row, the crew is entered,
-    ''' and closing is allowed once the four items are done.
+    ''' MAIN-23: Menü›Nachschlagewerk›Checklist shows all its items; a ticked item without the
+    ''' leader's vehicle is refused; with it, each item writes its log row and the checklist row,
+    ''' the crew is entered, and closing is allowed once the four items are done.
     ''' </summary>
     <Fact>
     Public Sub Checkliste_hakt_ab_und_trägt_die_Besatzung_ein()
         Einsatz_offen()
         Wert("INSERT INTO Funktion (Funktion) VALUES ('Leiter')")
-        Dim Rot As Color, Zu As Boolean, Schließbar As Boolean
+        Dim Rot As Color, Zu As Boolean, Schließbar As Boolean, Sichtbar As Boolean
         Antwort = Sub(f As Form)
                       Dim c As Checklist = f
+                      Sichtbar = c.BesatzungBox.Bottom <= c.reseliche_Einstellungen_PNL.Top
                       c.LeitstelleinformiertCB.Checked = True
                       Zu = Not c.LeitstelleinformiertCB.Checked
                       Rot = c.Funkruf_TXT.BackColor
@@ -645,6 +646,7 @@ Public Class HauptfensterTests
                   End Sub
         Hauptfenster.ChecklistToolStripMenuItem.PerformClick()
         Assert.Empty(Ausnahmen)
+        Assert.True(Sichtbar, "Die Besatzung verdeckt den ersten Punkt")
         Assert.True(Zu)
         Assert.Equal(Hauptfenster.Pflichtfeldhinweisrot, Rot)
         Assert.True(Schließbar)
