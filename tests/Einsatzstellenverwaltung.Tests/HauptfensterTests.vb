@@ -46,14 +46,24 @@ Public Class HauptfensterTests
 
     ''' <summary>
     ''' MAIN-05: Verwaltung›Disponentenwechsel shows the dispatchers readable and hands the radio log
-    ''' over to the one chosen, in a new role; choosing the same dispatcher and role again is refused.
+    ''' over to the one chosen, in a new role, once their own password is given (a wrong one is
+    ''' refused); choosing the same dispatcher and role again is refused.
     ''' </summary>
     <Fact>
     Public Sub Disponentenwechsel_übergibt_das_Protokoll()
         Starten()
-        Wert("INSERT INTO Disponent (Name, Kürzel, Funktion) VALUES ('Anna Muster', 'AM', 'S2')")
-        Dim Kürzel As Integer
+        Wert("INSERT INTO Disponent (Name, Kürzel, Funktion, Passwort) VALUES ('Anna Muster', 'AM', 'S2', 'Florian')")
+        Dim Kürzel As Integer, Fehlversuch As Boolean
         Antwort = Sub(f As Form)
+                      If TypeOf f Is Dispologin Then
+                          Dim l As Dispologin = f
+                          l.PasswordTextBox.Text = "florian"
+                          l.OK.PerformClick()
+                          Fehlversuch = l.Visible
+                          l.PasswordTextBox.Text = "Florian"
+                          l.OK.PerformClick()
+                          Return
+                      End If
                       Dim d As Dispowechsel = f
                       ' Ordered by name: Anna Muster, externer Disponent.
                       Kürzel = Tinte(d.Disponenten_DGV, 2, 1)
@@ -63,12 +73,19 @@ Public Class HauptfensterTests
                   End Sub
         Hauptfenster.DisponentenwechselToolStripMenuItem.PerformClick()
         Assert.True(Kürzel > 0, "Kürzel ""ext"" nicht zu sehen")
+        Assert.True(Fehlversuch)
+        Assert.Contains("Login fehlgeschlagen", Hinweise())
         Assert.Equal("Dispo: AM", Hauptfenster.Dispo_LBL.Text)
         Assert.Equal("S2", Wert("SELECT letzte_Funktion FROM Disponent WHERE Name = 'Anna Muster'"))
         Assert.Equal(1L, Wert("SELECT COUNT(*) FROM Funktion WHERE Funktion = 'S2'"))
         Assert.Equal("externer Disponent ( Leiter ) übergibt Protokollierung an Anna Muster ( S2 )", Wert("SELECT Meldung FROM [1] WHERE Typ = 'Info'"))
         Dim Offen As Boolean
         Antwort = Sub(f As Form)
+                      If TypeOf f Is Dispologin Then
+                          DirectCast(f, Dispologin).PasswordTextBox.Text = "Florian"
+                          DirectCast(f, Dispologin).OK.PerformClick()
+                          Return
+                      End If
                       Dim d As Dispowechsel = f
                       Klicken(d.Disponenten_DGV, d.Disponenten_DGV.GetCellDisplayRectangle(1, 0, False))
                       d.Auswählen_BTN.PerformClick()
