@@ -158,9 +158,9 @@ Public Class Server
     End Function
 
     Private Sub LogfileImportierenToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles LogfileImportierenToolStripMenuItem.Click
-        If File.Exists(Application.StartupPath & "\Serverlog.log") = True Then
+        If File.Exists(Environment.CurrentDirectory & "\Serverlog.log") = True Then
             Server_Meldungen_LV.Items.Clear()
-            Dim lines As String() = IO.File.ReadAllLines(Application.StartupPath & "\Serverlog.log")
+            Dim lines As String() = IO.File.ReadAllLines(Environment.CurrentDirectory & "\Serverlog.log")
             For Each line As String In lines
                 Server_Meldungen_LV.Items.Add(line)
             Next

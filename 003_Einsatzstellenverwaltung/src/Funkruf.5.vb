@@ -143,7 +143,8 @@ Partial Public Class Funkruf
                     ' Server anmachen!
                     If userinput(0) = "2" Then
                         If Process.GetProcessesByName("Einsatzstellenverwaltung Server").Count = 0 Then
-                            Process.Start(Application.StartupPath & "\Einsatzstellenverwaltung Server.exe")
+                            ' Mono finds the server's .exe.config (its binding redirects) only under a path with "/".
+                            Process.Start(IO.Path.Combine(Application.StartupPath, "Einsatzstellenverwaltung Server.exe"))
                             Thread.Sleep(5000)
                         End If
                     End If
@@ -442,10 +443,11 @@ Partial Public Class Funkruf
     Sub set_benutzermodus(_benutzermodus As benutzermodus, Optional IP As String = "127.0.0.1")
         Select Case _benutzermodus
             Case benutzermodus.Server
-
+                DB_IP = IP
                 If IO.File.Exists(Application.StartupPath & "\Einsatzstellenverwaltung Server.exe") Then
                     If Process.GetProcessesByName("Einsatzstellenverwaltung Server").Count = 0 Then
-                        Process.Start(Application.StartupPath & "\Einsatzstellenverwaltung Server.exe")
+                        ' Mono finds the server's .exe.config (its binding redirects) only under a path with "/".
+                        Process.Start(IO.Path.Combine(Application.StartupPath, "Einsatzstellenverwaltung Server.exe"))
                     End If
                     Nutzermodus_icon.Image = My.Resources.server
                     Nutzermodus_icon.ToolTipText = "Benutzersystem: Mehrbenutzer" & vbNewLine & "Anwendungsform: Server"
@@ -458,6 +460,7 @@ Partial Public Class Funkruf
                 End If
 
             Case benutzermodus.Client
+                DB_IP = IP
                 Nutzermodus_icon.Image = My.Resources.multi
                 Nutzermodus_icon.ToolTipText = "Benutzersystem: Mehrbenutzer" & vbNewLine & "Anwendungsform: Anwender"
                 DB_Connect(True)

@@ -236,9 +236,9 @@ Partial Public Class Funkruf
     End Sub
 
     Private Sub ClientToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ClientToolStripMenuItem.Click
-        ' The stored "IP" setting is the default. Cancel in InputBox returns an empty string,
+        ' The stored server address ("ip-adresse") is the default. Cancel in InputBox returns an empty string,
         ' which is passed on as the address.
-        Me.set_benutzermodus(benutzermodus.Client, InputBox("IP des Server:", "IP eingeben", XML_Verarbeitung.XML_lesen("IP", False)))
+        Me.set_benutzermodus(benutzermodus.Client, InputBox("IP des Server:", "IP eingeben", XML_Verarbeitung.XML_lesen("ip-adresse", False)))
     End Sub
 
     Private Sub ServerToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ServerToolStripMenuItem.Click
@@ -452,7 +452,9 @@ Partial Public Class Funkruf
                 Me.Invoke(New Datenbank_Befehl(AddressOf Befehl_auswerten), {streamr_DB.ReadLine})
             Catch ex As Exception
                 If Not db_thread.ThreadState = Threading.ThreadState.AbortRequested Then
-                    DB_Connect(True)
+                    ' Mono's WinForms breaks (and crashes) when this thread shows the message boxes
+                    ' of DB_Connect beside the UI thread's message loop: they run on the UI thread.
+                    Me.Invoke(New Action(Sub() DB_Connect(True)))
                 End If
             End Try
         End While

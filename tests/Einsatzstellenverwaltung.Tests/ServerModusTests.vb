@@ -1,0 +1,278 @@
+Imports System.Net.Sockets
+Imports Einsatzstellenverwaltung
+Imports Programm = Einsatzstellenverwaltung.My.MyProject
+
+''' <summary>
+''' The client's user modes against the relay server: discovery, hand-over at the start, the relay
+''' connection, every relay line, the switch at runtime and the server's KICK.
+''' </summary>
+Public Class ServerModusTests
+    Inherits Umgebung
+
+    ''' <summary>
+    ''' SRV-10, SRV-11, SRV-12 (SRV-02, SRV-03 from the client): the Start dialog as client refuses
+    ''' Weiter without an address and lists the server announced on the LAN; the station then hands
+    ''' the server its multi-user database and the incident, opens that database and is on the relay.
+    ''' </summary>
+    <Fact>
+    Public Sub Client_findet_den_Server_und_übernimmt_Datenbank_und_Einsatz()
+        Dim server = ServerTests.Server_starten()
+        Try
+            XML_Verarbeitung.XML_Speichern("Pfadmb", Datenbankdatei)
+            Dim Gefunden As String = Nothing, Gelb As Boolean
+            Als_Mehrbenutzer_starten(Sub(s As Start)
+                                         s.AnwendungsformCB.Text = "Anwender ( Client )"
+                                         s.BTN_Weiter.PerformClick()
+                                         Gelb = s.IPAdressetxt.BackColor = Color.Yellow
+                                         ServerTests.Warten(Function() s.IPAdressetxt.Items.Count > 0, 15)
+                                         Gefunden = s.IPAdressetxt.Text
+                                         ' The server is this machine: the station reaches it on 127.0.0.1.
+                                         s.IPAdressetxt.Text = "127.0.0.1"
+                                     End Sub)
+            Assert.True(Gelb)
+            Assert.StartsWith(My.Computer.Name & " (", Gefunden)
+            Assert.Empty(Ausnahmen)
+            Dim H As Funkruf = Programm.Forms.Funkruf
+            Assert.Equal("127.0.0.1", H.DB_IP)
+            Assert.Contains("Anwendungsform: Anwender", H.Nutzermodus_icon.ToolTipText)
+            Assert.Contains("Data Source=" & Datenbankdatei & ";", Funkruf.con_text)
+            Assert.Equal(Datenbankdatei, Netzwerk.Server_sync("127.0.0.1", Netzwerk.Data.get_Database))
+            Assert.Equal("AB-EL", XML_Verarbeitung.XML_DECode(Netzwerk.Server_sync("127.0.0.1", Netzwerk.Data.get_Password)))
+            Assert.Equal("1", Netzwerk.Server_sync("127.0.0.1", Netzwerk.Data.get_Einsatz))
+            Dim Station As New Station("Station_B (Funker)")
+            Assert.Equal("/u " & Funkruf.Dispo_Name & " (Leiter)§Station_B (Funker)§", Station.Zeile())
+        Finally
+            Programm.Forms.Funkruf.db_disconnect()
+            ServerTests.Server_beenden(server)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' SRV-11, SRV-12 in server mode (SRV-01 started by a client): the Start dialog's "Server"
+    ''' starts the server program beside the client, hands it the database and connects to it.
+    ''' </summary>
+    <Fact>
+    Public Sub Servermodus_startet_den_Server_und_verbindet()
+        XML_Verarbeitung.XML_Speichern("Pfadmb", Datenbankdatei)
+        Try
+            Als_Mehrbenutzer_starten(Sub(s As Start) s.AnwendungsformCB.Text = "Server")
+            Assert.Empty(Ausnahmen)
+            Dim H As Funkruf = Programm.Forms.Funkruf
+            Assert.Contains("Anwendungsform: Server", H.Nutzermodus_icon.ToolTipText)
+            Assert.Equal(Datenbankdatei, Netzwerk.Server_sync("127.0.0.1", Netzwerk.Data.get_Database))
+            Assert.Equal("1", Netzwerk.Server_sync("127.0.0.1", Netzwerk.Data.get_Einsatz))
+            Dim Station As New Station("Station_B (Funker)")
+            Assert.Equal("/u " & Funkruf.Dispo_Name & " (Leiter)§Station_B (Funker)§", Station.Zeile())
+        Finally
+            Programm.Forms.Funkruf.db_disconnect()
+            ' The server program that the client started (Mono names every such process "mono").
+            Dim exe = Path.Combine(Application.StartupPath, "Einsatzstellenverwaltung Server.exe")
+            For Each p In Process.GetProcesses().Where(Function(x) File.Exists("/proc/" & x.Id & "/cmdline") AndAlso File.ReadAllText("/proc/" & x.Id & "/cmdline").Contains(exe))
+                ServerTests.Server_beenden(p)
+            Next
+            File.Delete(Path.Combine(Environment.CurrentDirectory, "Serverlog.log"))
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' SRV-15, SRV-13, SRV-14, SRV-04: a single-user station switches to client through its status
+    ''' bar (a mistyped address first: it asks twice whether to retry and stays alone). Each line of the
+    ''' relay table that it sends reaches the other station (the test) and comes back through the
+    ''' server, where it raises its refresh. "EXIT" over the relay and then the Einzelanwender item
+    ''' end the client mode; alone, a line is evaluated at once.
+    ''' </summary>
+    <Fact>
+    Public Sub Jede_Relayzeile_erreicht_die_andere_Station_und_frischt_auf()
+        Dim server = ServerTests.Server_starten()
+        Try
+            Starten()
+            Dim H As Funkruf = Programm.Forms.Funkruf
+            Dim Gehört As New List(Of String)
+            AddHandler H.Update_Einsätze, Sub() Gehört.Add("Einsätze")
+            AddHandler H.Update_Fahrzeug, Sub(x) Gehört.Add("Fahrzeug " & x)
+            AddHandler H.Update_Fahrzeuge, Sub() Gehört.Add("Fahrzeuge")
+            AddHandler H.Update_Event_Funkprotokoll, Sub() Gehört.Add("Funkprotokoll")
+            AddHandler H.Update_Event_Einsatzkräfte, Sub() Gehört.Add("Einsatzkräfte")
+            AddHandler H.Update_Event_Meldungen, Sub() Gehört.Add("Meldungen")
+            AddHandler H.Update_Event_Patienten, Sub(x) Gehört.Add("Patienten")
+            AddHandler H.Update_Event_Betroffene, Sub(x) Gehört.Add("Betroffene")
+            AddHandler H.Update_Event_Atemschutzüberwachung, Sub() Gehört.Add("Atemschutz")
+            AddHandler H.Update_Event_Karte, Sub() Gehört.Add("Karte")
+            AddHandler H.Update_Event_Verbrauch, Sub(x, y) Gehört.Add("Verbrauch")
+            AddHandler H.Update_Event_Hunde, Sub() Gehört.Add("Hunde")
+            AddHandler H.Update_Event_Taucher, Sub() Gehört.Add("Taucher")
+            AddHandler H.add_sprechwunsch, Sub() Gehört.Add("Sprechwunsch " & String.Join(",", Funkruf.status_5.Select(Function(p) p.Key & "=" & p.Value)))
+            AddHandler H.Update_Event_Wecker, Sub() Gehört.Add("Wecker")
+            AddHandler H.Update_Event_Telefonbuch, Sub() Gehört.Add("Telefonbuch")
+            AddHandler H.Update_Sanitätswachdienst, Sub() Gehört.Add("Sanitätswachdienst")
+            AddHandler H.Update_Stoffinfo, Sub() Gehört.Add("Stoffinfo")
+            Dim Allein = Sub()
+                             Gehört.Clear()
+                             H.DB_Update_Senden("Hunde")
+                             Assert.Equal({"Hunde"}, Gehört)
+                         End Sub
+
+            Dim Station As New Station("Station_B (Funker)")
+            Assert.Equal("/u Station_B (Funker)§", Station.Zeile())
+            Client_wählen("192.168.0.999")
+            Allein()
+            XML_Verarbeitung.XML_Speichern("ip-adresse", "127.0.0.1")
+            Client_wählen(Nothing)
+            Assert.Contains("Anwendungsform: Anwender", H.Nutzermodus_icon.ToolTipText)
+            Assert.Equal("/u Station_B (Funker)§" & Funkruf.Dispo_Name & " (Leiter)§", Station.Zeile())
+            Dim Liste = {"Station_B (Funker)", Funkruf.Dispo_Name & " (Leiter)"}
+            ServerTests.Warten(Function() Liste.SequenceEqual(If(Funkruf.Userliste, New List(Of String))), 20)
+            Assert.Equal(Liste, Funkruf.Userliste)
+
+            Dim Tabelle As New Dictionary(Of String, String()) From {
+                {"einsatzlisteladen", {"Einsätze"}},
+                {"Fahrzeug$HLF 1;RTW 2", {"Fahrzeug HLF 1;RTW 2"}},
+                {"fahrzeugübersicht/funkprotokoll", {"Funkprotokoll", "Fahrzeuge", "Einsätze"}},
+                {"funkprotokoll", {"Funkprotokoll"}},
+                {"einsatzkräfte", {"Einsatzkräfte"}},
+                {"meldungenlesen", {"Meldungen"}},
+                {"patientenladen", {"Patienten"}},
+                {"betroffeneladen", {"Betroffene"}},
+                {"atemschutzüberwachung", {"Atemschutz"}},
+                {"Lagekarte", {"Karte"}},
+                {"Verbrauch", {"Verbrauch"}},
+                {"Hunde", {"Hunde"}},
+                {"Taucher", {"Taucher"}},
+                {"Status5$HLF 1$False$12:34", {"Sprechwunsch HLF 1=12:34"}},
+                {"Sprechwunsch_abgearbeitet$HLF 1", {"Sprechwunsch "}},
+                {"Wecker", {"Wecker"}},
+                {"Telefonbuch", {"Telefonbuch"}},
+                {"Sanitätswachdienst", {"Sanitätswachdienst"}},
+                {"Stoffinfo", {"Stoffinfo"}}}
+            For Each z In Tabelle
+                Gehört.Clear()
+                H.DB_Update_Senden(z.Key)
+                Assert.Equal(z.Key, Station.Zeile())
+                ServerTests.Warten(Function() Gehört.Count >= z.Value.Length, 20)
+                Assert.Equal(z.Value, Gehört)
+            Next
+            H.DB_Update_Senden("MANV3")
+            Assert.Equal("MANV3", Station.Zeile())
+            ServerTests.Warten(Function() H.Infofeld.Text <> "", 20)
+            Assert.Equal("M A N V 3", H.Infofeld.Text)
+            H.DB_Update_Senden("Wecker_global$7")
+            Assert.Equal("Wecker_global$7", Station.Zeile())
+            ServerTests.Warten(Function() Application.OpenForms.OfType(Of Wecker_alarm).Any(), 20)
+            Assert.Single(Application.OpenForms.OfType(Of Wecker_alarm))
+
+            ' "EXIT", as the server sends it when it shuts down, over the relay.
+            Station.Senden("EXIT")
+            Assert.Equal("EXIT", Station.Zeile())
+            ServerTests.Warten(Function() H.Nutzermodus_icon.ToolTipText.Contains("Einzelnutzer"), 20)
+            Allein()
+            Client_wählen(Nothing)
+            Assert.StartsWith("/u ", Station.Zeile())
+            H.EinzelanwenderToolStripMenuItem.PerformClick()
+            Assert.Contains("Einzelnutzer", H.Nutzermodus_icon.ToolTipText)
+            Allein()
+            Assert.Empty(Ausnahmen)
+        Finally
+            Programm.Forms.Funkruf.db_disconnect()
+            ServerTests.Server_beenden(server)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' SRV-05, SRV-14: the server's window removes the client's user ("Benutzer entfernen" from the
+    ''' user list's menu, which a right-click beside any user does not offer); the client gets KICK and
+    ''' turns single-user.
+    ''' </summary>
+    <Fact>
+    Public Sub Server_entfernt_den_Client_der_Einzelanwender_wird()
+        Starten()
+        Dim H As Funkruf = Programm.Forms.Funkruf
+        Dim S = ServerTests.Serverfenster_öffnen()
+        Try
+            XML_Verarbeitung.XML_Speichern("ip-adresse", "127.0.0.1")
+            Client_wählen(Nothing)
+            ServerTests.Warten(Function() S.user_LV.Items.Count = 1, 20)
+            Assert.Equal(Funkruf.Dispo_Name & " (Leiter)", S.user_LV.Items(0).Text)
+            Dim Rechtsklick = Sub() GetType(Control).GetMethod("OnMouseUp", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(S.user_LV, {New MouseEventArgs(MouseButtons.Right, 1, 5, 5, 0)})
+            Rechtsklick()
+            Assert.Null(S.user_LV.ContextMenuStrip)
+            S.user_LV.Items(0).Selected = True
+            Rechtsklick()
+            Assert.Same(S.USER_CMS, S.user_LV.ContextMenuStrip)
+            S.BenutzerEntfernenToolStripMenuItem.PerformClick()
+            Assert.Empty(S.user_LV.Items)
+            Assert.EndsWith(Funkruf.Dispo_Name & " (Leiter) wurde vom Server entfernt", S.Server_Meldungen_LV.Items.Cast(Of ListViewItem).Last().Text)
+            ServerTests.Warten(Function() H.Nutzermodus_icon.ToolTipText.Contains("Einzelnutzer"), 20)
+            Assert.Contains("Einzelnutzer", H.Nutzermodus_icon.ToolTipText)
+            Assert.Empty(Ausnahmen)
+        Finally
+            Programm.Forms.Funkruf.db_disconnect()
+            ServerTests.Serverfenster_schließen(S)
+        End Try
+    End Sub
+
+    ''' <summary>The status bar's Client item; the address box is answered with Adresse (Nothing: as offered).</summary>
+    Private Sub Client_wählen(Adresse As String)
+        Antwort = Sub(f As Form)
+                      If Adresse IsNot Nothing Then f.Controls.OfType(Of TextBox).Single().Text = Adresse
+                      CType(f.AcceptButton, Button).PerformClick()
+                  End Sub
+        Programm.Forms.Funkruf.ClientToolStripMenuItem.PerformClick()
+        Antwort = Nothing
+    End Sub
+
+    ''' <summary>
+    ''' The start in multi-user mode: the test lifts the demo's single-user gate in the Start
+    ''' dialog (the program never does), Wahl chooses the form; then the dispatcher and the
+    ''' incident as Umgebung.Starten gives them.
+    ''' </summary>
+    Private Sub Als_Mehrbenutzer_starten(Wahl As Action(Of Start))
+        Antwort = Sub(f As Form)
+                      If TypeOf f Is Start Then
+                          Dim s As Start = f
+                          s.mehrbenutzersystemRB.Enabled = True
+                          s.mehrbenutzersystemRB.Checked = True
+                          Wahl(s)
+                          s.BTN_Weiter.PerformClick()
+                      ElseIf TypeOf f Is Dispowechsel Then
+                          Dim d As Dispowechsel = f
+                          Klicken(d.Disponenten_DGV, d.Disponenten_DGV.GetCellDisplayRectangle(1, 0, False))
+                          d.Funktion_CB.Text = "Leiter"
+                          d.Auswählen_BTN.PerformClick()
+                      ElseIf TypeOf f Is Einsatz Then
+                          Einsatz_anlegen()
+                          DirectCast(f, Einsatz).Einsatzwählen_RB.Checked = True
+                          DirectCast(f, Einsatz).erstellenWählen_BTN.PerformClick()
+                      Else
+                          f.Close()
+                      End If
+                  End Sub
+        Try
+            Programm.Forms.Funkruf.Show()
+        Catch ex As ObjectDisposedException
+            Ausnahmen.Add(ex)
+        End Try
+        Antwort = Nothing
+    End Sub
+
+    ''' <summary>The other station: a plain TCP client on the relay that reads without stopping the windows.</summary>
+    Private Class Station
+        Private ReadOnly Lesen As StreamReader, Schreiben As StreamWriter
+
+        Public Sub New(Name As String)
+            Dim c = ServerTests.Verbinden(Name)
+            Lesen = New StreamReader(c.GetStream())
+            Schreiben = New StreamWriter(c.GetStream()) With {.AutoFlush = True}
+        End Sub
+
+        Public Function Zeile() As String
+            Dim t = Lesen.ReadLineAsync()
+            ServerTests.Warten(Function() t.IsCompleted, 20)
+            If Not t.IsCompleted Then Throw New TimeoutException("Die Station hat keine Zeile erhalten.")
+            Return t.Result
+        End Function
+
+        Public Sub Senden(Zeile As String)
+            Schreiben.WriteLine(Zeile)
+        End Sub
+    End Class
+End Class
