@@ -68,6 +68,7 @@ Public Class Server
                               End Sub)
 
                     connections.Remove(con)
+                    Userlist()
                     Exit While
                 End If
 
@@ -93,6 +94,7 @@ Public Class Server
                               End Sub)
                     LOG(DateTime.Now.ToString("HH:mm:ss") & " " & con.nick & " verlässt den Server.")
                     connections.Remove(con)
+                    Userlist()
                 End If
                 Exit While
             End Try
@@ -123,6 +125,7 @@ Public Class Server
                         Server_Meldungen_LV.Items.Add(DateTime.Now.ToString("HH:mm:ss") & " " & nick & " wurde vom Server entfernt")
                         farbe()
                         LOG(DateTime.Now.ToString("HH:mm:ss") & " " & nick & " wurde vom Server entfernt")
+                        Userlist()
                         Exit For
                     Catch
 

@@ -165,11 +165,13 @@ Public Class ServerModusTests
             Assert.Equal("EXIT", Station.Zeile())
             ServerTests.Warten(Function() H.Nutzermodus_icon.ToolTipText.Contains("Einzelnutzer"), 20)
             Allein()
+            Assert.Equal("/u Station_B (Funker)§", Station.Zeile())
             Client_wählen(Nothing)
-            Assert.StartsWith("/u ", Station.Zeile())
+            Assert.Equal("/u Station_B (Funker)§" & Funkruf.Dispo_Name & " (Leiter)§", Station.Zeile())
             H.EinzelanwenderToolStripMenuItem.PerformClick()
             Assert.Contains("Einzelnutzer", H.Nutzermodus_icon.ToolTipText)
             Allein()
+            Assert.Equal("/u Station_B (Funker)§", Station.Zeile())
             Assert.Empty(Ausnahmen)
         Finally
             Programm.Forms.Funkruf.db_disconnect()
@@ -178,9 +180,9 @@ Public Class ServerModusTests
     End Sub
 
     ''' <summary>
-    ''' SRV-05, SRV-14: the server's window removes the client's user ("Benutzer entfernen" from the
-    ''' user list's menu, which a right-click beside any user does not offer); the client gets KICK and
-    ''' turns single-user.
+    ''' SRV-05, SRV-14, SRV-04: the server's window removes the client's user ("Benutzer entfernen" from
+    ''' the user list's menu, which a right-click beside any user does not offer); the client gets KICK
+    ''' and turns single-user, the other station gets the new user list.
     ''' </summary>
     <Fact>
     Public Sub Server_entfernt_den_Client_der_Einzelanwender_wird()
@@ -192,6 +194,8 @@ Public Class ServerModusTests
             Client_wählen(Nothing)
             ServerTests.Warten(Function() S.user_LV.Items.Count = 1, 20)
             Assert.Equal(Funkruf.Dispo_Name & " (Leiter)", S.user_LV.Items(0).Text)
+            Dim Station As New Station("Station_B (Funker)")
+            Assert.Equal("/u " & Funkruf.Dispo_Name & " (Leiter)§Station_B (Funker)§", Station.Zeile())
             Dim Rechtsklick = Sub() GetType(Control).GetMethod("OnMouseUp", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(S.user_LV, {New MouseEventArgs(MouseButtons.Right, 1, 5, 5, 0)})
             Rechtsklick()
             Assert.Null(S.user_LV.ContextMenuStrip)
@@ -199,8 +203,10 @@ Public Class ServerModusTests
             Rechtsklick()
             Assert.Same(S.USER_CMS, S.user_LV.ContextMenuStrip)
             S.BenutzerEntfernenToolStripMenuItem.PerformClick()
-            Assert.Empty(S.user_LV.Items)
+            Assert.Equal("Station_B (Funker)", S.user_LV.Items.Cast(Of ListViewItem).Single().Text)
             Assert.EndsWith(Funkruf.Dispo_Name & " (Leiter) wurde vom Server entfernt", S.Server_Meldungen_LV.Items.Cast(Of ListViewItem).Last().Text)
+            ' The other station learns that the client has gone.
+            Assert.Equal("/u Station_B (Funker)§", Station.Zeile())
             ServerTests.Warten(Function() H.Nutzermodus_icon.ToolTipText.Contains("Einzelnutzer"), 20)
             Assert.Contains("Einzelnutzer", H.Nutzermodus_icon.ToolTipText)
             Assert.Empty(Ausnahmen)
