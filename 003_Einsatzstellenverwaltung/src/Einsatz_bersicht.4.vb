@@ -66,6 +66,9 @@ Partial Public Class Einsatzübersicht
             table.Locale = System.Globalization.CultureInfo.InvariantCulture
             dataAdapter_FZ.Fill(table)
             BindingSource_Fahrzeuge.DataSource = table
+            ' Mono's DataGridView makes no columns when the list of its BindingSource is replaced: bind it anew.
+            DGV_Fahrzeuge.DataSource = Nothing
+            DGV_Fahrzeuge.DataSource = BindingSource_Fahrzeuge
 
             ' Resize the master DataGridView columns to fit the newly loaded Data.
             DGV_Fahrzeuge.AutoResizeColumns(

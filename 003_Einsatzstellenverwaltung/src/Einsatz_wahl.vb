@@ -265,7 +265,7 @@ Public Class Einsatz_wahl
 
     End Sub
 
-    Private Sub neuerEinsatzBTN_Click(sender As Object, e As EventArgs)
+    Private Sub neuerEinsatzBTN_Click(sender As Object, e As EventArgs) Handles neuerEinsatzBTN.Click
         Dim NR As Integer = 1
 
         Try
@@ -301,7 +301,7 @@ Public Class Einsatz_wahl
         Me.Close()
     End Sub
 
-    Private Sub erneut_fragen_BTN_Click(sender As Object, e As EventArgs)
+    Private Sub erneut_fragen_BTN_Click(sender As Object, e As EventArgs) Handles erneut_fragen_BTN.Click
         If Fahrzeug <> "Karte" And Fahrzeug <> "Einsatzvorlage" Then
             Fahrzeuge.FMS_Auswertung_ändern(Fahrzeug, "Fragen")
         End If
@@ -309,7 +309,7 @@ Public Class Einsatz_wahl
 
     End Sub
 
-    Private Sub Timer_abbrechen_LBL_Click(sender As Object, e As EventArgs)
+    Private Sub Timer_abbrechen_LBL_Click(sender As Object, e As EventArgs) Handles Timer_abbrechen_LBL.Click
         Uhrzeittimer.Stop()
         ' Zeit keeps its value, but no further tick counts it down.
         Uhrzeittimer.Enabled = False
@@ -318,7 +318,7 @@ Public Class Einsatz_wahl
 
     End Sub
 
-    Private Sub CBX_Alle_FZ_dieser_Einsatz_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub CBX_Alle_FZ_dieser_Einsatz_CheckedChanged(sender As Object, e As EventArgs) Handles CBX_Alle_FZ_dieser_Einsatz.CheckedChanged
         Me.für_alle_übernehmen = CBX_Alle_FZ_dieser_Einsatz.Checked
     End Sub
     Public Property für_alle_übernehmen As Boolean

@@ -882,7 +882,8 @@ Public Class Voranmeldung
             sonstige_TXT.Enabled = True
         Else
             sonstige_TXT.Enabled = False
-            sonstige_TXT.Text = Nothing
+            ' Mono raises TextChanged also when an empty box is emptied again, which would call this handler without end.
+            If sonstige_TXT.Text <> "" Then sonstige_TXT.Text = Nothing
         End If
     End Sub
     Private Sub Eintreffentxt_TextChanged(sender As Object, e As EventArgs) Handles Eintreffenzeit_TXT.TextChanged

@@ -194,7 +194,7 @@ Public Class aendern
         End If
     End Sub
 
-    Private Sub Einsatzliste_ColumnClick(ByVal sender As Object, ByVal e As ColumnClickEventArgs)
+    Private Sub Einsatzliste_ColumnClick(ByVal sender As Object, ByVal e As ColumnClickEventArgs) Handles Einsatzliste.ColumnClick
         ' Determine whether the column is the same as the last column clicked.
         If e.Column = cmpFileListViewComparer.SortColumn Then
             ' Reverse the current sort direction for this column.

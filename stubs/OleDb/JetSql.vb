@@ -279,7 +279,7 @@ Namespace Global.System.Data.OleDb
                 End If
             Next
             If bits.Count > 0 Then
-                Befehl(s, "UPDATE [" & tabelle & "] SET " & String.Join(", ", bits.Select(Function(b) b & " = CASE WHEN " & b & " IS NULL OR lower(" & b & ") IN ('0', 'false', '') THEN 0 ELSE -1 END")) &
+                Befehl(s, "UPDATE [" & tabelle & "] SET " & String.Join(", ", bits.Select(Function(b) b & " = CASE WHEN " & b & " IS NULL OR lower(trim(" & b & ")) IN ('0', 'false', '') THEN 0 ELSE -1 END")) &
                     " WHERE " & String.Join(" OR ", bits.Select(Function(b) b & " IS NULL OR " & b & " NOT IN (0, -1)")))
             End If
             For Each d As String In daten

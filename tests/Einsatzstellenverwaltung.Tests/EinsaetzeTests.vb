@@ -1,0 +1,324 @@
+Imports Einsatzstellenverwaltung
+Imports Programm = Einsatzstellenverwaltung.My.MyProject
+
+''' <summary>
+''' Incidents, situation reports, the radio log and messages, pre-hospital notifications, the
+''' medical-standby board, reminders, announcements, the telephone and the phone book (INC-01 to
+''' INC-58). Each test begins with the database brought to the program's version, incident 1 made
+''' through Create_Einsatz and chosen, and a dispatcher "Max Muster" (MM, Leiter) at the desk.
+''' </summary>
+Public Class EinsaetzeTests
+    Inherits Umgebung
+
+    ''' <summary>The database as the first test made it, copied for the next ones.</summary>
+    Private Shared ReadOnly Vorlage As String = Path.Combine(Path.GetTempPath(), "EinsaetzeTests.mdb")
+    Private Shared Vorlage_fertig As Boolean = False
+
+    Public Sub New()
+        Verbinden()
+        If Vorlage_fertig Then
+            File.Copy(Vorlage, Datenbankdatei, True)
+        Else
+            Call New Datenbank().DB_Update()
+            ' Three vehicles of the station, copied into the incident's own list when it is made.
+            Wert("INSERT INTO Funkruf (Funkruf, Typ, BOS, Status, Stadt) VALUES ('Florian 1/44-1', 'LF', 'Feuerwehr', '2', 'Musterstadt'), ('Rotkreuz 1/83-1', 'RTW', 'Rettungsdienst', '2', 'Musterstadt'), ('Florian 1/11-1', 'ELW', 'Feuerwehr', '2', 'Musterstadt')")
+            Einsatz_anlegen()
+            File.Copy(Datenbankdatei, Vorlage, True)
+            Vorlage_fertig = True
+        End If
+        Variable.Einsatz_aktuell = "1"
+        Funkruf.Dispo_Name = "Max Muster"
+        Funkruf.Dispo_Kürzel = "MM"
+        Funkruf.Dispo_Funktion = "Leiter"
+    End Sub
+
+    ''' <summary>A further incident as the incident dialog makes it.</summary>
+    Private Shared Sub Anlegen(Nummer As String, Straße As String, Ort As String, Beginn As String)
+        Call New Create_Einsatz With {._Con = Funkruf.con_text, .ENR = Nummer, .Straße = Straße, .Ort = Ort, .Anfangzeit = Beginn,
+            .Einsatzleiter = "unbekannt", .Wetter = "Regen", .Alarmstichwort = "undefinierties Alarmstichwort", .Disponent = "MM", .Lat = "", .Lng = "", .koord_abfrage = False}.create()
+    End Sub
+
+    ''' <summary>A sub-incident of incident 1.</summary>
+    Private Shared Sub Untereinsatz(ENR As Integer, Status As String, Fahrzeuge As String, Straße As String, Optional Ende As String = "")
+        Wert("INSERT INTO [1_Einsatz] (ENR, Straße, Ort, Priorität, Aufgabe, Alarmstichwort, Fahrzeuge, Anfang, Ende, Status, Einsatzart, EVT) VALUES (" & ENR & ", '" & Straße & "', 'Musterstadt', 'mittel', 'Brand', 'B2', '" & Fahrzeuge & "', '01.03.2024 08:00', '" & Ende & "', '" & Status & "', 'Einsatz', '')")
+    End Sub
+
+    ''' <summary>A module tab of the main window (get_Usercontrol) in a window of its own, shown.</summary>
+    Private Shared Function Modul(Of T As Control)(Steuerelement As T) As T
+        Dim f As New Form With {.Size = New Size(1200, 800)}
+        Steuerelement.Dock = DockStyle.Fill
+        f.Controls.Add(Steuerelement)
+        f.Show()
+        Application.DoEvents()
+        Return Steuerelement
+    End Function
+
+    ''' <summary>Raises an event of a control as Windows Forms does (its protected On… method).</summary>
+    Private Shared Sub Auslösen(c As Object, Methode As String, e As EventArgs)
+        c.GetType().GetMethod(Methode, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance, Nothing, {e.GetType()}, Nothing).Invoke(c, {e})
+    End Sub
+
+    ''' <summary>Drops text (the drag payload) onto a row of a grid, or below its rows (Zeile -1).</summary>
+    Private Shared Sub Ablegen(Liste As DataGridView, Zeile As Integer, Text As String)
+        Dim Punkt As Point = Liste.PointToScreen(New Point(5, Liste.Height - 5))
+        If Zeile >= 0 Then Punkt = Liste.PointToScreen(Liste.GetCellDisplayRectangle(1, Zeile, False).Location + New Size(5, 5))
+        Auslösen(Liste, "OnDragDrop", New DragEventArgs(New DataObject(DataFormats.StringFormat, Text), 0, Punkt.X, Punkt.Y, DragDropEffects.Copy, DragDropEffects.Copy))
+    End Sub
+
+    ''' <summary>The column 0 values of the rows of a grid.</summary>
+    Private Shared Function Spalte0(Liste As DataGridView) As String()
+        Return Liste.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).Select(Function(r) r.Cells(0).Value.ToString()).ToArray()
+    End Function
+
+    ''' <summary>The texts of the notices (Info_Dialog) open now.</summary>
+    Private Shared Function Hinweise() As List(Of String)
+        Return Application.OpenForms.OfType(Of Info_Dialog).Select(Function(i) i.Info_LBL.Text).ToList()
+    End Function
+
+    ''' <summary>INC-01: the incident dialog lists every incident; choosing none is refused, a double-click chooses; the server's incident alone is offered.</summary>
+    <Fact>
+    Public Sub Einsatz_wählen()
+        Anlegen("2", "Bahnhofstraße 5", "Neustadt", "02.03.2024 10:15")
+        Dim Dialog As New Einsatz("", False)
+        Dialog.Show()
+        Dialog.Einsatzwählen_RB.Checked = True
+        Assert.Equal(2, Dialog.Einsatzliste_LV.Items.Count)
+        Dialog.Einsatzliste_LV.SelectedItems.Clear()
+        Dialog.erstellenWählen_BTN.PerformClick()
+        Assert.Contains("Einsatz wählen", Hinweise())
+        Dim Zeile As ListViewItem = Dialog.Einsatzliste_LV.Items.Cast(Of ListViewItem).Single(Function(i) i.Text = "Bahnhofstraße 5")
+        Zeile.Selected = True
+        Dialog.Einsatzliste_LV.GetType().GetMethod("OnMouseDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Dialog.Einsatzliste_LV, {New MouseEventArgs(MouseButtons.Left, 2, 5, 5, 0)})
+        Assert.Equal("2", Dialog.Result())
+        Dim Server As New Einsatz("2", False)
+        Server.Show()
+        Assert.Equal({"2"}, Server.Einsatzliste_LV.Items.Cast(Of ListViewItem).Select(Function(i) i.SubItems(3).Text))
+    End Sub
+
+    ''' <summary>INC-03: the header of the incident is changed in both tables, logged and shown in the main window; a wrong end time is refused.</summary>
+    <Fact>
+    Public Sub Einsatzdaten_ändern()
+        Dim Dialog As New aendern(1)
+        Dialog.Show()
+        Application.DoEvents()
+        Assert.Equal("Hauptstraße 1", Dialog.StraßeTXT.Text)
+        Dialog.StraßeTXT.Text = "Lindenweg 7"
+        Dialog.ort.Text = "Altdorf"
+        Dialog.EL.Text = "Schmidt"
+        Dialog.ebeginn.Text = "01.03.2024 08:30"
+        Dialog.eende.Text = "01.03.2024 25:00"
+        Dialog.übernehmen.PerformClick()
+        Assert.Contains("Bitte eine vollständige Zeitangabe (Datum/Uhrzeit) Eingeben!", Hinweise())
+        Assert.Equal("Hauptstraße 1", Wert("SELECT Straße FROM Einsatz"))
+        Dialog.eende.Text = "01.03.2024 12:00"
+        Dialog.Koordinaten_ermitteln_CB.Checked = False
+        Dialog.übernehmen.PerformClick()
+        Assert.Equal(0L, Wert("SELECT koord_abfrage FROM Einsatz"))
+        Assert.Equal("Lindenweg 7", Wert("SELECT Straße FROM Einsatz"))
+        Assert.Equal("Schmidt", Wert("SELECT Einsatzleiter FROM Einsatz"))
+        Assert.Equal("01.03.2024 12:00", Wert("SELECT Einsatzende FROM Einsatz"))
+        Assert.Equal("Altdorf", Wert("SELECT Ort FROM [1_Einsatz] WHERE ENR = 0"))
+        Assert.Equal("Einsatzdaten geändert", Wert("SELECT Meldung FROM [1]"))
+        Assert.Equal("EST: Lindenweg 7 Altdorf", Programm.Forms.Funkruf.EST_LBL.Text)
+    End Sub
+
+    ''' <summary>INC-04: a logged-in user sees every incident, sorts them by a column and deletes another one with the role password; its tables and rows are gone.</summary>
+    <Fact>
+    Public Sub Einsatz_löschen()
+        Anlegen("2", "Bahnhofstraße 5", "Neustadt", "02.03.2024 10:15")
+        Programm.Forms.Funkruf.angemeldet = True
+        Dim Dialog As New aendern(1)
+        Antwort = Sub(f As Form)
+                      Dim a As Anmelden = f
+                      a.Kennwort_TXT.Text = "Einsatzleitung"
+                      a.OK_BTN.PerformClick()
+                  End Sub
+        Dialog.Show()
+        Application.DoEvents()
+        Assert.True(Dialog.Löschen.Visible)
+        For Each Reihe In {({"Hauptstraße 1", "Bahnhofstraße 5"}), ({"Bahnhofstraße 5", "Hauptstraße 1"})}
+            Dialog.Einsatzliste.GetType().GetMethod("OnColumnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Dialog.Einsatzliste, {New ColumnClickEventArgs(0)})
+            Assert.Equal(Reihe, Dialog.Einsatzliste.Items.Cast(Of ListViewItem).Select(Function(i) i.Text))
+        Next
+        Dialog.Einsatzliste.Items.Cast(Of ListViewItem).Single(Function(i) i.SubItems(3).Text = "2").Selected = True
+        Dialog.Löschen.PerformClick()
+        Assert.Empty(Ausnahmen)
+        Assert.Contains("Einsatz gelöscht", Hinweise())
+        Assert.Equal(0L, Wert("SELECT COUNT(*) FROM Einsatz WHERE Einsatznummer = 2"))
+        Assert.Equal(0L, Wert("SELECT COUNT(*) FROM sqlite_master WHERE name LIKE '2%'"))
+        Assert.Equal(1L, Wert("SELECT COUNT(*) FROM Adminlog WHERE Info LIKE '%Bahnhofstraße 5 Neustadt gelöscht'"))
+    End Sub
+
+    ''' <summary>INC-05: the overview lists the main incident and the sub-incidents by status, the vehicles with their filters; the search box selects a vehicle, its double-click selects its incident.</summary>
+    <Fact>
+    Public Sub Einsatzübersicht_Listen()
+        Untereinsatz(1, "offen", "", "Am Markt 1")
+        Untereinsatz(2, "läuft", "Florian 1/44-1", "Am Markt 2")
+        Untereinsatz(3, "abgeschlossen", "", "Am Markt 3", "01.03.2024 09:00")
+        Wert("UPDATE [1_Fahrzeuge] SET Status = '3' WHERE Funkruf = 'Florian 1/44-1'")
+        Dim Ü = Modul(New Einsatzübersicht)
+        Assert.Equal({"0"}, Spalte0(Ü.DGV_Haupteinsatzlst))
+        Assert.Equal({"1"}, Spalte0(Ü.DGV_Einsatzoffenlst))
+        Assert.Equal({"2"}, Spalte0(Ü.DGV_Einsatzlaeuftlst))
+        Assert.Equal({"3"}, Spalte0(Ü.DGV_Einsatzabgeschlossenlst))
+        Assert.Equal(Color.Yellow, Ü.DGV_Einsatzlaeuftlst.Rows(0).Cells(0).Style.BackColor)
+        Assert.Equal({"Florian 1/11-1", "Florian 1/44-1", "Rotkreuz 1/83-1"}, Spalte0(Ü.DGV_Fahrzeuge))
+        Ü.Nur_FZ_über2_CB.Checked = True
+        Assert.Equal({"Florian 1/44-1"}, Spalte0(Ü.DGV_Fahrzeuge))
+        Ü.Nur_FZ_über2_CB.Checked = False
+        Ü.Fahrzeugfilter_CB.Text = "Florian 1/44-1"
+        Auslösen(Ü.Fahrzeugfilter_CB, "OnKeyDown", New KeyEventArgs(Keys.Return))
+        Assert.Equal("Florian 1/44-1", Ü.DGV_Fahrzeuge.SelectedRows(0).Cells(0).Value)
+        Auslösen(Ü.DGV_Fahrzeuge, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 2, 5, 5, 0))
+        Assert.Equal("2", Ü.DGV_Einsatzlaeuftlst.SelectedRows(0).Cells(0).Value)
+    End Sub
+
+    ''' <summary>INC-06: the overview's timer warns of a running incident without units.</summary>
+    <Fact>
+    Public Sub Einsatz_ohne_Fahrzeug_Warnung()
+        Untereinsatz(1, "läuft", "", "Am Markt 1")
+        Dim Ü = Modul(New Einsatzübersicht)
+        Assert.Empty(Ausnahmen)
+        Assert.True(Ü.Einsatztimer.Enabled)
+        Ü.GetType().GetMethod("Einsatztimer_Tick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Ü, {Ü.Einsatztimer, EventArgs.Empty})
+        Assert.Contains("Laufender Einsatz ohne Fahrzeug.", Hinweise())
+    End Sub
+
+    ''' <summary>INC-07: an incident dragged into another list gets that status; running needs units; closing asks the end time.</summary>
+    <Fact>
+    Public Sub Einsatzstatus_durch_Ziehen()
+        Untereinsatz(1, "offen", "", "Am Markt 1")
+        Untereinsatz(2, "offen", "Florian 1/44-1", "Am Markt 2")
+        Dim Ü = Modul(New Einsatzübersicht)
+        Ablegen(Ü.DGV_Einsatzlaeuftlst, -1, "%1")
+        Assert.Equal("offen", Wert("SELECT Status FROM [1_Einsatz] WHERE ENR = 1"))
+        Ablegen(Ü.DGV_Einsatzlaeuftlst, -1, "%2")
+        Assert.Equal({"2"}, Spalte0(Ü.DGV_Einsatzlaeuftlst))
+        Antwort = Sub(f As Form)
+                      Dim u As Uhrzeit = f
+                      u.ZeitTXT.Text = "10:45"
+                      u.DatumTXT.Text = "01.03.2024"
+                      u.übernhemenBTN.PerformClick()
+                  End Sub
+        Ablegen(Ü.DGV_Einsatzabgeschlossenlst, -1, "%2")
+        Assert.Equal("abgeschlossen", Wert("SELECT Status FROM [1_Einsatz] WHERE ENR = 2"))
+        Assert.Equal("01.03.2024 10:45", Wert("SELECT Ende FROM [1_Einsatz] WHERE ENR = 2"))
+        Assert.Equal({"2"}, Spalte0(Ü.DGV_Einsatzabgeschlossenlst))
+        Assert.Equal(2L, Wert("SELECT COUNT(*) FROM [1] WHERE Typ = 'Einsatzmeldung' AND Verweis = 'Einsatzbearbeitung2'"))
+    End Sub
+
+    ''' <summary>INC-08: vehicles dragged onto an incident are assigned to it and to the main incident; not to a closed one.</summary>
+    <Fact>
+    Public Sub Fahrzeuge_durch_Ziehen_zuordnen()
+        Untereinsatz(1, "offen", "", "Am Markt 1")
+        Untereinsatz(2, "abgeschlossen", "", "Am Markt 2", "01.03.2024 09:00")
+        Dim Ü = Modul(New Einsatzübersicht)
+        Ablegen(Ü.DGV_Einsatzoffenlst, 0, "$Florian 1/44-1$Rotkreuz 1/83-1$")
+        Assert.Equal("Florian 1/44-1,Rotkreuz 1/83-1", Wert("SELECT Fahrzeuge FROM [1_Einsatz] WHERE ENR = 1"))
+        Assert.Contains("Florian 1/44-1", Wert("SELECT Fahrzeuge FROM [1_Einsatz] WHERE ENR = 0").ToString())
+        Ablegen(Ü.DGV_Einsatzabgeschlossenlst, 0, "$Florian 1/11-1$")
+        Assert.Equal("", Wert("SELECT Fahrzeuge FROM [1_Einsatz] WHERE ENR = 2"))
+        Assert.Equal("Florian 1/44-1,Rotkreuz 1/83-1", Ü.DGV_Einsatzoffenlst.Rows(0).Cells(5).Value)
+    End Sub
+
+    ''' <summary>Lets the message loop run until the condition holds (at most 20 s), for work that the program hands to a thread of its own.</summary>
+    Private Shared Sub Warten(Bis As Func(Of Boolean))
+        Dim Ende As Date = Date.Now.AddSeconds(20)
+        Do Until Bis() OrElse Date.Now > Ende
+            Application.DoEvents()
+        Loop
+    End Sub
+
+    ''' <summary>INC-09: status 2 chosen from the vehicle menu for two vehicles takes them out of their incident, logs and stores their status.</summary>
+    <Fact>
+    Public Sub Fahrzeugstatus_aus_der_Übersicht()
+        Untereinsatz(1, "läuft", "Florian 1/44-1", "Am Markt 1")
+        Wert("UPDATE [1_Fahrzeuge] SET Status = '4', Standort = 'EST 1' WHERE Funkruf = 'Florian 1/44-1'")
+        Dim Ü = Modul(New Einsatzübersicht)
+        For Each r As DataGridViewRow In Ü.DGV_Fahrzeuge.Rows
+            r.Selected = r.Index < 2
+        Next
+        Ü.Einsatz_Status2TSMI.PerformClick()
+        Warten(Function() Wert("SELECT COUNT(*) FROM [1_Status]").Equals(2L) AndAlso Ü.DGV_Fahrzeuge.Rows(1).Cells(2).Value.Equals("2"))
+        Assert.Equal("", Wert("SELECT Fahrzeuge FROM [1_Einsatz] WHERE ENR = 1"))
+        Assert.Equal("Wache", Wert("SELECT Standort FROM [1_Fahrzeuge] WHERE Funkruf = 'Florian 1/44-1'"))
+        Assert.Equal(1L, Wert("SELECT COUNT(*) FROM [1] WHERE Typ = 'Status' AND Meldung = 'Florian 1/44-1 sendet Status 2' AND ENR = '1'"))
+        Assert.Equal("2", Ü.DGV_Fahrzeuge.Rows(1).Cells(2).Value)
+    End Sub
+
+    ''' <summary>INC-10: a location typed into the vehicle menu is logged and stored for each selected vehicle; an empty one is refused.</summary>
+    <Fact>
+    Public Sub Fahrzeugstandort_aus_der_Übersicht()
+        Dim Ü = Modul(New Einsatzübersicht)
+        For Each r As DataGridViewRow In Ü.DGV_Fahrzeuge.Rows
+            r.Selected = r.Index < 2
+        Next
+        Auslösen(Ü.Einsatz_StandortändernTSTB, "OnKeyDown", New KeyEventArgs(Keys.Return))
+        Assert.Contains("Bitte Standort eintragen", Hinweise())
+        Ü.Einsatz_StandortändernTSTB.Text = "Gerätehaus Nord"
+        Auslösen(Ü.Einsatz_StandortändernTSTB, "OnKeyDown", New KeyEventArgs(Keys.Return))
+        Assert.Equal(2L, Wert("SELECT COUNT(*) FROM [1_Fahrzeuge] WHERE Standort = 'Gerätehaus Nord'"))
+        Assert.Equal(1L, Wert("SELECT COUNT(*) FROM [1] WHERE Typ = 'Standort' AND Meldung = 'Florian 1/44-1 sendet Standort Gerätehaus Nord'"))
+    End Sub
+
+    ''' <summary>
+    ''' INC-12: status 3 for two vehicles without incident asks for the incident once (the box "for all" ticked);
+    ''' both are assigned and the open incident starts. In the FMS question mode the countdown can be stopped, and
+    ''' "ask again" keeps the question mode.
+    ''' </summary>
+    <Fact>
+    Public Sub Einsatz_wählen_für_Fahrzeuge()
+        Untereinsatz(1, "offen", "", "Am Markt 1")
+        Untereinsatz(2, "offen", "", "Am Markt 2")
+        Dim Ü = Modul(New Einsatzübersicht)
+        For Each r As DataGridViewRow In Ü.DGV_Fahrzeuge.Rows
+            r.Selected = r.Index < 2
+        Next
+        Dim Gefragt As Integer = 0
+        Antwort = Sub(f As Form)
+                      Dim w As Einsatz_wahl = f
+                      Gefragt += 1
+                      w.CBX_Alle_FZ_dieser_Einsatz.Checked = True
+                      Klicken(w.DGV_Einsatzliste, w.DGV_Einsatzliste.GetCellDisplayRectangle(1, 1, False))
+                      w.hinzufügenBTN.PerformClick()
+                  End Sub
+        Ü.Einsatz_Status3TSMI.PerformClick()
+        Warten(Function() Wert("SELECT COUNT(*) FROM [1_Status]").Equals(2L))
+        Assert.Equal(1, Gefragt)
+        Assert.Equal("Florian 1/44-1,Florian 1/11-1", Wert("SELECT Fahrzeuge FROM [1_Einsatz] WHERE ENR = 1"))
+        Assert.Equal("läuft", Wert("SELECT Status FROM [1_Einsatz] WHERE ENR = 1"))
+        Dim Frage As New Einsatz_wahl("Rotkreuz 1/83-1", True, "Fragen", "", "")
+        Frage.Show()
+        Assert.True(Frage.Uhrzeittimer.Enabled)
+        Auslösen(Frage.Timer_abbrechen_LBL, "OnClick", EventArgs.Empty)
+        Assert.False(Frage.Uhrzeittimer.Enabled)
+        Frage.erneut_fragen_BTN.PerformClick()
+        Assert.Equal("Fragen", Wert("SELECT FMSAuswertung FROM [1_Fahrzeuge] WHERE Funkruf = 'Rotkreuz 1/83-1'"))
+        Assert.False(Frage.Visible)
+    End Sub
+
+    ''' <summary>INC-11: the vehicle menu of the overview offers the notification for ambulances, sets the FMS evaluation and opens the forms for feedback, messages, reminder and pre-notification; a situation report needs an assigned vehicle.</summary>
+    <Fact>
+    Public Sub Fahrzeugmenü_der_Übersicht()
+        XML_Verarbeitung.XML_Speichern("voranmeldungRD", True)
+        XML_Verarbeitung.XML_Speichern("lagemeldung", True)
+        Dim Ü = Modul(New Einsatzübersicht)
+        Ü.DGV_Fahrzeuge.Rows(2).Selected = True
+        Ü.Einsatz_FahrzeugStrip.Show(Ü, Point.Empty)
+        Assert.True(Ü.Einsatz_VoranmeldungAufnehmenTSMI.Available)
+        Assert.True(Ü.Einsatz_LagemeldungendungAufnehmenTSMI.Available)
+        Ü.FMS_NeinToolStripMenuItem.PerformClick()
+        Assert.Equal("nein", Wert("SELECT FMSAuswertung FROM [1_Fahrzeuge] WHERE Funkruf = 'Rotkreuz 1/83-1'"))
+        Ü.Einsatz_FahrzeugStrip.Close()
+        Ü.Einsatz_FahrzeugStrip.Show(Ü, Point.Empty)
+        Assert.Equal("FMS Auswertung: nein", Ü.FMSToolStripMenuItem.Text)
+        Ü.Einsatz_LagemeldungendungAufnehmenTSMI.PerformClick()
+        Assert.Contains("Fahrzeug nicht eingeteilt oder Einsatz abgeschlossen", Hinweise())
+        For Each Eintrag In {Ü.Einsatz_VoranmeldungAufnehmenTSMI, Ü.RückmeldungToolStripMenuItem, Ü.Einsatz_FunksprücheMarkierenTSMI, Ü.WeckerToolStripMenuItem}
+            Eintrag.PerformClick()
+        Next
+        Dim Offen = Application.OpenForms.Cast(Of Form).Select(Function(x) x.GetType().Name).ToList()
+        Assert.Empty(Ausnahmen)
+        Assert.Subset(Offen.ToHashSet(), {"Voranmeldung", "Rückmeldung", "Funkmeldungen", "Wecker_anlegen"}.ToHashSet())
+    End Sub
+End Class
