@@ -105,6 +105,8 @@ Class Einsätze_drucken
     Private Sub m_PrintDoc_PrintPage(ByVal sender As Object, ByVal e As PrintPageEventArgs) Handles m_PrintDoc.PrintPage
         m_intPageWidth = e.Graphics.VisibleClipBounds.Width
         m_intPageHeight = e.Graphics.VisibleClipBounds.Height
+        ' Mono gives a printer's Graphics no visible bounds (0 x 0): the page is then the margin bounds and their margins.
+        If m_intPageHeight = 0 Then m_intPageWidth = e.MarginBounds.Right + e.MarginBounds.Left : m_intPageHeight = e.MarginBounds.Bottom + e.MarginBounds.Top
 
         Dim Einsatzinfo As String
 

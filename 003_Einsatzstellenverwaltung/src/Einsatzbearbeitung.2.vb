@@ -202,7 +202,8 @@ Partial Public Class Einsatzbearbeitung
             ' The symbol gets image key f.ToString and image index f, and f is also stored as
             ' subitem 1. The lookup at 261 reads that subitem back as the key for saved
             ' entries.
-            List_Vorlage_schäden.Images.Add(f.ToString, Image.FromFile(_Datei))
+            ' Mono's image loader takes the path as it is, without MONO_IOMAP's \ to /: the path is given with /.
+            List_Vorlage_schäden.Images.Add(f.ToString, Image.FromFile(_Datei.Replace("\", "/")))
             Schäden_Filter_CB.Items.Add(_dateiname)
             Vorlage_Schäden_LV.Items.Add(
             New ListViewItem(_dateiname, f)).SubItems.Add(f.ToString)
@@ -301,7 +302,7 @@ Partial Public Class Einsatzbearbeitung
                 For Each datei As String In ww
 
                     Dim _img As Image
-                    _img = Image.FromFile(datei)
+                    _img = Image.FromFile(datei.Replace("\", "/"))
 
                     ' x is both the image key and the image index, and it counts across all
                     ' vehicles so each item points at its own picture.

@@ -541,7 +541,8 @@ Partial Public Class Einsatzbearbeitung
         ' Vehicles in the unit's available grid that are still assigned are moved back to the free
         ' list. They are recorded in alte_fz as released from this operation.
         For Each Zeile_Bereitschaft As DataGridViewRow In Fahrzeugliste_Bereitschaft_DGV.Rows
-            For Each Zeile_zugeteilt As DataGridViewRow In Fahrzeuge_zugeteilt_DGV.Rows
+            ' Mono's row collection refuses to go on after a row was removed: the rows are walked as a list.
+            For Each Zeile_zugeteilt As DataGridViewRow In Fahrzeuge_zugeteilt_DGV.Rows.Cast(Of DataGridViewRow).ToList()
                 If Zeile_zugeteilt.Cells(0).Value.ToString = Zeile_Bereitschaft.Cells(0).Value.ToString Then
                     alte_fz.Add(Zeile_Bereitschaft.Cells(0).Value.ToString)
                     Fahrzeugliste_DGV.Rows.Add(Zeile_Bereitschaft.Cells(0).Value, Zeile_Bereitschaft.Cells(1).Value, Zeile_Bereitschaft.Cells(2).Value, "-", "-", "-", "-", "-", "-", "-")
@@ -559,7 +560,7 @@ Partial Public Class Einsatzbearbeitung
             If ist_zugeteilt = False Then
                 alte_fz.Remove(Zeile_Bereitschaft.Cells(0).Value.ToString)
                 Fahrzeuge_zugeteilt_DGV.Rows.Add(Zeile_Bereitschaft.Cells(0).Value, Zeile_Bereitschaft.Cells(1).Value, Zeile_Bereitschaft.Cells(2).Value, "-", "-", "-", "-", "-", "-", "-", "Fahrzeug")
-                For Each Fahrzeuge_Zeile As DataGridViewRow In Fahrzeugliste_DGV.Rows
+                For Each Fahrzeuge_Zeile As DataGridViewRow In Fahrzeugliste_DGV.Rows.Cast(Of DataGridViewRow).ToList()
                     If Fahrzeuge_Zeile.Cells(0).Value.ToString = Zeile_Bereitschaft.Cells(0).Value.ToString Then Fahrzeugliste_DGV.Rows.Remove(Fahrzeuge_Zeile)
                 Next
             End If

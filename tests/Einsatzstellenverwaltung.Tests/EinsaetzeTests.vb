@@ -22,6 +22,7 @@ Public Class EinsaetzeTests
             Call New Datenbank().DB_Update()
             ' Three vehicles of the station, copied into the incident's own list when it is made.
             Wert("INSERT INTO Funkruf (Funkruf, Typ, BOS, Status, Stadt) VALUES ('Florian 1/44-1', 'LF', 'Feuerwehr', '2', 'Musterstadt'), ('Rotkreuz 1/83-1', 'RTW', 'Rettungsdienst', '2', 'Musterstadt'), ('Florian 1/11-1', 'ELW', 'Feuerwehr', '2', 'Musterstadt')")
+            Wert("INSERT INTO Alarmstichworte (Alarmstichwort) VALUES ('B2'), ('TH1')")
             Einsatz_anlegen()
             File.Copy(Datenbankdatei, Vorlage, True)
             Vorlage_fertig = True
@@ -38,9 +39,10 @@ Public Class EinsaetzeTests
             .Einsatzleiter = "unbekannt", .Wetter = "Regen", .Alarmstichwort = "undefinierties Alarmstichwort", .Disponent = "MM", .Lat = "", .Lng = "", .koord_abfrage = False}.create()
     End Sub
 
-    ''' <summary>A sub-incident of incident 1.</summary>
+    ''' <summary>A sub-incident of incident 1 with its lock row, as the incident editor stores them.</summary>
     Private Shared Sub Untereinsatz(ENR As Integer, Status As String, Fahrzeuge As String, Straße As String, Optional Ende As String = "")
         Wert("INSERT INTO [1_Einsatz] (ENR, Straße, Ort, Priorität, Aufgabe, Alarmstichwort, Fahrzeuge, Anfang, Ende, Status, Einsatzart, EVT) VALUES (" & ENR & ", '" & Straße & "', 'Musterstadt', 'mittel', 'Brand', 'B2', '" & Fahrzeuge & "', '01.03.2024 08:00', '" & Ende & "', '" & Status & "', 'Einsatz', '')")
+        Wert("INSERT INTO [1_Gesperrt] (ID, Status) VALUES ('Einsatzbearbeitung" & ENR & "', 0)")
     End Sub
 
     ''' <summary>A module tab of the main window (get_Usercontrol) in a window of its own, shown.</summary>
@@ -320,5 +322,175 @@ Public Class EinsaetzeTests
         Dim Offen = Application.OpenForms.Cast(Of Form).Select(Function(x) x.GetType().Name).ToList()
         Assert.Empty(Ausnahmen)
         Assert.Subset(Offen.ToHashSet(), {"Voranmeldung", "Rückmeldung", "Funkmeldungen", "Wecker_anlegen"}.ToHashSet())
+    End Sub
+
+    ''' <summary>The text of the next PDF from the printer (CUPS-PDF into ~/PDF) that holds Merkmal; "" after 30 s.</summary>
+    Private Shared Function Gedruckt(Merkmal As String) As String
+        Dim Ordner As String = Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF")
+        Dim Beginn As Date = Date.Now.AddSeconds(-2)
+        Dim Ende As Date = Date.Now.AddSeconds(30)
+        Using Wächter As New FileSystemWatcher(Ordner, "*.pdf")
+            Do
+                For Each Datei In Directory.GetFiles(Ordner, "*.pdf").Where(Function(d) File.GetLastWriteTime(d) >= Beginn)
+                    Dim p As Process = Process.Start(New ProcessStartInfo("pdftotext", "-enc UTF-8 -layout """ & Datei & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True, .StandardOutputEncoding = System.Text.Encoding.UTF8})
+                    Dim Text As String = p.StandardOutput.ReadToEnd()
+                    p.WaitForExit()
+                    If Text.Contains(Merkmal) Then Return Text
+                Next
+                Wächter.WaitForChanged(WatcherChangeTypes.All, 100)
+            Loop Until Date.Now > Ende
+        End Using
+        Return ""
+    End Function
+
+    ''' <summary>INC-13: a logged-in user deletes a closed sub-incident with the role password; it is logged and leaves the list.</summary>
+    <Fact>
+    Public Sub Abgeschlossenen_Untereinsatz_löschen()
+        Untereinsatz(3, "abgeschlossen", "", "Am Markt 3", "01.03.2024 09:00")
+        Programm.Forms.Funkruf.angemeldet = True
+        Dim Ü = Modul(New Einsatzübersicht)
+        Ü.DGV_Einsatzabgeschlossenlst.Rows(0).Selected = True
+        Auslösen(Ü.DGV_Einsatzabgeschlossenlst, "OnMouseUp", New MouseEventArgs(MouseButtons.Right, 1, 5, 5, 0))
+        Assert.True(Ü.EinsatzLöschenToolStripMenuItem.Enabled)
+        Antwort = Sub(f As Form)
+                      Dim a As Anmelden = f
+                      a.Kennwort_TXT.Text = "Einsatzleitung"
+                      a.OK_BTN.PerformClick()
+                  End Sub
+        Ü.EinsatzLöschenToolStripMenuItem.PerformClick()
+        Assert.Equal(0L, Wert("SELECT COUNT(*) FROM [1_Einsatz] WHERE ENR = 3"))
+        Assert.Equal(1L, Wert("SELECT COUNT(*) FROM [1] WHERE Meldung = 'Einsatz: 3 Am Markt 3 Musterstadt gelöscht'"))
+        Assert.Empty(Spalte0(Ü.DGV_Einsatzabgeschlossenlst))
+    End Sub
+
+    ''' <summary>INC-14: the overview prints every incident on the standard printer.</summary>
+    <Fact>
+    Public Sub Einsatzübersicht_drucken()
+        XML_Verarbeitung.XML_Speichern("Standarddrucker", True)
+        Untereinsatz(1, "offen", "Florian 1/44-1", "Druckerweg 14")
+        Dim Ü = Modul(New Einsatzübersicht)
+        Ü.Drucken_BTN.PerformClick()
+        Dim Text As String = Gedruckt("Druckerweg 14")
+        Assert.Empty(Ausnahmen)
+        Assert.Contains("Einsatzort: Hauptstraße 1", Text)
+        Assert.Contains("Haupteinsatz", Text)
+        ' Both rows on one page.
+        Assert.DoesNotContain(vbFormFeed, Text.TrimEnd(vbFormFeed))
+    End Sub
+
+    ''' <summary>The open window of a type (the last one opened).</summary>
+    Private Shared Function Fenster(Of T As Form)() As T
+        Return Application.OpenForms.OfType(Of T).LastOrDefault()
+    End Function
+
+    ''' <summary>
+    ''' INC-15/16/17: a double-click into the open list opens the editor on that incident, loaded and locked; the
+    ''' changed incident is saved, its new status logged and the lock taken away.
+    ''' </summary>
+    <Fact>
+    Public Sub Einsatz_bearbeiten_und_speichern()
+        Untereinsatz(2, "offen", "Florian 1/44-1", "Am Markt 2")
+        Dim Ü = Modul(New Einsatzübersicht)
+        Ü.DGV_Einsatzoffenlst.Rows(0).Selected = True
+        Dim Zelle As Rectangle = Ü.DGV_Einsatzoffenlst.GetCellDisplayRectangle(2, 0, False)
+        Auslösen(Ü.DGV_Einsatzoffenlst, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 2, Zelle.X + 5, Zelle.Y + 5, 0))
+        Dim E As Einsatzbearbeitung = Fenster(Of Einsatzbearbeitung)()
+        Assert.Equal("Am Markt 2", E.Straße_TXT.Text)
+        Assert.Equal({"Florian 1/44-1"}, Spalte0(E.Fahrzeuge_zugeteilt_DGV))
+        Assert.DoesNotContain("Florian 1/44-1", Spalte0(E.Fahrzeugliste_DGV))
+        Assert.Equal(-1L, Wert("SELECT Status FROM [1_Gesperrt] WHERE ID = 'Einsatzbearbeitung2'"))
+        E.Koordinaten_ermitteln_CB.Checked = False
+        E.Aufgabe_txt.Text = "Wasser im Keller"
+        E.Einsatzstatus_CB.Text = "läuft"
+        E.BTNübernehmen.PerformClick()
+        Assert.Equal("Wasser im Keller", Wert("SELECT Aufgabe FROM [1_Einsatz] WHERE ENR = 2"))
+        Assert.Equal("läuft", Wert("SELECT Status FROM [1_Einsatz] WHERE ENR = 2"))
+        Assert.Equal(1L, Wert("SELECT COUNT(*) FROM [1] WHERE Meldung = 'Einsatz: 2 Einsatzstatus auf läuft gesetzt'"))
+        Assert.Equal(0L, Wert("SELECT Status FROM [1_Gesperrt] WHERE ID = 'Einsatzbearbeitung2'"))
+        Assert.False(E.Visible)
+        Assert.Equal({"2"}, Spalte0(Ü.DGV_Einsatzlaeuftlst))
+    End Sub
+
+    ''' <summary>INC-17: a new incident from the overview needs its address; then it is stored with its vehicle, logged and locked.</summary>
+    <Fact>
+    Public Sub Neuen_Untereinsatz_anlegen()
+        Dim Ü = Modul(New Einsatzübersicht)
+        Ü.neuerEinsatz_BTN.PerformClick()
+        Dim E As Einsatzbearbeitung = Fenster(Of Einsatzbearbeitung)()
+        Assert.Equal("1", E.Einsatznummer_TXT.Text)
+        E.Koordinaten_ermitteln_CB.Checked = False
+        E.Prio_CB.Text = "hoch"
+        E.Alarmstichwort_CB.Text = "TH1"
+        E.BTNübernehmen.PerformClick()
+        Assert.Contains("Bitte Eingaben überprüfen", Hinweise())
+        E.Straße_TXT.Text = "Bachgasse 3"
+        E.Einsatzort_txt.Text = "Musterstadt"
+        E.Fahrzeugliste_DGV.Rows.Cast(Of DataGridViewRow).Single(Function(r) r.Cells(0).Value.Equals("Rotkreuz 1/83-1")).Selected = True
+        E.verschiebenrechts.PerformClick()
+        E.BTNübernehmen.PerformClick()
+        Assert.Equal("Bachgasse 3", Wert("SELECT Straße FROM [1_Einsatz] WHERE ENR = 1"))
+        Assert.Equal("Rotkreuz 1/83-1", Wert("SELECT Fahrzeuge FROM [1_Einsatz] WHERE ENR = 1"))
+        Assert.Equal(1L, Wert("SELECT COUNT(*) FROM [1] WHERE Meldung LIKE 'Einsatz: 1, Musterstadt Bachgasse 3 ( TH1), Status: offen%angelegt'"))
+        Assert.Equal(1L, Wert("SELECT COUNT(*) FROM [1_Gesperrt] WHERE ID = 'Einsatzbearbeitung1'"))
+    End Sub
+
+    ''' <summary>
+    ''' INC-18/19/20/23: in the editor a patient is linked by number (twice is refused), a standby unit's vehicles are
+    ''' taken over and one is released again, a damage is entered with its symbol and deleted, and the reminder
+    ''' opens for this incident; the save stores vehicles and patient.
+    ''' </summary>
+    <Fact>
+    Public Sub Einsatzbearbeitung_Patient_Einheiten_Schaden_Wecker()
+        Dim Zeichen As String = Path.Combine(Application.StartupPath, "zeichen")
+        Try
+            ' The symbol folder as the program's symbol download installs it.
+            For Each Datei In {"einheiten/allgemein/B_Gefahr Schaden/Brand.png", "einheiten/Feuerwehr/LF.png"}
+                Directory.CreateDirectory(Path.GetDirectoryName(Path.Combine(Zeichen, Datei)))
+                Using b As New Bitmap(16, 16)
+                    b.Save(Path.Combine(Zeichen, Datei), Imaging.ImageFormat.Png)
+                End Using
+            Next
+            Untereinsatz(2, "offen", "", "Am Markt 2")
+            Wert("UPDATE [1_Fahrzeuge] SET Bereitschaft = 'Zug 1' WHERE Funkruf LIKE 'Florian%'")
+            Wert("INSERT INTO [1_Patientendokumentation] (PatID, Nachname, Vorname, Geschlecht, Sichtung, Ende) VALUES (17, 'Meier', 'Anna', 'weiblich', '', '')")
+            Dim E As New Einsatzbearbeitung(2)
+            E.Show()
+            E.Koordinaten_ermitteln_CB.Checked = False
+            For i = 1 To 2
+                E.Pat_Nr_CB.Text = "17"
+                Auslösen(E.Pat_Nr_CB, "OnKeyDown", New KeyEventArgs(Keys.Enter))
+            Next
+            Assert.Contains("Patientin Meier , Anna bereits registriert.", Hinweise())
+            Assert.Equal(1, E.Patienten_DGV.RowCount)
+            E.TabControl1.SelectedTab = E.Bereitschaften_TP
+            E.Bereitschaften_CB.SelectedItem = "Zug 1"
+            Assert.Equal(2, E.Fahrzeugliste_Bereitschaft_DGV.RowCount)
+            E.Fahrzeugliste_Bereitschaft_DGV.SelectAll()
+            E.hinzufügen_Bereitschaft_BTN.PerformClick()
+            E.Bereitschaft_übernehmen_BTN.PerformClick()
+            Assert.Equal({"Florian 1/11-1", "Florian 1/44-1"}, Spalte0(E.Fahrzeuge_zugeteilt_DGV).OrderBy(Function(x) x))
+            E.TabControl1.SelectedIndex = 0
+            E.Fahrzeuge_zugeteilt_DGV.Rows(0).Selected = True
+            Dim Zurück As String = Spalte0(E.Fahrzeuge_zugeteilt_DGV)(0)
+            E.verschiebenlinks.PerformClick()
+            Assert.Contains(Zurück, Spalte0(E.Fahrzeugliste_DGV))
+            E.TabControl2.SelectedTab = E.Schadenskonto_TP
+            Assert.Equal({"Brand"}, E.Vorlage_Schäden_LV.Items.Cast(Of ListViewItem).Select(Function(i) i.Text))
+            E.Vorlage_Schäden_LV.Items(0).Selected = True
+            E.Schaden_Name_TXT.Text = "Dachstuhl"
+            E.Schaden_eintragen_BTN.PerformClick()
+            Assert.Equal("Brand", Wert("SELECT Schaden FROM [1_Schäden] WHERE Schadenskonto = '2' AND Bemerkung = 'Dachstuhl'"))
+            E.Schäden_LV.Items(0).Selected = True
+            E.Schaden_Löschen_BTN.PerformClick()
+            Assert.Equal(0L, Wert("SELECT COUNT(*) FROM [1_Schäden]"))
+            E.Wecker_BTN.PerformClick()
+            Assert.NotNull(Fenster(Of Wecker_anlegen)())
+            Dim Bleibt As String = Spalte0(E.Fahrzeuge_zugeteilt_DGV).Single()
+            E.BTNübernehmen.PerformClick()
+            Assert.Equal(Bleibt, Wert("SELECT Fahrzeuge FROM [1_Einsatz] WHERE ENR = 2"))
+            Assert.Equal(Wert("SELECT ID FROM [1_Patientendokumentation]").ToString(), Wert("SELECT Patienten FROM [1_Einsatz] WHERE ENR = 2"))
+        Finally
+            Directory.Delete(Zeichen, True)
+        End Try
     End Sub
 End Class
