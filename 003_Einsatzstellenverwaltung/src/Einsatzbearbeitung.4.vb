@@ -89,6 +89,8 @@ Partial Public Class Einsatzbearbeitung
         ' row.
         zeilen = 1
         Seitenbreite = e.Graphics.VisibleClipBounds.Width
+        ' Mono gives a printer's Graphics no visible bounds (0 x 0): the page width is then the margin bounds and their margins.
+        If Seitenbreite = 0 Then Seitenbreite = e.MarginBounds.Right + e.MarginBounds.Left
 
         With e.Graphics
 

@@ -101,10 +101,9 @@ Partial Public Class Einsatzbearbeitung
 
         If Einsatzstatus_CB.Text = "Haupteinsatz" Or Einsatzstatus_CB.Text = "abgeschlossen" Then
             EinsatzEnde_BTN.Visible = True
-
+            Abschluss_bericht_BTN.Visible = True
         Else
             EinsatzEnde_BTN.Visible = False
-            ' The report button is only hidden here. This method never shows it.
             Abschluss_bericht_BTN.Visible = False
         End If
         ' A closed operation allows no more assignments. The editing tabs are swapped for the

@@ -493,4 +493,75 @@ Public Class EinsaetzeTests
             Directory.Delete(Zeichen, True)
         End Try
     End Sub
+
+    ''' <summary>
+    ''' INC-21: the editor's map button opens the map tab on the incident's coordinate; a coordinate clicked on the
+    ''' map is taken while the editor waits for it; the address of another incident is taken as a template.
+    ''' </summary>
+    <Fact>
+    Public Sub Einsatz_auf_der_Karte_und_Vorlage()
+        XML_Verarbeitung.XML_Speichern("lagekarte", True)
+        Untereinsatz(2, "offen", "", "Am Markt 2")
+        Wert("UPDATE [1_Einsatz] SET Lat = '50,5', Lng = '8,25' WHERE ENR = 2")
+        Dim E As New Einsatzbearbeitung(2)
+        E.Show()
+        E.Karte_BTN.PerformClick()
+        ' The main window is not shown here: its new map tab is shown in a window of its own, and the button used again.
+        Dim Karte As karte = Modul(Programm.Forms.Funkruf.Hauptform.TabPages("Lagekarte").Controls.OfType(Of karte).Single())
+        E.Karte_BTN.PerformClick()
+        Assert.Equal(50.5, Karte.Lagekarte_map.Position.Lat, 3)
+        Assert.Equal(8.25, Karte.Lagekarte_map.Position.Lng, 3)
+        E.AufKoordinateWartenToolStripMenuItem.PerformClick()
+        Assert.Equal("warte auf Koordinate", E.Lat_TXT.Text)
+        Programm.Forms.Funkruf.set_koordinate("50,60000", "8,10000")
+        Assert.Equal("50,60000", E.Lat_TXT.Text)
+        Assert.False(E.AufKoordinateWartenToolStripMenuItem.Checked)
+        E.Einsatz_Vorlage_BTN.PerformClick()
+        Dim Wahl As Einsatz_wahl = Fenster(Of Einsatz_wahl)()
+        Klicken(Wahl.DGV_Einsatzliste, Wahl.DGV_Einsatzliste.GetCellDisplayRectangle(2, 0, False))
+        Wahl.hinzufügenBTN.PerformClick()
+        Assert.Equal("Hauptstraße 1", E.Straße_TXT.Text)
+        Assert.Equal("Musterstadt", E.Einsatzort_txt.Text)
+    End Sub
+
+    ''' <summary>INC-22: the editor saves the incident and prints its record with vehicles and remarks.</summary>
+    <Fact>
+    Public Sub Einsatzbericht_drucken()
+        XML_Verarbeitung.XML_Speichern("Standarddrucker", True)
+        Untereinsatz(2, "läuft", "Florian 1/44-1", "Druckerweg 22")
+        Dim E As New Einsatzbearbeitung(2)
+        E.Show()
+        E.Koordinaten_ermitteln_CB.Checked = False
+        E.Bemerkungen_RTB.Text = "Zufahrt über den Hof"
+        E.Einsatzdrucken_BTN.PerformClick()
+        Dim Text As String = Gedruckt("Druckerweg 22")
+        Assert.Contains("Einsatznummer: 2", Text)
+        Assert.Contains("Florian 1/44-1", Text)
+        Assert.Contains("Zufahrt über den Hof", Text)
+        Assert.Equal("Zufahrt über den Hof", Wert("SELECT Bemerkungen FROM [1_Einsatz] WHERE ENR = 2"))
+    End Sub
+
+    ''' <summary>INC-24: the main incident's editor offers the closing report; it counts incidents, patients and responders and asks the open overview to print.</summary>
+    <Fact>
+    Public Sub Abschlussbericht()
+        Untereinsatz(2, "abgeschlossen", "", "Am Markt 2", "01.03.2024 09:00")
+        Wert("INSERT INTO [1_Patientendokumentation] (PatID, Nachname, Sichtung, Ende) VALUES (1, 'Meier', 'I   | akute, vitale Bedrohung   |  rot', ''), (2, 'Kurz', 'II  | schwer verletzt/erkrankt  | gelb', '')")
+        Dim Druckaufträge As New List(Of String)
+        AddHandler Programm.Forms.Funkruf.Druckanforderung, AddressOf Druckaufträge.Add
+        Programm.Forms.Funkruf.Einsatzübersicht_TSMI.Checked = True
+        Dim E As New Einsatzbearbeitung(0)
+        E.Show()
+        Assert.True(E.Abschluss_bericht_BTN.Visible)
+        E.Abschluss_bericht_BTN.PerformClick()
+        Dim B As Einsatzbericht = Fenster(Of Einsatzbericht)()
+        B.Patienten_CB.Checked = True
+        B.Helfer_CB.Checked = True
+        B.Druck_Einsatzübersicht_CB.Checked = True
+        B.Drucken_BTN.PerformClick()
+        RemoveHandler Programm.Forms.Funkruf.Druckanforderung, AddressOf Druckaufträge.Add
+        Assert.Contains("Einsätze gesamt: 2", B.Einsatzbericht_TXT.Text)
+        Assert.Contains("Pat gesamt: 2" & vbCrLf & "Rot: 1" & vbCrLf & "Gelb: 1", B.Einsatzbericht_TXT.Text)
+        Assert.Contains("Einsatzkräfte gesamt: 0", B.Einsatzbericht_TXT.Text)
+        Assert.Equal({"Einsätze"}, Druckaufträge)
+    End Sub
 End Class
