@@ -56,7 +56,8 @@ Public Class Lagemeldung_Stichwortbearbeitung
         Dim txt As String = Stichwort_TXT.Text
         Dim start As Integer = Stichwort_TXT.SelectionStart
 
-
+        ' Mono's RichTextBox raises TextChanged for every AppendText below, which would rebuild the text without end.
+        RemoveHandler Stichwort_TXT.TextChanged, AddressOf Stichwort_TXT_TextChanged
         Stichwort_TXT.Text = String.Empty
         For i = 0 To txt.Length - 1
             If txt(i) <> "{" AndAlso txt(i) <> "}" Then
@@ -71,6 +72,7 @@ Public Class Lagemeldung_Stichwortbearbeitung
                 End If
             End If
         Next
+        AddHandler Stichwort_TXT.TextChanged, AddressOf Stichwort_TXT_TextChanged
         Stichwort_TXT.SelectionStart = start
     End Sub
 

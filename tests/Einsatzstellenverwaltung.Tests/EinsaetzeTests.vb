@@ -564,4 +564,111 @@ Public Class EinsaetzeTests
         Assert.Contains("Einsatzkräfte gesamt: 0", B.Einsatzbericht_TXT.Text)
         Assert.Equal({"Einsätze"}, Druckaufträge)
     End Sub
+
+    ''' <summary>
+    ''' INC-25/26: a situation report from the top menu needs its reporter; saved, it is logged with its reference
+    ''' and sets the keyword of the incident; of two reports the version list loads the earlier one.
+    ''' </summary>
+    <Fact>
+    Public Sub Lagemeldung_aufnehmen_und_Versionen()
+        Dim L As New Lagemeldung(0, "")
+        L.Show()
+        Dim Melder As String() = {"", "Florian 1/44-1", "Florian 1/11-1"}
+        For i = 0 To 2
+            Dim Von As String = Melder(i)
+            L.Neu_BTN.PerformClick()
+            L.Meldungvon_CB.Text = Von
+            L.Meldungzeit_MB.Text = "10:0" & i & ":00"
+            L.Stichwort_CB.SelectedItem = "TH1"
+            L.verletzt_TXT.Text = "3"
+            L.Lagetext_TXT.Text = "Lage von " & Von
+            L.übernehmen_BTN.PerformClick()
+        Next
+        Assert.Contains("Eingaben überprüfen", Hinweise())
+        Assert.Contains("Lagemeldung erfolgreich gespeichert", Hinweise())
+        Assert.Equal(2L, Wert("SELECT COUNT(*) FROM [1_Lagemeldung] WHERE ENR = 0 AND Verletzte = '3'"))
+        Assert.Equal("TH1", Wert("SELECT Alarmstichwort FROM Einsatz"))
+        Dim Erste As Object = Wert("SELECT MIN(ID) FROM [1_Lagemeldung]")
+        Assert.Equal(1L, Wert("SELECT COUNT(*) FROM [1] WHERE Typ = 'Info' AND Meldung = 'Lagemeldung von Florian 1/44-1 gespeichert' AND Verweis = 'Lagemeldung" & Erste.ToString() & "'"))
+        Assert.Equal(2, L.Lagemeldung_Version_DGV.RowCount)
+        Klicken(L.Lagemeldung_Version_DGV, L.Lagemeldung_Version_DGV.GetCellDisplayRectangle(1, 0, False))
+        Assert.Equal("Florian 1/44-1", L.Meldungvon_CB.Text)
+        Assert.Equal("Lage von Florian 1/44-1", L.Lagetext_TXT.Text)
+    End Sub
+
+    ''' <summary>Answers a text input (InputBox) with the text.</summary>
+    Private Shared Sub Eingeben(f As Form, Text As String)
+        f.Controls.OfType(Of TextBox).Single().Text = Text
+        CType(f.AcceptButton, Button).PerformClick()
+    End Sub
+
+    ''' <summary>
+    ''' INC-27/29: further forces for the situation report: the fire brigade's vehicle types from the incident's list
+    ''' (a missing count is refused), and the police by a text asked for; the counts of patients still on site by
+    ''' triage, of injured and of affected persons taken from their documentation.
+    ''' </summary>
+    <Fact>
+    Public Sub Lagemeldung_Nachforderung_und_Zählungen()
+        Wert("INSERT INTO [1_Patientendokumentation] (ENR, PatID, Sichtung, Ende) VALUES ('0', 1, 'I   | akute, vitale Bedrohung   |  rot', ''), ('0', 2, 'I   | akute, vitale Bedrohung   |  rot', '10:00'), ('0', 3, 'II  | schwer verletzt/erkrankt  | gelb', '')")
+        Wert("INSERT INTO [1_Betroffenendokumentation] (ENR, Nachname, Ende) VALUES ('0', 'A', ''), ('0', 'B', ''), ('0', 'C', '11:00')")
+        Dim L As New Lagemeldung(0, "")
+        L.Show()
+        L.Neu_BTN.PerformClick()
+        Auslösen(L.Feuerwehr_CB, "OnClick", EventArgs.Empty)
+        Dim W As weitere_benötigte_Kräfte = Fenster(Of weitere_benötigte_Kräfte)()
+        Assert.Equal({"ELW", "LF"}, W.Typ_TXT.Items.Cast(Of String).OrderBy(Function(x) x))
+        W.Typ_TXT.Text = "LF"
+        W.Typ_Eintragen_BTN.PerformClick()
+        W.Anzahl_Typ_Txt.Text = "2"
+        W.Typ_TXT.Text = "LF"
+        W.Typ_Eintragen_BTN.PerformClick()
+        W.Text_an_Lagemeldung_BTN.PerformClick()
+        Antwort = Sub(f As Form) Eingeben(f, "Absperrung B7")
+        Auslösen(L.Polizei_CB, "OnClick", EventArgs.Empty)
+        L.Patdoku1_CB.Checked = True
+        Assert.Equal({"1", "1"}, {L.rot1_TXT.Text, L.gelb1_TXT.Text})
+        L.Pat_Doku_CB.Checked = True
+        L.Betr_Doku_CB.Checked = True
+        Assert.Equal({"2", "2"}, {L.verletzt_TXT.Text, L.Betroffene_TXT.Text})
+        Assert.Equal("Weitere Einsatzkräfte Feuerwehr erforderlich:" & vbLf & "2 LF" & vbLf & vbLf & "Weitere Einsatzkräfte Polizei erforderlich:" & vbLf & "Absperrung B7", L.Nachforderung_TXT.Text.Replace(vbCr, ""))
+    End Sub
+
+    ''' <summary>
+    ''' INC-28: a logged-in user adds a category and a text block with a question to the keyword catalogue; the
+    ''' block chosen asks its question and goes into the situation text, its answer into the injured count.
+    ''' </summary>
+    <Fact>
+    Public Sub Stichworte_für_die_Lagemeldung()
+        Programm.Forms.Funkruf.angemeldet = True
+        Dim L As New Lagemeldung(0, "")
+        L.Show()
+        L.Neu_BTN.PerformClick()
+        Antwort = Sub(f As Form)
+                      If TypeOf f Is Lagemeldung_Stichworte Then
+                          Dim S As Lagemeldung_Stichworte = f
+                          S.NeuToolStripMenuItem_TV.PerformClick()
+                          S.TV_Übersicht.SelectedNode = S.TV_Übersicht.Nodes(0)
+                          S.NeuToolStripMenuItem_LV.PerformClick()
+                          S.Stichworte_LV.Items(0).Selected = True
+                          Auslösen(S.Stichworte_LV, "OnItemActivate", EventArgs.Empty)
+                          S.Stichwörter_übertragen_BTN.PerformClick()
+                      ElseIf TypeOf f Is Lagemeldung_Stichwortbearbeitung Then
+                          Dim B As Lagemeldung_Stichwortbearbeitung = f
+                          B.Stichwort_bezeichnung_TXT.Text = "Verletzte"
+                          B.Auswahl_CB.Text = "Verletzte"
+                          B.Einfügen_BTN.PerformClick()
+                          B.Stichwort_TXT.AppendText(" Verletzte.")
+                          B.übernehmen_BTN.PerformClick()
+                      ElseIf f.Text = "" OrElse f.Controls.OfType(Of Label).Any(Function(x) x.Text.StartsWith("Name")) Then
+                          Eingeben(f, "Brand")
+                      Else
+                          Eingeben(f, "4")
+                      End If
+                  End Sub
+        L.Stichworte_BTN.PerformClick()
+        Assert.Equal(1L, Wert("SELECT COUNT(*) FROM Stichworte WHERE Bezeichnung = 'Brand' AND Kategorie = -1 AND Parent = '0'"))
+        Assert.Equal("{Wie viele Verletzte gibt es?} Verletzte.", Wert("SELECT Freitext FROM Stichworte WHERE Bezeichnung = 'Verletzte'"))
+        Assert.Equal("4 Verletzte. ", L.Lagetext_TXT.Text)
+        Assert.Equal("4", L.verletzt_TXT.Text)
+    End Sub
 End Class
