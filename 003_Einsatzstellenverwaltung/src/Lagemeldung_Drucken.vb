@@ -226,7 +226,7 @@ Public Class Lagemeldung_Drucken
             'Stärke ausgeben
             cmd.CommandText = "select * from " + Variable.Einsatz_aktuell + "_Lagemeldung where ID = ?"
             cmd.Parameters.Clear()
-            cmd.Parameters.AddWithValue("@ID", ID)
+            cmd.Parameters.AddWithValue("@ID", row("ID").ToString)
             ' Close comes first because Open throws on a connection that is already open.
             con.Close()
             con.Open()

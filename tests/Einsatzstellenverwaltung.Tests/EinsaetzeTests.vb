@@ -324,7 +324,8 @@ Public Class EinsaetzeTests
         Assert.Subset(Offen.ToHashSet(), {"Voranmeldung", "Rückmeldung", "Funkmeldungen", "Wecker_anlegen"}.ToHashSet())
     End Sub
 
-    ''' <summary>The text of the next PDF from the printer (CUPS-PDF into ~/PDF) that holds Merkmal; "" after 30 s.</summary>
+    ''' <summary>The text of the next PDF from the printer (CUPS-PDF into ~/PDF) that holds Merkmal and was not read before, runs of blanks as one; "" after 30 s.</summary>
+    Private Shared ReadOnly Gelesen As New HashSet(Of String)
     Private Shared Function Gedruckt(Merkmal As String) As String
         Dim Ordner As String = Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF")
         Dim Beginn As Date = Date.Now.AddSeconds(-2)
@@ -335,7 +336,9 @@ Public Class EinsaetzeTests
                     Dim p As Process = Process.Start(New ProcessStartInfo("pdftotext", "-enc UTF-8 -layout """ & Datei & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True, .StandardOutputEncoding = System.Text.Encoding.UTF8})
                     Dim Text As String = p.StandardOutput.ReadToEnd()
                     p.WaitForExit()
-                    If Text.Contains(Merkmal) Then Return Text
+                    ' Runs of blanks (the layout's columns) as one.
+                    Text = System.Text.RegularExpressions.Regex.Replace(Text, " {2,}", " ")
+                    If Text.Contains(Merkmal) AndAlso Gelesen.Add(Datei) Then Return Text
                 Next
                 Wächter.WaitForChanged(WatcherChangeTypes.All, 100)
             Loop Until Date.Now > Ende
@@ -670,5 +673,40 @@ Public Class EinsaetzeTests
         Assert.Equal("{Wie viele Verletzte gibt es?} Verletzte.", Wert("SELECT Freitext FROM Stichworte WHERE Bezeichnung = 'Verletzte'"))
         Assert.Equal("4 Verletzte. ", L.Lagetext_TXT.Text)
         Assert.Equal("4", L.verletzt_TXT.Text)
+    End Sub
+
+    ''' <summary>
+    ''' INC-30: the main menu prints all situation reports, each with the strength of its own time, and the reports of
+    ''' one sub-incident.
+    ''' </summary>
+    <Fact>
+    Public Sub Lagemeldungen_drucken()
+        XML_Verarbeitung.XML_Speichern("Standarddrucker", True)
+        Untereinsatz(1, "offen", "", "Am Markt 1")
+        Dim L As New Lagemeldung(0, "")
+        L.Show()
+        For i = 1 To 3
+            Dim Bericht As String = "Lage " & "ABC"(i - 1)
+            If Bericht = "Lage B" Then Wert("UPDATE Einsatz SET Gesamtstärke = '9'")
+            If Bericht = "Lage C" Then L.Einsatz_CB.SelectedIndex = 1
+            L.Neu_BTN.PerformClick()
+            L.Meldungvon_CB.Text = "Florian 1/44-1"
+            L.Meldungzeit_MB.Text = "10:0" & i & ":00"
+            L.Stichwort_CB.SelectedItem = "B2"
+            L.Lagetext_TXT.Text = Bericht & " Druckprobe 30"
+            L.übernehmen_BTN.PerformClick()
+        Next
+        Dim F As Funkruf = Programm.Forms.Funkruf
+        F.AlleLagemeldungenToolStripMenuItem.PerformClick()
+        Assert.Empty(Ausnahmen)
+        Assert.Equal(3L, Wert("SELECT COUNT(*) FROM [1_Lagemeldung]"))
+        Dim Seiten As String() = Gedruckt("Lage C Druckprobe 30").Split(vbFormFeed)
+        Assert.Contains("Gesamtstärke : 0", Seiten.Single(Function(s) s.Contains("Lage A")))
+        Assert.Contains("Gesamtstärke : 9", Seiten.Single(Function(s) s.Contains("Lage B")))
+        F.MeldungenToolStripMenuItem.PerformClick()
+        F.UntereinsätzeToolStripMenuItem.DropDownItems.Cast(Of ToolStripItem).Single(Function(i) i.Tag.Equals("1")).PerformClick()
+        Dim Untereinsatz1 As String = Gedruckt("Lage C Druckprobe 30")
+        Assert.Contains("Lage C", Untereinsatz1)
+        Assert.DoesNotContain("Lage A", Untereinsatz1)
     End Sub
 End Class
