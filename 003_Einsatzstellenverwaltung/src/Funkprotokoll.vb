@@ -610,7 +610,8 @@ Public Class Funkprotokoll
                 Dim Datum As String = ""
                 Dim tage As String = ""
 
-                For Each row As DataGridViewRow In Meldungen_DGV.Rows
+                ' Mono's row collection refuses to go on after the day rows were inserted: the rows are walked as a list.
+                For Each row As DataGridViewRow In Meldungen_DGV.Rows.Cast(Of DataGridViewRow).ToList()
 
                     ' In VB a string equals Nothing when it is empty, so colouring needs farbig
                     ' and a non-empty ELFZ. Later checks overwrite BackColor: a message to the

@@ -709,4 +709,42 @@ Public Class EinsaetzeTests
         Assert.Contains("Lage C", Untereinsatz1)
         Assert.DoesNotContain("Lage A", Untereinsatz1)
     End Sub
+
+    ''' <summary>
+    ''' INC-31/32/33: the radio log tab shows a message entered with Enter (sender and receiver alike are refused);
+    ''' the message is corrected (a new row in its time, the old one marked) and deleted (marked), its details shown;
+    ''' the filter panel counts the rows by type.
+    ''' </summary>
+    <Fact>
+    Public Sub Funkprotokoll_eintragen_ändern_löschen()
+        Meldung_Funkptrotokoll_eintragen("Florian 1/11-1", "Leitstelle", "Florian 1/11-1 sendet Status 3", "01.03.2024 08:00:00", "MM", "Status", "", False)
+        Dim P = Modul(New Funkprotokoll)
+        P.rufvon_CB.Text = "Florian 1/44-1"
+        P.rufan_CB.Text = "Florian 1/44-1"
+        P.Funkspruch.Text = "Lage erkundet"
+        Auslösen(P.Funkspruch, "OnKeyDown", New KeyEventArgs(Keys.Return))
+        Assert.Contains("""Von"" und ""An"" identisch", Hinweise())
+        P.rufan_CB.Text = "Leitstelle"
+        Auslösen(P.Funkspruch, "OnKeyDown", New KeyEventArgs(Keys.Return))
+        ' The tab loads the log in the background and shows it a second later; the rows that mark a change of day have no ID.
+        Dim Lädt As Reflection.FieldInfo = GetType(Funkprotokoll).GetField("EtbLoadQueed", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        Warten(Function() Not CBool(Lädt.GetValue(P)) AndAlso P.Meldungen_DGV.Rows.Cast(Of DataGridViewRow).Count(Function(r) r.Cells(4).Value IsNot Nothing) = 2)
+        Dim Zeile As DataGridViewRow = P.Meldungen_DGV.Rows(P.Meldungen_DGV.RowCount - 1)
+        Assert.Equal("Lage erkundet", Zeile.Cells(2).Value)
+        P.Meldungen_DGV.ClearSelection()
+        Zeile.Selected = True
+        P.MeldungÄndernToolStripMenuItem.PerformClick()
+        Assert.Equal("Florian 1/44-1", P.rufvon_CB.Text)
+        P.Funkspruch.Text = "Lage erkundet, keine Verletzten"
+        Auslösen(P.Funkspruch, "OnKeyDown", New KeyEventArgs(Keys.Return))
+        Assert.Equal(1L, Wert("SELECT COUNT(*) FROM [1] WHERE Meldung = 'Lage erkundet' AND edit LIKE 'MM@%'"))
+        Assert.Equal(Wert("SELECT Zeit FROM [1] WHERE Meldung = 'Lage erkundet'"), Wert("SELECT order_zeit FROM [1] WHERE Meldung = 'Lage erkundet, keine Verletzten'"))
+        Zeile.Selected = True
+        P.DetailsToolStripMenuItem.PerformClick()
+        P.MeldungLöschenToolStripMenuItem.PerformClick()
+        Assert.Equal(1L, Wert("SELECT COUNT(*) FROM [1] WHERE Meldung = 'Lage erkundet' AND del LIKE 'MM@%'"))
+        Assert.Contains("Meldung erfolgreich gelöscht", Hinweise())
+        P.BTN_Meldungen_ausblenden.PerformClick()
+        Assert.Equal("Status ( 1 )", P.Status_CB.Text)
+    End Sub
 End Class
