@@ -3,8 +3,13 @@ Imports System.Runtime.ExceptionServices
 Partial Public Class Fahrzeugübersicht
     Inherits UserControl
 
+    ' Fahrzeugliste_lesen takes an optional argument, so each AddressOf makes a new delegate; the
+    ' one added is kept so that Disposed can remove it.
+    Private ReadOnly Liste_neu_lesen As Funkruf.Update_FahrzeugeEventHandler = AddressOf Fahrzeugliste_lesen
+
     Private Sub Fahrzeugübersicht_Disposed(sender As Object, e As EventArgs) Handles Me.Disposed
         RemoveHandler Funkruf.update_DB_Pfad, AddressOf db_connection
+        RemoveHandler Funkruf.Update_Fahrzeuge, Liste_neu_lesen
         RemoveHandler Funkruf.Update_Fahrzeug, AddressOf Fahrzeug_aktualisieren
         RemoveHandler Funkruf.angemeldet_event, AddressOf angemeldet
         RemoveHandler Funkruf.Wecker_Abfrage, AddressOf Wecker_Alarm
@@ -17,7 +22,7 @@ Partial Public Class Fahrzeugübersicht
     ''' </summary>
     Private Sub Fahrzeugübersicht_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         AddHandler Funkruf.update_DB_Pfad, AddressOf db_connection
-        AddHandler Funkruf.Update_Fahrzeuge, AddressOf Fahrzeugliste_lesen
+        AddHandler Funkruf.Update_Fahrzeuge, Liste_neu_lesen
         AddHandler Funkruf.Update_Fahrzeug, AddressOf Fahrzeug_aktualisieren
         AddHandler Funkruf.angemeldet_event, AddressOf angemeldet
         AddHandler Funkruf.Wecker_Abfrage, AddressOf Wecker_Alarm

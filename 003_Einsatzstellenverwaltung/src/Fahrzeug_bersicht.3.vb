@@ -414,6 +414,9 @@ Partial Public Class Fahrzeugübersicht
             Me.Kennzeichen_txt.Text = (reader.Item("Kennzeichen").ToString)
             Me.besatzung_txt.Text = (reader.Item("Besatzung").ToString)
             Me.Organisation_Typ_CB.Text = (reader.Item("BOSTyp").ToString)
+            ' Mono keeps the selected index when the text is set to "" (cancel, save), and selecting
+            ' that item again would then leave the text empty.
+            Me.Organisationlist_CB.SelectedIndex = -1
             Me.Organisationlist_CB.SelectedItem = (reader.Item("BOS").ToString)
             Me.FMS_TXT.Text = (reader.Item("FMSKennung").ToString)
             Me.FMS_Auswerten_CB.Text = (reader.Item("FMSAuswertung").ToString)
@@ -524,7 +527,7 @@ Partial Public Class Fahrzeugübersicht
         End If
     End Sub
 
-    Private Sub besatzungtxt_KeyPress(sender As Object, e As KeyPressEventArgs) Handles besatzung_txt.KeyPress
+    Private Sub besatzungtxt_KeyPress(sender As Object, e As KeyPressEventArgs) Handles besatzung_txt.KeyPress, status_CB.KeyPress
         ' Only digits and backspace are accepted, so the crew size stays numeric when typed.
         If Not "1234567890".Contains(e.KeyChar) And Not e.KeyChar = ChrW(Keys.Back) Then
             'Eziffernsperre

@@ -279,6 +279,7 @@ Partial Public Class Fahrzeugübersicht
             FZlist_leeren()
             Fahrzeug_variabel_BTN.Text = "Hinzufügen"
         End If
+        Alarmadressen_laden(If(sender Is ÄndernToolStripMenuItem, alter_name, ""))
         Nur_für_Einsatz_anlegen_CB.Visible = sender Is NeuToolStripMenuItem
         Fahrzeug_variabel_BTN.Visible = True
         Fahrzeugabbruch_BTN.Visible = True
@@ -286,6 +287,34 @@ Partial Public Class Fahrzeugübersicht
         FMS_GB.Visible = True
         LV_Fahrzeugliste.Enabled = False
         Pflichtfelder_einfärben(Funkruf.Pflichtfeldbackground)
+    End Sub
+
+    ''' <summary>
+    ''' Lists the alarm addresses (Bezeichnung, ID, Alarmweg) as Fahrzeugbearbeitung does; those the
+    ''' vehicle has ("$id$id") are checked.
+    ''' </summary>
+    Private Sub Alarmadressen_laden(Fahrzeug As String)
+        Dim Gewählt As String = ""
+        Alarmadressen_LV.Items.Clear()
+        con.Close()
+        con.Open()
+        Parameter_setzen(Fahrzeug)
+        cmd.CommandText = "select Alarmadresse from " & Einsatz_aktuell & "_Fahrzeuge where Funkruf = ?"
+        reader = cmd.ExecuteReader
+        While reader.Read
+            Gewählt = reader("Alarmadresse").ToString & "$"
+        End While
+        reader.Close()
+        cmd.Parameters.Clear()
+        cmd.CommandText = "select Alarmadresse.ID, Alarmadresse.Bezeichnung, Alarmweg.Bezeichnung as Weg from Alarmadresse left join Alarmweg on Alarmadresse.Alarmweg = Alarmweg.ID order by Alarmadresse.Bezeichnung"
+        reader = cmd.ExecuteReader
+        While reader.Read
+            Dim item As New ListViewItem({reader("Bezeichnung").ToString, reader("ID").ToString, reader("Weg").ToString})
+            item.Checked = Gewählt.Contains("$" & reader("ID").ToString & "$")
+            Alarmadressen_LV.Items.Add(item)
+        End While
+        reader.Close()
+        con.Close()
     End Sub
 
     Private Sub LöschenToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles LöschenToolStripMenuItem.Click
@@ -353,6 +382,65 @@ Partial Public Class Fahrzeugübersicht
         ' As in Fahrzeugbearbeitung: the trailer query needs a towing vehicle.
         Trägerfahrzeug_Abfrage_CB.Enabled = Trägerfahrzeug_CB.Checked
         If Not Trägerfahrzeug_CB.Checked Then Trägerfahrzeug_Abfrage_CB.Checked = False
+    End Sub
+
+    ''' <summary>
+    ''' Enter in a field of the panel: while a vehicle is added or changed it saves; else status,
+    ''' location and crew change the vehicle shown (as its context menu does) and the other fields
+    ''' start the search.
+    ''' </summary>
+    Private Sub Felder_KeyDown(sender As Object, e As KeyEventArgs) Handles Bereitschaften_CB.KeyDown, Funkruf_CB.KeyDown, Kennzeichen_txt.KeyDown, Organisationlist_CB.KeyDown, besatzung_txt.KeyDown, ortswehr_CB.KeyDown, stadt_CB.KeyDown, standort_CB.KeyDown, status_CB.KeyDown, typ_CB.KeyDown
+        If e.KeyCode <> Keys.Enter Then Exit Sub
+        If FZ_bearbeitung2_PNL.Visible Then
+            Fahrzeug_variabel_BTN.PerformClick()
+        ElseIf sender Is status_CB Then
+            If status_CB.Text <> "" Then StatusTSMI_Click(status_CB.Text, e)
+        ElseIf sender Is standort_CB Then
+            StandortändernTSTB.Text = standort_CB.Text
+            StandortändernTSTB_KeyDown(StandortändernTSTB, e)
+        ElseIf sender Is besatzung_txt Then
+            ' Saved as the crew dialog saves it (Besatzung.vb): "a / b / c / [ n ]".
+            Dim t As String = besatzung_txt.Text
+            If t.Length <> 9 OrElse Not (IsNumeric(t(0)) And IsNumeric(t(4)) And IsNumeric(t(8))) Then
+                MessageBox.Show("Bitte Eingabe überprüfen")
+                Exit Sub
+            End If
+            t = t & " / [ " & CInt(Val(t(0)) + Val(t(4)) + Val(t(8))) & " ]"
+            Fahrzeuge.Besatzung_ändern(alter_name, t)
+            Meldung_Funkptrotokoll_eintragen(alter_name, "Leitstelle", alter_name & " sendet Besatzung " & t, DateTime.Now.ToString, Funkruf.Dispo_Kürzel, "Stärke", get_FZ_ENR_from_Funkruf(alter_name), False, "", "")
+            Funkruf.DB_Update_Senden("Fahrzeug$" & alter_name)
+            Funkruf.DB_Update_Senden("einsatzlisteladen")
+            Funkruf.DB_Update_Senden("funkprotokoll")
+        Else
+            Fahrzeugliste_lesen(True)
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' A field marked red by FahrzeugvariabelBTN_Click returns to its colour once it is filled (as
+    ''' in Fahrzeugbearbeitung); the FMS address at 8 characters.
+    ''' </summary>
+    Private Sub Pflichtfeld_TextChanged(sender As Object, e As EventArgs) Handles Funkruf_CB.TextChanged, Organisationlist_CB.TextChanged, ortswehr_CB.TextChanged, stadt_CB.TextChanged, typ_CB.TextChanged, FMS_TXT.TextChanged
+        Dim Feld As Control = sender
+        If Feld.BackColor = Funkruf.Pflichtfeldhinweisrot And Feld.Text <> "" And (Feld IsNot FMS_TXT Or Feld.Text.Length = 8) Then
+            Feld.BackColor = If(Feld Is FMS_TXT, SystemColors.Window, Funkruf.Pflichtfeldbackground)
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' A double click empties the field for a new entry (as in Patientendokumentation).
+    ''' </summary>
+    Private Sub Feld_MouseDoubleClick(sender As Object, e As MouseEventArgs) Handles Kennzeichen_txt.MouseDoubleClick, besatzung_txt.MouseDoubleClick, ortswehr_CB.MouseDoubleClick, standort_CB.MouseDoubleClick, typ_CB.MouseDoubleClick
+        CType(sender, Control).Text = ""
+        CType(sender, Control).Focus()
+    End Sub
+
+    ''' <summary>
+    ''' The bar beside the panel of fields hides and shows that panel.
+    ''' </summary>
+    Private Sub FZ_EIN_AUS_PNL_MouseClick(sender As Object, e As MouseEventArgs) Handles FZ_EIN_AUS_PNL.MouseClick, Panel_info_LBL.MouseClick
+        FZ_bearbeitung_PNL.Visible = Not FZ_bearbeitung_PNL.Visible
+        Panel_info_LBL.Cursor = If(FZ_bearbeitung_PNL.Visible, Cursors.PanWest, Cursors.PanEast)
     End Sub
 
     Private Sub BTN_Gruppieren_Click(sender As Object, e As EventArgs) Handles BTN_Gruppieren.Click

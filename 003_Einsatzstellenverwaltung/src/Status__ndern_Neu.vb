@@ -15,6 +15,13 @@ Public Class Status_ändern_Neu
     Private reader As OleDb.OleDbDataReader
     Public items As New List(Of cls_Fahrzeuge)
     Private _Fahrzeuge As String
+    ' The thread that makes the change (a form's click): the windows and questions of a status
+    ' change open there, as default instances are per thread and forms need the message loop.
+    Private ReadOnly UI As Threading.SynchronizationContext = Threading.SynchronizationContext.Current
+
+    Private Sub Im_UI_Thread(Aufgabe As Action)
+        UI.Send(Sub(x) Aufgabe(), Nothing)
+    End Sub
 
     Public Property progress As Integer
         Get
@@ -67,8 +74,7 @@ Public Class Status_ändern_Neu
             ' Asks the operator only for FMS vehicles marked "Fragen" that have no operation and
             ' send a status other than 1 to 4.
             If u.FMS = True And FMS_Auswertung(u.Funkrufname) = "Fragen" And get_FZ_ENR_from_Funkruf(u.Funkrufname) = "" And u.Status <> "3" And u.Status <> "4" And u.Status <> "1" And u.Status <> "2" Then
-                Dim FMS_Statusfrage As New FMS_Auswertung_Frage(u.Funkrufname, u.Status)
-                FMS_Statusfrage.ShowDialog()
+                Im_UI_Thread(Sub() Call New FMS_Auswertung_Frage(u.Funkrufname, u.Status).ShowDialog())
             End If
 
 
@@ -78,22 +84,25 @@ Public Class Status_ändern_Neu
                     If u.FMS = True Then
                         My.Computer.Audio.Play(My.Resources.Status0, AudioPlayMode.Background)
                     End If
-                    Notruf.Show()
-                    Notruf.Meldungvontxt.Text = u.Funkrufname
-                    Notruf.Meldungzeit.Text = Date.Now.ToString
+                    Im_UI_Thread(Sub()
+                                     Notruf.Show()
+                                     Notruf.Meldungvontxt.Text = u.Funkrufname
+                                     Notruf.Meldungzeit.Text = Date.Now.ToString
+                                 End Sub)
                 Case 1
                     ENR = get_FZ_ENR_from_Funkruf(u.Funkrufname)
-                    FZentfernen(u.Funkrufname, False, "")
+                    Im_UI_Thread(Sub() FZentfernen(u.Funkrufname, False, ""))
                 Case 2
                     ENR = get_FZ_ENR_from_Funkruf(u.Funkrufname)
                     Standort = "Wache"
-                    FZentfernen(u.Funkrufname, False, "")
+                    Im_UI_Thread(Sub() FZentfernen(u.Funkrufname, False, ""))
                 Case 3, 4
                     If (u.FMS = True And FMS_Auswertung(u.Funkrufname) <> "nein") Or Disponent <> "FMS" Then
                         If StatusWache <> "" Then
-                            FZzuordnen(u.Funkrufname, u.FMS, StatusWache, True, u.Status, u.FMS, FMS_Auswertung(u.Funkrufname))
+                            Im_UI_Thread(Sub() FZzuordnen(u.Funkrufname, u.FMS, StatusWache, True, u.Status, u.FMS, FMS_Auswertung(u.Funkrufname)))
                         Else
-                            Dim StatusWElement As String = FZzuordnen(u.Funkrufname, u.FMS, "", True, u.Status, u.FMS, FMS_Auswertung(u.Funkrufname))
+                            Dim StatusWElement As String = ""
+                            Im_UI_Thread(Sub() StatusWElement = FZzuordnen(u.Funkrufname, u.FMS, "", True, u.Status, u.FMS, FMS_Auswertung(u.Funkrufname)))
                             If StatusWElement <> "-1" Then
                                 StatusWache = StatusWElement
                             End If
@@ -111,8 +120,8 @@ Public Class Status_ändern_Neu
                         readerdoppelt = cmddoppelt.ExecuteReader
                         Do While readerdoppelt.Read()
                             If readerdoppelt.Item("TYP").ToString.Contains("WLF") Then
-                                Dim Abmeldung As New WLF(u.Funkrufname & " | " & readerdoppelt.Item("TYP").ToString, "", "AB", False, True, True)
-                                Abmeldung.ShowDialog()
+                                Dim Träger As String = u.Funkrufname & " | " & readerdoppelt.Item("TYP").ToString
+                                Im_UI_Thread(Sub() Call New WLF(Träger, "", "AB", False, True, True).ShowDialog())
                             End If
                         Loop
                         readerdoppelt.Close()
@@ -125,8 +134,8 @@ Public Class Status_ändern_Neu
                         readerdoppelt = cmddoppelt.ExecuteReader
                         Do While readerdoppelt.Read()
                             If CBool(readerdoppelt.Item("TrägerfahrzeugAnhänger").ToString) = True Then
-                                Dim Abmeldung As New WLF(u.Funkrufname & " | " & readerdoppelt.Item("TYP").ToString, "", "sonstige", False, True, True)
-                                Abmeldung.ShowDialog()
+                                Dim Träger As String = u.Funkrufname & " | " & readerdoppelt.Item("TYP").ToString
+                                Im_UI_Thread(Sub() Call New WLF(Träger, "", "sonstige", False, True, True).ShowDialog())
                             End If
                         Loop
                         readerdoppelt.Close()
@@ -134,9 +143,9 @@ Public Class Status_ändern_Neu
 
                     End If
                 Case 5
-                    Funkruf.DB_Update_Senden("Status5$" & u.Funkrufname & "$" & u.FMS & "$" & Date.Now.ToString("HH:mm"))
+                    Im_UI_Thread(Sub() Funkruf.DB_Update_Senden("Status5$" & u.Funkrufname & "$" & u.FMS & "$" & Date.Now.ToString("HH:mm")))
                 Case 7
-                    Patientenendzeit(u.Funkrufname)
+                    Im_UI_Thread(Sub() Patientenendzeit(u.Funkrufname))
                 Case 8
                     Standort = "Ziel an"
 
