@@ -447,4 +447,196 @@ Public Class FahrzeugeTests
         Assert.Equal(5, ü.LV_Fahrzeugliste.Items.Count)
         Assert.Empty(Ausnahmen)
     End Sub
+
+    Private Function Kachelansicht() As Fahrzeugpanel_Tabcontrol
+        Dim f As New Form With {.Size = New Size(1000, 700)}
+        Dim k As New Fahrzeugpanel_Tabcontrol With {.Dock = DockStyle.Fill}
+        f.Controls.Add(k)
+        f.Show()
+        Application.DoEvents()
+        Return k
+    End Function
+
+    Private Shared Function Kacheln(k As Fahrzeugpanel_Tabcontrol) As List(Of Fahrzeugpanel_Fahrzeug)
+        Return k.TabControl1.SelectedTab.Controls.OfType(Of Fahrzeugpanel).Single().Fahrzeug_PNL.Controls.OfType(Of Fahrzeugpanel_Fahrzeug).ToList()
+    End Function
+
+    Private Shared Function Namen(k As Fahrzeugpanel_Tabcontrol) As String()
+        Return Kacheln(k).Select(Function(t) t.Funkrufname).OrderBy(Function(n) n).ToArray()
+    End Function
+
+    ''' <summary>
+    ''' RES-15: a tile view by type (free text) saved as favourite, one by town and unit, one of an
+    ''' incident; a view without a value is refused; the tiles follow a changed vehicle.
+    ''' </summary>
+    <Fact>
+    Public Sub Kachelansichten_anlegen()
+        Einsatz_mit_Fahrzeugen()
+        Wert("UPDATE [1_Einsatz] SET Fahrzeuge = 'Florian 62-1,Rotkreuz 83-1' WHERE ENR = 0")
+        Dim k = Kachelansicht()
+        Dim Ansicht = Sub(Typ As String, Wert As String)
+                          k.BTN_Neu.Checked = True
+                          k.Typ1_CB.SelectedItem = Typ
+                          Taste(k.Typ1_CB, Keys.Enter)
+                          k.Bezeichnung1_CB.Text = Wert
+                      End Sub
+        Ansicht("Typ", "")
+        Assert.Equal({"HLF 20", "RTW", "WLF"}, k.Bezeichnung1_CB.Items.Cast(Of String))
+        k.übernehmen_normal_BTN.PerformClick()
+        Assert.Contains("Eingaben überprüfen", Infos())
+        k.Bezeichnung1_CB.Text = "HLF"
+        k.Filter_als_Favorit_CB.Checked = True
+        k.übernehmen_normal_BTN.PerformClick()
+        Assert.Equal("Typ HLF", k.TabControl1.SelectedTab.Text)
+        Assert.Equal({"Florian 46-1"}, Namen(k))
+        Assert.Equal("Typ like '%HLF%'", Wert("SELECT Daten FROM KachelnFavoriten WHERE Typ = 'W' AND Bezeichnung = 'Typ HLF'"))
+        Ansicht("Stadt", "Musterstadt")
+        k.weiterer_FIlter_CB.Checked = True
+        k.Typ2_CB.SelectedItem = "Wehr / OV"
+        Taste(k.Typ2_CB, Keys.Enter)
+        k.Bezeichnung2_CB.Text = "Nord"
+        k.übernehmen_erweitert_BTN.PerformClick()
+        Assert.Equal({"Florian 62-1"}, Namen(k))
+        Ansicht("Einsatz", "0")
+        k.übernehmen_normal_BTN.PerformClick()
+        Assert.Equal({"Florian 62-1", "Rotkreuz 83-1"}, Namen(k))
+        Wert("UPDATE [1_Fahrzeuge] SET Status = '6', Standort = 'Werkstatt' WHERE Funkruf = 'Rotkreuz 83-1'")
+        Programm.Forms.Funkruf.DB_Update_Senden("Fahrzeug$Rotkreuz 83-1")
+        Dim RTW = Kacheln(k).Single(Function(t) t.Funkrufname = "Rotkreuz 83-1")
+        Assert.Equal({"6", "Werkstatt"}, {RTW.Status, RTW.Standort})
+        Assert.Empty(Ausnahmen)
+    End Sub
+
+    ''' <summary>
+    ''' RES-06, RES-07, RES-08, RES-09, RES-10 (tiles): a tile's context menu sets status and
+    ''' location (refusing an empty one), opens the crew dialog and a radio-message view, and sets
+    ''' the FMS mode, each for that vehicle.
+    ''' </summary>
+    <Fact>
+    Public Sub Kachelmenü()
+        Einsatz_mit_Fahrzeugen()
+        Dim k = Kachelansicht()
+        k.Tabpage_öffnen("Alle", Fahrzeugpanel.e_parameter.where, "Typ like '%'")
+        Dim p As Fahrzeugpanel = k.TabControl1.SelectedTab.Controls.OfType(Of Fahrzeugpanel).Single()
+        Dim HLF = Kacheln(k).Single(Function(t) t.Funkrufname = "Florian 46-1")
+        p.FahrzeugStrip.Tag = HLF
+        p.Status3TSMI.PerformClick()
+        Assert.Equal("3", Wert("SELECT Status FROM [1_Fahrzeuge] WHERE Funkruf = 'Florian 46-1'"))
+        Assert.Equal("Florian 46-1", Wert("SELECT Fahrzeuge FROM [1_Einsatz] WHERE ENR = 0"))
+        Assert.Equal("3", HLF.Status)
+        Dim Meldung As String = Nothing
+        Antwort = Sub(f As Form)
+                      Meldung = f.Controls.OfType(Of Label).Select(Function(l) l.Text).FirstOrDefault()
+                      f.Close()
+                  End Sub
+        Taste(p.StandortändernTSTB, Keys.Enter)
+        p.StandortändernTSTB.Text = "Bahnhof"
+        Taste(p.StandortändernTSTB, Keys.Enter)
+        Assert.Equal("Bahnhof", Wert("SELECT Standort FROM [1_Fahrzeuge] WHERE Funkruf = 'Florian 46-1'"))
+        Assert.Equal(1L, Wert("SELECT COUNT(*) FROM [1] WHERE Meldung = 'Florian 46-1 sendet Standort Bahnhof'"))
+        Assert.Equal("Bahnhof", HLF.Standort)
+        Dim Dialog As Form = Nothing
+        Antwort = Sub(f As Form)
+                      Dialog = f
+                      f.Close()
+                  End Sub
+        p.BesatzungToolStripMenuItem.PerformClick()
+        Assert.Equal("Besatzung", Dialog.GetType().Name)
+        Assert.EndsWith("Florian 46-1", Dialog.Text)
+        Dialog.Dispose()
+        p.FunksprücheMarkierenToolStripMenuItem.PerformClick()
+        Assert.Single(Application.OpenForms.OfType(Of Funkmeldungen))
+        p.FMS_NeinToolStripMenuItem.PerformClick()
+        Assert.Equal("nein", Wert("SELECT FMSAuswertung FROM [1_Fahrzeuge] WHERE Funkruf = 'Florian 46-1'"))
+        Assert.Equal(Fahrzeugpanel_Fahrzeug.fms_status.nein, HLF.fms)
+        Assert.Empty(Ausnahmen)
+    End Sub
+
+    ''' <summary>RES-16: a saved view opens from the favourites by double click; only pages can be renamed; a favourite is deleted.</summary>
+    <Fact>
+    Public Sub Kachelfavoriten()
+        Einsatz_mit_Fahrzeugen()
+        Dim Hauptfenster = Programm.Forms.Funkruf
+        Hauptfenster.angemeldet = True
+        Try
+            Dim k = Kachelansicht()
+            k.Favorit_speichern("Typ HLF", "W", "Typ like '%HLF%'")
+            k.Favoriten_CB.Checked = True
+            k.Favoriten_DGV.Rows(0).Selected = True
+            Maus(k.Favoriten_DGV, MouseButtons.Left, k.Favoriten_DGV.GetRowDisplayRectangle(0, False), "OnMouseDoubleClick", 2)
+            Assert.Equal("Typ HLF", k.TabControl1.SelectedTab.Text)
+            Assert.Equal({"Florian 46-1"}, Namen(k))
+            Assert.False(k.Favoriten_DGV.Visible)
+            k.Favoriten_CB.Checked = True
+            k.Favoriten_DGV.Rows(0).Selected = True
+            k.umbennen_BTN.PerformClick()
+            Assert.Contains("Es können nur dynamische Seiten umbenannt werden", Infos())
+            k.Löschen_BTN.PerformClick()
+            Assert.Equal(0L, Wert("SELECT COUNT(*) FROM KachelnFavoriten"))
+            Assert.Equal(0, k.Favoriten_DGV.Rows.Count)
+            Assert.Equal(1L, Wert("SELECT COUNT(*) FROM Adminlog WHERE Info = 'Favorit Typ HLF gelöscht'"))
+        Finally
+            Hauptfenster.angemeldet = False
+        End Try
+        Assert.Empty(Ausnahmen)
+    End Sub
+
+    ''' <summary>
+    ''' RES-17: a new page (named through the input box; a cancelled name writes nothing) takes a
+    ''' vehicle dropped from its selection (another page has a tile in the same cell) and keeps its
+    ''' tile ID; the tile moves, the saved page shows it again, and it is deleted.
+    ''' </summary>
+    <Fact>
+    Public Sub Dynamische_Kachelseite()
+        Einsatz_mit_Fahrzeugen()
+        Wert("INSERT INTO FahrzeugKacheln (SiteID, Typ, Bezeichnung, x, y) VALUES (9, 'FZ', 'Rotkreuz 83-1', 1, 1)")
+        Dim Hauptfenster = Programm.Forms.Funkruf
+        Hauptfenster.angemeldet = True
+        Try
+            Dim k = Kachelansicht()
+            Dim Name As String = ""
+            Antwort = Sub(f As Form)
+                          f.Controls.OfType(Of TextBox).Single().Text = Name
+                          CType(f.AcceptButton, Button).PerformClick()
+                      End Sub
+            k.BTN_Neu.Checked = True
+            k.neue_dynamische_Seite_BTN.PerformClick()
+            Assert.Contains("Abbruch gedrückt", Infos())
+            Name = "Lage Nord"
+            k.neue_dynamische_Seite_BTN.PerformClick()
+            Assert.Equal("10", Wert("SELECT Daten FROM KachelnFavoriten WHERE Typ = 'P' AND Bezeichnung = 'Lage Nord'"))
+            Dim p As Fahrzeugpanel = k.TabControl1.SelectedTab.Controls.OfType(Of Fahrzeugpanel).Single()
+            p.Bearbeiten_CB.Checked = True
+            Assert.True(p.PNL_FZ_ADD.Visible)
+            p.TV_Fahrzeugauswahl.SelectedNode = p.TV_Fahrzeugauswahl.Nodes.Cast(Of TreeNode).Single(Function(n) n.Text = "Musterstadt")
+            Assert.Equal({"Florian 46-1", "Florian 62-1"}, p.DGV_Fahrzeugauswahl.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells(0).Value.ToString()))
+            p.DGV_Fahrzeugauswahl.Rows(0).Selected = True
+            Dim Felder = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
+            GetType(Fahrzeugpanel).GetField("dragtype", Felder).SetValue(p, GetType(Fahrzeugpanel_Fahrzeug))
+            Dim Ablegen = Sub(Gezogen As Fahrzeugpanel_Fahrzeug, Spalte As Integer)
+                              Dim Breite As Integer = GetType(Fahrzeugpanel).GetField("PNL_Breite", Felder).GetValue(p)
+                              Dim Ziel As Point = p.Fahrzeug_PNL.PointToScreen(New Point(5 + (Spalte - 1) * (Breite + 5) + Gezogen.Width \ 2, 5 + Gezogen.Height \ 2))
+                              GetType(Fahrzeugpanel).GetMethod("Panel1_DragDrop", Felder).Invoke(p, {p.Fahrzeug_PNL, New DragEventArgs(New DataObject(Gezogen), 0, Ziel.X, Ziel.Y, DragDropEffects.Move, DragDropEffects.Move)})
+                          End Sub
+            Dim Neu As New Fahrzeugpanel_Fahrzeug With {.Tag = "NEW", .Funkrufname = "Florian 46-1", .Typ = "HLF 20"}
+            Ablegen(Neu, 1)
+            Dim ID = Wert("SELECT ID FROM FahrzeugKacheln WHERE SiteID = 10 AND Typ = 'FZ' AND Bezeichnung = 'Florian 46-1' AND x = 1 AND y = 1")
+            Assert.Equal(ID.ToString(), Neu.Tag.ToString())
+            Ablegen(Neu, 2)
+            Assert.Equal(2L, Wert("SELECT x FROM FahrzeugKacheln WHERE ID = " & ID.ToString()))
+            k.Favoriten_CB.Checked = True
+            k.Favoriten_DGV.Rows(0).Selected = True
+            Maus(k.Favoriten_DGV, MouseButtons.Left, k.Favoriten_DGV.GetRowDisplayRectangle(0, False), "OnMouseDoubleClick", 2)
+            Dim Kachel = Kacheln(k).Single()
+            Assert.Equal({"Florian 46-1", "HLF 20", "2", ID.ToString()}, {Kachel.Funkrufname, Kachel.Typ, Kachel.Status, Kachel.Tag.ToString()})
+            p = k.TabControl1.SelectedTab.Controls.OfType(Of Fahrzeugpanel).Single()
+            p.EDIT_Strip.Tag = Kachel
+            p.LBLLöschenToolStripMenuItem.PerformClick()
+            Assert.Equal(0L, Wert("SELECT COUNT(*) FROM FahrzeugKacheln WHERE ID = " & ID.ToString()))
+            Assert.Empty(Kacheln(k))
+        Finally
+            Hauptfenster.angemeldet = False
+        End Try
+        Assert.Empty(Ausnahmen)
+    End Sub
 End Class
