@@ -639,4 +639,118 @@ Public Class FahrzeugeTests
         End Try
         Assert.Empty(Ausnahmen)
     End Sub
+
+    ''' <summary>
+    ''' RES-18, RES-20: containers and trailers from the main menu: added (an empty name and a
+    ''' second one of the same name refused), renamed, deleted; a double click loads a container
+    ''' onto a roll-off carrier and takes it off again, and hitches a trailer to a towing vehicle,
+    ''' each with its log row.
+    ''' </summary>
+    <Fact>
+    Public Sub Abrollbehälter_und_Anhänger()
+        Einsatz_mit_Fahrzeugen()
+        Wert("UPDATE Funkruf SET Trägerfahrzeug = -1 WHERE Funkruf = 'Florian 46-1'")
+        Dim Hauptfenster = Programm.Forms.Funkruf
+        Hauptfenster.angemeldet = True
+        Try
+            Hauptfenster.AbrollbehälterToolStripMenuItem.PerformClick()
+            Dim a As AB = Application.OpenForms.OfType(Of AB).Single()
+            Dim Laden As Action(Of WLF) = Nothing
+            Dim Gemeldet As New List(Of String)
+            Antwort = Sub(f As Form)
+                          If TypeOf f Is WLF Then
+                              Laden(f)
+                          Else
+                              Gemeldet.Add(CType(f, Info_Dialog).Info_LBL.Text)
+                              f.Close()
+                          End If
+                      End Sub
+            Dim Neu = Sub(Name As String)
+                          a.NeuToolStripMenuItem.PerformClick()
+                          a.Bezeichnung_txt.Text = Name
+                          a.Standort_CB.Text = "Wache Nord"
+                          a.variabel.PerformClick()
+                      End Sub
+            Neu("")
+            Assert.Equal({"Namen eintragen"}, Gemeldet)
+            Neu("AB-Atemschutz")
+            Neu("Anhänger Boot")
+            Neu("Anhänger Boot")
+            Assert.Contains("Abrollbehälter bereits Vorhanden", Infos())
+            Neu("Anhänger Licht")
+            Assert.Equal({3L, 3L}, {Wert("SELECT COUNT(*) FROM AB"), Wert("SELECT COUNT(*) FROM [1_AB]")})
+            Dim Zeile_AB = Function(Name As String) a.Abrollbehälter_DGV.Rows.Cast(Of DataGridViewRow).Single(Function(r) r.Cells(0).Value.ToString() = Name)
+            Zeile_AB("Anhänger Licht").Selected = True
+            a.ÄndernToolStripMenuItem.PerformClick()
+            a.Bezeichnung_txt.Text = "Anhänger Lichtmast"
+            a.variabel.PerformClick()
+            Assert.Equal("Wache Nord", Wert("SELECT Home FROM [1_AB] WHERE AB = 'Anhänger Lichtmast'"))
+            Zeile_AB("Anhänger Lichtmast").Selected = True
+            a.LöschenToolStripMenuItem.PerformClick()
+            Assert.Equal(0L, Wert("SELECT COUNT(*) FROM AB WHERE AB LIKE 'Anhänger L%'") + Wert("SELECT COUNT(*) FROM [1_AB] WHERE AB LIKE 'Anhänger L%'"))
+            Dim Doppelklick = Sub(Name As String)
+                                  Zeile_AB(Name).Selected = True
+                                  Maus(a.Abrollbehälter_DGV, MouseButtons.Left, a.Abrollbehälter_DGV.GetRowDisplayRectangle(Zeile_AB(Name).Index, False), "OnMouseDoubleClick", 2)
+                              End Sub
+            Laden = Sub(w As WLF)
+                        w.FZCB.SelectedItem = "Florian 62-1 | WLF"
+                        Assert.Equal("Aufsatteln", w.varriableBTN.Text)
+                        w.standorttxt.Text = "Einsatzstelle"
+                        w.varriableBTN.PerformClick()
+                    End Sub
+            Doppelklick("AB-Atemschutz")
+            Assert.Equal({"Florian 62-1 | WLF", "Einsatzstelle"}, {Wert("SELECT WLF FROM [1_AB] WHERE AB = 'AB-Atemschutz'"), Wert("SELECT Standort FROM [1_AB] WHERE AB = 'AB-Atemschutz'")})
+            Assert.Equal(1L, Wert("SELECT COUNT(*) FROM [1] WHERE Meldung = 'Florian 62-1 hat AB-Atemschutz aufgesattelt'"))
+            Laden = Sub(w As WLF)
+                        Assert.Equal("Absatteln", w.varriableBTN.Text)
+                        w.standorttxt.Text = "Wache Nord"
+                        w.varriableBTN.PerformClick()
+                    End Sub
+            Doppelklick("AB-Atemschutz")
+            Assert.Equal("", Wert("SELECT WLF FROM [1_AB] WHERE AB = 'AB-Atemschutz'"))
+            Assert.Equal(1L, Wert("SELECT COUNT(*) FROM [1] WHERE Meldung = 'Florian 62-1 hat AB-Atemschutz abgesattelt'"))
+            Laden = Sub(w As WLF)
+                        Assert.Equal({"Florian 46-1 | HLF 20"}, w.FZCB.Items.Cast(Of String))
+                        w.FZCB.SelectedIndex = 0
+                        Assert.Equal("Anhängen", w.varriableBTN.Text)
+                        w.varriableBTN.PerformClick()
+                    End Sub
+            Doppelklick("Anhänger Boot")
+            Assert.Equal(1L, Wert("SELECT COUNT(*) FROM [1] WHERE Meldung = 'Florian 46-1 hat Anhänger Boot angehängt'"))
+            Assert.Equal("Florian 46-1 | HLF 20", Zeile_AB("Anhänger Boot").Cells(2).Value)
+        Finally
+            Hauptfenster.angemeldet = False
+        End Try
+        Assert.Empty(Ausnahmen)
+    End Sub
+
+    ''' <summary>RES-19: deleting all containers asks for the Konfigurator's password; a wrong one deletes nothing.</summary>
+    <Fact>
+    Public Sub Alle_Abrollbehälter_löschen()
+        Einsatz_mit_Fahrzeugen()
+        Wert("INSERT INTO AB (AB, Home) VALUES ('AB-Mulde', 'Wache')")
+        Wert("INSERT INTO [1_AB] (AB, Home) VALUES ('AB-Mulde', 'Wache')")
+        Dim Hauptfenster = Programm.Forms.Funkruf
+        Hauptfenster.Konfigurator = True
+        Try
+            Programm.Forms.AB.Show()
+            Dim Kennwort As String = "falsch"
+            Antwort = Sub(f As Form)
+                          Dim k As Anmelden = f
+                          k.Kennwort_TXT.Text = Kennwort
+                          k.OK_BTN.PerformClick()
+                          If k.Visible Then k.Abbrechen_BTN.PerformClick()
+                      End Sub
+            Programm.Forms.AB.AlleLöschenToolStripMenuItem.PerformClick()
+            Assert.Contains("Das Löschen aller  Abrollbehälter / Anhänge ist nicht möglich !", Infos())
+            Assert.Equal(1L, Wert("SELECT COUNT(*) FROM [1_AB]"))
+            Kennwort = "Konfigurator"
+            Programm.Forms.AB.AlleLöschenToolStripMenuItem.PerformClick()
+            Assert.Equal(0L, Wert("SELECT COUNT(*) FROM AB") + Wert("SELECT COUNT(*) FROM [1_AB]"))
+            Assert.Equal(0, Programm.Forms.AB.Abrollbehälter_DGV.Rows.Count)
+        Finally
+            Hauptfenster.Konfigurator = False
+        End Try
+        Assert.Empty(Ausnahmen)
+    End Sub
 End Class
