@@ -207,9 +207,10 @@ Partial Public Class Atemschutzüberwachung
 
     Private Sub Eintrag_Verweis(ByVal Verweis_Name As String, ID As String)
         If Verweis_Name.Contains("Atemschutzüberwachung") Then
-            ' FindItemWithText returns the first item whose text starts with ID.
-            AGT_Übersicht_LV.FindItemWithText(ID).Selected = True
-            AGT_Übersicht_LV.FindItemWithText(ID).EnsureVisible()
+            ' The Trupp_ID stands in sub-item 5; the item text is the stage.
+            Dim Trupp As ListViewItem = AGT_Übersicht_LV.Items.Cast(Of ListViewItem).First(Function(i) i.SubItems(5).Text = ID)
+            Trupp.Selected = True
+            Trupp.EnsureVisible()
         End If
     End Sub
 End Class

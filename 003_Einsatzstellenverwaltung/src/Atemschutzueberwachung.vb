@@ -328,6 +328,8 @@ Partial Public Class Atemschutzüberwachung
             richtung = reader("Richtung").ToString.ToLower
         End While
         con.Close()
+        ' The stored stage, kept for the log rows below once richtung takes the new one.
+        Dim alte_richtung As String = richtung
 
         If In_Bereitstellung_RB.Checked = True Then
             richtung = "Bereitstellung"
@@ -446,19 +448,19 @@ Partial Public Class Atemschutzüberwachung
         End If
         con.Close()
 
-        If In_Bereitstellung_RB.Checked = True And richtung <> "bereitstellung" Then
+        If In_Bereitstellung_RB.Checked = True And alte_richtung <> "bereitstellung" Then
             Eintrag_funkprotokoll("Bereitstellung", gesperrt_id)
         End If
-        If Anfang_RB.Checked = True And richtung <> "anfang" Then
+        If Anfang_RB.Checked = True And alte_richtung <> "anfang" Then
             Eintrag_funkprotokoll("Einsatzbeginn", gesperrt_id)
         End If
-        If Ziel_Erreicht_RB.Checked = True And richtung <> "ziel erreicht" Then
+        If Ziel_Erreicht_RB.Checked = True And alte_richtung <> "ziel erreicht" Then
             Eintrag_funkprotokoll("Einsatzziel an", gesperrt_id)
         End If
-        If Rückmarsch_RB.Checked = True And richtung <> "rückmarsch" Then
+        If Rückmarsch_RB.Checked = True And alte_richtung <> "rückmarsch" Then
             Eintrag_funkprotokoll("Rückmarsch", gesperrt_id)
         End If
-        If Einsatzende_RB.Checked = True And richtung <> "einsatz ende" Then
+        If Einsatzende_RB.Checked = True And alte_richtung <> "einsatz ende" Then
             Eintrag_funkprotokoll("Einsatzende", gesperrt_id)
         End If
         speichernmodus = "vorhanden"

@@ -753,4 +753,203 @@ Public Class FahrzeugeTests
         End Try
         Assert.Empty(Ausnahmen)
     End Sub
+
+    Private Function Atemschutz() As Atemschutzüberwachung
+        Dim f As New Form With {.Size = New Size(1200, 800)}
+        Dim a As New Atemschutzüberwachung With {.Dock = DockStyle.Fill}
+        f.Controls.Add(a)
+        f.Show()
+        Application.DoEvents()
+        Return a
+    End Function
+
+    ''' <summary>A new team as the dispatcher enters it: Neu, incident, vehicle, names, pressures, stage, save.</summary>
+    Private Shared Sub Trupp_anlegen(a As Atemschutzüberwachung, Teamname As String, Trupp As String)
+        a.Neu_BTN.PerformClick()
+        a.Einsatz_CB.SelectedIndex = 0
+        a.Funkruftxt.Text = "Florian 46-1"
+        a.Trupp_txt.Text = Trupp
+        a.Teamname_TXT.Text = Teamname
+        a.einsatzziel_TXT.Text = "1. OG"
+        a.Name_TF_CB.Text = "Meier"
+        a.Name_TM1_CB.Text = "Schulz"
+        a.Bar_CB.Text = "300"
+        a.TF_Anfang_TXT.Text = "300"
+        a.TM1_Anfang_TXT.Text = "290"
+        a.In_Bereitstellung_RB.Checked = True
+        a.speichern_BTN.PerformClick()
+    End Sub
+
+    Private Shared Function Trupp_öffnen(a As Atemschutzüberwachung, Teamname As String, Optional Knopf As MouseButtons = MouseButtons.Left) As ListViewItem
+        Dim t = a.AGT_Übersicht_LV.Items.Cast(Of ListViewItem).Single(Function(i) i.SubItems(1).Text.StartsWith(Teamname))
+        a.AGT_Übersicht_LV.SelectedItems.Clear()
+        t.Selected = True
+        t.Focused = True
+        Maus(a.AGT_Übersicht_LV, Knopf, t.Bounds)
+        Return t
+    End Function
+
+    ''' <summary>
+    ''' RES-21, RES-22, RES-23, RES-24: a new team is refused while fields are missing, then saved
+    ''' with its first log row and lock; the overview groups and colours it and counts it; opened
+    ''' again it moves to "Anfang" with one more log row, and a save without a new stage writes none.
+    ''' </summary>
+    <Fact>
+    Public Sub Atemschutztrupp_anlegen_und_fortschreiben()
+        Einsatz_mit_Fahrzeugen()
+        Wert("UPDATE [1_Fahrzeuge] SET Status = '4' WHERE Funkruf = 'Florian 46-1'")
+        Wert("INSERT INTO Helfer (Name, Funktion) VALUES ('Meier', 'AGT'), ('Schulz', 'AGT')")
+        Dim a = Atemschutz()
+        a.Neu_BTN.PerformClick()
+        Assert.Equal({"Florian 46-1"}, a.Funkruftxt.Items.Cast(Of Object).Select(Function(o) o.ToString()))
+        Assert.Equal({"Meier", "Schulz"}, a.Name_TF_CB.Items.Cast(Of String))
+        a.speichern_BTN.PerformClick()
+        Assert.Contains("Bitte Eingaben überprüfen!", Infos())
+        Assert.Equal(Color.Red, a.Teamname_TXT.BackColor)
+        Trupp_anlegen(a, "Team Nord", "Angriffstrupp")
+        Assert.Equal({"Bereitstellung", "290", "0"}, {Wert("SELECT Richtung FROM [1_Atemschutz]"), Wert("SELECT niedrigsterWert FROM [1_Atemschutz]"), Wert("SELECT Einsatz FROM [1_Atemschutz]").ToString()})
+        Assert.Equal(1L, Wert("SELECT COUNT(*) FROM [1] WHERE Typ = 'Atemschutzüberwachung' AND Meldung = 'Atemschutztrupp  Angriffstrupp Team Nord Bereitstellung' AND Verweis = 'Atemschutzüberwachung0'"))
+        Dim t = a.AGT_Übersicht_LV.Items.Cast(Of ListViewItem).Single()
+        Assert.Equal({"Bereitstellung", "Team Nord  ( Angriffstrupp )", "0"}, {t.Group.Header, t.SubItems(1).Text, t.SubItems(5).Text})
+        Assert.Equal(Color.Green, t.SubItems(3).BackColor)
+        Assert.Equal({"1", "1", "1"}, {a.gesamt_LBL.Text, a.Angriffstrupp_LBL.Text, a.Bereitstellung_LBL.Text})
+        Trupp_öffnen(a, "Team Nord")
+        Assert.Equal({"Team Nord", "Meier", "300"}, {a.Teamname_TXT.Text, a.Name_TF_CB.Text, a.TF_Anfang_TXT.Text})
+        Assert.True(a.In_Bereitstellung_RB.Checked)
+        Assert.NotEqual(0L, Wert("SELECT Status FROM [1_gesperrt] WHERE ID = 'Atemschutzüberwachung0'"))
+        a.Anfang_RB.Checked = True
+        a.TF_Anfang_TXT.Text = "280"
+        a.speichern_BTN.PerformClick()
+        Assert.Equal({"Anfang", "280"}, {Wert("SELECT Richtung FROM [1_Atemschutz]"), Wert("SELECT niedrigsterWert FROM [1_Atemschutz]")})
+        Assert.NotEqual("", Wert("SELECT AnfangZeit FROM [1_Atemschutz]"))
+        Trupp_öffnen(a, "Team Nord")
+        a.speichern_BTN.PerformClick()
+        Assert.Equal(2L, Wert("SELECT COUNT(*) FROM [1] WHERE Typ = 'Atemschutzüberwachung'"))
+        Assert.Equal("Anfang", a.AGT_Übersicht_LV.Items(0).Group.Header)
+        Assert.Empty(Ausnahmen)
+    End Sub
+
+    ''' <summary>
+    ''' RES-27, RES-28, RES-33, RES-31, RES-32: an emergency needs a selected team, then marks it,
+    ''' logs it and, once the open team is saved, shows the alarm; the acknowledgement clears it; a radio-log reference selects the
+    ''' team; the reminder opens for the team's lock; the clock shows the time since "Anfang".
+    ''' </summary>
+    <Fact>
+    Public Sub Atemschutznotfall_Verweis_Wecker_Uhr()
+        Einsatz_mit_Fahrzeugen()
+        Dim a = Atemschutz()
+        Trupp_anlegen(a, "Team Nord", "Angriffstrupp")
+        Trupp_anlegen(a, "Team Süd", "Sicherungstrupp")
+        a.Atemschutz_notfall_BTN.Enabled = True
+        a.Atemschutz_notfall_BTN.PerformClick()
+        Assert.Contains("Erst Atemschutztrupp auswählen!", Infos())
+        Trupp_öffnen(a, "Team Nord")
+        a.Atemschutz_notfall_BTN.PerformClick()
+        Assert.NotEqual(0L, Wert("SELECT Atemschutznotfall FROM [1_Atemschutz] WHERE Teamname = 'Team Nord'"))
+        Assert.Equal(1L, Wert("SELECT COUNT(*) FROM [1] WHERE Meldung = 'Atemschutztrupp Angriffstrupp Team Nord meldet Atemschutznotfall'"))
+        ' The overview of the open team reloads once it is saved.
+        a.speichern_BTN.PerformClick()
+        Assert.StartsWith("Atemschutznotfall ", Wert("SELECT Bemerkung FROM [1_Atemschutz] WHERE Teamname = 'Team Nord'"))
+        Dim Nord = a.AGT_Übersicht_LV.Items.Cast(Of ListViewItem).Single(Function(i) i.SubItems(1).Text.StartsWith("Team Nord"))
+        Assert.Equal(Color.Red, Nord.SubItems(1).BackColor)
+        Assert.Equal("! Atemschutznotfall !", Programm.Forms.Funkruf.Infofeld.Text)
+        Trupp_öffnen(a, "Team Nord", MouseButtons.Right)
+        Assert.Same(a.AGT_Strip, a.AGT_Übersicht_LV.ContextMenuStrip)
+        a.AtemschnotfallToolStripMenuItem.PerformClick()
+        Assert.Equal(0L, Wert("SELECT Atemschutznotfall FROM [1_Atemschutz] WHERE Teamname = 'Team Nord'"))
+        Assert.Equal(1L, Wert("SELECT COUNT(*) FROM [1] WHERE Meldung = 'Atemschutznotfall von Angriffstrupp Team Nord quittiert'"))
+        a.AGT_Übersicht_LV.SelectedItems.Clear()
+        Programm.Forms.Funkruf.set_Verweis_Abfrage("Atemschutzüberwachung1", "1")
+        Assert.Equal("Team Süd  ( Sicherungstrupp )", a.AGT_Übersicht_LV.SelectedItems(0).SubItems(1).Text)
+        Trupp_öffnen(a, "Team Süd")
+        a.Wecker_BTN.PerformClick()
+        Assert.Single(Application.OpenForms.OfType(Of Wecker_anlegen))
+        a.Anfangzeit_TXt.Text = "15.12.2026 10:05"
+        a.Ende_Zeit_TXT.Text = "15.12.2026 10:47"
+        a.GetType().GetMethod("Timer1_Tick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(a, {a.Timer1, EventArgs.Empty})
+        Assert.Equal("00:42:00", a.Timer_LBL.Text)
+        Assert.Empty(Ausnahmen)
+    End Sub
+
+    ''' <summary>RES-29, RES-30: a finished team serves as template for a new one; a logged-in dispatcher deletes a team with its lock.</summary>
+    <Fact>
+    Public Sub Atemschutztrupp_Vorlage_und_löschen()
+        Einsatz_mit_Fahrzeugen()
+        Dim Hauptfenster = Programm.Forms.Funkruf
+        Hauptfenster.angemeldet = True
+        Try
+            Dim a = Atemschutz()
+            Trupp_anlegen(a, "Team Nord", "Angriffstrupp")
+            Trupp_öffnen(a, "Team Nord")
+            a.Einsatzende_RB.Checked = True
+            a.TF_Ende_Txt.Text = "60"
+            a.TM1_Ende_Txt.Text = "50"
+            a.speichern_BTN.PerformClick()
+            Trupp_öffnen(a, "Team Nord", MouseButtons.Right)
+            Assert.True(a.TruppdatenAlsVorlageToolStripMenuItem.Available)
+            a.TruppdatenAlsVorlageToolStripMenuItem.PerformClick()
+            Assert.Equal({"Team Nord", "Meier", "Schulz", "Florian 46-1", "1"}, {a.Teamname_TXT.Text, a.Name_TF_CB.Text, a.Name_TM1_CB.Text, a.Funkruftxt.Text, a.speichern_BTN.Tag.ToString()})
+            a.Trupp_txt.Text = "Wassertrupp"
+            a.Bar_CB.Text = "300"
+            a.TF_Anfang_TXT.Text = "300"
+            a.TM1_Anfang_TXT.Text = "300"
+            a.In_Bereitstellung_RB.Checked = True
+            a.speichern_BTN.PerformClick()
+            Assert.Equal(2L, Wert("SELECT COUNT(*) FROM [1_Atemschutz] WHERE Teamname = 'Team Nord'"))
+            Trupp_öffnen(a, "Team Nord  ( Angriffstrupp")
+            Assert.True(a.Löschen_BTN.Enabled)
+            a.Löschen_BTN.PerformClick()
+            Assert.Equal({"Wassertrupp"}, {Wert("SELECT Trupp FROM [1_Atemschutz]")})
+            Assert.Equal(0L, Wert("SELECT COUNT(*) FROM [1_gesperrt] WHERE ID = 'Atemschutzüberwachung0'"))
+            Assert.Single(a.AGT_Übersicht_LV.Items)
+        Finally
+            Hauptfenster.angemeldet = False
+        End Try
+        Assert.Empty(Ausnahmen)
+    End Sub
+
+    ''' <summary>The text of the first PDF that CUPS-PDF writes to ~/PDF after Seit and that contains Merkmal (at most 30 s).</summary>
+    Private Shared Function Gedruckt(Seit As Date, Merkmal As String) As String
+        Dim Ordner As String = Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF")
+        Dim Ende As Date = Date.Now.AddSeconds(30)
+        Dim Gelesen As New HashSet(Of String)
+        Do
+            Application.DoEvents()
+            If Directory.Exists(Ordner) Then
+                For Each Datei In Directory.GetFiles(Ordner, "*.pdf").Where(Function(d) File.GetLastWriteTime(d) >= Seit.AddSeconds(-1) And Not Gelesen.Contains(d))
+                    Dim p = Process.Start(New ProcessStartInfo("pdftotext", "-layout """ & Datei & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True, .StandardOutputEncoding = System.Text.Encoding.UTF8})
+                    Dim Inhalt As String = p.StandardOutput.ReadToEnd()
+                    p.StandardError.ReadToEnd()
+                    p.WaitForExit()
+                    ' A file still being written does not read yet.
+                    If p.ExitCode <> 0 Then Continue For
+                    If Inhalt.Contains(Merkmal) Then Return Inhalt
+                    Gelesen.Add(Datei)
+                Next
+            End If
+            Threading.Thread.Yield()
+        Loop While Date.Now < Ende
+        Return ""
+    End Function
+
+    ''' <summary>RES-25, RES-26: with the default printer set, the team sheet and the overview go to the printer (CUPS-PDF) with their data.</summary>
+    <Fact>
+    Public Sub Atemschutz_drucken()
+        Einsatz_mit_Fahrzeugen()
+        XML_Verarbeitung.XML_Speichern("Standarddrucker", True)
+        Dim a = Atemschutz()
+        Dim Name As String = "Team " & Guid.NewGuid().ToString("N").Substring(0, 8)
+        Trupp_anlegen(a, Name, "Angriffstrupp")
+        Trupp_öffnen(a, Name)
+        Dim Beginn As Date = Date.Now
+        a.Atemschutzüberwachung_drucken_BTN.PerformClick()
+        Dim Blatt As String = Gedruckt(Beginn, "Atemschutztrupp " & Name)
+        Assert.Contains("Truppführer", Blatt)
+        Assert.Contains("Name: Meier", Blatt)
+        Assert.Contains("Fahrzeug: Florian 46-1", Blatt)
+        a.ASÜ_Übersicht_drucken_BTN.PerformClick()
+        Dim Übersicht As String = Gedruckt(Beginn, Name & " ")
+        Assert.Contains("Hauptstraße 1", Übersicht)
+        Assert.Empty(Ausnahmen)
+    End Sub
 End Class
