@@ -97,6 +97,8 @@ Class Barcode_Verbrauch_drucken
 
         m_intPageWidth = CInt(e.Graphics.VisibleClipBounds.Width)
         m_intPageHeight = CInt(e.Graphics.VisibleClipBounds.Height)
+        ' Mono's print Graphics has an empty VisibleClipBounds: the page from the margin bounds and margins.
+        If m_intPageHeight = 0 Then m_intPageWidth = e.MarginBounds.Right + e.PageSettings.Margins.Right : m_intPageHeight = e.MarginBounds.Bottom + e.PageSettings.Margins.Bottom
         Dim ftHeaderFont As New Font("Arial", 12)
         Dim name As String = ""
         db_connection()

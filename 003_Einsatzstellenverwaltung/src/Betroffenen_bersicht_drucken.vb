@@ -130,6 +130,8 @@ Class Betroffenenübersicht_drucken
         ' Werte für Seite festlegen
         m_intPageWidth = e.Graphics.VisibleClipBounds.Width
         m_intPageHeight = e.Graphics.VisibleClipBounds.Height
+        ' Mono's print Graphics has an empty VisibleClipBounds: the page from the margin bounds and margins.
+        If m_intPageHeight = 0 Then m_intPageWidth = e.MarginBounds.Right + e.PageSettings.Margins.Right : m_intPageHeight = e.MarginBounds.Bottom + e.PageSettings.Margins.Bottom
 
         AddHandler Funkruf.update_DB_Pfad, AddressOf Me.db_connection
         db_connection()

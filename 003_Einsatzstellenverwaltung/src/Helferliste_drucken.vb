@@ -86,6 +86,8 @@ Class Helferliste_drucken
         ' follow the landscape setting.
         m_intPageWidth = e.Graphics.VisibleClipBounds.Width
         m_intPageHeight = e.Graphics.VisibleClipBounds.Height
+        ' Mono's print Graphics has an empty VisibleClipBounds: the page from the margin bounds and margins.
+        If m_intPageHeight = 0 Then m_intPageWidth = e.MarginBounds.Right + e.PageSettings.Margins.Right : m_intPageHeight = e.MarginBounds.Bottom + e.PageSettings.Margins.Bottom
         Dim drukFont As Font = New Font("Arial", 12)
         Dim gruppierung As String = ""
 

@@ -107,6 +107,8 @@ Class Patientenübersicht_drucken
         'Setting some values before printing starts
         m_intPageWidth = e.Graphics.VisibleClipBounds.Width
         m_intPageHeight = e.Graphics.VisibleClipBounds.Height
+        ' Mono's print Graphics has an empty VisibleClipBounds: the page from the margin bounds and margins.
+        If m_intPageHeight = 0 Then m_intPageWidth = e.MarginBounds.Right + e.PageSettings.Margins.Right : m_intPageHeight = e.MarginBounds.Bottom + e.PageSettings.Margins.Bottom
         Dim Zeile_drucken As Integer = 0
         AddHandler Funkruf.update_DB_Pfad, AddressOf db_connection
         db_connection()

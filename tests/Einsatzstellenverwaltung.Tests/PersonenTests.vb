@@ -203,4 +203,99 @@ Public Class PersonenTests
         R.Barcode_BTN.PerformClick()
         Assert.Empty(R.Einsatzkräfte_DGV.SelectedRows)
     End Sub
+
+    ''' <summary>The consumption module with two materials recorded through it (PPL-12): 3 and 2 sacks of binder by the fire engine.</summary>
+    Private Function Verbrauch_erfasst() As Verbrauch
+        Wert("update [1_Einsatz] set Fahrzeuge = 'HLF 1' where ENR = 0")
+        Wert("insert into Verbrauch (Name, Einheit) values ('Bindemittel', 'Sack')")
+        Dim V = Öffnen(Of Verbrauch)()
+        For Each Anzahl In {"3", "2"}
+            V.Verbrauch_CB.Text = "Bindemittel"
+            Taste(V, "Verbrauch_CB_KeyDown", V.Verbrauch_CB)
+            V.Funkruf_txt.Text = "HLF 1"
+            Taste(V, "Funkruftxt_KeyDown", V.Funkruf_txt)
+            V.anzahl_Verbrauch_TXT.Text = Anzahl
+            V.Bemerkungen_RTB.Text = "Ölspur " & Anzahl
+            V.Neu_BTN.PerformClick()
+        Next
+        Return V
+    End Function
+
+    ''' <summary>
+    ''' PPL-11/12: material and vehicle filled in by Enter (unit; organisation and incident of the
+    ''' vehicle); a new material goes into the master list; the totals add up per material and
+    ''' vehicle; an entry without amount is refused.
+    ''' </summary>
+    <Fact>
+    Public Sub Verbrauch_erfassen()
+        Dim V = Verbrauch_erfasst()
+        Assert.Equal({"HLF 1", "RTW 1"}, V.Funkruf_txt.Items.Cast(Of String))
+        V.Verbrauch_CB.Text = "Wasser" : V.Mengeneinheit_CB.Text = "Liter" : V.Funkruf_txt.Text = "RTW 1"
+        Taste(V, "Funkruftxt_KeyDown", V.Funkruf_txt)
+        Assert.Equal("Rettungsdienst", V.Organisationlist_CB.Text)
+        V.Einsatz_CB.SelectedIndex = 0
+        V.Neu_BTN.PerformClick()
+        Assert.Equal("Eingaben überprüfen", Hinweis())
+        V.anzahl_Verbrauch_TXT.Text = "20"
+        V.Neu_BTN.PerformClick()
+        Assert.Equal("0|3|Sack|Bindemittel|HLF 1|Feuerwehr|ext;0|2|Sack|Bindemittel|HLF 1|Feuerwehr|ext;0|20|Liter|Wasser|RTW 1|Rettungsdienst|ext",
+                     Wert("select group_concat(ENR||'|'||Anzahl||'|'||Mengeneinheit||'|'||Material||'|'||FZ||'|'||Organisation||'|'||Dispo, ';') from [1_Verbrauch]"))
+        Assert.Equal("Liter", Wert("select Einheit from Verbrauch where Name = 'Wasser'"))
+        Assert.Equal(3, V.Verbrauch_DGV.RowCount)
+        Assert.Equal({"5 Sack Bindemittel HLF 1", "20 Liter Wasser RTW 1"}, V.Verbrauch_berechnet_DGV.Rows.Cast(Of DataGridViewRow).Select(Function(r) String.Join(" ", Enumerable.Range(2, 4).Select(Function(i) r.Cells(i).Value))))
+    End Sub
+
+    ''' <summary>PPL-13/14/15: filters by vehicle, incident and organisation, Esc shows all; a clicked entry shows its remark; the logged-in user deletes it.</summary>
+    <Fact>
+    Public Sub Verbrauch_filtern_anzeigen_löschen()
+        Dim V = Verbrauch_erfasst()
+        Wert("insert into [1_Verbrauch] (ENR, Anzahl, Mengeneinheit, Material, FZ, Organisation) values ('1', '20', 'Liter', 'Wasser', 'RTW 1', 'Rettungsdienst')")
+        Hauptfenster.DB_Update_Senden("Verbrauch")
+        V.Funkruf_filter_CB.Text = "RTW 1"
+        Taste(V, "Funkruf_filter_CB_KeyDown", V.Funkruf_filter_CB)
+        Assert.Equal(1, V.Verbrauch_DGV.RowCount)
+        Taste(V, "Funkruf_filter_CB_KeyDown", V.Funkruf_filter_CB, Keys.Escape)
+        Assert.Equal(3, V.Verbrauch_DGV.RowCount)
+        V.Einsatz_Filter_CB.SelectedIndex = 0
+        Taste(V, "Einsatz_Filter_CB_KeyDown", V.Einsatz_Filter_CB)
+        Assert.Equal("Einsatz: 0", V.aktueller_Filter_LBL.Text)
+        Assert.Equal(2, V.Verbrauch_DGV.RowCount)
+        V.Organisation_Filter_CB.Text = "Rettungsdienst"
+        Taste(V, "Organisation_Filter_CB_KeyDown", V.Organisation_Filter_CB)
+        Assert.Equal("Wasser", V.Verbrauch_DGV.Rows.Cast(Of DataGridViewRow).Single().Cells(4).Value)
+        Taste(V, "Organisation_Filter_CB_KeyDown", V.Organisation_Filter_CB, Keys.Escape)
+        Hauptfenster.angemeldet = True
+        V.Verbrauch_DGV.Rows.Cast(Of DataGridViewRow).Single(Function(r) r.Cells(2).Value = "2").Selected = True
+        V.GetType().GetMethod("Verbrauch_DGV_Click", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(V, {V.Verbrauch_DGV, EventArgs.Empty})
+        Assert.Equal("Ölspur 2", V.Bemerkungen_Anzeige_RTB.Text)
+        V.Löschen_BTN.PerformClick()
+        Assert.Equal("3,20", Wert("select group_concat(Anzahl) from [1_Verbrauch]"))
+        Assert.Equal(2, V.Verbrauch_DGV.RowCount)
+    End Sub
+
+    ''' <summary>PPL-16/17: the list and the totals printed, each on one landscape page.</summary>
+    <Fact>
+    Public Sub Verbrauch_drucken()
+        Dim V = Verbrauch_erfasst()
+        Dim Liste As String = Gedruckt(AddressOf V.Drucken_BTN.PerformClick, "Datum / Zeit")
+        Assert.Matches("0 +3 +Sack +Bindemittel +HLF 1 .* Feuerwehr +ext", Liste)
+        Assert.Matches("0 +2 +Sack +Bindemittel", Liste)
+        Assert.Equal(1, Liste.Count(Function(Zeichen) Zeichen = vbFormFeed))
+        Dim Summen As String = Gedruckt(AddressOf V.Verbrauch_zusammengerechnet_BTN.PerformClick, "Bindemittel")
+        Assert.Matches("0 +5 +Sack +Bindemittel +HLF 1", Summen)
+        Assert.Equal(1, Summen.Count(Function(Zeichen) Zeichen = vbFormFeed))
+    End Sub
+
+    ''' <summary>PPL-18: a scanned material code fills in material and unit; another kind of code is refused.</summary>
+    <Fact>
+    Public Sub Verbrauch_per_Barcode()
+        Wert("insert into Verbrauch (Name, Einheit) values ('Bindemittel', 'Sack'), ('Wasser', 'Liter')")
+        Dim V = Öffnen(Of Verbrauch)()
+        Scanner("hel.0.2")
+        V.Barcode_BTN.PerformClick()
+        Assert.Equal("", V.Verbrauch_CB.Text)
+        Scanner("ver.0.2")
+        V.Barcode_BTN.PerformClick()
+        Assert.Equal("Wasser Liter", V.Verbrauch_CB.Text & " " & V.Mengeneinheit_CB.Text)
+    End Sub
 End Class
