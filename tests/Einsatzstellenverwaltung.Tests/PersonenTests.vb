@@ -15,15 +15,24 @@ Public Class PersonenTests
     ''' </summary>
     Public Sub New()
         Verbinden()
-        Call New Datenbank().DB_Update()
-        Einsatz_anlegen()
+        If Vorlage Is Nothing Then
+            Call New Datenbank().DB_Update()
+            Einsatz_anlegen()
+            Wert("insert into [1_Fahrzeuge] (Funkruf, Stadt, Ortswehr, BOS, BOSTyp, Status, Besatzung) values ('HLF 1', 'Musterstadt', 'Mitte', 'Feuerwehr', 'FF', '3', '1 / 2 / 3 / [ 6 ]'), ('RTW 1', 'Musterstadt', '', 'Rettungsdienst', 'DRK', '4', '')")
+            Wert("insert into Helfer (Name, Funktion, Organisation, BOSTyp) values ('Meier', 'GF', 'Feuerwehr', 'FF'), ('Ahrens', 'NotSan', 'Rettungsdienst', 'DRK')")
+            Vorlage = Path.GetTempFileName()
+            File.Copy(Datenbankdatei, Vorlage, True)
+        Else
+            File.Copy(Vorlage, Datenbankdatei, True)
+        End If
         Variable.Einsatz_aktuell = "1"
         Funkruf.Dispo_Name = "Disponent"
         Funkruf.Dispo_Kürzel = "ext"
         XML_Verarbeitung.XML_Speichern("Standarddrucker", "True")
-        Wert("insert into [1_Fahrzeuge] (Funkruf, Stadt, Ortswehr, BOS, BOSTyp, Status, Besatzung) values ('HLF 1', 'Musterstadt', 'Mitte', 'Feuerwehr', 'FF', '3', '1 / 2 / 3 / [ 6 ]'), ('RTW 1', 'Musterstadt', '', 'Rettungsdienst', 'DRK', '4', '')")
-        Wert("insert into Helfer (Name, Funktion, Organisation, BOSTyp) values ('Meier', 'GF', 'Feuerwehr', 'FF'), ('Ahrens', 'NotSan', 'Rettungsdienst', 'DRK')")
     End Sub
+
+    ''' <summary>The database above, made once per run: each test starts on a copy.</summary>
+    Private Shared Vorlage As String
 
     ''' <summary>A module in a window of its own, as the main window's tab holds it.</summary>
     Private Shared Function Öffnen(Of T As {Control, New})() As T
@@ -65,12 +74,32 @@ Public Class PersonenTests
         Do While Date.Now < Ende
             For Each Datei In Directory.GetFiles(Ordner, "*.pdf").Where(Function(d) Not Vorher.Contains(d))
                 Dim Text As String = PdfText(Datei)
-                If Text.Contains(Merkmal) Then Return Text
+                If Text.Contains(Merkmal) Then
+                    PDF = Datei
+                    Return Text
+                End If
             Next
             Threading.Thread.Sleep(100)
         Loop
         Throw New TimeoutException("Kein PDF mit """ & Merkmal & """")
     End Function
+
+    ''' <summary>The file of the last print that Gedruckt found.</summary>
+    Private Shared PDF As String
+
+    ''' <summary>
+    ''' A barcode on the first page of the last print, read by the scanner of ClientTests along the
+    ''' line at height y from x1 to x2 (inches), and typed into the program's barcode prompt.
+    ''' </summary>
+    Private Sub Gedruckten_Barcode_scannen(x1 As Single, x2 As Single, y As Single)
+        Const dpi As Integer = 300
+        Dim Bild As String = Path.Combine(Path.GetTempPath(), "PersonenTests")
+        Process.Start("pdftoppm", "-r " & dpi & " -f 1 -l 1 -png -singlefile """ & PDF & """ """ & Bild & """").WaitForExit()
+        Using Seite As New Bitmap(Bild & ".png")
+            Dim Streifen As Bitmap = Seite.Clone(New Rectangle(CInt(x1 * dpi), CInt(y * dpi) - 2, CInt((x2 - x1) * dpi), 5), Seite.PixelFormat)
+            Scanner(GetType(ClientTests).GetMethod("Scannen", BindingFlags.NonPublic Or BindingFlags.Static).Invoke(Nothing, {Streifen}))
+        End Using
+    End Sub
 
     Private Shared Function PdfText(Datei As String) As String
         Dim p As Process = Process.Start(New ProcessStartInfo("pdftotext", "-layout -enc UTF-8 """ & Datei & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True, .StandardOutputEncoding = System.Text.Encoding.UTF8})
@@ -297,5 +326,159 @@ Public Class PersonenTests
         Scanner("ver.0.2")
         V.Barcode_BTN.PerformClick()
         Assert.Equal("Wasser Liter", V.Verbrauch_CB.Text & " " & V.Mengeneinheit_CB.Text)
+    End Sub
+
+    ''' <summary>A click on a button, also on one that the window's design hides.</summary>
+    Private Shared Sub Klicken(Knopf As Button)
+        Knopf.GetType().GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Knopf, {EventArgs.Empty})
+    End Sub
+
+    ''' <summary>The answer to the program's text prompt (InputBox).</summary>
+    Private Sub Eingabe(Text As String)
+        Scanner(Text)
+    End Sub
+
+    ''' <summary>
+    ''' PPL-19: the label configuration makes Code128.xml with its default template; a second
+    ''' template added and chosen for consumables is saved (encrypted) and read again. Without
+    ''' membership the templates can't be edited.
+    ''' </summary>
+    <Fact>
+    Public Sub Barcode_konfigurieren()
+        Hauptfenster.KonfigurierenToolStripMenuItem.PerformClick()
+        Dim K As BarcodeKonfig = Programm.Forms.BarcodeKonfig
+        Assert.False(K.btn_vorlage_hinzufügen.Enabled)
+        K.Dispose()
+        Hauptfenster.gültige_Mitgliedschaft = True
+        Hauptfenster.KonfigurierenToolStripMenuItem.PerformClick()
+        K = Programm.Forms.BarcodeKonfig
+        Assert.Equal("Siegel LA210", K.cb_helfer.Text)
+        K.btn_vorlage_hinzufügen.PerformClick()
+        Dim Zeile As DataGridViewRow = K.DataGridView1.Rows(1)
+        Zeile.Cells("Etikettenbezeichnung").Value = "Zweckform 3475"
+        Zeile.Cells("Anzahl Reihe").Value = 3
+        Zeile.Cells("Etiketten Höhe").Value = 36
+        K.btn_Speichern.PerformClick()
+        K.cb_verbrauch.SelectedIndex = 2
+        K.btn_Speichern.PerformClick()
+        K.Dispose()
+        Hauptfenster.KonfigurierenToolStripMenuItem.PerformClick()
+        K = Programm.Forms.BarcodeKonfig
+        Assert.Equal("Zweckform 3475", K.cb_verbrauch.Text)
+        Assert.Equal("36", K.DataGridView1.Rows(1).Cells("Etiketten Höhe").Value.ToString())
+        Assert.Equal("2", BarcodeKonfig.XML_DECode(XML_Verarbeitung.XML_Lesen(Path.Combine(Application.StartupPath, "Code128.xml"), "/doc/body/Vorwahlen/Verbrauch")))
+    End Sub
+
+    ''' <summary>The helper label window of the logged-in user with group "Zug 1" holding both helpers (PPL-20).</summary>
+    Private Function Helfergruppe() As Barcode128HelferDrucken
+        Hauptfenster.angemeldet = True
+        Hauptfenster.HelferToolStripMenuItem.PerformClick()
+        Dim H As Barcode128HelferDrucken = Programm.Forms.Barcode128HelferDrucken
+        Eingabe("Zug 1")
+        H.btn_gruppe_hinzufügen.PerformClick()
+        H.cmb_gruppierung.SelectedIndex = 0
+        For i = 0 To 1
+            H.cmb_helfer.SelectedIndex = i
+            H.btn_helfer_hinzufügen.PerformClick()
+        Next
+        Return H
+    End Function
+
+    ''' <summary>
+    ''' PPL-20: groups are added (an empty name is refused) and renamed; helpers are added to a
+    ''' group, once only, and removed; a group is deleted with its members.
+    ''' </summary>
+    <Fact>
+    Public Sub Helfergruppen()
+        Dim H = Helfergruppe()
+        Assert.Equal({"Ahrens", "Meier"}, H.DGV_Helfer.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells(2).Value))
+        H.btn_helfer_hinzufügen.PerformClick()
+        Assert.Equal("Helfer ist schon in der Liste!", Hinweis())
+        Eingabe("")
+        H.btn_gruppe_hinzufügen.PerformClick()
+        Assert.Equal("Keine Eingabe gemacht!", Hinweis())
+        Eingabe("Zug 2")
+        H.btn_gruppe_hinzufügen.PerformClick()
+        H.cmb_gruppierung.SelectedIndex = 0
+        Eingabe("Zug 1 Nord")
+        H.btn_gruppe_bearbeiten.PerformClick()
+        Assert.Equal("1 Zug 1 Nord Helfer;2 Zug 2 Helfer", Wert("select group_concat(GruppenID||' '||GruppenName||' '||Gruppenfreigabe, ';') from BarcodeGruppen"))
+        H.cmb_gruppierung.SelectedIndex = 0
+        H.DGV_Helfer.CurrentCell = H.DGV_Helfer.Rows(1).Cells(2)
+        H.DGV_Helfer.GetType().GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(H.DGV_Helfer, {EventArgs.Empty})
+        H.btn_helfer_löschen.PerformClick()
+        Assert.Equal("1-2", Wert("select group_concat(Gruppen_ID||'-'||Helfer_ID) from BarcodeHelfer"))
+        H.btn_gruppe_löschen.PerformClick()
+        Assert.Equal(0L, Wert("select count(*) from BarcodeHelfer"))
+        Assert.Equal("Zug 2", Wert("select group_concat(GruppenName) from BarcodeGruppen"))
+    End Sub
+
+    ''' <summary>
+    ''' PPL-21: without Code128.xml the label print is refused; with the configured template the
+    ''' sheet is printed with name and function, and its first label scans back to the helper.
+    ''' </summary>
+    <Fact>
+    Public Sub Helferetiketten_drucken()
+        Dim H = Helfergruppe()
+        H.ckb_drucken_name.Checked = True
+        H.ckb_drucken_funktion.Checked = True
+        H.btn_Drucken_barcode.PerformClick()
+        Assert.False(Programm.Forms.BarcodeDrucken.Visible)
+        Hauptfenster.KonfigurierenToolStripMenuItem.PerformClick()
+        Programm.Forms.BarcodeKonfig.Dispose()
+        H.btn_Drucken_barcode.PerformClick()
+        Antwort = Sub(f As Form) CType(f.AcceptButton, Button).PerformClick()
+        Dim Text As String = Gedruckt(AddressOf Programm.Forms.BarcodeDrucken.btn_Drucken.PerformClick, "Meier, GF")
+        Assert.Contains("Ahrens, NotSan", Text)
+        ' Siegel LA210: the first barcode 16 to 75 mm from the left, 22 to 39 mm from the top.
+        Gedruckten_Barcode_scannen(14 / 25.4F, 77 / 25.4F, 30.5F / 25.4F)
+        Assert.Equal("hel.0.2", Code128Logic.BarcodeLesen(True, False, "hel"))
+    End Sub
+
+    ''' <summary>PPL-22: the group's barcode list (its button is hidden in the window's design) printed with group name and helpers; its first barcode scans back to the helper.</summary>
+    <Fact>
+    Public Sub Helferliste_drucken()
+        Dim H = Helfergruppe()
+        Dim Text As String = Gedruckt(Sub() Klicken(H.btn_Drucken_liste), "Barcode Helfer Liste")
+        Assert.Contains("Zug 1", Text)
+        Assert.Matches("Meier +GF +Feuerwehr +FF", Text)
+        ' The first barcode, 300 × 60 pixels at 96 dpi, from 0.7 inch left and 2.25 inch top.
+        Gedruckten_Barcode_scannen(0.6F, 3.9F, 2.55F)
+        Assert.Equal("hel.0.2", Code128Logic.BarcodeLesen(True, False, "hel"))
+    End Sub
+
+    ''' <summary>
+    ''' PPL-23/24/25: a consumables group gets two materials (once each); their label sheet is
+    ''' printed with the template chosen for consumables and its first label scans back to the
+    ''' material; the group's barcode list (its button is hidden in the window's design) is printed.
+    ''' </summary>
+    <Fact>
+    Public Sub Verbrauchsetiketten()
+        Wert("insert into Verbrauch (Name, Einheit) values ('Bindemittel', 'Sack'), ('Wasser', 'Liter')")
+        Hauptfenster.angemeldet = True
+        Hauptfenster.KonfigurierenToolStripMenuItem.PerformClick()
+        Programm.Forms.BarcodeKonfig.Dispose()
+        Hauptfenster.VerbrauchToolStripMenuItem.PerformClick()
+        Dim V As Barcode128VerbrauchDrucken = Programm.Forms.Barcode128VerbrauchDrucken
+        Eingabe("Löschzug")
+        V.btn_gruppe_hinzufügen.PerformClick()
+        V.cmb_gruppierung.SelectedIndex = 0
+        For Each i In {0, 1, 1}
+            V.cmb_helfer.SelectedIndex = i
+            V.btn_verbrauch_hinzufügen.PerformClick()
+        Next
+        Assert.Equal("Verbrauch ist schon in der Liste!", Hinweis())
+        Assert.Equal("1 Löschzug Verbrauch: 1-1,1-2", Wert("select GruppenID||' '||GruppenName||' '||Gruppenfreigabe from BarcodeGruppen") & ": " & Wert("select group_concat(Gruppen_ID||'-'||Verbrauch_ID) from BarcodeVerbrauch"))
+        V.ckb_drucken_name.Checked = True
+        V.ckb_drucken_funktion.Checked = True
+        V.btn_Drucken_barcode.PerformClick()
+        Antwort = Sub(f As Form) CType(f.AcceptButton, Button).PerformClick()
+        Dim Text As String = Gedruckt(AddressOf Programm.Forms.BarcodeDrucken.btn_Drucken.PerformClick, "Wasser, Liter")
+        Assert.Contains("Bindemittel, Sack", Text)
+        Gedruckten_Barcode_scannen(14 / 25.4F, 77 / 25.4F, 30.5F / 25.4F)
+        Assert.Equal("ver.0.1", Code128Logic.BarcodeLesen(True, False, "ver"))
+        Text = Gedruckt(Sub() Klicken(V.btn_Drucken_liste), "Barcode Verbrauchs Liste")
+        Assert.Contains("Löschzug", Text)
+        Assert.Matches("Wasser +Liter", Text)
     End Sub
 End Class
