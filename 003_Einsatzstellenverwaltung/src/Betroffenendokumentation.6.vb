@@ -24,6 +24,8 @@ Partial Public Class Betroffenendokumentation
     Private Sub PrintDocumentBrief_PrintPage(sender As System.Object, e As PrintPageEventArgs) Handles BETR_DRUCK.PrintPage
         m_intPageWidth = e.Graphics.VisibleClipBounds.Width  'Gives the printable width of the page
         m_intPageHeight = e.Graphics.VisibleClipBounds.Height  'Gives the printable height of the page
+        ' Mono's print Graphics has an empty VisibleClipBounds: the page from the margin bounds and margins.
+        If m_intPageHeight = 0 Then m_intPageWidth = e.MarginBounds.Right + e.PageSettings.Margins.Right : m_intPageHeight = e.MarginBounds.Bottom + e.PageSettings.Margins.Bottom
         ' The paper height replaces the clip height, so the page-break checks below work from the
         ' full sheet minus the bottom margin.
         m_intPageHeight = BETR_DRUCK.DefaultPageSettings.PaperSize.Height
@@ -245,7 +247,7 @@ Partial Public Class Betroffenendokumentation
                 'Drucken des Barcodes
                 If IO.File.Exists(Application.StartupPath & "\" & "Code128.xml") Then
 
-                    .DrawImage(New Bitmap(Code128Logic.BarcodeErstellenSave("bet", Einsatz_aktuell, BET_ID.ToString), 300, 60), BETR_DRUCK.DefaultPageSettings.Margins.Left + 0, e.Graphics.VisibleClipBounds.Height - 150)
+                    .DrawImage(New Bitmap(Code128Logic.BarcodeErstellenSave("bet", Einsatz_aktuell, BET_ID.ToString), 300, 60), BETR_DRUCK.DefaultPageSettings.Margins.Left + 0, m_intPageHeight - 150)
 
                 End If
 

@@ -14,6 +14,8 @@ Partial Public Class Patientendokumentation
     Private Sub PrintDocumentBrief_PrintPage(sender As Object, e As PrintPageEventArgs) Handles PrintDocument1.PrintPage
         m_intPageWidth = e.Graphics.VisibleClipBounds.Width
         m_intPageHeight = e.Graphics.VisibleClipBounds.Height
+        ' Mono's print Graphics has an empty VisibleClipBounds: the page from the margin bounds and margins.
+        If m_intPageHeight = 0 Then m_intPageWidth = e.MarginBounds.Right + e.PageSettings.Margins.Right : m_intPageHeight = e.MarginBounds.Bottom + e.PageSettings.Margins.Bottom
         Dim pointer As Integer
         con.Close()
         con.Open()
@@ -181,23 +183,23 @@ Partial Public Class Patientendokumentation
             geg_nr.AddPolygon(New Point() {New Point(0, 0), New Point(30, 0), New Point(30, 8), New Point(8, 8), New Point(8, 16), New Point(30, 16), New Point(30, 24), New Point(8, 24), New Point(8, 32), New Point(30, 32), New Point(30, 40), New Point(0, 40)})
             ' The marker is drawn at the origin, then moved 30 px left of the left margin and 70
             ' px above the bottom of the printable area.
-            zeichnung_nummerfeld.Translate(PrintDocument1.DefaultPageSettings.Margins.Left - 30, e.Graphics.VisibleClipBounds.Height - 70)
+            zeichnung_nummerfeld.Translate(PrintDocument1.DefaultPageSettings.Margins.Left - 30, m_intPageHeight - 70)
             geg_nr.Transform(zeichnung_nummerfeld)
 
             'Einsatznummer als Barcode
             If File.Exists(Application.StartupPath & "\Code128.xml") Then
                 ' The barcode prints only when Code128.xml is in the program folder. It encodes
                 ' "pat", the current incident and Pat_ID.
-                e.Graphics.DrawImage(New Bitmap(Code128Logic.BarcodeErstellenSave("pat", Variable.Einsatz_aktuell, Pat_ID.ToString), 300, 60), PrintDocument1.DefaultPageSettings.Margins.Left + 0, e.Graphics.VisibleClipBounds.Height - 150)
+                e.Graphics.DrawImage(New Bitmap(Code128Logic.BarcodeErstellenSave("pat", Variable.Einsatz_aktuell, Pat_ID.ToString), 300, 60), PrintDocument1.DefaultPageSettings.Margins.Left + 0, m_intPageHeight - 150)
             End If
 
 
             e.Graphics.FillPath(Brushes.Red, geg_nr)
 
-            e.Graphics.DrawString(Funkruf.Text, New Font("Arial", 12), Brushes.Black, PrintDocument1.DefaultPageSettings.Margins.Left + 15, e.Graphics.VisibleClipBounds.Height - 70)
+            e.Graphics.DrawString(Funkruf.Text, New Font("Arial", 12), Brushes.Black, PrintDocument1.DefaultPageSettings.Margins.Left + 15, m_intPageHeight - 70)
 
-            e.Graphics.DrawString("Stand: " & Date.Now.ToString(), schrift, Brushes.Black, PrintDocument1.DefaultPageSettings.Margins.Left + 15, e.Graphics.VisibleClipBounds.Height - 50)
-            e.Graphics.DrawString("Seite " & nummer.ToString, New Font("Arial", 12), Brushes.Blue, e.Graphics.VisibleClipBounds.Width - 80, e.Graphics.VisibleClipBounds.Height - 70)
+            e.Graphics.DrawString("Stand: " & Date.Now.ToString(), schrift, Brushes.Black, PrintDocument1.DefaultPageSettings.Margins.Left + 15, m_intPageHeight - 50)
+            e.Graphics.DrawString("Seite " & nummer.ToString, New Font("Arial", 12), Brushes.Blue, m_intPageWidth - 80, m_intPageHeight - 70)
 
 
             ' The query matches one ID, so this counts up once per printed page.

@@ -16,6 +16,8 @@ Public Class PersonenTests
     Public Sub New()
         Verbinden()
         If Vorlage Is Nothing Then
+            Schema = Path.GetTempFileName()
+            File.Copy(Datenbankdatei, Schema, True)
             Call New Datenbank().DB_Update()
             Einsatz_anlegen()
             Wert("insert into [1_Fahrzeuge] (Funkruf, Stadt, Ortswehr, BOS, BOSTyp, Status, Besatzung) values ('HLF 1', 'Musterstadt', 'Mitte', 'Feuerwehr', 'FF', '3', '1 / 2 / 3 / [ 6 ]'), ('RTW 1', 'Musterstadt', '', 'Rettungsdienst', 'DRK', '4', '')")
@@ -31,8 +33,8 @@ Public Class PersonenTests
         XML_Verarbeitung.XML_Speichern("Standarddrucker", "True")
     End Sub
 
-    ''' <summary>The database above, made once per run: each test starts on a copy.</summary>
-    Private Shared Vorlage As String
+    ''' <summary>The database above, made once per run: each test starts on a copy; and the fresh one from the schema.</summary>
+    Private Shared Vorlage, Schema As String
 
     ''' <summary>A module in a window of its own, as the main window's tab holds it.</summary>
     Private Shared Function Öffnen(Of T As {Control, New})() As T
@@ -480,5 +482,230 @@ Public Class PersonenTests
         Text = Gedruckt(Sub() Klicken(V.btn_Drucken_liste), "Barcode Verbrauchs Liste")
         Assert.Contains("Löschzug", Text)
         Assert.Matches("Wasser +Liter", Text)
+    End Sub
+
+    ''' <summary>Master data of the patient module: a hospital, a working diagnosis, a material for patients, a treatment station (UHS).</summary>
+    Private Shared Sub Patientenstammdaten()
+        Wert("insert into Telefon (Organisation, Name, Telefon, Ort) values ('Krankenhäuser', 'Klinikum Mitte', '112', 'Musterstadt')")
+        Wert("insert into Arbeitsdiagnosen (Diagnose) values ('Fraktur')")
+        Wert("insert into Verbrauch (Name, Einheit, Patienten, Betroffene) values ('Verband', 'Stück', -1, -1)")
+        Wert("insert into San_UHS_EVT (Typ, Rufname, max_pat, Einsatz_ID, Status) values ('UHS', 'UHS Nord', '10', '1', '4')")
+    End Sub
+
+    ''' <summary>The patient module with Anna Schmidt (PatID 1, yellow) and an unknown patient (PatID 2, red) saved through it (PPL-28/30).</summary>
+    Private Function Zwei_Patienten() As Patientendokumentation
+        Patientenstammdaten()
+        Dim P = Öffnen(Of Patientendokumentation)()
+        P.Neu_BTN.PerformClick()
+        P.Einsatz_CB.SelectedIndex = 0
+        P.Nummer_automatisch_RB.Checked = True
+        P.PatNameTB.Text = "Schmidt" : P.PatVornameTB.Text = "Anna" : P.GeschlWRB.Checked = True
+        P.Geb_TXT.Text = "01.02.1980"
+        P.Sichtungskategorie_CB.SelectedIndex = 1
+        P.speichern_BTN.PerformClick()
+        P.Neu_BTN.PerformClick()
+        P.Einsatz_CB.SelectedIndex = 0
+        P.Nummer_automatisch_RB.Checked = True
+        P.unbekannt_BTN.PerformClick()
+        P.Sichtungskategorie_CB.SelectedIndex = 0
+        P.speichern_BTN.PerformClick()
+        Return P
+    End Function
+
+    ''' <summary>A patient opened from the list (PPL-29).</summary>
+    Private Shared Sub Patient_öffnen(P As Patientendokumentation, Zeile As Integer)
+        P.Patienten_DGV.ClearSelection()
+        P.Patienten_DGV.Rows(Zeile).Selected = True
+        P.GetType().GetMethod("Patienten_DGV_Click", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(P, {P.Patienten_DGV, EventArgs.Empty})
+    End Sub
+
+    ''' <summary>
+    ''' PPL-27/28/30: hospitals, rescue helpers and diagnoses are offered; a new patient gets the
+    ''' ambulance, the incident, the next number (or 00000 when unknown) and is saved; the list shows
+    ''' triage colours and counts; a patient without name is refused.
+    ''' </summary>
+    <Fact>
+    Public Sub Patienten_anlegen()
+        Dim P = Zwei_Patienten()
+        Assert.Equal({"Klinikum Mitte / Musterstadt"}, P.Transportziel_CB.Items.Cast(Of String))
+        Assert.Equal({"Ahrens (NotSan)"}, P.HelferTB.Items.Cast(Of String))
+        Assert.Equal({"Fraktur"}, P.DiagnoseTB.Items.Cast(Of String))
+        Assert.Equal("1|0|Schmidt|Anna|01.02.1980|weiblich|II  | schwer verletzt/erkrankt  | gelb|Disponent;2|0|unbekannt|unbekannt||unbekannt|I   | akute, vitale Bedrohung   |  rot|Disponent",
+                     Wert("select group_concat(PatID||'|'||ENR||'|'||nachname||'|'||vorname||'|'||geb||'|'||geschlecht||'|'||Sichtung||'|'||erstelltvon, ';') from [1_Patientendokumentation]"))
+        Assert.Equal("2 2 1 1", String.Join(" ", P.gesamt_LBL.Text, P.vor_ort_Zahl_LBK.Text, P.rot_LBL.Text, P.gelb_LBL.Text))
+        Assert.Equal({Color.Yellow, Color.Red}, P.Patienten_DGV.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells(1).Style.BackColor))
+        P.Neu_BTN.PerformClick()
+        Assert.Equal({"RTW 1", "UHS Nord"}, P.Fzg_CB.Items.Cast(Of String))
+        P.Nummer_unbekannt_RB.Checked = True
+        Assert.Equal("00000", P.Pat_Nummer_TXT.Text)
+        P.GeschlMRB.Checked = True
+        P.speichern_BTN.PerformClick()
+        Assert.Equal("Eingaben überprüfen", Hinweis())
+        Assert.Equal(Color.Red, P.PatNameTB.BackColor)
+        Assert.Equal(2L, Wert("select count(*) from [1_Patientendokumentation]"))
+    End Sub
+
+    ''' <summary>
+    ''' PPL-38/39/40: crew members are listed (an empty one refused) and removed; material used is
+    ''' booked as consumption (a new one also into the master list) and removed from the sheet; a
+    ''' treatment station is assigned; all is saved with the patient and shown again when opened.
+    ''' </summary>
+    <Fact>
+    Public Sub Patient_Besatzung_Material_UHS()
+        Dim P = Zwei_Patienten()
+        Patient_öffnen(P, 0)
+        P.HelferTB.Text = "Ahrens (NotSan)" : P.HelferHinzuButton.PerformClick()
+        P.HelferTB.Text = "Meier (GF)" : P.HelferHinzuButton.PerformClick()
+        P.HelferHinzuButton.PerformClick()
+        Assert.Equal("Kein Helfer eingetragen", Hinweis())
+        P.HelferLB.SelectedIndex = 1
+        P.HelferLöschenButton.PerformClick()
+        P.Verbrauch_CB.Text = "Verband"
+        Taste(P, "verbrauch_CB_KeyDown", P.Verbrauch_CB)
+        P.anzahl_Verbrauch_TXT.Text = "2"
+        P.verbrauch_hinzufügen_BTN.PerformClick()
+        For Each Material In {"Kühlpack", "Decke"}
+            P.Verbrauch_CB.Text = Material : P.Mengeneinheit_CB.Text = "Stück" : P.anzahl_Verbrauch_TXT.Text = "1"
+            P.verbrauch_hinzufügen_BTN.PerformClick()
+        Next
+        P.Verbrauch_DGV.Rows(2).Selected = True
+        P.Verbrauch_DGV.CurrentCell = P.Verbrauch_DGV.Rows(2).Cells(0)
+        P.Verbrauch_entf_BTN.PerformClick()
+        P.Transportziel_TC.SelectTab("UHS_col")
+        P.UHS_DGV.Rows(0).Selected = True
+        P.GetType().GetMethod("UHS_DGV_MouseDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(P, {P.UHS_DGV, New MouseEventArgs(MouseButtons.Left, 2, 0, 0, 0)})
+        P.speichern_BTN.PerformClick()
+        Assert.Equal("Ahrens (NotSan)|1", Wert("select Helfer||'|'||UHS from [1_Patientendokumentation] where PatID = 1"))
+        Assert.Matches("^2§Stück§Verband§[0-9. :]+§ext\$1§Stück§Kühlpack§[0-9. :]+§ext$", Wert("select verbrauch from [1_Patientendokumentation] where PatID = 1"))
+        Assert.Equal("2 Verband Pat. Doku;1 Kühlpack Pat. Doku;1 Decke Pat. Doku", Wert("select group_concat(Anzahl||' '||Material||' '||FZ, ';') from [1_Verbrauch]"))
+        Assert.Equal("Verband,Kühlpack,Decke", Wert("select group_concat(Name) from Verbrauch"))
+        Patient_öffnen(P, 0)
+        Assert.Equal(2, P.Verbrauch_DGV.RowCount)
+        Assert.Equal(Color.LightCoral, P.UHS_DGV.Rows(0).Cells(1).Style.BackColor)
+        Assert.Equal("1 / 10", P.UHS_DGV.Rows(0).Cells(2).Value)
+    End Sub
+
+    ''' <summary>
+    ''' PPL-29/44/31: an opened patient is locked for the dispatcher; one locked by another
+    ''' dispatcher opens read-only; a reminder on the patient raises its alarm; the logged-in user
+    ''' deletes the patient with its reminder and lock.
+    ''' </summary>
+    <Fact>
+    Public Sub Patient_öffnen_Wecker_löschen()
+        Dim P = Zwei_Patienten()
+        Wert("update [1_gesperrt] set Name = 'Kollege', Status = -1 where ID = 'Patientendokumentation1'")
+        Patient_öffnen(P, 0)
+        Assert.False(P.speichern_BTN.Enabled)
+        Patient_öffnen(P, 1)
+        Assert.Equal("unbekannt", P.PatNameTB.Text)
+        Assert.Equal("Disponent", Wert("select Name from [1_gesperrt] where ID = 'Patientendokumentation2'"))
+        P.Wecker_BTN.PerformClick()
+        Dim W = Application.OpenForms.OfType(Of Wecker_anlegen).Single()
+        W.Weckerzeit_TXT.Text = Date.Now.ToString("dd.MM.yyyy HH:mm")
+        W.speichern_BTN.PerformClick()
+        Hauptfenster.set_Wecker_Abfrage("Patientendokumentation2", "1")
+        Assert.Equal("Wecker Patient unbekannt , unbekannt  ( 2 )", Application.OpenForms.OfType(Of Wecker_alarm).Single().Text)
+        Hauptfenster.angemeldet = True
+        Patient_öffnen(P, 1)
+        P.Löschen_BTN.PerformClick()
+        Assert.Equal("Schmidt", Wert("select group_concat(nachname) from [1_Patientendokumentation]"))
+        Assert.Equal("0", Wert("select Status from [1_Wecker]").ToString())
+        Assert.Equal(0L, Wert("select count(*) from [1_gesperrt] where ID = 'Patientendokumentation2'"))
+        Assert.Equal(1, P.Patienten_DGV.RowCount)
+    End Sub
+
+    ''' <summary>
+    ''' PPL-32/33/34: an opened patient's sheet is saved and printed with its data, remark, material
+    ''' and barcode, which scans back to the patient; all sheets and the overview are printed.
+    ''' </summary>
+    <Fact>
+    Public Sub Patienten_drucken()
+        Hauptfenster.KonfigurierenToolStripMenuItem.PerformClick()
+        Programm.Forms.BarcodeKonfig.Dispose()
+        Dim P = Zwei_Patienten()
+        Patient_öffnen(P, 0)
+        P.Bemerkung_RTB.Text = "Sturz vom Rad"
+        P.Verbrauch_CB.Text = "Verband" : P.Mengeneinheit_CB.Text = "Stück" : P.anzahl_Verbrauch_TXT.Text = "2"
+        P.verbrauch_hinzufügen_BTN.PerformClick()
+        Dim Text As String = Gedruckt(AddressOf P.Patientendokumentation_Drucken_BTN.PerformClick, "Sturz vom Rad")
+        Assert.Contains("Patientennummer: 1", Text)
+        Assert.Contains("Geburtsdatum: 01.02.1980", Text)
+        Assert.Matches("2 +Stück +Verband", Text)
+        Assert.Equal("Sturz vom Rad", Wert("select Bemerkung from [1_Patientendokumentation] where PatID = 1"))
+        ' The barcode, 300 × 60 pixels at 96 dpi, at the left margin 1.5 inch above the page's end.
+        Gedruckten_Barcode_scannen(0.9F, 4.3F, 11.69F - 1.5F + 0.3F)
+        Assert.Equal("pat.1.1", Code128Logic.BarcodeLesen(True, True, "pat"))
+        Assert.Contains("Patientennummer: 2", Gedruckt(AddressOf P.alle_Patienten_drucken_BTN.PerformClick, "Patientennummer: 2"))
+        Text = Gedruckt(AddressOf P.Übersicht_Drucken_BTN.PerformClick, "Sichtung")
+        Assert.Matches("1 +II \| gelb +Schmidt +Anna", Text)
+        Assert.Matches("2 +I \| rot +unbekannt +unbekannt", Text)
+    End Sub
+
+    ''' <summary>
+    ''' PPL-35: the refusal declaration is printed in German and English; the patient's remark and
+    ''' destination record the refusal and the radio log gets a message.
+    ''' </summary>
+    <Fact>
+    Public Sub Transportverweigerung()
+        Dim P = Zwei_Patienten()
+        Patient_öffnen(P, 0)
+        Dim Text As String = Gedruckt(AddressOf P.Transportverweigerung_BTN.PerformClick, "Refusal of transportation")
+        Assert.Contains("Transportverweigerung Schmidt, Anna", Text)
+        Assert.Contains("Hiermit erkläre ich: Schmidt, Anna geb. am 01.02.1980", Text)
+        Assert.Equal("Patientin lehnt Transport ab !|Transportverweigerung", Wert("select Bemerkung||'|'||Transportziel from [1_Patientendokumentation] where PatID = 1"))
+        Assert.Equal("Patientendokumentation|Patientin Schmidt , Anna lehnt Transport / Behandlung ab|Meldung", Wert("select Von||'|'||Meldung||'|'||Typ from [1]"))
+    End Sub
+
+    ''' <summary>
+    ''' PPL-36/37: the incident's address is taken over as the patient's; a transport order opens
+    ''' the incident editor with the next incident number, ambulance, destination and patient; without
+    ''' vehicle it is refused.
+    ''' </summary>
+    <Fact>
+    Public Sub Transportauftrag_und_Adresse()
+        Dim P = Zwei_Patienten()
+        Patient_öffnen(P, 0)
+        P.Adresse_Einsatzort_Vorlage_BTN.PerformClick()
+        Assert.Equal("Hauptstraße 1 Musterstadt", P.PatStrTB.Text & " " & P.PatOrtTB.Text)
+        P.Transportziel_TC.SelectTab("Krankenhaus")
+        P.Transportziel_CB.Text = "Klinikum Mitte / Musterstadt"
+        P.Transportauftrag_BTN.PerformClick()
+        Assert.Equal("Transport FZ / Ziel überprüfen", Hinweis())
+        P.Transportfz_CB.Text = "RTW 1"
+        P.Transportauftrag_BTN.PerformClick()
+        Dim E = Application.OpenForms.OfType(Of Einsatzbearbeitung).Single()
+        Assert.Equal("1|Transportauftrag|Klinikum Mitte |Hauptstraße 1|Musterstadt", String.Join("|", E.Einsatznummer_TXT.Text, E.Einsatzart_CB.Text, E.Transportziel_CB.Text, E.Straße_TXT.Text, E.Einsatzort_txt.Text))
+    End Sub
+
+    ''' <summary>PPL-41: the patient list is exported as quoted, ";"-separated lines to the chosen file.</summary>
+    <Fact>
+    Public Sub Patienten_exportieren()
+        Dim P = Zwei_Patienten()
+        Dim Datei As String = Path.Combine(Path.GetTempPath(), "AHK_Verletzte.xml")
+        File.Delete(Datei)
+        Antwort = Sub(f As Form)
+                      If f.Text <> "Save As" Then f.Close() : Return
+                      ' Mono's file dialog: the file name box is the empty combo box.
+                      f.Controls.OfType(Of ComboBox).First(Function(c) c.Text = "").Text = Datei
+                      CType(f.AcceptButton, Button).PerformClick()
+                  End Sub
+        P.Xenios_BTN.PerformClick()
+        Dim Zeilen As String() = File.ReadAllLines(Datei)
+        Assert.Equal("""Meldekarten für Verletzte und Kranke""", Zeilen(0))
+        Assert.StartsWith("""Schmidt"";""Anna"";""01.02.1980"";""", Zeilen(4))
+        Assert.StartsWith("""unbekannt"";""unbekannt"";", Zeilen(6))
+    End Sub
+
+    ''' <summary>PPL-45: a "Neu" reference from another module (the medical standby board) opens the patient tab on a new patient.</summary>
+    <Fact>
+    Public Sub Patient_aus_Verweis()
+        XML_Verarbeitung.XML_Speichern("patientendokumentation", "True")
+        ' The program's buttons answer only in the shown main window: the program started on a fresh database.
+        File.Copy(Schema, Datenbankdatei, True)
+        Starten()
+        Modulverweis.Verweis_ausführen("patientendokumentation", "Patientendokumentation", Hauptfenster.Patientendokumentation_TSMI, "Neu", "Patientendokumentation")
+        Dim P As Patientendokumentation = Hauptfenster.Hauptform.SelectedTab.Controls(0)
+        Assert.True(P.speichern_BTN.Enabled)
+        Assert.Equal("externer Disponent", P.Erstellt_von_LBL.Text)
     End Sub
 End Class
