@@ -97,6 +97,7 @@ Partial Public Class Betroffenendokumentation
 
     Private Sub Betroffenendokumentation_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.S And e.Control = True Then
+            speichern_BTN.PerformClick()
         End If
 
     End Sub

@@ -331,7 +331,7 @@ Public Class PersonenTests
     End Sub
 
     ''' <summary>A click on a button, also on one that the window's design hides.</summary>
-    Private Shared Sub Klicken(Knopf As Button)
+    Private Shared Sub Verborgen_klicken(Knopf As Button)
         Knopf.GetType().GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Knopf, {EventArgs.Empty})
     End Sub
 
@@ -441,7 +441,7 @@ Public Class PersonenTests
     <Fact>
     Public Sub Helferliste_drucken()
         Dim H = Helfergruppe()
-        Dim Text As String = Gedruckt(Sub() Klicken(H.btn_Drucken_liste), "Barcode Helfer Liste")
+        Dim Text As String = Gedruckt(Sub() Verborgen_klicken(H.btn_Drucken_liste), "Barcode Helfer Liste")
         Assert.Contains("Zug 1", Text)
         Assert.Matches("Meier +GF +Feuerwehr +FF", Text)
         ' The first barcode, 300 × 60 pixels at 96 dpi, from 0.7 inch left and 2.25 inch top.
@@ -479,7 +479,7 @@ Public Class PersonenTests
         Assert.Contains("Bindemittel, Sack", Text)
         Gedruckten_Barcode_scannen(14 / 25.4F, 77 / 25.4F, 30.5F / 25.4F)
         Assert.Equal("ver.0.1", Code128Logic.BarcodeLesen(True, False, "ver"))
-        Text = Gedruckt(Sub() Klicken(V.btn_Drucken_liste), "Barcode Verbrauchs Liste")
+        Text = Gedruckt(Sub() Verborgen_klicken(V.btn_Drucken_liste), "Barcode Verbrauchs Liste")
         Assert.Contains("Löschzug", Text)
         Assert.Matches("Wasser +Liter", Text)
     End Sub
@@ -707,5 +707,169 @@ Public Class PersonenTests
         Dim P As Patientendokumentation = Hauptfenster.Hauptform.SelectedTab.Controls(0)
         Assert.True(P.speichern_BTN.Enabled)
         Assert.Equal("externer Disponent", P.Erstellt_von_LBL.Text)
+    End Sub
+
+    ''' <summary>The affected-person module with Lena Berg (no. 1, found at the station, Polish, 10 years) and Paul Weber (no. 2) saved through it (PPL-47/49).</summary>
+    Private Function Zwei_Betroffene() As Betroffenendokumentation
+        Patientenstammdaten()
+        Dim B = Öffnen(Of Betroffenendokumentation)()
+        For Each Person In {"Berg Lena w 01.03.2016 polnisch", "Weber Paul m 05.06.1970 deutsch"}
+            Dim Teile As String() = Person.Split(" "c)
+            B.Neu_BTN.PerformClick()
+            B.Einsatz_CB.SelectedIndex = 0
+            B.Nummer_automatisch_RB.Checked = True
+            B.PatNameTB.Text = Teile(0) : B.PatVornameTB.Text = Teile(1)
+            If Teile(2) = "w" Then B.GeschlWRB.Checked = True Else B.GeschlMRB.Checked = True
+            B.Geb_TXT.Text = Teile(3)
+            B.Natioanlität_CB.Text = Teile(4)
+            B.Sammelstelle_CB.Text = "Turnhalle"
+            B.Fundort_TXT.Text = "Bahnhof"
+            B.speichern_BTN.PerformClick()
+        Next
+        Return B
+    End Function
+
+    ''' <summary>An affected person opened from the list (PPL-48).</summary>
+    Private Shared Sub Betroffenen_öffnen(B As Betroffenendokumentation, Zeile As Integer)
+        B.Betroffenen_DGV.ClearSelection()
+        B.Betroffenen_DGV.Rows(Zeile).Selected = True
+        B.GetType().GetMethod("Betroffenen_DGV_Click", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(B, {B.Betroffenen_DGV, EventArgs.Empty})
+    End Sub
+
+    ''' <summary>
+    ''' PPL-46/47/49/58/54: new affected persons get the next number and are saved with assembly
+    ''' point, place found and nationality; a minor shows the guardian panel; the list, the
+    ''' assembly points and the counts by gender and nationality follow; a person without name is
+    ''' refused.
+    ''' </summary>
+    <Fact>
+    Public Sub Betroffene_anlegen()
+        Dim B = Zwei_Betroffene()
+        Assert.Equal("1|0|Berg|Lena|weiblich|01.03.2016|polnisch|Turnhalle|Bahnhof|Disponent;2|0|Weber|Paul|männlich|05.06.1970|deutsch|Turnhalle|Bahnhof|Disponent",
+                     Wert("select group_concat(PatID||'|'||ENR||'|'||nachname||'|'||vorname||'|'||geschlecht||'|'||geb||'|'||nat||'|'||Sammelstelle||'|'||Fundort||'|'||erstelltvon, ';') from [1_Betroffenendokumentation]"))
+        Assert.Equal(2, B.Betroffenen_DGV.RowCount)
+        Assert.Equal({"Turnhalle"}, B.Sammelstelle_CB.Items.Cast(Of String))
+        Assert.Equal("2 1 1", String.Join(" ", B.gesamt_LBL.Text, B.männlich_Zahl_LBL.Text, B.weiblich_Zahl_LBL.Text))
+        B.Neu_BTN.PerformClick()
+        B.Geb_TXT.Text = Date.Now.AddYears(-17).ToString("dd.MM.yyyy")
+        Assert.True(B.u18_PNL.Visible)
+        B.Geb_TXT.Text = "01.01.1990"
+        Assert.False(B.u18_PNL.Visible)
+        B.speichern_BTN.PerformClick()
+        Assert.Equal("Bitte Eingaben überprüfen!", Hinweis())
+        B.Nationalität_Statistik_BTN.PerformClick()
+        Assert.Equal({"deutsch 1", "polnisch 1"}, B.Statistik_Nationalität_DGV.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells(0).Value & " " & r.Cells(1).Value))
+    End Sub
+
+    ''' <summary>
+    ''' PPL-48/55/61/60/50: an opened person is locked; material used is booked and saved with
+    ''' the person by Ctrl+S; a reminder raises its alarm; the logged-in user deletes the person.
+    ''' </summary>
+    <Fact>
+    Public Sub Betroffene_öffnen_Material_Wecker_löschen()
+        Dim B = Zwei_Betroffene()
+        Betroffenen_öffnen(B, 0)
+        Assert.Equal("Berg", B.PatNameTB.Text)
+        Assert.Equal("Disponent", Wert("select Name from [1_gesperrt] where ID = 'Betroffenendokumentation1'"))
+        B.Verbrauch_CB.Text = "Wolldecke" : B.Mengeneinheit_CB.Text = "Stück" : B.anzahl_Verbrauch_TXT.Text = "1"
+        B.verbrauch_hinzufügen_BTN.PerformClick()
+        B.verbrauch_hinzufügen_BTN.PerformClick()
+        Assert.Equal("Kein Verbrauch / keine Anzahl eingegeben", Hinweis())
+        B.GetType().GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(B, {New KeyEventArgs(Keys.Control Or Keys.S)})
+        Assert.Matches("^1§Stück§Wolldecke§[0-9. :]+§ext$", Wert("select verbrauch from [1_Betroffenendokumentation] where PatID = 1"))
+        Assert.Equal("1 Wolldecke Betr. Doku Turnhalle", Wert("select Anzahl||' '||Material||' '||FZ from [1_Verbrauch]"))
+        Betroffenen_öffnen(B, 1)
+        B.Wecker_BTN.PerformClick()
+        Dim W = Application.OpenForms.OfType(Of Wecker_anlegen).Single()
+        W.Weckerzeit_TXT.Text = Date.Now.ToString("dd.MM.yyyy HH:mm")
+        W.speichern_BTN.PerformClick()
+        Hauptfenster.set_Wecker_Abfrage("Betroffenendokumentation2", "1")
+        Assert.Equal("Wecker Betroffener Weber , Paul  ( 2 )", Application.OpenForms.OfType(Of Wecker_alarm).Single().Text)
+        Hauptfenster.angemeldet = True
+        Betroffenen_öffnen(B, 1)
+        B.Löschen_BTN.PerformClick()
+        Assert.Equal("Berg", Wert("select group_concat(nachname) from [1_Betroffenendokumentation]"))
+        Assert.Equal("0", Wert("select Status from [1_Wecker]").ToString())
+    End Sub
+
+    ''' <summary>PPL-51/52/53: an affected person's sheet with its barcode (scanned back), all sheets and the overview printed.</summary>
+    <Fact>
+    Public Sub Betroffene_drucken()
+        Hauptfenster.KonfigurierenToolStripMenuItem.PerformClick()
+        Programm.Forms.BarcodeKonfig.Dispose()
+        Dim B = Zwei_Betroffene()
+        Betroffenen_öffnen(B, 0)
+        B.Bemerkung_RTB.Text = "sucht Mutter"
+        Dim Text As String = Gedruckt(AddressOf B.Betroffenendokumentation_Drucken_BTN.PerformClick, "sucht Mutter")
+        Assert.Contains("Berg", Text)
+        Gedruckten_Barcode_scannen(0.9F, 4.3F, 11.69F - 1.5F + 0.3F)
+        Assert.Equal("bet.1.1", Code128Logic.BarcodeLesen(True, True, "bet"))
+        Assert.Contains("Weber", Gedruckt(AddressOf B.alle_betroffene_drucken_BTN.PerformClick, "Weber"))
+        Text = Gedruckt(AddressOf B.Übersicht_Drucken_BTN.PerformClick, "Geburtstag")
+        Assert.Matches("1 +Berg +Lena .* 01.03.2016 +weiblich", Text)
+        Assert.Matches("2 +Weber +Paul", Text)
+    End Sub
+
+    ''' <summary>
+    ''' PPL-42/57: a patient taken over into the affected-person documentation (the main window
+    ''' opens its tab and hands the patient to the open module) as a new unsaved record; saved, and
+    ''' taken back into the patient documentation.
+    ''' </summary>
+    <Fact>
+    Public Sub Patient_und_Betroffener_übernehmen()
+        XML_Verarbeitung.XML_Speichern("betroffenendokumentation", "True")
+        XML_Verarbeitung.XML_Speichern("patientendokumentation", "True")
+        Dim P = Zwei_Patienten()
+        Dim B = Öffnen(Of Betroffenendokumentation)()
+        P.Patienten_DGV.Rows(0).Selected = True
+        P.VorlageBetroffendokumentationToolStripMenuItem.PerformClick()
+        Assert.True(Hauptfenster.Hauptform.TabPages.ContainsKey("Betroffenendokumentation"))
+        Assert.Equal("Schmidt Anna 01.02.1980 True", String.Join(" ", B.PatNameTB.Text, B.PatVornameTB.Text, B.Geb_TXT.Text, B.GeschlWRB.Checked))
+        Assert.Equal(0L, Wert("select count(*) from [1_Betroffenendokumentation]"))
+        B.Nummer_automatisch_RB.Checked = True
+        B.speichern_BTN.PerformClick()
+        Assert.Equal("Schmidt", Wert("select nachname from [1_Betroffenendokumentation]"))
+        B.Betroffenen_DGV.Rows(0).Selected = True
+        B.Vorlage_PatientendokumentationToolStripMenuItem.PerformClick()
+        Assert.Equal("Schmidt Anna True", String.Join(" ", P.PatNameTB.Text, P.PatVornameTB.Text, P.GeschlWRB.Checked))
+        Assert.True(P.speichern_BTN.Enabled)
+    End Sub
+
+    ''' <summary>
+    ''' PPL-43/62/63/64/59: the search from the patient tab lists the patients with their triage
+    ''' colours, refuses an empty search, finds by name part and by scanned barcode, and shows the
+    ''' found patient in the patient tab; from the affected-person tab and in both tables at once it
+    ''' searches affected persons too.
+    ''' </summary>
+    <Fact>
+    Public Sub Patienten_und_Betroffene_suchen()
+        Dim P = Zwei_Patienten()
+        Dim B = Zwei_Betroffene()
+        P.Suche_BTN.PerformClick()
+        Dim S = Application.OpenForms.OfType(Of PatBetroffenensuche).Single()
+        Assert.Equal({Color.Yellow, Color.Red}, S.Suche_DGV.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells(1).Style.BackColor))
+        S.suchen_BTN.PerformClick()
+        Assert.Equal("Suchbegriff eingeben", Hinweis())
+        S.Nachname_CB.Text = "chmi"
+        S.suchen_BTN.PerformClick()
+        Assert.Equal("Schmidt", S.Suche_DGV.Rows.Cast(Of DataGridViewRow).Single().Cells(2).Value)
+        S.Suchenin_CB.Text = "Betroffenen- / Patientendokumentation"
+        S.Suchenin_CB.Text = "Patientendokumentation"
+        Scanner("pat.1.2")
+        S.Barcode_BTN.PerformClick()
+        Assert.Equal("unbekannt", S.Suche_DGV.SelectedRows(0).Cells(2).Value)
+        Klicken(S.Suche_DGV, S.Suche_DGV.GetRowDisplayRectangle(1, False))
+        S.anzeigen_BTN.PerformClick()
+        Assert.True(Hauptfenster.Hauptform.TabPages.ContainsKey("Patientendokumentation"))
+        Assert.Equal("2", P.Patienten_DGV.SelectedRows(0).Cells(0).Value)
+        B.Suche_BTN.PerformClick()
+        S = Application.OpenForms.OfType(Of PatBetroffenensuche).Single()
+        S.vorname_CB.Text = "Paul"
+        S.suchen_BTN.PerformClick()
+        Assert.Equal("b2", S.Suche_DGV.Rows.Cast(Of DataGridViewRow).Single().Cells(0).Value)
+        S.Close()
+        S = New PatBetroffenensuche(PatBetroffenensuche.suche_in.patbetr)
+        S.Show()
+        Assert.Equal(4, S.Suche_DGV.RowCount)
     End Sub
 End Class
