@@ -37,6 +37,7 @@ Partial Public Class Gefährliche_Stoffe_Güter
                 UnNummer_txt.Text = reader("UNNummer").ToString
                 Stoffname_RTB.Text = reader("Stoffname").ToString
                 AGW_Wert_TXT.Text = reader("AGWWert").ToString
+                TRK_Wert_TXT.Text = reader("TRKWert").ToString
                 ETW_Wert.Text = reader("ETWWert").ToString
                 Hautresorptiv_CB.Checked = CBool(reader("Hautresorptiv"))
                 Sensiblisierend_CB.Checked = CBool(reader("Sensiblisierend"))

@@ -872,4 +872,103 @@ Public Class PersonenTests
         S.Show()
         Assert.Equal(4, S.Suche_DGV.RowCount)
     End Sub
+
+    ''' <summary>The hazardous-goods sheet of the main incident, opened from a situation report (PPL-65).</summary>
+    Private Shared Function Gefahrstoffblatt() As Gefährliche_Stoffe_Güter
+        Dim L As New Lagemeldung(0, "")
+        L.Show()
+        L.Einsatz_CB.SelectedIndex = 0
+        L.Neu_BTN.PerformClick()
+        L.GSGEinsatz_CB.Checked = True
+        L.gefahrstoffblatt_BTN.PerformClick()
+        L.Close()
+        Return Application.OpenForms.OfType(Of Gefährliche_Stoffe_Güter).Single()
+    End Function
+
+    ''' <summary>A substance opened from the sheet's list (PPL-67).</summary>
+    Private Shared Sub Stoff_öffnen(G As Gefährliche_Stoffe_Güter, Zeile As Integer)
+        G.Übersicht_DGV.ClearSelection()
+        G.Übersicht_DGV.Rows(Zeile).Selected = True
+        G.GetType().GetMethod("Übersicht_DGV_Click", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(G, {G.Übersicht_DGV, EventArgs.Empty})
+    End Sub
+
+    ''' <summary>A substance recorded on the sheet (PPL-66): name, UN number, TRK value, liquid, up to 10 kg, skin-resorptive.</summary>
+    Private Shared Sub Stoff_erfassen(G As Gefährliche_Stoffe_Güter, Name As String, UN As String)
+        G.Neu_BTN.PerformClick()
+        G.Einsatz_CB.SelectedIndex = 0
+        G.Stoffname_RTB.Text = Name
+        G.UnNummer_txt.Text = UN
+        G.TRK_Wert_TXT.Text = "5 ml/m³"
+        G.flüssig_RB.Checked = True
+        G.Menge_10kg_RB.Checked = True
+        G.Hautresorptiv_CB.Checked = True
+        G.speichern_BTN.PerformClick()
+    End Sub
+
+    ''' <summary>
+    ''' PPL-65/66/67/69: the sheet of the main incident lists its substances; new substances are
+    ''' saved (one without name refused) with the hazard diamond as edited; a listed substance is
+    ''' opened again with its fields and diamond.
+    ''' </summary>
+    <Fact>
+    Public Sub Gefahrstoffe_erfassen()
+        Dim G = Gefahrstoffblatt()
+        Assert.Equal(0, G.Übersicht_DGV.RowCount)
+        G.Neu_BTN.PerformClick()
+        G.speichern_BTN.PerformClick()
+        Assert.Equal("Eingaben überprüfen", Hinweis())
+        Stoff_erfassen(G, "Benzin", "1203")
+        G.Neu_BTN.PerformClick()
+        G.Einsatz_CB.SelectedIndex = 0
+        G.Stoffname_RTB.Text = "Chlor"
+        G.gasförmig_RB.Checked = True
+        G.Menge_über_1000kg.Checked = True
+        G.GetType().GetMethod("Gefahrendiamant1_Click", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(G, {G.Gefahrendiamant1, EventArgs.Empty})
+        G.Gesundheitsgefahr_DGV.ClearSelection()
+        G.Gesundheitsgefahr_DGV.Rows(4).Selected = True
+        G.Gefahrendiamant_übernehmen_BTN.PerformClick()
+        Assert.Equal("3", G.Gefahrendiamant1.Gesundheitsgefahr)
+        G.speichern_BTN.PerformClick()
+        Assert.Equal("0|Benzin|1203|flüssig|bis 10 kg|-1|;0|Chlor||gasförmig|über 1.000 kg|0|3", Wert("select group_concat(ENR||'|'||Stoffname||'|'||UNNummer||'|'||Stoffart||'|'||Menge||'|'||Hautresorptiv||'|'||Gesundheitsgefahr, ';') from [1_Stoffinfo]"))
+        Assert.Equal({"Benzin", "Chlor"}, G.Übersicht_DGV.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells(1).Value))
+        Stoff_öffnen(G, 1)
+        Assert.Equal("Chlor True True 3", String.Join(" ", G.Stoffname_RTB.Text, G.gasförmig_RB.Checked, G.Menge_über_1000kg.Checked, G.Gefahrendiamant1.Gesundheitsgefahr))
+        Stoff_öffnen(G, 0)
+        Assert.Equal("1203 5 ml/m³ True", G.UnNummer_txt.Text & " " & G.TRK_Wert_TXT.Text & " " & G.Hautresorptiv_CB.Checked)
+    End Sub
+
+    ''' <summary>PPL-68: the substance sheet printed, data sheet and technical data.</summary>
+    <Fact>
+    Public Sub Gefahrstoff_drucken()
+        Dim G = Gefahrstoffblatt()
+        Stoff_erfassen(G, "Benzin", "1203")
+        Stoff_öffnen(G, 0)
+        Dim Text As String = Gedruckt(AddressOf G.Drucken_BTN.PerformClick, "Benzin")
+        Assert.Contains("1203", Text)
+        Assert.True(Text.Count(Function(Zeichen) Zeichen = vbFormFeed) >= 2)
+    End Sub
+
+    ''' <summary>
+    ''' PPL-70: without a chosen hazardous-substance database the menu (and the sheet's button) says
+    ''' so; with one, its program is started in its own folder.
+    ''' </summary>
+    <Fact>
+    Public Sub Gefahrstoffdatenbank_öffnen()
+        Dim Ordner As String = Path.Combine(Path.GetTempPath(), "Gefahrstoffdatenbank")
+        Dim Programm_datei As String = Path.Combine(Ordner, "gsg.sh")
+        Directory.CreateDirectory(Ordner)
+        File.Delete(Path.Combine(Ordner, "gestartet"))
+        File.WriteAllText(Programm_datei, "#!/bin/sh" & vbLf & "pwd > gestartet" & vbLf)
+        Process.Start("chmod", "+x """ & Programm_datei & """").WaitForExit()
+        Dim G = Gefahrstoffblatt()
+        G.Gefahrstoffdatenbank_öffnen_BTN.PerformClick()
+        Assert.False(File.Exists(Path.Combine(Ordner, "gestartet")))
+        XML_Verarbeitung.XML_Speichern("GSG", Programm_datei)
+        Hauptfenster.GefahrstoffdatenbankToolStripMenuItem.PerformClick()
+        Dim Ende As Date = Date.Now.AddSeconds(10)
+        Do Until File.Exists(Path.Combine(Ordner, "gestartet")) OrElse Date.Now > Ende
+            Threading.Thread.Sleep(100)
+        Loop
+        Assert.Equal(Ordner, File.ReadAllText(Path.Combine(Ordner, "gestartet")).Trim())
+    End Sub
 End Class
