@@ -35,6 +35,8 @@ Public Class Lagekarte_GEO_werkzeug
     Public Sub New(_Typ As typ)
         ' Dieser Aufruf ist für den Designer erforderlich.
         InitializeComponent()
+        ' Mono sizes an AutoSize form from its docked sections to zero width; keep the designed size.
+        Me.AutoSize = False
 
         ' Fügen Sie Initialisierungen nach dem InitializeComponent()-Aufruf hinzu.
         Select Case _Typ

@@ -275,7 +275,8 @@ Partial Public Class karte
                     Dim _Unterordner_Files() As String = Directory.GetFiles(Taktzeichen_path & BOS, _Unterordner & ".*", SearchOption.AllDirectories)
                     For Each _File_Pfad As String In _Unterordner_Files
                         Filter_CB.Items.Add(_Funkruf)
-                        Dim _icon As Image = System.Drawing.Image.FromFile(_File_Pfad)
+                        ' Mono's Image.FromFile hands the path to libgdiplus, which does not map "\"; read through File.
+                        Dim _icon As Image = System.Drawing.Image.FromStream(New MemoryStream(File.ReadAllBytes(_File_Pfad)))
                         ' The image key i is also the list item's image index. It runs on across
                         ' all vehicles, which is why the image list is cleared before each fill.
                         ListSonstige.Images.Add(i.ToString, _icon)
@@ -298,7 +299,7 @@ Partial Public Class karte
             For Each filePath As String In matchingFiles
                 Dim fileName As String = Path.GetFileNameWithoutExtension(filePath)
                 Dim extension As String = Path.GetExtension(filePath)
-                ListSonstige.Images.Add(iconIndex.ToString, System.Drawing.Image.FromFile(filePath))
+                ListSonstige.Images.Add(iconIndex.ToString, System.Drawing.Image.FromStream(New MemoryStream(File.ReadAllBytes(filePath))))
                 Filter_CB.Items.Add(fileName)
                 ' The stored path is built from the node's FullPath, so it is relative to
                 ' Taktzeichen_path in the same form as in the branch above.

@@ -359,9 +359,9 @@ Partial Public Class karte
                 Try
                     Dim dieDatei As String
                     Dim Datei As String()
-                    ' This relative folder check decides whether Wasserwacht and DLRG vehicles
+                    ' This folder check decides whether Wasserwacht and DLRG vehicles
                     ' share the Wasserrettung symbol folder.
-                    If Directory.Exists("zeichen\einheiten\Wasserrettung\") Then
+                    If Directory.Exists(Taktzeichen_path & "Wasserrettung\") Then
                         If Fzg_4.bos.ToString = "Wasserwacht" Or Fzg_4.bos.ToString = "DLRG" Then Fzg_4.bos = "Wasserrettung"
                     End If
                     ' Slashes cannot appear in file names, so type "RTW/KTW" is looked up as
@@ -409,7 +409,7 @@ Partial Public Class karte
                 FzgVorauswahl_PNL.Visible = True
                 labStatus_3.BackColor = Global.Einsatzstellenverwaltung.Fahrzeuge.get_farbe("3")
                 Try
-                    If Directory.Exists("zeichen\einheiten\Wasserrettung\") Then
+                    If Directory.Exists(Taktzeichen_path & "Wasserrettung\") Then
                         If Fzg_3.bos.ToString = "Wasserwacht" Or Fzg_3.bos.ToString = "DLRG" Then Fzg_3.bos = "Wasserrettung"
                     End If
                     Dim dieDatei As String

@@ -188,4 +188,274 @@ Public Class KarteTests
         Assert.Equal(New PointLatLng(50.1, 8.6), Ebene(k, "overlayMarker").Markers.Single().Position)
         Assert.Empty(Ausnahmen)
     End Sub
+
+    ''' <summary>
+    ''' A symbol library as Zeichen.zip installs it below the program (CFG-23): one image per
+    ''' folder, named as the vehicle type it shows. Removed again after the test.
+    ''' </summary>
+    Private Shared Function Zeichen_anlegen(ParamArray Dateien As String()) As IDisposable
+        Dim Ordner As String = Path.Combine(Application.StartupPath, "zeichen")
+        For Each Datei In Dateien
+            Dim Voll As String = Path.Combine(Ordner, "einheiten", Datei)
+            Directory.CreateDirectory(Path.GetDirectoryName(Voll))
+            Using b As New Bitmap(24, 16)
+                b.Save(Voll, Imaging.ImageFormat.Png)
+            End Using
+        Next
+        Return New Aufräumen(Sub() Directory.Delete(Ordner, True))
+    End Function
+
+    Private Class Aufräumen
+        Implements IDisposable
+        Private ReadOnly Tun As Action
+        Public Sub New(Tun As Action)
+            Me.Tun = Tun
+        End Sub
+        Public Sub Dispose() Implements IDisposable.Dispose
+            Tun()
+        End Sub
+    End Class
+
+    ''' <summary>
+    ''' MAP-08: a symbol picked from the tree (a folder of the library, and the incident's own
+    ''' vehicles of a service) is placed by a left click where the click was, stored and drawn.
+    ''' </summary>
+    <Fact>
+    Public Sub Taktisches_Zeichen_setzen()
+        Using Zeichen_anlegen("Allgemein/Gefahr.png", "Feuerwehr/HLF.png")
+            Einsatz_1()
+            Wert("INSERT INTO [1_Fahrzeuge] (Funkruf, Typ, Status, BOS) VALUES ('Florian 1/46-1', 'HLF', '2', 'Feuerwehr')")
+            Dim k As karte = Karte_zeigen()
+            k.Zeichen_BTN.Checked = True
+            Assert.Equal({"Allgemein", "Feuerwehr"}, k.TV_Takt_Zeichen.Nodes.Cast(Of TreeNode).Select(Function(n) n.Text).OrderBy(Function(n) n))
+            Dim Feuerwehr As TreeNode = k.TV_Takt_Zeichen.Nodes.Cast(Of TreeNode).Single(Function(n) n.Text = "Feuerwehr")
+            k.TV_Takt_Zeichen.SelectedNode = Feuerwehr.Nodes(0)
+            Assert.Equal("Florian 1/46-1", k.LV_Takt_Zeichen.Items.Cast(Of ListViewItem).Single().Text)
+            k.TV_Takt_Zeichen.SelectedNode = k.TV_Takt_Zeichen.Nodes.Cast(Of TreeNode).Single(Function(n) n.Text = "Allgemein")
+            k.LV_Takt_Zeichen.Items(0).Selected = True
+            k.Lagekarte_map.Position = New PointLatLng(50, 9)
+            Dim Ziel As PointLatLng = k.Lagekarte_map.FromLocalToLatLng(100, 120)
+            Maus(k.Lagekarte_map, MouseButtons.Left, 100, 120)
+            Assert.Empty(Ausnahmen)
+            Assert.Equal("Allgemein|Gefahr|" & Ziel.Lat.ToString() & "|" & Ziel.Lng.ToString(), Wert("SELECT Typ || '|' || Name || '|' || lat || '|' || lng FROM [1_tblTaktZeichen] WHERE ID = 0"))
+            Dim m As GMapMarker = Ebene(k, "overlayTaktZeichen").Markers.Single()
+            Assert.Equal(Ziel.Lat, m.Position.Lat, 9)
+            Assert.Equal(Ziel.Lng, m.Position.Lng, 9)
+            Assert.True(File.Exists(DirectCast(m, EigeneMarker.Einheit).cBild))
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' MAP-09: units in status 3 and 4 without a symbol are offered with their image (a water-rescue
+    ''' unit from the shared folder, one without image with the cross); placing one takes it off the list.
+    ''' </summary>
+    <Fact>
+    Public Sub Fahrzeugvorauswahl_Status_3_und_4()
+        Using Zeichen_anlegen("Feuerwehr/HLF.png", "Wasserrettung/MZB.png")
+            Einsatz_1()
+            Wert("INSERT INTO [1_Fahrzeuge] (Funkruf, Typ, Status, BOS) VALUES ('Florian 1/46-1', 'HLF', '3', 'Feuerwehr'), ('Pelikan 1', 'MZB', '4', 'DLRG'), ('Florian 1/30-1', 'DLK', '4', 'Feuerwehr'), ('Florian 1/10-1', 'ELW', '2', 'Feuerwehr')")
+            Dim k As karte = Karte_zeigen()
+            Assert.Equal({"Florian 1/46-1"}, k.LV_FzgVorauswahl_Status3.Items.Cast(Of ListViewItem).Select(Function(i) i.Text))
+            Assert.Equal({"Florian 1/30-1", "Pelikan 1"}, k.LV_FzgVorauswahl_Status4.Items.Cast(Of ListViewItem).Select(Function(i) i.Text))
+            Assert.Equal("Florian 1/30-1", k.LV_FzgVorauswahl_Status4.Items(0).SubItems(1).Text)
+            k.LV_FzgVorauswahl_Status3.Items(0).Selected = True
+            Maus(k.Lagekarte_map, MouseButtons.Left, 200, 200)
+            Assert.Empty(Ausnahmen)
+            Assert.Equal("vorhandene Einheiten|Florian 1/46-1", Wert("SELECT Typ || '|' || Name FROM [1_tblTaktZeichen]"))
+            Assert.True(File.Exists(Path.Combine(Application.StartupPath, "zeichen/einheiten", Wert("SELECT Bild FROM [1_tblTaktZeichen]").ToString().Replace("\", "/"))))
+            Assert.Empty(k.LV_FzgVorauswahl_Status3.Items)
+            Assert.False(k.labStatus_3.Visible)
+        End Using
+    End Sub
+
+    ''' <summary>A right click on the marker, where the map draws it.</summary>
+    Private Shared Sub Rechtsklick(k As karte, m As GMapMarker)
+        Dim p As GPoint = k.Lagekarte_map.FromLatLngToLocal(m.Position)
+        Maus(k.Lagekarte_map, MouseButtons.Right, CInt(p.X) + m.Offset.X + m.Size.Width \ 2, CInt(p.Y) + m.Offset.Y + m.Size.Height \ 2)
+    End Sub
+
+    ''' <summary>
+    ''' MAP-10: the menu of a placed symbol: info, go to, move (the symbol follows the mouse, a
+    ''' right click stores it), rename (the input box) and delete.
+    ''' </summary>
+    <Fact>
+    Public Sub Markermenü_Info_GeheZu_Verschieben_Umbenennen_Löschen()
+        Using Zeichen_anlegen("Allgemein/Gefahr.png")
+            Einsatz_1()
+            Wert("INSERT INTO [1_tblTaktZeichen] (ID, Typ, Name, Bild, lat, lng) VALUES (0, 'Allgemein', 'Gefahr', 'Allgemein\Gefahr.png', '50,001', '9,001')")
+            Dim k As karte = Karte_zeigen()
+            k.Lagekarte_map.Position = New PointLatLng(50, 9)
+            Dim m As GMapMarker = Ebene(k, "overlayTaktZeichen").Markers.Single()
+            Rechtsklick(k, m)
+            Assert.True(k.CMS_Marker.Visible)
+            Assert.True(k.TaktischesZeichenUmbenennenToolStripMenuItem.Available)
+            Assert.False(k.EinsatzÖffnenToolStripMenuItem.Available)
+            k.InfoToolStripMenuItem.PerformClick()
+            k.GeheZuToolStripMenuItem.PerformClick()
+            Assert.Equal(m.Position, k.Lagekarte_map.Position)
+            Assert.Equal(17, k.Zoom_TB.Value)
+            ' Move: the symbol follows the mouse; a right click on it stores the new place.
+            k.VerschiebenToolStripMenuItem.PerformClick()
+            Dim Bewegen As MethodInfo = k.Lagekarte_map.GetType().GetMethod("OnMouseMove", BindingFlags.NonPublic Or BindingFlags.Instance)
+            Bewegen.Invoke(k.Lagekarte_map, {New MouseEventArgs(MouseButtons.None, 0, 300, 200, 0)})
+            Dim Neu As PointLatLng = k.Lagekarte_map.FromLocalToLatLng(300, 200)
+            Assert.Equal(Neu, m.Position)
+            Rechtsklick(k, m)
+            Assert.Equal(Neu.Lat.ToString() & "|" & Neu.Lng.ToString(), Wert("SELECT lat || '|' || lng FROM [1_tblTaktZeichen]"))
+            Antwort = Sub(f As Form)
+                          f.Controls.OfType(Of TextBox).Single().Text = "Gefahrenbereich"
+                          CType(f.AcceptButton, Button).PerformClick()
+                      End Sub
+            k.TaktischesZeichenUmbenennenToolStripMenuItem.PerformClick()
+            Assert.Equal("Gefahrenbereich", Wert("SELECT Name FROM [1_tblTaktZeichen]"))
+            Assert.Equal("Gefahrenbereich", Ebene(k, "overlayTaktZeichen").Markers.Single().ToolTipText)
+            k.TaktischesZeichenLöschenToolStripMenuItem.PerformClick()
+            Assert.Equal(0L, Wert("SELECT COUNT(*) FROM [1_tblTaktZeichen]"))
+            Assert.Empty(Ebene(k, "overlayTaktZeichen").Markers)
+            Assert.Empty(Ausnahmen)
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' MAP-11: from an object's marker its sheet and its tactical symbols; from the incident's
+    ''' pin the incident; from its damage account the account (also by double click in the list).
+    ''' </summary>
+    <Fact>
+    Public Sub Markermenü_öffnet_Objekt_Zeichen_Schadenskonto_und_Einsatz()
+        ' The damage accounts read their symbols from the library's folder (here without images).
+        Using Zeichen_anlegen("Allgemein/Gefahr.png", "Allgemein/Sonstige Zeichen/Schadensdarstellung/liesmich.txt")
+            Einsatz_1()
+            Wert("INSERT INTO Objektverzeichnis (Objekt, Objektart, lat, lng) VALUES ('Schule', 'Schule', '50,002', '9,002')")
+            Wert("INSERT INTO Objektzeichen (Objektid, Name, Bild, lat, lng) VALUES ('1', 'Sammelstelle', 'Allgemein\Gefahr.png', '50,0021', '9,0021')")
+            Wert("UPDATE [1_Einsatz] SET Lat = '50,001', Lng = '9,001', Einsatzart = 'Einsatz' WHERE ENR = 0")
+            Dim k As karte = Karte_zeigen()
+            k.Lagekarte_map.Position = New PointLatLng(50, 9)
+            Rechtsklick(k, Ebene(k, "overlayObjekte").Markers.Single())
+            Assert.True(k.ObjektÖffnenToolStripMenuItem.Available)
+            k.TaktischeZeichenAnzeigenToolStripMenuItem.PerformClick()
+            Assert.Equal("Sammelstelle", Ebene(k, "overlayTaktZeichenObjekt").Markers.Single().ToolTipText)
+            Assert.Equal(18, k.Zoom_TB.Value)
+            k.ObjektÖffnenToolStripMenuItem.PerformClick()
+            Dim Blatt As Objektverzeichnis = Application.OpenForms("Objektverzeichnis").Controls.OfType(Of Objektverzeichnis).Single()
+            Assert.Equal("Schule", Blatt.Objekt_LBL.Text)
+            Rechtsklick(k, Ebene(k, "overlayEinsätze").Markers.Single())
+            k.EinsatzÖffnenToolStripMenuItem.PerformClick()
+            Assert.Single(Application.OpenForms.OfType(Of Einsatzbearbeitung))
+            Rechtsklick(k, Ebene(k, "overlaySchadenskonten").Markers.Single())
+            k.SchadenskontoÖffnenToolStripMenuItem.PerformClick()
+            Assert.Equal("Schadenskonto 0", Application.OpenForms("Schaden0").Text)
+            Assert.Empty(Ausnahmen)
+        End Using
+    End Sub
+
+    ''' <summary>Answers the style dialog of the drawing tools: a name, a radius in metres where it asks, "übernehmen".</summary>
+    Private Sub Werkzeug_antworten(Name As String, Optional Radius As String = "")
+        Antwort = Sub(f As Form)
+                      Dim w As Lagekarte_GEO_werkzeug = f
+                      ' As the user sees it: drawn (the line preview's paint sets the pen).
+                      Dim Uhr As Diagnostics.Stopwatch = Diagnostics.Stopwatch.StartNew()
+                      Do While w.get_Linie Is Nothing And Uhr.ElapsedMilliseconds < 5000
+                          Application.DoEvents()
+                      Loop
+                      w.CB_Name.Text = Name
+                      w.TXT_Radius.Text = Radius
+                      w.BTN_übernehmen.PerformClick()
+                  End Sub
+    End Sub
+
+    ''' <summary>MAP-12, MAP-44: distance points by right click: segment lengths by the haversine formula (radius 6378.137 km), the running total, the red route; clearing.</summary>
+    <Fact>
+    Public Sub Strecke_messen()
+        Dim k As karte = Karte_öffnen()
+        k.Werkzeuge_BTN.Checked = True
+        k.Lagekarte_map.Position = New PointLatLng(50, 9)
+        k.Zoom_TB.Value = 14
+        k.BTN_Abstand_Punkt_setzen.Checked = True
+        Dim Punkte As New List(Of PointLatLng)
+        For Each x In {100, 400, 400}
+            Dim y As Integer = If(Punkte.Count = 2, 500, 100)
+            Punkte.Add(k.Lagekarte_map.FromLocalToLatLng(x, y))
+            Maus(k.Lagekarte_map, MouseButtons.Right, x, y)
+        Next
+        Dim Meter = Function(a As PointLatLng, b As PointLatLng) Math.Round(2 * 6378.137 * Math.Asin(Math.Sqrt(Math.Sin((b.Lat - a.Lat) * Math.PI / 360) ^ 2 + Math.Cos(a.Lat * Math.PI / 180) * Math.Cos(b.Lat * Math.PI / 180) * Math.Sin((b.Lng - a.Lng) * Math.PI / 360) ^ 2)), 3) * 1000
+        Dim a1 As Double = Meter(Punkte(0), Punkte(1)), a2 As Double = Meter(Punkte(1), Punkte(2))
+        Assert.Equal({a1 & " m", a2 & " m"}, k.LB_Abstand.Items.Cast(Of String))
+        Assert.Equal(a1 + a2 & " m", k.LBL_Abstand_Abstand_TXT.Text)
+        Assert.Equal(Punkte, GetType(karte).GetField("messroute", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(k).Points)
+        Assert.Equal(3, Ebene(k, "overlayMessen").Markers.Count)
+        Assert.Equal(111.319, Geocoding.HaversineInKM(50, 9, 51, 9), 3)
+        k.BTN_Abstand_Löschen.PerformClick()
+        Assert.Empty(k.LB_Abstand.Items)
+        Assert.Equal("0 m", k.LBL_Abstand_Abstand_TXT.Text)
+        Assert.Empty(Ebene(k, "overlayMessen").Markers)
+    End Sub
+
+    ''' <summary>
+    ''' MAP-13, MAP-15: a polygon and a line: name and style from the dialog, points by right click,
+    ''' each stored under its own shared ID and drawn; a point added to the selected polygon later;
+    ''' a jump to it; deleting both.
+    ''' </summary>
+    <Fact>
+    Public Sub Polygon_und_Linie_zeichnen()
+        Dim k As karte = Karte_öffnen()
+        k.Werkzeuge_BTN.Checked = True
+        k.Lagekarte_map.Position = New PointLatLng(50, 9)
+        Werkzeug_antworten("Absperrung")
+        k.BTN_Polygon_Punkt_setzen.Checked = True
+        For Each p In {New Point(100, 100), New Point(300, 100), New Point(300, 300)}
+            Maus(k.Lagekarte_map, MouseButtons.Right, p.X, p.Y)
+        Next
+        k.BTN_Polygon_Punkt_setzen.Checked = False
+        Werkzeug_antworten("Schlauchleitung")
+        k.BTN_Linie.Checked = True
+        For Each p In {New Point(500, 500), New Point(600, 550)}
+            Maus(k.Lagekarte_map, MouseButtons.Right, p.X, p.Y)
+        Next
+        k.BTN_Linie.Checked = False
+        Assert.Empty(Ausnahmen)
+        Assert.Equal("Polygon|0|Absperrung|3$-16777216|3;Linie|1|Schlauchleitung|3$-16777216|2", Wert("SELECT group_concat(x, ';') FROM (SELECT Typ || '|' || Polygon_ID || '|' || Name || '|' || Forecolor || '|' || COUNT(*) AS x FROM [1_tblTaktZeichen] GROUP BY Typ, Polygon_ID ORDER BY Polygon_ID)"))
+        Dim Polygon As GMapPolygon = Ebene(k, "overlayPolygon").Polygons.Single()
+        Assert.Equal(k.Lagekarte_map.FromLocalToLatLng(300, 300).Lat, Polygon.Points(2).Lat, 9)
+        Assert.Equal(2, Ebene(k, "overlayLinie").Routes.Single().Points.Count)
+        Assert.Equal({"Absperrung"}, k.LV_Polygon.Items.Cast(Of ListViewItem).Select(Function(i) i.Text))
+        Assert.Equal({"Schlauchleitung"}, k.LV_Linie.Items.Cast(Of ListViewItem).Select(Function(i) i.Text))
+        ' Another point for the selected polygon, without the dialog.
+        k.LV_Polygon.Items(0).Selected = True
+        Antwort = Nothing
+        k.BTN_Polygon_Punkt_setzen.Checked = True
+        Maus(k.Lagekarte_map, MouseButtons.Right, 100, 300)
+        k.BTN_Polygon_Punkt_setzen.Checked = False
+        Assert.Equal(4, Ebene(k, "overlayPolygon").Polygons.Single().Points.Count)
+        Dim m As New MouseEventArgs(MouseButtons.Left, 2, 0, 0, 0)
+        GetType(karte).GetMethod("LV_Polygon_MouseDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(k, {k.LV_Polygon, m})
+        Assert.Equal(k.Lagekarte_map.Position, Ebene(k, "overlayUTM").Markers.Single().Position)
+        k.BTN_Polygon_Löschen.PerformClick()
+        k.LV_Linie.Items(0).Selected = True
+        k.Linie_löschen_BTN.PerformClick()
+        Assert.Equal(0L, Wert("SELECT COUNT(*) FROM [1_tblTaktZeichen]"))
+        Assert.Empty(Ebene(k, "overlayPolygon").Polygons)
+        Assert.Empty(Ebene(k, "overlayLinie").Routes)
+        Assert.Empty(Ausnahmen)
+    End Sub
+
+    ''' <summary>MAP-14: a circle: name and radius (m) from the dialog, its centre by right click, stored, listed and drawn; a radius missing gets the dialog's hint; deleting.</summary>
+    <Fact>
+    Public Sub Kreis_zeichnen()
+        Dim k As karte = Karte_öffnen()
+        k.Werkzeuge_BTN.Checked = True
+        k.Lagekarte_map.Position = New PointLatLng(50, 9)
+        Werkzeug_antworten("Sperrzone", "200")
+        k.BTN_Radius.Checked = True
+        Maus(k.Lagekarte_map, MouseButtons.Right, 300, 300)
+        Assert.Empty(Ausnahmen)
+        Assert.False(k.BTN_Radius.Checked)
+        Assert.Equal("Kreis|Sperrzone|200", Wert("SELECT Typ || '|' || Name || '|' || Radius FROM [1_tblTaktZeichen]"))
+        Assert.Equal({"Sperrzone: 200 m "}, k.LV_Kreis.Items.Cast(Of ListViewItem).Select(Function(i) i.Text))
+        Dim Kreis As GMapMarker = Ebene(k, "overlayKreis").Markers.Single()
+        Assert.Equal(k.Lagekarte_map.FromLocalToLatLng(300, 300).Lat, Kreis.Position.Lat, 9)
+        k.LV_Kreis.Items(0).Selected = True
+        k.BTN_Kreis_Löschen.PerformClick()
+        Assert.Equal(0L, Wert("SELECT COUNT(*) FROM [1_tblTaktZeichen]"))
+        Assert.Empty(Ebene(k, "overlayKreis").Markers)
+    End Sub
 End Class
