@@ -161,16 +161,15 @@ Partial Public Class karte
     Public Function stringToDouble(ByVal StrText As String) As Double
         Dim outText As Double = 0.0
         For i As Integer = 0 To Len(StrText) - 1
-            ' Only the leading run of digits and commas is kept. If the text starts with anything
-            ' else, it becomes empty and CDbl throws.
-            If Not IsNumeric(Mid(StrText, i + 1, 1)) And Not Mid(StrText, i + 1, 1) = "," Then
+            ' Only the leading run of digits, commas and points is kept.
+            If Not IsNumeric(Mid(StrText, i + 1, 1)) And Not Mid(StrText, i + 1, 1) = "," And Not Mid(StrText, i + 1, 1) = "." Then
                 StrText = Mid(StrText, 1, i)
                 Exit For
             End If
         Next
 
-        ' CDbl reads the kept text using the current culture's separators.
-        outText = CDbl(StrText)
+        ' GPX writes a decimal point; Val reads it whatever the culture.
+        outText = Val(StrText.Replace(",", "."))
 
         Return outText
     End Function

@@ -458,4 +458,186 @@ Public Class KarteTests
         Assert.Equal(0L, Wert("SELECT COUNT(*) FROM [1_tblTaktZeichen]"))
         Assert.Empty(Ebene(k, "overlayKreis").Markers)
     End Sub
+
+    ''' <summary>Answers Mono's file dialog (open or save): the path into its file-name box, then Open/Save.</summary>
+    Private Sub Datei_antworten(Pfad As String)
+        Antwort = Sub(f As Form)
+                      f.Controls.OfType(Of ComboBox).Single(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = Pfad
+                      CType(f.AcceptButton, Button).PerformClick()
+                  End Sub
+    End Sub
+
+    ''' <summary>
+    ''' MAP-16: a GPX track of the tracker account set in the settings file becomes one line of
+    ''' its points; without a tracker chosen the code's hint.
+    ''' </summary>
+    <Fact>
+    Public Sub GPS_Track_als_Linie_einlesen()
+        Einsatz_1()
+        XML_Verarbeitung.XML_Speichern("GPSTracker", "1000")
+        Dim k As karte = Karte_zeigen()
+        k.Werkzeuge_BTN.Checked = True
+        k.GPS_Tracker_Datei_wählen_BTN.PerformClick()
+        Assert.Contains(Application.OpenForms.OfType(Of Info_Dialog), Function(f) f.Controls.OfType(Of Control).Any(Function(c) c.Text = "GPS Tracker wählen"))
+        Dim Gpx As String = Path.Combine(Path.GetTempPath(), "track.gpx")
+        File.WriteAllText(Gpx, "<?xml version=""1.0""?><gpx version=""1.1"" xmlns=""http://www.topografix.com/GPX/1/1""><trk><name>Suche</name><trkseg>" &
+                          "<trkpt lat=""50.1234"" lon=""8.6543""><ele>110</ele></trkpt><trkpt lat=""50.125"" lon=""8.656""/><trkpt lat=""50.1261"" lon=""8.6601""/></trkseg></trk></gpx>")
+        k.GPS_Tracker_CB.SelectedIndex = 0
+        Datei_antworten(Gpx)
+        k.GPS_Tracker_Datei_wählen_BTN.PerformClick()
+        Assert.Empty(Ausnahmen)
+        Assert.Equal("50,1234|8,6543;50,125|8,656;50,1261|8,6601", Wert("SELECT group_concat(lat || '|' || lng, ';') FROM [1_tblTaktZeichen] WHERE Typ = 'Linie' AND Name = 'GPSTRACKER'"))
+        Dim Linie As GMapRoute = Ebene(k, "overlayLinie").Routes.Single()
+        Assert.Equal({50.1234, 50.125, 50.1261}, Linie.Points.Select(Function(p) p.Lat))
+        Assert.Equal({"GPSTRACKER"}, k.LV_Linie.Items.Cast(Of ListViewItem).Select(Function(i) i.Text))
+    End Sub
+
+    ''' <summary>Calls a protected handler of a control, as its event would (e.g. OnMouseDoubleClick).</summary>
+    Private Shared Sub Auslösen(c As Control, Ereignis As String, e As EventArgs)
+        c.GetType().GetMethod(Ereignis, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {e})
+    End Sub
+
+    ''' <summary>MAP-17: the list of drawn items: a double click flies to one, deleting another removes its row and refreshes the map.</summary>
+    <Fact>
+    Public Sub Liste_der_Kartenzeichen()
+        Einsatz_1()
+        Wert("INSERT INTO [1_tblTaktZeichen] (ID, Typ, Name, lat, lng, Radius, Forecolor, Backcolor) VALUES (0, 'Kreis', 'Sperrzone', '50,001', '9,001', '100', '3$-16777216', '0'), (1, 'Kreis', 'Lager', '50,002', '9,002', '50', '3$-16777216', '0')")
+        Dim k As karte = Karte_zeigen()
+        Dim Zeilen As New List(Of String)
+        Antwort = Sub(f As Form)
+                      Dim t As karte_taktzeichen = f
+                      Zeilen.AddRange(t.Taktische_Zeichen_DGV.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells(2).Value.ToString() & "|" & r.Cells(3).Value.ToString()))
+                      t.Taktische_Zeichen_DGV.Rows(1).Selected = True
+                      Auslösen(t.Taktische_Zeichen_DGV, "OnMouseDoubleClick", New MouseEventArgs(MouseButtons.Left, 2, 10, 30, 0))
+                      Auslösen(t.Taktische_Zeichen_DGV, "OnMouseClick", New MouseEventArgs(MouseButtons.Left, 1, 10, 30, 0))
+                      t.btnLöschen.PerformClick()
+                      Zeilen.Add(t.lbAnzahl.Text)
+                      t.Close()
+                  End Sub
+        k.Funktion_BTN.Checked = True
+        k.btnKartenZeichen.PerformClick()
+        Assert.Empty(Ausnahmen)
+        Assert.Equal({"Sperrzone|50,001", "Lager|50,002", "Anzahl: 1"}, Zeilen)
+        Assert.Equal(New PointLatLng(50.002, 9.002), k.Lagekarte_map.Position)
+        Assert.Equal("Sperrzone", Wert("SELECT group_concat(Name) FROM [1_tblTaktZeichen]"))
+        Assert.Equal("Sperrzone: 100 m ", k.LV_Kreis.Items.Cast(Of ListViewItem).Single().Text)
+    End Sub
+
+    ''' <summary>MAP-18: the base map from the settings (written by Konfiguration) and as chosen in the list.</summary>
+    <Fact>
+    Public Sub Kartenmaterial_wählen()
+        Einsatz_1()
+        XML_Verarbeitung.XML_Speichern("Kartenmaterial", "BaseMap DE")
+        Dim k As karte = Karte_zeigen()
+        Assert.IsType(Of CustomMapProviders.BaseMap_DE)(k.Lagekarte_map.MapProvider)
+        Dim Gewählt = Function(Text As String)
+                          k.cboMapStyle.SelectedItem = Text
+                          Return k.Lagekarte_map.MapProvider.Name
+                      End Function
+        Assert.Equal("BingHybridMap", Gewählt("Bing (Hybrid)"))
+        Assert.Equal("OpenTopoMap", Gewählt("OpenTopoMap"))
+        Assert.Equal("OpenStreetMap", Gewählt("OpenStreetMap"))
+    End Sub
+
+    ''' <summary>
+    ''' MAP-19: offline the server modes fall back to the cache and the address search is locked;
+    ''' prefetch runs per zoom level over the marked area; the cache is exported and imported.
+    ''' </summary>
+    <Fact>
+    Public Sub Kachelcache_Modus_Vorladen_Export_Import()
+        Dim k As karte = Karte_öffnen()
+        k.cboCacheMode.SelectedItem = "Server+Cache"
+        Assert.Equal(AccessMode.CacheOnly, k.Lagekarte_map.Manager.Mode)
+        Assert.Equal("Cache only", k.cboCacheMode.SelectedItem)
+        Assert.False(k.Ort_Straße_PNL.Enabled)
+        Assert.False(k.btnPrefetch.Enabled)
+        ' The prefetch (per zoom level a window that closes when done) of an area marked with ALT.
+        k.btnPrefetch.Enabled = True
+        k.Lagekarte_map.SelectedArea = New RectLatLng(50.01, 8.99, 0.02, 0.02)
+        k.btnPrefetch.PerformClick()
+        Dim Export As String = Path.Combine(Path.GetTempPath(), "map_export.gmdb")
+        File.Delete(Export)
+        Datei_antworten(Export)
+        k.btnExport.PerformClick()
+        Assert.True(File.Exists(Export))
+        File.WriteAllText(Export, "Kacheln")
+        k.btnImport.PerformClick()
+        Assert.Equal("Kacheln", File.ReadAllText(Path.Combine(Application.StartupPath, "TileCache.gmdb")))
+        Assert.Empty(Ausnahmen)
+    End Sub
+
+    ''' <summary>MAP-20: the map saved as PNG shows what the map draws: the incident pin at its place on the plain background.</summary>
+    <Fact>
+    Public Sub Karte_als_Bild_speichern()
+        Einsatz_1()
+        Wert("UPDATE [1_Einsatz] SET Lat = '50,0', Lng = '9,0', Einsatzart = 'Einsatz', Priorität = 'hoch' WHERE ENR = 0")
+        Dim k As karte = Karte_zeigen()
+        Dim Bild As String = Path.Combine(Path.GetTempPath(), "Karte.png")
+        File.Delete(Bild)
+        Datei_antworten(Bild)
+        k.Bildspeichern_BTN.PerformClick()
+        Assert.Empty(Ausnahmen)
+        Using b As New Bitmap(Bild)
+            ' Taken with the vehicle panels hidden, so the map was higher; it is centred on the incident.
+            Assert.Equal(k.Lagekarte_map.Width, b.Width)
+            Assert.True(b.Height > k.Lagekarte_map.Height)
+            Assert.Equal(k.Lagekarte_map.BackColor.ToArgb(), b.GetPixel(5, 5).ToArgb())
+            Assert.Equal(Color.Red.ToArgb(), b.GetPixel(b.Width \ 2, b.Height \ 2 - 20).ToArgb())
+        End Using
+        Assert.True(k.FzgVorauswahl_Hilfs_PNL.Visible)
+    End Sub
+
+    ''' <summary>
+    ''' MAP-21: layer boxes and the zoom limit hide layers; grid lines; zoom by the bar and the
+    ''' mouse wheel; "leeren" takes the cross and the symbols off; the side menu folds away.
+    ''' </summary>
+    <Fact>
+    Public Sub Ebenen_Zoom_Gitter_Leeren_Seitenmenü()
+        Einsatz_1()
+        Wert("INSERT INTO Hydranten (lat, lng, Typ) VALUES ('50,11', '8,68', 'Löschteich')")
+        Dim k As karte = Karte_zeigen()
+        k.Ansicht_BTN.Checked = True
+        k.chkHydranten.Checked = False
+        Assert.False(Ebene(k, "overlayHydranten").IsVisibile)
+        k.chkHydranten.Checked = True
+        k.Zoom_TB.Value = 10
+        k.CBX_Objekte_ausblenden.Checked = True
+        Assert.False(Ebene(k, "overlayHydranten").IsVisibile)
+        Assert.True(Ebene(k, "overlayEinsätze").IsVisibile)
+        k.Zoom_TB.Value = 14
+        Assert.True(Ebene(k, "overlayHydranten").IsVisibile)
+        Assert.Equal(14.0, k.Lagekarte_map.Zoom)
+        Auslösen(k, "OnMouseWheel", New MouseEventArgs(MouseButtons.None, 0, 10, 10, 120))
+        Assert.Equal(15.0, k.Lagekarte_map.Zoom)
+        Assert.Equal("Zoom: 15", k.stZoom.Text)
+        k.CBX_Gitter.Checked = True
+        Assert.True(k.Lagekarte_map.ShowTileGridLines)
+        k.Funktion_BTN.Checked = True
+        k.txtStraße.Text = "50.3"
+        k.txtOrt.Text = "8.4"
+        k.btnGeheZu.PerformClick()
+        k.btnLeeren.PerformClick()
+        Assert.Empty(Ebene(k, "overlayUTM").Markers)
+        Auslösen(k.MENU_Ein_Aus_PNL, "OnMouseClick", New MouseEventArgs(MouseButtons.Left, 1, 2, 2, 0))
+        Assert.False(k.Hintergrunds_PNL.Visible)
+        Assert.True(k.Timer1.Enabled)
+        Assert.Empty(Ausnahmen)
+    End Sub
+
+    ''' <summary>MAP-22: the incident list of the map lists the located incidents (offline); taking one flies the map there.</summary>
+    <Fact>
+    Public Sub Einsatz_aus_der_Liste_anfliegen()
+        Einsatz_1()
+        Wert("INSERT INTO [1_Einsatz] (ENR, Straße, Ort, Lat, Lng, Einsatzart, Status, Priorität, Alarmstichwort, Aufgabe, Fahrzeuge, EVT) VALUES (1, 'Weg 1', 'Musterstadt', '50,3', '8,4', 'Einsatz', 'offen', 'hoch', 'B1', '', '', ''), (2, 'Weg 2', 'Musterstadt', '', '', 'Einsatz', 'offen', 'hoch', 'B1', '', '', '')")
+        Dim k As karte = Karte_zeigen()
+        k.Einsatzübersicht_BTN.PerformClick()
+        Dim w As Einsatz_wahl = Application.OpenForms.OfType(Of Einsatz_wahl).Single()
+        Assert.Equal({"1"}, w.DGV_Einsatzliste.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells(1).Value.ToString()))
+        w.DGV_Einsatzliste.Rows(0).Selected = True
+        Auslösen(w.DGV_Einsatzliste, "OnMouseClick", New MouseEventArgs(MouseButtons.Left, 1, 10, 30, 0))
+        w.hinzufügenBTN.PerformClick()
+        Assert.Equal(New PointLatLng(50.3, 8.4), k.Lagekarte_map.Position)
+        Assert.Empty(Application.OpenForms.OfType(Of Einsatz_wahl))
+        Assert.Empty(Ausnahmen)
+    End Sub
 End Class
