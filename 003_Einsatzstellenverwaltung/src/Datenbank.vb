@@ -65,7 +65,8 @@ Public Class Datenbank
     ''' rerun this method, so all three connections follow the new path.
     ''' </summary>
     Public Sub initialisieren()
-        AddHandler Funkruf.update_DB_Pfad, AddressOf initialisieren
+        ' Hooked once: adding it again on every rerun doubled the handlers with each path change.
+        If Not init Then AddHandler Funkruf.update_DB_Pfad, AddressOf initialisieren
         con.Close()
         con.ConnectionString = Funkruf.con_text
         cmd.Connection = con

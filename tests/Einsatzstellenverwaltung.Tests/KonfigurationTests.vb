@@ -81,7 +81,8 @@ Public Class KonfigurationTests
 
     ''' <summary>
     ''' CFG-07: Verwaltung›"Datenbank wählen": a file that is no database is refused and asked
-    ''' again, the other database is taken (Pfadeb, Pfad, connection) and brought up to date.
+    ''' again, the other database is taken (Pfadeb, Pfad, connection) and brought up to date;
+    ''' the database helpers follow later path changes without piling up.
     ''' </summary>
     <Fact>
     Public Sub Datenbank_wählen_nimmt_die_neue_Datenbank()
@@ -103,6 +104,10 @@ Public Class KonfigurationTests
         Assert.Equal(Zweite, XML_Verarbeitung.XML_lesen("Pfad"))
         Assert.Equal(Verbindung.Replace(Datenbankdatei, Zweite) & "AB-EL", Funkruf.con_text)
         Assert.Equal("1.2.1.1", New Datenbank().get_version())
+        ' A later path change reaches each database helper again without hooking it once more.
+        Dim Vorher As Integer = Abnehmer("update_DB_Pfad").Length
+        Programm.Forms.Funkruf.set_DB_CON_Text(Funkruf.con_text)
+        Assert.Equal(Vorher, Abnehmer("update_DB_Pfad").Length)
     End Sub
 
     ''' <summary>
@@ -213,10 +218,117 @@ Public Class KonfigurationTests
     End Sub
 
     ''' <summary>
+    ''' CFG-13/15/16: Verwaltung›"Konfigurationmenü öffnen" (shown after the Konfigurator's login)
+    ''' opens the window with the stored settings and the licence, counts vehicles and streets,
+    ''' and "Einstellungen überprüfen" reports the error log's lines.
+    ''' </summary>
+    <Fact>
+    Public Sub Konfiguration_öffnen_Statistik_und_Selbstprüfung()
+        Vorbereiten()
+        Seriennummer.Prog_Sperren("")
+        XML_Verarbeitung.XML_Speichern("KonfigurationPW", "geheim")
+        For Each Fahrzeug In {"'Florian 1', 'Feuerwehr'", "'Florian 2', 'Feuerwehr'", "'Heros 1', 'THW'"}
+            Wert("INSERT INTO Funkruf (Funkruf, BOS) VALUES (" & Fahrzeug & ")")
+        Next
+        For Each Straße In {"'A-Weg', 'Adorf'", "'B-Weg', 'Adorf'", "'C-Weg', 'Cstadt'"}
+            Wert("INSERT INTO Straßenverzeichnis (Straße, Stadt) VALUES (" & Straße & ")")
+        Next
+        Log.Fehlerlog("erster Fehler", "Test", "Test")
+        Log.Fehlerlog("zweiter Fehler", "Test", "Test")
+        Dim H As Funkruf = Programm.Forms.Funkruf
+        H.KonfigurationToolStripMenuItem.Visible = True
+        Dim Gesehen As New List(Of String)
+        Antwort = Sub(f) Gezeigt(f, Sub()
+                                    Dim K As Konfiguration = DirectCast(f, Konfiguration)
+                      K.überprüfen_BTN.PerformClick()
+                      Gesehen.AddRange({K.KonfigPW_TXT.Text, K.Orga_LBL.Text, K.lizenz_LBL.Text, K.TabControlKonfig.TabPages.Contains(K.Internet).ToString,
+                                        K.FWZahlLBL.Text, K.THWZahlLBL.Text, K.GesamtZahlLBL.Text,
+                                        String.Join(",", K.Statistik_Straßen_DGV.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells(0).Value & "=" & r.Cells(1).Value)),
+                                        K.LogZeilenLBL.Text})
+                      K.Close()
+                  End Sub)
+        H.KonfigurationToolStripMenuItem.PerformClick()
+        Assert.Equal({"geheim", "Organisation Unlizensierte Demoversion", "0", "False", "2", "1", "3", "Adorf=2,Cstadt=1", "Das Logfile enthält " & File.ReadAllLines(Path.Combine(Application.StartupPath, "Fehlerlog.log")).Length & " Zeilen"}, Gesehen)
+        Assert.Contains(Application.OpenForms.OfType(Of Info_Dialog), Function(d) d.Controls.OfType(Of Label).Any(Function(l) l.Text = "Alle Komponenten überprüft"))
+    End Sub
+
+    ''' <summary>
+    ''' CFG-14/17/18: "Speichern" refuses an empty Konfigurator password (marked until one is
+    ''' typed); then the passwords, the default status colours and the MANV stages are saved and
+    ''' read where the program uses them: the role login, the vehicles' colours, the MANV level in
+    ''' the status bar, and the print and module menus of the main window.
+    ''' </summary>
+    <Fact>
+    Public Sub Speichern_und_wieder_lesen()
+        Vorbereiten()
+        Einsatz_anlegen()
+        Variable.Einsatz_aktuell = "1"
+        Dim K As Konfiguration = Öffnen()
+        K.KonfigPW_TXT.Text = ""
+        K.speichern_BTN.PerformClick()
+        Assert.Equal(Color.Yellow, K.KonfigPW_TXT.BackColor)
+        Assert.Null(XML_Verarbeitung.XML_lesen("Manv1"))
+        K.KonfigPW_TXT.Text = "Geheim1"
+        Assert.Equal(SystemColors.Window, K.KonfigPW_TXT.BackColor)
+        K.EinsatzleitungPW_TXT.Text = "Geheim2"
+        K.MANV_autoberechnen_CB.Checked = True
+        K.MANV_tote_CB.Checked = True
+        For Each Stufe In {K.Stufe1ersterWert, K.Stufe2ersterWert, K.Stufe3ersterWert, K.Stufe4ersterWert}.Zip({"1", "10", "25", "50"}, Function(t, w) (t, w))
+            Stufe.t.Text = Stufe.w
+        Next
+        Assert.Equal("24", K.Stufe2zweiterWert.Text)
+        Drücken(K.Statusfarben_Standardeinstellungen_wiederherstellen_BTN)
+        K.Statusdrucken_CB.Checked = True
+        K.Hunde_CB.Checked = True
+        K.speichern_BTN.PerformClick()
+        Assert.Equal(Color.Red.ToArgb, Fahrzeuge.get_farbe("0").ToArgb)
+        Assert.Equal(Color.Lime.ToArgb, Fahrzeuge.get_farbe("2").ToArgb)
+        Dim H As Funkruf = Programm.Forms.Funkruf
+        Assert.True(H.Drucken_FuPro_StatusToolStripMenuItem.Checked)
+        Assert.True(H.Hunde_TSMI.Available)
+        Assert.False(H.TaucherToolStripMenuItem.Available)
+        Antwort = Anmeldung("Geheim2")
+        Dim Einsatzleitung As New Anmelden(Nothing, 0)
+        Einsatzleitung.ShowDialog()
+        Assert.Equal("Einsatzleitung", Einsatzleitung.Result())
+        Wert("INSERT INTO [1_Lagemeldung] (ENR, Verletzte, Vermgesucht, Vermgefunden, Tote) VALUES (0, '8', '0', '0', '3')")
+        H.manvAuslesen()
+        Assert.Equal("M A N V 2", H.Infofeld.Text)
+        Assert.Empty(Ausnahmen)
+    End Sub
+
+    ''' <summary>
+    ''' The password tab's own handlers: Alt shows a password while held, the hint follows its
+    ''' box; a closed window is no longer hooked on the main window's database path and map
+    ''' coordinate.
+    ''' </summary>
+    <Fact>
+    Public Sub Passwortfelder_und_Schließen()
+        Vorbereiten()
+        Dim K As Konfiguration = Öffnen()
+        K.TabControlKonfig.SelectedTab = K.Passwörter
+        Taste(K.KonfigPW_TXT, Keys.Menu, {"OnKeyDown"})
+        Assert.False(K.KonfigPW_TXT.UseSystemPasswordChar)
+        Taste(K.KonfigPW_TXT, Keys.Menu, {"OnKeyUp"})
+        Assert.True(K.KonfigPW_TXT.UseSystemPasswordChar)
+        K.PW_Hinweis_CB.Checked = False
+        Assert.False(K.HinweisLabel.Visible)
+        K.PW_Hinweis_CB.Checked = True
+        Assert.True(K.HinweisLabel.Visible)
+        Dim Hängt = Function(Ereignis As String) Abnehmer(Ereignis).Any(Function(d) d.Target Is K)
+        K.Hydranten_AufKoordinateWartenToolStripMenuItem.PerformClick()
+        Assert.True(Hängt("update_DB_Pfad") And Hängt("Event_get_koordinate"))
+        K.Close()
+        Assert.False(Hängt("update_DB_Pfad") Or Hängt("Event_get_koordinate"))
+    End Sub
+
+    ''' <summary>
     ''' What the start leaves behind (Funkruf.5.vb:24-86): the settings file, the database at
     ''' Pfadeb and Pfad, connected and brought up to date.
     ''' </summary>
     Private Shared Sub Vorbereiten()
+        ' A window shown modally by an earlier test is closed but not disposed: a new one each time.
+        Programm.Forms.Konfiguration = Nothing
         XML_Verarbeitung.XML_prüfen(Nothing)
         XML_Verarbeitung.XML_Speichern("Pfadeb", Datenbankdatei)
         XML_Verarbeitung.XML_Speichern("Pfad", Datenbankdatei)
@@ -256,9 +368,38 @@ Public Class KonfigurationTests
                End Sub
     End Function
 
+    ''' <summary>A button of the configuration window pressed: its tab is chosen first, as Mono presses only what can be seen.</summary>
+    Private Shared Sub Drücken(Knopf As Button)
+        Dim Seite As Control = Knopf
+        Do Until Seite Is Nothing OrElse TypeOf Seite Is TabPage
+            Seite = Seite.Parent
+        Loop
+        If Seite IsNot Nothing Then DirectCast(Seite.Parent, TabControl).SelectedTab = DirectCast(Seite, TabPage)
+        Knopf.PerformClick()
+    End Sub
+
+    ''' <summary>
+    ''' Acts on a window once its Load is done: while a message box of Load is open (no printers
+    ''' without WMI, no symbol folder), it acts when the window is shown.
+    ''' </summary>
+    Private Shared Sub Gezeigt(f As Form, Tun As Action)
+        Dim Meldung As Form = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(x) x.GetType().Name = "MessageBoxForm")
+        If Meldung Is Nothing Then
+            Tun()
+        Else
+            AddHandler f.Shown, Sub() f.BeginInvoke(Tun)
+        End If
+    End Sub
+
+    ''' <summary>Who is hooked on an event of the main window.</summary>
+    Private Shared Function Abnehmer(Ereignis As String) As [Delegate]()
+        Dim Liste As [Delegate] = GetType(Funkruf).GetField(Ereignis & "Event", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Programm.Forms.Funkruf)
+        Return If(Liste Is Nothing, {}, Liste.GetInvocationList())
+    End Function
+
     ''' <summary>A key pressed and let go in a control, as the keyboard gives it.</summary>
-    Private Shared Sub Taste(c As Control, k As Keys)
-        For Each Ereignis In {"OnKeyDown", "OnKeyUp"}
+    Private Shared Sub Taste(c As Control, k As Keys, Optional Ereignisse As String() = Nothing)
+        For Each Ereignis In If(Ereignisse, {"OnKeyDown", "OnKeyUp"})
             c.GetType().GetMethod(Ereignis, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {New KeyEventArgs(k)})
         Next
     End Sub
