@@ -44,7 +44,8 @@ Public Class Funkmeldungen
         reader.Close()
         con.Close()
         vgl = ""
-        For Each zeile As DataGridViewRow In Meldungen_DGV.Rows
+        ' Mono's row collection refuses to go on after the day rows were inserted: the rows are walked as a list.
+        For Each zeile As DataGridViewRow In Meldungen_DGV.Rows.Cast(Of DataGridViewRow).ToList()
             ' The first dated row only records its day. Separator rows leave cell 6 empty, so they
             ' never count as a change of day.
             If Not zeile.Cells(6).Value Is Nothing Then

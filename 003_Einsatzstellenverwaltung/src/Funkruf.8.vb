@@ -294,8 +294,8 @@ Partial Public Class Funkruf
         adapt.Fill(table)
         bindsource.DataSource = table
         funkprotokoll_DGV.DataSource = bindsource
-        Dim Drucken As New Meldungdrucken("%")
-        Drucken.Preview()
+        Dim Drucken As New Meldungdrucken(Fahrzeug)
+        If Vorschau Then Drucken.Preview() Else Drucken.Print()
     End Sub
 
     Private Sub AlleLagemeldungenToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles AlleLagemeldungenToolStripMenuItem.Click

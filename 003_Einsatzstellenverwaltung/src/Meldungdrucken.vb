@@ -198,6 +198,12 @@ Public Class Meldungdrucken
                 m_PrintDoc.PrintController = New Printing.StandardPrintController
                 m_PrintDoc.Print()
             End If
+        Else
+            ' The standard printer is used without a dialog, as in the program's other prints.
+            m_PrintDoc.DefaultPageSettings.Landscape = True
+            m_TotalPages = Total_Pages(m_PrintDoc.PrinterSettings)
+            m_PrintDoc.PrintController = New Printing.StandardPrintController
+            m_PrintDoc.Print()
         End If
     End Sub
 #Disable Warning IDE1006 ' Benennungsstile
@@ -237,6 +243,8 @@ Public Class Meldungdrucken
 #Enable Warning IDE1006 ' Benennungsstile
         m_TotalPageWidth = CInt(e.Graphics.VisibleClipBounds.Width)
         m_TotalPageHeight = CInt(e.Graphics.VisibleClipBounds.Height)
+        ' Mono gives a printer's Graphics no visible bounds (0 x 0): the page is then the margin bounds and their margins.
+        If m_TotalPageHeight = 0 Then m_TotalPageWidth = e.MarginBounds.Right + e.MarginBounds.Left : m_TotalPageHeight = e.MarginBounds.Bottom + e.MarginBounds.Top
 
         m_intPageHeight = m_TotalPageHeight - m_PrintDoc.DefaultPageSettings.Margins.Bottom - m_PrintDoc.DefaultPageSettings.Margins.Top
         m_intPageWidth = m_TotalPageWidth - m_PrintDoc.DefaultPageSettings.Margins.Left - m_PrintDoc.DefaultPageSettings.Margins.Right

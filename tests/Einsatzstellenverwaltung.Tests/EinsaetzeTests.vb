@@ -324,7 +324,7 @@ Public Class EinsaetzeTests
         Assert.Subset(Offen.ToHashSet(), {"Voranmeldung", "Rückmeldung", "Funkmeldungen", "Wecker_anlegen"}.ToHashSet())
     End Sub
 
-    ''' <summary>The text of the next PDF from the printer (CUPS-PDF into ~/PDF) that holds Merkmal and was not read before, runs of blanks as one; "" after 30 s.</summary>
+    ''' <summary>The text of the next PDF from the printer (CUPS-PDF into ~/PDF) that holds Merkmal and was not read before, runs of blanks as one, ligatures as letters; "" after 30 s.</summary>
     Private Shared ReadOnly Gelesen As New HashSet(Of String)
     Private Shared Function Gedruckt(Merkmal As String) As String
         Dim Ordner As String = Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF")
@@ -336,8 +336,8 @@ Public Class EinsaetzeTests
                     Dim p As Process = Process.Start(New ProcessStartInfo("pdftotext", "-enc UTF-8 -layout """ & Datei & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True, .StandardOutputEncoding = System.Text.Encoding.UTF8})
                     Dim Text As String = p.StandardOutput.ReadToEnd()
                     p.WaitForExit()
-                    ' Runs of blanks (the layout's columns) as one.
-                    Text = System.Text.RegularExpressions.Regex.Replace(Text, " {2,}", " ")
+                    ' Runs of blanks (the layout's columns) as one, ligatures (ﬀ) as letters.
+                    Text = System.Text.RegularExpressions.Regex.Replace(Text, " {2,}", " ").Replace("ﬀ", "ff").Replace("ﬁ", "fi").Replace("ﬂ", "fl")
                     If Text.Contains(Merkmal) AndAlso Gelesen.Add(Datei) Then Return Text
                 Next
                 Wächter.WaitForChanged(WatcherChangeTypes.All, 100)
@@ -746,5 +746,108 @@ Public Class EinsaetzeTests
         Assert.Contains("Meldung erfolgreich gelöscht", Hinweise())
         P.BTN_Meldungen_ausblenden.PerformClick()
         Assert.Equal("Status ( 1 )", P.Status_CB.Text)
+    End Sub
+
+    ''' <summary>
+    ''' INC-34/35: two speech requests (status 5) come in over the relay; the top menu's window lists them; one is
+    ''' acknowledged (logged, taken off at every station), the other answered with a feedback message, which must
+    ''' not be empty.
+    ''' </summary>
+    <Fact>
+    Public Sub Sprechwunsch_und_Rückmeldung()
+        XML_Verarbeitung.XML_Speichern("Status5", Color.Yellow.ToArgb())
+        Dim F As Funkruf = Programm.Forms.Funkruf
+        F.DB_Update_Senden("Status5$Florian 1/44-1$False$10:15")
+        F.DB_Update_Senden("Status5$Rotkreuz 1/83-1$False$10:16")
+        F.SprechwunschToolStripMenuItem.PerformClick()
+        Dim S As Sprechwunsch_Form = Programm.Forms.Sprechwunsch_Form
+        Assert.Equal({"Florian 1/44-1", "Rotkreuz 1/83-1"}, S.Sprechwunsch_LV.Items.Cast(Of ListViewItem).Select(Function(i) i.Text))
+        S.Sprechwunsch_LV.Items(0).Selected = True
+        S.Sprechwunsch_quittiern_TSMI.PerformClick()
+        Assert.Equal(1L, Wert("SELECT COUNT(*) FROM [1] WHERE Typ = 'Status' AND Meldung = 'Sprechwunsch von Florian 1/44-1 quittiert'"))
+        Assert.Equal({"Rotkreuz 1/83-1"}, S.Sprechwunsch_LV.Items.Cast(Of ListViewItem).Select(Function(i) i.Text))
+        S.Sprechwunsch_LV.Items(0).Selected = True
+        S.RückmeldungToolStripMenuItem.PerformClick()
+        Assert.Empty(Funkruf.status_5)
+        Dim R As Rückmeldung = Fenster(Of Rückmeldung)()
+        R.Einsatzmeldung_Eintragen_BTN.PerformClick()
+        Assert.Contains("Keine Rückmeldung eingegeben", Hinweise())
+        R.rufan_CB.Text = "Leitstelle"
+        R.Funkspruch.Text = "Patient übergeben, frei"
+        R.Einsatzmeldung_Eintragen_BTN.PerformClick()
+        Assert.Equal("Rotkreuz 1/83-1", Wert("SELECT Von FROM [1] WHERE Meldung = 'Patient übergeben, frei' AND An = 'Leitstelle' AND Typ = 'Meldung'"))
+        Assert.False(R.Visible)
+    End Sub
+
+    ''' <summary>The log rows the radio-log tests start with: two days, two vehicles, a status and a location row.</summary>
+    Private Shared Sub Funksprüche()
+        Dim Gestern As String = Date.Today.AddDays(-1).ToString("dd.MM.yyyy") & " 22:00:00"
+        Meldung_Funkptrotokoll_eintragen("Leitstelle", "Florian 1/44-1", "Anfahrt über Nordring", Gestern, "MM", "Meldung", "", True)
+        Meldung_Funkptrotokoll_eintragen("Florian 1/44-1", "Leitstelle", "Eintreffen Einsatzstelle", Date.Now.ToString(), "MM", "Meldung", "", True)
+        Meldung_Funkptrotokoll_eintragen("Florian 1/11-1", "Leitstelle", "Florian 1/11-1 sendet Status 4", Date.Now.ToString(), "MM", "Status", "", False)
+        Meldung_Funkptrotokoll_eintragen("Florian 1/11-1", "Leitstelle", "Florian 1/11-1 sendet Standort Hof", Date.Now.ToString(), "MM", "Standort", "", False)
+    End Sub
+
+    ''' <summary>INC-36: the messages of one vehicle from the overview's vehicle menu, over two days; previewed, and printed alone.</summary>
+    <Fact>
+    Public Sub Funksprüche_eines_Fahrzeugs()
+        XML_Verarbeitung.XML_Speichern("Standarddrucker", True)
+        Funksprüche()
+        Dim Ü = Modul(New Einsatzübersicht)
+        Ü.DGV_Fahrzeuge.Rows(1).Selected = True
+        Ü.Einsatz_FunksprücheMarkierenTSMI.PerformClick()
+        Dim M As Funkmeldungen = Fenster(Of Funkmeldungen)()
+        Assert.Equal({"Leitstelle", "", "", "", "Florian 1/44-1"}, Spalte0(M.Meldungen_DGV))
+        Assert.StartsWith("Tageswechsel", M.Meldungen_DGV.Rows(2).Cells(2).Value.ToString())
+        Dim Vorschau As Boolean = False
+        Antwort = Sub(f As Form)
+                      Vorschau = TypeOf f Is PrintPreviewDialog
+                      f.Close()
+                  End Sub
+        M.VorschauToolStripMenuItem.PerformClick()
+        Assert.True(Vorschau)
+        M.DruckenToolStripMenuItem1.PerformClick()
+        Dim Text As String = Gedruckt("Eintreffen Einsatzstelle")
+        Assert.Contains("Anfahrt über Nordring", Text)
+        Assert.DoesNotContain("Florian 1/11-1", Text)
+    End Sub
+
+    ''' <summary>
+    ''' INC-38: the main menu previews and prints the whole radio log with the message types chosen in the settings
+    ''' and the dispatchers' signature boxes.
+    ''' </summary>
+    <Fact>
+    Public Sub Funkprotokoll_drucken()
+        XML_Verarbeitung.XML_Speichern("Standarddrucker", True)
+        XML_Verarbeitung.XML_Speichern("Statusdruck", True)
+        Wert("INSERT INTO Disponent (Name, Kürzel) VALUES ('Max Muster', 'MM')")
+        Funksprüche()
+        Dim F As Funkruf = Programm.Forms.Funkruf
+        Dim Vorschau As Boolean = False
+        Antwort = Sub(f2 As Form)
+                      Vorschau = TypeOf f2 Is PrintPreviewDialog
+                      f2.Close()
+                  End Sub
+        F.MeldungenVorschauTSMI.PerformClick()
+        Assert.True(Vorschau)
+        F.DruckenToolStripMenuItem.PerformClick()
+        Dim Text As String = Gedruckt("Eintreffen Einsatzstelle")
+        Assert.Contains("Florian 1/11-1 sendet Status 4", Text)
+        Assert.DoesNotContain("Standort Hof", Text)
+        Assert.Contains("Max Muster", Text)
+    End Sub
+
+    ''' <summary>INC-39: all radio-log entries are deleted with a role password; the deletion is the only entry left.</summary>
+    <Fact>
+    Public Sub Alle_Funksprüche_löschen()
+        Funksprüche()
+        Antwort = Sub(f As Form)
+                      Dim a As Anmelden = f
+                      a.Kennwort_TXT.Text = "Konfigurator"
+                      a.OK_BTN.PerformClick()
+                  End Sub
+        Programm.Forms.Funkruf.LöschenToolStripMenuItem1.PerformClick()
+        Assert.Equal("Alle Meldungen gelöscht!", Wert("SELECT group_concat(Meldung) FROM [1]"))
+        Assert.Contains("4 Meldungen gelöscht", Hinweise())
     End Sub
 End Class
