@@ -72,6 +72,9 @@ Partial Public Class Meldung
         Dim formatCenter As StringFormat = New StringFormat()
         formatCenter.Alignment = StringAlignment.Center
         formatCenter.LineAlignment = StringAlignment.Center
+        ' Mono's printer Graphics clips away text drawn into these millimetre boxes: the text is not clipped to its box.
+        formatCenter.FormatFlags = StringFormatFlags.NoClip
+        Dim ohneKappen As New StringFormat(StringFormatFlags.NoClip)
 
         ' Pageunits in Millimeter festlegen
         g.PageUnit = GraphicsUnit.Millimeter
@@ -268,14 +271,14 @@ Partial Public Class Meldung
             g.FillEllipse(Brushes.Black, 158.4F, 39.16F, 3.53F, 3.53F)
             ' The 2.82 mm rectangle height equals the font size, so only one line of the number
             ' shows within the 21.17 mm width.
-            g.DrawString(Eingang_NR_TXT.Text, New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, New RectangleF(166.16, 39.51, 21.17, 2.82))
+            g.DrawString(Eingang_NR_TXT.Text, New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, New RectangleF(166.16, 39.51, 21.17, 2.82), ohneKappen)
         End If
 
         g.DrawEllipse(New Pen(Color.Black, 0.1), 158.4F, 45.51F, 3.53F, 3.53F)
         g.DrawString("A", New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, 162.98, 45.86)
         If Ausgang_RB.Checked Then
             g.FillEllipse(Brushes.Black, 158.4F, 45.51F, 3.53F, 3.53F)
-            g.DrawString(Ausgang_NR_TXT.Text, New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, New RectangleF(166.16, 45.86, 21.17, 2.82))
+            g.DrawString(Ausgang_NR_TXT.Text, New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, New RectangleF(166.16, 45.86, 21.17, 2.82), ohneKappen)
         End If
 
         ' Rufname der Gegenstelle
@@ -288,10 +291,10 @@ Partial Public Class Meldung
         g.DrawString(Spruchkopf_TXT.Text, New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, 48.33, 63.15)
 
         ' Vorrangstufe
-        g.DrawString(Vorrangstufe_TXT.Text, New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, New RectangleF(26.11, 77.44, 22.93, 21.17))
+        g.DrawString(Vorrangstufe_TXT.Text, New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, New RectangleF(26.11, 77.44, 22.93, 21.17), ohneKappen)
 
         ' Ditsteladresse
-        g.DrawString(Anschrift_TXT.Text, New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, New RectangleF(53.62, 77.52, 105.13, 21.52))
+        g.DrawString(Anschrift_TXT.Text, New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, New RectangleF(53.62, 77.52, 105.13, 21.52), ohneKappen)
 
         ' Gesprächsnotiz
 
@@ -303,10 +306,10 @@ Partial Public Class Meldung
         End If
 
         ' Inhalt
-        g.DrawString(Inhalt_RTB.Text, New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, New RectangleF(26.46, 105.42, 161.22, 80.08))
+        g.DrawString(Inhalt_RTB.Text, New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, New RectangleF(26.46, 105.42, 161.22, 80.08), ohneKappen)
 
         ' Abfassungszeit
-        g.DrawString(Abfassungszeit_MB.Text, New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, New RectangleF(53.62, 189.44, 100.19, 2.82))
+        g.DrawString(Abfassungszeit_MB.Text, New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, New RectangleF(53.62, 189.44, 100.19, 2.82), ohneKappen)
 
         ' Absender
         g.DrawString(Absender_TXT.Text, New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, New RectangleF(44.8, 197.91, 66.67, 2.82), formatCenter)
@@ -410,7 +413,7 @@ Partial Public Class Meldung
             End Select
         Next
 
-        g.DrawString(Vermerke_RTB.Text, New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, New RectangleF(122.77, 213.78, 65.62, 41.27))
+        g.DrawString(Vermerke_RTB.Text, New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, New RectangleF(122.77, 213.78, 65.62, 41.27), ohneKappen)
 
         Dim FontGroesseY As Integer = 350
         y = y + (FontGroesseY + 20)

@@ -942,6 +942,7 @@ Partial Class Meldung
         '
         Me.verschiebenrechts_BTN.Location = New System.Drawing.Point(172, 60)
         Me.verschiebenrechts_BTN.Name = "verschiebenrechts_BTN"
+        Me.verschiebenrechts_BTN.Enabled = False
         Me.verschiebenrechts_BTN.Size = New System.Drawing.Size(50, 26)
         Me.verschiebenrechts_BTN.TabIndex = 3
         Me.verschiebenrechts_BTN.Text = ">"
@@ -951,6 +952,7 @@ Partial Class Meldung
         '
         Me.verschiebenlinks_BTN.Location = New System.Drawing.Point(172, 96)
         Me.verschiebenlinks_BTN.Name = "verschiebenlinks_BTN"
+        Me.verschiebenlinks_BTN.Enabled = False
         Me.verschiebenlinks_BTN.Size = New System.Drawing.Size(50, 26)
         Me.verschiebenlinks_BTN.TabIndex = 4
         Me.verschiebenlinks_BTN.Text = "<"
@@ -1031,6 +1033,7 @@ Partial Class Meldung
         '
         Me.Übernehmen_BTN.Location = New System.Drawing.Point(910, 570)
         Me.Übernehmen_BTN.Name = "Übernehmen_BTN"
+        Me.Übernehmen_BTN.Enabled = False
         Me.Übernehmen_BTN.Size = New System.Drawing.Size(180, 28)
         Me.Übernehmen_BTN.TabIndex = 45
         Me.Übernehmen_BTN.Text = "Übernehmen"
@@ -1049,6 +1052,7 @@ Partial Class Meldung
         '
         Me.senden_btn.Location = New System.Drawing.Point(910, 610)
         Me.senden_btn.Name = "senden_btn"
+        Me.senden_btn.Enabled = False
         Me.senden_btn.Size = New System.Drawing.Size(180, 30)
         Me.senden_btn.TabIndex = 47
         Me.senden_btn.Text = "Senden"

@@ -253,6 +253,83 @@ Partial Public Class Meldung
     End Sub
 
     ''' <summary>
+    ''' A message can be sent once it has a content; each entry of the pad looks at it again.
+    ''' </summary>
+    Private Sub Eingabe_geändert(sender As Object, e As EventArgs) Handles Absender_TXT.TextChanged, Anschrift_TXT.TextChanged, Inhalt_RTB.TextChanged, Spruchkopf_TXT.TextChanged, Vorrangstufe_TXT.TextChanged, Funkruf_txt.SelectedIndexChanged
+        senden_btn.Enabled = Inhalt_RTB.Text <> ""
+    End Sub
+
+    ''' <summary>
+    ''' A call sign typed in full is selected in the list, since the print takes the selected one.
+    ''' </summary>
+    Private Sub Funkruf_txt_TextChanged(sender As Object, e As EventArgs) Handles Funkruf_txt.TextChanged
+        Dim i As Integer = Funkruf_txt.FindStringExact(Funkruf_txt.Text)
+        If i >= 0 And i <> Funkruf_txt.SelectedIndex Then Funkruf_txt.SelectedIndex = i
+    End Sub
+
+    ''' <summary>
+    ''' A number entered marks the direction it belongs to; choosing a direction drops the number of
+    ''' the other one, as the print shows only the number beside the chosen mark.
+    ''' </summary>
+    Private Sub Nummer_TextChanged(sender As Object, e As EventArgs) Handles Eingang_NR_TXT.TextChanged, Ausgang_NR_TXT.TextChanged
+        If sender Is Eingang_NR_TXT And Eingang_NR_TXT.Text <> "" Then Eingang_RB.Checked = True
+        If sender Is Ausgang_NR_TXT And Ausgang_NR_TXT.Text <> "" Then Ausgang_RB.Checked = True
+    End Sub
+
+    Private Sub Richtung_CheckedChanged(sender As Object, e As EventArgs) Handles Eingang_RB.CheckedChanged, Ausgang_RB.CheckedChanged
+        If Eingang_RB.Checked Then Ausgang_NR_TXT.Clear()
+        If Ausgang_RB.Checked Then Eingang_NR_TXT.Clear()
+    End Sub
+
+    ''' <summary>
+    ''' The notes of how the message came in (Aufnahme) and went on (Beförderung) follow the buttons.
+    ''' </summary>
+    Private Sub Vermerk_CheckedChanged(sender As Object, e As EventArgs) Handles Auf_Fernmelder_RB.CheckedChanged, Auf_Funker_RB.CheckedChanged, Auf_Melder_RB.CheckedChanged, Bef_Fernmelder_RB.CheckedChanged, Bef_Funker_RB.CheckedChanged, Bef_Melder_RB.CheckedChanged, Bef_Fax_RB.CheckedChanged
+        Aufnahmevermerk = If(Auf_Fernmelder_RB.Checked, "Fernmelder", If(Auf_Funker_RB.Checked, "Funker", If(Auf_Melder_RB.Checked, "Melder", "")))
+        Beförderungsvermerk = If(Bef_Fernmelder_RB.Checked, "Fernmelder", If(Bef_Funker_RB.Checked, "Funker", If(Bef_Melder_RB.Checked, "Melder", If(Bef_Fax_RB.Checked, "Fax", ""))))
+    End Sub
+
+    ''' <summary>
+    ''' A loaded message ticked or unticked as read is stored at once for the dispatcher's function.
+    ''' </summary>
+    Private Sub gelesen_CB_CheckedChanged(sender As Object, e As EventArgs) Handles gelesen_CB.CheckedChanged
+        If Meldung_ID = "" Then Exit Sub
+        Dim Funktionen As List(Of String) = If(CStr(gelesen_CB.Tag), "").Split(";"c).Where(Function(f) f <> "" And f <> Funkruf.Dispo_Funktion).ToList()
+        If gelesen_CB.Checked Then Funktionen.Add(Funkruf.Dispo_Funktion)
+        If String.Join(";", Funktionen) = If(CStr(gelesen_CB.Tag), "") Then Exit Sub
+        gelesen_CB.Tag = String.Join(";", Funktionen)
+        con.Close()
+        con.Open()
+        cmd.Parameters.Clear()
+        cmd.CommandText = "update " & Variable.Einsatz_aktuell & "_Meldung set gelesen = ? where ID = ?"
+        cmd.Parameters.AddWithValue("?", gelesen_CB.Tag)
+        cmd.Parameters.AddWithValue("?", CInt(Meldung_ID))
+        cmd.ExecuteNonQuery()
+        cmd.Parameters.Clear()
+        con.Close()
+        Funkruf.DB_Update_Senden("meldungenlesen")
+    End Sub
+
+    ''' <summary>
+    ''' One message chosen in the list can be taken over; a click on it takes it over at once.
+    ''' </summary>
+    Private Sub Meldungen_LV_SelectedIndexChanged(sender As Object, e As EventArgs) Handles Meldungen_LV.SelectedIndexChanged
+        Übernehmen_BTN.Enabled = Meldungen_LV.SelectedItems.Count = 1
+    End Sub
+
+    Private Sub Meldungen_LV_MouseUp(sender As Object, e As MouseEventArgs) Handles Meldungen_LV.MouseUp
+        If e.Button = MouseButtons.Left And Meldungen_LV.SelectedItems.Count = 1 Then Übernehmen_BTN_Click(Übernehmen_BTN, EventArgs.Empty)
+    End Sub
+
+    ''' <summary>
+    ''' Functions can be handed over or taken back only while some are chosen.
+    ''' </summary>
+    Private Sub Funktionen_SelectedIndexChanged(sender As Object, e As EventArgs) Handles verfügbar_LV.SelectedIndexChanged, zugeteilt_LV.SelectedIndexChanged
+        verschiebenrechts_BTN.Enabled = verfügbar_LV.SelectedItems.Count > 0
+        verschiebenlinks_BTN.Enabled = zugeteilt_LV.SelectedItems.Count > 0
+    End Sub
+
+    ''' <summary>
     ''' Prints the four-part form: white original and the green, red and yellow copies
     ''' (durchschlag 0 to 3, see PrintDocumentBrief_PrintPage).
     ''' </summary>

@@ -850,4 +850,55 @@ Public Class EinsaetzeTests
         Assert.Equal("Alle Meldungen gelöscht!", Wert("SELECT group_concat(Meldung) FROM [1]"))
         Assert.Contains("4 Meldungen gelöscht", Hinweise())
     End Sub
+
+    ''' <summary>INC-37: status 0 of a vehicle (from its tile) opens the emergency-call form for it; printing the call logs it.</summary>
+    <Fact>
+    Public Sub Notruf_aufnehmen()
+        Fahrzeuge.statusändern("Florian 1/44-1", 0, False, False)
+        Dim N As Notruf = Programm.Forms.Notruf
+        Assert.True(N.Visible)
+        Assert.Equal("Florian 1/44-1", N.Meldungvontxt.Text)
+        N.wotxt.Text = "Bahnhof"
+        N.Notrufdrucken.PerformClick()
+        Assert.Equal(1L, Wert("SELECT COUNT(*) FROM [1] WHERE Meldung = 'Notruf von Florian 1/44-1 ausgedruckt' AND Disponent = 'MM'"))
+        Assert.Equal("0", Wert("SELECT Status FROM [1_Fahrzeuge] WHERE Funkruf = 'Florian 1/44-1'"))
+    End Sub
+
+    ''' <summary>
+    ''' INC-40: the message pad: a new incoming message with its number, note, counterpart, routing to S2 and
+    ''' content (sending waits for the content) is stored and logged; chosen in the list it is loaded again, marked
+    ''' as read by the dispatcher's function and printed as the four-part form.
+    ''' </summary>
+    <Fact>
+    Public Sub Meldungsvordruck()
+        XML_Verarbeitung.XML_Speichern("Standarddrucker", True)
+        Dim M = Modul(New Meldung)
+        M.neu_BTN.PerformClick()
+        Assert.False(M.senden_btn.Enabled)
+        M.Eingang_NR_TXT.Text = "17"
+        Assert.True(M.Eingang_RB.Checked)
+        M.Auf_Funker_RB.Checked = True
+        M.Funkruf_txt.Text = "Florian 1/44-1"
+        Assert.Equal("Florian 1/44-1", M.Funkruf_txt.SelectedItem)
+        M.Absender_TXT.Text = "Abschnitt Nord"
+        M.Anschrift_TXT.Text = "Einsatzleitung"
+        Assert.False(M.senden_btn.Enabled)
+        M.Inhalt_RTB.Text = "Wasserversorgung Nord steht"
+        M.verfügbar_LV.Items("S2").Selected = True
+        M.verschiebenrechts_BTN.PerformClick()
+        M.senden_btn.PerformClick()
+        Assert.Equal("Funker|-1|17|Florian 1/44-1|S2", Wert("SELECT Aufnahmevermerk || '|' || Eingang_RB || '|' || Eingang_NR || '|' || Funkruf || '|' || Meldung_an FROM [1_Meldung]"))
+        Assert.Equal(1L, Wert("SELECT COUNT(*) FROM [1] WHERE Von = 'Abschnitt Nord' AND Meldung = 'Wasserversorgung Nord steht'"))
+        M.Meldungen_LV.Items(0).Selected = True
+        Auslösen(M.Meldungen_LV, "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))
+        Assert.Equal("Wasserversorgung Nord steht", M.Inhalt_RTB.Text)
+        Assert.Equal("17", M.Eingang_NR_TXT.Text)
+        M.gelesen_CB.Checked = True
+        Assert.Equal("Leiter", Wert("SELECT gelesen FROM [1_Meldung]"))
+        M.Meldung_Drucken_BTN.PerformClick()
+        ' Mono sets printed text where points would be, not millimetres: its words are asked for, not its layout.
+        Dim Text As String = Gedruckt("Wasserversorgung")
+        Assert.Contains("Einsatzleitung", Text)
+        Assert.Contains("E17", Text)
+    End Sub
 End Class
