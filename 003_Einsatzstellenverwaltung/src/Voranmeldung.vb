@@ -602,7 +602,7 @@ Public Class Voranmeldung
         ' Keeps only the text before the first "/", removing the " / Ort" suffix added when the
         ' list was filled. The box itself is overwritten, so the shortened text is what gets saved
         ' and printed.
-        KH_CB.Text = Split(KH_CB.Text, "/").First
+        KH_CB.Text = Split(KH_CB.Text, "/").First.Trim
 
         con.Close()
         con.Open()

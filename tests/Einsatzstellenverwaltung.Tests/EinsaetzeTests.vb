@@ -901,4 +901,38 @@ Public Class EinsaetzeTests
         Assert.Contains("Einsatzleitung", Text)
         Assert.Contains("E17", Text)
     End Sub
+
+    ''' <summary>
+    ''' INC-41/42: a pre-hospital notification from an ambulance's menu is refused while incomplete, then stored and
+    ''' logged twice; picked from the history it is loaded again and printed.
+    ''' </summary>
+    <Fact>
+    Public Sub Voranmeldung_aufnehmen_und_drucken()
+        XML_Verarbeitung.XML_Speichern("Standarddrucker", True)
+        Wert("INSERT INTO Telefon (Organisation, Name, Ort, Telefon) VALUES ('Krankenhäuser', 'Klinikum Mitte', 'Musterstadt', '0123 4567')")
+        Fahrzeuge.Voranmeldung("Rotkreuz 1/83-1")
+        Dim V As Voranmeldung = Fenster(Of Voranmeldung)()
+        Assert.Equal("Rotkreuz 1/83-1", V.Rufname_TXT.Text)
+        V.speichern_BTN.PerformClick()
+        Assert.Contains("Eingaben überprüfen", Hinweise())
+        Assert.Equal(0L, Wert("SELECT COUNT(*) FROM [1_Voranmeldung]"))
+        V.KH_CB.Text = "Klinikum Mitte / Musterstadt"
+        V.internistisch_RB.Checked = True
+        V.Diagnose_CB.Text = "Verdacht auf Herzinfarkt"
+        V.Name_CB.Text = "Meier"
+        V.männlich_RB.Checked = True
+        V.Alter_TXT.Text = "67"
+        V.Krankenhausbenachrichtigt_CB.Checked = True
+        V.nimmtauf_RB.Checked = True
+        V.RDMittelinfo_CB.Checked = True
+        V.speichern_BTN.PerformClick()
+        Assert.Equal("Klinikum Mitte|0123 4567|Verdacht auf Herzinfarkt|67", Wert("SELECT Krankenhaus || '|' || Telefonnummer1 || '|' || Diagnose || '|' || PatAlter FROM [1_Voranmeldung] WHERE Funkrufname = 'Rotkreuz 1/83-1'"))
+        Assert.Equal(2L, Wert("SELECT COUNT(*) FROM [1] WHERE Typ = 'Info'"))
+        V.Neu_BTN.PerformClick()
+        Assert.Equal("", V.Diagnose_CB.Text)
+        V.Voranmeldungen_CB.SelectedIndex = 0
+        Assert.Equal("Verdacht auf Herzinfarkt", V.Diagnose_CB.Text)
+        V.voranmeldungdrucken.PerformClick()
+        Assert.Contains("Klinikum Mitte", Gedruckt("Verdacht auf Herzinfarkt"))
+    End Sub
 End Class
