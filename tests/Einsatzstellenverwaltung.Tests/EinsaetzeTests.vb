@@ -935,4 +935,85 @@ Public Class EinsaetzeTests
         V.voranmeldungdrucken.PerformClick()
         Assert.Contains("Klinikum Mitte", Gedruckt("Verdacht auf Herzinfarkt"))
     End Sub
+
+    ''' <summary>The tiles (UHS_Modul) of an EVT or UHS panel of the medical-standby board.</summary>
+    Private Shared Function Kacheln(Panel As UHS_EVT_Panel) As List(Of UHS_Modul)
+        Return Panel.UHS_EVT_PNL.Controls.OfType(Of UHS_Modul).ToList()
+    End Function
+
+    ''' <summary>
+    ''' INC-43/44/47: on the medical-standby board a new EVT team needs its name, then is stored with its lock and
+    ''' shown as a tile; a new UHS station likewise; the board's vehicles take only known vehicles and are stored.
+    ''' </summary>
+    <Fact>
+    Public Sub Sanitätswachdienst_EVT_UHS_und_Fahrzeuge()
+        XML_Verarbeitung.XML_Speichern("Status2", Color.LightGreen.ToArgb())
+        Dim S = Modul(New Sanitätswachdienst)
+        S.Neu_EVT__BTN.PerformClick()
+        Dim E As UHS_EVT = Fenster(Of UHS_EVT)()
+        E.speichern_BTN.PerformClick()
+        Assert.Contains("Eingaben überprüfen", Hinweise())
+        E.Teamname_TXT.Text = "EVT Süd"
+        E.speichern_BTN.PerformClick()
+        Dim ID As Object = Wert("SELECT ID FROM San_UHS_EVT WHERE Rufname = 'EVT Süd' AND Typ = 'EVT' AND Status = '2' AND Einsatz_ID = '1'")
+        Assert.NotNull(ID)
+        Assert.Equal(1L, Wert("SELECT COUNT(*) FROM [1_Gesperrt] WHERE ID = 'EVT/UHS" & ID.ToString() & "'"))
+        Assert.Equal({"EVT Süd"}, Kacheln(S.EVT_Panel).Select(Function(k) k.Rufname))
+        S.Neu_UHS_BTN.PerformClick()
+        Dim U As UHS_EVT = Fenster(Of UHS_EVT)()
+        U.UHS_Name_TXT.Text = "UHS Stadion"
+        U.UHS_Standort_TXT.Text = "Stadion Nord"
+        U.UHS_Abschnittsleiter_TXT.Text = "Schulz"
+        U.UHS_Art_CB.Text = "Zelt"
+        U.UHS_Max_Pat_TXT.Text = "10"
+        U.speichern_BTN.PerformClick()
+        Assert.Equal({"UHS Stadion"}, Kacheln(S.UhS_Panel).Select(Function(k) k.Rufname))
+        S.Fahrzeuge_anpassen_BTN.PerformClick()
+        S.Funkrufname_CB.Text = "Florian 9"
+        S.FZ_Eintragen_BTN.PerformClick()
+        Assert.Contains("Fahrzeug in Datenbank nicht vorhanden", Hinweise())
+        S.Funkrufname_CB.Text = "Rotkreuz 1/83-1"
+        S.FZ_Eintragen_BTN.PerformClick()
+        S.FZ_speichern_BTN.PerformClick()
+        Assert.Equal("Rotkreuz 1/83-1", Wert("SELECT FZ_ID FROM San_Fahrzeuge WHERE Einsatz_ID = '1'"))
+        Assert.Equal({"Rotkreuz 1/83-1"}, Spalte0(S.Fahrzeuge_zugeteilt_DGV))
+    End Sub
+
+    ''' <summary>
+    ''' INC-45/46/48: an EVT tile's status 3 asks for the incident and assigns the team to it (status, log row); its
+    ''' location is reported (an empty one refused); the tile opens its incident; the board starts a new incident.
+    ''' </summary>
+    <Fact>
+    Public Sub Sanitätswachdienst_Status_Standort_Einsatz()
+        XML_Verarbeitung.XML_Speichern("Status2", Color.LightGreen.ToArgb())
+        XML_Verarbeitung.XML_Speichern("Status3", Color.Yellow.ToArgb())
+        Untereinsatz(1, "offen", "", "Am Markt 1")
+        Wert("INSERT INTO San_UHS_EVT (Einsatz_ID, Typ, Rufname, Anfang, Ende, Status, Standort) VALUES ('1', 'EVT', 'EVT Süd', '01.03.2024 08:00', '  .  .       :', '2', 'Wache')")
+        Dim S = Modul(New Sanitätswachdienst)
+        Dim Kachel As UHS_Modul = Kacheln(S.EVT_Panel).Single()
+        Auslösen(Kachel, "OnMouseDown", New MouseEventArgs(MouseButtons.Right, 1, 5, 5, 0))
+        Assert.True(S.EVT_Panel.Statusblock_PNL.Visible)
+        Antwort = Sub(f As Form)
+                      Dim w As Einsatz_wahl = f
+                      Klicken(w.DGV_Einsatzliste, w.DGV_Einsatzliste.GetCellDisplayRectangle(2, 1, False))
+                      w.hinzufügenBTN.PerformClick()
+                  End Sub
+        S.EVT_Panel.Status_3_BTN.PerformClick()
+        Assert.Equal("EVT Süd", Wert("SELECT EVT FROM [1_Einsatz] WHERE ENR = 1"))
+        Assert.Equal("3", Wert("SELECT Status FROM San_UHS_EVT"))
+        Assert.Equal(1L, Wert("SELECT COUNT(*) FROM [1_Status] WHERE Funkrufname = 'EVT Süd' AND Status = '3'"))
+        Kachel = Kacheln(S.EVT_Panel).Single()
+        Auslösen(Kachel, "OnMouseDown", New MouseEventArgs(MouseButtons.Right, 1, 5, 5, 0))
+        Auslösen(S.EVT_Panel.Standort_TXT, "OnKeyDown", New KeyEventArgs(Keys.Enter))
+        Assert.Contains("Standort eingeben", Hinweise())
+        S.EVT_Panel.Standort_TXT.Text = "Tribüne West"
+        Auslösen(S.EVT_Panel.Standort_TXT, "OnKeyDown", New KeyEventArgs(Keys.Enter))
+        Assert.Equal("Tribüne West", Wert("SELECT Standort FROM San_UHS_EVT"))
+        Kachel = Kacheln(S.EVT_Panel).Single()
+        Auslösen(Kachel, "OnMouseDown", New MouseEventArgs(MouseButtons.Right, 1, 5, 5, 0))
+        S.EVT_Panel.Einsatz_öffnen.PerformClick()
+        Assert.Equal("Am Markt 1", Fenster(Of Einsatzbearbeitung)().Straße_TXT.Text)
+        S.neuerEinsatz_BTN.PerformClick()
+        Assert.Equal("2", Fenster(Of Einsatzbearbeitung)().Einsatznummer_TXT.Text)
+    End Sub
 End Class
