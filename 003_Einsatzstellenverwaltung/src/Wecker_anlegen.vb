@@ -1,8 +1,8 @@
 Imports System.Data.OleDb
 
 ''' <summary>
-''' Dialog for the reminders under one wecker_ID. ID stays empty for a new entry and is set only by
-''' double-clicking an own, still active row.
+''' Dialog for the reminders under one wecker_ID. ID stays empty for a new entry; it is the reminder
+''' handed in, or the one set by double-clicking an own, still active row.
 ''' </summary>
 Public Class Wecker_anlegen
 
@@ -22,6 +22,7 @@ Public Class Wecker_anlegen
 
         ' Fügen Sie Initialisierungen nach dem InitializeComponent()-Aufruf hinzu.
         wecker_ID = _wecker_id
+        ID = _ID
 
         con.ConnectionString = Funkruf.con_text
         cmd.Connection = con

@@ -15,6 +15,9 @@ Public Class EinsaetzeTests
     Private Shared Vorlage_fertig As Boolean = False
 
     Public Sub New()
+        ' A main window that an earlier test changed (tabs, menu checks, login) gives way to a new one.
+        Dim F As Funkruf = Programm.Forms.Funkruf
+        If F.angemeldet OrElse F.Hauptform.TabCount > 0 OrElse F.Einsatzübersicht_TSMI.Checked Then F.Dispose()
         Verbinden()
         If Vorlage_fertig Then
             File.Copy(Vorlage, Datenbankdatei, True)
@@ -1015,5 +1018,55 @@ Public Class EinsaetzeTests
         Assert.Equal("Am Markt 1", Fenster(Of Einsatzbearbeitung)().Straße_TXT.Text)
         S.neuerEinsatz_BTN.PerformClick()
         Assert.Equal("2", Fenster(Of Einsatzbearbeitung)().Einsatznummer_TXT.Text)
+    End Sub
+
+    ''' <summary>
+    ''' INC-49: a reminder for an incident needs its time, is set 10 minutes ahead and stored; the dispatcher's own
+    ''' reminder, chosen again, is deactivated; handed in by its caller, it is changed.
+    ''' </summary>
+    <Fact>
+    Public Sub Wecker_anlegen_ändern_deaktivieren()
+        Dim W As New Wecker_anlegen("Einsatzbearbeitung0", "")
+        W.Show()
+        W.Weckerzeit_TXT.Text = ""
+        W.speichern_BTN.PerformClick()
+        Assert.Equal(0L, Wert("SELECT COUNT(*) FROM [1_Wecker]"))
+        W.Minuten_10_BTN.PerformClick()
+        W.Bemerkungen_RTB.Text = "Lagemeldung einholen"
+        W.speichern_BTN.PerformClick()
+        Assert.Equal("1|Max Muster|Lagemeldung einholen", Wert("SELECT Status || '|' || Dispo || '|' || Bemerkung FROM [1_Wecker] WHERE WeckerID = 'Einsatzbearbeitung0'"))
+        W = New Wecker_anlegen("Einsatzbearbeitung0", "")
+        W.Show()
+        Assert.Equal(1, W.Wecker_DGV.RowCount)
+        W.Wecker_DGV.Rows(0).Selected = True
+        Auslösen(W.Wecker_DGV, "OnMouseDoubleClick", New MouseEventArgs(MouseButtons.Left, 2, 5, 5, 0))
+        Assert.Equal("Lagemeldung einholen", W.Bemerkungen_RTB.Text)
+        W.Wecker_deaktivieren_BTN.PerformClick()
+        Assert.Equal("0", Wert("SELECT Status FROM [1_Wecker]"))
+        ' Handed in by its caller, the reminder is changed, not made anew.
+        W = New Wecker_anlegen("Einsatzbearbeitung0", Wert("SELECT ID FROM [1_Wecker]").ToString())
+        W.Show()
+        W.Minuten_5_BTN.PerformClick()
+        W.Bemerkungen_RTB.Text = "Lagemeldung einholen (Nord)"
+        W.speichern_BTN.PerformClick()
+        Assert.Equal("1|Lagemeldung einholen (Nord)", Wert("SELECT COUNT(*) || '|' || Bemerkung FROM [1_Wecker]"))
+    End Sub
+
+    ''' <summary>
+    ''' INC-50/51/52: the main window's reminder timer raises the dispatcher's own due reminder; the alarm window
+    ''' shows it; acknowledged, the reminder tab lists it as done.
+    ''' </summary>
+    <Fact>
+    Public Sub Wecker_Alarm_und_Liste()
+        Wecker_code.Wecker_eintragen("Einsatzbearbeitung0", Date.Now.AddMinutes(-1).ToString("dd.MM.yyyy HH:mm"), "Lage prüfen")
+        Dim F As Funkruf = Programm.Forms.Funkruf
+        F.GetType().GetMethod("Wecker_timer_Tick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(F, {F.Wecker_timer, EventArgs.Empty})
+        Dim A As Wecker_alarm = Fenster(Of Wecker_alarm)()
+        Assert.Equal("Lage prüfen", A.Bemerkungen_RTB.Text)
+        A.Wecker_quittieren_BTN.PerformClick()
+        Assert.Equal("0|Max Muster", Wert("SELECT Status || '|' || bearbeitet_von FROM [1_Wecker]"))
+        Dim L = Modul(New Wecker)
+        Assert.Equal({"Einsatzbearbeitung0"}, L.Wecker_DGV.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells(1).Value.ToString()))
+        Assert.Equal(Color.Lime, L.Wecker_DGV.Rows(0).DefaultCellStyle.BackColor)
     End Sub
 End Class
