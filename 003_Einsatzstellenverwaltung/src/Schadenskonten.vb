@@ -63,7 +63,8 @@ Public Class Schadenskonten
         For Each picfile In bildDateienSchaden
             Dim zeichenname As String = Path.GetFileNameWithoutExtension(picfile)
             Dim zeichentyp As String = Path.GetExtension(picfile)
-            ListSchäden.Images.Add(i.ToString, Image.FromFile(picfile))
+            ' Mono's image loader takes the path as it is, without MONO_IOMAP's \ to /: the path is given with /.
+            ListSchäden.Images.Add(i.ToString, Image.FromFile(picfile.Replace("\", "/")))
 
             ' Symbol names must be unique without their extension, because Dictionary.Add throws
             ' on a repeated key.
@@ -194,7 +195,7 @@ Public Class Schadenskonten
                 ' tile.
                 Dim bildpatch As String() = Directory.GetFiles(Application.StartupPath & "\zeichen\einheiten\" & itm.bos, strTyp & ".*", SearchOption.AllDirectories)
                 For Each nfile As String In bildpatch
-                    Dim nimage As Image = Image.FromFile(nfile)
+                    Dim nimage As Image = Image.FromFile(nfile.Replace("\", "/"))
                     ListEinheiten.Images.Add(imgindex.ToString, nimage)
                     With Einheiten_LV.Items
                         ' The Tag carries the organisation so the loop below can find the group

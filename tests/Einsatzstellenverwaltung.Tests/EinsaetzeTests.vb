@@ -384,6 +384,18 @@ Public Class EinsaetzeTests
         Assert.DoesNotContain(vbFormFeed, Text.TrimEnd(vbFormFeed))
     End Sub
 
+    ''' <summary>The symbol folder (zeichen) as the program's symbol download installs it, with two symbols; its path.</summary>
+    Private Shared Function Zeichen_anlegen() As String
+        Dim Zeichen As String = Path.Combine(Application.StartupPath, "zeichen")
+        For Each Datei In {"einheiten/allgemein/B_Gefahr Schaden/Brand.png", "einheiten/Feuerwehr/LF.png"}
+            Directory.CreateDirectory(Path.GetDirectoryName(Path.Combine(Zeichen, Datei)))
+            Using b As New Bitmap(16, 16)
+                b.Save(Path.Combine(Zeichen, Datei), Imaging.ImageFormat.Png)
+            End Using
+        Next
+        Return Zeichen
+    End Function
+
     ''' <summary>The open window of a type (the last one opened).</summary>
     Private Shared Function Fenster(Of T As Form)() As T
         Return Application.OpenForms.OfType(Of T).LastOrDefault()
@@ -447,15 +459,8 @@ Public Class EinsaetzeTests
     ''' </summary>
     <Fact>
     Public Sub Einsatzbearbeitung_Patient_Einheiten_Schaden_Wecker()
-        Dim Zeichen As String = Path.Combine(Application.StartupPath, "zeichen")
+        Dim Zeichen As String = Zeichen_anlegen()
         Try
-            ' The symbol folder as the program's symbol download installs it.
-            For Each Datei In {"einheiten/allgemein/B_Gefahr Schaden/Brand.png", "einheiten/Feuerwehr/LF.png"}
-                Directory.CreateDirectory(Path.GetDirectoryName(Path.Combine(Zeichen, Datei)))
-                Using b As New Bitmap(16, 16)
-                    b.Save(Path.Combine(Zeichen, Datei), Imaging.ImageFormat.Png)
-                End Using
-            Next
             Untereinsatz(2, "offen", "", "Am Markt 2")
             Wert("UPDATE [1_Fahrzeuge] SET Bereitschaft = 'Zug 1' WHERE Funkruf LIKE 'Florian%'")
             Wert("INSERT INTO [1_Patientendokumentation] (PatID, Nachname, Vorname, Geschlecht, Sichtung, Ende) VALUES (17, 'Meier', 'Anna', 'weiblich', '', '')")
@@ -1068,5 +1073,38 @@ Public Class EinsaetzeTests
         Dim L = Modul(New Wecker)
         Assert.Equal({"Einsatzbearbeitung0"}, L.Wecker_DGV.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells(1).Value.ToString()))
         Assert.Equal(Color.Lime, L.Wecker_DGV.Rows(0).DefaultCellStyle.BackColor)
+    End Sub
+
+    ''' <summary>INC-53: the main menu prints the strength of the manned vehicles with the crews summed per organisation.</summary>
+    <Fact>
+    Public Sub Stärke_drucken()
+        XML_Verarbeitung.XML_Speichern("Standarddrucker", True)
+        Wert("UPDATE [1_Fahrzeuge] SET Besatzung = '1 / 2 / 6' WHERE Funkruf = 'Florian 1/44-1'")
+        Wert("UPDATE [1_Fahrzeuge] SET Besatzung = '0 / 1 / 2' WHERE Funkruf = 'Rotkreuz 1/83-1'")
+        Programm.Forms.Funkruf.DruckenToolStripMenuItem1.PerformClick()
+        Dim Text As String = Gedruckt("Rotkreuz 1/83-1")
+        Assert.Contains("Florian 1/44-1", Text)
+        Assert.DoesNotContain("Florian 1/11-1", Text)
+        Assert.Contains("Feuerwehr 1/2/6/[9]", Text)
+        Assert.Contains("Rettungsdienst 0/1/2/[3]", Text)
+    End Sub
+
+    ''' <summary>INC-54: the map opens the damage account of an incident: its damages with their symbols, its task and its vehicles.</summary>
+    <Fact>
+    Public Sub Schadenskonto_aus_der_Karte()
+        Dim Zeichen As String = Zeichen_anlegen()
+        Try
+            Untereinsatz(2, "läuft", "Florian 1/44-1", "Am Markt 2")
+            Wert("INSERT INTO [1_Schäden] (Schadenskonto, Schaden, Bemerkung, erstellt_von) VALUES ('2', 'Brand', 'Dachstuhl', 'MM')")
+            Dim K As New karte
+            K.GetType().GetMethod("schadenkonto_öffnen", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(K, {"2"})
+            Dim S As Schadenskonten = Application.OpenForms("Schaden2").Controls.OfType(Of Schadenskonten).Single()
+            Assert.Equal({"Dachstuhl"}, S.Schäden_LV.Items.Cast(Of ListViewItem).Select(Function(i) i.Text))
+            Assert.Equal("Brand", S.Aufgabe_TXT.Text)
+            Assert.Contains("Florian 1/44-1", S.Einheiten_LV.Items(0).Text)
+            K.Dispose()
+        Finally
+            Directory.Delete(Zeichen, True)
+        End Try
     End Sub
 End Class
