@@ -1107,4 +1107,41 @@ Public Class EinsaetzeTests
             Directory.Delete(Zeichen, True)
         End Try
     End Sub
+
+    ''' <summary>
+    ''' INC-55: the announcements tab lists the sound files of its folder; one is played and stopped, the other put on
+    ''' the playlist and played from there.
+    ''' </summary>
+    <Fact>
+    Public Sub Durchsagen_abspielen()
+        Dim Ordner As String = Path.Combine(Application.StartupPath, "Durchsagen")
+        Directory.CreateDirectory(Ordner)
+        Try
+            ' Two announcements of a second of silence each (8 kHz, 8 bit, mono).
+            For Each Name In {"Räumung.wav", "Sammelplatz.wav"}
+                Using w As New BinaryWriter(File.Create(Path.Combine(Ordner, Name)))
+                    w.Write(System.Text.Encoding.ASCII.GetBytes("RIFF")) : w.Write(36 + 8000) : w.Write(System.Text.Encoding.ASCII.GetBytes("WAVEfmt "))
+                    w.Write(16) : w.Write(CShort(1)) : w.Write(CShort(1)) : w.Write(8000) : w.Write(8000) : w.Write(CShort(1)) : w.Write(CShort(8))
+                    w.Write(System.Text.Encoding.ASCII.GetBytes("data")) : w.Write(8000) : w.Write(Enumerable.Repeat(CByte(128), 8000).ToArray())
+                End Using
+            Next
+            Dim D = Modul(New Durchsagen)
+            Assert.Equal({"Räumung", "Sammelplatz"}, D.Dateiübersicht.Items.Cast(Of ListViewItem).Select(Function(i) i.Text).OrderBy(Function(x) x))
+            D.Dateiübersicht.Items(0).Selected = True
+            D.Playbtn.PerformClick()
+            Assert.Equal("playing", D.player.currentStatus)
+            Assert.Equal(1000, D.Track.Maximum)
+            D.stopbtn.PerformClick()
+            Assert.Equal("stopped", D.player.currentStatus)
+            D.Dateiübersicht.Items(1).Selected = True
+            D.VariabelBTN.PerformClick()
+            Assert.Equal(1, D.playlistbox.Items.Count)
+            D.PlaylistabspielenBTN.PerformClick()
+            Assert.Equal("playing", D.player.currentStatus)
+            Assert.Equal("Aktuelle Wiedergabe: " & D.playlistbox.Items(0).Text, D.DateiLBL.Text)
+            D.stopbtn.PerformClick()
+        Finally
+            Directory.Delete(Ordner, True)
+        End Try
+    End Sub
 End Class
