@@ -1144,4 +1144,66 @@ Public Class EinsaetzeTests
             Directory.Delete(Ordner, True)
         End Try
     End Sub
+
+    ''' <summary>
+    ''' INC-56: on the telephone tab (the softphone stand-in) a contact's number is taken from the phone book, called
+    ''' with the caller named from the book, and hung up; the keypad types a number; dialling nothing is refused.
+    ''' </summary>
+    <Fact>
+    Public Sub Telefonieren()
+        Wert("INSERT INTO Telefon (Organisation, Name, Ort, Telefon) VALUES ('Krankenhäuser', 'Klinikum Mitte', 'Musterstadt', '04511234')")
+        Dim T = Modul(New Telefon)
+        T.btn_Verbinden.PerformClick()
+        Assert.Null(T.myPhoner)
+        T.btn_1.PerformClick()
+        T.btn_2.PerformClick()
+        Assert.Equal("12", T.txt_rufnummer.Text)
+        T.btn_löschen.PerformClick()
+        T.Nummern_LV.Items.Cast(Of ListViewItem).Single(Function(i) i.SubItems(1).Text = "Klinikum Mitte").Selected = True
+        Auslösen(T.Nummer1_LBL, "OnClick", EventArgs.Empty)
+        Assert.Equal("04511234", T.txt_rufnummer.Text)
+        T.btn_Verbinden.PerformClick()
+        T.btn_Trennen.PerformClick()
+        Dim Liste As String = String.Join(vbLf, T.ListBox1.Items.Cast(Of Object))
+        Assert.Contains("Ausgehender Anruf: 04511234", Liste)
+        Assert.Contains("Verbunden mit: 04511234", Liste)
+        Assert.Contains("Klinikum Mitte", Liste)
+        Assert.Contains("Aufgelegt", Liste)
+    End Sub
+
+    ''' <summary>
+    ''' INC-57/58: the phone book (F9) of a logged-in user: a new entry needs a number, then is stored and listed; it
+    ''' is shown, changed, found with the name filter, printed, and deleted.
+    ''' </summary>
+    <Fact>
+    Public Sub Telefonbuch()
+        XML_Verarbeitung.XML_Speichern("Standarddrucker", True)
+        Programm.Forms.Funkruf.angemeldet = True
+        Dim B As Telefonnummern = Programm.Forms.Telefonnummern
+        B.Show()
+        B.NeuToolStripMenuItem.PerformClick()
+        B.organisation_CB.Text = "Behörden"
+        B.Name_TXT.Text = "Ordnungsamt"
+        B.variabel.PerformClick()
+        Assert.Contains("Eingaben überprüfen", Hinweise())
+        B.Tel1_TXT.Text = "0451 9988"
+        B.Ort_TXT.Text = "Musterstadt"
+        B.variabel.PerformClick()
+        Assert.Equal("Behörden|0451 9988|Musterstadt", Wert("SELECT Organisation || '|' || Telefon || '|' || Ort FROM Telefon WHERE Name = 'Ordnungsamt'"))
+        Dim Eintrag = Function() B.Nummern_LV.Items.Cast(Of ListViewItem).Single(Function(i) i.SubItems(1).Text = "Ordnungsamt")
+        Eintrag().Selected = True
+        Assert.Equal("0451 9988", B.Nummer1_LBL.Text)
+        B.ÄndernToolStripMenuItem.PerformClick()
+        B.Tel2_TXT.Text = "0451 9989"
+        B.variabel.PerformClick()
+        Assert.Equal("0451 9989", Wert("SELECT Telefon2 FROM Telefon WHERE Name = 'Ordnungsamt'"))
+        B.Filter_Name_CB.Text = "Ordnungsamt"
+        Auslösen(B.Filter_Name_CB, "OnKeyDown", New KeyEventArgs(Keys.Enter))
+        Assert.True(Eintrag().Selected)
+        B.drucken_BTN.PerformClick()
+        Assert.Contains("0451 9989", Gedruckt("Ordnungsamt"))
+        B.LöschenToolStripMenuItem.PerformClick()
+        Assert.Equal(0L, Wert("SELECT COUNT(*) FROM Telefon"))
+        Assert.Equal(1L, Wert("SELECT COUNT(*) FROM Adminlog WHERE Info = 'Telefonnummer Ordnungsamt gelöscht'"))
+    End Sub
 End Class
