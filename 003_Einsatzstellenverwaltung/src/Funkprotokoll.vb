@@ -38,6 +38,16 @@ Public Class Funkprotokoll
         Fahrzeuge_laden()
     End Sub
     ''' <summary>
+    ''' A closed tab leaves Funkruf's events, as the other modules do: its disposed grid would throw on the next
+    ''' update and stop the tab opened after it from being updated.
+    ''' </summary>
+    Private Sub Funkprotokoll_Disposed(sender As Object, e As EventArgs) Handles Me.Disposed
+        RemoveHandler Funkruf.Update_Event_Funkprotokoll, AddressOf funkprotokoll_auslesen
+        RemoveHandler Funkruf.Update_Fahrzeug, AddressOf Fahrzeuge_laden
+        RemoveHandler Funkruf.Update_Sanitätswachdienst, AddressOf Fahrzeuge_laden
+        RemoveHandler Funkruf.update_DB_Pfad, AddressOf db_connection
+    End Sub
+    ''' <summary>
     ''' ConnectionString can only be set while con is closed.
     ''' </summary>
     Private Sub db_connection()

@@ -720,7 +720,7 @@ Public Class EinsaetzeTests
 
     ''' <summary>
     ''' INC-31/32/33: the radio log tab shows a message entered with Enter (sender and receiver alike are refused);
-    ''' the message is corrected (a new row in its time, the old one marked) and deleted (marked), its details shown;
+    ''' the message is corrected (a new row in its time, the old one shown as changed) and deleted (marked), its details shown;
     ''' the filter panel counts the rows by type.
     ''' </summary>
     <Fact>
@@ -747,6 +747,10 @@ Public Class EinsaetzeTests
         Auslösen(P.Funkspruch, "OnKeyDown", New KeyEventArgs(Keys.Return))
         Assert.Equal(1L, Wert("SELECT COUNT(*) FROM [1] WHERE Meldung = 'Lage erkundet' AND edit LIKE 'MM@%'"))
         Assert.Equal(Wert("SELECT Zeit FROM [1] WHERE Meldung = 'Lage erkundet'"), Wert("SELECT order_zeit FROM [1] WHERE Meldung = 'Lage erkundet, keine Verletzten'"))
+        Warten(Function() Not CBool(Lädt.GetValue(P)) AndAlso P.Meldungen_DGV.Rows.Cast(Of DataGridViewRow).Count(Function(r) r.Cells(4).Value IsNot Nothing) = 3)
+        Zeile = P.Meldungen_DGV.Rows.Cast(Of DataGridViewRow).Single(Function(r) Equals(r.Cells(2).Value, "Lage erkundet"))
+        Assert.Equal(Color.Red, Zeile.DefaultCellStyle.ForeColor)
+        P.Meldungen_DGV.ClearSelection()
         Zeile.Selected = True
         P.DetailsToolStripMenuItem.PerformClick()
         P.MeldungLöschenToolStripMenuItem.PerformClick()
