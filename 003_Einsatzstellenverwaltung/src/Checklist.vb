@@ -72,6 +72,10 @@ Public Class Checklist
 
 
         'Die Funkernamen mittels Combobox in der Dgv eintragen
+        ' Mono's DataGridView begins editing the new row (EditOnEnter) when its handle is made:
+        ' that adds an empty row, and its combo cell throws on Items.Clear while it edits.
+        Funker_DGV.EndEdit()
+        Funker_DGV.Rows.Clear()
         FunkerCol.Items.Clear()
         con.Close()
         con.Open()
@@ -114,6 +118,10 @@ Public Class Checklist
 
         Funkruf_TXT.BackColor = My.Forms.Funkruf.Pflichtfeldbackground
 
+        ' Mono sizes the auto-sized Besatzung box (its panel docked at the bottom) higher than the
+        ' room above the docked checklist panel, hiding the first item: the box gets that room.
+        BesatzungBox.AutoSize = False
+        BesatzungBox.Height = reseliche_Einstellungen_PNL.Top - BesatzungBox.Top
 
     End Sub
 
@@ -598,6 +606,9 @@ Public Class Checklist
 
         'Funkernamen auslesen und anzeigen
         con.Close()
+        ' Mono's DataGridView begins editing (EditOnEnter) when its handle is made, before Load
+        ' has set the connection.
+        db_connection()
 
         cmd.CommandText = "select Name from  Disponent"
 

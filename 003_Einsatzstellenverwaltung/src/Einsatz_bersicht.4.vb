@@ -66,7 +66,8 @@ Partial Public Class Einsatzübersicht
             table.Locale = System.Globalization.CultureInfo.InvariantCulture
             dataAdapter_FZ.Fill(table)
             BindingSource_Fahrzeuge.DataSource = table
-            ' Mono's DataGridView makes no columns when the list of its BindingSource is replaced: bind it anew.
+            ' Mono's DataGridView makes no columns when the data source of its BindingSource
+            ' changes: it is bound to the BindingSource anew.
             DGV_Fahrzeuge.DataSource = Nothing
             DGV_Fahrzeuge.DataSource = BindingSource_Fahrzeuge
 

@@ -61,14 +61,19 @@ Partial Public Class Funkruf
 
         'DB aktualisieren
         Dim neueVersion As String = "0.0.0.0"
+        ' "-admin": the admin window, after the Konfigurator's login, once the database is ready.
+        Dim Adminfenster As Boolean = False
 
         For Each Argument As String In Environment.GetCommandLineArgs.ToArray
             Select Case Argument.ToLower
                 Case "-uninstall"
                     datenbankPWändern(Nothing, True, "AB-EL")
+                    RemoveHandler FormClosing, AddressOf Form_FormClosing
                     Application.Exit()
+                    Exit Sub
                 Case "-admin"
                     Dim K As New Anmelden("Konfigurator", 0) : K.ShowDialog()
+                    Adminfenster = K.Result() = "Konfigurator"
                 Case "-version"
                     neueVersion = InputBox("Bitte neue Version eingeben!" & vbNewLine & "Format: 0.0.0.0")
             End Select
@@ -85,6 +90,7 @@ Partial Public Class Funkruf
             Dim dt As New Datenbank
             If Not neueVersion = "0.0.0.0" Then dt.set_version(neueVersion)
             dt.DB_Update("-1")
+            If Adminfenster Then Admin.Show()
         Else
             RemoveHandler FormClosing, AddressOf Form_FormClosing
             Application.Exit()
@@ -92,7 +98,7 @@ Partial Public Class Funkruf
         End If
 
         'Menü laden
-        If XML_Verarbeitung.XML_lesen("örtlich", False) Then
+        If XML_Verarbeitung.XML_lesen("StadtaktCB", False) Then
             NurStadtToolStripMenuItem.Checked = True
         Else
             NurStadtToolStripMenuItem.Checked = False
@@ -104,7 +110,7 @@ Partial Public Class Funkruf
 
             NurStadtToolStripMenuItem.Enabled = False
         Else
-            NurStadtToolStripMenuItem.Enabled = XML_Verarbeitung.XML_lesen("örtlich", False)
+            NurStadtToolStripMenuItem.Enabled = XML_Verarbeitung.XML_lesen("StadtaktCB", False)
             Me.örtlich = XML_Verarbeitung.XML_lesen("StadtaktCB", False)
             NurStadtToolStripMenuItem.Visible = True
             NurStadtToolStripMenuItem.Text = "Nur Fahrzeuge aus " & XML_Verarbeitung.XML_lesen("Stadt", False) & " anzeigen"
@@ -143,7 +149,8 @@ Partial Public Class Funkruf
                     ' Server anmachen!
                     If userinput(0) = "2" Then
                         If Process.GetProcessesByName("Einsatzstellenverwaltung Server").Count = 0 Then
-                            Process.Start(Application.StartupPath & "\Einsatzstellenverwaltung Server.exe")
+                            ' Mono finds the server's .exe.config (its binding redirects) only under a path with "/".
+                            Process.Start(IO.Path.Combine(Application.StartupPath, "Einsatzstellenverwaltung Server.exe"))
                             Thread.Sleep(5000)
                         End If
                     End If
@@ -442,10 +449,11 @@ Partial Public Class Funkruf
     Sub set_benutzermodus(_benutzermodus As benutzermodus, Optional IP As String = "127.0.0.1")
         Select Case _benutzermodus
             Case benutzermodus.Server
-
+                DB_IP = IP
                 If IO.File.Exists(Application.StartupPath & "\Einsatzstellenverwaltung Server.exe") Then
                     If Process.GetProcessesByName("Einsatzstellenverwaltung Server").Count = 0 Then
-                        Process.Start(Application.StartupPath & "\Einsatzstellenverwaltung Server.exe")
+                        ' Mono finds the server's .exe.config (its binding redirects) only under a path with "/".
+                        Process.Start(IO.Path.Combine(Application.StartupPath, "Einsatzstellenverwaltung Server.exe"))
                     End If
                     Nutzermodus_icon.Image = My.Resources.server
                     Nutzermodus_icon.ToolTipText = "Benutzersystem: Mehrbenutzer" & vbNewLine & "Anwendungsform: Server"
@@ -458,6 +466,7 @@ Partial Public Class Funkruf
                 End If
 
             Case benutzermodus.Client
+                DB_IP = IP
                 Nutzermodus_icon.Image = My.Resources.multi
                 Nutzermodus_icon.ToolTipText = "Benutzersystem: Mehrbenutzer" & vbNewLine & "Anwendungsform: Anwender"
                 DB_Connect(True)
