@@ -208,7 +208,9 @@ Partial Public Class Einsatzübersicht
         AddHandler Status_ändern.Fahrzeuge_geändert, AddressOf progressChange
         AddHandler Status_ändern.progress_changed, AddressOf Funkruf.progressChange
 
-        thread.Start()
+        ' Mono's WinForms breaks (GLib list corruption, aborts) when a second thread shows the dialogs of the
+        ' status change (incident choice, questions): the change runs on this thread.
+        Status_ändern.status_ändern()
         karte.Status_changed = True
     End Sub
     Private Delegate Sub setProgressCallback(Fahrzeuge As String)

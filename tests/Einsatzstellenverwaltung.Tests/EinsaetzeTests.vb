@@ -9,15 +9,14 @@ Imports Programm = Einsatzstellenverwaltung.My.MyProject
 ''' </summary>
 Public Class EinsaetzeTests
     Inherits Umgebung
+    Implements IDisposable
 
     ''' <summary>The database as the first test made it, copied for the next ones.</summary>
     Private Shared ReadOnly Vorlage As String = Path.Combine(Path.GetTempPath(), "EinsaetzeTests.mdb")
     Private Shared Vorlage_fertig As Boolean = False
 
     Public Sub New()
-        ' A main window that an earlier test changed (tabs, menu checks, login) gives way to a new one.
-        Dim F As Funkruf = Programm.Forms.Funkruf
-        If F.angemeldet OrElse F.Hauptform.TabCount > 0 OrElse F.Einsatzübersicht_TSMI.Checked Then F.Dispose()
+        Neues_Hauptfenster()
         Verbinden()
         If Vorlage_fertig Then
             File.Copy(Vorlage, Datenbankdatei, True)
@@ -34,6 +33,17 @@ Public Class EinsaetzeTests
         Funkruf.Dispo_Name = "Max Muster"
         Funkruf.Dispo_Kürzel = "MM"
         Funkruf.Dispo_Funktion = "Leiter"
+    End Sub
+
+    ''' <summary>A main window that a test changed (tabs, menu checks, login) gives way to a new one, before and after each test.</summary>
+    Private Shared Sub Neues_Hauptfenster()
+        Dim F As Funkruf = Programm.Forms.Funkruf
+        If F.angemeldet OrElse F.Hauptform.TabCount > 0 OrElse F.Einsatzübersicht_TSMI.Checked Then F.Dispose()
+    End Sub
+
+    Public Shadows Sub Dispose() Implements IDisposable.Dispose
+        MyBase.Dispose()
+        Neues_Hauptfenster()
     End Sub
 
     ''' <summary>A further incident as the incident dialog makes it.</summary>
