@@ -422,6 +422,9 @@ Partial Public Class Hundeübersicht
         sonstiger_Helfer_CB.Text = ""
         Hund_CB.Text = ""
         HundeArt_CB.Text = ""
+        ' Mono keeps the selected index when the text is set to "", and picking that type again
+        ' would then leave the text empty.
+        HundeArt_CB.SelectedIndex = -1
         Auftrag_TXT.Text = ""
         Funkruftxt.Text = ""
         Bemerkung_RTB.Text = ""

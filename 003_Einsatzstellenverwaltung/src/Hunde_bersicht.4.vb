@@ -414,9 +414,10 @@ Partial Public Class Hundeübersicht
     Private Sub Eintrag_Verweis(Verweis_Name As String, ID As String)
         'die Datenseite wird aufgefordert, auf diesen Eintrag zu verweisen
         If Verweis_Name.Contains("Hundeübersicht") = True Then
-            ' The ID must be present as an item text in the list.
-            Hundeübersicht_LV.FindItemWithText(ID).Selected = True
-            Hundeübersicht_LV.FindItemWithText(ID).EnsureVisible()
+            ' The ID stands in sub-item 1; the item text is the status.
+            Dim Team As ListViewItem = Hundeübersicht_LV.Items.Cast(Of ListViewItem).First(Function(i) i.SubItems(1).Text = ID)
+            Team.Selected = True
+            Team.EnsureVisible()
         End If
     End Sub
 #End Region

@@ -29,6 +29,8 @@ Public Class FahrzeugeTests
         Next
         Einsatz_anlegen()
         Variable.Einsatz_aktuell = "1"
+        ' The dispatcher chosen at the program's start (Dispowechsel).
+        Funkruf.Dispo_Kürzel = "ext"
     End Sub
 
     Private Function Übersicht() As Fahrzeugübersicht
@@ -773,7 +775,7 @@ Public Class FahrzeugeTests
         a.einsatzziel_TXT.Text = "1. OG"
         a.Name_TF_CB.Text = "Meier"
         a.Name_TM1_CB.Text = "Schulz"
-        a.Bar_CB.Text = "300"
+        a.Bar_CB.SelectedItem = "300"
         a.TF_Anfang_TXT.Text = "300"
         a.TM1_Anfang_TXT.Text = "290"
         a.In_Bereitstellung_RB.Checked = True
@@ -938,7 +940,7 @@ Public Class FahrzeugeTests
         Einsatz_mit_Fahrzeugen()
         XML_Verarbeitung.XML_Speichern("Standarddrucker", True)
         Dim a = Atemschutz()
-        Dim Name As String = "Team " & Guid.NewGuid().ToString("N").Substring(0, 8)
+        Dim Name As String = "Team " & Date.Now.Ticks Mod 100000000
         Trupp_anlegen(a, Name, "Angriffstrupp")
         Trupp_öffnen(a, Name)
         Dim Beginn As Date = Date.Now
@@ -950,6 +952,161 @@ Public Class FahrzeugeTests
         a.ASÜ_Übersicht_drucken_BTN.PerformClick()
         Dim Übersicht As String = Gedruckt(Beginn, Name & " ")
         Assert.Contains("Hauptstraße 1", Übersicht)
+        Assert.Empty(Ausnahmen)
+    End Sub
+
+    Private Function Hunde() As Hundeübersicht
+        Dim f As New Form With {.Size = New Size(1200, 800)}
+        Dim h As New Hundeübersicht With {.Dock = DockStyle.Fill}
+        f.Controls.Add(h)
+        f.Show()
+        Application.DoEvents()
+        Return h
+    End Function
+
+    ''' <summary>A new dog team as the dispatcher enters it: Neu, team from the master list (Enter), the rest of the fields, save.</summary>
+    Private Shared Sub Hundeteam_anlegen(h As Hundeübersicht, Teamname As String, Status As String)
+        h.Neu_BTN.PerformClick()
+        h.Teamname_CB.Text = Teamname
+        Taste(h.Teamname_CB, Keys.Enter)
+        h.Einsatz_CB.SelectedIndex = 0
+        h.Kanal_TXt.Text = "DMO 1"
+        h.Einsatzhelfer_CB.Text = "Schmidt"
+        h.HundeArt_CB.SelectedItem = "Fläche"
+        h.Suchzone_TXT.Text = "A1"
+        h.Funkruftxt.Text = "Rotkreuz 83-1"
+        h.Einsatzstatus_CB.SelectedItem = Status
+        h.speichern_BTN.PerformClick()
+    End Sub
+
+    Private Shared Function Hundeteam_öffnen(h As Hundeübersicht, Teamname As String) As ListViewItem
+        Dim t = h.Hundeübersicht_LV.Items.Cast(Of ListViewItem).Single(Function(i) i.SubItems(2).Text = Teamname)
+        h.Hundeübersicht_LV.SelectedItems.Clear()
+        t.Selected = True
+        Return t
+    End Function
+
+    ''' <summary>
+    ''' RES-34, RES-35, RES-36, RES-37, RES-40, RES-41, RES-42, RES-48: a new dog team takes handler
+    ''' and dog from the master list, is refused while fields are missing, then saved with its log
+    ''' row and lock and listed in its group; opened again it gets "Suche läuft" with its time and
+    ''' a break (an empty one refused), which are stored and come back; a break is removed; the
+    ''' clock shows the search time less the breaks.
+    ''' </summary>
+    <Fact>
+    Public Sub Hundeteam_anlegen_und_fortschreiben()
+        Einsatz_mit_Fahrzeugen()
+        Wert("INSERT INTO Hunde (Teamname, Hund, Hundeführer) VALUES ('Staffel Nord', 'Rex', 'Müller')")
+        Wert("INSERT INTO Helfer (Name) VALUES ('Müller'), ('Schmidt')")
+        Dim h = Hunde()
+        h.Neu_BTN.PerformClick()
+        Assert.Equal({"Müller", "Schmidt"}, h.Einsatzhelfer_CB.Items.Cast(Of String))
+        h.speichern_BTN.PerformClick()
+        Assert.Contains("Eingaben überprüfen", Infos())
+        Assert.Equal(Color.Red, h.Kanal_TXt.BackColor)
+        Hundeteam_anlegen(h, "Staffel Nord", "Bereitstellung")
+        Assert.Equal({"Müller", "Rex", "0", "DMO 1"}, {Wert("SELECT Hundeführer FROM [1_Hunde]"), Wert("SELECT Hund FROM [1_Hunde]"), Wert("SELECT ENR FROM [1_Hunde]"), Wert("SELECT Kanal FROM [1_Hunde]")})
+        Assert.Equal(1L, Wert("SELECT COUNT(*) FROM [1] WHERE Typ = 'Hunde' AND Meldung = 'Hundeteam  Staffel Nord  meldet sich in Bereitstellung für Suchzone A1' AND Verweis = 'Hundeübersicht1'"))
+        Assert.Equal(1L, Wert("SELECT COUNT(*) FROM [1_gesperrt] WHERE ID = 'Hundeübersicht1'"))
+        Dim t = h.Hundeübersicht_LV.Items.Cast(Of ListViewItem).Single()
+        Assert.Equal({"Bereitstellung", "1", "Staffel Nord", "A1"}, {t.Group.Header, t.SubItems(1).Text, t.SubItems(2).Text, t.SubItems(4).Text})
+        Hundeteam_öffnen(h, "Staffel Nord")
+        Assert.Equal({"Staffel Nord", "Müller", "Rex", "Fläche"}, {h.Teamname_CB.Text, h.Hundeführer_CB.Text, h.Hund_CB.Text, h.HundeArt_CB.Text})
+        h.Einsatzstatus_CB.SelectedItem = "Suche läuft"
+        Assert.True(h.Läuft_MB.MaskCompleted)
+        h.Pause_übernehmen_BTN.PerformClick()
+        Assert.Contains("Pausenzeit überprüfen", Infos())
+        h.Pause_TXT.Text = "15"
+        h.Pause_übernehmen_BTN.PerformClick()
+        h.Pause_TXT.Text = "10"
+        h.Pause_übernehmen_BTN.PerformClick()
+        h.speichern_BTN.PerformClick()
+        Assert.Equal({"Suche läuft", "15", "10"}, {Wert("SELECT Einsatzstatus FROM [1_Hunde]"), CStr(Wert("SELECT Pausen FROM [1_Hunde]")).Split("$"c)(0).Split("§"c)(1), CStr(Wert("SELECT Pausen FROM [1_Hunde]")).Split("$"c)(1).Split("§"c)(1)})
+        Assert.NotEqual("", Wert("SELECT Läuft FROM [1_Hunde]"))
+        Assert.Equal(1L, Wert("SELECT COUNT(*) FROM [1] WHERE Meldung = 'Hundeteam  Staffel Nord  meldet Suche in Suchzone A1läuft'"))
+        Assert.Equal("Suche läuft", h.Hundeübersicht_LV.Items(0).Group.Header)
+        Hundeteam_öffnen(h, "Staffel Nord")
+        Assert.Equal(2, h.Pausenzeit_DGV.Rows.Count)
+        h.Läuft_MB.Text = "15.12.2026 10:00"
+        h.Sucheabgeschlossen_MB.Text = "15.12.2026 12:30"
+        h.GetType().GetMethod("Timer1_Tick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(h, {h.Timer1, EventArgs.Empty})
+        Assert.Equal("002:05:00", h.Timer_LBL.Text)
+        h.Pausenzeit_DGV.Rows(1).Selected = True
+        h.Pausenzeit_DGV.CurrentCell = h.Pausenzeit_DGV.Rows(1).Cells(0)
+        h.Pause_löschen_BTN.Enabled = True
+        h.Pause_löschen_BTN.PerformClick()
+        Assert.Equal("15", h.Pausenzeit_DGV.Rows.Cast(Of DataGridViewRow).Single().Cells(1).Value)
+        Assert.Empty(Ausnahmen)
+    End Sub
+
+    ''' <summary>
+    ''' RES-38, RES-39, RES-47, RES-49, RES-46, RES-45: "dog indicates" and "person found" (with the
+    ''' details asked for) are logged; a radio-log reference opens the team; the reminder opens for
+    ''' it; a finished team serves as template; a logged-in dispatcher deletes a team with its lock.
+    ''' </summary>
+    <Fact>
+    Public Sub Hundeteam_Meldungen_Verweis_Vorlage_löschen()
+        Einsatz_mit_Fahrzeugen()
+        Wert("INSERT INTO Hunde (Teamname, Hund, Hundeführer) VALUES ('Staffel Nord', 'Rex', 'Müller'), ('Staffel Süd', 'Bella', 'Schmidt')")
+        Dim Hauptfenster = Programm.Forms.Funkruf
+        Hauptfenster.angemeldet = True
+        Try
+            Dim h = Hunde()
+            Hundeteam_anlegen(h, "Staffel Nord", "Suche läuft")
+            Hundeteam_anlegen(h, "Staffel Süd", "Ende")
+            Hundeteam_öffnen(h, "Staffel Nord")
+            h.Hund_zeigt_an_BTN.PerformClick()
+            Assert.True(h.Hund_zeigt_an_MB.MaskCompleted)
+            Assert.Equal(1L, Wert("SELECT COUNT(*) FROM [1] WHERE Meldung = 'Hundeteam  Staffel Nord  meldet Hund zeigt an in Suchzone A1' AND Verweis = 'Hundeübersicht1'"))
+            Antwort = Sub(f As Form)
+                          f.Controls.OfType(Of TextBox).Single().Text = "Frau Beispiel"
+                          CType(f.AcceptButton, Button).PerformClick()
+                      End Sub
+            h.Person_gefunden_BTN.PerformClick()
+            Assert.Equal(1L, Wert("SELECT COUNT(*) FROM [1] WHERE Meldung = 'Hundeteam  Staffel Nord  meldet Person gefunden Frau Beispiel  in Suchzone A1'"))
+            h.speichern_BTN.PerformClick()
+            Assert.Equal("Frau Beispiel", Wert("SELECT Persongefunden FROM [1_Hunde] WHERE ID = 1"))
+            Assert.NotEqual("", Wert("SELECT zeigtan FROM [1_Hunde] WHERE ID = 1"))
+            Programm.Forms.Funkruf.set_Verweis_Abfrage("Hundeübersicht2", "2")
+            Assert.Equal("Staffel Süd", h.Teamname_CB.Text)
+            h.Wecker_BTN.PerformClick()
+            Assert.Single(Application.OpenForms.OfType(Of Wecker_anlegen))
+            Dim Süd = Hundeteam_öffnen(h, "Staffel Süd")
+            Maus(h.Hundeübersicht_LV, MouseButtons.Right, Süd.Bounds)
+            Assert.Same(h.Hunde_Strip, h.Hundeübersicht_LV.ContextMenuStrip)
+            h.TruppdatenAlsVorlageToolStripMenuItem.PerformClick()
+            Assert.Equal({"Staffel Süd", "Schmidt", "Bella", "DMO 1", ""}, {h.Teamname_CB.Text, h.Hundeführer_CB.Text, h.Hund_CB.Text, h.Kanal_TXt.Text, h.Einsatzstatus_CB.Text})
+            Assert.True(h.speichern_BTN.Enabled)
+            Hundeteam_öffnen(h, "Staffel Süd")
+            h.Löschen_BTN.PerformClick()
+            Assert.Equal(0L, Wert("SELECT COUNT(*) FROM [1_Hunde] WHERE ID = 2") + Wert("SELECT COUNT(*) FROM [1_gesperrt] WHERE ID = 'Hundeübersicht2'"))
+            ' The list of this station follows once the open team is cleared.
+            h.Felder_leeren_BTN.PerformClick()
+            Assert.Equal({"Staffel Nord"}, h.Hundeübersicht_LV.Items.Cast(Of ListViewItem).Select(Function(i) i.SubItems(2).Text))
+        Finally
+            Hauptfenster.angemeldet = False
+        End Try
+        Assert.Empty(Ausnahmen)
+    End Sub
+
+    ''' <summary>RES-43, RES-44: with the default printer set, a dog team's sheet and the overview go to the printer (CUPS-PDF).</summary>
+    <Fact>
+    Public Sub Hundeteams_drucken()
+        Einsatz_mit_Fahrzeugen()
+        XML_Verarbeitung.XML_Speichern("Standarddrucker", True)
+        Dim h = Hunde()
+        Dim Name As String = "Rudel " & Date.Now.Ticks Mod 100000000
+        Wert("INSERT INTO Hunde (Teamname, Hund, Hundeführer) VALUES ('" & Name & "', 'Rex', 'Müller')")
+        Hundeteam_anlegen(h, Name, "Bereitstellung")
+        Hundeteam_öffnen(h, Name)
+        Dim Beginn As Date = Date.Now
+        h.Drucken_BTN.PerformClick()
+        Dim Blatt As String = Gedruckt(Beginn, "Hundeteam " & Name)
+        Assert.Contains("Suchzone: A1", Blatt)
+        Assert.Contains("Kanal: DMO 1", Blatt)
+        h.Hundelistedrucken_BTN.PerformClick()
+        Dim Übersicht As String = Gedruckt(Beginn, Name & " ")
+        Assert.Contains("Bereitstellung", Übersicht)
         Assert.Empty(Ausnahmen)
     End Sub
 End Class
