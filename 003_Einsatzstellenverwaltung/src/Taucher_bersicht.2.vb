@@ -10,6 +10,7 @@ Partial Public Class Taucherübersicht
         RemoveHandler Funkruf.Wecker_Abfrage, AddressOf Wecker_alarm
         RemoveHandler Funkruf.Verweis_Abfrage, AddressOf Eintrag_Verweis
         RemoveHandler Funkruf.Ansicht, AddressOf Hintergrundfarbe
+        RemoveHandler Funkruf.Druckanforderung, AddressOf Übersicht_drucken
     End Sub
 
     Private Sub Taucherübersicht_Load(sender As Object, e As EventArgs) Handles MyBase.Load
@@ -19,6 +20,7 @@ Partial Public Class Taucherübersicht
         AddHandler Funkruf.Wecker_Abfrage, AddressOf Wecker_alarm
         AddHandler Funkruf.Verweis_Abfrage, AddressOf Eintrag_Verweis
         AddHandler Funkruf.Ansicht, AddressOf Hintergrundfarbe
+        AddHandler Funkruf.Druckanforderung, AddressOf Übersicht_drucken
         ' The connection string must be set before the first query below runs.
         db_connection()
         If Funkruf.NachtAnsichtToolStripMenuItem.Checked Then Hintergrundfarbe(Funkruf.Hintergrundsfarbe)
@@ -161,6 +163,28 @@ Partial Public Class Taucherübersicht
         End While
         reader.Close()
         con.Close()
+    End Sub
+
+    ''' <summary>
+    ''' The overview print the incident report requests (set_Druckanforderung "Taucher"), made as
+    ''' the dog teams' one: the teams with their times in a landscape grid under the incident header.
+    ''' </summary>
+    Private Sub Übersicht_drucken(ByVal Befehl As String)
+        If Befehl <> "Taucher" Then Exit Sub
+        Dim Übersicht As New DataGridView With {.AllowUserToAddRows = False}
+        For Each Spalte In {"Truppname", "Einsatzstatus", "Beginn", "Anfang", "Zielerreicht", "Ende"}
+            Übersicht.Columns.Add(Spalte, Spalte)
+        Next
+        con.Close()
+        con.Open()
+        cmd.CommandText = "select * from " & Einsatz_aktuell & "_Taucher order by Truppname"
+        reader = cmd.ExecuteReader
+        While reader.Read
+            Übersicht.Rows.Add(reader("Truppname").ToString, reader("Einsatzstatus").ToString, reader("Beginn").ToString, reader("Anfang").ToString, reader("Zielerreicht").ToString, reader("Ende").ToString)
+        End While
+        reader.Close()
+        con.Close()
+        Call New Hunde_drucken(Übersicht).Print()
     End Sub
 
     Private Function setGroup(status As String) As Integer

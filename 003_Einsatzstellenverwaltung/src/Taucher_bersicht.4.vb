@@ -281,11 +281,11 @@ Partial Public Class Taucherübersicht
     End Sub
 
     Private Sub Eintrag_Verweis(ByVal Verweis_Name As String, ByVal ID As String)
-        ' FindItemWithText matches by prefix and returns Nothing when no row matches. The ID must
-        ' be in the list, and a shorter ID can match a longer one that begins with it.
+        ' The ID stands in sub-item 1; the item text is the status.
         If Verweis_Name.Contains("Taucherübersicht") Then
-            Taucher_Übersicht_LV.FindItemWithText(ID).Selected = True
-            Taucher_Übersicht_LV.FindItemWithText(ID).EnsureVisible()
+            Dim Trupp As ListViewItem = Taucher_Übersicht_LV.Items.Cast(Of ListViewItem).First(Function(i) i.SubItems(1).Text = ID)
+            Trupp.Selected = True
+            Trupp.EnsureVisible()
         End If
     End Sub
 End Class

@@ -21,8 +21,8 @@ Partial Public Class Taucherübersicht
     ''' Dim at class level makes these fields Private. All methods of this control share one
     ''' connection, command and reader rather than creating their own per call.
     ''' </summary>
-    Dim con As OleDbConnection
-    Dim cmd As OleDbCommand
+    Dim con As New OleDbConnection
+    Dim cmd As New OleDbCommand
     ''' <summary>
     ''' While this reader is open, its connection is in use by it and cannot run another command. It
     ''' must be closed before con is reused.
@@ -51,9 +51,10 @@ Partial Public Class Taucherübersicht
     Dim gesperrt_status As Boolean
     Dim gesperrt_Name As String
     ''' <summary>
-    ''' These Boolean fields start as False until assigned.
+    ''' Refreshes are applied from the start, so Load fills the overview; ignoriertes_Update starts
+    ''' as False.
     ''' </summary>
-    Dim Update_aktiv As Boolean
+    Dim Update_aktiv As Boolean = True
     Dim ignoriertes_Update As Boolean
 
 End Class

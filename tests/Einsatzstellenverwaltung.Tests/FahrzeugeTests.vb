@@ -973,7 +973,7 @@ Public Class FahrzeugeTests
         h.Kanal_TXt.Text = "DMO 1"
         h.Einsatzhelfer_CB.Text = "Schmidt"
         h.HundeArt_CB.SelectedItem = "Fläche"
-        h.Suchzone_TXT.Text = "A1"
+        h.Suchzone_TXT.Text = "2A"
         h.Funkruftxt.Text = "Rotkreuz 83-1"
         h.Einsatzstatus_CB.SelectedItem = Status
         h.speichern_BTN.PerformClick()
@@ -1006,10 +1006,10 @@ Public Class FahrzeugeTests
         Assert.Equal(Color.Red, h.Kanal_TXt.BackColor)
         Hundeteam_anlegen(h, "Staffel Nord", "Bereitstellung")
         Assert.Equal({"Müller", "Rex", "0", "DMO 1"}, {Wert("SELECT Hundeführer FROM [1_Hunde]"), Wert("SELECT Hund FROM [1_Hunde]"), Wert("SELECT ENR FROM [1_Hunde]"), Wert("SELECT Kanal FROM [1_Hunde]")})
-        Assert.Equal(1L, Wert("SELECT COUNT(*) FROM [1] WHERE Typ = 'Hunde' AND Meldung = 'Hundeteam  Staffel Nord  meldet sich in Bereitstellung für Suchzone A1' AND Verweis = 'Hundeübersicht1'"))
+        Assert.Equal(1L, Wert("SELECT COUNT(*) FROM [1] WHERE Typ = 'Hunde' AND Meldung = 'Hundeteam  Staffel Nord  meldet sich in Bereitstellung für Suchzone 2A' AND Verweis = 'Hundeübersicht1'"))
         Assert.Equal(1L, Wert("SELECT COUNT(*) FROM [1_gesperrt] WHERE ID = 'Hundeübersicht1'"))
         Dim t = h.Hundeübersicht_LV.Items.Cast(Of ListViewItem).Single()
-        Assert.Equal({"Bereitstellung", "1", "Staffel Nord", "A1"}, {t.Group.Header, t.SubItems(1).Text, t.SubItems(2).Text, t.SubItems(4).Text})
+        Assert.Equal({"Bereitstellung", "1", "Staffel Nord", "2A"}, {t.Group.Header, t.SubItems(1).Text, t.SubItems(2).Text, t.SubItems(4).Text})
         Hundeteam_öffnen(h, "Staffel Nord")
         Assert.Equal({"Staffel Nord", "Müller", "Rex", "Fläche"}, {h.Teamname_CB.Text, h.Hundeführer_CB.Text, h.Hund_CB.Text, h.HundeArt_CB.Text})
         h.Einsatzstatus_CB.SelectedItem = "Suche läuft"
@@ -1023,7 +1023,7 @@ Public Class FahrzeugeTests
         h.speichern_BTN.PerformClick()
         Assert.Equal({"Suche läuft", "15", "10"}, {Wert("SELECT Einsatzstatus FROM [1_Hunde]"), CStr(Wert("SELECT Pausen FROM [1_Hunde]")).Split("$"c)(0).Split("§"c)(1), CStr(Wert("SELECT Pausen FROM [1_Hunde]")).Split("$"c)(1).Split("§"c)(1)})
         Assert.NotEqual("", Wert("SELECT Läuft FROM [1_Hunde]"))
-        Assert.Equal(1L, Wert("SELECT COUNT(*) FROM [1] WHERE Meldung = 'Hundeteam  Staffel Nord  meldet Suche in Suchzone A1läuft'"))
+        Assert.Equal(1L, Wert("SELECT COUNT(*) FROM [1] WHERE Meldung = 'Hundeteam  Staffel Nord  meldet Suche in Suchzone 2Aläuft'"))
         Assert.Equal("Suche läuft", h.Hundeübersicht_LV.Items(0).Group.Header)
         Hundeteam_öffnen(h, "Staffel Nord")
         Assert.Equal(2, h.Pausenzeit_DGV.Rows.Count)
@@ -1052,18 +1052,18 @@ Public Class FahrzeugeTests
         Hauptfenster.angemeldet = True
         Try
             Dim h = Hunde()
-            Hundeteam_anlegen(h, "Staffel Nord", "Suche läuft")
+            Hundeteam_anlegen(h, "Staffel Nord", "Bereitstellung")
             Hundeteam_anlegen(h, "Staffel Süd", "Ende")
             Hundeteam_öffnen(h, "Staffel Nord")
             h.Hund_zeigt_an_BTN.PerformClick()
             Assert.True(h.Hund_zeigt_an_MB.MaskCompleted)
-            Assert.Equal(1L, Wert("SELECT COUNT(*) FROM [1] WHERE Meldung = 'Hundeteam  Staffel Nord  meldet Hund zeigt an in Suchzone A1' AND Verweis = 'Hundeübersicht1'"))
+            Assert.Equal(1L, Wert("SELECT COUNT(*) FROM [1] WHERE Meldung = 'Hundeteam  Staffel Nord  meldet Hund zeigt an in Suchzone 2A' AND Verweis = 'Hundeübersicht1'"))
             Antwort = Sub(f As Form)
                           f.Controls.OfType(Of TextBox).Single().Text = "Frau Beispiel"
                           CType(f.AcceptButton, Button).PerformClick()
                       End Sub
             h.Person_gefunden_BTN.PerformClick()
-            Assert.Equal(1L, Wert("SELECT COUNT(*) FROM [1] WHERE Meldung = 'Hundeteam  Staffel Nord  meldet Person gefunden Frau Beispiel  in Suchzone A1'"))
+            Assert.Equal(1L, Wert("SELECT COUNT(*) FROM [1] WHERE Meldung = 'Hundeteam  Staffel Nord  meldet Person gefunden Frau Beispiel  in Suchzone 2A'"))
             h.speichern_BTN.PerformClick()
             Assert.Equal("Frau Beispiel", Wert("SELECT Persongefunden FROM [1_Hunde] WHERE ID = 1"))
             Assert.NotEqual("", Wert("SELECT zeigtan FROM [1_Hunde] WHERE ID = 1"))
@@ -1102,11 +1102,130 @@ Public Class FahrzeugeTests
         Dim Beginn As Date = Date.Now
         h.Drucken_BTN.PerformClick()
         Dim Blatt As String = Gedruckt(Beginn, "Hundeteam " & Name)
-        Assert.Contains("Suchzone: A1", Blatt)
+        Assert.Contains("Suchzone: 2A", Blatt)
         Assert.Contains("Kanal: DMO 1", Blatt)
         h.Hundelistedrucken_BTN.PerformClick()
         Dim Übersicht As String = Gedruckt(Beginn, Name & " ")
         Assert.Contains("Bereitstellung", Übersicht)
+        Assert.Empty(Ausnahmen)
+    End Sub
+
+    Private Function Taucher() As Taucherübersicht
+        Dim f As New Form With {.Size = New Size(1300, 900)}
+        Dim t As New Taucherübersicht With {.Dock = DockStyle.Fill}
+        f.Controls.Add(t)
+        f.Show()
+        Application.DoEvents()
+        Return t
+    End Function
+
+    ''' <summary>A new dive team as the dispatcher enters it: Neu, incident, vehicle, channel, names, cylinder, status, save.</summary>
+    Private Shared Sub Tauchtrupp_anlegen(t As Taucherübersicht, Truppname As String, Status As String)
+        t.Neu_BTN.PerformClick()
+        t.Einsatz_CB.SelectedIndex = 0
+        t.Funkruf_CB.Text = "Florian 46-1"
+        t.Sicherrungsboot_CB.Text = "Wasserwacht 1"
+        t.Kanal_Txt.Text = "DMO 2"
+        t.Teamname_TXT.Text = Truppname
+        t.Taucheinsatzführer_CB.Text = "Führer"
+        t.Einsatztaucher1_CB.Text = "Taucher Anna"
+        t.Bar1_CB.Text = "200"
+        t.Tauchgerätegröße1_TXT.Text = "10"
+        t.Einsatzstatus_CB.SelectedItem = Status
+        t.speichern_BTN.PerformClick()
+    End Sub
+
+    Private Shared Function Tauchtrupp_öffnen(t As Taucherübersicht, Truppname As String) As ListViewItem
+        Dim e = t.Taucher_Übersicht_LV.Items.Cast(Of ListViewItem).Single(Function(i) i.SubItems(2).Text = Truppname)
+        t.Taucher_Übersicht_LV.SelectedItems.Clear()
+        e.Selected = True
+        Return e
+    End Function
+
+    ''' <summary>
+    ''' RES-50, RES-51, RES-52, RES-53, RES-56, RES-57: the dive-team tab opens with its teams; a new
+    ''' team lists vehicles in status 4 and the boats, is refused while fields are missing, then
+    ''' saved with its log row and lock; opened again, "Anfang" and the first diver's entry stamp
+    ''' their times and are stored with one more log row; the clocks show the dive time.
+    ''' </summary>
+    <Fact>
+    Public Sub Tauchtrupp_anlegen_und_fortschreiben()
+        Einsatz_mit_Fahrzeugen()
+        Wert("UPDATE [1_Fahrzeuge] SET Status = '4' WHERE Funkruf = 'Florian 46-1'")
+        Wert("INSERT INTO [1_Fahrzeuge] (Funkruf, Typ, Stadt, Status) VALUES ('Wasserwacht 1', 'RTB', 'Musterstadt', '2')")
+        Dim t = Taucher()
+        t.Neu_BTN.PerformClick()
+        Assert.Equal({"Florian 46-1"}, t.Funkruf_CB.Items.Cast(Of Object).Select(Function(o) o.ToString()))
+        Assert.Equal({"Wasserwacht 1"}, t.Sicherrungsboot_CB.Items.Cast(Of Object).Select(Function(o) o.ToString()))
+        t.speichern_BTN.PerformClick()
+        Assert.Contains("Eingaben überprüfen", Infos())
+        Assert.Equal(Color.Red, t.Teamname_TXT.BackColor)
+        Tauchtrupp_anlegen(t, "Tauchtrupp Nord", "Bereitstellung")
+        Assert.Equal({"Tauchtrupp Nord", "Wasserwacht 1", "Taucher Anna", "0"}, {Wert("SELECT Truppname FROM [1_Taucher]"), Wert("SELECT Boot FROM [1_Taucher]"), Wert("SELECT ET1Name FROM [1_Taucher]"), Wert("SELECT ENR FROM [1_Taucher]")})
+        Assert.Equal(1L, Wert("SELECT COUNT(*) FROM [1] WHERE Typ = 'Taucher' AND Meldung = 'Trauchtrupp  Tauchtrupp Nord meldet sich in Bereitstellung' AND Verweis = 'Taucherübersicht1'"))
+        Assert.Equal(1L, Wert("SELECT COUNT(*) FROM [1_gesperrt] WHERE ID = 'Taucherübersicht1'"))
+        Assert.Equal("Bereitstellung", t.Taucher_Übersicht_LV.Items.Cast(Of ListViewItem).Single().Group.Header)
+        Tauchtrupp_öffnen(t, "Tauchtrupp Nord")
+        Assert.Equal({"Tauchtrupp Nord", "Taucher Anna", "200"}, {t.Teamname_TXT.Text, t.Einsatztaucher1_CB.Text, t.Bar1_CB.Text})
+        t.Einsatzstatus_CB.SelectedItem = "Anfang"
+        Assert.True(t.Anfangzeit_TXt.MaskCompleted)
+        t.E1_einstieg_RB.Checked = True
+        Assert.True(t.E1_einstiegZeit_MB.MaskCompleted)
+        t.speichern_BTN.PerformClick()
+        Assert.Equal({"Anfang", "einstieg"}, {Wert("SELECT Einsatzstatus FROM [1_Taucher]"), Wert("SELECT ET1STatus FROM [1_Taucher]")})
+        Assert.NotEqual("", Wert("SELECT ET1Einstiegszeit FROM [1_Taucher]"))
+        Assert.Equal(1L, Wert("SELECT COUNT(*) FROM [1] WHERE Meldung = 'Trauchtrupp  Tauchtrupp Nord meldet Einsatz Anfang'"))
+        Assert.Equal("Anfang", t.Taucher_Übersicht_LV.Items(0).Group.Header)
+        Tauchtrupp_öffnen(t, "Tauchtrupp Nord")
+        t.E1_einstiegZeit_MB.Text = "15.12.2026 10:00"
+        t.E1_AussteigZeit_MB.Text = "15.12.2026 10:35"
+        t.GetType().GetMethod("Timer1_Tick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(t, {t.Timer1, EventArgs.Empty})
+        Assert.Equal({"00:35:00", "00:00:00"}, {t.Timer1_LBL.Text, t.Timer2_LBL.Text})
+        Assert.Equal({"Tauchtrupp Nord"}, Taucher().Taucher_Übersicht_LV.Items.Cast(Of ListViewItem).Select(Function(i) i.SubItems(2).Text))
+        Assert.Empty(Ausnahmen)
+    End Sub
+
+    ''' <summary>RES-59, RES-58, RES-55: a radio-log reference opens the team; the reminder opens for it; a logged-in dispatcher deletes it with its lock.</summary>
+    <Fact>
+    Public Sub Tauchtrupp_Verweis_Wecker_löschen()
+        Einsatz_mit_Fahrzeugen()
+        Dim Hauptfenster = Programm.Forms.Funkruf
+        Hauptfenster.angemeldet = True
+        Try
+            Dim t = Taucher()
+            Tauchtrupp_anlegen(t, "2. Tauchtrupp", "Bereitstellung")
+            Tauchtrupp_anlegen(t, "Tauchtrupp Süd", "Einsatz Ende")
+            Programm.Forms.Funkruf.set_Verweis_Abfrage("Taucherübersicht2", "2")
+            Assert.Equal("Tauchtrupp Süd", t.Teamname_TXT.Text)
+            t.Wecker_BTN.PerformClick()
+            Assert.Single(Application.OpenForms.OfType(Of Wecker_anlegen))
+            Assert.True(t.Löschen_BTN.Enabled)
+            t.Löschen_BTN.PerformClick()
+            Assert.Equal(0L, Wert("SELECT COUNT(*) FROM [1_Taucher] WHERE ID = 2") + Wert("SELECT COUNT(*) FROM [1_gesperrt] WHERE ID = 'Taucherübersicht2'"))
+            Assert.Equal({"2. Tauchtrupp"}, t.Taucher_Übersicht_LV.Items.Cast(Of ListViewItem).Select(Function(i) i.SubItems(2).Text))
+        Finally
+            Hauptfenster.angemeldet = False
+        End Try
+        Assert.Empty(Ausnahmen)
+    End Sub
+
+    ''' <summary>RES-54, RES-60: with the default printer set, a dive team's sheet and, on the incident report's request, the overview go to the printer (CUPS-PDF).</summary>
+    <Fact>
+    Public Sub Tauchtrupps_drucken()
+        Einsatz_mit_Fahrzeugen()
+        XML_Verarbeitung.XML_Speichern("Standarddrucker", True)
+        Dim t = Taucher()
+        Dim Name As String = "Trupp " & Date.Now.Ticks Mod 100000000
+        Tauchtrupp_anlegen(t, Name, "Bereitstellung")
+        Tauchtrupp_öffnen(t, Name)
+        Dim Beginn As Date = Date.Now
+        t.drucken_BTN.PerformClick()
+        Dim Blatt As String = Gedruckt(Beginn, Name)
+        Assert.Contains("Taucher Anna", Blatt)
+        Programm.Forms.Funkruf.set_Druckanforderung("Taucher")
+        Dim Übersicht As String = Gedruckt(Beginn, Name & " ")
+        Assert.Contains("Bereitstellung", Übersicht)
+        Assert.Contains("Hauptstraße 1", Übersicht)
         Assert.Empty(Ausnahmen)
     End Sub
 End Class
