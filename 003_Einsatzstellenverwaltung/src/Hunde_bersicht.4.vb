@@ -150,7 +150,8 @@ Partial Public Class Hundeübersicht
         ' Copies the remark once per print job. PrintPage consumes this copy page by page and
         ' leaves the RichTextBox untouched.
         zudruckenRTB = Bemerkung_RTB.Text
-        Dim _Print_Out_EGS As String = XML_Verarbeitung.XML_lesen("Standarddrucker", False)
+        ' Read as a flag: an unset setting gives "False" (as text it gave "", which = True cannot convert).
+        Dim _Print_Out_EGS As String = XML_Verarbeitung.XML_lesen("Standarddrucker", True)
 
         ' When the Standarddrucker setting is true, the job goes straight to the default printer
         ' without a print dialog.

@@ -1089,16 +1089,27 @@ Public Class FahrzeugeTests
         Assert.Empty(Ausnahmen)
     End Sub
 
-    ''' <summary>RES-43, RES-44: with the default printer set, a dog team's sheet and the overview go to the printer (CUPS-PDF).</summary>
+    ''' <summary>
+    ''' RES-43, RES-44: without the default-printer setting a dog team's sheet asks for the printer;
+    ''' with it the sheet and the overview go to the printer (CUPS-PDF).
+    ''' </summary>
     <Fact>
     Public Sub Hundeteams_drucken()
         Einsatz_mit_Fahrzeugen()
-        XML_Verarbeitung.XML_Speichern("Standarddrucker", True)
         Dim h = Hunde()
         Dim Name As String = "Rudel " & Date.Now.Ticks Mod 100000000
         Wert("INSERT INTO Hunde (Teamname, Hund, Hundeführer) VALUES ('" & Name & "', 'Rex', 'Müller')")
         Hundeteam_anlegen(h, Name, "Bereitstellung")
         Hundeteam_öffnen(h, Name)
+        Dim Gefragt As Boolean
+        Antwort = Sub(f As Form)
+                      ' Mono's print dialog is a common dialog's form.
+                      Gefragt = f.GetType().FullName = "System.Windows.Forms.CommonDialog+DialogForm"
+                      f.Close()
+                  End Sub
+        h.Drucken_BTN.PerformClick()
+        Assert.True(Gefragt)
+        XML_Verarbeitung.XML_Speichern("Standarddrucker", True)
         Dim Beginn As Date = Date.Now
         h.Drucken_BTN.PerformClick()
         Dim Blatt As String = Gedruckt(Beginn, "Hundeteam " & Name)
