@@ -150,7 +150,8 @@ Partial Public Class Hundeübersicht
         ' Copies the remark once per print job. PrintPage consumes this copy page by page and
         ' leaves the RichTextBox untouched.
         zudruckenRTB = Bemerkung_RTB.Text
-        Dim _Print_Out_EGS As String = XML_Verarbeitung.XML_lesen("Standarddrucker", False)
+        ' Read as a flag: an unset setting gives "False" (as text it gave "", which = True cannot convert).
+        Dim _Print_Out_EGS As String = XML_Verarbeitung.XML_lesen("Standarddrucker", True)
 
         ' When the Standarddrucker setting is true, the job goes straight to the default printer
         ' without a print dialog.
@@ -414,9 +415,10 @@ Partial Public Class Hundeübersicht
     Private Sub Eintrag_Verweis(Verweis_Name As String, ID As String)
         'die Datenseite wird aufgefordert, auf diesen Eintrag zu verweisen
         If Verweis_Name.Contains("Hundeübersicht") = True Then
-            ' The ID must be present as an item text in the list.
-            Hundeübersicht_LV.FindItemWithText(ID).Selected = True
-            Hundeübersicht_LV.FindItemWithText(ID).EnsureVisible()
+            ' The ID stands in sub-item 1; the item text is the status.
+            Dim Team As ListViewItem = Hundeübersicht_LV.Items.Cast(Of ListViewItem).First(Function(i) i.SubItems(1).Text = ID)
+            Team.Selected = True
+            Team.EnsureVisible()
         End If
     End Sub
 #End Region

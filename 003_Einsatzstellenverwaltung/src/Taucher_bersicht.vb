@@ -51,9 +51,10 @@ Partial Public Class Taucherübersicht
     Dim gesperrt_status As Boolean
     Dim gesperrt_Name As String
     ''' <summary>
-    ''' These Boolean fields start as False until assigned.
+    ''' Refreshes are applied from the start, so Load fills the overview; ignoriertes_Update starts
+    ''' as False.
     ''' </summary>
-    Dim Update_aktiv As Boolean
+    Dim Update_aktiv As Boolean = True
     Dim ignoriertes_Update As Boolean
 
 End Class
