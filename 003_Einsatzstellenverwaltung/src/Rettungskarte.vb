@@ -183,7 +183,8 @@ Public Class Rettungskarte
                 ' Deletes files of every type in all subfolders, bypassing the recycle bin. The
                 ' folders stay, so the tree still lists them until it is reloaded.
                 For Each Datei As String In My.Computer.FileSystem.GetFiles(Application.StartupPath & "\Rettungskarten\", FileIO.SearchOption.SearchAllSubDirectories, "*.*")
-                    My.Computer.FileSystem.DeleteFile(Datei, FileIO.UIOption.OnlyErrorDialogs, FileIO.RecycleOption.DeletePermanently)
+                    ' Mono's My.Computer.FileSystem.DeleteFile with these options deletes a directory of that name; FileIO's own deletes the file.
+                    FileIO.FileSystem.DeleteFile(Datei, FileIO.UIOption.OnlyErrorDialogs, FileIO.RecycleOption.DeletePermanently)
                     anz += 1
                 Next
                 ' The count includes non-PDF files. Nothing is shown when the folder was already

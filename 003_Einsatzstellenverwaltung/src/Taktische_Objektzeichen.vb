@@ -122,7 +122,8 @@ Public Class Taktische_Objektzeichen
 
             ' The images were cleared above, so count matches both the image key and the index
             ' given to the ListViewItem.
-            ListSonstige.Images.Add(count.ToString, Image.FromFile(datei))
+            ' Mono's Image.FromFile hands the path to libgdiplus, which does not map "\"; read through File.
+            ListSonstige.Images.Add(count.ToString, Image.FromStream(New MemoryStream(File.ReadAllBytes(datei))))
             Filter_CB.Items.Add(DateiName)
 
             With LV_Takt_Zeichen.Items.Add(New ListViewItem(DateiName, count))
@@ -165,7 +166,7 @@ Public Class Taktische_Objektzeichen
 
         For Each item As ListViewItem In Zeichen_LV.Items
             If IO.File.Exists(Application.StartupPath + "\zeichen\einheiten\" + item.SubItems(1).Text) Then
-                Zeichen_Bild = Image.FromFile(Application.StartupPath + "\zeichen\einheiten\" + item.SubItems(1).Text)
+                Zeichen_Bild = Image.FromStream(New MemoryStream(File.ReadAllBytes(Application.StartupPath + "\zeichen\einheiten\" + item.SubItems(1).Text)))
             Else
                 ' A missing image file, or an empty Bild, shows the kreuz image so the row still
                 ' appears.

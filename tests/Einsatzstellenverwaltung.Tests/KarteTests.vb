@@ -640,4 +640,339 @@ Public Class KarteTests
         Assert.Empty(Application.OpenForms.OfType(Of Einsatz_wahl))
         Assert.Empty(Ausnahmen)
     End Sub
+
+    ''' <summary>The object directory as set_fenster puts it on its tab (get_Usercontrol), in a window of its own; a logged-in user sees its menu.</summary>
+    Private Function Objekte_zeigen(Optional Angemeldet As Boolean = True) As Objektverzeichnis
+        Programm.Forms.Funkruf.angemeldet = Angemeldet
+        Dim f As New Form With {.Size = New Size(1000, 700)}
+        Dim o As Objektverzeichnis = Programm.Forms.Funkruf.get_Usercontrol("Objektverzeichnis")
+        f.Controls.Add(o)
+        f.Show()
+        Programm.Forms.Funkruf.angemeldet = False
+        Return o
+    End Function
+
+    Private Shared Function Hinweis(Text As String) As Boolean
+        Return Application.OpenForms.OfType(Of Info_Dialog).Any(Function(f) f.Controls.OfType(Of Control).Any(Function(c) c.Text = Text))
+    End Function
+
+    ''' <summary>
+    ''' MAP-24, MAP-25: the objects grouped by kind; selecting one shows its sheet and its files;
+    ''' the filters by shelter, name and kind, and Esc back to all.
+    ''' </summary>
+    <Fact>
+    Public Sub Objekte_anzeigen_und_filtern()
+        Einsatz_1()
+        Wert("INSERT INTO Objektverzeichnis (Objekt, Objektart, Straße, Hausnummer, Ort, Personal, Bewohner, Patienten, Notunterkunft) VALUES ('Altenheim Linde', 'Pflegeheim', 'Lindenweg', '3', 'Musterstadt', '10', '50', '0', -1), ('Grundschule', 'Schule', 'Schulweg', '1', 'Musterstadt', '', '', '', 0), ('Realschule', 'Schule', 'Schulweg', '2', 'Musterstadt', '', '', '', 0)")
+        Wert("INSERT INTO Verweise (Name, Objekt_ID, Pfad) VALUES ('Einsatzplan.pdf', '1', '/tmp/Einsatzplan.pdf')")
+        Dim o As Objektverzeichnis = Objekte_zeigen(False)
+        Assert.False(o.Objekt_MSP.Visible)
+        Assert.Equal({"Pflegeheim", "Schule"}, o.Objekt_LV.Groups.Cast(Of ListViewGroup).Select(Function(g) g.Header))
+        o.Objekt_LV.Items(0).Selected = True
+        Assert.Equal("Altenheim Linde", o.Objekt_LBL.Text)
+        Assert.Equal("Lindenweg 3", o.Straße_LBL.Text)
+        Assert.Equal("60", o.Personalbestand_LBL.Text)
+        Assert.Equal("ja", o.Notunterkunft_LBL.Text)
+        Assert.Equal({"Einsatzplan.pdf"}, o.Dateien_LB.Items.Cast(Of String))
+        Dim Liste = Function() o.Objekt_LV.Items.Cast(Of ListViewItem).Select(Function(i) i.SubItems(2).Text).ToArray()
+        o.Filter_Notunterkunft_CB.Checked = True
+        Assert.Equal({"Altenheim Linde"}, Liste())
+        o.Filter_Notunterkunft_CB.Checked = False
+        o.Filter_Objekt_CB.Text = "schule"
+        Auslösen(o.Filter_Objekt_CB, "OnKeyDown", New KeyEventArgs(Keys.Enter))
+        Assert.Equal({"Grundschule", "Realschule"}, Liste())
+        Auslösen(o.Filter_Objekt_CB, "OnKeyDown", New KeyEventArgs(Keys.Escape))
+        Assert.Equal(3, Liste().Length)
+        o.Filter_Art_CB.Text = "Pflege"
+        Auslösen(o.Filter_Art_CB, "OnKeyDown", New KeyEventArgs(Keys.Enter))
+        Assert.Equal({"Altenheim Linde"}, Liste())
+        Assert.Empty(Ausnahmen)
+    End Sub
+
+    ''' <summary>
+    ''' MAP-26, MAP-27, MAP-31: a new object (required fields checked first, "/" refused), its
+    ''' coordinate taken from the map, stored with creator and date; then changed.
+    ''' </summary>
+    <Fact>
+    Public Sub Objekt_anlegen_mit_Kartenkoordinate_und_ändern()
+        Dim k As karte = Karte_öffnen()
+        Funkruf.Dispo_Name = "Meier"
+        Dim o As Objektverzeichnis = Objekte_zeigen()
+        o.NeuToolStripMenuItem.PerformClick()
+        o.Objekt_TXT.Text = "Halle 1/2"
+        o.Objektvariabel_BTN.PerformClick()
+        Assert.True(Hinweis("Eingaben überprüfen"))
+        Assert.Equal(Programm.Forms.Funkruf.Pflichtfeldhinweisrot, o.Straße_TXT.BackColor)
+        o.Objektart_CB.Text = "Sporthalle"
+        o.Straße_TXT.Text = "Am Sportplatz"
+        o.Hausnummer_TXT.Text = "4"
+        o.Ort_TXT.Text = "Musterstadt"
+        o.Objektvariabel_BTN.PerformClick()
+        Assert.True(Hinweis("Das verwendete Zeichen "" / "" darf nicht verwendet werden"))
+        o.Objekt_TXT.Text = "Sporthalle Nord"
+        ' The coordinate from the map (MAP-31).
+        o.AufKoordinateWartenToolStripMenuItem.PerformClick()
+        k.Lagekarte_map.Position = New PointLatLng(50.5, 8.25)
+        k.Koordinate_BTN.Checked = True
+        Maus(k.Lagekarte_map, MouseButtons.Right, k.Lagekarte_map.Width \ 2, k.Lagekarte_map.Height \ 2)
+        Assert.Equal("50,50000", o.Lat_TXT.Text)
+        Assert.Equal("08,25000", o.Lng_TXT.Text)
+        o.Objektvariabel_BTN.PerformClick()
+        Assert.Empty(Ausnahmen)
+        Assert.Equal("Sporthalle Nord|Sporthalle|Meier|" & Date.Now.ToString("dd.MM.yyyy") & "|50,50000|08,25000", Wert("SELECT Objekt || '|' || Objektart || '|' || erstellt || '|' || Datum || '|' || lat || '|' || lng FROM Objektverzeichnis"))
+        ' Change it.
+        Programm.Forms.Funkruf.angemeldet = True
+        o.Objekt_LV.Items(0).Selected = True
+        o.ÄndernToolStripMenuItem.PerformClick()
+        Assert.Equal("Am Sportplatz", o.Straße_TXT.Text)
+        o.Hausnummer_TXT.Text = "6"
+        o.Objektvariabel_BTN.PerformClick()
+        Programm.Forms.Funkruf.angemeldet = False
+        Assert.Equal("6|50,50000", Wert("SELECT Hausnummer || '|' || lat FROM Objektverzeichnis"))
+        Assert.Empty(Ausnahmen)
+    End Sub
+
+    ''' <summary>Answers the role login with this password (OK, then Cancel if the dialog stays).</summary>
+    Private Sub Anmelden_antworten(Kennwort As String)
+        Antwort = Sub(f As Form)
+                      Dim a As Anmelden = f
+                      a.Kennwort_TXT.Text = Kennwort
+                      a.OK_BTN.PerformClick()
+                      If a.Visible Then a.Abbrechen_BTN.PerformClick()
+                  End Sub
+    End Sub
+
+    ''' <summary>
+    ''' MAP-28: deleting an object takes its files and symbols along; deleting all needs the
+    ''' Konfigurator's login: a wrong password refuses, the right one empties the directory.
+    ''' </summary>
+    <Fact>
+    Public Sub Objekt_löschen_und_alle_Objekte_löschen()
+        Einsatz_1()
+        Wert("INSERT INTO Objektverzeichnis (Objekt, Objektart) VALUES ('Schule', 'Schule'), ('Halle', 'Halle'), ('Kirche', 'Kirche')")
+        Wert("INSERT INTO Verweise (Name, Objekt_ID, Pfad) VALUES ('Plan.pdf', '2', '/tmp/Plan.pdf')")
+        Wert("INSERT INTO Objektzeichen (Objektid, Name) VALUES ('2', 'Sammelstelle')")
+        Programm.Forms.Funkruf.Konfigurator = True
+        Dim o As Objektverzeichnis = Objekte_zeigen()
+        Programm.Forms.Funkruf.Konfigurator = False
+        o.Objekt_LV.Items.Cast(Of ListViewItem).Single(Function(i) i.SubItems(2).Text = "Halle").Selected = True
+        o.LöschenToolStripMenuItem.PerformClick()
+        Assert.Equal("Kirche,Schule", Wert("SELECT group_concat(Objekt) FROM (SELECT Objekt FROM Objektverzeichnis ORDER BY Objekt)"))
+        Assert.Equal(0L, Wert("SELECT (SELECT COUNT(*) FROM Verweise) + (SELECT COUNT(*) FROM Objektzeichen)"))
+        Anmelden_antworten("falsch")
+        o.AlleObjekteLöschenToolStripMenuItem.PerformClick()
+        Assert.True(Hinweis(" Löschen aller Objekte ist nicht möglich"))
+        Assert.Equal(2L, Wert("SELECT COUNT(*) FROM Objektverzeichnis"))
+        Anmelden_antworten("Konfigurator")
+        o.AlleObjekteLöschenToolStripMenuItem.PerformClick()
+        Assert.Equal(0L, Wert("SELECT COUNT(*) FROM Objektverzeichnis"))
+        Assert.Empty(o.Objekt_LV.Items)
+        Assert.Empty(Ausnahmen)
+    End Sub
+
+    ''' <summary>
+    ''' MAP-32: a file attached to an object (file dialog), listed under its name, removed again;
+    ''' a missing file gets the code's hint instead of being handed to the system.
+    ''' </summary>
+    <Fact>
+    Public Sub Dateien_zum_Objekt()
+        Einsatz_1()
+        Wert("INSERT INTO Objektverzeichnis (Objekt, Objektart) VALUES ('Schule', 'Schule')")
+        Dim o As Objektverzeichnis = Objekte_zeigen()
+        o.Objekt_LV.Items(0).Selected = True
+        Programm.Forms.Funkruf.angemeldet = True
+        o.ÄndernToolStripMenuItem.PerformClick()
+        Programm.Forms.Funkruf.angemeldet = False
+        Dim Plan As String = Path.Combine(Path.GetTempPath(), "Alarmplan.txt")
+        File.WriteAllText(Plan, "Plan")
+        Datei_antworten(Plan)
+        o.Datei_hinzufügen_BTN.PerformClick()
+        Assert.Equal("Alarmplan.txt|1|" & Plan, Wert("SELECT Name || '|' || Objekt_ID || '|' || Pfad FROM Verweise"))
+        Assert.Equal({"Alarmplan.txt"}, o.Dateien_LB.Items.Cast(Of String))
+        File.Delete(Plan)
+        o.Dateien_LB.SelectedIndex = 0
+        Auslösen(o.Dateien_LB, "OnMouseDoubleClick", New MouseEventArgs(MouseButtons.Left, 2, 5, 5, 0))
+        Assert.True(Hinweis("Datei konnte nicht gefunden werden"))
+        o.Dateien_LB.SelectedIndex = 0
+        o.Datei_löschen_BTN.PerformClick()
+        Assert.Equal(0L, Wert("SELECT COUNT(*) FROM Verweise"))
+        Assert.Empty(o.Dateien_LB.Items)
+        Assert.Empty(Ausnahmen)
+    End Sub
+
+    ''' <summary>The text of the next PDF that CUPS-PDF writes to ~/PDF holding Merkmal (at most 30 s).</summary>
+    Private Shared Function Gedruckt(Merkmal As String) As String
+        Dim Ordner As String = Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF")
+        Dim Beginn As Date = Date.Now.AddSeconds(-2), Ende As Date = Date.Now.AddSeconds(30)
+        Using Wächter As New FileSystemWatcher(Ordner, "*.pdf")
+            Do
+                For Each Datei In Directory.GetFiles(Ordner, "*.pdf").Where(Function(d) File.GetLastWriteTime(d) >= Beginn)
+                    Dim p As Process = Process.Start(New ProcessStartInfo("pdftotext", "-enc UTF-8 """ & Datei & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True, .StandardOutputEncoding = System.Text.Encoding.UTF8})
+                    Dim Text As String = p.StandardOutput.ReadToEnd()
+                    p.WaitForExit()
+                    If Text.Contains(Merkmal) Then Return Text
+                Next
+                Wächter.WaitForChanged(WatcherChangeTypes.All, 100)
+            Loop Until Date.Now > Ende
+        End Using
+        Return ""
+    End Function
+
+    ''' <summary>MAP-33: the sheet of the selected object to the default printer.</summary>
+    <Fact>
+    Public Sub Objektblatt_drucken()
+        Einsatz_1()
+        XML_Verarbeitung.XML_Speichern("Standarddrucker", "True")
+        Wert("INSERT INTO Objektverzeichnis (Objekt, Objektart, Straße, Hausnummer, Ort, Gefahrgut, Gefahrgüter) VALUES ('Chemiewerk Süd', 'Industrie', 'Werkstraße', '9', 'Musterstadt', -1, 'Chlorgas im Lager 4')")
+        Dim o As Objektverzeichnis = Objekte_zeigen()
+        o.Objekt_LV.Items(0).Selected = True
+        Assert.Equal("Chlorgas im Lager 4", o.Gefahrstoff_RB.Text)
+        o.Objektdrucken_BTN.PerformClick()
+        Dim Text As String = Gedruckt("Objektdaten Chemiewerk")
+        Assert.Contains("Straße: Werkstraße 9", Text)
+        Assert.Contains("Gefahrgut: ja", Text)
+        Assert.Empty(Ausnahmen)
+    End Sub
+
+    ''' <summary>MAP-34: "&gt;" on an object with coordinates flies the open map tab there; without coordinates the code's hint.</summary>
+    <Fact>
+    Public Sub Objekt_auf_der_Karte_zeigen()
+        Dim k As karte = Karte_öffnen()
+        XML_Verarbeitung.XML_Speichern("lagekarte", True)
+        Wert("INSERT INTO Objektverzeichnis (Objekt, Objektart, lat, lng) VALUES ('Schule', 'Schule', '50,25', '8,75'), ('Halle', 'Halle', '', '')")
+        ' The main window's map tab is open (set_fenster names it "Lagekarte").
+        Dim Reiter As New TabPage("Lagekarte") With {.Name = "Lagekarte"}
+        Programm.Forms.Funkruf.Hauptform.TabPages.Add(Reiter)
+        Try
+            Dim o As Objektverzeichnis = Objekte_zeigen()
+            o.Objekt_LV.Items.Cast(Of ListViewItem).Single(Function(i) i.SubItems(2).Text = "Halle").Selected = True
+            o.Karte_BTN.PerformClick()
+            Assert.True(Hinweis("Keine Koordinaten hinterlegt"))
+            o.Objekt_LV.Items.Cast(Of ListViewItem).Single(Function(i) i.SubItems(2).Text = "Schule").Selected = True
+            o.Karte_BTN.PerformClick()
+            Assert.Equal(New PointLatLng(50.25, 8.75), k.Lagekarte_map.Position)
+            Assert.Same(Reiter, Programm.Forms.Funkruf.Hauptform.SelectedTab)
+        Finally
+            Reiter.Dispose()
+        End Try
+        Assert.Empty(Ausnahmen)
+    End Sub
+
+    ''' <summary>
+    ''' MAP-35, MAP-40: in the object form a unique start of street and town is completed from the
+    ''' street directory at Enter; a double click opens the directory, where a street or, on its
+    ''' second tab, an object's address is taken by double click.
+    ''' </summary>
+    <Fact>
+    Public Sub Straßenverzeichnis_vervollständigt_und_wählt()
+        Einsatz_1()
+        Wert("INSERT INTO Straßenverzeichnis (Straße, Ortsteil, Stadt) VALUES ('Bahnhofstraße', 'Mitte', 'Musterstadt'), ('Bachweg', 'Nord', 'Musterstadt'), ('Bahnhofstraße', '', 'Beispieldorf')")
+        Wert("INSERT INTO Objektverzeichnis (Objekt, Objektart, Straße, Hausnummer, Ort) VALUES ('Rathaus', 'Behörde', 'Marktplatz', '1', 'Musterstadt')")
+        Dim o As Objektverzeichnis = Objekte_zeigen()
+        o.NeuToolStripMenuItem.PerformClick()
+        o.Straße_TXT.Text = "Bahnh"
+        o.Ort_TXT.Text = "Muster"
+        Auslösen(o.Straße_TXT, "OnKeyDown", New KeyEventArgs(Keys.Enter))
+        Assert.Equal("Bahnhofstraße|Musterstadt", o.Straße_TXT.Text & "|" & o.Ort_TXT.Text)
+        Dim Zeilen As Integer
+        Antwort = Sub(f As Form)
+                      Dim s As Straßenverzeichnis = f
+                      Zeilen = s.Straßen_DGV.Rows.Count
+                      s.Straßen_DGV.Rows.Cast(Of DataGridViewRow).Single(Function(r) r.Cells(0).Value.ToString() = "Bachweg").Selected = True
+                      Auslösen(s.Straßen_DGV, "OnMouseDoubleClick", New MouseEventArgs(MouseButtons.Left, 2, 5, 5, 0))
+                  End Sub
+        o.Straße_TXT.Text = "Ba"
+        o.Ort_TXT.Text = ""
+        Auslösen(o.Straße_TXT, "OnMouseDoubleClick", New MouseEventArgs(MouseButtons.Left, 2, 5, 5, 0))
+        Assert.Equal(3, Zeilen)
+        Assert.Equal("Bachweg|Musterstadt", o.Straße_TXT.Text & "|" & o.Ort_TXT.Text)
+        Antwort = Sub(f As Form)
+                      Dim s As Straßenverzeichnis = f
+                      s.TabControl1.SelectedTab = s.Objektverzeichnis_TB
+                      s.Objektverzeichnis_DGV.Rows(0).Selected = True
+                      Auslösen(s.Objektverzeichnis_DGV, "OnMouseDoubleClick", New MouseEventArgs(MouseButtons.Left, 2, 5, 5, 0))
+                  End Sub
+        Auslösen(o.Ort_TXT, "OnMouseDoubleClick", New MouseEventArgs(MouseButtons.Left, 2, 5, 5, 0))
+        Assert.Equal("Marktplatz 1|Musterstadt", o.Straße_TXT.Text & "|" & o.Ort_TXT.Text)
+        Assert.Empty(Ausnahmen)
+    End Sub
+
+    ''' <summary>
+    ''' MAP-36: an object's own tactical symbols: a template from the library, the place picked on
+    ''' the map (without it the code's hint), stored for the object, listed and deleted.
+    ''' </summary>
+    <Fact>
+    Public Sub Objektzeichen_setzen_und_löschen()
+        Using Zeichen_anlegen("Allgemein/Sammelplatz.png")
+            Dim k As karte = Karte_öffnen()
+            Wert("INSERT INTO Objektverzeichnis (Objekt, Objektart, lat, lng) VALUES ('Schule', 'Schule', '50,25', '8,75')")
+            Dim o As Objektverzeichnis = Objekte_zeigen()
+            o.Objekt_LV.Items(0).Selected = True
+            Programm.Forms.Funkruf.angemeldet = True
+            o.ÄndernToolStripMenuItem.PerformClick()
+            Programm.Forms.Funkruf.angemeldet = False
+            o.Taktische_Zeichen_BTN.PerformClick()
+            Dim z As Taktische_Objektzeichen = Application.OpenForms.OfType(Of Taktische_Objektzeichen).Single()
+            z.TV_Takt_Zeichen.SelectedNode = z.TV_Takt_Zeichen.Nodes(0)
+            z.LV_Takt_Zeichen.Items(0).Selected = True
+            Assert.Equal("Sammelplatz", z.Name_TXT.Text)
+            z.speichern_BTN.PerformClick()
+            Assert.True(Hinweis("Eingaben (Name, Koordinate) überprüfen"))
+            z.Koordinate_BTN.PerformClick()
+            k.Lagekarte_map.Position = New PointLatLng(50.5, 8.25)
+            k.Koordinate_BTN.Checked = True
+            Maus(k.Lagekarte_map, MouseButtons.Right, k.Lagekarte_map.Width \ 2, k.Lagekarte_map.Height \ 2)
+            z.speichern_BTN.PerformClick()
+            Assert.Equal("1|Sammelplatz|50,50000|08,25000", Wert("SELECT Objektid || '|' || Name || '|' || lat || '|' || lng FROM Objektzeichen"))
+            Assert.True(File.Exists(Path.Combine(Application.StartupPath, "zeichen/einheiten", Wert("SELECT Bild FROM Objektzeichen").ToString().Replace("\", "/"))))
+            Assert.Equal({"Sammelplatz"}, z.Zeichen_LV.Items.Cast(Of ListViewItem).Select(Function(i) i.Text))
+            z.Zeichen_LV.Items(0).Selected = True
+            z.Löschen_BTN.PerformClick()
+            Assert.Equal(0L, Wert("SELECT COUNT(*) FROM Objektzeichen"))
+            Assert.Empty(Ausnahmen)
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' MAP-37, MAP-38, MAP-39: the rescue cards from the main menu: the folder tree, the PDFs of a
+    ''' folder, the filter selects one for opening; reloading the folder; deleting all cards with
+    ''' the Konfigurator's login.
+    ''' </summary>
+    <Fact>
+    Public Sub Rettungskarten_finden_neu_laden_löschen()
+        Dim Ordner As String = Path.Combine(Application.StartupPath, "Rettungskarten")
+        For Each Datei In {"VW/Golf.pdf", "VW/Passat.pdf", "VW/liesmich.txt", "Opel/Astra.pdf"}
+            Directory.CreateDirectory(Path.GetDirectoryName(Path.Combine(Ordner, Datei)))
+            File.WriteAllText(Path.Combine(Ordner, Datei), "%PDF-1.4")
+        Next
+        Try
+            Einsatz_1()
+            Programm.Forms.Funkruf.angemeldet = True
+            Programm.Forms.Funkruf.Konfigurator = True
+            Programm.Forms.Funkruf.RettungskarteToolStripMenuItem.PerformClick()
+            Programm.Forms.Funkruf.angemeldet = False
+            Programm.Forms.Funkruf.Konfigurator = False
+            Dim r As Rettungskarte = Programm.Forms.Rettungskarte
+            Assert.Equal({"Opel", "VW"}, r.Rettungskarten_TV.Nodes.Cast(Of TreeNode).Select(Function(n) n.Text).OrderBy(Function(n) n))
+            r.Rettungskarten_TV.SelectedNode = r.Rettungskarten_TV.Nodes.Cast(Of TreeNode).Single(Function(n) n.Text = "VW")
+            Assert.Equal({"Golf", "Passat"}, r.Rettungskarten_LV.Items.Cast(Of ListViewItem).Select(Function(i) i.Text).OrderBy(Function(n) n))
+            r.Filter_CB.Text = "Passat"
+            Auslösen(r.Filter_CB, "OnKeyDown", New KeyEventArgs(Keys.Enter))
+            Assert.Equal("Passat", r.Rettungskarten_LV.SelectedItems.Cast(Of ListViewItem).Single().Text)
+            Assert.True(r.öffnenBTN.Enabled)
+            ' öffnenBTN hands this file to the PDF viewer (Process.Start).
+            Assert.True(File.Exists(Application.StartupPath & "\Rettungskarten\" & r.Rettungskarten_TV.SelectedNode.FullPath & "\" & r.Rettungskarten_LV.SelectedItems(0).Text & ".pdf"))
+            ' MAP-38: a card added in the folder appears after the reload.
+            Directory.CreateDirectory(Path.Combine(Ordner, "BMW"))
+            r.Übersicht_neu_laden_BTN.Visible = True
+            r.Übersicht_neu_laden_BTN.PerformClick()
+            Assert.Equal(3, r.Rettungskarten_TV.Nodes.Count)
+            Anmelden_antworten("Konfigurator")
+            r.AlleEinträgeLöschenToolStripMenuItem.PerformClick()
+            Assert.Empty(Directory.GetFiles(Ordner, "*", SearchOption.AllDirectories))
+            Assert.Empty(Ausnahmen)
+        Finally
+            Directory.Delete(Ordner, True)
+        End Try
+    End Sub
 End Class
