@@ -41,8 +41,9 @@ Public Class KarteTests
     End Function
 
     ''' <summary>
-    ''' MAP-01: hydrants and objects at load; a refresh draws every incident of the list by its
-    ''' kind at its stored coordinate (German decimals), each with its damage account.
+    ''' MAP-01, MAP-02: hydrants and objects at load; a refresh draws every incident of the list by
+    ''' its kind at its stored coordinate (German decimals), each with its damage account; the
+    ''' update to all stations (no server connection) refreshes this station's map.
     ''' </summary>
     <Fact>
     Public Sub Lagebild_zeigt_Einsätze_Hydranten_und_Objekte()
@@ -69,6 +70,10 @@ Public Class KarteTests
         Assert.Contains("Rot: 1", Einsätze(2).ToolTipText)
         Assert.Equal({"0", "1", "2", "3", "4"}, k.Schadenskonto_DGV.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells(0).Value.ToString()))
         Assert.Equal(5, Ebene(k, "overlaySchadenskonten").Markers.Count)
+        Wert("INSERT INTO [1_Einsatz] (ENR, Straße, Ort, Lat, Lng, Einsatzart, Status) VALUES (7, 'Weg 7', 'Musterstadt', '50,7', '8,7', 'Einsatz', 'offen')")
+        k.aktualisieren_BTN.PerformClick()
+        Assert.Equal(New PointLatLng(50.7, 8.7), Ebene(k, "overlayEinsätze").Markers.Single(Function(m) m.Tag = "7").Position)
+        Assert.Empty(Ausnahmen)
     End Sub
 
     ''' <summary>A click of this button on the control at x/y, as the mouse gives it (down, up, click).</summary>
@@ -78,20 +83,13 @@ Public Class KarteTests
         Next
     End Sub
 
-    ''' <summary>MAP-02: the update button (no server connection) refreshes this station's map: a new incident appears.</summary>
+    ''' <summary>
+    ''' MAP-03, MAP-04 offline: home flies to the coordinates from Konfiguration (written as
+    ''' Kartelat/Kartelng), without them the code's hint; the street and town boxes are read as
+    ''' latitude and longitude, a cross marks the place; without a town the code's hint.
+    ''' </summary>
     <Fact>
-    Public Sub Lagekarte_Update_an_alle_lädt_die_Karte_neu()
-        Dim k As karte = Karte_öffnen()
-        Wert("INSERT INTO [1_Einsatz] (ENR, Straße, Ort, Lat, Lng, Einsatzart, Status) VALUES (1, 'Weg 1', 'Musterstadt', '50,1', '8,6', 'Einsatz', 'offen')")
-        Assert.DoesNotContain(Ebene(k, "overlayEinsätze").Markers, Function(m) m.Tag = "1")
-        k.aktualisieren_BTN.PerformClick()
-        Assert.Empty(Ausnahmen)
-        Assert.Equal(New PointLatLng(50.1, 8.6), Ebene(k, "overlayEinsätze").Markers.Single(Function(m) m.Tag = "1").Position)
-    End Sub
-
-    ''' <summary>MAP-03: home offline flies to the coordinates from Konfiguration (written as Kartelat/Kartelng); without them the code's hint.</summary>
-    <Fact>
-    Public Sub Startposition_anfliegen()
+    Public Sub Startposition_und_Koordinate_anfliegen_offline()
         Dim k As karte = Karte_öffnen()
         k.btn_home.PerformClick()
         Assert.Contains(Application.OpenForms.OfType(Of Info_Dialog), Function(f) f.Controls.OfType(Of Control).Any(Function(c) c.Text = "Kein Startpunkt hinterlegt"))
@@ -100,12 +98,6 @@ Public Class KarteTests
         k.btn_home.PerformClick()
         Assert.Equal(New PointLatLng(50.2, 8.7), k.Lagekarte_map.Position)
         Assert.Equal(17.0, k.Lagekarte_map.Zoom)
-    End Sub
-
-    ''' <summary>MAP-04 (offline): the street and town boxes are read as latitude and longitude; a cross marks the place. Without a town, the code's hint.</summary>
-    <Fact>
-    Public Sub Adresse_anfliegen_offline()
-        Dim k As karte = Karte_öffnen()
         k.txtStraße.Text = "50.3"
         k.btnGeheZu.PerformClick()
         Assert.Contains(Application.OpenForms.OfType(Of Info_Dialog), Function(f) f.Controls.OfType(Of Control).Any(Function(c) c.Text = "Sie müssen einen Ort eingeben!"))
@@ -116,7 +108,11 @@ Public Class KarteTests
         Assert.Equal("", k.txtOrt.Text)
     End Sub
 
-    ''' <summary>MAP-05: a typed coordinate in each format reaches the same place (50° N, 9° E on the meridian of zone 32); an incomplete one gets the hint.</summary>
+    ''' <summary>
+    ''' MAP-05, MAP-06: a typed coordinate in each format reaches the same place (50° N, 9° E on the
+    ''' meridian of zone 32), an incomplete one gets the hint; the mouse over that place shows it
+    ''' in degrees, UTM and MGRS.
+    ''' </summary>
     <Fact>
     Public Sub Koordinate_in_jedem_Format_anfliegen()
         Dim k As karte = Karte_öffnen()
@@ -143,20 +139,14 @@ Public Class KarteTests
         k.MTB_UTM_EAST.Text = ""
         k.btnUTM2GPS.PerformClick()
         Assert.Contains(Application.OpenForms.OfType(Of Info_Dialog), Function(f) f.Controls.OfType(Of Control).Any(Function(c) c.Text = "Eingaben überprüfen!"))
-        Assert.Empty(Ausnahmen)
-    End Sub
-
-    ''' <summary>MAP-06: moving the mouse over the map shows the position under it in degrees, UTM and MGRS.</summary>
-    <Fact>
-    Public Sub Mausposition_in_der_Statuszeile()
-        Dim k As karte = Karte_öffnen()
         k.Lagekarte_map.Position = New PointLatLng(50, 9)
         Dim m = k.Lagekarte_map
-        m.GetType().GetMethod("OnMouseMove", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(m, {New MouseEventArgs(MouseButtons.None, 0, m.Width \ 2, m.Height \ 2, 0)})
+        Auslösen(m, "OnMouseMove", New MouseEventArgs(MouseButtons.None, 0, m.Width \ 2, m.Height \ 2, 0))
         Assert.StartsWith("Latitude: 50,0000", k.stPos.Text)
         Assert.Contains("Longitude: 09,0000", k.stPos.Text)
         Assert.Contains("| UTM: 32U E: 5000", k.stPos.Text)
         Assert.Contains("| MGRS: 32U NA ", k.stPos.Text)
+        Assert.Empty(Ausnahmen)
     End Sub
 
     ''' <summary>
@@ -195,6 +185,7 @@ Public Class KarteTests
     ''' </summary>
     Private Shared Function Zeichen_anlegen(ParamArray Dateien As String()) As IDisposable
         Dim Ordner As String = Path.Combine(Application.StartupPath, "zeichen")
+        If Directory.Exists(Ordner) Then Directory.Delete(Ordner, True)
         For Each Datei In Dateien
             Dim Voll As String = Path.Combine(Ordner, "einheiten", Datei)
             Directory.CreateDirectory(Path.GetDirectoryName(Voll))
@@ -523,22 +514,6 @@ Public Class KarteTests
         Assert.Equal("Sperrzone: 100 m ", k.LV_Kreis.Items.Cast(Of ListViewItem).Single().Text)
     End Sub
 
-    ''' <summary>MAP-18: the base map from the settings (written by Konfiguration) and as chosen in the list.</summary>
-    <Fact>
-    Public Sub Kartenmaterial_wählen()
-        Einsatz_1()
-        XML_Verarbeitung.XML_Speichern("Kartenmaterial", "BaseMap DE")
-        Dim k As karte = Karte_zeigen()
-        Assert.IsType(Of CustomMapProviders.BaseMap_DE)(k.Lagekarte_map.MapProvider)
-        Dim Gewählt = Function(Text As String)
-                          k.cboMapStyle.SelectedItem = Text
-                          Return k.Lagekarte_map.MapProvider.Name
-                      End Function
-        Assert.Equal("BingHybridMap", Gewählt("Bing (Hybrid)"))
-        Assert.Equal("OpenTopoMap", Gewählt("OpenTopoMap"))
-        Assert.Equal("OpenStreetMap", Gewählt("OpenStreetMap"))
-    End Sub
-
     ''' <summary>
     ''' MAP-19: offline the server modes fall back to the cache and the address search is locked;
     ''' prefetch runs per zoom level over the marked area; the cache is exported and imported.
@@ -588,15 +563,22 @@ Public Class KarteTests
     End Sub
 
     ''' <summary>
-    ''' MAP-21: layer boxes and the zoom limit hide layers; grid lines; zoom by the bar and the
-    ''' mouse wheel; "leeren" takes the cross and the symbols off; the side menu folds away.
+    ''' MAP-18, MAP-21: the base map from the settings (written by Konfiguration) and as chosen;
+    ''' layer boxes and the zoom limit hide layers; grid lines; zoom by the bar and the mouse wheel;
+    ''' "leeren" takes the cross and the symbols off; the side menu folds away.
     ''' </summary>
     <Fact>
-    Public Sub Ebenen_Zoom_Gitter_Leeren_Seitenmenü()
+    Public Sub Kartenmaterial_Ebenen_Zoom_Gitter_Leeren_Seitenmenü()
         Einsatz_1()
+        XML_Verarbeitung.XML_Speichern("Kartenmaterial", "BaseMap DE")
         Wert("INSERT INTO Hydranten (lat, lng, Typ) VALUES ('50,11', '8,68', 'Löschteich')")
         Dim k As karte = Karte_zeigen()
+        Assert.IsType(Of CustomMapProviders.BaseMap_DE)(k.Lagekarte_map.MapProvider)
         k.Ansicht_BTN.Checked = True
+        For Each Wahl In {"Bing (Hybrid)|BingHybridMap", "OpenTopoMap|OpenTopoMap", "OpenStreetMap|OpenStreetMap"}
+            k.cboMapStyle.SelectedItem = Wahl.Split("|"c)(0)
+            Assert.Equal(Wahl.Split("|"c)(1), k.Lagekarte_map.MapProvider.Name)
+        Next
         k.chkHydranten.Checked = False
         Assert.False(Ebene(k, "overlayHydranten").IsVisibile)
         k.chkHydranten.Checked = True
@@ -941,6 +923,7 @@ Public Class KarteTests
     <Fact>
     Public Sub Rettungskarten_finden_neu_laden_löschen()
         Dim Ordner As String = Path.Combine(Application.StartupPath, "Rettungskarten")
+        If Directory.Exists(Ordner) Then Directory.Delete(Ordner, True)
         For Each Datei In {"VW/Golf.pdf", "VW/Passat.pdf", "VW/liesmich.txt", "Opel/Astra.pdf"}
             Directory.CreateDirectory(Path.GetDirectoryName(Path.Combine(Ordner, Datei)))
             File.WriteAllText(Path.Combine(Ordner, Datei), "%PDF-1.4")
@@ -974,5 +957,93 @@ Public Class KarteTests
         Finally
             Directory.Delete(Ordner, True)
         End Try
+    End Sub
+
+    ''' <summary>
+    ''' The web stand-in (stubs/Webdienste) on a free port of this machine, and the settings that
+    ''' point the client at it as README says: internet on, the pinged host and the geocoder
+    ''' addresses (the map library's from GMAP_GEOCODER_URL). Ended on Dispose.
+    ''' </summary>
+    Private Shared Function Webdienst() As IDisposable
+        Dim l As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        l.Start()
+        Dim Port As Integer = CType(l.LocalEndpoint, Net.IPEndPoint).Port
+        l.Stop()
+        ' Built into the repository's bin/ (README), beside the tests where the test project copies it.
+        Dim Exe As String = Path.Combine(Application.StartupPath, "Webdienste.exe")
+        If Not File.Exists(Exe) Then Exe = Path.GetFullPath(Path.Combine(Application.StartupPath, "..", "..", "..", "bin", "Webdienste.exe"))
+        Dim p As Process = Process.Start(New ProcessStartInfo("mono", """" & Exe & """ " & Port & " Token-4711") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        Do
+            Dim Zeile As String = p.StandardOutput.ReadLine()
+            If Zeile Is Nothing Then Throw New InvalidOperationException("Webdienste.exe endete")
+            If Zeile.Contains("bereit") Then Exit Do
+        Loop
+        Dim Adresse As String = "http://127.0.0.1:" & Port
+        XML_Verarbeitung.XML_Speichern("internet", True)
+        XML_Verarbeitung.XML_Speichern("Internet_Host", "127.0.0.1")
+        XML_Verarbeitung.XML_Speichern("URL_Geocoding", Adresse & "/maps/api/geocode/xml?address=")
+        Environment.SetEnvironmentVariable("GMAP_GEOCODER_URL", Adresse & "/maps/api/geocode/json")
+        Return New Aufräumen(Sub()
+                                 p.Kill()
+                                 p.WaitForExit()
+                                 Environment.SetEnvironmentVariable("GMAP_GEOCODER_URL", Nothing)
+                             End Sub)
+    End Function
+
+    ''' <summary>
+    ''' MAP-42, MAP-01, MAP-03, MAP-04 online: incidents without coordinates are geocoded from
+    ''' street and town (an unknown address gets the code's message and no place); home flies to
+    ''' the configured address; an address typed into the map is flown to.
+    ''' </summary>
+    <Fact>
+    Public Sub Geocoding_der_Einsätze_Startposition_und_Adresse()
+        Using Webdienst()
+            Einsatz_1()
+            Wert("INSERT INTO [1_Einsatz] (ENR, Straße, Ort, Lat, Lng, Einsatzart, Status) VALUES (1, 'Schulstraße 8', 'Musterstadt', '', '', 'Einsatz', 'offen'), (2, 'Nirgendwo 9', 'Musterstadt', '', '', 'Einsatz', 'offen')")
+            Dim k As karte = Karte_zeigen()
+            Dim Einsätze = Ebene(k, "overlayEinsätze").Markers
+            Assert.Equal(New PointLatLng(52.52, 13.405), Einsätze.Single(Function(m) m.Tag = "0").Position)
+            Assert.Equal(New PointLatLng(52.5169, 13.4102), Einsätze.Single(Function(m) m.Tag = "1").Position)
+            Assert.Equal({"0", "1"}, k.Schadenskonto_DGV.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells(0).Value.ToString()))
+            XML_Verarbeitung.XML_Speichern("Karte", "Am Markt 1, Musterstadt")
+            k.btn_home.PerformClick()
+            Assert.Equal(New PointLatLng(52.5198, 13.4069), k.Lagekarte_map.Position)
+            k.txtStraße.Text = "Bahnhofstraße 5"
+            k.txtOrt.Text = "Musterstadt"
+            k.btnGeheZu.PerformClick()
+            Assert.Equal(New PointLatLng(52.5183, 13.401), k.Lagekarte_map.Position)
+            Assert.Equal(New PointLatLng(52.5183, 13.401), Ebene(k, "overlayUTM").Markers.Single().Position)
+            Assert.Empty(Ausnahmen)
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' MAP-29, MAP-43, MAP-30: the postcode of an object's address; the coordinates of the current
+    ''' object and of all objects from the map library's geocoder, stored with German decimals;
+    ''' the check colours the objects found and not found.
+    ''' </summary>
+    <Fact>
+    Public Sub Postleitzahl_und_Koordinaten_der_Objekte()
+        Using Webdienst()
+            Einsatz_1()
+            Wert("INSERT INTO Objektverzeichnis (Objekt, Objektart, Straße, Hausnummer, Ort) VALUES ('Wache', 'Feuerwehr', 'Feuerwehrweg', '2', 'Musterstadt'), ('Kirche', 'Kirche', 'Kirchweg', '', 'Beispieldorf'), ('Ruine', 'Sonstige', 'Nirgendwo', '9', 'Musterstadt')")
+            Dim o As Objektverzeichnis = Objekte_zeigen()
+            o.Objekt_LV.Items.Cast(Of ListViewItem).Single(Function(i) i.SubItems(2).Text = "Kirche").Selected = True
+            Programm.Forms.Funkruf.angemeldet = True
+            o.ÄndernToolStripMenuItem.PerformClick()
+            Programm.Forms.Funkruf.angemeldet = False
+            o.PLZ_BTN.PerformClick()
+            Assert.Equal("12346", o.PLZ_TXT.Text)
+            o.ObjektabbruchBTN.PerformClick()
+            Dim Wache As ListViewItem = o.Objekt_LV.Items.Cast(Of ListViewItem).Single(Function(i) i.SubItems(2).Text = "Wache")
+            Wache.Selected = True
+            o.AktuellesObjektToolStripMenuItem.PerformClick()
+            Assert.Equal(Color.LimeGreen, Wache.SubItems(0).BackColor)
+            Assert.Equal("52,5242|13,4157", Wert("SELECT lat || '|' || lng FROM Objektverzeichnis WHERE Objekt = 'Wache'"))
+            o.AlleObjekteToolStripMenuItem.PerformClick()
+            Assert.Equal("52,5445|13,3689", Wert("SELECT lat || '|' || lng FROM Objektverzeichnis WHERE Objekt = 'Kirche'"))
+            Assert.Equal({Color.LimeGreen, Color.LimeGreen, Color.Red}, {"Wache", "Kirche", "Ruine"}.Select(Function(n) o.Objekt_LV.Items.Cast(Of ListViewItem).Single(Function(i) i.SubItems(2).Text = n).BackColor))
+            Assert.Empty(Ausnahmen)
+        End Using
     End Sub
 End Class
