@@ -465,10 +465,12 @@ Public Class Server
 
             Tray_icon.Visible = False
             client.Close()
-            tcpServer.Stop()
+            ' Mono aborts the whole process when Thread.Abort meets a thread while it handles an
+            ' exception, as the accept loops do once their sockets are closed: abort first, then close.
             mainthread.Abort()
-            listener.Close()
             conthread.Abort()
+            tcpServer.Stop()
+            listener.Close()
             Application.Exit()
             Me.Close()
         End If
