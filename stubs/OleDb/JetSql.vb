@@ -76,7 +76,7 @@ Namespace Global.System.Data.OleDb
                 Return Anweisung(con, sql, If(parameter, New List(Of OleDbParameter)))
             Catch ex As OleDbException
                 Throw
-            Catch ex As Exception
+            Catch ex As Exception When Not TypeOf ex Is Threading.ThreadAbortException ' (as in OleDbConnection.Open)
                 Throw New OleDbException(ex.Message, ex)
             End Try
         End Function

@@ -39,7 +39,8 @@ Namespace Global.System.Data.OleDb
                 If pw <> "" AndAlso pw <> Wert("Jet OLEDB:Database Password") Then Throw New OleDbException("Kein gültiges Kennwort.")
             Catch ex As Exception
                 s.Dispose()
-                If TypeOf ex Is OleDbException Then Throw
+                ' A thread abort (Mono aborts the threads of an AppDomain that it unloads) is no error of the engine.
+                If TypeOf ex Is OleDbException OrElse TypeOf ex Is Threading.ThreadAbortException Then Throw
                 Throw New OleDbException(ex.Message, ex)
             End Try
             Sqlite = s
