@@ -137,6 +137,24 @@ Public MustInherit Class Umgebung
         End Using
     End Function
 
+    ''' <summary>
+    ''' Lets the program's work on the thread pool end (at most 10 s): what Delegate.BeginInvoke
+    ''' started with EndInvoke as its callback (e.g. Funkruf_Load's
+    ''' AlarmSchnittstelle.LoadOpenAlarmsToDB) must not meet the next test's new database, nor the
+    ''' unloading of the tests' AppDomain: an exception there ends the whole process. A marker
+    ''' queued behind that work has run and no worker is busy: all of it has ended.
+    ''' </summary>
+    Private Shared Sub Hintergrund_abwarten()
+        Dim Markiert As New ManualResetEvent(False), Frei, Alle, io As Integer, Ende = Date.Now.AddSeconds(10)
+        ThreadPool.QueueUserWorkItem(Sub() Markiert.Set())
+        Do
+            Application.DoEvents()
+            Thread.Sleep(20)
+            Frei = -1
+            If Markiert.WaitOne(0) Then ThreadPool.GetAvailableThreads(Frei, io) : ThreadPool.GetMaxThreads(Alle, io)
+        Loop Until Frei = Alle OrElse Date.Now > Ende
+    End Sub
+
     Public Sub Dispose() Implements IDisposable.Dispose
         Antwort = Nothing
         ' Closing the main window asks whether to end the program; the answer is Yes.
@@ -146,6 +164,7 @@ Public MustInherit Class Umgebung
         Next
         ' Takes up a quit message left by Application.Exit, which would end the next test's first dialog.
         Application.DoEvents()
+        Hintergrund_abwarten()
         Takt.Dispose()
         RemoveHandler Application.ThreadException, Ausnahme
     End Sub
