@@ -26,6 +26,17 @@ Public MustInherit Class Umgebung
     Private WithEvents Takt As New Windows.Forms.Timer With {.Interval = 100, .Enabled = True}
     Private ReadOnly Ausnahme As ThreadExceptionEventHandler = Sub(s, e) Ausnahmen.Add(e.Exception)
 
+    ''' <summary>
+    ''' This machine has no sound card: Mono's SoundPlayer then never ends a sound, and each one
+    ''' keeps a thread-pool thread at full load for the rest of the run. ALSA's null device takes
+    ''' the sound instead.
+    ''' </summary>
+    Shared Sub New()
+        Dim Ton = Path.Combine(Path.GetTempPath(), "asound-null.conf")
+        File.WriteAllText(Ton, "pcm.!default { type null }")
+        Environment.SetEnvironmentVariable("ALSA_CONFIG_PATH", Ton)
+    End Sub
+
     Protected Sub New()
         Thread.CurrentThread.CurrentCulture = New CultureInfo("de-DE")
         CultureInfo.DefaultThreadCurrentCulture = Thread.CurrentThread.CurrentCulture
