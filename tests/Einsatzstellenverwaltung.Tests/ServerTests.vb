@@ -79,6 +79,11 @@ Public Class ServerTests
 
     ''' <summary>The server's window in this process, shown as its program shows it (My.Forms), its log new.</summary>
     Friend Shared Function Serverfenster_öffnen() As Server
+        ' The relay port must be free (another run's server may hold it): else the window's own error
+        ' path, a message and Application.Exit on its listener thread, deadlocks this process, as
+        ' Mono's Application.Exit keeps the list of forms locked while the window asks to be closed.
+        Dim Probe As New TcpListener(Net.IPAddress.Any, 8000)
+        Probe.Start() : Probe.Stop()
         ' Started elsewhere than its folder, as a client starts it: the log lies in the working folder.
         Environment.CurrentDirectory = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "Serverlauf")).FullName
         File.Delete(Path.Combine(Environment.CurrentDirectory, "Serverlog.log"))
