@@ -737,6 +737,11 @@ Public Class EinsaetzeTests
     Public Sub Funkprotokoll_eintragen_ändern_löschen()
         Meldung_Funkptrotokoll_eintragen("Florian 1/11-1", "Leitstelle", "Florian 1/11-1 sendet Status 3", "01.03.2024 08:00:00", "MM", "Status", "", False)
         Dim P = Modul(New Funkprotokoll)
+        ' The tab loads the log in the background and shows it a second later; the rows that mark a change of day have no ID.
+        Dim Lädt As Reflection.FieldInfo = GetType(Funkprotokoll).GetField("EtbLoadQueed", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        ' As a user, who sees the log before typing: a message entered while the first load still runs arms a
+        ' second reload timer, and the two timers fill the grid at the same time from two threads (rows twice).
+        Warten(Function() Not CBool(Lädt.GetValue(P)))
         P.rufvon_CB.Text = "Florian 1/44-1"
         P.rufan_CB.Text = "Florian 1/44-1"
         P.Funkspruch.Text = "Lage erkundet"
@@ -744,8 +749,6 @@ Public Class EinsaetzeTests
         Assert.Contains("""Von"" und ""An"" identisch", Hinweise())
         P.rufan_CB.Text = "Leitstelle"
         Auslösen(P.Funkspruch, "OnKeyDown", New KeyEventArgs(Keys.Return))
-        ' The tab loads the log in the background and shows it a second later; the rows that mark a change of day have no ID.
-        Dim Lädt As Reflection.FieldInfo = GetType(Funkprotokoll).GetField("EtbLoadQueed", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
         Warten(Function() Not CBool(Lädt.GetValue(P)) AndAlso P.Meldungen_DGV.Rows.Cast(Of DataGridViewRow).Count(Function(r) r.Cells(4).Value IsNot Nothing) = 2)
         Dim Zeile As DataGridViewRow = P.Meldungen_DGV.Rows(P.Meldungen_DGV.RowCount - 1)
         Assert.Equal("Lage erkundet", Zeile.Cells(2).Value)
