@@ -136,9 +136,14 @@ Partial Public Class Funkruf
             End If
         End If
         Dim LogDatei As String = "c:\FMS32_LOG.txt"
-        Using sw As StreamWriter = File.AppendText(LogDatei)
-            sw.WriteLine(s)
-        End Using
+        ' c:\ is not writable without administrator rights, and Mono has no drive c: at all; the
+        ' exception would reach Listen, which reconnects and loses the next telegram.
+        Try
+            Using sw As StreamWriter = File.AppendText(LogDatei)
+                sw.WriteLine(s)
+            End Using
+        Catch ex As Exception When TypeOf ex Is IOException OrElse TypeOf ex Is UnauthorizedAccessException
+        End Try
 
     End Sub
     Private Delegate Sub setFahrzeugeCallback(Fahrzeuge As String)
