@@ -68,6 +68,7 @@ Public Class Server
                               End Sub)
 
                     connections.Remove(con)
+                    Userlist()
                     Exit While
                 End If
 
@@ -93,6 +94,7 @@ Public Class Server
                               End Sub)
                     LOG(DateTime.Now.ToString("HH:mm:ss") & " " & con.nick & " verlässt den Server.")
                     connections.Remove(con)
+                    Userlist()
                 End If
                 Exit While
             End Try
@@ -123,6 +125,7 @@ Public Class Server
                         Server_Meldungen_LV.Items.Add(DateTime.Now.ToString("HH:mm:ss") & " " & nick & " wurde vom Server entfernt")
                         farbe()
                         LOG(DateTime.Now.ToString("HH:mm:ss") & " " & nick & " wurde vom Server entfernt")
+                        Userlist()
                         Exit For
                     Catch
 
@@ -158,9 +161,9 @@ Public Class Server
     End Function
 
     Private Sub LogfileImportierenToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles LogfileImportierenToolStripMenuItem.Click
-        If File.Exists(Application.StartupPath & "\Serverlog.log") = True Then
+        If File.Exists(Environment.CurrentDirectory & "\Serverlog.log") = True Then
             Server_Meldungen_LV.Items.Clear()
-            Dim lines As String() = IO.File.ReadAllLines(Application.StartupPath & "\Serverlog.log")
+            Dim lines As String() = IO.File.ReadAllLines(Environment.CurrentDirectory & "\Serverlog.log")
             For Each line As String In lines
                 Server_Meldungen_LV.Items.Add(line)
             Next

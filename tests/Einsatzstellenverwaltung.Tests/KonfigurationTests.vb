@@ -1,0 +1,413 @@
+Imports System.Reflection
+Imports Einsatzstellenverwaltung
+Imports Programm = Einsatzstellenverwaltung.My.MyProject
+
+''' <summary>
+''' The licence and demo flow, the database choice and password, the admin tools and the
+''' configuration window with its tabs (CFG). The window is opened as the Konfigurator's login or
+''' the menu opens it, behind that login; the licence stays the demo's.
+''' </summary>
+Public Class KonfigurationTests
+    Inherits Umgebung
+
+    Private Shared ReadOnly Verbindung As String = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & Datenbankdatei & ";Persist Security Info=False;Jet OLEDB:Database Password="
+
+    ''' <summary>CFG-01/02: the licence check without a key file leaves the demo, with the demo's licence fields.</summary>
+    <Fact>
+    Public Sub Lizenzprüfung_ohne_Schlüsseldatei_gibt_die_Demo()
+        Vorbereiten()
+        Assert.False(Seriennummer.freischalten())
+        Dim H As Funkruf = Programm.Forms.Funkruf
+        Assert.True(H.Demo)
+        Assert.Equal("Einsatzstellenverwaltung DEMO", H.Text)
+        Assert.Equal("Produktkey kostenlos anfordern", H.HinweisAngemeldet.Text)
+        Assert.Equal("Produkt freischalten", H.AnmeldenToolStripMenuItem.Text)
+        Assert.False(H.EinsatzdatenÄndernToolStripMenuItem1.Visible)
+        Assert.Equal("0", Seriennummer.get_key(Seriennummer.key.ID))
+        Assert.Equal(Verbindung & "AB-EL", Funkruf.con_text)
+        Assert.True(Datenbank.Try_connect(Funkruf.con_text))
+    End Sub
+
+    ''' <summary>
+    ''' CFG-01/05: a blocked licence ID is found in the embedded list while offline, and the
+    ''' blocked-licence screen shows its reason.
+    ''' </summary>
+    <Fact>
+    Public Sub Gesperrte_Lizenz_zeigt_den_Grund()
+        Seriennummer.Prog_Sperren("")
+        Assert.False(Seriennummer.gesperrte_ID("35"))
+        Assert.True(Seriennummer.gesperrte_ID("36"))
+        Dim Grund As String = GetType(Seriennummer).GetField("grund", BindingFlags.NonPublic Or BindingFlags.Static).GetValue(Nothing)
+        Using Sperre As New gesperrteSRN(Grund)
+            Sperre.Show()
+            Assert.Equal("Sperrung auf eigenen Wunsch", Sperre.BegründungRB.Text)
+        End Using
+    End Sub
+
+    ''' <summary>CFG-04: a file that is no licence is refused; the program stays the demo and keeps no key file.</summary>
+    <Fact>
+    Public Sub Freischalten_mit_falscher_Datei_bleibt_Demo()
+        Vorbereiten()
+        Seriennummer.Prog_Sperren("")
+        Dim Datei As String = Path.Combine(Application.StartupPath, "Ungültig.key")
+        File.WriteAllText(Datei, "kein Produktschlüssel")
+        Antwort = Sub(f) Datei_wählen(f, Datei)
+        Programm.Forms.Funkruf.AnmeldenToolStripMenuItem.PerformClick()
+        Assert.True(Programm.Forms.Funkruf.Demo)
+        Assert.False(File.Exists(Path.Combine(Application.StartupPath, "Keyfile.key")))
+        Assert.Contains(Application.OpenForms.OfType(Of Info_Dialog), Function(d) d.Controls.OfType(Of Label).Any(Function(l) l.Text = "Fehler beim Freischalten des Produkts"))
+    End Sub
+
+    ''' <summary>
+    ''' CFG-06/08: "Seriennummer entfernen" (behind the Konfigurator's password) resets the role
+    ''' passwords and re-keys the database, here from the demo password, to the one without licence.
+    ''' </summary>
+    <Fact>
+    Public Sub Seriennummer_entfernen_setzt_Kennwörter_und_Datenbankkennwort()
+        Vorbereiten()
+        Kennwort_setzen("AB-EL")
+        XML_Verarbeitung.XML_Speichern("KonfigurationPW", "geheim")
+        XML_Verarbeitung.XML_Speichern("EinsatzleitungPW", "auch geheim")
+        Dim K As Konfiguration = Öffnen("AB-EL")
+        Antwort = Anmeldung("geheim")
+        K.Seriennummer_entfernen_BTN.PerformClick()
+        Assert.Equal("Konfigurator", XML_Verarbeitung.XML_lesen("KonfigurationPW"))
+        Assert.Equal("Einsatzleitung", XML_Verarbeitung.XML_lesen("EinsatzleitungPW"))
+        Assert.Equal(Verbindung & "DB-PASSWORT-PLATZHALTER", Funkruf.con_text)
+        Assert.True(Datenbank.Try_connect(Funkruf.con_text))
+        Assert.False(K.Visible)
+        Assert.Empty(Ausnahmen)
+    End Sub
+
+    ''' <summary>
+    ''' CFG-07: Verwaltung›"Datenbank wählen": a file that is no database is refused and asked
+    ''' again, the other database is taken (Pfadeb, Pfad, connection) and brought up to date;
+    ''' the database helpers follow later path changes without piling up.
+    ''' </summary>
+    <Fact>
+    Public Sub Datenbank_wählen_nimmt_die_neue_Datenbank()
+        Vorbereiten()
+        Seriennummer.Prog_Sperren("")
+        Dim Kaputt As String = Path.Combine(Application.StartupPath, "Kaputt.mdb")
+        Dim Zweite As String = Path.Combine(Application.StartupPath, "Zweite.mdb")
+        File.WriteAllText(Kaputt, "keine Datenbank")
+        File.Delete(Zweite)
+        Using s As New Mono.Data.Sqlite.SqliteConnection("Data Source=" & Zweite), c As New Mono.Data.Sqlite.SqliteCommand(File.ReadAllText(Path.Combine(Application.StartupPath, "Schema.sql")), s)
+            s.Open()
+            c.ExecuteNonQuery()
+        End Using
+        Dim Gewählt As New Queue(Of String)({Kaputt, Zweite})
+        Antwort = Sub(f) Datei_wählen(f, Gewählt.Dequeue())
+        Programm.Forms.Funkruf.DatenbankWählenToolStripMenuItem.PerformClick()
+        Assert.Empty(Gewählt)
+        Assert.Equal(Zweite, XML_Verarbeitung.XML_lesen("Pfadeb"))
+        Assert.Equal(Zweite, XML_Verarbeitung.XML_lesen("Pfad"))
+        Assert.Equal(Verbindung.Replace(Datenbankdatei, Zweite) & "AB-EL", Funkruf.con_text)
+        Assert.Equal("1.2.1.1", New Datenbank().get_version())
+        ' A later path change reaches each database helper again without hooking it once more.
+        Dim Vorher As Integer = Abnehmer("update_DB_Pfad").Length
+        Programm.Forms.Funkruf.set_DB_CON_Text(Funkruf.con_text)
+        Assert.Equal(Vorher, Abnehmer("update_DB_Pfad").Length)
+    End Sub
+
+    ''' <summary>
+    ''' CFG-10: the admin window (opened by "-admin" after the Konfigurator's login) shows the
+    ''' database version, saves a password on Enter and deletes every incident, logged, before
+    ''' it offers the incident dialog.
+    ''' </summary>
+    <Fact>
+    Public Sub Adminfenster_Kennwort_und_alle_Einsätze_löschen()
+        Vorbereiten()
+        Einsatz_anlegen()
+        Dim A As Admin = Programm.Forms.Admin
+        A.Show()
+        Assert.Equal("Aktuelle DB Version 1.2.1.1", A.DB_Version_LBL.Text)
+        A.KonfigPW.Text = "neues Kennwort"
+        Taste(A.KonfigPW, Keys.Enter)
+        Assert.Equal("neues Kennwort", XML_Verarbeitung.XML_lesen("KonfigurationPW"))
+        Dim Gefragt As Boolean = False
+        Antwort = Sub(f)
+                      Gefragt = TypeOf f Is Einsatz
+                      f.Close()
+                  End Sub
+        A.Alle_Einsätze_löschen_BTN.PerformClick()
+        Assert.True(Gefragt)
+        Assert.Equal(0L, Wert("SELECT COUNT(*) FROM Einsatz"))
+        Assert.Equal(0L, Wert("SELECT COUNT(*) FROM sqlite_master WHERE name = '1_Einsatz'"))
+        Assert.Equal("Alle Einsätze gelöscht.", Wert("SELECT Info FROM Adminlog"))
+    End Sub
+
+    ''' <summary>
+    ''' CFG-11: the logged-in Konfigurator maintains the dispatchers in the dispatcher change: two
+    ''' added (a third with a taken abbreviation refused), one renamed, one deleted; the open
+    ''' configuration window counts them.
+    ''' </summary>
+    <Fact>
+    Public Sub Disponenten_anlegen_ändern_löschen()
+        Vorbereiten()
+        Dim K As Konfiguration = Öffnen()
+        Dim H As Funkruf = Programm.Forms.Funkruf
+        H.angemeldet = True
+        H.Konfigurator = True
+        Antwort = Sub(f)
+                      Dim D As Dispowechsel = DirectCast(f, Dispowechsel)
+                      Dim Zeile = Function(Name As String) D.Disponenten_DGV.Rows.Cast(Of DataGridViewRow).Single(Function(r) r.Cells(1).Value.ToString = Name).Index
+                      For Each Neu In {({"Anna Alt", "AA"}), ({"Bernd Bau", "AA"}), ({"Bernd Bau", "BB"})}
+                          D.NeuToolStripMenuItem.PerformClick()
+                          D.Nametxt.Text = Neu(0)
+                          D.Kürzeltxt.Text = Neu(1)
+                          D.Funktiontxt.Text = "Disponent"
+                          D.variabel.PerformClick()
+                      Next
+                      Klicken(D.Disponenten_DGV, D.Disponenten_DGV.GetCellDisplayRectangle(1, Zeile("Bernd Bau"), False))
+                      D.ÄndernToolStripMenuItem.PerformClick()
+                      D.Nametxt.Text = "Bernd Berg"
+                      D.variabel.PerformClick()
+                      Klicken(D.Disponenten_DGV, D.Disponenten_DGV.GetCellDisplayRectangle(1, Zeile("Anna Alt"), False))
+                      D.LöschenToolStripMenuItem.PerformClick()
+                      D.Close()
+                  End Sub
+        H.DisponentenwechselToolStripMenuItem.PerformClick()
+        Assert.Equal("Bernd Berg|BB|Disponent", Wert("SELECT group_concat(Name || '|' || Kürzel || '|' || Funktion) FROM Disponent WHERE Name <> 'externer Disponent'"))
+        Assert.Equal(1L, Wert("SELECT COUNT(*) FROM Adminlog WHERE Info = 'Disponent Anna Alt gelöscht'"))
+        Assert.Equal(Wert("SELECT COUNT(*) FROM Disponent").ToString, K.DispoZahlLBL.Text)
+        Assert.Empty(Ausnahmen)
+    End Sub
+
+    ''' <summary>
+    ''' CFG-12: the data importer (for members; the flag is set here) refuses to open without a
+    ''' separator, then reads a CSV of streets, maps its columns, checks and imports it: the new
+    ''' street is added, the one already there is reported under its own columns.
+    ''' </summary>
+    <Fact>
+    Public Sub CSV_Import_der_Straßen()
+        Vorbereiten()
+        Wert("INSERT INTO Straßenverzeichnis (Straße, Ortsteil, Stadt) VALUES ('Hauptstraße', 'Mitte', 'Musterstadt')")
+        Dim Datei As String = Path.Combine(Application.StartupPath, "Straßen.csv")
+        File.WriteAllText(Datei, "Name;Teil;Ort" & vbCrLf & "Hauptstraße;Mitte;Musterstadt" & vbCrLf & "Bahnhofstraße;Nord;Musterstadt" & vbCrLf, Text.Encoding.UTF8)
+        Programm.Forms.Funkruf.gültige_Mitgliedschaft = True
+        Programm.Forms.Funkruf.DatenimporterToolStripMenuItem.PerformClick()
+        Dim D As DataImportDialog = Application.OpenForms.OfType(Of DataImportDialog).Single()
+        Dim Geöffnet As Boolean = False
+        Antwort = Sub(f)
+                      Geöffnet = True
+                      Datei_wählen(f, Datei)
+                  End Sub
+        D.TXBOXDelimiter.Text = ""
+        D.BTNOpenFile.PerformClick()
+        Assert.False(Geöffnet)
+        D.TXBOXDelimiter.Text = ";"
+        D.BTNOpenFile.PerformClick()
+        D.CMBBOXSelectImportTarget.SelectedItem = "Straßenverzeichnis"
+        For Each Zeile As DataGridViewRow In D.DGVAllocateCSVToDatabase.Rows
+            Zeile.Cells(1).Value = {"Straße", "Ortsteil", "Stadt"}(Zeile.Index)
+        Next
+        D.BTNCheckData.PerformClick()
+        Dim Ergebnis As New List(Of String)
+        Antwort = Sub(f)
+                      Dim E As ESVImportResultDialog = DirectCast(f, ESVImportResultDialog)
+                      Ergebnis.Add(E.LBLSuccess.Text)
+                      Ergebnis.Add(E.DGVSucceded.Rows(0).Cells("Straße").Value.ToString)
+                      Ergebnis.Add(E.DGVExisting.Rows(0).Cells("Ortsteil").Value.ToString)
+                      E.BTNOkImportMore.PerformClick()
+                  End Sub
+        D.BTNStartImport.PerformClick()
+        Assert.Equal({"Erfolgreich importiert: 1", "Bahnhofstraße", "Mitte"}, Ergebnis)
+        Assert.Equal("Bahnhofstraße|Nord|Musterstadt", Wert("SELECT Straße || '|' || Ortsteil || '|' || Stadt FROM Straßenverzeichnis WHERE Straße <> 'Hauptstraße'"))
+        Assert.Equal(2L, Wert("SELECT COUNT(*) FROM Straßenverzeichnis"))
+    End Sub
+
+    ''' <summary>
+    ''' CFG-13/15/16: Verwaltung›"Konfigurationmenü öffnen" (shown after the Konfigurator's login)
+    ''' opens the window with the stored settings and the licence, counts vehicles and streets,
+    ''' and "Einstellungen überprüfen" reports the error log's lines.
+    ''' </summary>
+    <Fact>
+    Public Sub Konfiguration_öffnen_Statistik_und_Selbstprüfung()
+        Vorbereiten()
+        Seriennummer.Prog_Sperren("")
+        XML_Verarbeitung.XML_Speichern("KonfigurationPW", "geheim")
+        For Each Fahrzeug In {"'Florian 1', 'Feuerwehr'", "'Florian 2', 'Feuerwehr'", "'Heros 1', 'THW'"}
+            Wert("INSERT INTO Funkruf (Funkruf, BOS) VALUES (" & Fahrzeug & ")")
+        Next
+        For Each Straße In {"'A-Weg', 'Adorf'", "'B-Weg', 'Adorf'", "'C-Weg', 'Cstadt'"}
+            Wert("INSERT INTO Straßenverzeichnis (Straße, Stadt) VALUES (" & Straße & ")")
+        Next
+        Log.Fehlerlog("erster Fehler", "Test", "Test")
+        Log.Fehlerlog("zweiter Fehler", "Test", "Test")
+        Dim H As Funkruf = Programm.Forms.Funkruf
+        H.KonfigurationToolStripMenuItem.Visible = True
+        Dim Gesehen As New List(Of String)
+        Antwort = Sub(f) Gezeigt(f, Sub()
+                                    Dim K As Konfiguration = DirectCast(f, Konfiguration)
+                      K.überprüfen_BTN.PerformClick()
+                      Gesehen.AddRange({K.KonfigPW_TXT.Text, K.Orga_LBL.Text, K.lizenz_LBL.Text, K.TabControlKonfig.TabPages.Contains(K.Internet).ToString,
+                                        K.FWZahlLBL.Text, K.THWZahlLBL.Text, K.GesamtZahlLBL.Text,
+                                        String.Join(",", K.Statistik_Straßen_DGV.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells(0).Value & "=" & r.Cells(1).Value)),
+                                        K.LogZeilenLBL.Text})
+                      K.Close()
+                  End Sub)
+        H.KonfigurationToolStripMenuItem.PerformClick()
+        Assert.Equal({"geheim", "Organisation Unlizensierte Demoversion", "0", "False", "2", "1", "3", "Adorf=2,Cstadt=1", "Das Logfile enthält " & File.ReadAllLines(Path.Combine(Application.StartupPath, "Fehlerlog.log")).Length & " Zeilen"}, Gesehen)
+        Assert.Contains(Application.OpenForms.OfType(Of Info_Dialog), Function(d) d.Controls.OfType(Of Label).Any(Function(l) l.Text = "Alle Komponenten überprüft"))
+    End Sub
+
+    ''' <summary>
+    ''' CFG-14/17/18: "Speichern" refuses an empty Konfigurator password (marked until one is
+    ''' typed); then the passwords, the default status colours and the MANV stages are saved and
+    ''' read where the program uses them: the role login, the vehicles' colours, the MANV level in
+    ''' the status bar, and the print and module menus of the main window.
+    ''' </summary>
+    <Fact>
+    Public Sub Speichern_und_wieder_lesen()
+        Vorbereiten()
+        Einsatz_anlegen()
+        Variable.Einsatz_aktuell = "1"
+        Dim K As Konfiguration = Öffnen()
+        K.KonfigPW_TXT.Text = ""
+        K.speichern_BTN.PerformClick()
+        Assert.Equal(Color.Yellow, K.KonfigPW_TXT.BackColor)
+        Assert.Null(XML_Verarbeitung.XML_lesen("Manv1"))
+        K.KonfigPW_TXT.Text = "Geheim1"
+        Assert.Equal(SystemColors.Window, K.KonfigPW_TXT.BackColor)
+        K.EinsatzleitungPW_TXT.Text = "Geheim2"
+        K.MANV_autoberechnen_CB.Checked = True
+        K.MANV_tote_CB.Checked = True
+        For Each Stufe In {K.Stufe1ersterWert, K.Stufe2ersterWert, K.Stufe3ersterWert, K.Stufe4ersterWert}.Zip({"1", "10", "25", "50"}, Function(t, w) (t, w))
+            Stufe.t.Text = Stufe.w
+        Next
+        Assert.Equal("24", K.Stufe2zweiterWert.Text)
+        Drücken(K.Statusfarben_Standardeinstellungen_wiederherstellen_BTN)
+        K.Statusdrucken_CB.Checked = True
+        K.Hunde_CB.Checked = True
+        K.speichern_BTN.PerformClick()
+        Assert.Equal(Color.Red.ToArgb, Fahrzeuge.get_farbe("0").ToArgb)
+        Assert.Equal(Color.Lime.ToArgb, Fahrzeuge.get_farbe("2").ToArgb)
+        Dim H As Funkruf = Programm.Forms.Funkruf
+        Assert.True(H.Drucken_FuPro_StatusToolStripMenuItem.Checked)
+        Assert.True(H.Hunde_TSMI.Available)
+        Assert.False(H.TaucherToolStripMenuItem.Available)
+        Antwort = Anmeldung("Geheim2")
+        Dim Einsatzleitung As New Anmelden(Nothing, 0)
+        Einsatzleitung.ShowDialog()
+        Assert.Equal("Einsatzleitung", Einsatzleitung.Result())
+        Wert("INSERT INTO [1_Lagemeldung] (ENR, Verletzte, Vermgesucht, Vermgefunden, Tote) VALUES (0, '8', '0', '0', '3')")
+        H.manvAuslesen()
+        Assert.Equal("M A N V 2", H.Infofeld.Text)
+        Assert.Empty(Ausnahmen)
+    End Sub
+
+    ''' <summary>
+    ''' The password tab's own handlers: Alt shows a password while held, the hint follows its
+    ''' box; a closed window is no longer hooked on the main window's database path and map
+    ''' coordinate.
+    ''' </summary>
+    <Fact>
+    Public Sub Passwortfelder_und_Schließen()
+        Vorbereiten()
+        Dim K As Konfiguration = Öffnen()
+        K.TabControlKonfig.SelectedTab = K.Passwörter
+        Taste(K.KonfigPW_TXT, Keys.Menu, {"OnKeyDown"})
+        Assert.False(K.KonfigPW_TXT.UseSystemPasswordChar)
+        Taste(K.KonfigPW_TXT, Keys.Menu, {"OnKeyUp"})
+        Assert.True(K.KonfigPW_TXT.UseSystemPasswordChar)
+        K.PW_Hinweis_CB.Checked = False
+        Assert.False(K.HinweisLabel.Visible)
+        K.PW_Hinweis_CB.Checked = True
+        Assert.True(K.HinweisLabel.Visible)
+        Dim Hängt = Function(Ereignis As String) Abnehmer(Ereignis).Any(Function(d) d.Target Is K)
+        K.Hydranten_AufKoordinateWartenToolStripMenuItem.PerformClick()
+        Assert.True(Hängt("update_DB_Pfad") And Hängt("Event_get_koordinate"))
+        K.Close()
+        Assert.False(Hängt("update_DB_Pfad") Or Hängt("Event_get_koordinate"))
+    End Sub
+
+    ''' <summary>
+    ''' What the start leaves behind (Funkruf.5.vb:24-86): the settings file, the database at
+    ''' Pfadeb and Pfad, connected and brought up to date.
+    ''' </summary>
+    Private Shared Sub Vorbereiten()
+        ' A window shown modally by an earlier test is closed but not disposed: a new one each time.
+        Programm.Forms.Konfiguration = Nothing
+        XML_Verarbeitung.XML_prüfen(Nothing)
+        XML_Verarbeitung.XML_Speichern("Pfadeb", Datenbankdatei)
+        XML_Verarbeitung.XML_Speichern("Pfad", Datenbankdatei)
+        Verbinden()
+        Call New Datenbank().DB_Update()
+    End Sub
+
+    ''' <summary>
+    ''' The configuration window as Verwaltung›"Konfigurationmenü öffnen" opens it, in the demo,
+    ''' after Vorbereiten; Kennwort: the database's password.
+    ''' </summary>
+    Private Shared Function Öffnen(Optional Kennwort As String = "") As Konfiguration
+        Seriennummer.Prog_Sperren("")
+        Programm.Forms.Funkruf.set_DB_CON_Text(Verbindung & Kennwort)
+        Programm.Forms.Konfiguration.Show()
+        Application.DoEvents()
+        Return Programm.Forms.Konfiguration
+    End Function
+
+    ''' <summary>The database file gets a password, as ALTER DATABASE PASSWORD gives it on an exclusive connection.</summary>
+    Private Shared Sub Kennwort_setzen(Kennwort As String)
+        Dim Typ As Type = GetType(Funkruf).Assembly.GetType("System.Data.OleDb.OleDbConnection")
+        Dim c As Object = Activator.CreateInstance(Typ, Verbindung & ";Mode=Share Deny Read|Share Deny Write")
+        c.Open()
+        Dim Befehl As Object = c.CreateCommand()
+        Befehl.CommandText = "ALTER DATABASE PASSWORD [" & Kennwort & "] []"
+        Befehl.ExecuteNonQuery()
+        c.Close()
+    End Sub
+
+    ''' <summary>Answers the role login with this password.</summary>
+    Private Shared Function Anmeldung(Kennwort As String) As Action(Of Form)
+        Return Sub(f As Form)
+                   Dim A As Anmelden = DirectCast(f, Anmelden)
+                   A.Kennwort_TXT.Text = Kennwort
+                   A.OK_BTN.PerformClick()
+               End Sub
+    End Function
+
+    ''' <summary>A button of the configuration window pressed: its tab is chosen first, as Mono presses only what can be seen.</summary>
+    Private Shared Sub Drücken(Knopf As Button)
+        Dim Seite As Control = Knopf
+        Do Until Seite Is Nothing OrElse TypeOf Seite Is TabPage
+            Seite = Seite.Parent
+        Loop
+        If Seite IsNot Nothing Then DirectCast(Seite.Parent, TabControl).SelectedTab = DirectCast(Seite, TabPage)
+        Knopf.PerformClick()
+    End Sub
+
+    ''' <summary>
+    ''' Acts on a window once its Load is done: while a message box of Load is open (no printers
+    ''' without WMI, no symbol folder), it acts when the window is shown.
+    ''' </summary>
+    Private Shared Sub Gezeigt(f As Form, Tun As Action)
+        Dim Meldung As Form = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(x) x.GetType().Name = "MessageBoxForm")
+        If Meldung Is Nothing Then
+            Tun()
+        Else
+            AddHandler f.Shown, Sub() f.BeginInvoke(Tun)
+        End If
+    End Sub
+
+    ''' <summary>Who is hooked on an event of the main window.</summary>
+    Private Shared Function Abnehmer(Ereignis As String) As [Delegate]()
+        Dim Liste As [Delegate] = GetType(Funkruf).GetField(Ereignis & "Event", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Programm.Forms.Funkruf)
+        Return If(Liste Is Nothing, {}, Liste.GetInvocationList())
+    End Function
+
+    ''' <summary>A key pressed and let go in a control, as the keyboard gives it.</summary>
+    Private Shared Sub Taste(c As Control, k As Keys, Optional Ereignisse As String() = Nothing)
+        For Each Ereignis In If(Ereignisse, {"OnKeyDown", "OnKeyUp"})
+            c.GetType().GetMethod(Ereignis, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {New KeyEventArgs(k)})
+        Next
+    End Sub
+
+    ''' <summary>Answers Mono's file dialog: the name typed into its box and confirmed.</summary>
+    Private Shared Sub Datei_wählen(f As Form, Datei As String)
+        Dim Dialog As Object = f.GetType().GetField("owner", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)
+        CType(GetType(FileDialog).GetField("fileNameComboBox", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Dialog), ComboBox).Text = Datei
+        CType(f.AcceptButton, Button).PerformClick()
+    End Sub
+End Class
