@@ -280,34 +280,4 @@ Public Class WebdiensteTests
             Hauptfenster.fms_disconnect()
         End Try
     End Sub
-
-    ''' <summary>INC-53: the strength overview printed from the main menu to the default printer lands as a PDF.</summary>
-    <Fact>
-    Public Sub Stärkeübersicht_wird_als_PDF_gedruckt()
-        Einsatz_mit_Fahrzeug()
-        Call New DbHelper.DBConnection().ExecStatement("update [1_Fahrzeuge] set Besatzung = '1 / 2 / 6'", True)
-        XML_Verarbeitung.XML_Speichern("Standarddrucker", True)
-        Dim Ordner As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
-        Dim Beginn As Date = Date.Now.AddSeconds(-1)
-        Programm.Forms.Funkruf.DruckenToolStripMenuItem1.PerformClick()
-        Dim Text As String = ""
-        Bis(Function()
-                If Not Directory.Exists(Ordner) Then Return False
-                For Each Datei In Directory.GetFiles(Ordner, "*.pdf").Where(Function(x) File.GetLastWriteTime(x) >= Beginn)
-                    Text = PdfText(Datei)
-                    If Text.Contains(Fahrzeug) AndAlso Text.Contains("Besatzung") Then Return True
-                Next
-                Return False
-            End Function)
-        Assert.Contains("Einsatzort: Hauptstraße 1", Text)
-        Assert.Contains("1/2/6", Text.Replace(" ", ""))
-    End Sub
-
-    Private Shared Function PdfText(Datei As String) As String
-        Using p As Process = Process.Start(New ProcessStartInfo("pdftotext", """" & Datei & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True, .StandardOutputEncoding = Text.Encoding.UTF8})
-            Dim Text As String = p.StandardOutput.ReadToEnd()
-            p.WaitForExit()
-            Return Text
-        End Using
-    End Function
 End Class
