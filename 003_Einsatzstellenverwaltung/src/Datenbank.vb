@@ -65,6 +65,8 @@ Public Class Datenbank
     ''' rerun this method, so all three connections follow the new path.
     ''' </summary>
     Public Sub initialisieren()
+        ' Once per instance: a handler added again on every raise doubled at each path change.
+        RemoveHandler Funkruf.update_DB_Pfad, AddressOf initialisieren
         AddHandler Funkruf.update_DB_Pfad, AddressOf initialisieren
         con.Close()
         con.ConnectionString = Funkruf.con_text
