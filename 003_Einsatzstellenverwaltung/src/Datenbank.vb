@@ -65,7 +65,7 @@ Public Class Datenbank
     ''' rerun this method, so all three connections follow the new path.
     ''' </summary>
     Public Sub initialisieren()
-        ' Once per instance: a handler added again on every raise doubled at each path change.
+        ' Runs again as that handler: without the removal each path change doubled the handlers.
         RemoveHandler Funkruf.update_DB_Pfad, AddressOf initialisieren
         AddHandler Funkruf.update_DB_Pfad, AddressOf initialisieren
         con.Close()
