@@ -971,4 +971,39 @@ Public Class PersonenTests
         Loop
         Assert.Equal(Ordner, File.ReadAllText(Path.Combine(Ordner, "gestartet")).Trim())
     End Sub
+
+    ''' <summary>
+    ''' PPL-37/56: street and town completed from the street directory on Enter; the postcode found
+    ''' by the geocoder (the web stand-in, started here) for patients and affected persons; without
+    ''' street the lookup asks for it.
+    ''' </summary>
+    <Fact>
+    Public Sub Adressen_nachschlagen()
+        Wert("insert into Straßenverzeichnis (Straße, Stadt, Ortsteil) values ('Bahnhofstraße', 'Musterstadt', '')")
+        Dim Dienst As Process = Process.Start(New ProcessStartInfo("mono", """" & Path.GetFullPath(Path.Combine(Application.StartupPath, "..", "..", "..", "bin", "Webdienste.exe")) & """ 18615 Schlüssel") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        Try
+            Assert.StartsWith("Webdienste bereit", Dienst.StandardOutput.ReadLine())
+            For Each Einstellung In {"internet=True", "Internet_Host=127.0.0.1", "Server_Host=127.0.0.1", "URL_Geocoding=http://127.0.0.1:18615/maps/api/geocode/xml?address="}
+                XML_Verarbeitung.XML_Speichern(Einstellung.Split("="c)(0), Einstellung.Substring(Einstellung.IndexOf("="c) + 1))
+            Next
+            Dim P = Zwei_Patienten()
+            Patient_öffnen(P, 0)
+            P.PatStrTB.Text = "Bahnh"
+            Taste(P, "PatOrtTB_KeyDown", P.PatStrTB)
+            Assert.Equal("Bahnhofstraße Musterstadt", P.PatStrTB.Text & " " & P.PatOrtTB.Text)
+            P.PatStrTB.Text = "Bahnhofstraße 5"
+            Taste(P, "PatPLZMTB_KeyDown", P.PatPLZMTB)
+            Assert.Equal("12345", P.PatPLZMTB.Text)
+            Dim B = Zwei_Betroffene()
+            Betroffenen_öffnen(B, 0)
+            B.PatOrtTB.Text = "Beispieldorf"
+            Taste(B, "PatPLZMTB_KeyDown", B.PatPLZMTB)
+            Assert.Equal("Straße / Ort eingeben", Hinweis())
+            B.PatStrTB.Text = "Dorfstraße 3"
+            Taste(B, "PatPLZMTB_KeyDown", B.PatPLZMTB)
+            Assert.Equal("12346", B.PatPLZMTB.Text)
+        Finally
+            Dienst.Kill()
+        End Try
+    End Sub
 End Class
