@@ -66,7 +66,7 @@ Public Class PersonenTests
     ''' <summary>
     ''' Runs a print and returns the text of the PDF that CUPS-PDF makes of it: the new file in
     ''' ~/PDF whose text holds Merkmal (other tests may print at the same time). CUPS works on its
-    ''' own; the wait for its file ends after 20 s.
+    ''' own; the wait for its complete file ends after 20 s.
     ''' </summary>
     Private Shared Function Gedruckt(Drucken As Action, Merkmal As String) As String
         Dim Ordner As String = Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF")
@@ -74,7 +74,7 @@ Public Class PersonenTests
         Drucken()
         Dim Ende As Date = Date.Now.AddSeconds(20)
         Do While Date.Now < Ende
-            For Each Datei In Directory.GetFiles(Ordner, "*.pdf").Where(Function(d) Not Vorher.Contains(d))
+            For Each Datei In Directory.GetFiles(Ordner, "*.pdf").Where(Function(d) Not Vorher.Contains(d) AndAlso Fertig(d))
                 Dim Text As String = PdfText(Datei)
                 If Text.Contains(Merkmal) Then
                     PDF = Datei
@@ -95,13 +95,22 @@ Public Class PersonenTests
     ''' </summary>
     Private Sub Gedruckten_Barcode_scannen(x1 As Single, x2 As Single, y As Single)
         Const dpi As Integer = 300
-        Dim Bild As String = Path.Combine(Path.GetTempPath(), "PersonenTests")
-        Process.Start("pdftoppm", "-r " & dpi & " -f 1 -l 1 -png -singlefile """ & PDF & """ """ & Bild & """").WaitForExit()
+        Dim Bild As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString())
+        Dim Umwandlung As Process = Process.Start("pdftoppm", "-r " & dpi & " -f 1 -l 1 -png -singlefile """ & PDF & """ """ & Bild & """")
+        Umwandlung.WaitForExit()
+        Assert.Equal(0, Umwandlung.ExitCode)
         Using Seite As New Bitmap(Bild & ".png")
             Dim Streifen As Bitmap = Seite.Clone(New Rectangle(CInt(x1 * dpi), CInt(y * dpi) - 2, CInt((x2 - x1) * dpi), 5), Seite.PixelFormat)
             Scanner(GetType(ClientTests).GetMethod("Scannen", BindingFlags.NonPublic Or BindingFlags.Static).Invoke(Nothing, {Streifen}))
         End Using
+        File.Delete(Bild & ".png")
     End Sub
+
+    ''' <summary>A PDF that CUPS-PDF has finished writing: it ends with %%EOF.</summary>
+    Private Shared Function Fertig(Datei As String) As Boolean
+        Dim Inhalt As Byte() = File.ReadAllBytes(Datei)
+        Return System.Text.Encoding.ASCII.GetString(Inhalt, Math.Max(0, Inhalt.Length - 32), Math.Min(32, Inhalt.Length)).Contains("%%EOF")
+    End Function
 
     Private Shared Function PdfText(Datei As String) As String
         Dim p As Process = Process.Start(New ProcessStartInfo("pdftotext", "-layout -enc UTF-8 """ & Datei & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True, .StandardOutputEncoding = System.Text.Encoding.UTF8})
