@@ -106,6 +106,7 @@ Public Class ServerTests
     Friend Shared Sub Server_beenden(server As Process)
         server.Kill()
         server.WaitForExit()
+        server.Dispose()
     End Sub
 
     ''' <summary>Lets the windows work until the condition holds (at most the given seconds).</summary>
