@@ -66,6 +66,10 @@ Partial Public Class Einsatzübersicht
             table.Locale = System.Globalization.CultureInfo.InvariantCulture
             dataAdapter_FZ.Fill(table)
             BindingSource_Fahrzeuge.DataSource = table
+            ' Mono's DataGridView makes no columns when the data source of its BindingSource
+            ' changes: it is bound to the BindingSource anew.
+            DGV_Fahrzeuge.DataSource = Nothing
+            DGV_Fahrzeuge.DataSource = BindingSource_Fahrzeuge
 
             ' Resize the master DataGridView columns to fit the newly loaded Data.
             DGV_Fahrzeuge.AutoResizeColumns(
@@ -204,7 +208,9 @@ Partial Public Class Einsatzübersicht
         AddHandler Status_ändern.Fahrzeuge_geändert, AddressOf progressChange
         AddHandler Status_ändern.progress_changed, AddressOf Funkruf.progressChange
 
-        thread.Start()
+        ' Mono's WinForms breaks (GLib list corruption, aborts) when a second thread shows the dialogs of the
+        ' status change (incident choice, questions): the change runs on this thread.
+        Status_ändern.status_ändern()
         karte.Status_changed = True
     End Sub
     Private Delegate Sub setProgressCallback(Fahrzeuge As String)

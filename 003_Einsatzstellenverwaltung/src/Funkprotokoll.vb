@@ -38,6 +38,16 @@ Public Class Funkprotokoll
         Fahrzeuge_laden()
     End Sub
     ''' <summary>
+    ''' A closed tab leaves Funkruf's events, as the other modules do: its disposed grid would throw on the next
+    ''' update and stop the tab opened after it from being updated.
+    ''' </summary>
+    Private Sub Funkprotokoll_Disposed(sender As Object, e As EventArgs) Handles Me.Disposed
+        RemoveHandler Funkruf.Update_Event_Funkprotokoll, AddressOf funkprotokoll_auslesen
+        RemoveHandler Funkruf.Update_Fahrzeug, AddressOf Fahrzeuge_laden
+        RemoveHandler Funkruf.Update_Sanitätswachdienst, AddressOf Fahrzeuge_laden
+        RemoveHandler Funkruf.update_DB_Pfad, AddressOf db_connection
+    End Sub
+    ''' <summary>
     ''' ConnectionString can only be set while con is closed.
     ''' </summary>
     Private Sub db_connection()
@@ -610,7 +620,8 @@ Public Class Funkprotokoll
                 Dim Datum As String = ""
                 Dim tage As String = ""
 
-                For Each row As DataGridViewRow In Meldungen_DGV.Rows
+                ' Mono's row collection refuses to go on after the day rows were inserted: the rows are walked as a list.
+                For Each row As DataGridViewRow In Meldungen_DGV.Rows.Cast(Of DataGridViewRow).ToList()
 
                     ' In VB a string equals Nothing when it is empty, so colouring needs farbig
                     ' and a non-empty ELFZ. Later checks overwrite BackColor: a message to the

@@ -68,7 +68,9 @@ Partial Public Class Funkruf
             Select Case Argument.ToLower
                 Case "-uninstall"
                     datenbankPWändern(Nothing, True, "AB-EL")
+                    RemoveHandler FormClosing, AddressOf Form_FormClosing
                     Application.Exit()
+                    Exit Sub
                 Case "-admin"
                     Dim K As New Anmelden("Konfigurator", 0) : K.ShowDialog()
                     Adminfenster = K.Result() = "Konfigurator"
@@ -96,7 +98,7 @@ Partial Public Class Funkruf
         End If
 
         'Menü laden
-        If XML_Verarbeitung.XML_lesen("örtlich", False) Then
+        If XML_Verarbeitung.XML_lesen("StadtaktCB", False) Then
             NurStadtToolStripMenuItem.Checked = True
         Else
             NurStadtToolStripMenuItem.Checked = False
@@ -108,7 +110,7 @@ Partial Public Class Funkruf
 
             NurStadtToolStripMenuItem.Enabled = False
         Else
-            NurStadtToolStripMenuItem.Enabled = XML_Verarbeitung.XML_lesen("örtlich", False)
+            NurStadtToolStripMenuItem.Enabled = XML_Verarbeitung.XML_lesen("StadtaktCB", False)
             Me.örtlich = XML_Verarbeitung.XML_lesen("StadtaktCB", False)
             NurStadtToolStripMenuItem.Visible = True
             NurStadtToolStripMenuItem.Text = "Nur Fahrzeuge aus " & XML_Verarbeitung.XML_lesen("Stadt", False) & " anzeigen"
