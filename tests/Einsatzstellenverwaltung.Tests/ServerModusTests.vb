@@ -265,7 +265,7 @@ Public Class ServerModusTests
         Private ReadOnly Lesen As StreamReader, Schreiben As StreamWriter
 
         Public Sub New(Name As String)
-            Dim c = ServerTests.Verbinden(Name)
+            Dim c = ServerTests.Station_verbinden(Name)
             Lesen = New StreamReader(c.GetStream())
             Schreiben = New StreamWriter(c.GetStream()) With {.AutoFlush = True}
         End Sub

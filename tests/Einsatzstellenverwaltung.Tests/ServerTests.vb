@@ -12,7 +12,7 @@ Public Class ServerTests
     Public Sub Server_startet_und_verteilt_eine_Zeile_an_alle_Stationen()
         Dim server = Server_starten()
         Try
-            Dim a = Verbinden("Station_A"), b = Verbinden("Station_B")
+            Dim a = Station_verbinden("Station_A"), b = Station_verbinden("Station_B")
             Dim ra As New StreamReader(a.GetStream()), rb As New StreamReader(b.GetStream())
             Dim wa As New StreamWriter(a.GetStream()) With {.AutoFlush = True}
             ' B is on the server once its user list names it.
@@ -38,7 +38,7 @@ Public Class ServerTests
     Public Sub Serverfenster_Tray_Kopieren_Changelog_Log_und_Beenden()
         Dim S As Server = Serverfenster_öffnen()
         Try
-            Dim Station = Verbinden("Station_A")
+            Dim Station = Station_verbinden("Station_A")
             Dim Lesen As New StreamReader(Station.GetStream())
             Dim Zeile = Lesen.ReadLineAsync()
             Warten(Function() Zeile.IsCompleted, 20)
@@ -119,7 +119,7 @@ Public Class ServerTests
     End Sub
 
     ''' <summary>Connects as a station (first line = its name), retrying while the server starts.</summary>
-    Friend Shared Function Verbinden(name As String) As TcpClient
+    Friend Shared Function Station_verbinden(name As String) As TcpClient
         Dim ende = Date.Now.AddSeconds(60)
         Do
             Try
