@@ -254,7 +254,7 @@ Public Class Server
                 While True
                     buffer = New Byte(1024) {}
                     Dim bytesrec As Integer = client.Receive(buffer)
-                    data += Encoding.ASCII.GetString(buffer, 0, bytesrec)
+                    data += Encoding.UTF8.GetString(buffer, 0, bytesrec)
                     If data.IndexOf("<EOF>") > -1 Then
                         Exit While
                     End If
@@ -342,7 +342,7 @@ Public Class Server
 
 
 
-                Dim message As Byte() = Encoding.ASCII.GetBytes(sendback)
+                Dim message As Byte() = Encoding.UTF8.GetBytes(sendback)
                 client.Send(message)
                 client.Shutdown(SocketShutdown.Both)
                 client.Close()

@@ -111,14 +111,14 @@ Public Class Netzwerk
         sender.Connect(ipE)
 
         ' Example: get_Einsatz with Parameter "7" sends "get_Einsatz7<EOF>".
-        Dim msg As Byte() = System.Text.Encoding.ASCII.GetBytes(Data.ToString & Parameter & "<EOF>")
+        Dim msg As Byte() = System.Text.Encoding.UTF8.GetBytes(Data.ToString & Parameter & "<EOF>")
         Dim bytesSent As Integer = sender.Send(msg)
         ' A single Receive call into 1025 bytes, so a longer reply comes back cut short.
         Dim bytesRec As Integer = sender.Receive(bytes)
 
         sender.Shutdown(System.Net.Sockets.SocketShutdown.Both)
         sender.Close()
-        Return System.Text.Encoding.ASCII.GetString(bytes, 0, bytesRec)
+        Return System.Text.Encoding.UTF8.GetString(bytes, 0, bytesRec)
 
     End Function
 

@@ -17,8 +17,12 @@ Public Class ServerModusTests
     <Fact>
     Public Sub Client_findet_den_Server_und_übernimmt_Datenbank_und_Einsatz()
         Dim server = ServerTests.Server_starten()
+        ' The shared database (this station's own as well) in a folder with a German name.
+        Dim Geteilt = Path.Combine(Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "Einsätze")).FullName, "Einsatzstellenverwaltung.mdb")
+        File.Copy(Datenbankdatei, Geteilt, True)
         Try
-            XML_Verarbeitung.XML_Speichern("Pfadmb", Datenbankdatei)
+            XML_Verarbeitung.XML_Speichern("Pfadeb", Geteilt)
+            XML_Verarbeitung.XML_Speichern("Pfadmb", Geteilt)
             Dim Gefunden As String = Nothing, Gelb As Boolean
             Als_Mehrbenutzer_starten(Sub(s As Start)
                                          s.AnwendungsformCB.Text = "Anwender ( Client )"
@@ -35,8 +39,8 @@ Public Class ServerModusTests
             Dim H As Funkruf = Programm.Forms.Funkruf
             Assert.Equal("127.0.0.1", H.DB_IP)
             Assert.Contains("Anwendungsform: Anwender", H.Nutzermodus_icon.ToolTipText)
-            Assert.Contains("Data Source=" & Datenbankdatei & ";", Funkruf.con_text)
-            Assert.Equal(Datenbankdatei, Netzwerk.Server_sync("127.0.0.1", Netzwerk.Data.get_Database))
+            Assert.Contains("Data Source=" & Geteilt & ";", Funkruf.con_text)
+            Assert.Equal(Geteilt, Netzwerk.Server_sync("127.0.0.1", Netzwerk.Data.get_Database))
             Assert.Equal("AB-EL", XML_Verarbeitung.XML_DECode(Netzwerk.Server_sync("127.0.0.1", Netzwerk.Data.get_Password)))
             Assert.Equal("1", Netzwerk.Server_sync("127.0.0.1", Netzwerk.Data.get_Einsatz))
             Dim Station As New Station("Station_B (Funker)")
