@@ -465,10 +465,12 @@ Public Class Server
 
             Tray_icon.Visible = False
             client.Close()
-            tcpServer.Stop()
+            ' Each thread is aborted while it waits in Accept: Mono's runtime fails (aborts the
+            ' process) when the abort meets a thread that is throwing after its socket was closed.
             mainthread.Abort()
-            listener.Close()
+            tcpServer.Stop()
             conthread.Abort()
+            listener.Close()
             Application.Exit()
             Me.Close()
         End If
