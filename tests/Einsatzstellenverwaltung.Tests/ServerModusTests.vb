@@ -1,4 +1,3 @@
-Imports System.Net.Sockets
 Imports Einsatzstellenverwaltung
 Imports Programm = Einsatzstellenverwaltung.My.MyProject
 
@@ -69,7 +68,8 @@ Public Class ServerModusTests
             Assert.Equal("/u " & Funkruf.Dispo_Name & " (Leiter)§Station_B (Funker)§", Station.Zeile())
         Finally
             Programm.Forms.Funkruf.db_disconnect()
-            ' The server program that the client started (Mono names every such process "mono").
+            ' The server programs that the client started (Mono names their processes after itself, so the client
+            ' starts one more in set_benutzermodus), found by their command line.
             Dim exe = Path.Combine(Application.StartupPath, "Einsatzstellenverwaltung Server.exe")
             For Each p In Process.GetProcesses().Where(Function(x) File.Exists("/proc/" & x.Id & "/cmdline") AndAlso File.ReadAllText("/proc/" & x.Id & "/cmdline").Contains(exe))
                 ServerTests.Server_beenden(p)
