@@ -81,7 +81,7 @@ Partial Public Class Konfiguration
             cmd.CommandText = "update Funkruf set FMSkennung = ?, FMSAuswertung = ? where Funkruf = ?"
             cmd.Parameters.Clear()
             cmd.Parameters.AddWithValue("@FMSkennung", FMSKennung)
-            cmd.Parameters.AddWithValue("@FMSAuswertung", FMSKennung)
+            cmd.Parameters.AddWithValue("@FMSAuswertung", FMS_Auswerten_CB.Text)
             cmd.Parameters.AddWithValue("@Funkruf", Funkrufnametxt.Text)
             ' The affected row count is 0 when no row has this Funkruf name. In that case the
             ' input fields stay filled and no success message appears.

@@ -66,12 +66,12 @@ Partial Public Class Konfiguration
             End If
 
 
-            If Directory.Exists("zeichen\einheiten\" + verzeichnisOrganisation + "\") Then
+            If Directory.Exists(Application.StartupPath + "\zeichen\einheiten\" + verzeichnisOrganisation + "\") Then
 
                 ' "/" is replaced by "-" because type names may contain it and file names cannot;
                 ' the copy in TypHinzufügen_BTN_Click uses the same replacement so the file is
                 ' found again. Example: "HLF 20/16" searches "HLF 20-16.*" in all subfolders.
-                Dim Alleinheiten = Directory.GetFiles("zeichen\einheiten\" + verzeichnisOrganisation + "\", taktischeZeichen.Typ.ToString.Replace("/", "-") + ".*", SearchOption.AllDirectories)
+                Dim Alleinheiten = Directory.GetFiles(Application.StartupPath + "\zeichen\einheiten\" + verzeichnisOrganisation + "\", taktischeZeichen.Typ.ToString.Replace("/", "-") + ".*", SearchOption.AllDirectories)
 
 
                 Dim rgx As Predicate(Of String)
@@ -218,8 +218,8 @@ Partial Public Class Konfiguration
 
                     Dim Quelldatei As New IO.FileInfo(oFD.FileName)
 
-                    If Not Directory.Exists("zeichen\einheiten\" + verzeichnisOrganisation + "\" + TV_Takt_Zeichen.SelectedNode.FullPath + "\") Then
-                        Directory.CreateDirectory("zeichen\einheiten\" + verzeichnisOrganisation + "\" + TV_Takt_Zeichen.SelectedNode.FullPath + "\")
+                    If Not Directory.Exists(Application.StartupPath + "\zeichen\einheiten\" + verzeichnisOrganisation + "\" + TV_Takt_Zeichen.SelectedNode.FullPath + "\") Then
+                        Directory.CreateDirectory(Application.StartupPath + "\zeichen\einheiten\" + verzeichnisOrganisation + "\" + TV_Takt_Zeichen.SelectedNode.FullPath + "\")
                     End If
                     ' This skips copying when the chosen file already is the target, since
                     ' File.Copy onto the same file throws. An image with a different extension

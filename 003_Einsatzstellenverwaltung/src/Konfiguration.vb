@@ -26,11 +26,11 @@ Partial Public Class Konfiguration
 
     Dim verzeichnisOrganisation As String = ""
     ''' <summary>
-    ''' The relative path resolves against the process's current working directory, not necessarily
-    ''' the program folder. It is checked only once, when the form is created, so symbols installed
+    ''' In the program folder, as the rest of the symbol code. It is checked only once, when the
+    ''' form is created, so symbols installed
     ''' while the form is open are not detected.
     ''' </summary>
-    Dim verzeichnisWasserrettungVorhanden As Boolean = IO.Directory.Exists("zeichen\einheiten\Wasserrettung\")
+    Dim verzeichnisWasserrettungVorhanden As Boolean = IO.Directory.Exists(Application.StartupPath & "\zeichen\einheiten\Wasserrettung\")
 
     Dim DB_import_Pfad As String = ""
     Dim DB_export_Pfad As String = ""

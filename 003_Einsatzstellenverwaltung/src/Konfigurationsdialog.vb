@@ -24,9 +24,7 @@ Partial Public Class Konfiguration
                         Info.Show()
                         Exit Sub
                     Else
-                        ' A relative path, resolved against the process's current directory, not
-                        ' Application.StartupPath.
-                        Directory.Delete("Rettungskarten", True)
+                        Directory.Delete(Application.StartupPath & "\Rettungskarten", True)
                     End If
                 Else
                     Exit Sub
@@ -56,9 +54,7 @@ Partial Public Class Konfiguration
                         Info.Show()
                         Exit Sub
                     Else
-                        ' A relative path, resolved against the process's current directory, not
-                        ' Application.StartupPath.
-                        Directory.Delete("Zeichen", True)
+                        Directory.Delete(Application.StartupPath & "\Zeichen", True)
                     End If
                 Else
                     Exit Sub
@@ -567,9 +563,7 @@ Partial Public Class Konfiguration
             openfile.Title = "Durchsage Funkstille wählen"
             openfile.Filter = "Wavedateien (*.wav)|*.wav"
             openfile.FilterIndex = 1
-            ' RestoreDirectory puts the process's current directory back after the dialog. The
-            ' relative paths passed to Directory.Delete in the download handlers are resolved
-            ' against that directory.
+            ' RestoreDirectory puts the process's current directory back after the dialog.
             openfile.RestoreDirectory = True
 
             If openfile.ShowDialog() = Windows.Forms.DialogResult.OK Then

@@ -253,10 +253,11 @@ Public Class KonfigurationTests
     End Sub
 
     ''' <summary>
-    ''' CFG-14/17/18: "Speichern" refuses an empty Konfigurator password (marked until one is
-    ''' typed); then the passwords, the default status colours and the MANV stages are saved and
-    ''' read where the program uses them: the role login, the vehicles' colours, the MANV level in
-    ''' the status bar, and the print and module menus of the main window.
+    ''' CFG-14/17/18/19: "Speichern" refuses an empty Konfigurator password (marked until one is
+    ''' typed); then the passwords, the default status colours, the MANV stages and the printer
+    ''' choice are saved and read where the program uses them: the role login, the vehicles'
+    ''' colours, the MANV level in the status bar, the print dialog before printing, and the
+    ''' print and module menus of the main window.
     ''' </summary>
     <Fact>
     Public Sub Speichern_und_wieder_lesen()
@@ -279,6 +280,7 @@ Public Class KonfigurationTests
         Assert.Equal("24", K.Stufe2zweiterWert.Text)
         Drücken(K.Statusfarben_Standardeinstellungen_wiederherstellen_BTN)
         K.Statusdrucken_CB.Checked = True
+        K.manuellDruckerRB.Checked = True
         K.Hunde_CB.Checked = True
         K.speichern_BTN.PerformClick()
         Assert.Equal(Color.Red.ToArgb, Fahrzeuge.get_farbe("0").ToArgb)
@@ -287,6 +289,13 @@ Public Class KonfigurationTests
         Assert.True(H.Drucken_FuPro_StatusToolStripMenuItem.Checked)
         Assert.True(H.Hunde_TSMI.Available)
         Assert.False(H.TaucherToolStripMenuItem.Available)
+        Dim Druckwahl As String = Nothing
+        Antwort = Sub(f)
+                      Druckwahl = f.GetType().GetField("owner", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f).GetType().Name
+                      f.Close()
+                  End Sub
+        Call New mehrfachverwendet().drucker(New Printing.PrintDocument)
+        Assert.Equal("PrintDialog", Druckwahl)
         Antwort = Anmeldung("Geheim2")
         Dim Einsatzleitung As New Anmelden(Nothing, 0)
         Einsatzleitung.ShowDialog()
@@ -323,6 +332,124 @@ Public Class KonfigurationTests
     End Sub
 
     ''' <summary>
+    ''' CFG-20: the FMS tab gives a vehicle its FMS code and evaluation (a code another vehicle
+    ''' has is refused); the status decoder finds the vehicle by it. The FMS32 link, after the
+    ''' legal notice, is saved with the other computer's address and port.
+    ''' </summary>
+    <Fact>
+    Public Sub FMS_Kennung_und_Schnittstelle()
+        Vorbereiten()
+        Wert("INSERT INTO Funkruf (Funkruf, BOS) VALUES ('Florian 1', 'Feuerwehr')")
+        Wert("INSERT INTO Funkruf (Funkruf, BOS, FMSkennung, FMSAuswertung) VALUES ('Florian 2', 'Feuerwehr', '61234567', 'nein')")
+        Einsatz_anlegen()
+        Variable.Einsatz_aktuell = "1"
+        Eingerichtet()
+        Dim K As Konfiguration = Öffnen()
+        K.TabControlKonfig.SelectedTab = K.FMS
+        K.FMS32ProverwendenCB.Checked = True
+        K.fremderPC_RB.Checked = True
+        K.FMS_IP_TXT.Text = "192.168.1.20"
+        K.FMS_Port_TXT.Text = "9300"
+        K.FMSLV.Items.Cast(Of ListViewItem).Single(Function(i) i.Text = "Florian 1").Selected = True
+        Assert.Equal("Florian 1", K.Funkrufnametxt.Text)
+        Dim Kennung = Sub(Stellen As Integer())
+                          For Each Feld In {K.BOSKennungCB, K.LandeskennungCB, K.Ortskennung1CB, K.Ortskennung2CB, K.Fahrzeugkennung1CB, K.Fahrzeugkennung2CB, K.Fahrzeugkennung3CB, K.Fahrzeugkennung4CB}.Zip(Stellen, Function(c, i) (c, i))
+                              Feld.c.SelectedIndex = Feld.i
+                          Next
+                          Drücken(K.übernehmenBTN)
+                      End Sub
+        Kennung({6, 1, 2, 3, 4, 5, 6, 7})
+        Assert.True(IsDBNull(Wert("SELECT FMSkennung FROM Funkruf WHERE Funkruf = 'Florian 1'")))
+        K.FMS_Auswerten_CB.Text = "ja"
+        Kennung({6, 1, 2, 3, 4, 5, 6, 10})
+        Assert.Equal("6123456A|ja", Wert("SELECT FMSkennung || '|' || FMSAuswertung FROM Funkruf WHERE Funkruf = 'Florian 1'"))
+        Assert.Equal("Florian 1", Programm.Forms.Funkruf.KennungFunkruf("6123456A"))
+        K.speichern_BTN.PerformClick()
+        Assert.Equal({"True", "False", "192.168.1.20", "9300"}, {"FMS32", "eigenerComp", "ip", "Port"}.Select(Function(s) XML_Verarbeitung.XML_lesen(s).ToString))
+        Assert.Empty(Ausnahmen)
+    End Sub
+
+    ''' <summary>
+    ''' CFG-21: a hydrant without position and diameter is refused; its position then comes from
+    ''' the map while the tab waits for it; it is saved, changed, counted by type and deleted.
+    ''' </summary>
+    <Fact>
+    Public Sub Hydranten_anlegen_ändern_löschen()
+        Vorbereiten()
+        Dim K As Konfiguration = Öffnen()
+        K.TabControlKonfig.SelectedTab = K.Hydrantenübersicht
+        K.Hydranten_neu_TSMI.PerformClick()
+        K.Hydrant_Typ_CB.SelectedItem = "Überflurhydrant"
+        Drücken(K.Hydrantenübersicht_VAR_BTN)
+        Assert.Equal(0L, Wert("SELECT COUNT(*) FROM Hydranten"))
+        K.Hydranten_AufKoordinateWartenToolStripMenuItem.PerformClick()
+        Programm.Forms.Funkruf.set_koordinate("52,52000", "13,40500")
+        K.Hydrant_Durchmesser_CB.SelectedItem = "DN 100"
+        K.Hydrant_Bemerkung_TXT.Text = "vor dem Rathaus"
+        Drücken(K.Hydrantenübersicht_VAR_BTN)
+        Assert.Equal("52,52000|13,40500|Überflurhydrant|DN 100|vor dem Rathaus", Wert("SELECT lat || '|' || lng || '|' || Typ || '|' || Durchmesser || '|' || Beschreibung FROM Hydranten"))
+        K.Hydranten_DGV.Rows(0).Selected = True
+        K.Hydranten_ändern_TSMI.PerformClick()
+        K.Hydrant_Durchmesser_CB.SelectedItem = "DN 150"
+        Drücken(K.Hydrantenübersicht_VAR_BTN)
+        Assert.Equal("DN 150", Wert("SELECT Durchmesser FROM Hydranten"))
+        Assert.Equal("Überflurhydrant=1", String.Join(",", K.Statistik_Hydranten_DGV.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells(0).Value & "=" & r.Cells(1).Value)))
+        K.Hydranten_DGV.Rows(0).Selected = True
+        K.Hydranten_löschen_TSMI.PerformClick()
+        Assert.Equal(0L, Wert("SELECT COUNT(*) FROM Hydranten"))
+        Assert.Empty(Ausnahmen)
+    End Sub
+
+    ''' <summary>
+    ''' CFG-22: the map tab lists the incident's vehicle types; a chosen image becomes the symbol
+    ''' of a type in the chosen folder; the start point and map style are saved and the map starts
+    ''' there with that style.
+    ''' </summary>
+    <Fact>
+    Public Sub Lagekarte_Zeichen_und_Startpunkt()
+        Vorbereiten()
+        Einsatz_anlegen()
+        Variable.Einsatz_aktuell = "1"
+        Wert("INSERT INTO [1_Fahrzeuge] (Funkruf, Typ, BOS) VALUES ('Florian 1', 'HLF 20/16', 'Feuerwehr'), ('Heros 1', 'GKW', 'THW')")
+        Dim Zeichen As String = Path.Combine(Application.StartupPath, "zeichen")
+        ' Not beside the program: Mono's file dialog can hang making thumbnails of the images it lists.
+        Dim Bild As String = Path.Combine(Zeichen, "HLF.png")
+        Directory.CreateDirectory(Path.Combine(Zeichen, "einheiten", "Feuerwehr", "Fahrzeuge"))
+        Try
+            Using b As New Bitmap(16, 16), g As Graphics = Graphics.FromImage(b)
+                g.Clear(Color.Red)
+                b.Save(Bild, Imaging.ImageFormat.Png)
+            End Using
+            Eingerichtet()
+            Dim K As Konfiguration = Öffnen()
+            K.TabControlKonfig.SelectedTab = K.Lagekarte
+            Assert.Equal({"GKW", "HLF 20/16"}, K.Lagekarte_LV.Items.Cast(Of ListViewItem).Select(Function(i) i.Text).OrderBy(Function(t) t))
+            K.Lagekarte_LV.Items.Cast(Of ListViewItem).Single(Function(i) i.Text = "HLF 20/16").Selected = True
+            K.TV_Takt_Zeichen.SelectedNode = K.TV_Takt_Zeichen.Nodes(0)
+            Antwort = Sub(f) Datei_wählen(f, Bild)
+            Drücken(K.Lagekarte_Datei_wählen_BTN)
+            Assert.True(File.Exists(Path.Combine(Zeichen, "einheiten", "Feuerwehr", "Fahrzeuge", "HLF 20-16.png")))
+            Dim Eintrag As ListViewItem = K.Lagekarte_LV.Items.Cast(Of ListViewItem).Single(Function(i) i.Text = "HLF 20/16")
+            Assert.Equal(Color.Red.ToArgb, CType(K.Fahrzeugtypen_IL.Images(Eintrag.ImageIndex), Bitmap).GetPixel(8, 8).ToArgb)
+            K.Lagekarte_Lat_TXT.Text = "52,1"
+            K.Lagekarte_Lng_TXT.Text = "8,2"
+            K.Lagekarte_Kartenmaterial_CB.SelectedItem = "OpenTopoMap"
+            K.speichern_BTN.PerformClick()
+            Using Fenster As New Form, Karte As New karte
+                Fenster.Controls.Add(Karte)
+                Fenster.Show()
+                Karte.GoHome()
+                Assert.Equal("OpenTopoMap", Karte.cboMapStyle.Text)
+                Assert.Equal(52.1, Karte.Lagekarte_map.Position.Lat, 6)
+                Assert.Equal(8.2, Karte.Lagekarte_map.Position.Lng, 6)
+            End Using
+            Assert.Empty(Ausnahmen)
+        Finally
+            Directory.Delete(Zeichen, True)
+        End Try
+    End Sub
+
+    ''' <summary>
     ''' What the start leaves behind (Funkruf.5.vb:24-86): the settings file, the database at
     ''' Pfadeb and Pfad, connected and brought up to date.
     ''' </summary>
@@ -334,6 +461,13 @@ Public Class KonfigurationTests
         XML_Verarbeitung.XML_Speichern("Pfad", Datenbankdatei)
         Verbinden()
         Call New Datenbank().DB_Update()
+    End Sub
+
+    ''' <summary>What an earlier save leaves and the next one checks for: the role passwords and the MANV stages.</summary>
+    Private Shared Sub Eingerichtet()
+        For Each Eintrag In {"KonfigurationPW=Konfigurator", "EinsatzleitungPW=Einsatzleitung", "Manv1=1", "Manv2=10", "Manv3=25", "Manv4=50"}
+            XML_Verarbeitung.XML_Speichern(Eintrag.Split("="c)(0), Eintrag.Split("="c)(1))
+        Next
     End Sub
 
     ''' <summary>
