@@ -450,6 +450,89 @@ Public Class KonfigurationTests
     End Sub
 
     ''' <summary>
+    ''' CFG-29/30/31/32/35/36/37/42/34: each master-data tab as a user keeps it: "A" and "B" added
+    ''' through "Neu", a second "A" refused, "B" changed to "C", "A" deleted; all diagnoses deleted
+    ''' behind the Konfigurator's password; the admin log lists what was logged, newest first and
+    ''' coloured, and is emptied behind the password, which is logged in turn.
+    ''' </summary>
+    <Fact>
+    Public Sub Stammdaten_pflegen()
+        Vorbereiten()
+        Dim K As Konfiguration = Öffnen()
+        Dim Pflegen = Sub(Seite As TabPage, Neu As ToolStripItem, Ändern As ToolStripItem, Löschen As ToolStripItem, Knopf As Button, Liste As DataGridView, Eintragen As Action(Of String))
+                          K.TabControlKonfig.SelectedTab = Seite
+                          Dim Wählen = Sub(Name As String)
+                                           Liste.ClearSelection()
+                                           Liste.Rows.Cast(Of DataGridViewRow).Single(Function(r) r.Cells(1).Value.ToString = Name).Selected = True
+                                       End Sub
+                          For Each Name In {"A", "B", "A"}
+                              Neu.PerformClick()
+                              Eintragen(Name)
+                              Knopf.PerformClick()
+                          Next
+                          Wählen("B")
+                          Ändern.PerformClick()
+                          Eintragen("C")
+                          Knopf.PerformClick()
+                          Wählen("A")
+                          Löschen.PerformClick()
+                      End Sub
+        Pflegen(K.Helfer, K.Helfer_Neu_ToolStripMenuItem, K.Helfer_Ändern_ToolStripMenuItem4, K.Helfer_Löschen_ToolStripMenuItem5, K.Helfer_var_BTN, K.Helfer_DGV,
+                Sub(n)
+                    K.Helfer_Name_CB.Text = n
+                    K.Helfer_Funktion_CB.Text = "Sanitäter"
+                    K.Helfer_Organisation_CB.Text = "DLRG"
+                End Sub)
+        Pflegen(K.Hunde, K.Hunde_Neu_TSMI, K.Hunde_Ändern_TSMI, K.Hunde_Löschen_TSMI, K.Hunde_var_BTN, K.Hunde_DGV,
+                Sub(n)
+                    K.Hund_Teamname_TXT.Text = n
+                    K.Hund_Hundename_TXT.Text = "Rex"
+                    K.Hund_Hundeführer_CB.Text = "C"
+                End Sub)
+        Pflegen(K.Funktionen, K.Funktion_Neu_TSM, K.Funktion_Ändern_TSM, K.Funktion_löschen_TSM, K.Funktion_var_BTN, K.Funktion_DGV, Sub(n) K.Funktion_CB.Text = n)
+        Pflegen(K.Verbrauch, K.Verbrauch_Neu_TSM, K.Verbrauch_Ändern_TSM, K.Verbrauch_Löschen_TSM, K.Verbrauch_var_BTN, K.Verbrauch_DGV,
+                Sub(n)
+                    K.Verbrauch_CB.Text = n
+                    K.Verbrauch_Einheit_CB.Text = "Stück"
+                    K.Verbrauch_Betroffene_CB.Checked = True
+                End Sub)
+        Pflegen(K.Straßenverzeichnis_TC, K.Straßenverzeichnis_Neu_Menü, K.Straßenverzeichnis_Ändern_Menü, K.Straßenverzeichnis_Löschen_Menü, K.Straße_var_BTN, K.Straßenverzeichnis_DGV,
+                Sub(n)
+                    K.Straße_CB.Text = n
+                    K.Ortsteil_CB.Text = "Mitte"
+                    K.Ort_CB.Text = "Musterstadt"
+                End Sub)
+        Pflegen(K.Typ_Besatzungen, K.Besatzung_Neu_STMI, K.Besatzung_Ändern_TSMI, K.Besatzung_Löschen_STMI, K.Besatzung_Var_BTN, K.Besatzung_DGV,
+                Sub(n)
+                    K.Besatzung_Typ_cb.Text = n
+                    K.Besatzung1_MB.Text = "1"
+                    K.Besatzung4_MB.Text = "9"
+                End Sub)
+        Pflegen(K.Arbeitsdiagnosen, K.Arbeitsdiagnosen_NEU_TSM, K.Arbeitsdiagnosen_Ändern_TSM, K.Arbeitsdiagnosen_Löschen_TSM, K.Arbeitsdiagnosen_var_BTN, K.Arbeitsdiagnosen_DGV, Sub(n) K.Arbeitsdiagnose_CB.Text = n)
+        Pflegen(K.Stichworte, K.NeuToolStripMenuItem, K.ÄndernToolStripMenuItem, K.LöschenToolStripMenuItem, K.Alarmstichworte_variabel_BTN, K.Alarmstichworte_DGV, Sub(n) K.Alarmstichworte_CB.Text = n)
+        For Each Tabelle In {"Helfer|Name", "Hunde|Teamname", "Funktion|Funktion", "Verbrauch|Name", "Straßenverzeichnis|Straße", "BesatzungTyp|Typ", "Arbeitsdiagnosen|Diagnose", "Alarmstichworte|Alarmstichwort"}
+            Assert.Equal(Tabelle & "=C", Tabelle & "=" & Wert("SELECT group_concat(" & Tabelle.Split("|"c)(1) & ") FROM " & Tabelle.Split("|"c)(0)).ToString)
+        Next
+        Assert.Equal("Sanitäter|DLRG", Wert("SELECT Funktion || '|' || Organisation FROM Helfer"))
+        Assert.Equal(-1L, Wert("SELECT Betroffene FROM Verbrauch"))
+        Assert.Equal("Mitte|Musterstadt", Wert("SELECT Ortsteil || '|' || Stadt FROM Straßenverzeichnis"))
+        Assert.Equal("1|9", Wert("SELECT Staerke1 || '|' || Staerke4 FROM BesatzungTyp"))
+        Antwort = Anmeldung("Konfigurator")
+        K.Arbeitsdiagnosen_ALLE_Löschen_TSM.PerformClick()
+        Assert.Equal(0L, Wert("SELECT COUNT(*) FROM Arbeitsdiagnosen"))
+        Log.Adminlog("Test", "Florian 1 hinzugefügt")
+        Log.Adminlog("Test", "Florian 1 gelöscht")
+        K.TabControlKonfig.SelectedTab = K.Adminlog
+        ' Below them the upgrade chain's own entry.
+        Assert.Equal({"Florian 1 gelöscht", "Florian 1 hinzugefügt", "Alle Einsätze gelöscht."}, K.Adminlog_DGV.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells(3).Value.ToString))
+        Assert.Equal(Color.Red, K.Adminlog_DGV.Rows(0).Cells(3).Style.BackColor)
+        Drücken(K.Adminlog_allelöschen_BTN)
+        Assert.Equal("Adminlog  3  Einträge gelöscht.", Wert("SELECT group_concat(Info) FROM Adminlog"))
+        Assert.Equal("1", K.Adminlog_zahl_LBL.Text)
+        Assert.Empty(Ausnahmen)
+    End Sub
+
+    ''' <summary>
     ''' What the start leaves behind (Funkruf.5.vb:24-86): the settings file, the database at
     ''' Pfadeb and Pfad, connected and brought up to date.
     ''' </summary>
