@@ -65,8 +65,9 @@ Public Class Datenbank
     ''' rerun this method, so all three connections follow the new path.
     ''' </summary>
     Public Sub initialisieren()
-        ' Hooked once: adding it again on every rerun doubled the handlers with each path change.
-        If Not init Then AddHandler Funkruf.update_DB_Pfad, AddressOf initialisieren
+        ' Runs again as that handler: without the removal each path change doubled the handlers.
+        RemoveHandler Funkruf.update_DB_Pfad, AddressOf initialisieren
+        AddHandler Funkruf.update_DB_Pfad, AddressOf initialisieren
         con.Close()
         con.ConnectionString = Funkruf.con_text
         cmd.Connection = con

@@ -68,7 +68,9 @@ Partial Public Class Funkruf
             Select Case Argument.ToLower
                 Case "-uninstall"
                     datenbankPWändern(Nothing, True, "AB-EL")
+                    RemoveHandler FormClosing, AddressOf Form_FormClosing
                     Application.Exit()
+                    Exit Sub
                 Case "-admin"
                     Dim K As New Anmelden("Konfigurator", 0) : K.ShowDialog()
                     Adminfenster = K.Result() = "Konfigurator"
@@ -96,7 +98,7 @@ Partial Public Class Funkruf
         End If
 
         'Menü laden
-        If XML_Verarbeitung.XML_lesen("örtlich", False) Then
+        If XML_Verarbeitung.XML_lesen("StadtaktCB", False) Then
             NurStadtToolStripMenuItem.Checked = True
         Else
             NurStadtToolStripMenuItem.Checked = False
@@ -108,7 +110,7 @@ Partial Public Class Funkruf
 
             NurStadtToolStripMenuItem.Enabled = False
         Else
-            NurStadtToolStripMenuItem.Enabled = XML_Verarbeitung.XML_lesen("örtlich", False)
+            NurStadtToolStripMenuItem.Enabled = XML_Verarbeitung.XML_lesen("StadtaktCB", False)
             Me.örtlich = XML_Verarbeitung.XML_lesen("StadtaktCB", False)
             NurStadtToolStripMenuItem.Visible = True
             NurStadtToolStripMenuItem.Text = "Nur Fahrzeuge aus " & XML_Verarbeitung.XML_lesen("Stadt", False) & " anzeigen"
@@ -147,7 +149,8 @@ Partial Public Class Funkruf
                     ' Server anmachen!
                     If userinput(0) = "2" Then
                         If Process.GetProcessesByName("Einsatzstellenverwaltung Server").Count = 0 Then
-                            Process.Start(Application.StartupPath & "\Einsatzstellenverwaltung Server.exe")
+                            ' Mono finds the server's .exe.config (its binding redirects) only under a path with "/".
+                            Process.Start(IO.Path.Combine(Application.StartupPath, "Einsatzstellenverwaltung Server.exe"))
                             Thread.Sleep(5000)
                         End If
                     End If
@@ -446,10 +449,11 @@ Partial Public Class Funkruf
     Sub set_benutzermodus(_benutzermodus As benutzermodus, Optional IP As String = "127.0.0.1")
         Select Case _benutzermodus
             Case benutzermodus.Server
-
+                DB_IP = IP
                 If IO.File.Exists(Application.StartupPath & "\Einsatzstellenverwaltung Server.exe") Then
                     If Process.GetProcessesByName("Einsatzstellenverwaltung Server").Count = 0 Then
-                        Process.Start(Application.StartupPath & "\Einsatzstellenverwaltung Server.exe")
+                        ' Mono finds the server's .exe.config (its binding redirects) only under a path with "/".
+                        Process.Start(IO.Path.Combine(Application.StartupPath, "Einsatzstellenverwaltung Server.exe"))
                     End If
                     Nutzermodus_icon.Image = My.Resources.server
                     Nutzermodus_icon.ToolTipText = "Benutzersystem: Mehrbenutzer" & vbNewLine & "Anwendungsform: Server"
@@ -462,6 +466,7 @@ Partial Public Class Funkruf
                 End If
 
             Case benutzermodus.Client
+                DB_IP = IP
                 Nutzermodus_icon.Image = My.Resources.multi
                 Nutzermodus_icon.ToolTipText = "Benutzersystem: Mehrbenutzer" & vbNewLine & "Anwendungsform: Anwender"
                 DB_Connect(True)
