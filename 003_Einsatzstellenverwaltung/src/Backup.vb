@@ -69,15 +69,15 @@ Public Class Backup
         End If
 
 
-        ' The whole log is read and rewritten with the new entry appended. It lives in the current
-        ' working directory.
-        If IO.File.Exists(Environment.CurrentDirectory & "\Backuplog.log") Then
-            log_text = IO.File.ReadAllText(Environment.CurrentDirectory & "\Backuplog.log")
+        ' The whole log is read and rewritten with the new entry appended. It lives in the program
+        ' folder, where the configuration window opens and clears it.
+        If IO.File.Exists(Application.StartupPath & "\Backuplog.log") Then
+            log_text = IO.File.ReadAllText(Application.StartupPath & "\Backuplog.log")
             CCC = log_text & vbNewLine & Logeintrag & vbNewLine
         Else
             CCC = Logeintrag & vbNewLine
         End If
-        IO.File.WriteAllText(Environment.CurrentDirectory & "\Backuplog.log", CCC)
+        IO.File.WriteAllText(Application.StartupPath & "\Backuplog.log", CCC)
     End Sub
     Sub Einstellungen_Laden()
 

@@ -534,7 +534,7 @@ Partial Public Class Konfiguration
             info.Show()
         Else
             If MessageBox.Show("Möchten Sie den Einsatz " & vbNewLine & Einsatzliste_DGV.SelectedRows(0).Cells(1).Value.ToString & " " & Einsatzliste_DGV.SelectedRows(0).Cells(2).Value.ToString & vbNewLine & "öffnen?", "Einsatz " & Einsatzliste_DGV.SelectedRows(0).Cells(1).Value.ToString & " " & Einsatzliste_DGV.SelectedRows(0).Cells(2).Value.ToString & " öffnen?", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = Windows.Forms.DialogResult.Yes Then
-                Funkruf.einsatz_öffnen(Variable.Einsatz_aktuell)
+                Funkruf.einsatz_öffnen(Einsatzliste_DGV.SelectedRows(0).Cells(0).Value.ToString)
                 Me.Close()
             Else
             End If

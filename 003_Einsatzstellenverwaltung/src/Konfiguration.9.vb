@@ -2,8 +2,8 @@ Partial Public Class Konfiguration
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
-    ''' Any value other than "aktivieren" takes the else branch. That branch sets
-    ''' Einsatzkräfte_Registrierung_CB to checked and leaves Modulverwaltung_CB as it was.
+    ''' Any value other than "aktivieren" takes the else branch, which leaves Modulverwaltung_CB
+    ''' as it was.
     ''' </summary>
     Private Sub Module_freigeben_sperren(ByRef Status As String)
         If Status = "aktivieren" Then
@@ -28,7 +28,7 @@ Partial Public Class Konfiguration
             Fahrzeugübersicht_CB.Checked = False
             Funkprotokoll_CB.Checked = False
             Einsatzübersicht_CB.Checked = False
-            Einsatzkräfte_Registrierung_CB.Checked = True
+            Einsatzkräfte_Registrierung_CB.Checked = False
             Modul_verbrauch_CB.Checked = False
             Alarmierung_CB.Checked = False
             Durchsagen_CB.Checked = False

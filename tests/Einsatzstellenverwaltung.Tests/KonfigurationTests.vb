@@ -9,6 +9,21 @@ Imports Programm = Einsatzstellenverwaltung.My.MyProject
 ''' </summary>
 Public Class KonfigurationTests
     Inherits Umgebung
+    Implements IDisposable
+
+    ''' <summary>The main window is My.Forms' default instance and outlives the test: the gates set behind go back.</summary>
+    Private ReadOnly Demo As Boolean = Programm.Forms.Funkruf.Demo
+
+    Private Shadows Sub Dispose() Implements IDisposable.Dispose
+        With Programm.Forms.Funkruf
+            .Demo = Demo
+            .angemeldet = False
+            .Konfigurator = False
+            .gültige_Mitgliedschaft = False
+            .KonfigurationToolStripMenuItem.Visible = False
+        End With
+        MyBase.Dispose()
+    End Sub
 
     Private Shared ReadOnly Verbindung As String = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & Datenbankdatei & ";Persist Security Info=False;Jet OLEDB:Database Password="
 
@@ -529,6 +544,76 @@ Public Class KonfigurationTests
         Drücken(K.Adminlog_allelöschen_BTN)
         Assert.Equal("Adminlog  3  Einträge gelöscht.", Wert("SELECT group_concat(Info) FROM Adminlog"))
         Assert.Equal("1", K.Adminlog_zahl_LBL.Text)
+        Assert.Empty(Ausnahmen)
+    End Sub
+
+    ''' <summary>
+    ''' CFG-26: "Backup jetzt" without a chosen place is refused; in the program folder it copies
+    ''' the database into the day's folder, lists it, logs it in the backup log the tab opens, and
+    ''' deletes it again.
+    ''' </summary>
+    <Fact>
+    Public Sub Datenbank_sichern_anzeigen_löschen()
+        Vorbereiten()
+        Dim Ordner As String = Path.Combine(Application.StartupPath, "Backup")
+        Dim Protokoll As String = Path.Combine(Application.StartupPath, "Backuplog.log")
+        File.Delete(Protokoll)
+        If Directory.Exists(Ordner) Then Directory.Delete(Ordner, True)
+        Dim K As Konfiguration = Öffnen()
+        K.Backup_deaktiviert_RB.Checked = True
+        Drücken(K.Backupjetzt_BTN)
+        Assert.False(Directory.Exists(Ordner))
+        K.Local_RB.Checked = True
+        Drücken(K.Backupjetzt_BTN)
+        Dim Tag As String = Date.Now.ToString("dd.MM.yyyy")
+        Assert.Equal({Tag}, K.TreeView1.Nodes.Cast(Of TreeNode).Select(Function(n) n.Text))
+        Dim Sicherung As String = Directory.GetFiles(Path.Combine(Ordner, Tag)).Single()
+        Assert.Equal(File.ReadAllBytes(Datenbankdatei), File.ReadAllBytes(Sicherung))
+        Assert.Contains("Backup erfolgreich.", File.ReadAllText(Protokoll))
+        K.TreeView1.SelectedNode = K.TreeView1.Nodes(0)
+        K.Backup_übersicht_LV.Items(0).Selected = True
+        Assert.Equal(Path.GetFileNameWithoutExtension(Sicherung).Replace("Backup", "").Replace("_", ":"), K.Backup_übersicht_LV.Items(0).Text)
+        Drücken(K.Backup_löschen_BTN)
+        Assert.False(File.Exists(Sicherung))
+        Assert.Empty(Ausnahmen)
+    End Sub
+
+    ''' <summary>
+    ''' CFG-28/41: "alle deaktivieren" switches every module off; the multi-user server is refused
+    ''' without its database, then saved with it; the main window hides the modules, and the start
+    ''' dialog of a licensed program (the flag is set here) offers the saved user system.
+    ''' </summary>
+    <Fact>
+    Public Sub Benutzersystem_und_Module()
+        Vorbereiten()
+        Einsatz_anlegen()
+        Variable.Einsatz_aktuell = "1"
+        Eingerichtet()
+        Dim K As Konfiguration = Öffnen()
+        K.TabControlKonfig.SelectedTab = K.Menü
+        K.Modulverwaltung_CB.Checked = True
+        Drücken(K.Modul_alle_deaktivieren_BTN)
+        Assert.DoesNotContain(K.Modulverwaltung_GB.Controls.OfType(Of CheckBox), Function(c) c.Checked)
+        K.TabControlKonfig.SelectedTab = K.Benutzersystem
+        K.Benutersystem_CB.SelectedItem = "Mehrbenutzer"
+        K.Server_RB.Checked = True
+        K.Mehrbenutzer_Pfad_DB_RTB.Text = ""
+        K.speichern_BTN.PerformClick()
+        Assert.Null(XML_Verarbeitung.XML_lesen("benutzersystem"))
+        Antwort = Sub(f) Datei_wählen(f, Datenbankdatei)
+        Drücken(K.mehrbenutzer_DB_BTN)
+        K.IP_TXT.Text = "127.0.0.1"
+        K.speichern_BTN.PerformClick()
+        Dim H As Funkruf = Programm.Forms.Funkruf
+        Assert.False(H.EinsatzkräfteRegistrierungTSMI.Available Or H.Fahrzeugübersicht_TSMI.Available Or H.Hunde_TSMI.Available)
+        Assert.Equal(Datenbankdatei, XML_Verarbeitung.XML_lesen("Pfadmb"))
+        H.Demo = False
+        Using S As New Start
+            S.Show()
+            Assert.True(S.mehrbenutzersystemRB.Checked)
+            Assert.Equal("Server", S.AnwendungsformCB.Text)
+            Assert.Equal("127.0.0.1", S.IPAdressetxt.Text)
+        End Using
         Assert.Empty(Ausnahmen)
     End Sub
 
