@@ -653,7 +653,7 @@ Partial Public Class Konfiguration
     End Sub
 
     ''' <summary>
-    ''' Drops TargetTableName on con2 if it holds rows, then creates it again in TargetDBName from
+    ''' Drops TargetTableName on con2 if it is there, then creates it again in TargetDBName from
     ''' SourceTableName on con.
     ''' </summary>
     Public Function CopyDBTable(ByVal SourceDBName As String,
@@ -665,7 +665,9 @@ Partial Public Class Konfiguration
         ' con2 must point at the target database here, because the drop runs on con2.
         Try
             cmd2.CommandText = "SELECT COUNT(*) FROM " & TargetTableName & ""
-            If CInt(cmd2.ExecuteScalar) > 0 Then
+            ' The count only shows that the table is there (it throws otherwise): SELECT INTO below
+            ' refuses an existing table, empty or not.
+            If CInt(cmd2.ExecuteScalar) >= 0 Then
                 cmd2.CommandText = " DROP TABLE " & TargetTableName & ""
                 cmd2.ExecuteNonQuery()
             End If

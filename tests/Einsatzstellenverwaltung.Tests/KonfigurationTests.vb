@@ -618,6 +618,93 @@ Public Class KonfigurationTests
     End Sub
 
     ''' <summary>
+    ''' CFG-27: in the running program a second incident, still without its end, is closed (the
+    ''' edit window is offered for the missing data), released again, closed again and then opened
+    ''' from the closed list: the main window shows that incident.
+    ''' </summary>
+    <Fact>
+    Public Sub Einsätze_abschließen_freigeben_öffnen()
+        Starten()
+        Dim Zweiter As New Create_Einsatz With {._Con = Funkruf.con_text, .ENR = "2", .Straße = "Bahnhofstraße 5", .Ort = "Adorf",
+            .Anfangzeit = Date.Now.ToString("dd.MM.yyyy HH:mm"), .Einsatzleiter = "unbekannt", .Wetter = "trocken",
+            .Alarmstichwort = "undefinierties Alarmstichwort", .Disponent = "externer Disponent", .Lat = "", .Lng = "", .koord_abfrage = True}
+        Zweiter.create()
+        Dim K As Konfiguration = Öffnen()
+        K.TabControlKonfig.SelectedTab = K.abgeschlossene_Einsätze
+        Dim Liste = Function() String.Join(",", K.Einsatzliste_DGV.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells(0).Value))
+        Dim Wählen = Sub(Nummer As String)
+                         Dim Zeile As Integer = K.Einsatzliste_DGV.Rows.Cast(Of DataGridViewRow).Single(Function(r) r.Cells(0).Value.ToString = Nummer).Index
+                         Klicken(K.Einsatzliste_DGV, K.Einsatzliste_DGV.GetCellDisplayRectangle(1, Zeile, False))
+                         K.Einsatzliste_DGV.Rows(Zeile).Selected = True
+                         K.Einsatzliste_DGV.GetType().GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(K.Einsatzliste_DGV, {EventArgs.Empty})
+                     End Sub
+        K.offene_Einsätze_RB.Checked = True
+        Assert.Equal("1,2", Liste())
+        Dim Nachtragen As String = Nothing
+        Antwort = Sub(f)
+                      Nachtragen = f.GetType().Name
+                      f.Close()
+                  End Sub
+        Wählen("2")
+        Drücken(K.Einsatz_abgeschlossen_var_BTN)
+        Assert.Equal("aendern", Nachtragen)
+        Assert.Equal("1", Liste())
+        K.abgeschlossene_Einsätze_RB.Checked = True
+        Assert.Equal("2", Liste())
+        Wählen("2")
+        Drücken(K.Einsatz_abgeschlossen_var_BTN)
+        Assert.Equal(0L, Wert("SELECT gesperrt FROM Einsatz WHERE Einsatznummer = 2"))
+        K.offene_Einsätze_RB.Checked = True
+        Wählen("2")
+        Drücken(K.Einsatz_abgeschlossen_var_BTN)
+        K.abgeschlossene_Einsätze_RB.Checked = True
+        Wählen("2")
+        Drücken(K.Einsatz_Abgeschlossen_Einsatzöffnen_BTN)
+        Assert.Equal("2", Variable.Einsatz_aktuell)
+        Assert.Equal("EST: Bahnhofstraße 5 Adorf", Programm.Forms.Funkruf.EST_LBL.Text)
+        Assert.Empty(Ausnahmen)
+    End Sub
+
+    ''' <summary>
+    ''' CFG-33: from an exchange database of the same version the roles are imported (refused
+    ''' until the kind of saving is chosen), and the helpers are exported into it.
+    ''' </summary>
+    <Fact>
+    Public Sub Austauschdatenbank_Import_und_Export()
+        Vorbereiten()
+        Dim Austausch As String = Path.Combine(Application.StartupPath, "Austausch.mdb")
+        File.Copy(Datenbankdatei, Austausch, True)
+        Using s As New Mono.Data.Sqlite.SqliteConnection("Data Source=" & Austausch), c As New Mono.Data.Sqlite.SqliteCommand("INSERT INTO Funktion (Funktion) VALUES ('Zugführer'), ('Gruppenführer')", s)
+            s.Open()
+            c.ExecuteNonQuery()
+        End Using
+        Wert("INSERT INTO Helfer (Name, Funktion, Organisation, BOSTyp) VALUES ('Anna Alt', 'Sanitäter', 'DLRG', '')")
+        Dim K As Konfiguration = Öffnen()
+        K.TabControlKonfig.SelectedTab = K.Datenbank
+        Antwort = Sub(f) Datei_wählen(f, Austausch)
+        K.DB_importieren_RB.Checked = True
+        Drücken(K.DB_import_BTN)
+        K.DB_importieren_CB.SelectedItem = "Funktion"
+        Assert.Equal("2", K.DB_Import_Einträge_Anzahl_LBL.Text)
+        Drücken(K.DB_Tabelle_importieren_BTN)
+        Assert.False(K.DB_Datenbankimport_Übersicht_PNL.Visible)
+        K.DB_Tabelle_importieren_hinzufügen_RB.Checked = True
+        Drücken(K.DB_Tabelle_importieren_BTN)
+        Drücken(K.DB_Import_in_DB_speichern_BTN)
+        Assert.Equal("Gruppenführer,Zugführer", Wert("SELECT group_concat(Funktion) FROM (SELECT Funktion FROM Funktion ORDER BY Funktion)"))
+        K.DB_exportieren_RB.Checked = True
+        Drücken(K.DB_export_BTN)
+        K.DB_exportieren_CB.Text = "Helfer"
+        Drücken(K.DB_Tabelle_exportieren_BTN)
+        Drücken(K.DB_Import_in_DB_speichern_BTN)
+        Using s As New Mono.Data.Sqlite.SqliteConnection("Data Source=" & Austausch), c As New Mono.Data.Sqlite.SqliteCommand("SELECT group_concat(Name || '|' || Organisation) FROM Helfer", s)
+            s.Open()
+            Assert.Equal("Anna Alt|DLRG", c.ExecuteScalar())
+        End Using
+        Assert.Empty(Ausnahmen)
+    End Sub
+
+    ''' <summary>
     ''' What the start leaves behind (Funkruf.5.vb:24-86): the settings file, the database at
     ''' Pfadeb and Pfad, connected and brought up to date.
     ''' </summary>
