@@ -705,6 +705,45 @@ Public Class KonfigurationTests
     End Sub
 
     ''' <summary>
+    ''' CFG-43/44: the hazardous-substance database is chosen (the link list gives way) for the
+    ''' main menu to start and removed again; the city filter is saved at once and switches the
+    ''' main menu's filter on; the version opens the changelog; the licence info (shown for
+    ''' commercial licences, here directly) opens the licence dialog.
+    ''' </summary>
+    <Fact>
+    Public Sub Gefahrstoffdatenbank_Stadtfilter_Version_Lizenz()
+        Vorbereiten()
+        Dim K As Konfiguration = Öffnen()
+        Dim Programmdatei As String = Path.Combine(Application.StartupPath, "Gefahrstoffe.exe")
+        File.WriteAllText(Programmdatei, "")
+        K.TabControlKonfig.SelectedTab = K.Einsätze
+        Antwort = Sub(f) Datei_wählen(f, Programmdatei)
+        Drücken(K.Gefahrstoffdatenbank_BTN)
+        Assert.Equal(Programmdatei, XML_Verarbeitung.XML_lesen("GSG"))
+        Assert.Equal("Gefahrstoffdatenbank löschen", K.Gefahrstoffdatenbank_BTN.Text)
+        Assert.False(K.Linksammlung_Gefahrstoffdatenbank_LL.Visible)
+        Drücken(K.Gefahrstoffdatenbank_BTN)
+        Assert.Equal("", XML_Verarbeitung.XML_lesen("GSG"))
+        Assert.True(K.Linksammlung_Gefahrstoffdatenbank_LL.Visible)
+        K.Stadtfilter_aktiv_CB.Checked = Not K.Stadtfilter_aktiv_CB.Checked
+        K.Stadtfilter_aktiv_CB.Checked = True
+        Assert.Equal("True", XML_Verarbeitung.XML_lesen("StadtaktCB"))
+        Assert.True(Programm.Forms.Funkruf.NurStadtToolStripMenuItem.Enabled And Programm.Forms.Funkruf.örtlich)
+        K.TabControlKonfig.SelectedTab = K.Informationen
+        K.Version_LBL.GetType().GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(K.Version_LBL, {EventArgs.Empty})
+        Assert.Single(Application.OpenForms.OfType(Of Changelog))
+        Dim Gezeigt As String = Nothing
+        Antwort = Sub(f)
+                      Gezeigt = DirectCast(f, gewerblich_Dialog).Lizenz_LBL.Text
+                      f.Close()
+                  End Sub
+        K.Lizenzinfo_BTN.Visible = True
+        Drücken(K.Lizenzinfo_BTN)
+        Assert.StartsWith("Lizenznehmer: Unlizensierte Demoversion", Gezeigt)
+        Assert.Empty(Ausnahmen)
+    End Sub
+
+    ''' <summary>
     ''' What the start leaves behind (Funkruf.5.vb:24-86): the settings file, the database at
     ''' Pfadeb and Pfad, connected and brought up to date.
     ''' </summary>
