@@ -50,6 +50,9 @@ Public Class downloader
         Me.URL = _URL
         Label6.Text = "Ziel: " & Me.whereToSave
         Me.btnCancel.Enabled = True
+        ' The worker reports through Invoke, which needs the window's handle: a quick server answers
+        ' before ShowDialog has made it.
+        CreateHandle()
         BackgroundWorker1.RunWorkerAsync()
     End Sub
 

@@ -744,6 +744,117 @@ Public Class KonfigurationTests
     End Sub
 
     ''' <summary>
+    ''' CFG-23/38/39/40 against the web stand-in (stubs/Webdienste), which here serves a rescue-card
+    ''' archive: opening the window reads the contact person and the feedback; a contact change is
+    ''' refused for a bad e-mail address, then confirmed behind the Konfigurator's password (the
+    ''' demo's licence ID 0 sends nothing, as for feedback, trial and membership); the trial is
+    ''' refused; the rescue cards are downloaded, unpacked beside the program and counted, and the
+    ''' CSV template is downloaded.
+    ''' </summary>
+    <Fact>
+    Public Sub Webdienste_Kontakt_Meinung_Probezugang_Download()
+        Vorbereiten()
+        Dim Karten As String = Path.Combine(Application.StartupPath, "Rettungskarten")
+        If Directory.Exists(Karten) Then Directory.Delete(Karten, True)
+        Dim Protokoll As New List(Of String)
+        Using Dienst As Process = Webdienste_starten(Sub(Daten)
+                                                         ' The archive as the vendor packs it: the folder Rettungskarten with the cards.
+                                                         Dim Inhalt As String = Path.Combine(Daten, "Inhalt")
+                                                         Directory.CreateDirectory(Path.Combine(Inhalt, "Rettungskarten", "VW"))
+                                                         File.WriteAllText(Path.Combine(Inhalt, "Rettungskarten", "VW", "Golf.txt"), "Rettungskarte")
+                                                         Directory.CreateDirectory(Path.Combine(Daten, "V1", "common"))
+                                                         File.WriteAllText(Path.Combine(Daten, "V1", "common", "CSV-Import.xlsx"), "Vorlage")
+                                                         Reflection.Assembly.Load("System.IO.Compression.FileSystem, Version=4.0.0.0, Culture=neutral, PublicKeyToken=b77a5c561934e089").GetType("System.IO.Compression.ZipFile").
+                                                             GetMethod("CreateFromDirectory", {GetType(String), GetType(String)}).Invoke(Nothing, {Inhalt, Path.Combine(Daten, "V1", "common", "Rettungskarten.zip")})
+                                                     End Sub, Protokoll)
+            Try
+                Dim K As Konfiguration = Öffnen()
+                Assert.True(K.Ansprechpartner_PNL.Visible And K.Nutzermeinung_PNL.Enabled)
+                Assert.Contains(Protokoll, Function(z) z.StartsWith("GET /intern/kontaktdaten_bearbeiten.php?id=0 -> 200"))
+                Assert.Contains(Protokoll, Function(z) z.StartsWith("GET /intern/Nutzermeinung.php?id=0 -> 200"))
+                Drücken(K.Kontaktperson_ändern_BTN)
+                K.cboAnrede.Text = "Frau"
+                K.txtVorname.Text = "Anna"
+                K.txtNachname.Text = "Alt"
+                K.txtEMail.Text = "keine Adresse"
+                K.Eula_CB.Checked = True
+                K.Datenschutz_CB.Checked = True
+                Dim Angemeldet As Boolean = False
+                Antwort = Sub(f)
+                              Angemeldet = True
+                              Anmeldung("Konfigurator")(f)
+                          End Sub
+                Drücken(K.Kontaktperson_ändern_BTN)
+                Assert.False(Angemeldet)
+                K.txtEMail.Text = "anna.alt@beispiel.de"
+                Drücken(K.Kontaktperson_ändern_BTN)
+                Assert.True(Angemeldet)
+                Assert.Equal("bearbeiten", K.Kontaktperson_ändern_BTN.Text)
+                Antwort = Nothing
+                K.TabControlKonfig.SelectedTab = K.Informationen
+                K.Testzugang_LBL.GetType().GetMethod("OnLinkClicked", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(K.Testzugang_LBL, {New LinkLabelLinkClickedEventArgs(K.Testzugang_LBL.Links(0))})
+                Assert.Contains(Application.OpenForms.OfType(Of Info_Dialog), Function(d) d.Controls.OfType(Of Label).Any(Function(l) l.Text = "Fehler bei der Aktivierung"))
+                Drücken(K.Datum_Überprüfen_BTN)
+                Assert.Equal("Kein Mitglied", K.Vereinsmitgliedschaft_LBL.Text)
+                Assert.DoesNotContain(Protokoll, Function(z) z.Contains("data=") Or z.Contains("mitglieder.php"))
+                Drücken(K.RettungskarteDL_BTN)
+                Assert.Equal("Rettungskarte", File.ReadAllText(Path.Combine(Karten, "VW", "Golf.txt")))
+                Assert.False(File.Exists(Path.Combine(Application.StartupPath, "Rettungskarten.zip")))
+                Assert.Equal("1", K.RettungskartenzahlLB.Text)
+                Dim Vorlage As String = Path.Combine(Application.StartupPath, "CSV-Import.xlsx")
+                File.Delete(Vorlage)
+                Drücken(K.BTNDownloadCSVVorlage)
+                Assert.Equal("Vorlage", File.ReadAllText(Vorlage))
+                Assert.Empty(Ausnahmen)
+            Finally
+                Dienst.Kill()
+                Dienst.WaitForExit()
+                Directory.Delete(Dienst.StartInfo.WorkingDirectory, True)
+                If Directory.Exists(Karten) Then Directory.Delete(Karten, True)
+            End Try
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' The web stand-in of the build (bin/Webdienste.exe at the root) started from a copy whose
+    ''' data folder Daten may fill, on a free port; the settings point the program at it (README),
+    ''' and each request it logs lands in Protokoll.
+    ''' </summary>
+    Private Shared Function Webdienste_starten(Daten As Action(Of String), Protokoll As List(Of String)) As Process
+        Dim Quelle As String = Path.GetFullPath(Path.Combine(Application.StartupPath, "..", "..", "..", "bin"))
+        Dim Ordner As String = Path.Combine(Path.GetTempPath(), "Webdienste-" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(Path.Combine(Ordner, "Webdienste.Daten"))
+        For Each Datei In {"Webdienste.exe", "Newtonsoft.Json.dll"}
+            File.Copy(Path.Combine(Quelle, Datei), Path.Combine(Ordner, Datei))
+        Next
+        Daten(Path.Combine(Ordner, "Webdienste.Daten"))
+        Dim Frei As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        Frei.Start()
+        Dim Port As Integer = CType(Frei.LocalEndpoint, Net.IPEndPoint).Port
+        Frei.Stop()
+        Dim Bereit As New Threading.ManualResetEventSlim
+        Dim Dienst As New Process With {.StartInfo = New ProcessStartInfo("mono", """" & Path.Combine(Ordner, "Webdienste.exe") & """ " & Port & " Token-4711") With {.UseShellExecute = False, .RedirectStandardOutput = True, .WorkingDirectory = Ordner}}
+        AddHandler Dienst.OutputDataReceived, Sub(s, e)
+                                                  If e.Data Is Nothing Then Return
+                                                  SyncLock Protokoll
+                                                      Protokoll.Add(e.Data)
+                                                  End SyncLock
+                                                  If e.Data.StartsWith("Webdienste bereit") Then Bereit.Set()
+                                              End Sub
+        Dienst.Start()
+        Dienst.BeginOutputReadLine()
+        Assert.True(Bereit.Wait(30000))
+        Dim Adresse As String = "http://127.0.0.1:" & Port
+        For Each Eintrag In {"internet=True", "Server_Host=127.0.0.1", "Internet_Host=127.0.0.1", "URL_Download_common=" & Adresse & "/V1/common",
+                             "URL_Kontakt_lesen=" & Adresse & "/intern/kontaktdaten_bearbeiten.php?id=", "URL_Kontakt_schreiben=" & Adresse & "/intern/kontaktdaten_bearbeiten.php?id=",
+                             "URL_Nutzermeinung_lesen=" & Adresse & "/intern/Nutzermeinung.php?id=", "URL_Nutzermeinung_senden=" & Adresse & "/intern/Nutzermeinung.php?id=",
+                             "URL_Testlizenz=" & Adresse & "/mitglieder.php?action=demo&id=", "URL_Mitgliedschaft=" & Adresse & "/mitglieder.php?action=abfrage&id="}
+            XML_Verarbeitung.XML_Speichern(Eintrag.Substring(0, Eintrag.IndexOf("="c)), Eintrag.Substring(Eintrag.IndexOf("="c) + 1))
+        Next
+        Return Dienst
+    End Function
+
+    ''' <summary>
     ''' What the start leaves behind (Funkruf.5.vb:24-86): the settings file, the database at
     ''' Pfadeb and Pfad, connected and brought up to date.
     ''' </summary>
