@@ -9,12 +9,14 @@ Imports Programm = Einsatzstellenverwaltung.My.MyProject
 ''' </summary>
 Public Class EinsaetzeTests
     Inherits Umgebung
+    Implements IDisposable
 
     ''' <summary>The database as the first test made it, copied for the next ones.</summary>
     Private Shared ReadOnly Vorlage As String = Path.Combine(Path.GetTempPath(), "EinsaetzeTests.mdb")
     Private Shared Vorlage_fertig As Boolean = False
 
     Public Sub New()
+        Neues_Hauptfenster()
         Verbinden()
         If Vorlage_fertig Then
             File.Copy(Vorlage, Datenbankdatei, True)
@@ -31,6 +33,17 @@ Public Class EinsaetzeTests
         Funkruf.Dispo_Name = "Max Muster"
         Funkruf.Dispo_Kürzel = "MM"
         Funkruf.Dispo_Funktion = "Leiter"
+    End Sub
+
+    ''' <summary>A main window that a test changed (tabs, menu checks, login) gives way to a new one, before and after each test.</summary>
+    Private Shared Sub Neues_Hauptfenster()
+        Dim F As Funkruf = Programm.Forms.Funkruf
+        If F.angemeldet OrElse F.Hauptform.TabCount > 0 OrElse F.Einsatzübersicht_TSMI.Checked Then F.Dispose()
+    End Sub
+
+    Public Shadows Sub Dispose() Implements IDisposable.Dispose
+        MyBase.Dispose()
+        Neues_Hauptfenster()
     End Sub
 
     ''' <summary>A further incident as the incident dialog makes it.</summary>
@@ -324,7 +337,7 @@ Public Class EinsaetzeTests
         Assert.Subset(Offen.ToHashSet(), {"Voranmeldung", "Rückmeldung", "Funkmeldungen", "Wecker_anlegen"}.ToHashSet())
     End Sub
 
-    ''' <summary>The text of the next PDF from the printer (CUPS-PDF into ~/PDF) that holds Merkmal and was not read before, runs of blanks as one; "" after 30 s.</summary>
+    ''' <summary>The text of the next PDF from the printer (CUPS-PDF into ~/PDF) that holds Merkmal and was not read before, runs of blanks as one, ligatures as letters; "" after 30 s.</summary>
     Private Shared ReadOnly Gelesen As New HashSet(Of String)
     Private Shared Function Gedruckt(Merkmal As String) As String
         Dim Ordner As String = Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF")
@@ -336,8 +349,8 @@ Public Class EinsaetzeTests
                     Dim p As Process = Process.Start(New ProcessStartInfo("pdftotext", "-enc UTF-8 -layout """ & Datei & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True, .StandardOutputEncoding = System.Text.Encoding.UTF8})
                     Dim Text As String = p.StandardOutput.ReadToEnd()
                     p.WaitForExit()
-                    ' Runs of blanks (the layout's columns) as one.
-                    Text = System.Text.RegularExpressions.Regex.Replace(Text, " {2,}", " ")
+                    ' Runs of blanks (the layout's columns) as one, ligatures (ﬀ) as letters.
+                    Text = System.Text.RegularExpressions.Regex.Replace(Text, " {2,}", " ").Replace("ﬀ", "ff").Replace("ﬁ", "fi").Replace("ﬂ", "fl")
                     If Text.Contains(Merkmal) AndAlso Gelesen.Add(Datei) Then Return Text
                 Next
                 Wächter.WaitForChanged(WatcherChangeTypes.All, 100)
@@ -380,6 +393,18 @@ Public Class EinsaetzeTests
         ' Both rows on one page.
         Assert.DoesNotContain(vbFormFeed, Text.TrimEnd(vbFormFeed))
     End Sub
+
+    ''' <summary>The symbol folder (zeichen) as the program's symbol download installs it, with two symbols; its path.</summary>
+    Private Shared Function Zeichen_anlegen() As String
+        Dim Zeichen As String = Path.Combine(Application.StartupPath, "zeichen")
+        For Each Datei In {"einheiten/allgemein/B_Gefahr Schaden/Brand.png", "einheiten/Feuerwehr/LF.png"}
+            Directory.CreateDirectory(Path.GetDirectoryName(Path.Combine(Zeichen, Datei)))
+            Using b As New Bitmap(16, 16)
+                b.Save(Path.Combine(Zeichen, Datei), Imaging.ImageFormat.Png)
+            End Using
+        Next
+        Return Zeichen
+    End Function
 
     ''' <summary>The open window of a type (the last one opened).</summary>
     Private Shared Function Fenster(Of T As Form)() As T
@@ -444,15 +469,8 @@ Public Class EinsaetzeTests
     ''' </summary>
     <Fact>
     Public Sub Einsatzbearbeitung_Patient_Einheiten_Schaden_Wecker()
-        Dim Zeichen As String = Path.Combine(Application.StartupPath, "zeichen")
+        Dim Zeichen As String = Zeichen_anlegen()
         Try
-            ' The symbol folder as the program's symbol download installs it.
-            For Each Datei In {"einheiten/allgemein/B_Gefahr Schaden/Brand.png", "einheiten/Feuerwehr/LF.png"}
-                Directory.CreateDirectory(Path.GetDirectoryName(Path.Combine(Zeichen, Datei)))
-                Using b As New Bitmap(16, 16)
-                    b.Save(Path.Combine(Zeichen, Datei), Imaging.ImageFormat.Png)
-                End Using
-            Next
             Untereinsatz(2, "offen", "", "Am Markt 2")
             Wert("UPDATE [1_Fahrzeuge] SET Bereitschaft = 'Zug 1' WHERE Funkruf LIKE 'Florian%'")
             Wert("INSERT INTO [1_Patientendokumentation] (PatID, Nachname, Vorname, Geschlecht, Sichtung, Ende) VALUES (17, 'Meier', 'Anna', 'weiblich', '', '')")
@@ -712,7 +730,7 @@ Public Class EinsaetzeTests
 
     ''' <summary>
     ''' INC-31/32/33: the radio log tab shows a message entered with Enter (sender and receiver alike are refused);
-    ''' the message is corrected (a new row in its time, the old one marked) and deleted (marked), its details shown;
+    ''' the message is corrected (a new row in its time, the old one shown as changed) and deleted (marked), its details shown;
     ''' the filter panel counts the rows by type.
     ''' </summary>
     <Fact>
@@ -739,6 +757,10 @@ Public Class EinsaetzeTests
         Auslösen(P.Funkspruch, "OnKeyDown", New KeyEventArgs(Keys.Return))
         Assert.Equal(1L, Wert("SELECT COUNT(*) FROM [1] WHERE Meldung = 'Lage erkundet' AND edit LIKE 'MM@%'"))
         Assert.Equal(Wert("SELECT Zeit FROM [1] WHERE Meldung = 'Lage erkundet'"), Wert("SELECT order_zeit FROM [1] WHERE Meldung = 'Lage erkundet, keine Verletzten'"))
+        Warten(Function() Not CBool(Lädt.GetValue(P)) AndAlso P.Meldungen_DGV.Rows.Cast(Of DataGridViewRow).Count(Function(r) r.Cells(4).Value IsNot Nothing) = 3)
+        Zeile = P.Meldungen_DGV.Rows.Cast(Of DataGridViewRow).Single(Function(r) Equals(r.Cells(2).Value, "Lage erkundet"))
+        Assert.Equal(Color.Red, Zeile.DefaultCellStyle.ForeColor)
+        P.Meldungen_DGV.ClearSelection()
         Zeile.Selected = True
         P.DetailsToolStripMenuItem.PerformClick()
         P.MeldungLöschenToolStripMenuItem.PerformClick()
@@ -746,5 +768,456 @@ Public Class EinsaetzeTests
         Assert.Contains("Meldung erfolgreich gelöscht", Hinweise())
         P.BTN_Meldungen_ausblenden.PerformClick()
         Assert.Equal("Status ( 1 )", P.Status_CB.Text)
+    End Sub
+
+    ''' <summary>
+    ''' INC-34/35: two speech requests (status 5) come in over the relay; the top menu's window lists them; one is
+    ''' acknowledged (logged, taken off at every station), the other answered with a feedback message, which must
+    ''' not be empty.
+    ''' </summary>
+    <Fact>
+    Public Sub Sprechwunsch_und_Rückmeldung()
+        XML_Verarbeitung.XML_Speichern("Status5", Color.Yellow.ToArgb())
+        Dim F As Funkruf = Programm.Forms.Funkruf
+        F.DB_Update_Senden("Status5$Florian 1/44-1$False$10:15")
+        F.DB_Update_Senden("Status5$Rotkreuz 1/83-1$False$10:16")
+        F.SprechwunschToolStripMenuItem.PerformClick()
+        Dim S As Sprechwunsch_Form = Programm.Forms.Sprechwunsch_Form
+        Assert.Equal({"Florian 1/44-1", "Rotkreuz 1/83-1"}, S.Sprechwunsch_LV.Items.Cast(Of ListViewItem).Select(Function(i) i.Text))
+        S.Sprechwunsch_LV.Items(0).Selected = True
+        S.Sprechwunsch_quittiern_TSMI.PerformClick()
+        Assert.Equal(1L, Wert("SELECT COUNT(*) FROM [1] WHERE Typ = 'Status' AND Meldung = 'Sprechwunsch von Florian 1/44-1 quittiert'"))
+        Assert.Equal({"Rotkreuz 1/83-1"}, S.Sprechwunsch_LV.Items.Cast(Of ListViewItem).Select(Function(i) i.Text))
+        S.Sprechwunsch_LV.Items(0).Selected = True
+        S.RückmeldungToolStripMenuItem.PerformClick()
+        Assert.Empty(Funkruf.status_5)
+        Dim R As Rückmeldung = Fenster(Of Rückmeldung)()
+        R.Einsatzmeldung_Eintragen_BTN.PerformClick()
+        Assert.Contains("Keine Rückmeldung eingegeben", Hinweise())
+        R.rufan_CB.Text = "Leitstelle"
+        R.Funkspruch.Text = "Patient übergeben, frei"
+        R.Einsatzmeldung_Eintragen_BTN.PerformClick()
+        Assert.Equal("Rotkreuz 1/83-1", Wert("SELECT Von FROM [1] WHERE Meldung = 'Patient übergeben, frei' AND An = 'Leitstelle' AND Typ = 'Meldung'"))
+        Assert.False(R.Visible)
+    End Sub
+
+    ''' <summary>The log rows the radio-log tests start with: two days, two vehicles, a status and a location row.</summary>
+    Private Shared Sub Funksprüche()
+        Dim Gestern As String = Date.Today.AddDays(-1).ToString("dd.MM.yyyy") & " 22:00:00"
+        Meldung_Funkptrotokoll_eintragen("Leitstelle", "Florian 1/44-1", "Anfahrt über Nordring", Gestern, "MM", "Meldung", "", True)
+        Meldung_Funkptrotokoll_eintragen("Florian 1/44-1", "Leitstelle", "Eintreffen Einsatzstelle", Date.Now.ToString(), "MM", "Meldung", "", True)
+        Meldung_Funkptrotokoll_eintragen("Florian 1/11-1", "Leitstelle", "Florian 1/11-1 sendet Status 4", Date.Now.ToString(), "MM", "Status", "", False)
+        Meldung_Funkptrotokoll_eintragen("Florian 1/11-1", "Leitstelle", "Florian 1/11-1 sendet Standort Hof", Date.Now.ToString(), "MM", "Standort", "", False)
+    End Sub
+
+    ''' <summary>INC-36: the messages of one vehicle from the overview's vehicle menu, over two days; previewed, and printed alone.</summary>
+    <Fact>
+    Public Sub Funksprüche_eines_Fahrzeugs()
+        XML_Verarbeitung.XML_Speichern("Standarddrucker", True)
+        Funksprüche()
+        Dim Ü = Modul(New Einsatzübersicht)
+        Ü.DGV_Fahrzeuge.Rows(1).Selected = True
+        Ü.Einsatz_FunksprücheMarkierenTSMI.PerformClick()
+        Dim M As Funkmeldungen = Fenster(Of Funkmeldungen)()
+        Assert.Equal({"Leitstelle", "", "", "", "Florian 1/44-1"}, Spalte0(M.Meldungen_DGV))
+        Assert.StartsWith("Tageswechsel", M.Meldungen_DGV.Rows(2).Cells(2).Value.ToString())
+        Dim Vorschau As Boolean = False
+        Antwort = Sub(f As Form)
+                      Vorschau = TypeOf f Is PrintPreviewDialog
+                      f.Close()
+                  End Sub
+        M.VorschauToolStripMenuItem.PerformClick()
+        Assert.True(Vorschau)
+        M.DruckenToolStripMenuItem1.PerformClick()
+        Dim Text As String = Gedruckt("Eintreffen Einsatzstelle")
+        Assert.Contains("Anfahrt über Nordring", Text)
+        Assert.DoesNotContain("Florian 1/11-1", Text)
+    End Sub
+
+    ''' <summary>
+    ''' INC-38: the main menu previews and prints the whole radio log with the message types chosen in the settings
+    ''' and the dispatchers' signature boxes.
+    ''' </summary>
+    <Fact>
+    Public Sub Funkprotokoll_drucken()
+        XML_Verarbeitung.XML_Speichern("Standarddrucker", True)
+        XML_Verarbeitung.XML_Speichern("Statusdruck", True)
+        Wert("INSERT INTO Disponent (Name, Kürzel) VALUES ('Max Muster', 'MM')")
+        Funksprüche()
+        Dim F As Funkruf = Programm.Forms.Funkruf
+        Dim Vorschau As Boolean = False
+        Antwort = Sub(f2 As Form)
+                      Vorschau = TypeOf f2 Is PrintPreviewDialog
+                      f2.Close()
+                  End Sub
+        F.MeldungenVorschauTSMI.PerformClick()
+        Assert.True(Vorschau)
+        F.DruckenToolStripMenuItem.PerformClick()
+        Dim Text As String = Gedruckt("Eintreffen Einsatzstelle")
+        Assert.Contains("Florian 1/11-1 sendet Status 4", Text)
+        Assert.DoesNotContain("Standort Hof", Text)
+        Assert.Contains("Max Muster", Text)
+    End Sub
+
+    ''' <summary>INC-39: all radio-log entries are deleted with a role password; the deletion is the only entry left.</summary>
+    <Fact>
+    Public Sub Alle_Funksprüche_löschen()
+        Funksprüche()
+        Antwort = Sub(f As Form)
+                      Dim a As Anmelden = f
+                      a.Kennwort_TXT.Text = "Konfigurator"
+                      a.OK_BTN.PerformClick()
+                  End Sub
+        Programm.Forms.Funkruf.LöschenToolStripMenuItem1.PerformClick()
+        Assert.Equal("Alle Meldungen gelöscht!", Wert("SELECT group_concat(Meldung) FROM [1]"))
+        Assert.Contains("4 Meldungen gelöscht", Hinweise())
+    End Sub
+
+    ''' <summary>INC-37: status 0 of a vehicle (from its tile) opens the emergency-call form for it; printing the call logs it.</summary>
+    <Fact>
+    Public Sub Notruf_aufnehmen()
+        Fahrzeuge.statusändern("Florian 1/44-1", 0, False, False)
+        Dim N As Notruf = Programm.Forms.Notruf
+        Assert.True(N.Visible)
+        Assert.Equal("Florian 1/44-1", N.Meldungvontxt.Text)
+        N.wotxt.Text = "Bahnhof"
+        N.Notrufdrucken.PerformClick()
+        Assert.Equal(1L, Wert("SELECT COUNT(*) FROM [1] WHERE Meldung = 'Notruf von Florian 1/44-1 ausgedruckt' AND Disponent = 'MM'"))
+        Assert.Equal("0", Wert("SELECT Status FROM [1_Fahrzeuge] WHERE Funkruf = 'Florian 1/44-1'"))
+    End Sub
+
+    ''' <summary>
+    ''' INC-40: the message pad: a new incoming message with its number, note, counterpart, routing to S2 and
+    ''' content (sending waits for the content) is stored and logged; chosen in the list it is loaded again, marked
+    ''' as read by the dispatcher's function and printed as the four-part form.
+    ''' </summary>
+    <Fact>
+    Public Sub Meldungsvordruck()
+        XML_Verarbeitung.XML_Speichern("Standarddrucker", True)
+        Dim M = Modul(New Meldung)
+        M.neu_BTN.PerformClick()
+        Assert.False(M.senden_btn.Enabled)
+        M.Eingang_NR_TXT.Text = "17"
+        Assert.True(M.Eingang_RB.Checked)
+        M.Auf_Funker_RB.Checked = True
+        M.Funkruf_txt.Text = "Florian 1/44-1"
+        Assert.Equal("Florian 1/44-1", M.Funkruf_txt.SelectedItem)
+        M.Absender_TXT.Text = "Abschnitt Nord"
+        M.Anschrift_TXT.Text = "Einsatzleitung"
+        Assert.False(M.senden_btn.Enabled)
+        M.Inhalt_RTB.Text = "Wasserversorgung Nord steht"
+        M.verfügbar_LV.Items("S2").Selected = True
+        M.verschiebenrechts_BTN.PerformClick()
+        M.senden_btn.PerformClick()
+        Assert.Equal("Funker|-1|17|Florian 1/44-1|S2", Wert("SELECT Aufnahmevermerk || '|' || Eingang_RB || '|' || Eingang_NR || '|' || Funkruf || '|' || Meldung_an FROM [1_Meldung]"))
+        Assert.Equal(1L, Wert("SELECT COUNT(*) FROM [1] WHERE Von = 'Abschnitt Nord' AND Meldung = 'Wasserversorgung Nord steht'"))
+        M.Meldungen_LV.Items(0).Selected = True
+        Auslösen(M.Meldungen_LV, "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))
+        Assert.Equal("Wasserversorgung Nord steht", M.Inhalt_RTB.Text)
+        Assert.Equal("17", M.Eingang_NR_TXT.Text)
+        M.gelesen_CB.Checked = True
+        Assert.Equal("Leiter", Wert("SELECT gelesen FROM [1_Meldung]"))
+        M.Meldung_Drucken_BTN.PerformClick()
+        ' Mono sets printed text where points would be, not millimetres: its words are asked for, not its layout.
+        Dim Text As String = Gedruckt("Wasserversorgung")
+        Assert.Contains("Einsatzleitung", Text)
+        Assert.Contains("E17", Text)
+    End Sub
+
+    ''' <summary>
+    ''' INC-41/42: a pre-hospital notification from an ambulance's menu is refused while incomplete, then stored and
+    ''' logged twice; picked from the history it is loaded again and printed.
+    ''' </summary>
+    <Fact>
+    Public Sub Voranmeldung_aufnehmen_und_drucken()
+        XML_Verarbeitung.XML_Speichern("Standarddrucker", True)
+        Wert("INSERT INTO Telefon (Organisation, Name, Ort, Telefon) VALUES ('Krankenhäuser', 'Klinikum Mitte', 'Musterstadt', '0123 4567')")
+        Fahrzeuge.Voranmeldung("Rotkreuz 1/83-1")
+        Dim V As Voranmeldung = Fenster(Of Voranmeldung)()
+        Assert.Equal("Rotkreuz 1/83-1", V.Rufname_TXT.Text)
+        V.speichern_BTN.PerformClick()
+        Assert.Contains("Eingaben überprüfen", Hinweise())
+        Assert.Equal(0L, Wert("SELECT COUNT(*) FROM [1_Voranmeldung]"))
+        V.KH_CB.Text = "Klinikum Mitte / Musterstadt"
+        V.internistisch_RB.Checked = True
+        V.Diagnose_CB.Text = "Verdacht auf Herzinfarkt"
+        V.Name_CB.Text = "Meier"
+        V.männlich_RB.Checked = True
+        V.Alter_TXT.Text = "67"
+        V.Krankenhausbenachrichtigt_CB.Checked = True
+        V.nimmtauf_RB.Checked = True
+        V.RDMittelinfo_CB.Checked = True
+        V.speichern_BTN.PerformClick()
+        Assert.Equal("Klinikum Mitte|0123 4567|Verdacht auf Herzinfarkt|67", Wert("SELECT Krankenhaus || '|' || Telefonnummer1 || '|' || Diagnose || '|' || PatAlter FROM [1_Voranmeldung] WHERE Funkrufname = 'Rotkreuz 1/83-1'"))
+        Assert.Equal(2L, Wert("SELECT COUNT(*) FROM [1] WHERE Typ = 'Info'"))
+        V.Neu_BTN.PerformClick()
+        Assert.Equal("", V.Diagnose_CB.Text)
+        V.Voranmeldungen_CB.SelectedIndex = 0
+        Assert.Equal("Verdacht auf Herzinfarkt", V.Diagnose_CB.Text)
+        V.voranmeldungdrucken.PerformClick()
+        Assert.Contains("Klinikum Mitte", Gedruckt("Verdacht auf Herzinfarkt"))
+    End Sub
+
+    ''' <summary>The tiles (UHS_Modul) of an EVT or UHS panel of the medical-standby board.</summary>
+    Private Shared Function Kacheln(Panel As UHS_EVT_Panel) As List(Of UHS_Modul)
+        Return Panel.UHS_EVT_PNL.Controls.OfType(Of UHS_Modul).ToList()
+    End Function
+
+    ''' <summary>
+    ''' INC-43/44/47: on the medical-standby board a new EVT team needs its name, then is stored with its lock and
+    ''' shown as a tile; a new UHS station likewise; the board's vehicles take only known vehicles and are stored.
+    ''' </summary>
+    <Fact>
+    Public Sub Sanitätswachdienst_EVT_UHS_und_Fahrzeuge()
+        XML_Verarbeitung.XML_Speichern("Status2", Color.LightGreen.ToArgb())
+        Dim S = Modul(New Sanitätswachdienst)
+        S.Neu_EVT__BTN.PerformClick()
+        Dim E As UHS_EVT = Fenster(Of UHS_EVT)()
+        E.speichern_BTN.PerformClick()
+        Assert.Contains("Eingaben überprüfen", Hinweise())
+        E.Teamname_TXT.Text = "EVT Süd"
+        E.speichern_BTN.PerformClick()
+        Dim ID As Object = Wert("SELECT ID FROM San_UHS_EVT WHERE Rufname = 'EVT Süd' AND Typ = 'EVT' AND Status = '2' AND Einsatz_ID = '1'")
+        Assert.NotNull(ID)
+        Assert.Equal(1L, Wert("SELECT COUNT(*) FROM [1_Gesperrt] WHERE ID = 'EVT/UHS" & ID.ToString() & "'"))
+        Assert.Equal({"EVT Süd"}, Kacheln(S.EVT_Panel).Select(Function(k) k.Rufname))
+        S.Neu_UHS_BTN.PerformClick()
+        Dim U As UHS_EVT = Fenster(Of UHS_EVT)()
+        U.UHS_Name_TXT.Text = "UHS Stadion"
+        U.UHS_Standort_TXT.Text = "Stadion Nord"
+        U.UHS_Abschnittsleiter_TXT.Text = "Schulz"
+        U.UHS_Art_CB.Text = "Zelt"
+        U.UHS_Max_Pat_TXT.Text = "10"
+        U.speichern_BTN.PerformClick()
+        Assert.Equal({"UHS Stadion"}, Kacheln(S.UhS_Panel).Select(Function(k) k.Rufname))
+        S.Fahrzeuge_anpassen_BTN.PerformClick()
+        S.Funkrufname_CB.Text = "Florian 9"
+        S.FZ_Eintragen_BTN.PerformClick()
+        Assert.Contains("Fahrzeug in Datenbank nicht vorhanden", Hinweise())
+        S.Funkrufname_CB.Text = "Rotkreuz 1/83-1"
+        S.FZ_Eintragen_BTN.PerformClick()
+        S.FZ_speichern_BTN.PerformClick()
+        Assert.Equal("Rotkreuz 1/83-1", Wert("SELECT FZ_ID FROM San_Fahrzeuge WHERE Einsatz_ID = '1'"))
+        Assert.Equal({"Rotkreuz 1/83-1"}, Spalte0(S.Fahrzeuge_zugeteilt_DGV))
+    End Sub
+
+    ''' <summary>
+    ''' INC-45/46/48: an EVT tile's status 3 asks for the incident and assigns the team to it (status, log row); its
+    ''' location is reported (an empty one refused); the tile opens its incident; the board starts a new incident.
+    ''' </summary>
+    <Fact>
+    Public Sub Sanitätswachdienst_Status_Standort_Einsatz()
+        XML_Verarbeitung.XML_Speichern("Status2", Color.LightGreen.ToArgb())
+        XML_Verarbeitung.XML_Speichern("Status3", Color.Yellow.ToArgb())
+        Untereinsatz(1, "offen", "", "Am Markt 1")
+        Wert("INSERT INTO San_UHS_EVT (Einsatz_ID, Typ, Rufname, Anfang, Ende, Status, Standort) VALUES ('1', 'EVT', 'EVT Süd', '01.03.2024 08:00', '  .  .       :', '2', 'Wache')")
+        Dim S = Modul(New Sanitätswachdienst)
+        Dim Kachel As UHS_Modul = Kacheln(S.EVT_Panel).Single()
+        Auslösen(Kachel, "OnMouseDown", New MouseEventArgs(MouseButtons.Right, 1, 5, 5, 0))
+        Assert.True(S.EVT_Panel.Statusblock_PNL.Visible)
+        Antwort = Sub(f As Form)
+                      Dim w As Einsatz_wahl = f
+                      Klicken(w.DGV_Einsatzliste, w.DGV_Einsatzliste.GetCellDisplayRectangle(2, 1, False))
+                      w.hinzufügenBTN.PerformClick()
+                  End Sub
+        S.EVT_Panel.Status_3_BTN.PerformClick()
+        Assert.Equal("EVT Süd", Wert("SELECT EVT FROM [1_Einsatz] WHERE ENR = 1"))
+        Assert.Equal("3", Wert("SELECT Status FROM San_UHS_EVT"))
+        Assert.Equal(1L, Wert("SELECT COUNT(*) FROM [1_Status] WHERE Funkrufname = 'EVT Süd' AND Status = '3'"))
+        Kachel = Kacheln(S.EVT_Panel).Single()
+        Auslösen(Kachel, "OnMouseDown", New MouseEventArgs(MouseButtons.Right, 1, 5, 5, 0))
+        Auslösen(S.EVT_Panel.Standort_TXT, "OnKeyDown", New KeyEventArgs(Keys.Enter))
+        Assert.Contains("Standort eingeben", Hinweise())
+        S.EVT_Panel.Standort_TXT.Text = "Tribüne West"
+        Auslösen(S.EVT_Panel.Standort_TXT, "OnKeyDown", New KeyEventArgs(Keys.Enter))
+        Assert.Equal("Tribüne West", Wert("SELECT Standort FROM San_UHS_EVT"))
+        Kachel = Kacheln(S.EVT_Panel).Single()
+        Auslösen(Kachel, "OnMouseDown", New MouseEventArgs(MouseButtons.Right, 1, 5, 5, 0))
+        S.EVT_Panel.Einsatz_öffnen.PerformClick()
+        Assert.Equal("Am Markt 1", Fenster(Of Einsatzbearbeitung)().Straße_TXT.Text)
+        S.neuerEinsatz_BTN.PerformClick()
+        Assert.Equal("2", Fenster(Of Einsatzbearbeitung)().Einsatznummer_TXT.Text)
+    End Sub
+
+    ''' <summary>
+    ''' INC-49: a reminder for an incident needs its time, is set 10 minutes ahead and stored; the dispatcher's own
+    ''' reminder, chosen again, is deactivated; handed in by its caller, it is changed.
+    ''' </summary>
+    <Fact>
+    Public Sub Wecker_anlegen_ändern_deaktivieren()
+        Dim W As New Wecker_anlegen("Einsatzbearbeitung0", "")
+        W.Show()
+        W.Weckerzeit_TXT.Text = ""
+        W.speichern_BTN.PerformClick()
+        Assert.Equal(0L, Wert("SELECT COUNT(*) FROM [1_Wecker]"))
+        W.Minuten_10_BTN.PerformClick()
+        W.Bemerkungen_RTB.Text = "Lagemeldung einholen"
+        W.speichern_BTN.PerformClick()
+        Assert.Equal("1|Max Muster|Lagemeldung einholen", Wert("SELECT Status || '|' || Dispo || '|' || Bemerkung FROM [1_Wecker] WHERE WeckerID = 'Einsatzbearbeitung0'"))
+        W = New Wecker_anlegen("Einsatzbearbeitung0", "")
+        W.Show()
+        Assert.Equal(1, W.Wecker_DGV.RowCount)
+        W.Wecker_DGV.Rows(0).Selected = True
+        Auslösen(W.Wecker_DGV, "OnMouseDoubleClick", New MouseEventArgs(MouseButtons.Left, 2, 5, 5, 0))
+        Assert.Equal("Lagemeldung einholen", W.Bemerkungen_RTB.Text)
+        W.Wecker_deaktivieren_BTN.PerformClick()
+        Assert.Equal("0", Wert("SELECT Status FROM [1_Wecker]"))
+        ' Handed in by its caller, the reminder is changed, not made anew.
+        W = New Wecker_anlegen("Einsatzbearbeitung0", Wert("SELECT ID FROM [1_Wecker]").ToString())
+        W.Show()
+        W.Minuten_5_BTN.PerformClick()
+        W.Bemerkungen_RTB.Text = "Lagemeldung einholen (Nord)"
+        W.speichern_BTN.PerformClick()
+        Assert.Equal("1|Lagemeldung einholen (Nord)", Wert("SELECT COUNT(*) || '|' || Bemerkung FROM [1_Wecker]"))
+    End Sub
+
+    ''' <summary>
+    ''' INC-50/51/52: the main window's reminder timer raises the dispatcher's own due reminder; the alarm window
+    ''' shows it; acknowledged, the reminder tab lists it as done.
+    ''' </summary>
+    <Fact>
+    Public Sub Wecker_Alarm_und_Liste()
+        Wecker_code.Wecker_eintragen("Einsatzbearbeitung0", Date.Now.AddMinutes(-1).ToString("dd.MM.yyyy HH:mm"), "Lage prüfen")
+        Dim F As Funkruf = Programm.Forms.Funkruf
+        F.GetType().GetMethod("Wecker_timer_Tick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(F, {F.Wecker_timer, EventArgs.Empty})
+        Dim A As Wecker_alarm = Fenster(Of Wecker_alarm)()
+        Assert.Equal("Lage prüfen", A.Bemerkungen_RTB.Text)
+        A.Wecker_quittieren_BTN.PerformClick()
+        Assert.Equal("0|Max Muster", Wert("SELECT Status || '|' || bearbeitet_von FROM [1_Wecker]"))
+        Dim L = Modul(New Wecker)
+        Assert.Equal({"Einsatzbearbeitung0"}, L.Wecker_DGV.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells(1).Value.ToString()))
+        Assert.Equal(Color.Lime, L.Wecker_DGV.Rows(0).DefaultCellStyle.BackColor)
+    End Sub
+
+    ''' <summary>INC-53: the main menu prints the strength of the manned vehicles with the crews summed per organisation.</summary>
+    <Fact>
+    Public Sub Stärke_drucken()
+        XML_Verarbeitung.XML_Speichern("Standarddrucker", True)
+        Wert("UPDATE [1_Fahrzeuge] SET Besatzung = '1 / 2 / 6' WHERE Funkruf = 'Florian 1/44-1'")
+        Wert("UPDATE [1_Fahrzeuge] SET Besatzung = '0 / 1 / 2' WHERE Funkruf = 'Rotkreuz 1/83-1'")
+        Programm.Forms.Funkruf.DruckenToolStripMenuItem1.PerformClick()
+        Dim Text As String = Gedruckt("Rotkreuz 1/83-1")
+        Assert.Contains("Florian 1/44-1", Text)
+        Assert.DoesNotContain("Florian 1/11-1", Text)
+        Assert.Contains("Feuerwehr 1/2/6/[9]", Text)
+        Assert.Contains("Rettungsdienst 0/1/2/[3]", Text)
+    End Sub
+
+    ''' <summary>INC-54: the map opens the damage account of an incident: its damages with their symbols, its task and its vehicles.</summary>
+    <Fact>
+    Public Sub Schadenskonto_aus_der_Karte()
+        Dim Zeichen As String = Zeichen_anlegen()
+        Try
+            Untereinsatz(2, "läuft", "Florian 1/44-1", "Am Markt 2")
+            Wert("INSERT INTO [1_Schäden] (Schadenskonto, Schaden, Bemerkung, erstellt_von) VALUES ('2', 'Brand', 'Dachstuhl', 'MM')")
+            Dim K As New karte
+            K.GetType().GetMethod("schadenkonto_öffnen", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(K, {"2"})
+            Dim S As Schadenskonten = Application.OpenForms("Schaden2").Controls.OfType(Of Schadenskonten).Single()
+            Assert.Equal({"Dachstuhl"}, S.Schäden_LV.Items.Cast(Of ListViewItem).Select(Function(i) i.Text))
+            Assert.Equal("Brand", S.Aufgabe_TXT.Text)
+            Assert.Contains("Florian 1/44-1", S.Einheiten_LV.Items(0).Text)
+            K.Dispose()
+        Finally
+            Directory.Delete(Zeichen, True)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' INC-55: the announcements tab lists the sound files of its folder; one is played and stopped, the other put on
+    ''' the playlist and played from there.
+    ''' </summary>
+    <Fact>
+    Public Sub Durchsagen_abspielen()
+        Dim Ordner As String = Path.Combine(Application.StartupPath, "Durchsagen")
+        Directory.CreateDirectory(Ordner)
+        Try
+            ' Two announcements of a second of silence each (8 kHz, 8 bit, mono).
+            For Each Name In {"Räumung.wav", "Sammelplatz.wav"}
+                Using w As New BinaryWriter(File.Create(Path.Combine(Ordner, Name)))
+                    w.Write(System.Text.Encoding.ASCII.GetBytes("RIFF")) : w.Write(36 + 8000) : w.Write(System.Text.Encoding.ASCII.GetBytes("WAVEfmt "))
+                    w.Write(16) : w.Write(CShort(1)) : w.Write(CShort(1)) : w.Write(8000) : w.Write(8000) : w.Write(CShort(1)) : w.Write(CShort(8))
+                    w.Write(System.Text.Encoding.ASCII.GetBytes("data")) : w.Write(8000) : w.Write(Enumerable.Repeat(CByte(128), 8000).ToArray())
+                End Using
+            Next
+            Dim D = Modul(New Durchsagen)
+            Assert.Equal({"Räumung", "Sammelplatz"}, D.Dateiübersicht.Items.Cast(Of ListViewItem).Select(Function(i) i.Text).OrderBy(Function(x) x))
+            D.Dateiübersicht.Items(0).Selected = True
+            D.Playbtn.PerformClick()
+            Assert.Equal("playing", D.player.currentStatus)
+            Assert.Equal(1000, D.Track.Maximum)
+            D.stopbtn.PerformClick()
+            Assert.Equal("stopped", D.player.currentStatus)
+            D.Dateiübersicht.Items(1).Selected = True
+            D.VariabelBTN.PerformClick()
+            Assert.Equal(1, D.playlistbox.Items.Count)
+            D.PlaylistabspielenBTN.PerformClick()
+            Assert.Equal("playing", D.player.currentStatus)
+            Assert.Equal("Aktuelle Wiedergabe: " & D.playlistbox.Items(0).Text, D.DateiLBL.Text)
+            D.stopbtn.PerformClick()
+        Finally
+            Directory.Delete(Ordner, True)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' INC-56: on the telephone tab (the softphone stand-in) a contact's number is taken from the phone book, called
+    ''' with the caller named from the book, and hung up; the keypad types a number; dialling nothing is refused.
+    ''' </summary>
+    <Fact>
+    Public Sub Telefonieren()
+        Wert("INSERT INTO Telefon (Organisation, Name, Ort, Telefon) VALUES ('Krankenhäuser', 'Klinikum Mitte', 'Musterstadt', '04511234')")
+        Dim T = Modul(New Telefon)
+        T.btn_Verbinden.PerformClick()
+        Assert.Null(T.myPhoner)
+        T.btn_1.PerformClick()
+        T.btn_2.PerformClick()
+        Assert.Equal("12", T.txt_rufnummer.Text)
+        T.btn_löschen.PerformClick()
+        T.Nummern_LV.Items.Cast(Of ListViewItem).Single(Function(i) i.SubItems(1).Text = "Klinikum Mitte").Selected = True
+        Auslösen(T.Nummer1_LBL, "OnClick", EventArgs.Empty)
+        Assert.Equal("04511234", T.txt_rufnummer.Text)
+        T.btn_Verbinden.PerformClick()
+        T.btn_Trennen.PerformClick()
+        Dim Liste As String = String.Join(vbLf, T.ListBox1.Items.Cast(Of Object))
+        Assert.Contains("Ausgehender Anruf: 04511234", Liste)
+        Assert.Contains("Verbunden mit: 04511234", Liste)
+        Assert.Contains("Klinikum Mitte", Liste)
+        Assert.Contains("Aufgelegt", Liste)
+    End Sub
+
+    ''' <summary>
+    ''' INC-57/58: the phone book (F9) of a logged-in user: a new entry needs a number, then is stored and listed; it
+    ''' is shown, changed, found with the name filter, printed, and deleted.
+    ''' </summary>
+    <Fact>
+    Public Sub Telefonbuch()
+        XML_Verarbeitung.XML_Speichern("Standarddrucker", True)
+        Programm.Forms.Funkruf.angemeldet = True
+        Dim B As Telefonnummern = Programm.Forms.Telefonnummern
+        B.Show()
+        B.NeuToolStripMenuItem.PerformClick()
+        B.organisation_CB.Text = "Behörden"
+        B.Name_TXT.Text = "Ordnungsamt"
+        B.variabel.PerformClick()
+        Assert.Contains("Eingaben überprüfen", Hinweise())
+        B.Tel1_TXT.Text = "0451 9988"
+        B.Ort_TXT.Text = "Musterstadt"
+        B.variabel.PerformClick()
+        Assert.Equal("Behörden|0451 9988|Musterstadt", Wert("SELECT Organisation || '|' || Telefon || '|' || Ort FROM Telefon WHERE Name = 'Ordnungsamt'"))
+        Dim Eintrag = Function() B.Nummern_LV.Items.Cast(Of ListViewItem).Single(Function(i) i.SubItems(1).Text = "Ordnungsamt")
+        Eintrag().Selected = True
+        Assert.Equal("0451 9988", B.Nummer1_LBL.Text)
+        B.ÄndernToolStripMenuItem.PerformClick()
+        B.Tel2_TXT.Text = "0451 9989"
+        B.variabel.PerformClick()
+        Assert.Equal("0451 9989", Wert("SELECT Telefon2 FROM Telefon WHERE Name = 'Ordnungsamt'"))
+        B.Filter_Name_CB.Text = "Ordnungsamt"
+        Auslösen(B.Filter_Name_CB, "OnKeyDown", New KeyEventArgs(Keys.Enter))
+        Assert.True(Eintrag().Selected)
+        B.drucken_BTN.PerformClick()
+        Assert.Contains("0451 9989", Gedruckt("Ordnungsamt"))
+        B.LöschenToolStripMenuItem.PerformClick()
+        Assert.Equal(0L, Wert("SELECT COUNT(*) FROM Telefon"))
+        Assert.Equal(1L, Wert("SELECT COUNT(*) FROM Adminlog WHERE Info = 'Telefonnummer Ordnungsamt gelöscht'"))
     End Sub
 End Class

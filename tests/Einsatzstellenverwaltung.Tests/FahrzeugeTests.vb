@@ -29,6 +29,8 @@ Public Class FahrzeugeTests
         Next
         Einsatz_anlegen()
         Variable.Einsatz_aktuell = "1"
+        ' The dispatcher chosen at the program's start (Dispowechsel).
+        Funkruf.Dispo_Kürzel = "ext"
     End Sub
 
     Private Function Übersicht() As Fahrzeugübersicht
@@ -773,7 +775,7 @@ Public Class FahrzeugeTests
         a.einsatzziel_TXT.Text = "1. OG"
         a.Name_TF_CB.Text = "Meier"
         a.Name_TM1_CB.Text = "Schulz"
-        a.Bar_CB.Text = "300"
+        a.Bar_CB.SelectedItem = "300"
         a.TF_Anfang_TXT.Text = "300"
         a.TM1_Anfang_TXT.Text = "290"
         a.In_Bereitstellung_RB.Checked = True
@@ -938,7 +940,7 @@ Public Class FahrzeugeTests
         Einsatz_mit_Fahrzeugen()
         XML_Verarbeitung.XML_Speichern("Standarddrucker", True)
         Dim a = Atemschutz()
-        Dim Name As String = "Team " & Guid.NewGuid().ToString("N").Substring(0, 8)
+        Dim Name As String = "Team " & Date.Now.Ticks Mod 100000000
         Trupp_anlegen(a, Name, "Angriffstrupp")
         Trupp_öffnen(a, Name)
         Dim Beginn As Date = Date.Now
@@ -949,6 +951,291 @@ Public Class FahrzeugeTests
         Assert.Contains("Fahrzeug: Florian 46-1", Blatt)
         a.ASÜ_Übersicht_drucken_BTN.PerformClick()
         Dim Übersicht As String = Gedruckt(Beginn, Name & " ")
+        Assert.Contains("Hauptstraße 1", Übersicht)
+        Assert.Empty(Ausnahmen)
+    End Sub
+
+    Private Function Hunde() As Hundeübersicht
+        Dim f As New Form With {.Size = New Size(1200, 800)}
+        Dim h As New Hundeübersicht With {.Dock = DockStyle.Fill}
+        f.Controls.Add(h)
+        f.Show()
+        Application.DoEvents()
+        Return h
+    End Function
+
+    ''' <summary>A new dog team as the dispatcher enters it: Neu, team from the master list (Enter), the rest of the fields, save.</summary>
+    Private Shared Sub Hundeteam_anlegen(h As Hundeübersicht, Teamname As String, Status As String)
+        h.Neu_BTN.PerformClick()
+        h.Teamname_CB.Text = Teamname
+        Taste(h.Teamname_CB, Keys.Enter)
+        h.Einsatz_CB.SelectedIndex = 0
+        h.Kanal_TXt.Text = "DMO 1"
+        h.Einsatzhelfer_CB.Text = "Schmidt"
+        h.HundeArt_CB.SelectedItem = "Fläche"
+        h.Suchzone_TXT.Text = "2A"
+        h.Funkruftxt.Text = "Rotkreuz 83-1"
+        h.Einsatzstatus_CB.SelectedItem = Status
+        h.speichern_BTN.PerformClick()
+    End Sub
+
+    Private Shared Function Hundeteam_öffnen(h As Hundeübersicht, Teamname As String) As ListViewItem
+        Dim t = h.Hundeübersicht_LV.Items.Cast(Of ListViewItem).Single(Function(i) i.SubItems(2).Text = Teamname)
+        h.Hundeübersicht_LV.SelectedItems.Clear()
+        t.Selected = True
+        Return t
+    End Function
+
+    ''' <summary>
+    ''' RES-34, RES-35, RES-36, RES-37, RES-40, RES-41, RES-42, RES-48: a new dog team takes handler
+    ''' and dog from the master list, is refused while fields are missing, then saved with its log
+    ''' row and lock and listed in its group; opened again it gets "Suche läuft" with its time and
+    ''' a break (an empty one refused), which are stored and come back; a break is removed; the
+    ''' clock shows the search time less the breaks.
+    ''' </summary>
+    <Fact>
+    Public Sub Hundeteam_anlegen_und_fortschreiben()
+        Einsatz_mit_Fahrzeugen()
+        Wert("INSERT INTO Hunde (Teamname, Hund, Hundeführer) VALUES ('Staffel Nord', 'Rex', 'Müller')")
+        Wert("INSERT INTO Helfer (Name) VALUES ('Müller'), ('Schmidt')")
+        Dim h = Hunde()
+        h.Neu_BTN.PerformClick()
+        Assert.Equal({"Müller", "Schmidt"}, h.Einsatzhelfer_CB.Items.Cast(Of String))
+        h.speichern_BTN.PerformClick()
+        Assert.Contains("Eingaben überprüfen", Infos())
+        Assert.Equal(Color.Red, h.Kanal_TXt.BackColor)
+        Hundeteam_anlegen(h, "Staffel Nord", "Bereitstellung")
+        Assert.Equal({"Müller", "Rex", "0", "DMO 1"}, {Wert("SELECT Hundeführer FROM [1_Hunde]"), Wert("SELECT Hund FROM [1_Hunde]"), Wert("SELECT ENR FROM [1_Hunde]"), Wert("SELECT Kanal FROM [1_Hunde]")})
+        Assert.Equal(1L, Wert("SELECT COUNT(*) FROM [1] WHERE Typ = 'Hunde' AND Meldung = 'Hundeteam  Staffel Nord  meldet sich in Bereitstellung für Suchzone 2A' AND Verweis = 'Hundeübersicht1'"))
+        Assert.Equal(1L, Wert("SELECT COUNT(*) FROM [1_gesperrt] WHERE ID = 'Hundeübersicht1'"))
+        Dim t = h.Hundeübersicht_LV.Items.Cast(Of ListViewItem).Single()
+        Assert.Equal({"Bereitstellung", "1", "Staffel Nord", "2A"}, {t.Group.Header, t.SubItems(1).Text, t.SubItems(2).Text, t.SubItems(4).Text})
+        Hundeteam_öffnen(h, "Staffel Nord")
+        Assert.Equal({"Staffel Nord", "Müller", "Rex", "Fläche"}, {h.Teamname_CB.Text, h.Hundeführer_CB.Text, h.Hund_CB.Text, h.HundeArt_CB.Text})
+        h.Einsatzstatus_CB.SelectedItem = "Suche läuft"
+        Assert.True(h.Läuft_MB.MaskCompleted)
+        h.Pause_übernehmen_BTN.PerformClick()
+        Assert.Contains("Pausenzeit überprüfen", Infos())
+        h.Pause_TXT.Text = "15"
+        h.Pause_übernehmen_BTN.PerformClick()
+        h.Pause_TXT.Text = "10"
+        h.Pause_übernehmen_BTN.PerformClick()
+        h.speichern_BTN.PerformClick()
+        Assert.Equal({"Suche läuft", "15", "10"}, {Wert("SELECT Einsatzstatus FROM [1_Hunde]"), CStr(Wert("SELECT Pausen FROM [1_Hunde]")).Split("$"c)(0).Split("§"c)(1), CStr(Wert("SELECT Pausen FROM [1_Hunde]")).Split("$"c)(1).Split("§"c)(1)})
+        Assert.NotEqual("", Wert("SELECT Läuft FROM [1_Hunde]"))
+        Assert.Equal(1L, Wert("SELECT COUNT(*) FROM [1] WHERE Meldung = 'Hundeteam  Staffel Nord  meldet Suche in Suchzone 2Aläuft'"))
+        Assert.Equal("Suche läuft", h.Hundeübersicht_LV.Items(0).Group.Header)
+        Hundeteam_öffnen(h, "Staffel Nord")
+        Assert.Equal(2, h.Pausenzeit_DGV.Rows.Count)
+        h.Läuft_MB.Text = "15.12.2026 10:00"
+        h.Sucheabgeschlossen_MB.Text = "15.12.2026 12:30"
+        h.GetType().GetMethod("Timer1_Tick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(h, {h.Timer1, EventArgs.Empty})
+        Assert.Equal("002:05:00", h.Timer_LBL.Text)
+        h.Pausenzeit_DGV.Rows(1).Selected = True
+        h.Pausenzeit_DGV.CurrentCell = h.Pausenzeit_DGV.Rows(1).Cells(0)
+        h.Pause_löschen_BTN.Enabled = True
+        h.Pause_löschen_BTN.PerformClick()
+        Assert.Equal("15", h.Pausenzeit_DGV.Rows.Cast(Of DataGridViewRow).Single().Cells(1).Value)
+        Assert.Empty(Ausnahmen)
+    End Sub
+
+    ''' <summary>
+    ''' RES-38, RES-39, RES-47, RES-49, RES-46, RES-45: "dog indicates" and "person found" (with the
+    ''' details asked for) are logged; a radio-log reference opens the team; the reminder opens for
+    ''' it; a finished team serves as template; a logged-in dispatcher deletes a team with its lock.
+    ''' </summary>
+    <Fact>
+    Public Sub Hundeteam_Meldungen_Verweis_Vorlage_löschen()
+        Einsatz_mit_Fahrzeugen()
+        Wert("INSERT INTO Hunde (Teamname, Hund, Hundeführer) VALUES ('Staffel Nord', 'Rex', 'Müller'), ('Staffel Süd', 'Bella', 'Schmidt')")
+        Dim Hauptfenster = Programm.Forms.Funkruf
+        Hauptfenster.angemeldet = True
+        Try
+            Dim h = Hunde()
+            Hundeteam_anlegen(h, "Staffel Nord", "Bereitstellung")
+            Hundeteam_anlegen(h, "Staffel Süd", "Ende")
+            Hundeteam_öffnen(h, "Staffel Nord")
+            h.Hund_zeigt_an_BTN.PerformClick()
+            Assert.True(h.Hund_zeigt_an_MB.MaskCompleted)
+            Assert.Equal(1L, Wert("SELECT COUNT(*) FROM [1] WHERE Meldung = 'Hundeteam  Staffel Nord  meldet Hund zeigt an in Suchzone 2A' AND Verweis = 'Hundeübersicht1'"))
+            Antwort = Sub(f As Form)
+                          f.Controls.OfType(Of TextBox).Single().Text = "Frau Beispiel"
+                          CType(f.AcceptButton, Button).PerformClick()
+                      End Sub
+            h.Person_gefunden_BTN.PerformClick()
+            Assert.Equal(1L, Wert("SELECT COUNT(*) FROM [1] WHERE Meldung = 'Hundeteam  Staffel Nord  meldet Person gefunden Frau Beispiel  in Suchzone 2A'"))
+            h.speichern_BTN.PerformClick()
+            Assert.Equal("Frau Beispiel", Wert("SELECT Persongefunden FROM [1_Hunde] WHERE ID = 1"))
+            Assert.NotEqual("", Wert("SELECT zeigtan FROM [1_Hunde] WHERE ID = 1"))
+            Programm.Forms.Funkruf.set_Verweis_Abfrage("Hundeübersicht2", "2")
+            Assert.Equal("Staffel Süd", h.Teamname_CB.Text)
+            h.Wecker_BTN.PerformClick()
+            Assert.Single(Application.OpenForms.OfType(Of Wecker_anlegen))
+            Dim Süd = Hundeteam_öffnen(h, "Staffel Süd")
+            Maus(h.Hundeübersicht_LV, MouseButtons.Right, Süd.Bounds)
+            Assert.Same(h.Hunde_Strip, h.Hundeübersicht_LV.ContextMenuStrip)
+            h.TruppdatenAlsVorlageToolStripMenuItem.PerformClick()
+            Assert.Equal({"Staffel Süd", "Schmidt", "Bella", "DMO 1", ""}, {h.Teamname_CB.Text, h.Hundeführer_CB.Text, h.Hund_CB.Text, h.Kanal_TXt.Text, h.Einsatzstatus_CB.Text})
+            Assert.True(h.speichern_BTN.Enabled)
+            Hundeteam_öffnen(h, "Staffel Süd")
+            h.Löschen_BTN.PerformClick()
+            Assert.Equal(0L, Wert("SELECT COUNT(*) FROM [1_Hunde] WHERE ID = 2") + Wert("SELECT COUNT(*) FROM [1_gesperrt] WHERE ID = 'Hundeübersicht2'"))
+            ' The list of this station follows once the open team is cleared.
+            h.Felder_leeren_BTN.PerformClick()
+            Assert.Equal({"Staffel Nord"}, h.Hundeübersicht_LV.Items.Cast(Of ListViewItem).Select(Function(i) i.SubItems(2).Text))
+        Finally
+            Hauptfenster.angemeldet = False
+        End Try
+        Assert.Empty(Ausnahmen)
+    End Sub
+
+    ''' <summary>
+    ''' RES-43, RES-44: without the default-printer setting a dog team's sheet asks for the printer;
+    ''' with it the sheet and the overview go to the printer (CUPS-PDF).
+    ''' </summary>
+    <Fact>
+    Public Sub Hundeteams_drucken()
+        Einsatz_mit_Fahrzeugen()
+        Dim h = Hunde()
+        Dim Name As String = "Rudel " & Date.Now.Ticks Mod 100000000
+        Wert("INSERT INTO Hunde (Teamname, Hund, Hundeführer) VALUES ('" & Name & "', 'Rex', 'Müller')")
+        Hundeteam_anlegen(h, Name, "Bereitstellung")
+        Hundeteam_öffnen(h, Name)
+        Dim Gefragt As Boolean
+        Antwort = Sub(f As Form)
+                      ' Mono's print dialog is a common dialog's form.
+                      Gefragt = f.GetType().FullName = "System.Windows.Forms.CommonDialog+DialogForm"
+                      f.Close()
+                  End Sub
+        h.Drucken_BTN.PerformClick()
+        Assert.True(Gefragt)
+        XML_Verarbeitung.XML_Speichern("Standarddrucker", True)
+        Dim Beginn As Date = Date.Now
+        h.Drucken_BTN.PerformClick()
+        Dim Blatt As String = Gedruckt(Beginn, "Hundeteam " & Name)
+        Assert.Contains("Suchzone: 2A", Blatt)
+        Assert.Contains("Kanal: DMO 1", Blatt)
+        h.Hundelistedrucken_BTN.PerformClick()
+        Dim Übersicht As String = Gedruckt(Beginn, Name & " ")
+        Assert.Contains("Bereitstellung", Übersicht)
+        Assert.Empty(Ausnahmen)
+    End Sub
+
+    Private Function Taucher() As Taucherübersicht
+        Dim f As New Form With {.Size = New Size(1300, 900)}
+        Dim t As New Taucherübersicht With {.Dock = DockStyle.Fill}
+        f.Controls.Add(t)
+        f.Show()
+        Application.DoEvents()
+        Return t
+    End Function
+
+    ''' <summary>A new dive team as the dispatcher enters it: Neu, incident, vehicle, channel, names, cylinder, status, save.</summary>
+    Private Shared Sub Tauchtrupp_anlegen(t As Taucherübersicht, Truppname As String, Status As String)
+        t.Neu_BTN.PerformClick()
+        t.Einsatz_CB.SelectedIndex = 0
+        t.Funkruf_CB.Text = "Florian 46-1"
+        t.Sicherrungsboot_CB.Text = "Wasserwacht 1"
+        t.Kanal_Txt.Text = "DMO 2"
+        t.Teamname_TXT.Text = Truppname
+        t.Taucheinsatzführer_CB.Text = "Führer"
+        t.Einsatztaucher1_CB.Text = "Taucher Anna"
+        t.Bar1_CB.Text = "200"
+        t.Tauchgerätegröße1_TXT.Text = "10"
+        t.Einsatzstatus_CB.SelectedItem = Status
+        t.speichern_BTN.PerformClick()
+    End Sub
+
+    Private Shared Function Tauchtrupp_öffnen(t As Taucherübersicht, Truppname As String) As ListViewItem
+        Dim e = t.Taucher_Übersicht_LV.Items.Cast(Of ListViewItem).Single(Function(i) i.SubItems(2).Text = Truppname)
+        t.Taucher_Übersicht_LV.SelectedItems.Clear()
+        e.Selected = True
+        Return e
+    End Function
+
+    ''' <summary>
+    ''' RES-50, RES-51, RES-52, RES-53, RES-56, RES-57: the dive-team tab opens with its teams; a new
+    ''' team lists vehicles in status 4 and the boats, is refused while fields are missing, then
+    ''' saved with its log row and lock; opened again, "Anfang" and the first diver's entry stamp
+    ''' their times and are stored with one more log row; the clocks show the dive time.
+    ''' </summary>
+    <Fact>
+    Public Sub Tauchtrupp_anlegen_und_fortschreiben()
+        Einsatz_mit_Fahrzeugen()
+        Wert("UPDATE [1_Fahrzeuge] SET Status = '4' WHERE Funkruf = 'Florian 46-1'")
+        Wert("INSERT INTO [1_Fahrzeuge] (Funkruf, Typ, Stadt, Status) VALUES ('Wasserwacht 1', 'RTB', 'Musterstadt', '2')")
+        Dim t = Taucher()
+        t.Neu_BTN.PerformClick()
+        Assert.Equal({"Florian 46-1"}, t.Funkruf_CB.Items.Cast(Of Object).Select(Function(o) o.ToString()))
+        Assert.Equal({"Wasserwacht 1"}, t.Sicherrungsboot_CB.Items.Cast(Of Object).Select(Function(o) o.ToString()))
+        t.speichern_BTN.PerformClick()
+        Assert.Contains("Eingaben überprüfen", Infos())
+        Assert.Equal(Color.Red, t.Teamname_TXT.BackColor)
+        Tauchtrupp_anlegen(t, "Tauchtrupp Nord", "Bereitstellung")
+        Assert.Equal({"Tauchtrupp Nord", "Wasserwacht 1", "Taucher Anna", "0"}, {Wert("SELECT Truppname FROM [1_Taucher]"), Wert("SELECT Boot FROM [1_Taucher]"), Wert("SELECT ET1Name FROM [1_Taucher]"), Wert("SELECT ENR FROM [1_Taucher]")})
+        Assert.Equal(1L, Wert("SELECT COUNT(*) FROM [1] WHERE Typ = 'Taucher' AND Meldung = 'Trauchtrupp  Tauchtrupp Nord meldet sich in Bereitstellung' AND Verweis = 'Taucherübersicht1'"))
+        Assert.Equal(1L, Wert("SELECT COUNT(*) FROM [1_gesperrt] WHERE ID = 'Taucherübersicht1'"))
+        Assert.Equal("Bereitstellung", t.Taucher_Übersicht_LV.Items.Cast(Of ListViewItem).Single().Group.Header)
+        Tauchtrupp_öffnen(t, "Tauchtrupp Nord")
+        Assert.Equal({"Tauchtrupp Nord", "Taucher Anna", "200"}, {t.Teamname_TXT.Text, t.Einsatztaucher1_CB.Text, t.Bar1_CB.Text})
+        t.Einsatzstatus_CB.SelectedItem = "Anfang"
+        Assert.True(t.Anfangzeit_TXt.MaskCompleted)
+        t.E1_einstieg_RB.Checked = True
+        Assert.True(t.E1_einstiegZeit_MB.MaskCompleted)
+        t.speichern_BTN.PerformClick()
+        Assert.Equal({"Anfang", "einstieg"}, {Wert("SELECT Einsatzstatus FROM [1_Taucher]"), Wert("SELECT ET1STatus FROM [1_Taucher]")})
+        Assert.NotEqual("", Wert("SELECT ET1Einstiegszeit FROM [1_Taucher]"))
+        Assert.Equal(1L, Wert("SELECT COUNT(*) FROM [1] WHERE Meldung = 'Trauchtrupp  Tauchtrupp Nord meldet Einsatz Anfang'"))
+        Assert.Equal("Anfang", t.Taucher_Übersicht_LV.Items(0).Group.Header)
+        Tauchtrupp_öffnen(t, "Tauchtrupp Nord")
+        t.E1_einstiegZeit_MB.Text = "15.12.2026 10:00"
+        t.E1_AussteigZeit_MB.Text = "15.12.2026 10:35"
+        t.GetType().GetMethod("Timer1_Tick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(t, {t.Timer1, EventArgs.Empty})
+        Assert.Equal({"00:35:00", "00:00:00"}, {t.Timer1_LBL.Text, t.Timer2_LBL.Text})
+        Assert.Equal({"Tauchtrupp Nord"}, Taucher().Taucher_Übersicht_LV.Items.Cast(Of ListViewItem).Select(Function(i) i.SubItems(2).Text))
+        Assert.Empty(Ausnahmen)
+    End Sub
+
+    ''' <summary>RES-59, RES-58, RES-55: a radio-log reference opens the team; the reminder opens for it; a logged-in dispatcher deletes it with its lock.</summary>
+    <Fact>
+    Public Sub Tauchtrupp_Verweis_Wecker_löschen()
+        Einsatz_mit_Fahrzeugen()
+        Dim Hauptfenster = Programm.Forms.Funkruf
+        Hauptfenster.angemeldet = True
+        Try
+            Dim t = Taucher()
+            Tauchtrupp_anlegen(t, "2. Tauchtrupp", "Bereitstellung")
+            Tauchtrupp_anlegen(t, "Tauchtrupp Süd", "Einsatz Ende")
+            Programm.Forms.Funkruf.set_Verweis_Abfrage("Taucherübersicht2", "2")
+            Assert.Equal("Tauchtrupp Süd", t.Teamname_TXT.Text)
+            t.Wecker_BTN.PerformClick()
+            Assert.Single(Application.OpenForms.OfType(Of Wecker_anlegen))
+            Assert.True(t.Löschen_BTN.Enabled)
+            t.Löschen_BTN.PerformClick()
+            Assert.Equal(0L, Wert("SELECT COUNT(*) FROM [1_Taucher] WHERE ID = 2") + Wert("SELECT COUNT(*) FROM [1_gesperrt] WHERE ID = 'Taucherübersicht2'"))
+            Assert.Equal({"2. Tauchtrupp"}, t.Taucher_Übersicht_LV.Items.Cast(Of ListViewItem).Select(Function(i) i.SubItems(2).Text))
+        Finally
+            Hauptfenster.angemeldet = False
+        End Try
+        Assert.Empty(Ausnahmen)
+    End Sub
+
+    ''' <summary>RES-54, RES-60: with the default printer set, a dive team's sheet and, on the incident report's request, the overview go to the printer (CUPS-PDF).</summary>
+    <Fact>
+    Public Sub Tauchtrupps_drucken()
+        Einsatz_mit_Fahrzeugen()
+        XML_Verarbeitung.XML_Speichern("Standarddrucker", True)
+        Dim t = Taucher()
+        Dim Name As String = "Trupp " & Date.Now.Ticks Mod 100000000
+        Tauchtrupp_anlegen(t, Name, "Bereitstellung")
+        Tauchtrupp_öffnen(t, Name)
+        Dim Beginn As Date = Date.Now
+        t.drucken_BTN.PerformClick()
+        Dim Blatt As String = Gedruckt(Beginn, Name)
+        Assert.Contains("Taucher Anna", Blatt)
+        Programm.Forms.Funkruf.set_Druckanforderung("Taucher")
+        Dim Übersicht As String = Gedruckt(Beginn, Name & " ")
+        Assert.Contains("Bereitstellung", Übersicht)
         Assert.Contains("Hauptstraße 1", Übersicht)
         Assert.Empty(Ausnahmen)
     End Sub

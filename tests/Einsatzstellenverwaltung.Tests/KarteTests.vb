@@ -41,8 +41,9 @@ Public Class KarteTests
     End Function
 
     ''' <summary>
-    ''' MAP-01: hydrants and objects at load; a refresh draws every incident of the list by its
-    ''' kind at its stored coordinate (German decimals), each with its damage account.
+    ''' MAP-01, MAP-02: hydrants and objects at load; a refresh draws every incident of the list by
+    ''' its kind at its stored coordinate (German decimals), each with its damage account; the
+    ''' update to all stations (no server connection) refreshes this station's map.
     ''' </summary>
     <Fact>
     Public Sub Lagebild_zeigt_Einsätze_Hydranten_und_Objekte()
@@ -69,6 +70,10 @@ Public Class KarteTests
         Assert.Contains("Rot: 1", Einsätze(2).ToolTipText)
         Assert.Equal({"0", "1", "2", "3", "4"}, k.Schadenskonto_DGV.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells(0).Value.ToString()))
         Assert.Equal(5, Ebene(k, "overlaySchadenskonten").Markers.Count)
+        Wert("INSERT INTO [1_Einsatz] (ENR, Straße, Ort, Lat, Lng, Einsatzart, Status) VALUES (7, 'Weg 7', 'Musterstadt', '50,7', '8,7', 'Einsatz', 'offen')")
+        k.aktualisieren_BTN.PerformClick()
+        Assert.Equal(New PointLatLng(50.7, 8.7), Ebene(k, "overlayEinsätze").Markers.Single(Function(m) m.Tag = "7").Position)
+        Assert.Empty(Ausnahmen)
     End Sub
 
     ''' <summary>A click of this button on the control at x/y, as the mouse gives it (down, up, click).</summary>
@@ -78,20 +83,13 @@ Public Class KarteTests
         Next
     End Sub
 
-    ''' <summary>MAP-02: the update button (no server connection) refreshes this station's map: a new incident appears.</summary>
+    ''' <summary>
+    ''' MAP-03, MAP-04 offline: home flies to the coordinates from Konfiguration (written as
+    ''' Kartelat/Kartelng), without them the code's hint; the street and town boxes are read as
+    ''' latitude and longitude, a cross marks the place; without a town the code's hint.
+    ''' </summary>
     <Fact>
-    Public Sub Lagekarte_Update_an_alle_lädt_die_Karte_neu()
-        Dim k As karte = Karte_öffnen()
-        Wert("INSERT INTO [1_Einsatz] (ENR, Straße, Ort, Lat, Lng, Einsatzart, Status) VALUES (1, 'Weg 1', 'Musterstadt', '50,1', '8,6', 'Einsatz', 'offen')")
-        Assert.DoesNotContain(Ebene(k, "overlayEinsätze").Markers, Function(m) m.Tag = "1")
-        k.aktualisieren_BTN.PerformClick()
-        Assert.Empty(Ausnahmen)
-        Assert.Equal(New PointLatLng(50.1, 8.6), Ebene(k, "overlayEinsätze").Markers.Single(Function(m) m.Tag = "1").Position)
-    End Sub
-
-    ''' <summary>MAP-03: home offline flies to the coordinates from Konfiguration (written as Kartelat/Kartelng); without them the code's hint.</summary>
-    <Fact>
-    Public Sub Startposition_anfliegen()
+    Public Sub Startposition_und_Koordinate_anfliegen_offline()
         Dim k As karte = Karte_öffnen()
         k.btn_home.PerformClick()
         Assert.Contains(Application.OpenForms.OfType(Of Info_Dialog), Function(f) f.Controls.OfType(Of Control).Any(Function(c) c.Text = "Kein Startpunkt hinterlegt"))
@@ -100,12 +98,6 @@ Public Class KarteTests
         k.btn_home.PerformClick()
         Assert.Equal(New PointLatLng(50.2, 8.7), k.Lagekarte_map.Position)
         Assert.Equal(17.0, k.Lagekarte_map.Zoom)
-    End Sub
-
-    ''' <summary>MAP-04 (offline): the street and town boxes are read as latitude and longitude; a cross marks the place. Without a town, the code's hint.</summary>
-    <Fact>
-    Public Sub Adresse_anfliegen_offline()
-        Dim k As karte = Karte_öffnen()
         k.txtStraße.Text = "50.3"
         k.btnGeheZu.PerformClick()
         Assert.Contains(Application.OpenForms.OfType(Of Info_Dialog), Function(f) f.Controls.OfType(Of Control).Any(Function(c) c.Text = "Sie müssen einen Ort eingeben!"))
@@ -116,7 +108,11 @@ Public Class KarteTests
         Assert.Equal("", k.txtOrt.Text)
     End Sub
 
-    ''' <summary>MAP-05: a typed coordinate in each format reaches the same place (50° N, 9° E on the meridian of zone 32); an incomplete one gets the hint.</summary>
+    ''' <summary>
+    ''' MAP-05, MAP-06: a typed coordinate in each format reaches the same place (50° N, 9° E on the
+    ''' meridian of zone 32), an incomplete one gets the hint; the mouse over that place shows it
+    ''' in degrees, UTM and MGRS.
+    ''' </summary>
     <Fact>
     Public Sub Koordinate_in_jedem_Format_anfliegen()
         Dim k As karte = Karte_öffnen()
@@ -143,20 +139,14 @@ Public Class KarteTests
         k.MTB_UTM_EAST.Text = ""
         k.btnUTM2GPS.PerformClick()
         Assert.Contains(Application.OpenForms.OfType(Of Info_Dialog), Function(f) f.Controls.OfType(Of Control).Any(Function(c) c.Text = "Eingaben überprüfen!"))
-        Assert.Empty(Ausnahmen)
-    End Sub
-
-    ''' <summary>MAP-06: moving the mouse over the map shows the position under it in degrees, UTM and MGRS.</summary>
-    <Fact>
-    Public Sub Mausposition_in_der_Statuszeile()
-        Dim k As karte = Karte_öffnen()
         k.Lagekarte_map.Position = New PointLatLng(50, 9)
         Dim m = k.Lagekarte_map
-        m.GetType().GetMethod("OnMouseMove", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(m, {New MouseEventArgs(MouseButtons.None, 0, m.Width \ 2, m.Height \ 2, 0)})
+        Auslösen(m, "OnMouseMove", New MouseEventArgs(MouseButtons.None, 0, m.Width \ 2, m.Height \ 2, 0))
         Assert.StartsWith("Latitude: 50,0000", k.stPos.Text)
         Assert.Contains("Longitude: 09,0000", k.stPos.Text)
         Assert.Contains("| UTM: 32U E: 5000", k.stPos.Text)
         Assert.Contains("| MGRS: 32U NA ", k.stPos.Text)
+        Assert.Empty(Ausnahmen)
     End Sub
 
     ''' <summary>
@@ -195,6 +185,7 @@ Public Class KarteTests
     ''' </summary>
     Private Shared Function Zeichen_anlegen(ParamArray Dateien As String()) As IDisposable
         Dim Ordner As String = Path.Combine(Application.StartupPath, "zeichen")
+        If Directory.Exists(Ordner) Then Directory.Delete(Ordner, True)
         For Each Datei In Dateien
             Dim Voll As String = Path.Combine(Ordner, "einheiten", Datei)
             Directory.CreateDirectory(Path.GetDirectoryName(Voll))
@@ -523,22 +514,6 @@ Public Class KarteTests
         Assert.Equal("Sperrzone: 100 m ", k.LV_Kreis.Items.Cast(Of ListViewItem).Single().Text)
     End Sub
 
-    ''' <summary>MAP-18: the base map from the settings (written by Konfiguration) and as chosen in the list.</summary>
-    <Fact>
-    Public Sub Kartenmaterial_wählen()
-        Einsatz_1()
-        XML_Verarbeitung.XML_Speichern("Kartenmaterial", "BaseMap DE")
-        Dim k As karte = Karte_zeigen()
-        Assert.IsType(Of CustomMapProviders.BaseMap_DE)(k.Lagekarte_map.MapProvider)
-        Dim Gewählt = Function(Text As String)
-                          k.cboMapStyle.SelectedItem = Text
-                          Return k.Lagekarte_map.MapProvider.Name
-                      End Function
-        Assert.Equal("BingHybridMap", Gewählt("Bing (Hybrid)"))
-        Assert.Equal("OpenTopoMap", Gewählt("OpenTopoMap"))
-        Assert.Equal("OpenStreetMap", Gewählt("OpenStreetMap"))
-    End Sub
-
     ''' <summary>
     ''' MAP-19: offline the server modes fall back to the cache and the address search is locked;
     ''' prefetch runs per zoom level over the marked area; the cache is exported and imported.
@@ -588,15 +563,22 @@ Public Class KarteTests
     End Sub
 
     ''' <summary>
-    ''' MAP-21: layer boxes and the zoom limit hide layers; grid lines; zoom by the bar and the
-    ''' mouse wheel; "leeren" takes the cross and the symbols off; the side menu folds away.
+    ''' MAP-18, MAP-21: the base map from the settings (written by Konfiguration) and as chosen;
+    ''' layer boxes and the zoom limit hide layers; grid lines; zoom by the bar and the mouse wheel;
+    ''' "leeren" takes the cross and the symbols off; the side menu folds away.
     ''' </summary>
     <Fact>
-    Public Sub Ebenen_Zoom_Gitter_Leeren_Seitenmenü()
+    Public Sub Kartenmaterial_Ebenen_Zoom_Gitter_Leeren_Seitenmenü()
         Einsatz_1()
+        XML_Verarbeitung.XML_Speichern("Kartenmaterial", "BaseMap DE")
         Wert("INSERT INTO Hydranten (lat, lng, Typ) VALUES ('50,11', '8,68', 'Löschteich')")
         Dim k As karte = Karte_zeigen()
+        Assert.IsType(Of CustomMapProviders.BaseMap_DE)(k.Lagekarte_map.MapProvider)
         k.Ansicht_BTN.Checked = True
+        For Each Wahl In {"Bing (Hybrid)|BingHybridMap", "OpenTopoMap|OpenTopoMap", "OpenStreetMap|OpenStreetMap"}
+            k.cboMapStyle.SelectedItem = Wahl.Split("|"c)(0)
+            Assert.Equal(Wahl.Split("|"c)(1), k.Lagekarte_map.MapProvider.Name)
+        Next
         k.chkHydranten.Checked = False
         Assert.False(Ebene(k, "overlayHydranten").IsVisibile)
         k.chkHydranten.Checked = True
@@ -639,5 +621,429 @@ Public Class KarteTests
         Assert.Equal(New PointLatLng(50.3, 8.4), k.Lagekarte_map.Position)
         Assert.Empty(Application.OpenForms.OfType(Of Einsatz_wahl))
         Assert.Empty(Ausnahmen)
+    End Sub
+
+    ''' <summary>The object directory as set_fenster puts it on its tab (get_Usercontrol), in a window of its own; a logged-in user sees its menu.</summary>
+    Private Function Objekte_zeigen(Optional Angemeldet As Boolean = True) As Objektverzeichnis
+        Programm.Forms.Funkruf.angemeldet = Angemeldet
+        Dim f As New Form With {.Size = New Size(1000, 700)}
+        Dim o As Objektverzeichnis = Programm.Forms.Funkruf.get_Usercontrol("Objektverzeichnis")
+        f.Controls.Add(o)
+        f.Show()
+        Programm.Forms.Funkruf.angemeldet = False
+        Return o
+    End Function
+
+    Private Shared Function Hinweis(Text As String) As Boolean
+        Return Application.OpenForms.OfType(Of Info_Dialog).Any(Function(f) f.Controls.OfType(Of Control).Any(Function(c) c.Text = Text))
+    End Function
+
+    ''' <summary>
+    ''' MAP-24, MAP-25: the objects grouped by kind; selecting one shows its sheet and its files;
+    ''' the filters by shelter, name and kind, and Esc back to all.
+    ''' </summary>
+    <Fact>
+    Public Sub Objekte_anzeigen_und_filtern()
+        Einsatz_1()
+        Wert("INSERT INTO Objektverzeichnis (Objekt, Objektart, Straße, Hausnummer, Ort, Personal, Bewohner, Patienten, Notunterkunft) VALUES ('Altenheim Linde', 'Pflegeheim', 'Lindenweg', '3', 'Musterstadt', '10', '50', '0', -1), ('Grundschule', 'Schule', 'Schulweg', '1', 'Musterstadt', '', '', '', 0), ('Realschule', 'Schule', 'Schulweg', '2', 'Musterstadt', '', '', '', 0)")
+        Wert("INSERT INTO Verweise (Name, Objekt_ID, Pfad) VALUES ('Einsatzplan.pdf', '1', '/tmp/Einsatzplan.pdf')")
+        Dim o As Objektverzeichnis = Objekte_zeigen(False)
+        Assert.False(o.Objekt_MSP.Visible)
+        Assert.Equal({"Pflegeheim", "Schule"}, o.Objekt_LV.Groups.Cast(Of ListViewGroup).Select(Function(g) g.Header))
+        o.Objekt_LV.Items(0).Selected = True
+        Assert.Equal("Altenheim Linde", o.Objekt_LBL.Text)
+        Assert.Equal("Lindenweg 3", o.Straße_LBL.Text)
+        Assert.Equal("60", o.Personalbestand_LBL.Text)
+        Assert.Equal("ja", o.Notunterkunft_LBL.Text)
+        Assert.Equal({"Einsatzplan.pdf"}, o.Dateien_LB.Items.Cast(Of String))
+        Dim Liste = Function() o.Objekt_LV.Items.Cast(Of ListViewItem).Select(Function(i) i.SubItems(2).Text).ToArray()
+        o.Filter_Notunterkunft_CB.Checked = True
+        Assert.Equal({"Altenheim Linde"}, Liste())
+        o.Filter_Notunterkunft_CB.Checked = False
+        o.Filter_Objekt_CB.Text = "schule"
+        Auslösen(o.Filter_Objekt_CB, "OnKeyDown", New KeyEventArgs(Keys.Enter))
+        Assert.Equal({"Grundschule", "Realschule"}, Liste())
+        Auslösen(o.Filter_Objekt_CB, "OnKeyDown", New KeyEventArgs(Keys.Escape))
+        Assert.Equal(3, Liste().Length)
+        o.Filter_Art_CB.Text = "Pflege"
+        Auslösen(o.Filter_Art_CB, "OnKeyDown", New KeyEventArgs(Keys.Enter))
+        Assert.Equal({"Altenheim Linde"}, Liste())
+        Assert.Empty(Ausnahmen)
+    End Sub
+
+    ''' <summary>
+    ''' MAP-26, MAP-27, MAP-31: a new object (required fields checked first, "/" refused), its
+    ''' coordinate taken from the map, stored with creator and date; then changed.
+    ''' </summary>
+    <Fact>
+    Public Sub Objekt_anlegen_mit_Kartenkoordinate_und_ändern()
+        Dim k As karte = Karte_öffnen()
+        Funkruf.Dispo_Name = "Meier"
+        Dim o As Objektverzeichnis = Objekte_zeigen()
+        o.NeuToolStripMenuItem.PerformClick()
+        o.Objekt_TXT.Text = "Halle 1/2"
+        o.Objektvariabel_BTN.PerformClick()
+        Assert.True(Hinweis("Eingaben überprüfen"))
+        Assert.Equal(Programm.Forms.Funkruf.Pflichtfeldhinweisrot, o.Straße_TXT.BackColor)
+        o.Objektart_CB.Text = "Sporthalle"
+        o.Straße_TXT.Text = "Am Sportplatz"
+        o.Hausnummer_TXT.Text = "4"
+        o.Ort_TXT.Text = "Musterstadt"
+        o.Objektvariabel_BTN.PerformClick()
+        Assert.True(Hinweis("Das verwendete Zeichen "" / "" darf nicht verwendet werden"))
+        o.Objekt_TXT.Text = "Sporthalle Nord"
+        ' The coordinate from the map (MAP-31).
+        o.AufKoordinateWartenToolStripMenuItem.PerformClick()
+        k.Lagekarte_map.Position = New PointLatLng(50.5, 8.25)
+        k.Koordinate_BTN.Checked = True
+        Maus(k.Lagekarte_map, MouseButtons.Right, k.Lagekarte_map.Width \ 2, k.Lagekarte_map.Height \ 2)
+        Assert.Equal("50,50000", o.Lat_TXT.Text)
+        Assert.Equal("08,25000", o.Lng_TXT.Text)
+        o.Objektvariabel_BTN.PerformClick()
+        Assert.Empty(Ausnahmen)
+        Assert.Equal("Sporthalle Nord|Sporthalle|Meier|" & Date.Now.ToString("dd.MM.yyyy") & "|50,50000|08,25000", Wert("SELECT Objekt || '|' || Objektart || '|' || erstellt || '|' || Datum || '|' || lat || '|' || lng FROM Objektverzeichnis"))
+        ' Change it.
+        Programm.Forms.Funkruf.angemeldet = True
+        o.Objekt_LV.Items(0).Selected = True
+        o.ÄndernToolStripMenuItem.PerformClick()
+        Assert.Equal("Am Sportplatz", o.Straße_TXT.Text)
+        o.Hausnummer_TXT.Text = "6"
+        o.Objektvariabel_BTN.PerformClick()
+        Programm.Forms.Funkruf.angemeldet = False
+        Assert.Equal("6|50,50000", Wert("SELECT Hausnummer || '|' || lat FROM Objektverzeichnis"))
+        Assert.Empty(Ausnahmen)
+    End Sub
+
+    ''' <summary>Answers the role login with this password (OK, then Cancel if the dialog stays).</summary>
+    Private Sub Anmelden_antworten(Kennwort As String)
+        Antwort = Sub(f As Form)
+                      Dim a As Anmelden = f
+                      a.Kennwort_TXT.Text = Kennwort
+                      a.OK_BTN.PerformClick()
+                      If a.Visible Then a.Abbrechen_BTN.PerformClick()
+                  End Sub
+    End Sub
+
+    ''' <summary>
+    ''' MAP-28: deleting an object takes its files and symbols along; deleting all needs the
+    ''' Konfigurator's login: a wrong password refuses, the right one empties the directory.
+    ''' </summary>
+    <Fact>
+    Public Sub Objekt_löschen_und_alle_Objekte_löschen()
+        Einsatz_1()
+        Wert("INSERT INTO Objektverzeichnis (Objekt, Objektart) VALUES ('Schule', 'Schule'), ('Halle', 'Halle'), ('Kirche', 'Kirche')")
+        Wert("INSERT INTO Verweise (Name, Objekt_ID, Pfad) VALUES ('Plan.pdf', '2', '/tmp/Plan.pdf')")
+        Wert("INSERT INTO Objektzeichen (Objektid, Name) VALUES ('2', 'Sammelstelle')")
+        Programm.Forms.Funkruf.Konfigurator = True
+        Dim o As Objektverzeichnis = Objekte_zeigen()
+        Programm.Forms.Funkruf.Konfigurator = False
+        o.Objekt_LV.Items.Cast(Of ListViewItem).Single(Function(i) i.SubItems(2).Text = "Halle").Selected = True
+        o.LöschenToolStripMenuItem.PerformClick()
+        Assert.Equal("Kirche,Schule", Wert("SELECT group_concat(Objekt) FROM (SELECT Objekt FROM Objektverzeichnis ORDER BY Objekt)"))
+        Assert.Equal(0L, Wert("SELECT (SELECT COUNT(*) FROM Verweise) + (SELECT COUNT(*) FROM Objektzeichen)"))
+        Anmelden_antworten("falsch")
+        o.AlleObjekteLöschenToolStripMenuItem.PerformClick()
+        Assert.True(Hinweis(" Löschen aller Objekte ist nicht möglich"))
+        Assert.Equal(2L, Wert("SELECT COUNT(*) FROM Objektverzeichnis"))
+        Anmelden_antworten("Konfigurator")
+        o.AlleObjekteLöschenToolStripMenuItem.PerformClick()
+        Assert.Equal(0L, Wert("SELECT COUNT(*) FROM Objektverzeichnis"))
+        Assert.Empty(o.Objekt_LV.Items)
+        Assert.Empty(Ausnahmen)
+    End Sub
+
+    ''' <summary>
+    ''' MAP-32: a file attached to an object (file dialog), listed under its name, removed again;
+    ''' a missing file gets the code's hint instead of being handed to the system.
+    ''' </summary>
+    <Fact>
+    Public Sub Dateien_zum_Objekt()
+        Einsatz_1()
+        Wert("INSERT INTO Objektverzeichnis (Objekt, Objektart) VALUES ('Schule', 'Schule')")
+        Dim o As Objektverzeichnis = Objekte_zeigen()
+        o.Objekt_LV.Items(0).Selected = True
+        Programm.Forms.Funkruf.angemeldet = True
+        o.ÄndernToolStripMenuItem.PerformClick()
+        Programm.Forms.Funkruf.angemeldet = False
+        Dim Plan As String = Path.Combine(Path.GetTempPath(), "Alarmplan.txt")
+        File.WriteAllText(Plan, "Plan")
+        Datei_antworten(Plan)
+        o.Datei_hinzufügen_BTN.PerformClick()
+        Assert.Equal("Alarmplan.txt|1|" & Plan, Wert("SELECT Name || '|' || Objekt_ID || '|' || Pfad FROM Verweise"))
+        Assert.Equal({"Alarmplan.txt"}, o.Dateien_LB.Items.Cast(Of String))
+        File.Delete(Plan)
+        o.Dateien_LB.SelectedIndex = 0
+        Auslösen(o.Dateien_LB, "OnMouseDoubleClick", New MouseEventArgs(MouseButtons.Left, 2, 5, 5, 0))
+        Assert.True(Hinweis("Datei konnte nicht gefunden werden"))
+        o.Dateien_LB.SelectedIndex = 0
+        o.Datei_löschen_BTN.PerformClick()
+        Assert.Equal(0L, Wert("SELECT COUNT(*) FROM Verweise"))
+        Assert.Empty(o.Dateien_LB.Items)
+        Assert.Empty(Ausnahmen)
+    End Sub
+
+    ''' <summary>The text of the next PDF that CUPS-PDF writes to ~/PDF holding Merkmal (at most 30 s).</summary>
+    Private Shared Function Gedruckt(Merkmal As String) As String
+        Dim Ordner As String = Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF")
+        Dim Beginn As Date = Date.Now.AddSeconds(-2), Ende As Date = Date.Now.AddSeconds(30)
+        Using Wächter As New FileSystemWatcher(Ordner, "*.pdf")
+            Do
+                For Each Datei In Directory.GetFiles(Ordner, "*.pdf").Where(Function(d) File.GetLastWriteTime(d) >= Beginn)
+                    Dim p As Process = Process.Start(New ProcessStartInfo("pdftotext", "-enc UTF-8 """ & Datei & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True, .StandardOutputEncoding = System.Text.Encoding.UTF8})
+                    Dim Text As String = p.StandardOutput.ReadToEnd()
+                    p.WaitForExit()
+                    If Text.Contains(Merkmal) Then Return Text
+                Next
+                Wächter.WaitForChanged(WatcherChangeTypes.All, 100)
+            Loop Until Date.Now > Ende
+        End Using
+        Return ""
+    End Function
+
+    ''' <summary>MAP-33: the sheet of the selected object to the default printer.</summary>
+    <Fact>
+    Public Sub Objektblatt_drucken()
+        Einsatz_1()
+        XML_Verarbeitung.XML_Speichern("Standarddrucker", "True")
+        Wert("INSERT INTO Objektverzeichnis (Objekt, Objektart, Straße, Hausnummer, Ort, Gefahrgut, Gefahrgüter) VALUES ('Chemiewerk Süd', 'Industrie', 'Werkstraße', '9', 'Musterstadt', -1, 'Chlorgas im Lager 4')")
+        Dim o As Objektverzeichnis = Objekte_zeigen()
+        o.Objekt_LV.Items(0).Selected = True
+        Assert.Equal("Chlorgas im Lager 4", o.Gefahrstoff_RB.Text)
+        o.Objektdrucken_BTN.PerformClick()
+        Dim Text As String = Gedruckt("Objektdaten Chemiewerk")
+        Assert.Contains("Straße: Werkstraße 9", Text)
+        Assert.Contains("Gefahrgut: ja", Text)
+        Assert.Empty(Ausnahmen)
+    End Sub
+
+    ''' <summary>MAP-34: "&gt;" on an object with coordinates flies the open map tab there; without coordinates the code's hint.</summary>
+    <Fact>
+    Public Sub Objekt_auf_der_Karte_zeigen()
+        Dim k As karte = Karte_öffnen()
+        XML_Verarbeitung.XML_Speichern("lagekarte", True)
+        Wert("INSERT INTO Objektverzeichnis (Objekt, Objektart, lat, lng) VALUES ('Schule', 'Schule', '50,25', '8,75'), ('Halle', 'Halle', '', '')")
+        ' The main window's map tab is open (set_fenster names it "Lagekarte").
+        Dim Reiter As New TabPage("Lagekarte") With {.Name = "Lagekarte"}
+        Programm.Forms.Funkruf.Hauptform.TabPages.Add(Reiter)
+        Try
+            Dim o As Objektverzeichnis = Objekte_zeigen()
+            o.Objekt_LV.Items.Cast(Of ListViewItem).Single(Function(i) i.SubItems(2).Text = "Halle").Selected = True
+            o.Karte_BTN.PerformClick()
+            Assert.True(Hinweis("Keine Koordinaten hinterlegt"))
+            o.Objekt_LV.Items.Cast(Of ListViewItem).Single(Function(i) i.SubItems(2).Text = "Schule").Selected = True
+            o.Karte_BTN.PerformClick()
+            Assert.Equal(New PointLatLng(50.25, 8.75), k.Lagekarte_map.Position)
+            Assert.Same(Reiter, Programm.Forms.Funkruf.Hauptform.SelectedTab)
+        Finally
+            Reiter.Dispose()
+        End Try
+        Assert.Empty(Ausnahmen)
+    End Sub
+
+    ''' <summary>
+    ''' MAP-35, MAP-40: in the object form a unique start of street and town is completed from the
+    ''' street directory at Enter; a double click opens the directory, where a street or, on its
+    ''' second tab, an object's address is taken by double click.
+    ''' </summary>
+    <Fact>
+    Public Sub Straßenverzeichnis_vervollständigt_und_wählt()
+        Einsatz_1()
+        Wert("INSERT INTO Straßenverzeichnis (Straße, Ortsteil, Stadt) VALUES ('Bahnhofstraße', 'Mitte', 'Musterstadt'), ('Bachweg', 'Nord', 'Musterstadt'), ('Bahnhofstraße', '', 'Beispieldorf')")
+        Wert("INSERT INTO Objektverzeichnis (Objekt, Objektart, Straße, Hausnummer, Ort) VALUES ('Rathaus', 'Behörde', 'Marktplatz', '1', 'Musterstadt')")
+        Dim o As Objektverzeichnis = Objekte_zeigen()
+        o.NeuToolStripMenuItem.PerformClick()
+        o.Straße_TXT.Text = "Bahnh"
+        o.Ort_TXT.Text = "Muster"
+        Auslösen(o.Straße_TXT, "OnKeyDown", New KeyEventArgs(Keys.Enter))
+        Assert.Equal("Bahnhofstraße|Musterstadt", o.Straße_TXT.Text & "|" & o.Ort_TXT.Text)
+        Dim Zeilen As Integer
+        Antwort = Sub(f As Form)
+                      Dim s As Straßenverzeichnis = f
+                      Zeilen = s.Straßen_DGV.Rows.Count
+                      s.Straßen_DGV.Rows.Cast(Of DataGridViewRow).Single(Function(r) r.Cells(0).Value.ToString() = "Bachweg").Selected = True
+                      Auslösen(s.Straßen_DGV, "OnMouseDoubleClick", New MouseEventArgs(MouseButtons.Left, 2, 5, 5, 0))
+                  End Sub
+        o.Straße_TXT.Text = "Ba"
+        o.Ort_TXT.Text = ""
+        Auslösen(o.Straße_TXT, "OnMouseDoubleClick", New MouseEventArgs(MouseButtons.Left, 2, 5, 5, 0))
+        Assert.Equal(3, Zeilen)
+        Assert.Equal("Bachweg|Musterstadt", o.Straße_TXT.Text & "|" & o.Ort_TXT.Text)
+        Antwort = Sub(f As Form)
+                      Dim s As Straßenverzeichnis = f
+                      s.TabControl1.SelectedTab = s.Objektverzeichnis_TB
+                      s.Objektverzeichnis_DGV.Rows(0).Selected = True
+                      Auslösen(s.Objektverzeichnis_DGV, "OnMouseDoubleClick", New MouseEventArgs(MouseButtons.Left, 2, 5, 5, 0))
+                  End Sub
+        Auslösen(o.Ort_TXT, "OnMouseDoubleClick", New MouseEventArgs(MouseButtons.Left, 2, 5, 5, 0))
+        Assert.Equal("Marktplatz 1|Musterstadt", o.Straße_TXT.Text & "|" & o.Ort_TXT.Text)
+        Assert.Empty(Ausnahmen)
+    End Sub
+
+    ''' <summary>
+    ''' MAP-36: an object's own tactical symbols: a template from the library, the place picked on
+    ''' the map (without it the code's hint), stored for the object, listed and deleted.
+    ''' </summary>
+    <Fact>
+    Public Sub Objektzeichen_setzen_und_löschen()
+        Using Zeichen_anlegen("Allgemein/Sammelplatz.png")
+            Dim k As karte = Karte_öffnen()
+            Wert("INSERT INTO Objektverzeichnis (Objekt, Objektart, lat, lng) VALUES ('Schule', 'Schule', '50,25', '8,75')")
+            Dim o As Objektverzeichnis = Objekte_zeigen()
+            o.Objekt_LV.Items(0).Selected = True
+            Programm.Forms.Funkruf.angemeldet = True
+            o.ÄndernToolStripMenuItem.PerformClick()
+            Programm.Forms.Funkruf.angemeldet = False
+            o.Taktische_Zeichen_BTN.PerformClick()
+            Dim z As Taktische_Objektzeichen = Application.OpenForms.OfType(Of Taktische_Objektzeichen).Single()
+            z.TV_Takt_Zeichen.SelectedNode = z.TV_Takt_Zeichen.Nodes(0)
+            z.LV_Takt_Zeichen.Items(0).Selected = True
+            Assert.Equal("Sammelplatz", z.Name_TXT.Text)
+            z.speichern_BTN.PerformClick()
+            Assert.True(Hinweis("Eingaben (Name, Koordinate) überprüfen"))
+            z.Koordinate_BTN.PerformClick()
+            k.Lagekarte_map.Position = New PointLatLng(50.5, 8.25)
+            k.Koordinate_BTN.Checked = True
+            Maus(k.Lagekarte_map, MouseButtons.Right, k.Lagekarte_map.Width \ 2, k.Lagekarte_map.Height \ 2)
+            z.speichern_BTN.PerformClick()
+            Assert.Equal("1|Sammelplatz|50,50000|08,25000", Wert("SELECT Objektid || '|' || Name || '|' || lat || '|' || lng FROM Objektzeichen"))
+            Assert.True(File.Exists(Path.Combine(Application.StartupPath, "zeichen/einheiten", Wert("SELECT Bild FROM Objektzeichen").ToString().Replace("\", "/"))))
+            Assert.Equal({"Sammelplatz"}, z.Zeichen_LV.Items.Cast(Of ListViewItem).Select(Function(i) i.Text))
+            z.Zeichen_LV.Items(0).Selected = True
+            z.Löschen_BTN.PerformClick()
+            Assert.Equal(0L, Wert("SELECT COUNT(*) FROM Objektzeichen"))
+            Assert.Empty(Ausnahmen)
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' MAP-37, MAP-38, MAP-39: the rescue cards from the main menu: the folder tree, the PDFs of a
+    ''' folder, the filter selects one for opening; reloading the folder; deleting all cards with
+    ''' the Konfigurator's login.
+    ''' </summary>
+    <Fact>
+    Public Sub Rettungskarten_finden_neu_laden_löschen()
+        Dim Ordner As String = Path.Combine(Application.StartupPath, "Rettungskarten")
+        If Directory.Exists(Ordner) Then Directory.Delete(Ordner, True)
+        For Each Datei In {"VW/Golf.pdf", "VW/Passat.pdf", "VW/liesmich.txt", "Opel/Astra.pdf"}
+            Directory.CreateDirectory(Path.GetDirectoryName(Path.Combine(Ordner, Datei)))
+            File.WriteAllText(Path.Combine(Ordner, Datei), "%PDF-1.4")
+        Next
+        Try
+            Einsatz_1()
+            Programm.Forms.Funkruf.angemeldet = True
+            Programm.Forms.Funkruf.Konfigurator = True
+            Programm.Forms.Funkruf.RettungskarteToolStripMenuItem.PerformClick()
+            Programm.Forms.Funkruf.angemeldet = False
+            Programm.Forms.Funkruf.Konfigurator = False
+            Dim r As Rettungskarte = Programm.Forms.Rettungskarte
+            Assert.Equal({"Opel", "VW"}, r.Rettungskarten_TV.Nodes.Cast(Of TreeNode).Select(Function(n) n.Text).OrderBy(Function(n) n))
+            r.Rettungskarten_TV.SelectedNode = r.Rettungskarten_TV.Nodes.Cast(Of TreeNode).Single(Function(n) n.Text = "VW")
+            Assert.Equal({"Golf", "Passat"}, r.Rettungskarten_LV.Items.Cast(Of ListViewItem).Select(Function(i) i.Text).OrderBy(Function(n) n))
+            r.Filter_CB.Text = "Passat"
+            Auslösen(r.Filter_CB, "OnKeyDown", New KeyEventArgs(Keys.Enter))
+            Assert.Equal("Passat", r.Rettungskarten_LV.SelectedItems.Cast(Of ListViewItem).Single().Text)
+            Assert.True(r.öffnenBTN.Enabled)
+            ' öffnenBTN hands this file to the PDF viewer (Process.Start).
+            Assert.True(File.Exists(Application.StartupPath & "\Rettungskarten\" & r.Rettungskarten_TV.SelectedNode.FullPath & "\" & r.Rettungskarten_LV.SelectedItems(0).Text & ".pdf"))
+            ' MAP-38: a card added in the folder appears after the reload.
+            Directory.CreateDirectory(Path.Combine(Ordner, "BMW"))
+            r.Übersicht_neu_laden_BTN.Visible = True
+            r.Übersicht_neu_laden_BTN.PerformClick()
+            Assert.Equal(3, r.Rettungskarten_TV.Nodes.Count)
+            Anmelden_antworten("Konfigurator")
+            r.AlleEinträgeLöschenToolStripMenuItem.PerformClick()
+            Assert.Empty(Directory.GetFiles(Ordner, "*", SearchOption.AllDirectories))
+            Assert.Empty(Ausnahmen)
+        Finally
+            Directory.Delete(Ordner, True)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' The web stand-in (stubs/Webdienste) on a free port of this machine, and the settings that
+    ''' point the client at it as README says: internet on, the pinged host and the geocoder
+    ''' addresses (the map library's from GMAP_GEOCODER_URL). Ended on Dispose.
+    ''' </summary>
+    Private Shared Function Webdienst() As IDisposable
+        Dim l As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        l.Start()
+        Dim Port As Integer = CType(l.LocalEndpoint, Net.IPEndPoint).Port
+        l.Stop()
+        ' Built into the repository's bin/ (README), beside the tests where the test project copies it.
+        Dim Exe As String = Path.Combine(Application.StartupPath, "Webdienste.exe")
+        If Not File.Exists(Exe) Then Exe = Path.GetFullPath(Path.Combine(Application.StartupPath, "..", "..", "..", "bin", "Webdienste.exe"))
+        Dim p As Process = Process.Start(New ProcessStartInfo("mono", """" & Exe & """ " & Port & " Token-4711") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        Do
+            Dim Zeile As String = p.StandardOutput.ReadLine()
+            If Zeile Is Nothing Then Throw New InvalidOperationException("Webdienste.exe endete")
+            If Zeile.Contains("bereit") Then Exit Do
+        Loop
+        Dim Adresse As String = "http://127.0.0.1:" & Port
+        XML_Verarbeitung.XML_Speichern("internet", True)
+        XML_Verarbeitung.XML_Speichern("Internet_Host", "127.0.0.1")
+        XML_Verarbeitung.XML_Speichern("URL_Geocoding", Adresse & "/maps/api/geocode/xml?address=")
+        Environment.SetEnvironmentVariable("GMAP_GEOCODER_URL", Adresse & "/maps/api/geocode/json")
+        Return New Aufräumen(Sub()
+                                 p.Kill()
+                                 p.WaitForExit()
+                                 Environment.SetEnvironmentVariable("GMAP_GEOCODER_URL", Nothing)
+                             End Sub)
+    End Function
+
+    ''' <summary>
+    ''' MAP-42, MAP-01, MAP-03, MAP-04 online: incidents without coordinates are geocoded from
+    ''' street and town (an unknown address gets the code's message and no place); home flies to
+    ''' the configured address; an address typed into the map is flown to.
+    ''' </summary>
+    <Fact>
+    Public Sub Geocoding_der_Einsätze_Startposition_und_Adresse()
+        Using Webdienst()
+            Einsatz_1()
+            Wert("INSERT INTO [1_Einsatz] (ENR, Straße, Ort, Lat, Lng, Einsatzart, Status) VALUES (1, 'Schulstraße 8', 'Musterstadt', '', '', 'Einsatz', 'offen'), (2, 'Nirgendwo 9', 'Musterstadt', '', '', 'Einsatz', 'offen')")
+            Dim k As karte = Karte_zeigen()
+            Dim Einsätze = Ebene(k, "overlayEinsätze").Markers
+            Assert.Equal(New PointLatLng(52.52, 13.405), Einsätze.Single(Function(m) m.Tag = "0").Position)
+            Assert.Equal(New PointLatLng(52.5169, 13.4102), Einsätze.Single(Function(m) m.Tag = "1").Position)
+            Assert.Equal({"0", "1"}, k.Schadenskonto_DGV.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells(0).Value.ToString()))
+            XML_Verarbeitung.XML_Speichern("Karte", "Am Markt 1, Musterstadt")
+            k.btn_home.PerformClick()
+            Assert.Equal(New PointLatLng(52.5198, 13.4069), k.Lagekarte_map.Position)
+            k.txtStraße.Text = "Bahnhofstraße 5"
+            k.txtOrt.Text = "Musterstadt"
+            k.btnGeheZu.PerformClick()
+            Assert.Equal(New PointLatLng(52.5183, 13.401), k.Lagekarte_map.Position)
+            Assert.Equal(New PointLatLng(52.5183, 13.401), Ebene(k, "overlayUTM").Markers.Single().Position)
+            Assert.Empty(Ausnahmen)
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' MAP-29, MAP-43, MAP-30: the postcode of an object's address; the coordinates of the current
+    ''' object and of all objects from the map library's geocoder, stored with German decimals;
+    ''' the check colours the objects found and not found.
+    ''' </summary>
+    <Fact>
+    Public Sub Postleitzahl_und_Koordinaten_der_Objekte()
+        Using Webdienst()
+            Einsatz_1()
+            Wert("INSERT INTO Objektverzeichnis (Objekt, Objektart, Straße, Hausnummer, Ort) VALUES ('Wache', 'Feuerwehr', 'Feuerwehrweg', '2', 'Musterstadt'), ('Kirche', 'Kirche', 'Kirchweg', '', 'Beispieldorf'), ('Ruine', 'Sonstige', 'Nirgendwo', '9', 'Musterstadt')")
+            Dim o As Objektverzeichnis = Objekte_zeigen()
+            o.Objekt_LV.Items.Cast(Of ListViewItem).Single(Function(i) i.SubItems(2).Text = "Kirche").Selected = True
+            Programm.Forms.Funkruf.angemeldet = True
+            o.ÄndernToolStripMenuItem.PerformClick()
+            Programm.Forms.Funkruf.angemeldet = False
+            o.PLZ_BTN.PerformClick()
+            Assert.Equal("12346", o.PLZ_TXT.Text)
+            o.ObjektabbruchBTN.PerformClick()
+            Dim Wache As ListViewItem = o.Objekt_LV.Items.Cast(Of ListViewItem).Single(Function(i) i.SubItems(2).Text = "Wache")
+            Wache.Selected = True
+            o.AktuellesObjektToolStripMenuItem.PerformClick()
+            Assert.Equal(Color.LimeGreen, Wache.SubItems(0).BackColor)
+            Assert.Equal("52,5242|13,4157", Wert("SELECT lat || '|' || lng FROM Objektverzeichnis WHERE Objekt = 'Wache'"))
+            o.AlleObjekteToolStripMenuItem.PerformClick()
+            Assert.Equal("52,5445|13,3689", Wert("SELECT lat || '|' || lng FROM Objektverzeichnis WHERE Objekt = 'Kirche'"))
+            Assert.Equal({Color.LimeGreen, Color.LimeGreen, Color.Red}, {"Wache", "Kirche", "Ruine"}.Select(Function(n) o.Objekt_LV.Items.Cast(Of ListViewItem).Single(Function(i) i.SubItems(2).Text = n).BackColor))
+            Assert.Empty(Ausnahmen)
+        End Using
     End Sub
 End Class
