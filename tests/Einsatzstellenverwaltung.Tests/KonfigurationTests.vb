@@ -9,6 +9,21 @@ Imports Programm = Einsatzstellenverwaltung.My.MyProject
 ''' </summary>
 Public Class KonfigurationTests
     Inherits Umgebung
+    Implements IDisposable
+
+    ''' <summary>The main window is My.Forms' default instance and outlives the test: the gates set behind go back.</summary>
+    Private ReadOnly Demo As Boolean = Programm.Forms.Funkruf.Demo
+
+    Private Shadows Sub Dispose() Implements IDisposable.Dispose
+        With Programm.Forms.Funkruf
+            .Demo = Demo
+            .angemeldet = False
+            .Konfigurator = False
+            .gültige_Mitgliedschaft = False
+            .KonfigurationToolStripMenuItem.Visible = False
+        End With
+        MyBase.Dispose()
+    End Sub
 
     Private Shared ReadOnly Verbindung As String = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & Datenbankdatei & ";Persist Security Info=False;Jet OLEDB:Database Password="
 
@@ -253,10 +268,11 @@ Public Class KonfigurationTests
     End Sub
 
     ''' <summary>
-    ''' CFG-14/17/18: "Speichern" refuses an empty Konfigurator password (marked until one is
-    ''' typed); then the passwords, the default status colours and the MANV stages are saved and
-    ''' read where the program uses them: the role login, the vehicles' colours, the MANV level in
-    ''' the status bar, and the print and module menus of the main window.
+    ''' CFG-14/17/18/19: "Speichern" refuses an empty Konfigurator password (marked until one is
+    ''' typed); then the passwords, the default status colours, the MANV stages and the printer
+    ''' choice are saved and read where the program uses them: the role login, the vehicles'
+    ''' colours, the MANV level in the status bar, the print dialog before printing, and the
+    ''' print and module menus of the main window.
     ''' </summary>
     <Fact>
     Public Sub Speichern_und_wieder_lesen()
@@ -279,6 +295,7 @@ Public Class KonfigurationTests
         Assert.Equal("24", K.Stufe2zweiterWert.Text)
         Drücken(K.Statusfarben_Standardeinstellungen_wiederherstellen_BTN)
         K.Statusdrucken_CB.Checked = True
+        K.manuellDruckerRB.Checked = True
         K.Hunde_CB.Checked = True
         K.speichern_BTN.PerformClick()
         Assert.Equal(Color.Red.ToArgb, Fahrzeuge.get_farbe("0").ToArgb)
@@ -287,6 +304,13 @@ Public Class KonfigurationTests
         Assert.True(H.Drucken_FuPro_StatusToolStripMenuItem.Checked)
         Assert.True(H.Hunde_TSMI.Available)
         Assert.False(H.TaucherToolStripMenuItem.Available)
+        Dim Druckwahl As String = Nothing
+        Antwort = Sub(f)
+                      Druckwahl = f.GetType().GetField("owner", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f).GetType().Name
+                      f.Close()
+                  End Sub
+        Call New mehrfachverwendet().drucker(New Printing.PrintDocument)
+        Assert.Equal("PrintDialog", Druckwahl)
         Antwort = Anmeldung("Geheim2")
         Dim Einsatzleitung As New Anmelden(Nothing, 0)
         Einsatzleitung.ShowDialog()
@@ -323,6 +347,514 @@ Public Class KonfigurationTests
     End Sub
 
     ''' <summary>
+    ''' CFG-20: the FMS tab gives a vehicle its FMS code and evaluation (a code another vehicle
+    ''' has is refused); the status decoder finds the vehicle by it. The FMS32 link, after the
+    ''' legal notice, is saved with the other computer's address and port.
+    ''' </summary>
+    <Fact>
+    Public Sub FMS_Kennung_und_Schnittstelle()
+        Vorbereiten()
+        Wert("INSERT INTO Funkruf (Funkruf, BOS) VALUES ('Florian 1', 'Feuerwehr')")
+        Wert("INSERT INTO Funkruf (Funkruf, BOS, FMSkennung, FMSAuswertung) VALUES ('Florian 2', 'Feuerwehr', '61234567', 'nein')")
+        Einsatz_anlegen()
+        Variable.Einsatz_aktuell = "1"
+        Eingerichtet()
+        Dim K As Konfiguration = Öffnen()
+        K.TabControlKonfig.SelectedTab = K.FMS
+        K.FMS32ProverwendenCB.Checked = True
+        K.fremderPC_RB.Checked = True
+        K.FMS_IP_TXT.Text = "192.168.1.20"
+        K.FMS_Port_TXT.Text = "9300"
+        K.FMSLV.Items.Cast(Of ListViewItem).Single(Function(i) i.Text = "Florian 1").Selected = True
+        Assert.Equal("Florian 1", K.Funkrufnametxt.Text)
+        Dim Kennung = Sub(Stellen As Integer())
+                          For Each Feld In {K.BOSKennungCB, K.LandeskennungCB, K.Ortskennung1CB, K.Ortskennung2CB, K.Fahrzeugkennung1CB, K.Fahrzeugkennung2CB, K.Fahrzeugkennung3CB, K.Fahrzeugkennung4CB}.Zip(Stellen, Function(c, i) (c, i))
+                              Feld.c.SelectedIndex = Feld.i
+                          Next
+                          Drücken(K.übernehmenBTN)
+                      End Sub
+        Kennung({6, 1, 2, 3, 4, 5, 6, 7})
+        Assert.True(IsDBNull(Wert("SELECT FMSkennung FROM Funkruf WHERE Funkruf = 'Florian 1'")))
+        K.FMS_Auswerten_CB.Text = "ja"
+        Kennung({6, 1, 2, 3, 4, 5, 6, 10})
+        Assert.Equal("6123456A|ja", Wert("SELECT FMSkennung || '|' || FMSAuswertung FROM Funkruf WHERE Funkruf = 'Florian 1'"))
+        Assert.Equal("Florian 1", Programm.Forms.Funkruf.KennungFunkruf("6123456A"))
+        K.speichern_BTN.PerformClick()
+        Assert.Equal({"True", "False", "192.168.1.20", "9300"}, {"FMS32", "eigenerComp", "ip", "Port"}.Select(Function(s) XML_Verarbeitung.XML_lesen(s).ToString))
+        Assert.Empty(Ausnahmen)
+    End Sub
+
+    ''' <summary>
+    ''' CFG-21: a hydrant without position and diameter is refused; its position then comes from
+    ''' the map while the tab waits for it; it is saved, changed, counted by type and deleted.
+    ''' </summary>
+    <Fact>
+    Public Sub Hydranten_anlegen_ändern_löschen()
+        Vorbereiten()
+        Dim K As Konfiguration = Öffnen()
+        K.TabControlKonfig.SelectedTab = K.Hydrantenübersicht
+        K.Hydranten_neu_TSMI.PerformClick()
+        K.Hydrant_Typ_CB.SelectedItem = "Überflurhydrant"
+        Drücken(K.Hydrantenübersicht_VAR_BTN)
+        Assert.Equal(0L, Wert("SELECT COUNT(*) FROM Hydranten"))
+        K.Hydranten_AufKoordinateWartenToolStripMenuItem.PerformClick()
+        Programm.Forms.Funkruf.set_koordinate("52,52000", "13,40500")
+        K.Hydrant_Durchmesser_CB.SelectedItem = "DN 100"
+        K.Hydrant_Bemerkung_TXT.Text = "vor dem Rathaus"
+        Drücken(K.Hydrantenübersicht_VAR_BTN)
+        Assert.Equal("52,52000|13,40500|Überflurhydrant|DN 100|vor dem Rathaus", Wert("SELECT lat || '|' || lng || '|' || Typ || '|' || Durchmesser || '|' || Beschreibung FROM Hydranten"))
+        K.Hydranten_DGV.Rows(0).Selected = True
+        K.Hydranten_ändern_TSMI.PerformClick()
+        K.Hydrant_Durchmesser_CB.SelectedItem = "DN 150"
+        Drücken(K.Hydrantenübersicht_VAR_BTN)
+        Assert.Equal("DN 150", Wert("SELECT Durchmesser FROM Hydranten"))
+        Assert.Equal("Überflurhydrant=1", String.Join(",", K.Statistik_Hydranten_DGV.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells(0).Value & "=" & r.Cells(1).Value)))
+        K.Hydranten_DGV.Rows(0).Selected = True
+        K.Hydranten_löschen_TSMI.PerformClick()
+        Assert.Equal(0L, Wert("SELECT COUNT(*) FROM Hydranten"))
+        Assert.Empty(Ausnahmen)
+    End Sub
+
+    ''' <summary>
+    ''' CFG-22: the map tab lists the incident's vehicle types; a chosen image becomes the symbol
+    ''' of a type in the chosen folder; the start point and map style are saved and the map starts
+    ''' there with that style.
+    ''' </summary>
+    <Fact>
+    Public Sub Lagekarte_Zeichen_und_Startpunkt()
+        Vorbereiten()
+        Einsatz_anlegen()
+        Variable.Einsatz_aktuell = "1"
+        Wert("INSERT INTO [1_Fahrzeuge] (Funkruf, Typ, BOS) VALUES ('Florian 1', 'HLF 20/16', 'Feuerwehr'), ('Heros 1', 'GKW', 'THW')")
+        Dim Zeichen As String = Path.Combine(Application.StartupPath, "zeichen")
+        ' Not beside the program: Mono's file dialog can hang making thumbnails of the images it lists.
+        Dim Bild As String = Path.Combine(Zeichen, "HLF.png")
+        Directory.CreateDirectory(Path.Combine(Zeichen, "einheiten", "Feuerwehr", "Fahrzeuge"))
+        Try
+            Using b As New Bitmap(16, 16), g As Graphics = Graphics.FromImage(b)
+                g.Clear(Color.Red)
+                b.Save(Bild, Imaging.ImageFormat.Png)
+            End Using
+            Eingerichtet()
+            Dim K As Konfiguration = Öffnen()
+            K.TabControlKonfig.SelectedTab = K.Lagekarte
+            Assert.Equal({"GKW", "HLF 20/16"}, K.Lagekarte_LV.Items.Cast(Of ListViewItem).Select(Function(i) i.Text).OrderBy(Function(t) t))
+            K.Lagekarte_LV.Items.Cast(Of ListViewItem).Single(Function(i) i.Text = "HLF 20/16").Selected = True
+            K.TV_Takt_Zeichen.SelectedNode = K.TV_Takt_Zeichen.Nodes(0)
+            Antwort = Sub(f) Datei_wählen(f, Bild)
+            Drücken(K.Lagekarte_Datei_wählen_BTN)
+            Assert.True(File.Exists(Path.Combine(Zeichen, "einheiten", "Feuerwehr", "Fahrzeuge", "HLF 20-16.png")))
+            Dim Eintrag As ListViewItem = K.Lagekarte_LV.Items.Cast(Of ListViewItem).Single(Function(i) i.Text = "HLF 20/16")
+            Assert.Equal(Color.Red.ToArgb, CType(K.Fahrzeugtypen_IL.Images(Eintrag.ImageIndex), Bitmap).GetPixel(8, 8).ToArgb)
+            K.Lagekarte_Lat_TXT.Text = "52,1"
+            K.Lagekarte_Lng_TXT.Text = "8,2"
+            K.Lagekarte_Kartenmaterial_CB.SelectedItem = "OpenTopoMap"
+            K.speichern_BTN.PerformClick()
+            Using Fenster As New Form, Karte As New karte
+                Fenster.Controls.Add(Karte)
+                Fenster.Show()
+                Karte.GoHome()
+                Assert.Equal("OpenTopoMap", Karte.cboMapStyle.Text)
+                Assert.Equal(52.1, Karte.Lagekarte_map.Position.Lat, 6)
+                Assert.Equal(8.2, Karte.Lagekarte_map.Position.Lng, 6)
+            End Using
+            Assert.Empty(Ausnahmen)
+        Finally
+            Directory.Delete(Zeichen, True)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' CFG-29/30/31/32/35/36/37/42/34: each master-data tab as a user keeps it: "A" and "B" added
+    ''' through "Neu", a second "A" refused, "B" changed to "C", "A" deleted; all diagnoses deleted
+    ''' behind the Konfigurator's password; the admin log lists what was logged, newest first and
+    ''' coloured, and is emptied behind the password, which is logged in turn.
+    ''' </summary>
+    <Fact>
+    Public Sub Stammdaten_pflegen()
+        Vorbereiten()
+        Dim K As Konfiguration = Öffnen()
+        Dim Pflegen = Sub(Seite As TabPage, Neu As ToolStripItem, Ändern As ToolStripItem, Löschen As ToolStripItem, Knopf As Button, Liste As DataGridView, Eintragen As Action(Of String))
+                          K.TabControlKonfig.SelectedTab = Seite
+                          Dim Wählen = Sub(Name As String)
+                                           Liste.ClearSelection()
+                                           Liste.Rows.Cast(Of DataGridViewRow).Single(Function(r) r.Cells(1).Value.ToString = Name).Selected = True
+                                       End Sub
+                          For Each Name In {"A", "B", "A"}
+                              Neu.PerformClick()
+                              Eintragen(Name)
+                              Knopf.PerformClick()
+                          Next
+                          Wählen("B")
+                          Ändern.PerformClick()
+                          Eintragen("C")
+                          Knopf.PerformClick()
+                          Wählen("A")
+                          Löschen.PerformClick()
+                      End Sub
+        Pflegen(K.Helfer, K.Helfer_Neu_ToolStripMenuItem, K.Helfer_Ändern_ToolStripMenuItem4, K.Helfer_Löschen_ToolStripMenuItem5, K.Helfer_var_BTN, K.Helfer_DGV,
+                Sub(n)
+                    K.Helfer_Name_CB.Text = n
+                    K.Helfer_Funktion_CB.Text = "Sanitäter"
+                    K.Helfer_Organisation_CB.Text = "DLRG"
+                End Sub)
+        Pflegen(K.Hunde, K.Hunde_Neu_TSMI, K.Hunde_Ändern_TSMI, K.Hunde_Löschen_TSMI, K.Hunde_var_BTN, K.Hunde_DGV,
+                Sub(n)
+                    K.Hund_Teamname_TXT.Text = n
+                    K.Hund_Hundename_TXT.Text = "Rex"
+                    K.Hund_Hundeführer_CB.Text = "C"
+                End Sub)
+        Pflegen(K.Funktionen, K.Funktion_Neu_TSM, K.Funktion_Ändern_TSM, K.Funktion_löschen_TSM, K.Funktion_var_BTN, K.Funktion_DGV, Sub(n) K.Funktion_CB.Text = n)
+        Pflegen(K.Verbrauch, K.Verbrauch_Neu_TSM, K.Verbrauch_Ändern_TSM, K.Verbrauch_Löschen_TSM, K.Verbrauch_var_BTN, K.Verbrauch_DGV,
+                Sub(n)
+                    K.Verbrauch_CB.Text = n
+                    K.Verbrauch_Einheit_CB.Text = "Stück"
+                    K.Verbrauch_Betroffene_CB.Checked = True
+                End Sub)
+        Pflegen(K.Straßenverzeichnis_TC, K.Straßenverzeichnis_Neu_Menü, K.Straßenverzeichnis_Ändern_Menü, K.Straßenverzeichnis_Löschen_Menü, K.Straße_var_BTN, K.Straßenverzeichnis_DGV,
+                Sub(n)
+                    K.Straße_CB.Text = n
+                    K.Ortsteil_CB.Text = "Mitte"
+                    K.Ort_CB.Text = "Musterstadt"
+                End Sub)
+        Pflegen(K.Typ_Besatzungen, K.Besatzung_Neu_STMI, K.Besatzung_Ändern_TSMI, K.Besatzung_Löschen_STMI, K.Besatzung_Var_BTN, K.Besatzung_DGV,
+                Sub(n)
+                    K.Besatzung_Typ_cb.Text = n
+                    K.Besatzung1_MB.Text = "1"
+                    K.Besatzung4_MB.Text = "9"
+                End Sub)
+        Pflegen(K.Arbeitsdiagnosen, K.Arbeitsdiagnosen_NEU_TSM, K.Arbeitsdiagnosen_Ändern_TSM, K.Arbeitsdiagnosen_Löschen_TSM, K.Arbeitsdiagnosen_var_BTN, K.Arbeitsdiagnosen_DGV, Sub(n) K.Arbeitsdiagnose_CB.Text = n)
+        Pflegen(K.Stichworte, K.NeuToolStripMenuItem, K.ÄndernToolStripMenuItem, K.LöschenToolStripMenuItem, K.Alarmstichworte_variabel_BTN, K.Alarmstichworte_DGV, Sub(n) K.Alarmstichworte_CB.Text = n)
+        For Each Tabelle In {"Helfer|Name", "Hunde|Teamname", "Funktion|Funktion", "Verbrauch|Name", "Straßenverzeichnis|Straße", "BesatzungTyp|Typ", "Arbeitsdiagnosen|Diagnose", "Alarmstichworte|Alarmstichwort"}
+            Assert.Equal(Tabelle & "=C", Tabelle & "=" & Wert("SELECT group_concat(" & Tabelle.Split("|"c)(1) & ") FROM " & Tabelle.Split("|"c)(0)).ToString)
+        Next
+        Assert.Equal("Sanitäter|DLRG", Wert("SELECT Funktion || '|' || Organisation FROM Helfer"))
+        Assert.Equal(-1L, Wert("SELECT Betroffene FROM Verbrauch"))
+        Assert.Equal("Mitte|Musterstadt", Wert("SELECT Ortsteil || '|' || Stadt FROM Straßenverzeichnis"))
+        Assert.Equal("1|9", Wert("SELECT Staerke1 || '|' || Staerke4 FROM BesatzungTyp"))
+        Antwort = Anmeldung("Konfigurator")
+        K.Arbeitsdiagnosen_ALLE_Löschen_TSM.PerformClick()
+        Assert.Equal(0L, Wert("SELECT COUNT(*) FROM Arbeitsdiagnosen"))
+        Log.Adminlog("Test", "Florian 1 hinzugefügt")
+        Log.Adminlog("Test", "Florian 1 gelöscht")
+        K.TabControlKonfig.SelectedTab = K.Adminlog
+        ' Below them the upgrade chain's own entry.
+        Assert.Equal({"Florian 1 gelöscht", "Florian 1 hinzugefügt", "Alle Einsätze gelöscht."}, K.Adminlog_DGV.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells(3).Value.ToString))
+        Assert.Equal(Color.Red, K.Adminlog_DGV.Rows(0).Cells(3).Style.BackColor)
+        Drücken(K.Adminlog_allelöschen_BTN)
+        Assert.Equal("Adminlog  3  Einträge gelöscht.", Wert("SELECT group_concat(Info) FROM Adminlog"))
+        Assert.Equal("1", K.Adminlog_zahl_LBL.Text)
+        Assert.Empty(Ausnahmen)
+    End Sub
+
+    ''' <summary>
+    ''' CFG-26: "Backup jetzt" without a chosen place is refused; in the program folder it copies
+    ''' the database into the day's folder, lists it, logs it in the backup log the tab opens, and
+    ''' deletes it again.
+    ''' </summary>
+    <Fact>
+    Public Sub Datenbank_sichern_anzeigen_löschen()
+        Vorbereiten()
+        Dim Ordner As String = Path.Combine(Application.StartupPath, "Backup")
+        Dim Protokoll As String = Path.Combine(Application.StartupPath, "Backuplog.log")
+        File.Delete(Protokoll)
+        If Directory.Exists(Ordner) Then Directory.Delete(Ordner, True)
+        Dim K As Konfiguration = Öffnen()
+        K.Backup_deaktiviert_RB.Checked = True
+        Drücken(K.Backupjetzt_BTN)
+        Assert.False(Directory.Exists(Ordner))
+        K.Local_RB.Checked = True
+        Drücken(K.Backupjetzt_BTN)
+        Dim Tag As String = Date.Now.ToString("dd.MM.yyyy")
+        Assert.Equal({Tag}, K.TreeView1.Nodes.Cast(Of TreeNode).Select(Function(n) n.Text))
+        Dim Sicherung As String = Directory.GetFiles(Path.Combine(Ordner, Tag)).Single()
+        Assert.Equal(File.ReadAllBytes(Datenbankdatei), File.ReadAllBytes(Sicherung))
+        Assert.Contains("Backup erfolgreich.", File.ReadAllText(Protokoll))
+        K.TreeView1.SelectedNode = K.TreeView1.Nodes(0)
+        K.Backup_übersicht_LV.Items(0).Selected = True
+        Assert.Equal(Path.GetFileNameWithoutExtension(Sicherung).Replace("Backup", "").Replace("_", ":"), K.Backup_übersicht_LV.Items(0).Text)
+        Drücken(K.Backup_löschen_BTN)
+        Assert.False(File.Exists(Sicherung))
+        Assert.Empty(Ausnahmen)
+    End Sub
+
+    ''' <summary>
+    ''' CFG-28/41: "alle deaktivieren" switches every module off; the multi-user server is refused
+    ''' without its database, then saved with it; the main window hides the modules, and the start
+    ''' dialog of a licensed program (the flag is set here) offers the saved user system.
+    ''' </summary>
+    <Fact>
+    Public Sub Benutzersystem_und_Module()
+        Vorbereiten()
+        Einsatz_anlegen()
+        Variable.Einsatz_aktuell = "1"
+        Eingerichtet()
+        Dim K As Konfiguration = Öffnen()
+        K.TabControlKonfig.SelectedTab = K.Menü
+        K.Modulverwaltung_CB.Checked = True
+        Drücken(K.Modul_alle_deaktivieren_BTN)
+        Assert.DoesNotContain(K.Modulverwaltung_GB.Controls.OfType(Of CheckBox), Function(c) c.Checked)
+        K.TabControlKonfig.SelectedTab = K.Benutzersystem
+        K.Benutersystem_CB.SelectedItem = "Mehrbenutzer"
+        K.Server_RB.Checked = True
+        K.Mehrbenutzer_Pfad_DB_RTB.Text = ""
+        K.speichern_BTN.PerformClick()
+        Assert.Null(XML_Verarbeitung.XML_lesen("benutzersystem"))
+        Antwort = Sub(f) Datei_wählen(f, Datenbankdatei)
+        Drücken(K.mehrbenutzer_DB_BTN)
+        K.IP_TXT.Text = "127.0.0.1"
+        K.speichern_BTN.PerformClick()
+        Dim H As Funkruf = Programm.Forms.Funkruf
+        Assert.False(H.EinsatzkräfteRegistrierungTSMI.Available Or H.Fahrzeugübersicht_TSMI.Available Or H.Hunde_TSMI.Available)
+        Assert.Equal(Datenbankdatei, XML_Verarbeitung.XML_lesen("Pfadmb"))
+        H.Demo = False
+        Using S As New Start
+            S.Show()
+            Assert.True(S.mehrbenutzersystemRB.Checked)
+            Assert.Equal("Server", S.AnwendungsformCB.Text)
+            Assert.Equal("127.0.0.1", S.IPAdressetxt.Text)
+        End Using
+        Assert.Empty(Ausnahmen)
+    End Sub
+
+    ''' <summary>
+    ''' CFG-27: in the running program a second incident, still without its end, is closed (the
+    ''' edit window is offered for the missing data), released again, closed again and then opened
+    ''' from the closed list: the main window shows that incident.
+    ''' </summary>
+    <Fact>
+    Public Sub Einsätze_abschließen_freigeben_öffnen()
+        Starten()
+        Dim Zweiter As New Create_Einsatz With {._Con = Funkruf.con_text, .ENR = "2", .Straße = "Bahnhofstraße 5", .Ort = "Adorf",
+            .Anfangzeit = Date.Now.ToString("dd.MM.yyyy HH:mm"), .Einsatzleiter = "unbekannt", .Wetter = "trocken",
+            .Alarmstichwort = "undefinierties Alarmstichwort", .Disponent = "externer Disponent", .Lat = "", .Lng = "", .koord_abfrage = True}
+        Zweiter.create()
+        Dim K As Konfiguration = Öffnen()
+        K.TabControlKonfig.SelectedTab = K.abgeschlossene_Einsätze
+        Dim Liste = Function() String.Join(",", K.Einsatzliste_DGV.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells(0).Value))
+        Dim Wählen = Sub(Nummer As String)
+                         Dim Zeile As Integer = K.Einsatzliste_DGV.Rows.Cast(Of DataGridViewRow).Single(Function(r) r.Cells(0).Value.ToString = Nummer).Index
+                         Klicken(K.Einsatzliste_DGV, K.Einsatzliste_DGV.GetCellDisplayRectangle(1, Zeile, False))
+                         K.Einsatzliste_DGV.Rows(Zeile).Selected = True
+                         K.Einsatzliste_DGV.GetType().GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(K.Einsatzliste_DGV, {EventArgs.Empty})
+                     End Sub
+        K.offene_Einsätze_RB.Checked = True
+        Assert.Equal("1,2", Liste())
+        Dim Nachtragen As String = Nothing
+        Antwort = Sub(f)
+                      Nachtragen = f.GetType().Name
+                      f.Close()
+                  End Sub
+        Wählen("2")
+        Drücken(K.Einsatz_abgeschlossen_var_BTN)
+        Assert.Equal("aendern", Nachtragen)
+        Assert.Equal("1", Liste())
+        K.abgeschlossene_Einsätze_RB.Checked = True
+        Assert.Equal("2", Liste())
+        Wählen("2")
+        Drücken(K.Einsatz_abgeschlossen_var_BTN)
+        Assert.Equal(0L, Wert("SELECT gesperrt FROM Einsatz WHERE Einsatznummer = 2"))
+        K.offene_Einsätze_RB.Checked = True
+        Wählen("2")
+        Drücken(K.Einsatz_abgeschlossen_var_BTN)
+        K.abgeschlossene_Einsätze_RB.Checked = True
+        Wählen("2")
+        Drücken(K.Einsatz_Abgeschlossen_Einsatzöffnen_BTN)
+        Assert.Equal("2", Variable.Einsatz_aktuell)
+        Assert.Equal("EST: Bahnhofstraße 5 Adorf", Programm.Forms.Funkruf.EST_LBL.Text)
+        Assert.Empty(Ausnahmen)
+    End Sub
+
+    ''' <summary>
+    ''' CFG-33: from an exchange database of the same version the roles are imported (refused
+    ''' until the kind of saving is chosen), and the helpers are exported into it.
+    ''' </summary>
+    <Fact>
+    Public Sub Austauschdatenbank_Import_und_Export()
+        Vorbereiten()
+        Dim Austausch As String = Path.Combine(Application.StartupPath, "Austausch.mdb")
+        File.Copy(Datenbankdatei, Austausch, True)
+        Using s As New Mono.Data.Sqlite.SqliteConnection("Data Source=" & Austausch), c As New Mono.Data.Sqlite.SqliteCommand("INSERT INTO Funktion (Funktion) VALUES ('Zugführer'), ('Gruppenführer')", s)
+            s.Open()
+            c.ExecuteNonQuery()
+        End Using
+        Wert("INSERT INTO Helfer (Name, Funktion, Organisation, BOSTyp) VALUES ('Anna Alt', 'Sanitäter', 'DLRG', '')")
+        Dim K As Konfiguration = Öffnen()
+        K.TabControlKonfig.SelectedTab = K.Datenbank
+        Antwort = Sub(f) Datei_wählen(f, Austausch)
+        K.DB_importieren_RB.Checked = True
+        Drücken(K.DB_import_BTN)
+        K.DB_importieren_CB.SelectedItem = "Funktion"
+        Assert.Equal("2", K.DB_Import_Einträge_Anzahl_LBL.Text)
+        Drücken(K.DB_Tabelle_importieren_BTN)
+        Assert.False(K.DB_Datenbankimport_Übersicht_PNL.Visible)
+        K.DB_Tabelle_importieren_hinzufügen_RB.Checked = True
+        Drücken(K.DB_Tabelle_importieren_BTN)
+        Drücken(K.DB_Import_in_DB_speichern_BTN)
+        Assert.Equal("Gruppenführer,Zugführer", Wert("SELECT group_concat(Funktion) FROM (SELECT Funktion FROM Funktion ORDER BY Funktion)"))
+        K.DB_exportieren_RB.Checked = True
+        Drücken(K.DB_export_BTN)
+        K.DB_exportieren_CB.Text = "Helfer"
+        Drücken(K.DB_Tabelle_exportieren_BTN)
+        Drücken(K.DB_Import_in_DB_speichern_BTN)
+        Using s As New Mono.Data.Sqlite.SqliteConnection("Data Source=" & Austausch), c As New Mono.Data.Sqlite.SqliteCommand("SELECT group_concat(Name || '|' || Organisation) FROM Helfer", s)
+            s.Open()
+            Assert.Equal("Anna Alt|DLRG", c.ExecuteScalar())
+        End Using
+        Assert.Empty(Ausnahmen)
+    End Sub
+
+    ''' <summary>
+    ''' CFG-43/44: the hazardous-substance database is chosen (the link list gives way) for the
+    ''' main menu to start and removed again; the city filter is saved at once and switches the
+    ''' main menu's filter on; the version opens the changelog; the licence info (shown for
+    ''' commercial licences, here directly) opens the licence dialog.
+    ''' </summary>
+    <Fact>
+    Public Sub Gefahrstoffdatenbank_Stadtfilter_Version_Lizenz()
+        Vorbereiten()
+        Dim K As Konfiguration = Öffnen()
+        Dim Programmdatei As String = Path.Combine(Application.StartupPath, "Gefahrstoffe.exe")
+        File.WriteAllText(Programmdatei, "")
+        K.TabControlKonfig.SelectedTab = K.Einsätze
+        Antwort = Sub(f) Datei_wählen(f, Programmdatei)
+        Drücken(K.Gefahrstoffdatenbank_BTN)
+        Assert.Equal(Programmdatei, XML_Verarbeitung.XML_lesen("GSG"))
+        Assert.Equal("Gefahrstoffdatenbank löschen", K.Gefahrstoffdatenbank_BTN.Text)
+        Assert.False(K.Linksammlung_Gefahrstoffdatenbank_LL.Visible)
+        Drücken(K.Gefahrstoffdatenbank_BTN)
+        Assert.Equal("", XML_Verarbeitung.XML_lesen("GSG"))
+        Assert.True(K.Linksammlung_Gefahrstoffdatenbank_LL.Visible)
+        K.Stadtfilter_aktiv_CB.Checked = Not K.Stadtfilter_aktiv_CB.Checked
+        K.Stadtfilter_aktiv_CB.Checked = True
+        Assert.Equal("True", XML_Verarbeitung.XML_lesen("StadtaktCB"))
+        Assert.True(Programm.Forms.Funkruf.NurStadtToolStripMenuItem.Enabled And Programm.Forms.Funkruf.örtlich)
+        K.TabControlKonfig.SelectedTab = K.Informationen
+        K.Version_LBL.GetType().GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(K.Version_LBL, {EventArgs.Empty})
+        Assert.Single(Application.OpenForms.OfType(Of Changelog))
+        Dim Gezeigt As String = Nothing
+        Antwort = Sub(f)
+                      Gezeigt = DirectCast(f, gewerblich_Dialog).Lizenz_LBL.Text
+                      f.Close()
+                  End Sub
+        K.Lizenzinfo_BTN.Visible = True
+        Drücken(K.Lizenzinfo_BTN)
+        Assert.StartsWith("Lizenznehmer: Unlizensierte Demoversion", Gezeigt)
+        Assert.Empty(Ausnahmen)
+    End Sub
+
+    ''' <summary>
+    ''' CFG-23/38/39/40 against the web stand-in (stubs/Webdienste), which here serves a rescue-card
+    ''' archive: opening the window reads the contact person and the feedback; a contact change is
+    ''' refused for a bad e-mail address, then confirmed behind the Konfigurator's password (the
+    ''' demo's licence ID 0 sends nothing, as for feedback, trial and membership); the trial is
+    ''' refused; the rescue cards are downloaded, unpacked beside the program and counted, and the
+    ''' CSV template is downloaded.
+    ''' </summary>
+    <Fact>
+    Public Sub Webdienste_Kontakt_Meinung_Probezugang_Download()
+        Vorbereiten()
+        Dim Karten As String = Path.Combine(Application.StartupPath, "Rettungskarten")
+        If Directory.Exists(Karten) Then Directory.Delete(Karten, True)
+        Dim Protokoll As New List(Of String)
+        Using Dienst As Process = Webdienste_starten(Sub(Daten)
+                                                         ' The archive as the vendor packs it: the folder Rettungskarten with the cards.
+                                                         Dim Inhalt As String = Path.Combine(Daten, "Inhalt")
+                                                         Directory.CreateDirectory(Path.Combine(Inhalt, "Rettungskarten", "VW"))
+                                                         File.WriteAllText(Path.Combine(Inhalt, "Rettungskarten", "VW", "Golf.txt"), "Rettungskarte")
+                                                         Directory.CreateDirectory(Path.Combine(Daten, "V1", "common"))
+                                                         File.WriteAllText(Path.Combine(Daten, "V1", "common", "CSV-Import.xlsx"), "Vorlage")
+                                                         Reflection.Assembly.Load("System.IO.Compression.FileSystem, Version=4.0.0.0, Culture=neutral, PublicKeyToken=b77a5c561934e089").GetType("System.IO.Compression.ZipFile").
+                                                             GetMethod("CreateFromDirectory", {GetType(String), GetType(String)}).Invoke(Nothing, {Inhalt, Path.Combine(Daten, "V1", "common", "Rettungskarten.zip")})
+                                                     End Sub, Protokoll)
+            Try
+                Dim K As Konfiguration = Öffnen()
+                Assert.True(K.Ansprechpartner_PNL.Visible And K.Nutzermeinung_PNL.Enabled)
+                Assert.Contains(Protokoll, Function(z) z.StartsWith("GET /intern/kontaktdaten_bearbeiten.php?id=0 -> 200"))
+                Assert.Contains(Protokoll, Function(z) z.StartsWith("GET /intern/Nutzermeinung.php?id=0 -> 200"))
+                Drücken(K.Kontaktperson_ändern_BTN)
+                K.cboAnrede.Text = "Frau"
+                K.txtVorname.Text = "Anna"
+                K.txtNachname.Text = "Alt"
+                K.txtEMail.Text = "keine Adresse"
+                K.Eula_CB.Checked = True
+                K.Datenschutz_CB.Checked = True
+                Dim Angemeldet As Boolean = False
+                Antwort = Sub(f)
+                              Angemeldet = True
+                              Anmeldung("Konfigurator")(f)
+                          End Sub
+                Drücken(K.Kontaktperson_ändern_BTN)
+                Assert.False(Angemeldet)
+                K.txtEMail.Text = "anna.alt@beispiel.de"
+                Drücken(K.Kontaktperson_ändern_BTN)
+                Assert.True(Angemeldet)
+                Assert.Equal("bearbeiten", K.Kontaktperson_ändern_BTN.Text)
+                Antwort = Nothing
+                K.TabControlKonfig.SelectedTab = K.Informationen
+                K.Testzugang_LBL.GetType().GetMethod("OnLinkClicked", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(K.Testzugang_LBL, {New LinkLabelLinkClickedEventArgs(K.Testzugang_LBL.Links(0))})
+                Assert.Contains(Application.OpenForms.OfType(Of Info_Dialog), Function(d) d.Controls.OfType(Of Label).Any(Function(l) l.Text = "Fehler bei der Aktivierung"))
+                Drücken(K.Datum_Überprüfen_BTN)
+                Assert.Equal("Kein Mitglied", K.Vereinsmitgliedschaft_LBL.Text)
+                Assert.DoesNotContain(Protokoll, Function(z) z.Contains("data=") Or z.Contains("mitglieder.php"))
+                Drücken(K.RettungskarteDL_BTN)
+                Assert.Equal("Rettungskarte", File.ReadAllText(Path.Combine(Karten, "VW", "Golf.txt")))
+                Assert.False(File.Exists(Path.Combine(Application.StartupPath, "Rettungskarten.zip")))
+                Assert.Equal("1", K.RettungskartenzahlLB.Text)
+                Dim Vorlage As String = Path.Combine(Application.StartupPath, "CSV-Import.xlsx")
+                File.Delete(Vorlage)
+                Drücken(K.BTNDownloadCSVVorlage)
+                Assert.Equal("Vorlage", File.ReadAllText(Vorlage))
+                Assert.Empty(Ausnahmen)
+            Finally
+                Dienst.Kill()
+                Dienst.WaitForExit()
+                Directory.Delete(Dienst.StartInfo.WorkingDirectory, True)
+                If Directory.Exists(Karten) Then Directory.Delete(Karten, True)
+            End Try
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' The web stand-in of the build (bin/Webdienste.exe at the root) started from a copy whose
+    ''' data folder Daten may fill, on a free port; the settings point the program at it (README),
+    ''' and each request it logs lands in Protokoll.
+    ''' </summary>
+    Private Shared Function Webdienste_starten(Daten As Action(Of String), Protokoll As List(Of String)) As Process
+        Dim Quelle As String = Path.GetFullPath(Path.Combine(Application.StartupPath, "..", "..", "..", "bin"))
+        Dim Ordner As String = Path.Combine(Path.GetTempPath(), "Webdienste-" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(Path.Combine(Ordner, "Webdienste.Daten"))
+        For Each Datei In {"Webdienste.exe", "Newtonsoft.Json.dll"}
+            File.Copy(Path.Combine(Quelle, Datei), Path.Combine(Ordner, Datei))
+        Next
+        Daten(Path.Combine(Ordner, "Webdienste.Daten"))
+        Dim Frei As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        Frei.Start()
+        Dim Port As Integer = CType(Frei.LocalEndpoint, Net.IPEndPoint).Port
+        Frei.Stop()
+        Dim Bereit As New Threading.ManualResetEventSlim
+        Dim Dienst As New Process With {.StartInfo = New ProcessStartInfo("mono", """" & Path.Combine(Ordner, "Webdienste.exe") & """ " & Port & " Token-4711") With {.UseShellExecute = False, .RedirectStandardOutput = True, .WorkingDirectory = Ordner}}
+        AddHandler Dienst.OutputDataReceived, Sub(s, e)
+                                                  If e.Data Is Nothing Then Return
+                                                  SyncLock Protokoll
+                                                      Protokoll.Add(e.Data)
+                                                  End SyncLock
+                                                  If e.Data.StartsWith("Webdienste bereit") Then Bereit.Set()
+                                              End Sub
+        Dienst.Start()
+        Dienst.BeginOutputReadLine()
+        Assert.True(Bereit.Wait(30000))
+        Dim Adresse As String = "http://127.0.0.1:" & Port
+        For Each Eintrag In {"internet=True", "Server_Host=127.0.0.1", "Internet_Host=127.0.0.1", "URL_Download_common=" & Adresse & "/V1/common",
+                             "URL_Kontakt_lesen=" & Adresse & "/intern/kontaktdaten_bearbeiten.php?id=", "URL_Kontakt_schreiben=" & Adresse & "/intern/kontaktdaten_bearbeiten.php?id=",
+                             "URL_Nutzermeinung_lesen=" & Adresse & "/intern/Nutzermeinung.php?id=", "URL_Nutzermeinung_senden=" & Adresse & "/intern/Nutzermeinung.php?id=",
+                             "URL_Testlizenz=" & Adresse & "/mitglieder.php?action=demo&id=", "URL_Mitgliedschaft=" & Adresse & "/mitglieder.php?action=abfrage&id="}
+            XML_Verarbeitung.XML_Speichern(Eintrag.Substring(0, Eintrag.IndexOf("="c)), Eintrag.Substring(Eintrag.IndexOf("="c) + 1))
+        Next
+        Return Dienst
+    End Function
+
+    ''' <summary>
     ''' What the start leaves behind (Funkruf.5.vb:24-86): the settings file, the database at
     ''' Pfadeb and Pfad, connected and brought up to date.
     ''' </summary>
@@ -334,6 +866,13 @@ Public Class KonfigurationTests
         XML_Verarbeitung.XML_Speichern("Pfad", Datenbankdatei)
         Verbinden()
         Call New Datenbank().DB_Update()
+    End Sub
+
+    ''' <summary>What an earlier save leaves and the next one checks for: the role passwords and the MANV stages.</summary>
+    Private Shared Sub Eingerichtet()
+        For Each Eintrag In {"KonfigurationPW=Konfigurator", "EinsatzleitungPW=Einsatzleitung", "Manv1=1", "Manv2=10", "Manv3=25", "Manv4=50"}
+            XML_Verarbeitung.XML_Speichern(Eintrag.Split("="c)(0), Eintrag.Split("="c)(1))
+        Next
     End Sub
 
     ''' <summary>
