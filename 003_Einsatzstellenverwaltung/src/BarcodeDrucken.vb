@@ -307,7 +307,7 @@ Public Class BarcodeDrucken
                         TextY1 = EtikettenHoehe - Innenabestand - Innenabestand - TextGroesse - 1 + 1
 
                         ' Text zeichnen
-                        e.Graphics.DrawString(Anzeige1,
+                        Schreiben(e.Graphics, Anzeige1,
                                               New Font("Arial", TextGroesse, FontStyle.Regular, GraphicsUnit.Millimeter),
                                              Brushes.Black,
                                              XIst + TextX1,
@@ -325,12 +325,12 @@ Public Class BarcodeDrucken
                         TextY1 = EtikettenHoehe - Innenabestand - Innenabestand - TextGroesse - TextGroesse - 2 + 2
 
                         ' Text zeichnen
-                        e.Graphics.DrawString(Anzeige1,
+                        Schreiben(e.Graphics, Anzeige1,
                                               New Font("Arial", TextGroesse, FontStyle.Regular, GraphicsUnit.Millimeter),
                                               Brushes.Black,
                                               XIst + TextX1,
                                               YIst + TextY1)
-                        e.Graphics.DrawString(Anzeige2,
+                        Schreiben(e.Graphics, Anzeige2,
                                               New Font("Arial", TextGroesse, FontStyle.Regular, GraphicsUnit.Millimeter),
                                               Brushes.Black,
                                               XIst + TextX2,
@@ -608,6 +608,25 @@ Public Class BarcodeDrucken
                 e.Handled = True
             End If
         End If
+    End Sub
+
+    ''' <summary>
+    ''' DrawString on the millimetre page. Mono's printer Graphics (empty VisibleClipBounds) places text at its coordinates
+    ''' taken as points whatever the PageUnit, and 4/3 too large (a font's 96-dpi pixels as points): there the text is drawn
+    ''' at the origin of the page's transform moved to its place and scaled by 72/96, its box in those units.
+    ''' </summary>
+    Private Shared Sub Schreiben(g As Graphics, s As String, f As Font, b As Brush, x As Single, y As Single)
+        Schreiben(g, s, f, b, New RectangleF(x, y, 0, 0))
+    End Sub
+
+    Private Shared Sub Schreiben(g As Graphics, s As String, f As Font, b As Brush, r As RectangleF, Optional sf As StringFormat = Nothing)
+        If Not g.VisibleClipBounds.IsEmpty Then g.DrawString(s, f, b, r, sf) : Return
+        Dim Vorher As Drawing2D.Matrix = g.Transform
+        Dim m As New Drawing2D.Matrix(0.75F, 0, 0, 0.75F, r.X, r.Y)
+        m.Multiply(Vorher, Drawing2D.MatrixOrder.Append)
+        g.Transform = m
+        g.DrawString(s, f, b, New RectangleF(0, 0, r.Width * 96 / 25.4F, r.Height * 96 / 25.4F), sf)
+        g.Transform = Vorher
     End Sub
 
     ''' <summary>

@@ -94,6 +94,9 @@ Class Barcode_Verbrauch_drucken
     Private Sub m_PrintDoc_PrintPage(sender As Object, _
       ByVal e As System.Drawing.Printing.PrintPageEventArgs) _
       Handles m_PrintDoc.PrintPage
+        ' Mono's printer Graphics (empty VisibleClipBounds) places text at its coordinates as points, whatever the PageUnit: in points
+        ' scaled by 0.72, text and lines both land in hundredths of an inch, the text as large as MeasureString measures it.
+        If e.Graphics.VisibleClipBounds.IsEmpty Then e.Graphics.PageUnit = GraphicsUnit.Point : e.Graphics.Transform = New Drawing2D.Matrix(0.72F, 0, 0, 0.72F, 0, 0)
 
         m_intPageWidth = CInt(e.Graphics.VisibleClipBounds.Width)
         m_intPageHeight = CInt(e.Graphics.VisibleClipBounds.Height)

@@ -85,6 +85,11 @@ Partial Public Class Einsatzbearbeitung
     End Sub
 
     Private Sub PrintDocumentBrief_PrintPage(ByVal sender As System.Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument1.PrintPage
+        ' Mono's printer Graphics (empty VisibleClipBounds) places text at its coordinates as points, whatever the PageUnit: in points
+        ' scaled by 0.72, text and lines both land in hundredths of an inch, the text as large as MeasureString measures it.
+        If e.Graphics.VisibleClipBounds.IsEmpty Then e.Graphics.PageUnit = GraphicsUnit.Point : e.Graphics.Transform = New Drawing2D.Matrix(0.72F, 0, 0, 0.72F, 0, 0)
+        ' Mono's print Graphics has an empty VisibleClipBounds: the page from the margin bounds and margins.
+        Dim Blatt As RectangleF = e.Graphics.VisibleClipBounds : If Blatt.IsEmpty Then Blatt = New RectangleF(0, 0, e.MarginBounds.Right + e.PageSettings.Margins.Right, e.MarginBounds.Bottom + e.PageSettings.Margins.Bottom)
         ' Starts at 1, so the vehicle box is 10 units taller than one 30-unit line per printed
         ' row.
         zeilen = 1
@@ -247,7 +252,7 @@ Partial Public Class Einsatzbearbeitung
             marker.AddPolygon(New Point() {New Point(0, 0), New Point(30, 0), New Point(30, 8), New Point(8, 8), New Point(8, 16), New Point(30, 16), New Point(30, 24), New Point(8, 24), New Point(8, 32), New Point(30, 32), New Point(30, 40), New Point(0, 40)})
             ' Puts the marker 30 left of the left margin and 70 above the bottom of the printable
             ' area, level with the footer text.
-            matrix.Translate(PrintDocument1.DefaultPageSettings.Margins.Left - 30, e.Graphics.VisibleClipBounds.Height - 70.0F)
+            matrix.Translate(PrintDocument1.DefaultPageSettings.Margins.Left - 30, Blatt.Height - 70.0F)
 
             marker.Transform(matrix)
 
@@ -255,9 +260,9 @@ Partial Public Class Einsatzbearbeitung
             e.Graphics.FillPath(Brushes.Red, marker)
 
 
-            e.Graphics.DrawString(Funkruf.Text, New Font("Arial", 12, FontStyle.Regular), Brushes.Black, PrintDocument1.DefaultPageSettings.Margins.Left + 15, e.Graphics.VisibleClipBounds.Height - 70)
-            e.Graphics.DrawString("Stand: " + Date.Now.ToString, New Font("Arial", 12, FontStyle.Regular), Brushes.Black, PrintDocument1.DefaultPageSettings.Margins.Left + 15, e.Graphics.VisibleClipBounds.Height - 50)
-            .DrawString("Seite " + nummer.ToString, New Font("Arial", 12, FontStyle.Regular), Brushes.Blue, Me.Seitenbreite - .MeasureString("Seite " + nummer.ToString, New Font("Arial", 12, FontStyle.Regular)).Width - 30, e.Graphics.VisibleClipBounds.Height - 70)
+            e.Graphics.DrawString(Funkruf.Text, New Font("Arial", 12, FontStyle.Regular), Brushes.Black, PrintDocument1.DefaultPageSettings.Margins.Left + 15, Blatt.Height - 70)
+            e.Graphics.DrawString("Stand: " + Date.Now.ToString, New Font("Arial", 12, FontStyle.Regular), Brushes.Black, PrintDocument1.DefaultPageSettings.Margins.Left + 15, Blatt.Height - 50)
+            .DrawString("Seite " + nummer.ToString, New Font("Arial", 12, FontStyle.Regular), Brushes.Blue, Me.Seitenbreite - .MeasureString("Seite " + nummer.ToString, New Font("Arial", 12, FontStyle.Regular)).Width - 30, Blatt.Height - 70)
             ' Must come last in the page, since the next call reads it for the header and the
             ' remarks test.
             nummer += 1

@@ -136,6 +136,11 @@ Partial Public Class Gefährliche_Stoffe_Güter
     ''' from the top. The footer is drawn on every page.
     ''' </summary>
     Private Sub PrintDocumentBrief_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument1.PrintPage
+        ' Mono's printer Graphics (empty VisibleClipBounds) places text at its coordinates as points, whatever the PageUnit: in points
+        ' scaled by 0.72, text and lines both land in hundredths of an inch, the text as large as MeasureString measures it.
+        If e.Graphics.VisibleClipBounds.IsEmpty Then e.Graphics.PageUnit = GraphicsUnit.Point : e.Graphics.Transform = New Drawing2D.Matrix(0.72F, 0, 0, 0.72F, 0, 0)
+        ' Mono's print Graphics has an empty VisibleClipBounds: the page from the margin bounds and margins.
+        Dim Blatt As RectangleF = e.Graphics.VisibleClipBounds : If Blatt.IsEmpty Then Blatt = New RectangleF(0, 0, e.MarginBounds.Right + e.PageSettings.Margins.Right, e.MarginBounds.Bottom + e.PageSettings.Margins.Bottom)
         Dim g As Graphics = e.Graphics
         Dim Schriftart As New Font("Arial", 12)
         Dim ZeilenPosition As Integer = 100
@@ -329,14 +334,14 @@ Partial Public Class Gefährliche_Stoffe_Güter
         ' An E-shaped outline 30 wide and 40 high, filled red. It is moved 30 to the left of the
         ' left margin and 70 above the bottom of the printable area.
         GraphicsPath.AddPolygon(New Point() {New Point(0, 0), New Point(30, 0), New Point(30, 8), New Point(8, 8), New Point(8, 16), New Point(30, 16), New Point(30, 24), New Point(8, 24), New Point(8, 32), New Point(30, 32), New Point(30, 40), New Point(0, 40)})
-        Matrix.Translate(PrintDocument1.DefaultPageSettings.Margins.Left - 30, e.Graphics.VisibleClipBounds.Height - 70)
+        Matrix.Translate(PrintDocument1.DefaultPageSettings.Margins.Left - 30, Blatt.Height - 70)
         GraphicsPath.Transform(Matrix)
         e.Graphics.FillPath(Brushes.Red, GraphicsPath)
-        e.Graphics.DrawString(Funkruf.Text, New Font("Arial", 12), Brushes.Black, PrintDocument1.DefaultPageSettings.Margins.Left + 15, e.Graphics.VisibleClipBounds.Height - 70)
+        e.Graphics.DrawString(Funkruf.Text, New Font("Arial", 12), Brushes.Black, PrintDocument1.DefaultPageSettings.Margins.Left + 15, Blatt.Height - 70)
 
-        e.Graphics.DrawString("Stand: " & Date.Now.ToString, Schriftart, Brushes.Black, PrintDocument1.DefaultPageSettings.Margins.Left + 15, e.Graphics.VisibleClipBounds.Height - 50)
+        e.Graphics.DrawString("Stand: " & Date.Now.ToString, Schriftart, Brushes.Black, PrintDocument1.DefaultPageSettings.Margins.Left + 15, Blatt.Height - 50)
         ' Shows the counter before it is incremented, so page numbers start at 1.
-        e.Graphics.DrawString("Seite " & nummer.ToString, New Font("Arial", 12), Brushes.Blue, e.Graphics.VisibleClipBounds.Width - 80, e.Graphics.VisibleClipBounds.Height - 70)
+        e.Graphics.DrawString("Seite " & nummer.ToString, New Font("Arial", 12), Brushes.Blue, Blatt.Width - 80, Blatt.Height - 70)
         ' Must come after all drawing, because the next PrintPage call uses the new value to
         ' choose that page's content.
         nummer += 1

@@ -184,6 +184,11 @@ Partial Public Class Hundeübersicht
     ''' <param name="e"></param>
     ''' <remarks></remarks>
     Private Sub PrintDocumentBrief_PrintPage(sender As Object, e As Drawing.Printing.PrintPageEventArgs) Handles PrintDocument1.PrintPage
+        ' Mono's printer Graphics (empty VisibleClipBounds) places text at its coordinates as points, whatever the PageUnit: in points
+        ' scaled by 0.72, text and lines both land in hundredths of an inch, the text as large as MeasureString measures it.
+        If e.Graphics.VisibleClipBounds.IsEmpty Then e.Graphics.PageUnit = GraphicsUnit.Point : e.Graphics.Transform = New Drawing2D.Matrix(0.72F, 0, 0, 0.72F, 0, 0)
+        ' Mono's print Graphics has an empty VisibleClipBounds: the page from the margin bounds and margins.
+        Dim Blatt As RectangleF = e.Graphics.VisibleClipBounds : If Blatt.IsEmpty Then Blatt = New RectangleF(0, 0, e.MarginBounds.Right + e.PageSettings.Margins.Right, e.MarginBounds.Bottom + e.PageSettings.Margins.Bottom)
         Dim g As Graphics = e.Graphics
 
         Dim standartschrift As New Font("Arial", 12)
@@ -271,16 +276,16 @@ Partial Public Class Hundeübersicht
 
         ' Places the 30 x 40 logo 30 units left of the left margin and 70 units above the bottom
         ' of the printable area.
-        matrix.Translate(PrintDocument1.DefaultPageSettings.Margins.Left - 30, e.Graphics.VisibleClipBounds.Height - 70)
+        matrix.Translate(PrintDocument1.DefaultPageSettings.Margins.Left - 30, Blatt.Height - 70)
 
         myPath.Transform(matrix)
         e.Graphics.FillPath(Brushes.Red, myPath)           ' ruft das "Logo" auf
 
-        e.Graphics.DrawString(Funkruf.Text, New Font("Arial", 12), Brushes.Black, PrintDocument1.DefaultPageSettings.Margins.Left + 15, e.Graphics.VisibleClipBounds.Height - 70)
-        e.Graphics.DrawString("Stand: " & Date.Now.ToString, standartschrift, Brushes.Black, PrintDocument1.DefaultPageSettings.Margins.Left + 15, e.Graphics.VisibleClipBounds.Height - 50)
+        e.Graphics.DrawString(Funkruf.Text, New Font("Arial", 12), Brushes.Black, PrintDocument1.DefaultPageSettings.Margins.Left + 15, Blatt.Height - 70)
+        e.Graphics.DrawString("Stand: " & Date.Now.ToString, standartschrift, Brushes.Black, PrintDocument1.DefaultPageSettings.Margins.Left + 15, Blatt.Height - 50)
 
         ' Prints the page number at the bottom right. The counter then moves on for the next page.
-        e.Graphics.DrawString("Seite " & nummer.ToString, New Font("Arial", 12), Brushes.Blue, e.Graphics.VisibleClipBounds.Width - 80, e.Graphics.VisibleClipBounds.Height - 70)
+        e.Graphics.DrawString("Seite " & nummer.ToString, New Font("Arial", 12), Brushes.Blue, Blatt.Width - 80, Blatt.Height - 70)
         nummer += 1
     End Sub
 

@@ -122,6 +122,11 @@ Public Class Lagemeldung_Drucken
     End Sub
 
     Private Sub PrintDocument1_PrintPage(sender As Object, e As PrintPageEventArgs) Handles Printdocument1.PrintPage
+        ' Mono's printer Graphics (empty VisibleClipBounds) places text at its coordinates as points, whatever the PageUnit: in points
+        ' scaled by 0.72, text and lines both land in hundredths of an inch, the text as large as MeasureString measures it.
+        If e.Graphics.VisibleClipBounds.IsEmpty Then e.Graphics.PageUnit = GraphicsUnit.Point : e.Graphics.Transform = New Drawing2D.Matrix(0.72F, 0, 0, 0.72F, 0, 0)
+        ' Mono's print Graphics has an empty VisibleClipBounds: the page from the margin bounds and margins.
+        Dim Blatt As RectangleF = e.Graphics.VisibleClipBounds : If Blatt.IsEmpty Then Blatt = New RectangleF(0, 0, e.MarginBounds.Right + e.PageSettings.Margins.Right, e.MarginBounds.Bottom + e.PageSettings.Margins.Bottom)
         Dim row As DataRow = dt.Rows(CurrentRowID)
 
         Dim einsatzort As String
@@ -385,13 +390,13 @@ Public Class Lagemeldung_Drucken
             ' An E-shaped mark, 30 wide and 40 high, drawn 30 left of the left margin and 70 above
             ' the bottom of the page.
             rotpolygon.AddPolygon({New Point(0, 0), New Point(30, 0), New Point(30, 8), New Point(8, 8), New Point(8, 16), New Point(30, 16), New Point(30, 24), New Point(8, 24), New Point(8, 32), New Point(30, 32), New Point(30, 40), New Point(0, 40)})
-            rotpath.Translate(Printdocument1.DefaultPageSettings.Margins.Left - 30, e.Graphics.VisibleClipBounds.Height - 70)
+            rotpath.Translate(Printdocument1.DefaultPageSettings.Margins.Left - 30, Blatt.Height - 70)
             rotpolygon.Transform(rotpath)
             e.Graphics.FillPath(Brushes.Red, rotpolygon)
-            e.Graphics.DrawString(Funkruf.Text, New Font("Arial", 12), Brushes.Black, Printdocument1.DefaultPageSettings.Margins.Left + 15, e.Graphics.VisibleClipBounds.Height - 70)
-            e.Graphics.DrawString("Stand: " + DateTime.Now.ToString, myfont, Brushes.Black, Printdocument1.DefaultPageSettings.Margins.Left + 15, e.Graphics.VisibleClipBounds.Height - 50)
+            e.Graphics.DrawString(Funkruf.Text, New Font("Arial", 12), Brushes.Black, Printdocument1.DefaultPageSettings.Margins.Left + 15, Blatt.Height - 70)
+            e.Graphics.DrawString("Stand: " + DateTime.Now.ToString, myfont, Brushes.Black, Printdocument1.DefaultPageSettings.Margins.Left + 15, Blatt.Height - 50)
 
-            e.Graphics.DrawString("Seite " + nummer.ToString, New Font("Arial", 12), Brushes.Blue, e.Graphics.VisibleClipBounds.Width - 80, e.Graphics.VisibleClipBounds.Height - 70)
+            e.Graphics.DrawString("Seite " + nummer.ToString, New Font("Arial", 12), Brushes.Blue, Blatt.Width - 80, Blatt.Height - 70)
             nummer += 1
 
             ' While text remains, the same row continues on the next page, and newRow stays False.
@@ -402,13 +407,13 @@ Public Class Lagemeldung_Drucken
             Dim rotpath As New Drawing2D.Matrix
             Dim rotpolygon As New System.Drawing.Drawing2D.GraphicsPath
             rotpolygon.AddPolygon({New Point(0, 0), New Point(30, 0), New Point(30, 8), New Point(8, 8), New Point(8, 16), New Point(30, 16), New Point(30, 24), New Point(8, 24), New Point(8, 32), New Point(30, 32), New Point(30, 40), New Point(0, 40)})
-            rotpath.Translate(Printdocument1.DefaultPageSettings.Margins.Left - 30, e.Graphics.VisibleClipBounds.Height - 70)
+            rotpath.Translate(Printdocument1.DefaultPageSettings.Margins.Left - 30, Blatt.Height - 70)
             rotpolygon.Transform(rotpath)
             e.Graphics.FillPath(Brushes.Red, rotpolygon)
-            e.Graphics.DrawString(Funkruf.Text, New Font("Arial", 12), Brushes.Black, Printdocument1.DefaultPageSettings.Margins.Left + 15, e.Graphics.VisibleClipBounds.Height - 70)
-            e.Graphics.DrawString("Stand: " + DateTime.Now.ToString, myfont, Brushes.Black, Printdocument1.DefaultPageSettings.Margins.Left + 15, e.Graphics.VisibleClipBounds.Height - 50)
+            e.Graphics.DrawString(Funkruf.Text, New Font("Arial", 12), Brushes.Black, Printdocument1.DefaultPageSettings.Margins.Left + 15, Blatt.Height - 70)
+            e.Graphics.DrawString("Stand: " + DateTime.Now.ToString, myfont, Brushes.Black, Printdocument1.DefaultPageSettings.Margins.Left + 15, Blatt.Height - 50)
 
-            e.Graphics.DrawString("Seite " + nummer.ToString, New Font("Arial", 12), Brushes.Blue, e.Graphics.VisibleClipBounds.Width - 80, e.Graphics.VisibleClipBounds.Height - 70)
+            e.Graphics.DrawString("Seite " + nummer.ToString, New Font("Arial", 12), Brushes.Blue, Blatt.Width - 80, Blatt.Height - 70)
         End If
 
         ' Schlussgeschichten

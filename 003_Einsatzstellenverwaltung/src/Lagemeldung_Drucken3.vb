@@ -286,6 +286,11 @@ Public Class Lagemeldung_Drucken3
     ''' incident box and the footer appear on every page.
     ''' </summary>
     Private Sub PrintDocument1_PrintPage(ByVal sender As Object, ByVal e As PrintPageEventArgs) Handles Printdocument1.PrintPage
+        ' Mono's printer Graphics (empty VisibleClipBounds) places text at its coordinates as points, whatever the PageUnit: in points
+        ' scaled by 0.72, text and lines both land in hundredths of an inch, the text as large as MeasureString measures it.
+        If e.Graphics.VisibleClipBounds.IsEmpty Then e.Graphics.PageUnit = GraphicsUnit.Point : e.Graphics.Transform = New Drawing2D.Matrix(0.72F, 0, 0, 0.72F, 0, 0)
+        ' Mono's print Graphics has an empty VisibleClipBounds: the page from the margin bounds and margins.
+        Dim Blatt As RectangleF = e.Graphics.VisibleClipBounds : If Blatt.IsEmpty Then Blatt = New RectangleF(0, 0, e.MarginBounds.Right + e.PageSettings.Margins.Right, e.MarginBounds.Bottom + e.PageSettings.Margins.Bottom)
         Dim g As Graphics = e.Graphics
 
         ' Coordinates are in the printer's default unit of 1/100 inch.
@@ -458,12 +463,12 @@ Public Class Lagemeldung_Drucken3
             gP.AddPolygon(New Point() {New Point(0, 0), New Point(30, 0), New Point(30, 8), New Point(8, 8), New Point(8, 16), New Point(30, 16), New Point(30, 24), New Point(8, 24), New Point(8, 32), New Point(30, 32), New Point(30, 40), New Point(0, 40)})
             ' The red shape sits 30 left of the left margin and 70 above the bottom of the
             ' printable area, next to the footer text.
-            m.Translate((Printdocument1.DefaultPageSettings.Margins.Left - 30), (e.Graphics.VisibleClipBounds.Height - 70))
+            m.Translate((Printdocument1.DefaultPageSettings.Margins.Left - 30), (Blatt.Height - 70))
             gP.Transform(m)
             e.Graphics.FillPath(Brushes.Red, gP)
-            e.Graphics.DrawString(Funkruf.Text, New Font("Arial", 12), Brushes.Black, Printdocument1.DefaultPageSettings.Margins.Left + 15, e.Graphics.VisibleClipBounds.Height - 70)
-            e.Graphics.DrawString("Stand: " & Date.Now.ToString, fontKopfdaten, Brushes.Black, Printdocument1.DefaultPageSettings.Margins.Left + 15, e.Graphics.VisibleClipBounds.Height - 50)
-            e.Graphics.DrawString("Seite " & nummer.ToString(), New Font("Arial", 12), Brushes.Blue, e.Graphics.VisibleClipBounds.Width - 80, e.Graphics.VisibleClipBounds.Height - 70)
+            e.Graphics.DrawString(Funkruf.Text, New Font("Arial", 12), Brushes.Black, Printdocument1.DefaultPageSettings.Margins.Left + 15, Blatt.Height - 70)
+            e.Graphics.DrawString("Stand: " & Date.Now.ToString, fontKopfdaten, Brushes.Black, Printdocument1.DefaultPageSettings.Margins.Left + 15, Blatt.Height - 50)
+            e.Graphics.DrawString("Seite " & nummer.ToString(), New Font("Arial", 12), Brushes.Blue, Blatt.Width - 80, Blatt.Height - 70)
             ' nummer only advances in this branch. Another page is requested only while text
             ' remains.
             nummer += 1
@@ -481,12 +486,12 @@ Public Class Lagemeldung_Drucken3
             Dim m As New Matrix
             Dim gP As New GraphicsPath
             gP.AddPolygon(New Point() {New Point(0, 0), New Point(30, 0), New Point(30, 8), New Point(8, 8), New Point(8, 16), New Point(30, 16), New Point(30, 24), New Point(8, 24), New Point(8, 32), New Point(30, 32), New Point(30, 40), New Point(0, 40)})
-            m.Translate((Printdocument1.DefaultPageSettings.Margins.Left - 30), (e.Graphics.VisibleClipBounds.Height - 70))
+            m.Translate((Printdocument1.DefaultPageSettings.Margins.Left - 30), (Blatt.Height - 70))
             gP.Transform(m)
             e.Graphics.FillPath(Brushes.Red, gP)
-            e.Graphics.DrawString(Funkruf.Text, New Font("Arial", 12), Brushes.Black, Printdocument1.DefaultPageSettings.Margins.Left + 15, e.Graphics.VisibleClipBounds.Height - 70)
-            e.Graphics.DrawString("Stand: " & Date.Now.ToString, fontKopfdaten, Brushes.Black, Printdocument1.DefaultPageSettings.Margins.Left + 15, e.Graphics.VisibleClipBounds.Height - 50)
-            e.Graphics.DrawString("Seite " & nummer.ToString(), New Font("Arial", 12), Brushes.Blue, e.Graphics.VisibleClipBounds.Width - 80, e.Graphics.VisibleClipBounds.Height - 70)
+            e.Graphics.DrawString(Funkruf.Text, New Font("Arial", 12), Brushes.Black, Printdocument1.DefaultPageSettings.Margins.Left + 15, Blatt.Height - 70)
+            e.Graphics.DrawString("Stand: " & Date.Now.ToString, fontKopfdaten, Brushes.Black, Printdocument1.DefaultPageSettings.Margins.Left + 15, Blatt.Height - 50)
+            e.Graphics.DrawString("Seite " & nummer.ToString(), New Font("Arial", 12), Brushes.Blue, Blatt.Width - 80, Blatt.Height - 70)
 
         End If
         g = Nothing

@@ -117,7 +117,7 @@ Partial Public Class Meldung
         ' rotation. The transform is reassigned so the form is drawn unrotated.
         mx.RotateAt(54.75, New PointF(Papierformat("x") / 2, Papierformat("y") / 2))
         g.Transform = mx
-        g.DrawString("Meldung ", New Font("Arial", 7.05, FontStyle.Regular, GraphicsUnit.Millimeter), Brushes.Black, Papierdaten("left"), 20)
+        Schreiben(g, "Meldung ", New Font("Arial", 7.05, FontStyle.Regular, GraphicsUnit.Millimeter), Brushes.Black, Papierdaten("left"), 20)
 
         g.DrawRectangle(New Pen(Color.Black, 0.1), 24.69F, 29.99F, 165.1F, 227.19F) ' Rechteck um die gesamte Seite
 
@@ -164,76 +164,76 @@ Partial Public Class Meldung
         ' 158.5 and 75.5.
         m.RotateAt(-90, New PointF(Papierformat("x") / 2, Papierformat("y") / 2))
         g.Transform = m
-        g.DrawString("Sichter", font5, Brushes.Black, 15, Papierformat("y") / 2 - (Papierformat("x") / 2 - Papierdaten("left")) - 5)
-        g.DrawString("Verfasser", font5, Brushes.Black, Papierformat("x") / 2 - 10, Papierformat("y") / 2 - (Papierformat("x") / 2 - Papierdaten("left")) - 5)
-        g.DrawString("Fernmeldebetriebsstelle", font5, Brushes.Black, Papierformat("x") - 32, Papierformat("y") / 2 - (Papierformat("x") / 2 - Papierdaten("left")) - 5)
+        Schreiben(g, "Sichter", font5, Brushes.Black, 15, Papierformat("y") / 2 - (Papierformat("x") / 2 - Papierdaten("left")) - 5)
+        Schreiben(g, "Verfasser", font5, Brushes.Black, Papierformat("x") / 2 - 10, Papierformat("y") / 2 - (Papierformat("x") / 2 - Papierdaten("left")) - 5)
+        Schreiben(g, "Fernmeldebetriebsstelle", font5, Brushes.Black, Papierformat("x") - 32, Papierformat("y") / 2 - (Papierformat("x") / 2 - Papierdaten("left")) - 5)
 
 
         ' Rotating back by +90° about the same point restores the unrotated frame. The transform
         ' is reassigned so every later field and caption is drawn upright.
         m.RotateAt(90, New PointF(Papierformat("x") / 2, Papierformat("y") / 2))
         g.Transform = m
-        g.DrawString("EINGANG", New Font("Courier New", 2.82, FontStyle.Bold, GraphicsUnit.Millimeter), Brushes.Black, 35.22, 31.04)
-        g.DrawString("AUSGANG", New Font("Courier New", 2.82, FontStyle.Bold, GraphicsUnit.Millimeter), Brushes.Black, 99.37, 31.04)
-        g.DrawString("4", New Font("Courier New", 1.41, GraphicsUnit.Millimeter), Brushes.Black, 153.81, 52.56)
-        g.DrawString("Nachweisung-Nr.", New Font("Courier New", 2.82, FontStyle.Bold, GraphicsUnit.Millimeter), Brushes.Black, 158.04, 31.04)
-        g.DrawString("Aufnahmevermerk", New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, 27.16, 35.63)
-        g.DrawString("Annahmevermerk", New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, 69.85, 35.63)
-        g.DrawString("Beförderungsvermerk", New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, 113.59, 35.63)
+        Schreiben(g, "EINGANG", New Font("Courier New", 2.82, FontStyle.Bold, GraphicsUnit.Millimeter), Brushes.Black, 35.22, 31.04)
+        Schreiben(g, "AUSGANG", New Font("Courier New", 2.82, FontStyle.Bold, GraphicsUnit.Millimeter), Brushes.Black, 99.37, 31.04)
+        Schreiben(g, "4", New Font("Courier New", 1.41, GraphicsUnit.Millimeter), Brushes.Black, 153.81, 52.56)
+        Schreiben(g, "Nachweisung-Nr.", New Font("Courier New", 2.82, FontStyle.Bold, GraphicsUnit.Millimeter), Brushes.Black, 158.04, 31.04)
+        Schreiben(g, "Aufnahmevermerk", New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, 27.16, 35.63)
+        Schreiben(g, "Annahmevermerk", New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, 69.85, 35.63)
+        Schreiben(g, "Beförderungsvermerk", New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, 113.59, 35.63)
 
-        g.DrawString("5", New Font("Courier New", 1.41, GraphicsUnit.Millimeter), Brushes.Black, 25.75, 67.03)
-        g.DrawString("6", New Font("Courier New", 1.41, GraphicsUnit.Millimeter), Brushes.Black, 26.11, 97.01)
-        g.DrawString("Vorrangstufe", New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, 27.52, 70.56)
-        g.DrawString("7", New Font("Courier New", 1.41, GraphicsUnit.Millimeter), Brushes.Black, 51.86, 97.01)
-        g.DrawString("Anschrift", New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, 53.62, 70.56)
-        g.DrawString("8", New Font("Courier New", 1.41, GraphicsUnit.Millimeter), Brushes.Black, 163.34, 97.01)
+        Schreiben(g, "5", New Font("Courier New", 1.41, GraphicsUnit.Millimeter), Brushes.Black, 25.75, 67.03)
+        Schreiben(g, "6", New Font("Courier New", 1.41, GraphicsUnit.Millimeter), Brushes.Black, 26.11, 97.01)
+        Schreiben(g, "Vorrangstufe", New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, 27.52, 70.56)
+        Schreiben(g, "7", New Font("Courier New", 1.41, GraphicsUnit.Millimeter), Brushes.Black, 51.86, 97.01)
+        Schreiben(g, "Anschrift", New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, 53.62, 70.56)
+        Schreiben(g, "8", New Font("Courier New", 1.41, GraphicsUnit.Millimeter), Brushes.Black, 163.34, 97.01)
 
-        g.DrawString("1", New Font("Courier New", 1.41, GraphicsUnit.Millimeter), Brushes.Black, 25.75, 52.56)
-        g.DrawString("Datum", New Font("Courier New", 2.12, GraphicsUnit.Millimeter), Brushes.Black, 27.87, 51.86)
-        g.DrawString("Uhrzeit", New Font("Courier New", 2.12, GraphicsUnit.Millimeter), Brushes.Black, 36.69, 51.86)
-        g.DrawString("Zeichen", New Font("Courier New", 2.12, GraphicsUnit.Millimeter), Brushes.Black, 47.27, 51.86)
+        Schreiben(g, "1", New Font("Courier New", 1.41, GraphicsUnit.Millimeter), Brushes.Black, 25.75, 52.56)
+        Schreiben(g, "Datum", New Font("Courier New", 2.12, GraphicsUnit.Millimeter), Brushes.Black, 27.87, 51.86)
+        Schreiben(g, "Uhrzeit", New Font("Courier New", 2.12, GraphicsUnit.Millimeter), Brushes.Black, 36.69, 51.86)
+        Schreiben(g, "Zeichen", New Font("Courier New", 2.12, GraphicsUnit.Millimeter), Brushes.Black, 47.27, 51.86)
 
-        g.DrawString("2", New Font("Courier New", 1.41, GraphicsUnit.Millimeter), Brushes.Black, 60.32, 52.56)
-        g.DrawString("Uhrzeit", New Font("Courier New", 2.12, GraphicsUnit.Millimeter), Brushes.Black, 67.03, 51.86)
-        g.DrawString("Zeichen", New Font("Courier New", 2.12, GraphicsUnit.Millimeter), Brushes.Black, 88.19, 51.86)
+        Schreiben(g, "2", New Font("Courier New", 1.41, GraphicsUnit.Millimeter), Brushes.Black, 60.32, 52.56)
+        Schreiben(g, "Uhrzeit", New Font("Courier New", 2.12, GraphicsUnit.Millimeter), Brushes.Black, 67.03, 51.86)
+        Schreiben(g, "Zeichen", New Font("Courier New", 2.12, GraphicsUnit.Millimeter), Brushes.Black, 88.19, 51.86)
 
-        g.DrawString("3", New Font("Courier New", 1.41, GraphicsUnit.Millimeter), Brushes.Black, 107.6, 52.56)
-        g.DrawString("Datum", New Font("Courier New", 2.12, GraphicsUnit.Millimeter), Brushes.Black, 111.13, 51.86)
-        g.DrawString("Uhrzeit", New Font("Courier New", 2.12, GraphicsUnit.Millimeter), Brushes.Black, 125.94, 51.86)
-        g.DrawString("Zeichen", New Font("Courier New", 2.12, GraphicsUnit.Millimeter), Brushes.Black, 140.76, 51.86)
+        Schreiben(g, "3", New Font("Courier New", 1.41, GraphicsUnit.Millimeter), Brushes.Black, 107.6, 52.56)
+        Schreiben(g, "Datum", New Font("Courier New", 2.12, GraphicsUnit.Millimeter), Brushes.Black, 111.13, 51.86)
+        Schreiben(g, "Uhrzeit", New Font("Courier New", 2.12, GraphicsUnit.Millimeter), Brushes.Black, 125.94, 51.86)
+        Schreiben(g, "Zeichen", New Font("Courier New", 2.12, GraphicsUnit.Millimeter), Brushes.Black, 140.76, 51.86)
 
-        g.DrawString("INHALT:", New Font("Courier New", 2.82, FontStyle.Bold, GraphicsUnit.Millimeter), Brushes.Black, 27.52, 101.25)
-        g.DrawString("9", New Font("Courier New", 1.41, GraphicsUnit.Millimeter), Brushes.Black, 26.11, 192.62)
-        g.DrawString("Abfassungszeit", New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, 27.52, 189.44)
-        g.DrawString("10", New Font("Courier New", 1.41, GraphicsUnit.Millimeter), Brushes.Black, 26.46, 206.02)
-        g.DrawString("Absender", New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, 27.52, 197.91)
-        g.DrawString("Einheit / Einrichtung / Stelle", New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, 57.5, 204.26)
-        g.DrawString("11", New Font("Courier New", 1.41, GraphicsUnit.Millimeter), Brushes.Black, 122.41, 205.67)
-        g.DrawString("Zeichen", New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, 127.71, 204.26)
-        g.DrawString("Funktion", New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, 161.57, 204.26)
-        g.DrawString("Quittung", New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, 27.52, 209.9)
-        g.DrawString("12", New Font("Courier New", 1.41, GraphicsUnit.Millimeter), Brushes.Black, 26.81, 222.25)
-        g.DrawString("Uhrzeit", New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, 56.09, 220.13)
-        g.DrawString("Zeichen", New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, 95.25, 220.13)
-        g.DrawString("14", New Font("Courier New", 1.41, GraphicsUnit.Millimeter), Brushes.Black, 124.18, 255.41)
-        g.DrawString("Vermerke", New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, 123.82, 209.9)
-        g.DrawString("13", New Font("Courier New", 1.41, GraphicsUnit.Millimeter), Brushes.Black, 26.46, 255.41)
+        Schreiben(g, "INHALT:", New Font("Courier New", 2.82, FontStyle.Bold, GraphicsUnit.Millimeter), Brushes.Black, 27.52, 101.25)
+        Schreiben(g, "9", New Font("Courier New", 1.41, GraphicsUnit.Millimeter), Brushes.Black, 26.11, 192.62)
+        Schreiben(g, "Abfassungszeit", New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, 27.52, 189.44)
+        Schreiben(g, "10", New Font("Courier New", 1.41, GraphicsUnit.Millimeter), Brushes.Black, 26.46, 206.02)
+        Schreiben(g, "Absender", New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, 27.52, 197.91)
+        Schreiben(g, "Einheit / Einrichtung / Stelle", New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, 57.5, 204.26)
+        Schreiben(g, "11", New Font("Courier New", 1.41, GraphicsUnit.Millimeter), Brushes.Black, 122.41, 205.67)
+        Schreiben(g, "Zeichen", New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, 127.71, 204.26)
+        Schreiben(g, "Funktion", New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, 161.57, 204.26)
+        Schreiben(g, "Quittung", New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, 27.52, 209.9)
+        Schreiben(g, "12", New Font("Courier New", 1.41, GraphicsUnit.Millimeter), Brushes.Black, 26.81, 222.25)
+        Schreiben(g, "Uhrzeit", New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, 56.09, 220.13)
+        Schreiben(g, "Zeichen", New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, 95.25, 220.13)
+        Schreiben(g, "14", New Font("Courier New", 1.41, GraphicsUnit.Millimeter), Brushes.Black, 124.18, 255.41)
+        Schreiben(g, "Vermerke", New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, 123.82, 209.9)
+        Schreiben(g, "13", New Font("Courier New", 1.41, GraphicsUnit.Millimeter), Brushes.Black, 26.46, 255.41)
 
         ' Aufnahmevermerk
 
         g.DrawEllipse(New Pen(Color.Black, 0.1), 26.81F, 39.19F, 3.17F, 3.17F)
-        g.DrawString("Fe", New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, 30.34, 39.56)
+        Schreiben(g, "Fe", New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, 30.34, 39.56)
         If Auf_Fernmelder_RB.Checked Then
             g.FillEllipse(Brushes.Black, 26.81F, 39.19F, 3.17F, 3.17F)
         End If
         g.DrawEllipse(New Pen(Color.Black, 0.1), 35.28F, 39.16F, 3.17F, 3.17F)
-        g.DrawString("Fu", New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, 39.16, 39.56)
+        Schreiben(g, "Fu", New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, 39.16, 39.56)
 
         If Auf_Funker_RB.Checked Then
             g.FillEllipse(Brushes.Black, 35.28F, 39.16F, 3.17F, 3.17F)
         End If
         g.DrawEllipse(New Pen(Color.Black, 0.1), 45.16F, 39.16F, 3.17F, 3.17F)
-        g.DrawString("Me", New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, 49.04, 39.56)
+        Schreiben(g, "Me", New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, 49.04, 39.56)
         If Auf_Melder_RB.Checked Then
             g.FillEllipse(Brushes.Black, 45.16F, 39.16F, 3.17F, 3.17F)
         End If
@@ -241,22 +241,22 @@ Partial Public Class Meldung
         ' Beförderungsvermerk
 
         g.DrawEllipse(New Pen(Color.Black, 0.1), 110.07F, 39.16F, 3.17F, 3.17F)
-        g.DrawString("Fe", New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, 113.59, 39.56)
+        Schreiben(g, "Fe", New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, 113.59, 39.56)
         If Bef_Fernmelder_RB.Checked Then
             g.FillEllipse(Brushes.Black, 110.07F, 39.16F, 3.17F, 3.17F)
         End If
         g.DrawEllipse(New Pen(Color.Black, 0.1), 118.89F, 39.16F, 3.17F, 3.17F)
-        g.DrawString("Fu", New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, 122.41, 39.51)
+        Schreiben(g, "Fu", New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, 122.41, 39.51)
         If Bef_Funker_RB.Checked Then
             g.FillEllipse(Brushes.Black, 118.89F, 39.16F, 3.17F, 3.17F)
         End If
         g.DrawEllipse(New Pen(Color.Black, 0.1), 128.41F, 39.16F, 3.17F, 3.17F)
-        g.DrawString("Me", New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, 132.64, 39.51)
+        Schreiben(g, "Me", New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, 132.64, 39.51)
         If Bef_Melder_RB.Checked Then
             g.FillEllipse(Brushes.Black, 128.41F, 39.16F, 3.17F, 3.17F)
         End If
         g.DrawEllipse(New Pen(Color.Black, 0.1), 137.93F, 39.16F, 3.17F, 3.17F)
-        g.DrawString("Fax", New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, 142.87, 39.51)
+        Schreiben(g, "Fax", New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, 142.87, 39.51)
         If Bef_Fax_RB.Checked Then
             g.FillEllipse(Brushes.Black, 137.93F, 39.16F, 3.17F, 3.17F)
         End If
@@ -264,41 +264,41 @@ Partial Public Class Meldung
         ' Eingang Ausgang
 
         g.DrawEllipse(New Pen(Color.Black, 0.1), 158.4F, 39.16F, 3.53F, 3.53F)
-        g.DrawString("E", New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, 162.98, 39.51)
+        Schreiben(g, "E", New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, 162.98, 39.51)
         ' The number is printed only beside the checked E or A marker, so at most one of the two
         ' numbers appears when one button is checked.
         If Eingang_RB.Checked Then
             g.FillEllipse(Brushes.Black, 158.4F, 39.16F, 3.53F, 3.53F)
             ' The 2.82 mm rectangle height equals the font size, so only one line of the number
             ' shows within the 21.17 mm width.
-            g.DrawString(Eingang_NR_TXT.Text, New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, New RectangleF(166.16, 39.51, 21.17, 2.82), ohneKappen)
+            Schreiben(g, Eingang_NR_TXT.Text, New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, New RectangleF(166.16, 39.51, 21.17, 2.82), ohneKappen)
         End If
 
         g.DrawEllipse(New Pen(Color.Black, 0.1), 158.4F, 45.51F, 3.53F, 3.53F)
-        g.DrawString("A", New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, 162.98, 45.86)
+        Schreiben(g, "A", New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, 162.98, 45.86)
         If Ausgang_RB.Checked Then
             g.FillEllipse(Brushes.Black, 158.4F, 45.51F, 3.53F, 3.53F)
-            g.DrawString(Ausgang_NR_TXT.Text, New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, New RectangleF(166.16, 45.86, 21.17, 2.82), ohneKappen)
+            Schreiben(g, Ausgang_NR_TXT.Text, New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, New RectangleF(166.16, 45.86, 21.17, 2.82), ohneKappen)
         End If
 
         ' Rufname der Gegenstelle
-        g.DrawString("Rufname der Gegenstelle:", New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, 27.52, 57.15)
+        Schreiben(g, "Rufname der Gegenstelle:", New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, 27.52, 57.15)
         ' An item must be selected. SelectedItem is Nothing otherwise, this call throws, and the
         ' page is not finished.
-        g.DrawString(Funkruf_txt.SelectedItem.ToString, New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, 70.2, 57.15)
+        Schreiben(g, Funkruf_txt.SelectedItem.ToString, New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, 70.2, 57.15)
 
-        g.DrawString("Spruchkopf:", New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, 27.52, 63.15)
-        g.DrawString(Spruchkopf_TXT.Text, New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, 48.33, 63.15)
+        Schreiben(g, "Spruchkopf:", New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, 27.52, 63.15)
+        Schreiben(g, Spruchkopf_TXT.Text, New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, 48.33, 63.15)
 
         ' Vorrangstufe
-        g.DrawString(Vorrangstufe_TXT.Text, New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, New RectangleF(26.11, 77.44, 22.93, 21.17), ohneKappen)
+        Schreiben(g, Vorrangstufe_TXT.Text, New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, New RectangleF(26.11, 77.44, 22.93, 21.17), ohneKappen)
 
         ' Ditsteladresse
-        g.DrawString(Anschrift_TXT.Text, New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, New RectangleF(53.62, 77.52, 105.13, 21.52), ohneKappen)
+        Schreiben(g, Anschrift_TXT.Text, New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, New RectangleF(53.62, 77.52, 105.13, 21.52), ohneKappen)
 
         ' Gesprächsnotiz
 
-        g.DrawString("Gesprächsnotiz", New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, 163, 70.56)
+        Schreiben(g, "Gesprächsnotiz", New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, 163, 70.56)
         g.DrawEllipse(New Pen(Color.Black, 0.1), 172.16F, 81.84F, 6.7F, 6.7F)
         ' The circle is filled only when the checkbox is checked. The outline is always drawn.
         If Gesprächsnotiz_CB.Checked Then
@@ -306,20 +306,20 @@ Partial Public Class Meldung
         End If
 
         ' Inhalt
-        g.DrawString(Inhalt_RTB.Text, New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, New RectangleF(26.46, 105.42, 161.22, 80.08), ohneKappen)
+        Schreiben(g, Inhalt_RTB.Text, New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, New RectangleF(26.46, 105.42, 161.22, 80.08), ohneKappen)
 
         ' Abfassungszeit
-        g.DrawString(Abfassungszeit_MB.Text, New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, New RectangleF(53.62, 189.44, 100.19, 2.82), ohneKappen)
+        Schreiben(g, Abfassungszeit_MB.Text, New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, New RectangleF(53.62, 189.44, 100.19, 2.82), ohneKappen)
 
         ' Absender
-        g.DrawString(Absender_TXT.Text, New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, New RectangleF(44.8, 197.91, 66.67, 2.82), formatCenter)
+        Schreiben(g, Absender_TXT.Text, New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, New RectangleF(44.8, 197.91, 66.67, 2.82), formatCenter)
         ' A label still showing its own caption counts as empty and is skipped. The same applies
         ' to Funktion below.
         If Zeichen_LBL.Text <> "Zeichen" Then
-            g.DrawString(Zeichen_LBL.Text, New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, New RectangleF(122.06, 197.91, 29.28, 2.82), formatCenter)
+            Schreiben(g, Zeichen_LBL.Text, New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, New RectangleF(122.06, 197.91, 29.28, 2.82), formatCenter)
         End If
         If Funktion_LBL.Text <> "Funktion" Then
-            g.DrawString(Funktion_LBL.Text, New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, New RectangleF(154.54, 197.91, 26.46, 2.82), formatCenter)
+            Schreiben(g, Funktion_LBL.Text, New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, New RectangleF(154.54, 197.91, 26.46, 2.82), formatCenter)
         End If
 
         ' Quittung - Uhrzeit
@@ -342,11 +342,11 @@ Partial Public Class Meldung
             End If
 
             ' Centred in the receipt time cell beside the Uhrzeit caption.
-            g.DrawString(DP, New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, New RectangleF(42.69, 213.78, 37.04, 2.82), formatCenter)
+            Schreiben(g, DP, New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, New RectangleF(42.69, 213.78, 37.04, 2.82), formatCenter)
         End If
 
         ' Printed even when the label still shows its default text, unlike the receipt time.
-        g.DrawString(Quittung_Zeichen_LBL.Text, New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, New RectangleF(85.37, 213.78, 32.1, 2.82), formatCenter)
+        Schreiben(g, Quittung_Zeichen_LBL.Text, New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, New RectangleF(85.37, 213.78, 32.1, 2.82), formatCenter)
 
         ' Einsatzstelle y 227.54 mm
         ' Einsatzstelle text 229.65 mm
@@ -366,29 +366,29 @@ Partial Public Class Meldung
         ' Leiter and S1 to S3 form the first column and S4 to S7 the second. Each caption is 6 mm
         ' right of and 0.7 mm below its circle.
         g.DrawEllipse(New Pen(Color.Black, 0.1), 27.16F, 226.84F, 4.23F, 4.23F)
-        g.DrawString("Leiter", New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, 33.16, 227.54)
+        Schreiben(g, "Leiter", New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, 33.16, 227.54)
 
         g.DrawEllipse(New Pen(Color.Black, 0.1), 27.16F, 226.84F + 1 * Kreis_y, 4.23F, 4.23F)
-        g.DrawString("S1", New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, 33.16, 227.54 + 1 * Kreis_y)
+        Schreiben(g, "S1", New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, 33.16, 227.54 + 1 * Kreis_y)
 
         g.DrawEllipse(New Pen(Color.Black, 0.1), 27.16F, 226.84F + 2 * Kreis_y, 4.23F, 4.23F)
-        g.DrawString("S2", New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, 33.16, 227.54 + 2 * Kreis_y)
+        Schreiben(g, "S2", New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, 33.16, 227.54 + 2 * Kreis_y)
 
         g.DrawEllipse(New Pen(Color.Black, 0.1), 27.16F, 226.84F + 3 * Kreis_y, 4.23F, 4.23F)
-        g.DrawString("S3", New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, 33.16, 227.54 + 3 * Kreis_y)
+        Schreiben(g, "S3", New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, 33.16, 227.54 + 3 * Kreis_y)
 
 
         g.DrawEllipse(New Pen(Color.Black, 0.1), 27.16F + 1 * Kreis_x, 226.84F + 0 * Kreis_y, 4.23F, 4.23F)
-        g.DrawString("S4", New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, 33.16 + 1 * Kreis_x, 227.54 + 0 * Kreis_y)
+        Schreiben(g, "S4", New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, 33.16 + 1 * Kreis_x, 227.54 + 0 * Kreis_y)
 
         g.DrawEllipse(New Pen(Color.Black, 0.1), 27.16F + 1 * Kreis_x, 226.84F + 1 * Kreis_y, 4.23F, 4.23F)
-        g.DrawString("S5", New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, 33.16 + 1 * Kreis_x, 227.54 + 1 * Kreis_y)
+        Schreiben(g, "S5", New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, 33.16 + 1 * Kreis_x, 227.54 + 1 * Kreis_y)
 
         g.DrawEllipse(New Pen(Color.Black, 0.1), 27.16F + 1 * Kreis_x, 226.84F + 2 * Kreis_y, 4.23F, 4.23F)
-        g.DrawString("S6", New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, 33.16 + 1 * Kreis_x, 227.54 + 2 * Kreis_y)
+        Schreiben(g, "S6", New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, 33.16 + 1 * Kreis_x, 227.54 + 2 * Kreis_y)
 
         g.DrawEllipse(New Pen(Color.Black, 0.1), 27.16F + 1 * Kreis_x, 226.84F + 3 * Kreis_y, 4.23F, 4.23F)
-        g.DrawString("S7", New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, 33.16 + 1 * Kreis_x, 227.54 + 3 * Kreis_y)
+        Schreiben(g, "S7", New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, 33.16 + 1 * Kreis_x, 227.54 + 3 * Kreis_y)
 
         ' The fill positions must match the outline positions drawn above. Item texts other than
         ' Leiter and S1 to S7 are ignored, and a duplicate just fills the same circle again.
@@ -413,7 +413,7 @@ Partial Public Class Meldung
             End Select
         Next
 
-        g.DrawString(Vermerke_RTB.Text, New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, New RectangleF(122.77, 213.78, 65.62, 41.27), ohneKappen)
+        Schreiben(g, Vermerke_RTB.Text, New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, New RectangleF(122.77, 213.78, 65.62, 41.27), ohneKappen)
 
         Dim FontGroesseY As Integer = 350
         y = y + (FontGroesseY + 20)
@@ -458,11 +458,30 @@ Partial Public Class Meldung
 
         ' The footer is drawn on every page at y 259.64 mm, below the outer box that ends at 29.99
         ' + 227.19 = 257.18 mm.
-        g.DrawString("Die Meldung wurden von " & Funkruf.Dispo_Name & " am " & DateTime.Now.ToString("dd.MM.yyyy") & " um " & DateTime.Now.ToString("HH:mm:ss") & " ausgedruckt", New Font("Arial", 2.82, GraphicsUnit.Millimeter), Brushes.Black, 41.57, 259.64)
+        Schreiben(g, "Die Meldung wurden von " & Funkruf.Dispo_Name & " am " & DateTime.Now.ToString("dd.MM.yyyy") & " um " & DateTime.Now.ToString("HH:mm:ss") & " ausgedruckt", New Font("Arial", 2.82, GraphicsUnit.Millimeter), Brushes.Black, 41.57, 259.64)
         g.DrawImage(Funkruf.Icon.ToBitmap(), 22.69F, 259.64F, 11.29F, 12)
-        g.DrawString(Funkruf.Text, New Font("Arial", 2.82, GraphicsUnit.Millimeter), Brushes.Black, 41.57, 268.11)
-        g.DrawString("Seite " & nummer, New Font("Arial", 2.82, GraphicsUnit.Millimeter), Brushes.Blue, 170.16, 268.11)
+        Schreiben(g, Funkruf.Text, New Font("Arial", 2.82, GraphicsUnit.Millimeter), Brushes.Black, 41.57, 268.11)
+        Schreiben(g, "Seite " & nummer, New Font("Arial", 2.82, GraphicsUnit.Millimeter), Brushes.Blue, 170.16, 268.11)
         ' nummer advances once per page, so the next page's footer shows the next number.
         nummer += 1
+    End Sub
+
+    ''' <summary>
+    ''' DrawString on the millimetre page. Mono's printer Graphics (empty VisibleClipBounds) places text at its coordinates
+    ''' taken as points whatever the PageUnit, and 4/3 too large (a font's 96-dpi pixels as points): there the text is drawn
+    ''' at the origin of the page's transform moved to its place and scaled by 72/96, its box in those units.
+    ''' </summary>
+    Private Shared Sub Schreiben(g As Graphics, s As String, f As Font, b As Brush, x As Single, y As Single)
+        Schreiben(g, s, f, b, New RectangleF(x, y, 0, 0))
+    End Sub
+
+    Private Shared Sub Schreiben(g As Graphics, s As String, f As Font, b As Brush, r As RectangleF, Optional sf As StringFormat = Nothing)
+        If Not g.VisibleClipBounds.IsEmpty Then g.DrawString(s, f, b, r, sf) : Return
+        Dim Vorher As Matrix = g.Transform
+        Dim m As New Matrix(0.75F, 0, 0, 0.75F, r.X, r.Y)
+        m.Multiply(Vorher, MatrixOrder.Append)
+        g.Transform = m
+        g.DrawString(s, f, b, New RectangleF(0, 0, r.Width * 96 / 25.4F, r.Height * 96 / 25.4F), sf)
+        g.Transform = Vorher
     End Sub
 End Class

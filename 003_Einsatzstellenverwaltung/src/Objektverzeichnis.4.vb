@@ -451,6 +451,11 @@ Partial Public Class Objektverzeichnis
 
 
     Private Sub PrintDocumentBrief_PrintPage(sender As Object, e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument1.PrintPage
+        ' Mono's printer Graphics (empty VisibleClipBounds) places text at its coordinates as points, whatever the PageUnit: in points
+        ' scaled by 0.72, text and lines both land in hundredths of an inch, the text as large as MeasureString measures it.
+        If e.Graphics.VisibleClipBounds.IsEmpty Then e.Graphics.PageUnit = GraphicsUnit.Point : e.Graphics.Transform = New Drawing2D.Matrix(0.72F, 0, 0, 0.72F, 0, 0)
+        ' Mono's print Graphics has an empty VisibleClipBounds: the page from the margin bounds and margins.
+        Dim Blatt As RectangleF = e.Graphics.VisibleClipBounds : If Blatt.IsEmpty Then Blatt = New RectangleF(0, 0, e.MarginBounds.Right + e.PageSettings.Margins.Right, e.MarginBounds.Bottom + e.PageSettings.Margins.Bottom)
         With e.Graphics
             Dim vy As Integer = 100
             'Kopfzeile
@@ -571,12 +576,12 @@ Partial Public Class Objektverzeichnis
             gp.AddPolygon(PrintPageNumberVector)
             ' The red page flag is placed 30 px left of the left margin and 70 px above the bottom
             ' of the visible area. The station text and time stand beside it.
-            matrix.Translate(PrintDocument1.DefaultPageSettings.Margins.Left - 30, e.Graphics.VisibleClipBounds.Height - 70)
+            matrix.Translate(PrintDocument1.DefaultPageSettings.Margins.Left - 30, Blatt.Height - 70)
             gp.Transform(matrix)
             e.Graphics.FillPath(Brushes.Red, gp)
-            e.Graphics.DrawString(Funkruf.Text, New Drawing.Font("Arial", 12), Brushes.Black, PrintDocument1.DefaultPageSettings.Margins.Left + 15, e.Graphics.VisibleClipBounds.Height - 70)
-            e.Graphics.DrawString("Stand: " & Date.Now.ToString(), font, Brushes.Black, PrintDocument1.DefaultPageSettings.Margins.Left + 15, e.Graphics.VisibleClipBounds.Height - 50)
-            e.Graphics.DrawString("Seite " & nummer.ToString(), New Drawing.Font("Arial", 12), Brushes.Blue, e.Graphics.VisibleClipBounds.Width - 80, e.Graphics.VisibleClipBounds.Height - 70)
+            e.Graphics.DrawString(Funkruf.Text, New Drawing.Font("Arial", 12), Brushes.Black, PrintDocument1.DefaultPageSettings.Margins.Left + 15, Blatt.Height - 70)
+            e.Graphics.DrawString("Stand: " & Date.Now.ToString(), font, Brushes.Black, PrintDocument1.DefaultPageSettings.Margins.Left + 15, Blatt.Height - 50)
+            e.Graphics.DrawString("Seite " & nummer.ToString(), New Drawing.Font("Arial", 12), Brushes.Blue, Blatt.Width - 80, Blatt.Height - 70)
 
             nummer += 1
         End With

@@ -2,6 +2,11 @@ Partial Class Taucherübersicht
     Inherits System.Windows.Forms.UserControl
 
     Private Sub PrintDocumentBrief_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument1.PrintPage
+        ' Mono's printer Graphics (empty VisibleClipBounds) places text at its coordinates as points, whatever the PageUnit: in points
+        ' scaled by 0.72, text and lines both land in hundredths of an inch, the text as large as MeasureString measures it.
+        If e.Graphics.VisibleClipBounds.IsEmpty Then e.Graphics.PageUnit = GraphicsUnit.Point : e.Graphics.Transform = New Drawing2D.Matrix(0.72F, 0, 0, 0.72F, 0, 0)
+        ' Mono's print Graphics has an empty VisibleClipBounds: the page from the margin bounds and margins.
+        Dim Blatt As RectangleF = e.Graphics.VisibleClipBounds : If Blatt.IsEmpty Then Blatt = New RectangleF(0, 0, e.MarginBounds.Right + e.PageSettings.Margins.Right, e.MarginBounds.Bottom + e.PageSettings.Margins.Bottom)
         Dim g As Graphics = e.Graphics
         Dim ft As New Font("Arial", 12)
 
@@ -203,17 +208,17 @@ Partial Class Taucherübersicht
 
         ' The 30 by 40 shape is placed just left of the left margin, 70 units above the bottom of
         ' the printable area. The footer lines use the same offset so they line up beside it.
-        matrix.Translate(PrintDocument1.DefaultPageSettings.Margins.Left - 30, e.Graphics.VisibleClipBounds.Height - 70)
+        matrix.Translate(PrintDocument1.DefaultPageSettings.Margins.Left - 30, Blatt.Height - 70)
 
 
         graphicspath.Transform(matrix)
         e.Graphics.FillPath(Brushes.Red, graphicspath)
 
-        e.Graphics.DrawString(Funkruf.Text, New Font("Arial", 12), Brushes.Black, PrintDocument1.DefaultPageSettings.Margins.Left + 15, e.Graphics.VisibleClipBounds.Height - 70)
-        e.Graphics.DrawString("Stand: " & System.DateTime.Now.ToString, ft, Brushes.Black, PrintDocument1.DefaultPageSettings.Margins.Left + 15, e.Graphics.VisibleClipBounds.Height - 50)
+        e.Graphics.DrawString(Funkruf.Text, New Font("Arial", 12), Brushes.Black, PrintDocument1.DefaultPageSettings.Margins.Left + 15, Blatt.Height - 70)
+        e.Graphics.DrawString("Stand: " & System.DateTime.Now.ToString, ft, Brushes.Black, PrintDocument1.DefaultPageSettings.Margins.Left + 15, Blatt.Height - 50)
 
         'Seitenzahl unten ergänzen
-        e.Graphics.DrawString("Seite " & nummer.ToString(), New Font("Arial", 12), Brushes.Blue, e.Graphics.VisibleClipBounds.Width - 80, e.Graphics.VisibleClipBounds.Height - 70)
+        e.Graphics.DrawString("Seite " & nummer.ToString(), New Font("Arial", 12), Brushes.Blue, Blatt.Width - 80, Blatt.Height - 70)
         nummer += 1
         g = Nothing
     End Sub

@@ -918,10 +918,9 @@ Public Class EinsaetzeTests
         M.gelesen_CB.Checked = True
         Assert.Equal("Leiter", Wert("SELECT gelesen FROM [1_Meldung]"))
         M.Meldung_Drucken_BTN.PerformClick()
-        ' Mono sets printed text where points would be, not millimetres: its words are asked for, not its layout.
         Dim Text As String = Gedruckt("Wasserversorgung")
         Assert.Contains("Einsatzleitung", Text)
-        Assert.Contains("E17", Text)
+        Assert.Matches("E +17", Text)
     End Sub
 
     ''' <summary>

@@ -1116,8 +1116,9 @@ Public Class FahrzeugeTests
         Assert.Contains("Suchzone: 2A", Blatt)
         Assert.Contains("Kanal: DMO 1", Blatt)
         h.Hundelistedrucken_BTN.PerformClick()
-        Dim Übersicht As String = Gedruckt(Beginn, Name & " ")
-        Assert.Contains("Bereitstellung", Übersicht)
+        ' The sheet's title line holds the name too: the overview is known by its column header.
+        Dim Übersicht As String = Gedruckt(Beginn, "Zum Suchgebiet")
+        Assert.Matches(Name & " +Bereitstellung", Übersicht)
         Assert.Empty(Ausnahmen)
     End Sub
 

@@ -1,0 +1,60 @@
+Imports System.Reflection
+Imports System.Text.RegularExpressions
+Imports Einsatzstellenverwaltung
+
+''' <summary>Where the printed text lands on the page (CUPS-PDF, read with pdftotext -bbox).</summary>
+Public Class DruckTests
+    Inherits Umgebung
+
+    ''' <summary>
+    ''' PPL-08: a registration list longer than its first landscape page (18 helpers, rows 30
+    ''' hundredths of an inch apart from 2.25 inch) keeps every helper, and each page's footer
+    ''' "Stand:" stands where the routine puts it, 0.5 inch above the page's bottom edge.
+    ''' </summary>
+    <Fact>
+    Public Sub Lange_Liste_mit_Fußzeile()
+        Verbinden()
+        Call New Datenbank().DB_Update()
+        Einsatz_anlegen()
+        Variable.Einsatz_aktuell = "1"
+        XML_Verarbeitung.XML_Speichern("Standarddrucker", "True")
+        Dim Namen = Enumerable.Range(1, 18).Select(Function(i) "Helfer" & i.ToString("00")).ToArray()
+        Wert("insert into [1_Fahrzeuge] (Funkruf, Stadt, Ortswehr, BOS, BOSTyp, Status, Besatzung) values ('HLF 1', 'Musterstadt', 'Mitte', 'Feuerwehr', 'FF', '3', '')")
+        Wert("insert into Helfer (Name, Funktion, Organisation, BOSTyp) values " & String.Join(", ", Namen.Select(Function(n) "('" & n & "', 'TF', 'Feuerwehr', 'FF')")))
+        Dim R As New Einsatzkräfte_Registrierung With {.Dock = DockStyle.Fill}
+        Dim Fenster As New Form With {.Width = 1200, .Height = 800}
+        Fenster.Controls.Add(R)
+        Fenster.Show()
+        For Each Name In Namen
+            R.Name_CB.Text = Name
+            Taste(R, "Name_CB_KeyDown", R.Name_CB)
+            R.Fahrzeug_CB.Text = "HLF 1"
+            Taste(R, "Fahrzeug_CB_KeyDown", R.Fahrzeug_CB)
+            R.eintragen_BTN.PerformClick()
+        Next
+        Dim Ordner As String = Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF")
+        Dim Vorher As New HashSet(Of String)(Directory.GetFiles(Ordner))
+        R.drucken_BTN.PerformClick()
+        Dim Wörter As Match() = Nothing
+        Dim Ende As Date = Date.Now.AddSeconds(20)
+        Do While Wörter Is Nothing AndAlso Date.Now < Ende
+            Threading.Thread.Sleep(200)
+            For Each Datei In Directory.GetFiles(Ordner, "*.pdf").Where(Function(d) Not Vorher.Contains(d) AndAlso File.ReadAllText(d).TrimEnd().EndsWith("%%EOF"))
+                Dim p As Process = Process.Start(New ProcessStartInfo("pdftotext", "-bbox -enc UTF-8 """ & Datei & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True, .StandardOutputEncoding = Text.Encoding.UTF8})
+                Dim Gefunden = Regex.Matches(p.StandardOutput.ReadToEnd(), "<word xMin=""[\d.]+"" yMin=""([\d.]+)"".*?>(.*?)</word>").Cast(Of Match).ToArray()
+                If Gefunden.Any(Function(w) w.Groups(2).Value = "Helfer18") Then Wörter = Gefunden
+            Next
+        Loop
+        Assert.NotNull(Wörter)
+        Assert.All(Namen, Sub(n) Assert.Contains(n, Wörter.Select(Function(w) w.Groups(2).Value)))
+        ' Each page 827 hundredths of an inch high, the footer at 827 - 50: 559 points from the top.
+        Dim Stand = Wörter.Where(Function(w) w.Groups(2).Value = "Stand:").Select(Function(w) Double.Parse(w.Groups(1).Value, Globalization.CultureInfo.InvariantCulture)).ToArray()
+        Assert.Equal(2, Stand.Length)
+        Assert.All(Stand, Sub(y) Assert.InRange(y, 555.0, 565.0))
+    End Sub
+
+    ''' <summary>A key pressed in a control, to the handler that the control's KeyDown runs.</summary>
+    Private Shared Sub Taste(Modul As Control, Handler As String, Sender As Control)
+        Modul.GetType().GetMethod(Handler, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Modul, {Sender, New KeyEventArgs(Keys.Enter)})
+    End Sub
+End Class
