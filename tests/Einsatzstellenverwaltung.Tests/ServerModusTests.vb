@@ -1,4 +1,3 @@
-Imports System.Net.Sockets
 Imports Einsatzstellenverwaltung
 Imports Programm = Einsatzstellenverwaltung.My.MyProject
 
@@ -17,8 +16,12 @@ Public Class ServerModusTests
     <Fact>
     Public Sub Client_findet_den_Server_und_übernimmt_Datenbank_und_Einsatz()
         Dim server = ServerTests.Server_starten()
+        ' The shared database (this station's own as well) in a folder with a German name.
+        Dim Geteilt = Path.Combine(Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "Einsätze")).FullName, "Einsatzstellenverwaltung.mdb")
+        File.Copy(Datenbankdatei, Geteilt, True)
         Try
-            XML_Verarbeitung.XML_Speichern("Pfadmb", Datenbankdatei)
+            XML_Verarbeitung.XML_Speichern("Pfadeb", Geteilt)
+            XML_Verarbeitung.XML_Speichern("Pfadmb", Geteilt)
             Dim Gefunden As String = Nothing, Gelb As Boolean
             Als_Mehrbenutzer_starten(Sub(s As Start)
                                          s.AnwendungsformCB.Text = "Anwender ( Client )"
@@ -35,8 +38,8 @@ Public Class ServerModusTests
             Dim H As Funkruf = Programm.Forms.Funkruf
             Assert.Equal("127.0.0.1", H.DB_IP)
             Assert.Contains("Anwendungsform: Anwender", H.Nutzermodus_icon.ToolTipText)
-            Assert.Contains("Data Source=" & Datenbankdatei & ";", Funkruf.con_text)
-            Assert.Equal(Datenbankdatei, Netzwerk.Server_sync("127.0.0.1", Netzwerk.Data.get_Database))
+            Assert.Contains("Data Source=" & Geteilt & ";", Funkruf.con_text)
+            Assert.Equal(Geteilt, Netzwerk.Server_sync("127.0.0.1", Netzwerk.Data.get_Database))
             Assert.Equal("AB-EL", XML_Verarbeitung.XML_DECode(Netzwerk.Server_sync("127.0.0.1", Netzwerk.Data.get_Password)))
             Assert.Equal("1", Netzwerk.Server_sync("127.0.0.1", Netzwerk.Data.get_Einsatz))
             Dim Station As New Station("Station_B (Funker)")
@@ -65,7 +68,8 @@ Public Class ServerModusTests
             Assert.Equal("/u " & Funkruf.Dispo_Name & " (Leiter)§Station_B (Funker)§", Station.Zeile())
         Finally
             Programm.Forms.Funkruf.db_disconnect()
-            ' The server program that the client started (Mono names every such process "mono").
+            ' The server programs that the client started (Mono names their processes after itself, so the client
+            ' starts one more in set_benutzermodus), found by their command line.
             Dim exe = Path.Combine(Application.StartupPath, "Einsatzstellenverwaltung Server.exe")
             For Each p In Process.GetProcesses().Where(Function(x) File.Exists("/proc/" & x.Id & "/cmdline") AndAlso File.ReadAllText("/proc/" & x.Id & "/cmdline").Contains(exe))
                 ServerTests.Server_beenden(p)
@@ -265,7 +269,7 @@ Public Class ServerModusTests
         Private ReadOnly Lesen As StreamReader, Schreiben As StreamWriter
 
         Public Sub New(Name As String)
-            Dim c = ServerTests.Verbinden(Name)
+            Dim c = ServerTests.Station_verbinden(Name)
             Lesen = New StreamReader(c.GetStream())
             Schreiben = New StreamWriter(c.GetStream()) With {.AutoFlush = True}
         End Sub
