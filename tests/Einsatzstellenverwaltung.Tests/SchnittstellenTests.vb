@@ -1,6 +1,60 @@
+Imports System.Collections.Concurrent
 Imports System.Reflection
 Imports Einsatzstellenverwaltung
 Imports Programm = Einsatzstellenverwaltung.My.MyProject
+
+''' <summary>
+''' The web-services stand-in (stubs/Webdienste) on a free port of 127.0.0.1, started once for
+''' SchnittstellenTests and ended after them; its output lines are kept.
+''' </summary>
+Public Class Webdienst
+    Implements IDisposable
+
+    Public Const Schlüssel As String = "Token-4711"
+    Public ReadOnly Adresse As String
+    Public ReadOnly Ausgabe As New BlockingCollection(Of String)
+    Private ReadOnly Dienst As Process
+
+    Public Sub New()
+        Dim l As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        l.Start()
+        Dim Port As Integer = CType(l.LocalEndpoint, Net.IPEndPoint).Port
+        l.Stop()
+        Adresse = "http://127.0.0.1:" & Port
+        Dienst = Process.Start(New ProcessStartInfo("mono", """" & Path.Combine(Application.StartupPath, "Webdienste.exe") & """ " & Port & " " & Schlüssel) With {
+            .UseShellExecute = False, .RedirectStandardOutput = True})
+        Dim Leser As New Threading.Thread(Sub()
+                                              Dim Zeile As String = Dienst.StandardOutput.ReadLine()
+                                              Do Until Zeile Is Nothing
+                                                  Ausgabe.Add(Zeile)
+                                                  Zeile = Dienst.StandardOutput.ReadLine()
+                                              Loop
+                                          End Sub) With {.IsBackground = True}
+        Leser.Start()
+        Warten("bereit")
+    End Sub
+
+    ''' <summary>Waits for the stand-in's next output line that holds Text and returns it.</summary>
+    Public Function Warten(Text As String) As String
+        Dim Zeile As String = Nothing
+        Do
+            If Not Ausgabe.TryTake(Zeile, 20000) Then Throw New TimeoutException("keine Zeile """ & Text & """")
+        Loop Until Zeile.Contains(Text)
+        Return Zeile
+    End Function
+
+    ''' <summary>A GET of the stand-in, as the service's own list is read.</summary>
+    Public Function Holen(Pfad As String) As String
+        Using w As New Net.WebClient With {.Encoding = Text.Encoding.UTF8}
+            Return w.DownloadString(Adresse & Pfad)
+        End Using
+    End Function
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        If Not Dienst.HasExited Then Dienst.Kill()
+        Dienst.WaitForExit()
+    End Sub
+End Class
 
 ''' <summary>
 ''' Alarm routes and addresses, alerting units through Divera 24/7 and PowerAlarm, taking an
@@ -10,6 +64,23 @@ Imports Programm = Einsatzstellenverwaltung.My.MyProject
 Public Class SchnittstellenTests
     Inherits Umgebung
     Implements IDisposable
+    Implements IClassFixture(Of Webdienst)
+
+    Private ReadOnly Dienst As Webdienst
+
+    ''' <summary>The settings that point the client at the stand-in (README).</summary>
+    Public Sub New(d As Webdienst)
+        Dienst = d
+        For Each e In New Dictionary(Of String, String) From {
+                {"internet", "True"}, {"Server_Host", "127.0.0.1"}, {"Internet_Host", "127.0.0.1"},
+                {"URL_GroupAlarm", d.Adresse}, {"URL_Divera", d.Adresse}, {"URL_PowerAlarm", d.Adresse & "/api/custom/"},
+                {"GeocodingURL", d.Adresse & "/"}, {"URL_Download_common", d.Adresse & "/V1/common"},
+                {"URL_Download_x86", d.Adresse & "/V1/x86/dll"}, {"URL_Download_x64", d.Adresse & "/V1/x64/dll"},
+                {"URL_Update_x86", d.Adresse & "/V1/x86/update-data"}, {"URL_Update_x64", d.Adresse & "/V1/x64/update-data"},
+                {"URL_Versionsabfrage", d.Adresse & "/abfrage.php?id="}, {"URL_Mitgliedschaft", d.Adresse & "/mitglieder.php?action=abfrage&id="}}
+            XML_Verarbeitung.XML_Speichern(e.Key, e.Value)
+        Next
+    End Sub
 
     ''' <summary>A role login or a loaded main window reaches no later test.</summary>
     Private Shadows Sub Dispose() Implements IDisposable.Dispose
@@ -140,6 +211,71 @@ Public Class SchnittstellenTests
         Assert.Equal("$1", Wert("SELECT Alarmadresse FROM Funkruf"))
         Assert.Equal("", Wert("SELECT Alarmadresse FROM San_UHS_EVT"))
         Assert.Empty(Ausnahmen)
+    End Sub
+
+    ''' <summary>
+    ''' IFC-04/06/07: Einsatzübersicht›"Einheiten alarmieren" (with the membership, set here): the
+    ''' incident chosen, both its units moved over and alarmed; the login that the setting asks for
+    ''' refuses a wrong password, then the alarm goes to Divera (one alarm for both units' RIC, kept
+    ''' for closing) and to PowerAlarm (its group), each unit logged; without membership only the
+    ''' missing-membership dialog opens.
+    ''' </summary>
+    <Fact>
+    Public Sub Einheiten_über_Divera_und_PowerAlarm_alarmieren()
+        Einsatz_mit_Alarmwegen()
+        XML_Verarbeitung.XML_Speichern("alarmberechtigung", "EL / Konfi")
+        Dim Ü As New Einsatzübersicht
+        Dim Gesehen As New List(Of String)
+        Dim Kennwort As New Queue(Of String)({"falsch", "Einsatzleitung"})
+        Antwort = Sub(f As Form)
+                      Gesehen.Add(f.GetType().Name)
+                      If TypeOf f Is Einsatz_wahl Then
+                          Dim w As Einsatz_wahl = f
+                          Klicken(w.DGV_Einsatzliste, w.DGV_Einsatzliste.GetCellDisplayRectangle(1, 1, False))
+                          w.hinzufügenBTN.PerformClick()
+                      ElseIf TypeOf f Is AlarmierungDialog Then
+                          Dim a As AlarmierungDialog = f
+                          a.MoveAllRightButton.PerformClick()
+                          a.AlarmButton.PerformClick()
+                          a.AlarmButton.PerformClick()
+                      ElseIf TypeOf f Is Anmelden Then
+                          Dim k As Anmelden = f
+                          k.Kennwort_TXT.Text = Kennwort.Dequeue()
+                          k.OK_BTN.PerformClick()
+                          If k.Visible Then k.Abbrechen_BTN.PerformClick()
+                      Else
+                          f.Close()
+                      End If
+                  End Sub
+        Ü.AlarmUnitsButton.PerformClick()
+        Assert.Equal({"FehlendeMitgliedschaftDialog"}, Gesehen)
+        Programm.Forms.Funkruf.gültige_Mitgliedschaft = True
+        Ü.AlarmUnitsButton.PerformClick()
+        Assert.Equal({"FehlendeMitgliedschaftDialog", "Einsatz_wahl", "AlarmierungDialog", "Anmelden", "Anmelden"}, Gesehen)
+        Assert.Empty(Kennwort)
+        Dienst.Warten("PowerAlarm: Gruppe LK: B2 Florian 1, Florian 2")
+        Assert.Contains("""title"":""B2 / ESV-ENR: 1-1"",""text"":""B2 Florian 1, Florian 2""", Dienst.Holen("/api/v2/alarms?accesskey=" & Webdienst.Schlüssel))
+        Assert.Equal("1|1|1|-1", Wert("SELECT AlarmwegID || '|' || ESV_ENR || '|' || HaupteinsatzID || '|' || Offen FROM Alarmierungen WHERE EventID IS NULL AND AlarmID > 0"))
+        Assert.Equal({"Florian 1: Landkreis - Alarmierung erfolgreich! Gruppenkürzel: LK", "Florian 1: Wache - Alarmierung erfolgreich! Gruppen-RICs: 1001",
+                      "Florian 2: Wache - Alarmierung erfolgreich! Gruppen-RICs: 1001"},
+                     Wert("SELECT group_concat(An || ': ' || Meldung, '#') FROM (SELECT * FROM [1] WHERE Typ = 'Alarmierung' ORDER BY An, Meldung)").ToString.Split("#"c))
+        Assert.Empty(Ausnahmen)
+    End Sub
+
+    ''' <summary>
+    ''' Incident 1 with sub-incident 1 (B2, Hauptstraße 1, two units), the units on a Divera route
+    ''' (RIC 1001, both) and a PowerAlarm route (group LK, the first only); a dispatcher at the desk.
+    ''' </summary>
+    Private Shared Sub Einsatz_mit_Alarmwegen()
+        Vorbereiten()
+        Wert("INSERT INTO Alarmweg (Anbieter, Bezeichnung, APIKey, LizenzID, Alarmtext) VALUES ('Divera24/7', 'Wache', '" & Webdienst.Schlüssel & "', 0, '$STICHWORT $FZ'), ('PowerAlarm', 'Landkreis', '" & Webdienst.Schlüssel & "', 0, '$STICHWORT $FZ')")
+        Wert("INSERT INTO Alarmadresse (Alarmweg, Bezeichnung, Alarmlabel) VALUES (1, 'Zug 1', '1001'), (2, 'Kreis', 'LK')")
+        Wert("INSERT INTO Funkruf (Funkruf, Typ, Status, Alarmadresse) VALUES ('Florian 1', 'LF', '2', '$1$2'), ('Florian 2', 'RW', '2', '$1')")
+        Einsatz_anlegen()
+        Variable.Einsatz_aktuell = "1"
+        Funkruf.Dispo_Kürzel = "MM"
+        Wert("INSERT INTO [1_Einsatz] (ENR, Straße, Ort, Priorität, Alarmstichwort, Fahrzeuge, EVT, Status, Einsatzart, SoSi, Lat, Lng) VALUES (1, 'Hauptstraße 1', 'Musterstadt', 'hoch', 'B2', 'Florian 1,Florian 2', '', 'offen', 'Einsatz', -1, '52,52', '13,405')")
+        Wert("INSERT INTO [1_Gesperrt] (ID, Status) VALUES ('Einsatzbearbeitung1', 0)")
     End Sub
 
     ''' <summary>What the start leaves behind: the settings file, the database at Pfadeb, connected and brought up to date.</summary>
