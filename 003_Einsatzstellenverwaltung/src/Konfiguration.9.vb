@@ -2,8 +2,8 @@ Partial Public Class Konfiguration
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
-    ''' Any value other than "aktivieren" takes the else branch. That branch sets
-    ''' Einsatzkräfte_Registrierung_CB to checked and leaves Modulverwaltung_CB as it was.
+    ''' Any value other than "aktivieren" takes the else branch, which leaves Modulverwaltung_CB
+    ''' as it was.
     ''' </summary>
     Private Sub Module_freigeben_sperren(ByRef Status As String)
         If Status = "aktivieren" Then
@@ -28,7 +28,7 @@ Partial Public Class Konfiguration
             Fahrzeugübersicht_CB.Checked = False
             Funkprotokoll_CB.Checked = False
             Einsatzübersicht_CB.Checked = False
-            Einsatzkräfte_Registrierung_CB.Checked = True
+            Einsatzkräfte_Registrierung_CB.Checked = False
             Modul_verbrauch_CB.Checked = False
             Alarmierung_CB.Checked = False
             Durchsagen_CB.Checked = False
@@ -653,7 +653,7 @@ Partial Public Class Konfiguration
     End Sub
 
     ''' <summary>
-    ''' Drops TargetTableName on con2 if it holds rows, then creates it again in TargetDBName from
+    ''' Drops TargetTableName on con2 if it is there, then creates it again in TargetDBName from
     ''' SourceTableName on con.
     ''' </summary>
     Public Function CopyDBTable(ByVal SourceDBName As String,
@@ -665,7 +665,9 @@ Partial Public Class Konfiguration
         ' con2 must point at the target database here, because the drop runs on con2.
         Try
             cmd2.CommandText = "SELECT COUNT(*) FROM " & TargetTableName & ""
-            If CInt(cmd2.ExecuteScalar) > 0 Then
+            ' The count only shows that the table is there (it throws otherwise): SELECT INTO below
+            ' refuses an existing table, empty or not.
+            If CInt(cmd2.ExecuteScalar) >= 0 Then
                 cmd2.CommandText = " DROP TABLE " & TargetTableName & ""
                 cmd2.ExecuteNonQuery()
             End If

@@ -198,6 +198,12 @@ Public Class Meldungdrucken
                 m_PrintDoc.PrintController = New Printing.StandardPrintController
                 m_PrintDoc.Print()
             End If
+        Else
+            ' The standard printer is used without a dialog, as in the program's other prints.
+            m_PrintDoc.DefaultPageSettings.Landscape = True
+            m_TotalPages = Total_Pages(m_PrintDoc.PrinterSettings)
+            m_PrintDoc.PrintController = New Printing.StandardPrintController
+            m_PrintDoc.Print()
         End If
     End Sub
 #Disable Warning IDE1006 ' Benennungsstile
@@ -235,8 +241,13 @@ Public Class Meldungdrucken
 #Disable Warning IDE1006 ' Benennungsstile
     Private Sub m_PrintDoc_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles m_PrintDoc.PrintPage
 #Enable Warning IDE1006 ' Benennungsstile
+        ' Mono's printer Graphics (empty VisibleClipBounds) places text at its coordinates as points, whatever the PageUnit: in points
+        ' scaled by 0.72, text and lines both land in hundredths of an inch, the text as large as MeasureString measures it.
+        If e.Graphics.VisibleClipBounds.IsEmpty Then e.Graphics.PageUnit = GraphicsUnit.Point : e.Graphics.Transform = New Drawing2D.Matrix(0.72F, 0, 0, 0.72F, 0, 0)
         m_TotalPageWidth = CInt(e.Graphics.VisibleClipBounds.Width)
         m_TotalPageHeight = CInt(e.Graphics.VisibleClipBounds.Height)
+        ' Mono gives a printer's Graphics no visible bounds (0 x 0): the page is then the margin bounds and their margins.
+        If m_TotalPageHeight = 0 Then m_TotalPageWidth = e.MarginBounds.Right + e.MarginBounds.Left : m_TotalPageHeight = e.MarginBounds.Bottom + e.MarginBounds.Top
 
         m_intPageHeight = m_TotalPageHeight - m_PrintDoc.DefaultPageSettings.Margins.Bottom - m_PrintDoc.DefaultPageSettings.Margins.Top
         m_intPageWidth = m_TotalPageWidth - m_PrintDoc.DefaultPageSettings.Margins.Left - m_PrintDoc.DefaultPageSettings.Margins.Right
