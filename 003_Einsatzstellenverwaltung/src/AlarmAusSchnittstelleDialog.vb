@@ -286,7 +286,7 @@ Public Class AlarmAusSchnittstelleDialog
 
             If geo_location IsNot Nothing Then  ' wenn die API was gefunden hat
                 stadt = geo_location.Address.GetCity()
-                strasse = geo_location.Address.Street + geo_location.Address.Housenumber
+                strasse = Trim(geo_location.Address.Street & " " & geo_location.Address.Housenumber)
             Else ' Fallback wenn für diese Koordinaten keine Adresse gefunden wurde.
                 Dim ausgabe = EO.Split(","c)
                 If ausgabe.Count = 3 Then

@@ -181,7 +181,12 @@ Public Class AlarmSchnittstelle
                     Case "PowerAlarm"
                     Case Else
                 End Select
-                AlarmAusSchnittstelleDialog.offene_Alarme_laden()
+                ' The default instance would be this worker thread's own, never shown (and a form made on a
+                ' worker leaves Mono's WinForms unable to finish the UI thread's next web request): the
+                ' open list is refreshed on its own thread.
+                For Each Dialog In Application.OpenForms.OfType(Of AlarmAusSchnittstelleDialog)().ToList()
+                    Dialog.BeginInvoke(New Action(AddressOf Dialog.offene_Alarme_laden))
+                Next
             Next
         End If
     End Sub

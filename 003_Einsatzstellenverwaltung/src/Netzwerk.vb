@@ -64,15 +64,30 @@ Public Class Netzwerk
 
 
         If einsatzstellenverwaltung = True Or google = True Then
-            Funkruf.set_internetstatus(True)
+            Internetstatus_setzen(True)
             Return True
         ElseIf einsatzstellenverwaltung = False And google = False Then
-            Funkruf.set_internetstatus(False)
+            Internetstatus_setzen(False)
             Return False
         Else
             Return False
         End If
     End Function
+
+    ''' <summary>
+    ''' On a pool thread (the alarm poll) the default instance would be a new, hidden main window made
+    ''' on that thread, which also leaves Mono's WinForms unable to finish the UI thread's next web
+    ''' request: there the status goes to the open main window, on its own thread.
+    ''' </summary>
+    Private Shared Sub Internetstatus_setzen(connected As Boolean)
+        If Threading.Thread.CurrentThread.IsThreadPoolThread Then
+            For Each Hauptfenster In Application.OpenForms.OfType(Of Funkruf)().ToList()
+                Hauptfenster.BeginInvoke(New Action(Of Boolean)(AddressOf Hauptfenster.set_internetstatus), connected)
+            Next
+        Else
+            Funkruf.set_internetstatus(connected)
+        End If
+    End Sub
 
     Public Shared Function Server_Tester(ByVal serverIP As String, ByVal port As Integer) As Boolean
 

@@ -1,60 +1,6 @@
-Imports System.Collections.Concurrent
 Imports System.Reflection
 Imports Einsatzstellenverwaltung
 Imports Programm = Einsatzstellenverwaltung.My.MyProject
-
-''' <summary>
-''' The web-services stand-in (stubs/Webdienste) on a free port of 127.0.0.1, started once for
-''' SchnittstellenTests and ended after them; its output lines are kept.
-''' </summary>
-Public Class Webdienst
-    Implements IDisposable
-
-    Public Const Schlüssel As String = "Token-4711"
-    Public ReadOnly Adresse As String
-    Public ReadOnly Ausgabe As New BlockingCollection(Of String)
-    Private ReadOnly Dienst As Process
-
-    Public Sub New()
-        Dim l As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
-        l.Start()
-        Dim Port As Integer = CType(l.LocalEndpoint, Net.IPEndPoint).Port
-        l.Stop()
-        Adresse = "http://127.0.0.1:" & Port
-        Dienst = Process.Start(New ProcessStartInfo("mono", """" & Path.Combine(Application.StartupPath, "Webdienste.exe") & """ " & Port & " " & Schlüssel) With {
-            .UseShellExecute = False, .RedirectStandardOutput = True})
-        Dim Leser As New Threading.Thread(Sub()
-                                              Dim Zeile As String = Dienst.StandardOutput.ReadLine()
-                                              Do Until Zeile Is Nothing
-                                                  Ausgabe.Add(Zeile)
-                                                  Zeile = Dienst.StandardOutput.ReadLine()
-                                              Loop
-                                          End Sub) With {.IsBackground = True}
-        Leser.Start()
-        Warten("bereit")
-    End Sub
-
-    ''' <summary>Waits for the stand-in's next output line that holds Text and returns it.</summary>
-    Public Function Warten(Text As String) As String
-        Dim Zeile As String = Nothing
-        Do
-            If Not Ausgabe.TryTake(Zeile, 20000) Then Throw New TimeoutException("keine Zeile """ & Text & """")
-        Loop Until Zeile.Contains(Text)
-        Return Zeile
-    End Function
-
-    ''' <summary>A GET of the stand-in, as the service's own list is read.</summary>
-    Public Function Holen(Pfad As String) As String
-        Using w As New Net.WebClient With {.Encoding = Text.Encoding.UTF8}
-            Return w.DownloadString(Adresse & Pfad)
-        End Using
-    End Function
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        If Not Dienst.HasExited Then Dienst.Kill()
-        Dienst.WaitForExit()
-    End Sub
-End Class
 
 ''' <summary>
 ''' Alarm routes and addresses, alerting units through Divera 24/7 and PowerAlarm, taking an
@@ -64,12 +10,12 @@ End Class
 Public Class SchnittstellenTests
     Inherits Umgebung
     Implements IDisposable
-    Implements IClassFixture(Of Webdienst)
+    Implements IClassFixture(Of Standins)
 
-    Private ReadOnly Dienst As Webdienst
+    Private ReadOnly Dienst As Standins
 
     ''' <summary>The settings that point the client at the stand-in (README).</summary>
-    Public Sub New(d As Webdienst)
+    Public Sub New(d As Standins)
         Dienst = d
         For Each e In New Dictionary(Of String, String) From {
                 {"internet", "True"}, {"Server_Host", "127.0.0.1"}, {"Internet_Host", "127.0.0.1"},
@@ -77,7 +23,8 @@ Public Class SchnittstellenTests
                 {"GeocodingURL", d.Adresse & "/"}, {"URL_Download_common", d.Adresse & "/V1/common"},
                 {"URL_Download_x86", d.Adresse & "/V1/x86/dll"}, {"URL_Download_x64", d.Adresse & "/V1/x64/dll"},
                 {"URL_Update_x86", d.Adresse & "/V1/x86/update-data"}, {"URL_Update_x64", d.Adresse & "/V1/x64/update-data"},
-                {"URL_Versionsabfrage", d.Adresse & "/abfrage.php?id="}, {"URL_Mitgliedschaft", d.Adresse & "/mitglieder.php?action=abfrage&id="}}
+                {"URL_Versionsabfrage", d.Adresse & "/abfrage.php?id="}, {"URL_Mitgliedschaft", d.Adresse & "/mitglieder.php?action=abfrage&id="},
+                {"URL_Kontakt_lesen", d.Adresse & "/intern/kontaktdaten_bearbeiten.php?id="}, {"URL_Nutzermeinung_lesen", d.Adresse & "/intern/Nutzermeinung.php?id="}}
             XML_Verarbeitung.XML_Speichern(e.Key, e.Value)
         Next
     End Sub
@@ -86,6 +33,7 @@ Public Class SchnittstellenTests
     Private Shadows Sub Dispose() Implements IDisposable.Dispose
         MyBase.Dispose()
         Programm.Forms.Funkruf = Nothing
+        Funkruf.ErsterAbrufErfolgt = False
     End Sub
 
     ''' <summary>
@@ -253,12 +201,78 @@ Public Class SchnittstellenTests
         Ü.AlarmUnitsButton.PerformClick()
         Assert.Equal({"FehlendeMitgliedschaftDialog", "Einsatz_wahl", "AlarmierungDialog", "Anmelden", "Anmelden"}, Gesehen)
         Assert.Empty(Kennwort)
-        Dienst.Warten("PowerAlarm: Gruppe LK: B2 Florian 1, Florian 2")
-        Assert.Contains("""title"":""B2 / ESV-ENR: 1-1"",""text"":""B2 Florian 1, Florian 2""", Dienst.Holen("/api/v2/alarms?accesskey=" & Webdienst.Schlüssel))
+        Using w As New Net.WebClient With {.Encoding = Text.Encoding.UTF8}
+            Assert.Contains("""title"":""B2 / ESV-ENR: 1-1"",""text"":""B2 Florian 1, Florian 2""", w.DownloadString(Dienst.Adresse & "/api/v2/alarms?accesskey=" & Standins.Schlüssel))
+        End Using
         Assert.Equal("1|1|1|-1", Wert("SELECT AlarmwegID || '|' || ESV_ENR || '|' || HaupteinsatzID || '|' || Offen FROM Alarmierungen WHERE EventID IS NULL AND AlarmID > 0"))
         Assert.Equal({"Florian 1: Landkreis - Alarmierung erfolgreich! Gruppenkürzel: LK", "Florian 1: Wache - Alarmierung erfolgreich! Gruppen-RICs: 1001",
                       "Florian 2: Wache - Alarmierung erfolgreich! Gruppen-RICs: 1001"},
                      Wert("SELECT group_concat(An || ': ' || Meldung, '#') FROM (SELECT * FROM [1] WHERE Typ = 'Alarmierung' ORDER BY An, Meldung)").ToString.Split("#"c))
+        Assert.Empty(Ausnahmen)
+    End Sub
+
+    ''' <summary>
+    ''' IFC-09: after the main window's poll has taken in two GroupAlarm alarms of another station on
+    ''' an address marked for it, Einsatzübersicht›"Alarm aus Schnittstelle" (shown and blinking;
+    ''' with the membership) lists them; one is hidden with its reason and shown again; the other is
+    ''' taken over: its address found by the geocoder fills a new incident, whose saving hides the
+    ''' alarm and closes the list.
+    ''' </summary>
+    <Fact>
+    Public Sub Alarm_aus_der_Schnittstelle_übernehmen()
+        Vorbereiten()
+        Einsatz_anlegen()
+        Variable.Einsatz_aktuell = "1"
+        Funkruf.Dispo_Name = "Max Muster"
+        Funkruf.Dispo_Kürzel = "MM"
+        XML_Verarbeitung.XML_Speichern("AlarmUebernahme", True)
+        Wert("INSERT INTO Alarmweg (Anbieter, Bezeichnung, APIKey, LizenzID, Alarmtext) VALUES ('GroupAlarm', 'Kreis', '" & Standins.Schlüssel & "', 12, '$FZ')")
+        Wert("INSERT INTO Alarmadresse (Alarmweg, Bezeichnung, Alarmlabel, ExterneAlarmierung) VALUES (1, 'Zug 1', '7', -1)")
+        Wert("INSERT INTO Alarmstichworte (Alarmstichwort) VALUES ('B3')")
+        For Each Alarm In {({"Brand Wohnhaus", "Hauptstraße 1, Musterstadt", "0"}), ({"Ölspur", "Am Markt 1, Musterstadt", "52.5198"})}
+            Senden("/api/v1/alarm", "{""organizationID"":12,""eventName"":""" & Alarm(0) & """,""message"":""" & Alarm(0) & """,""alarmResources"":{""labels"":[{""labelID"":7,""amount"":-1}]}," &
+                          """optionalContent"":{""address"":""" & Alarm(1) & """,""latitude"":" & Alarm(2) & ",""longitude"":" & Alarm(2) & "}}")
+        Next
+        Dim Timer As Windows.Forms.Timer = Programm.Forms.Funkruf.SchnittstelleAbrufen_Timer
+        Timer.GetType().GetMethod("OnTick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Timer, {EventArgs.Empty})
+        Assert.True(Threading.SpinWait.SpinUntil(Function() Funkruf.ErsterAbrufErfolgt, 20000))
+        Assert.True(Funkruf.CheckOpenAlarmsHandle.AsyncWaitHandle.WaitOne(20000))
+        Dim Ü As New Einsatzübersicht
+        Dim Fenster As New Form
+        Fenster.Controls.Add(Ü)
+        Fenster.Show()
+        Ü.Schnittstelle_Timer.GetType().GetMethod("OnTick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Ü.Schnittstelle_Timer, {EventArgs.Empty})
+        Assert.True(Ü.AlarmAusSchnittstelle_BTN.Visible)
+        Assert.Equal(Color.Red, Ü.AlarmAusSchnittstelle_BTN.BackColor)
+        Ü.AlarmAusSchnittstelle_BTN.PerformClick()
+        Assert.Empty(Application.OpenForms.OfType(Of AlarmAusSchnittstelleDialog))
+        Programm.Forms.Funkruf.gültige_Mitgliedschaft = True
+        Ü.AlarmAusSchnittstelle_BTN.PerformClick()
+        Dim D As AlarmAusSchnittstelleDialog = Programm.Forms.AlarmAusSchnittstelleDialog
+        Dim Liste = Function(l As ListView) String.Join(",", l.Items.Cast(Of ListViewItem).Select(Function(i) i.Text & "|" & i.SubItems(4).Text))
+        Assert.Equal("1500001|Brand Wohnhaus,1500003|Ölspur", Liste(D.offene_Alarmierungen_LV))
+        D.offene_Alarmierungen_LV.Items(1).Selected = True
+        D.Alarm_ausblenden_BTN.PerformClick()
+        Assert.Equal("1500001|Brand Wohnhaus", Liste(D.offene_Alarmierungen_LV))
+        Assert.Equal("1500003|manuelle Ausblendung|Max Muster", String.Join("|", D.bearbeitete_Alarmierungen_LV.Items(0).Text, D.bearbeitete_Alarmierungen_LV.Items(0).SubItems(6).Text, D.bearbeitete_Alarmierungen_LV.Items(0).SubItems(5).Text))
+        D.Alarmdialog_TP.SelectedTab = D.TabPage2
+        D.bearbeitete_Alarmierungen_LV.Items(0).Selected = True
+        D.Alarm_einblenden_BTN.PerformClick()
+        Assert.Equal(0, D.bearbeitete_Alarmierungen_LV.Items.Count)
+        D.Alarmdialog_TP.SelectedTab = D.TabPage1
+
+        D.offene_Alarmierungen_LV.Items(0).Selected = True
+        D.Einsatz_uebernahme_BTN.PerformClick()
+        Dim E As Einsatzbearbeitung = Application.OpenForms.OfType(Of Einsatzbearbeitung).Single()
+        Assert.Equal({"1", "Hauptstraße 1", "Musterstadt", "Brand Wohnhaus"}, {E.Einsatznummer_TXT.Text, E.Straße_TXT.Text, E.Einsatzort_txt.Text, E.Alarmmeldung_lbl.Text})
+        E.BTNübernehmen.PerformClick()
+        Assert.Equal({"Bitte Eingaben überprüfen"}, Hinweise())
+        E.Prio_CB.Text = "hoch"
+        E.Alarmstichwort_CB.Text = "B3"
+        E.BTNübernehmen.PerformClick()
+        Assert.Equal("Hauptstraße 1|Musterstadt|B3|52,52", Wert("SELECT Straße || '|' || Ort || '|' || Alarmstichwort || '|' || Lat FROM [1_Einsatz] WHERE ENR = 1"))
+        Assert.Equal("Erstellung Einsatz Nr. 1 - 1", Wert("SELECT Grund FROM ExterneAlarmierungen WHERE AlarmID = '1500001' AND Ignored"))
+        Assert.True(D.IsDisposed)
         Assert.Empty(Ausnahmen)
     End Sub
 
@@ -268,7 +282,7 @@ Public Class SchnittstellenTests
     ''' </summary>
     Private Shared Sub Einsatz_mit_Alarmwegen()
         Vorbereiten()
-        Wert("INSERT INTO Alarmweg (Anbieter, Bezeichnung, APIKey, LizenzID, Alarmtext) VALUES ('Divera24/7', 'Wache', '" & Webdienst.Schlüssel & "', 0, '$STICHWORT $FZ'), ('PowerAlarm', 'Landkreis', '" & Webdienst.Schlüssel & "', 0, '$STICHWORT $FZ')")
+        Wert("INSERT INTO Alarmweg (Anbieter, Bezeichnung, APIKey, LizenzID, Alarmtext) VALUES ('Divera24/7', 'Wache', '" & Standins.Schlüssel & "', 0, '$STICHWORT $FZ'), ('PowerAlarm', 'Landkreis', '" & Standins.Schlüssel & "', 0, '$STICHWORT $FZ')")
         Wert("INSERT INTO Alarmadresse (Alarmweg, Bezeichnung, Alarmlabel) VALUES (1, 'Zug 1', '1001'), (2, 'Kreis', 'LK')")
         Wert("INSERT INTO Funkruf (Funkruf, Typ, Status, Alarmadresse) VALUES ('Florian 1', 'LF', '2', '$1$2'), ('Florian 2', 'RW', '2', '$1')")
         Einsatz_anlegen()
@@ -276,6 +290,15 @@ Public Class SchnittstellenTests
         Funkruf.Dispo_Kürzel = "MM"
         Wert("INSERT INTO [1_Einsatz] (ENR, Straße, Ort, Priorität, Alarmstichwort, Fahrzeuge, EVT, Status, Einsatzart, SoSi, Lat, Lng) VALUES (1, 'Hauptstraße 1', 'Musterstadt', 'hoch', 'B2', 'Florian 1,Florian 2', '', 'offen', 'Einsatz', -1, '52,52', '13,405')")
         Wert("INSERT INTO [1_Gesperrt] (ID, Status) VALUES ('Einsatzbearbeitung1', 0)")
+    End Sub
+
+    ''' <summary>A POST to GroupAlarm, as another station's client sends it.</summary>
+    Private Sub Senden(Pfad As String, Json As String)
+        Using w As New Net.WebClient With {.Encoding = Text.Encoding.UTF8}
+            w.Headers("API-TOKEN") = Standins.Schlüssel
+            w.Headers("Content-Type") = "application/json"
+            w.UploadString(Dienst.Adresse & Pfad, Json)
+        End Using
     End Sub
 
     ''' <summary>What the start leaves behind: the settings file, the database at Pfadeb, connected and brought up to date.</summary>
