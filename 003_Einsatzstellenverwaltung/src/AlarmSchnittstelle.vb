@@ -386,6 +386,10 @@ Public Class AlarmSchnittstelle
             ElseIf Anbieter = "PowerAlarm" Then
             End If
         End While
+        ' Closed when none of the incident's alarms is left open.
+        rs = conn.ExecQuery($"select count(*) from Alarmierungen where HaupteinsatzID = {Variable.Einsatz_aktuell} and ESV_ENR = {ENr} AND Offen = true")
+        rs.Read()
+        Return CInt(rs(0)) = 0
     End Function
 
     ''' <summary>

@@ -277,7 +277,39 @@ Public Class SchnittstellenTests
     End Sub
 
     ''' <summary>
-    ''' Incident 1 with sub-incident 1 (B2, Hauptstraße 1, two units), the units on a Divera route
+    ''' IFC-10: a sub-incident alarmed through GroupAlarm and Divera is saved as closed; asked, the
+    ''' dispatcher closes its interface alarms: the GroupAlarm event and the Divera alarm are closed
+    ''' at the services, the alarms stored as closed, and the success shown.
+    ''' </summary>
+    <Fact>
+    Public Sub Schnittstellenalarme_mit_dem_Einsatz_schließen()
+        Einsatz_mit_Alarmwegen()
+        Wert("INSERT INTO Alarmweg (Anbieter, Bezeichnung, APIKey, LizenzID, Alarmtext) VALUES ('GroupAlarm', 'Kreis', '" & Standins.Schlüssel & "', 12, '$FZ')")
+        Dim Einheit As New List(Of Vehicle) From {New Vehicle With {.Funkruf = "Florian 1"}}
+        Assert.True(New GroupAlarmSchnittstelle().CreateGroupAlarmAlarm("B2", "1", "B2", "Hauptstraße 1, Musterstadt", "52,52", "13,405",
+            New Alarmierungen.GroupAlarmAlarmierung(Standins.Schlüssel, "12", "Kreis", New List(Of String) From {"7"}, New List(Of String) From {"Florian 1"}, Einheit, "1", "3", "")))
+        Assert.True(New DiveraSchnittstelle().CreateDiveraAlarm("B2", "1", "B2", "Hauptstraße 1, Musterstadt", True, "Florian 1", "52,52", "13,405",
+            New Alarmierungen.DiveraAlarmierung(Standins.Schlüssel, "Wache", New List(Of String) From {"1001"}, New List(Of String) From {"Florian 1"}, Einheit, "1", "1", "")))
+        Assert.Equal(2L, Wert("SELECT COUNT(*) FROM Alarmierungen WHERE Offen"))
+        Hinweise()
+        Dim E As New Einsatzbearbeitung(1)
+        E.Show()
+        E.Koordinaten_ermitteln_CB.Checked = False
+        E.Einsatzstatus_CB.Text = "abgeschlossen"
+        E.Ende_MB.Text = Date.Now.ToString("dd.MM.yyyy HH:mm")
+        E.BTNübernehmen.PerformClick()
+        Assert.Equal(0L, Wert("SELECT COUNT(*) FROM Alarmierungen WHERE Offen"))
+        Assert.Contains("Schnittstellen-Alarmierungen abgeschlossen", Hinweise())
+        Using w As New Net.WebClient With {.Encoding = Text.Encoding.UTF8}
+            w.Headers("API-TOKEN") = Standins.Schlüssel
+            Assert.Contains("""totalAlarms"":0", w.DownloadString(Dienst.Adresse & "/api/v1/alarms?organization=12"))
+            Assert.Contains("""items"":[]", w.DownloadString(Dienst.Adresse & "/api/v2/alarms?accesskey=" & Standins.Schlüssel))
+        End Using
+        Assert.Empty(Ausnahmen)
+    End Sub
+
+    ''' <summary>
+    ''' Incident 1 with sub-incident 1 (B2 from the keywords, Hauptstraße 1, two units), the units on a Divera route
     ''' (RIC 1001, both) and a PowerAlarm route (group LK, the first only); a dispatcher at the desk.
     ''' </summary>
     Private Shared Sub Einsatz_mit_Alarmwegen()
@@ -290,6 +322,7 @@ Public Class SchnittstellenTests
         Funkruf.Dispo_Kürzel = "MM"
         Wert("INSERT INTO [1_Einsatz] (ENR, Straße, Ort, Priorität, Alarmstichwort, Fahrzeuge, EVT, Status, Einsatzart, SoSi, Lat, Lng) VALUES (1, 'Hauptstraße 1', 'Musterstadt', 'hoch', 'B2', 'Florian 1,Florian 2', '', 'offen', 'Einsatz', -1, '52,52', '13,405')")
         Wert("INSERT INTO [1_Gesperrt] (ID, Status) VALUES ('Einsatzbearbeitung1', 0)")
+        Wert("INSERT INTO Alarmstichworte (Alarmstichwort) VALUES ('B2')")
     End Sub
 
     ''' <summary>A POST to GroupAlarm, as another station's client sends it.</summary>
