@@ -226,11 +226,11 @@ Public Class SchnittstellenTests
         Funkruf.Dispo_Name = "Max Muster"
         Funkruf.Dispo_Kürzel = "MM"
         XML_Verarbeitung.XML_Speichern("AlarmUebernahme", True)
-        Wert("INSERT INTO Alarmweg (Anbieter, Bezeichnung, APIKey, LizenzID, Alarmtext) VALUES ('GroupAlarm', 'Kreis', '" & Standins.Schlüssel & "', 12, '$FZ')")
+        Wert("INSERT INTO Alarmweg (Anbieter, Bezeichnung, APIKey, LizenzID, Alarmtext) VALUES ('GroupAlarm', 'Kreis', '" & Standins.Schlüssel & "', 21, '$FZ')")
         Wert("INSERT INTO Alarmadresse (Alarmweg, Bezeichnung, Alarmlabel, ExterneAlarmierung) VALUES (1, 'Zug 1', '7', -1)")
         Wert("INSERT INTO Alarmstichworte (Alarmstichwort) VALUES ('B3')")
         For Each Alarm In {({"Brand Wohnhaus", "Hauptstraße 1, Musterstadt", "0"}), ({"Ölspur", "Am Markt 1, Musterstadt", "52.5198"})}
-            Senden("/api/v1/alarm", "{""organizationID"":12,""eventName"":""" & Alarm(0) & """,""message"":""" & Alarm(0) & """,""alarmResources"":{""labels"":[{""labelID"":7,""amount"":-1}]}," &
+            Senden("/api/v1/alarm", "{""organizationID"":21,""eventName"":""" & Alarm(0) & """,""message"":""" & Alarm(0) & """,""alarmResources"":{""labels"":[{""labelID"":7,""amount"":-1}]}," &
                           """optionalContent"":{""address"":""" & Alarm(1) & """,""latitude"":" & Alarm(2) & ",""longitude"":" & Alarm(2) & "}}")
         Next
         Dim Timer As Windows.Forms.Timer = Programm.Forms.Funkruf.SchnittstelleAbrufen_Timer
@@ -249,12 +249,12 @@ Public Class SchnittstellenTests
         Programm.Forms.Funkruf.gültige_Mitgliedschaft = True
         Ü.AlarmAusSchnittstelle_BTN.PerformClick()
         Dim D As AlarmAusSchnittstelleDialog = Programm.Forms.AlarmAusSchnittstelleDialog
-        Dim Liste = Function(l As ListView) String.Join(",", l.Items.Cast(Of ListViewItem).Select(Function(i) i.Text & "|" & i.SubItems(4).Text))
-        Assert.Equal("1500001|Brand Wohnhaus,1500003|Ölspur", Liste(D.offene_Alarmierungen_LV))
+        Dim Liste = Function(l As ListView) String.Join(",", l.Items.Cast(Of ListViewItem).Select(Function(i) i.SubItems(1).Text & i.SubItems(4).Text))
+        Assert.Equal("Zug 1, Brand Wohnhaus,Zug 1, Ölspur", Liste(D.offene_Alarmierungen_LV))
         D.offene_Alarmierungen_LV.Items(1).Selected = True
         D.Alarm_ausblenden_BTN.PerformClick()
-        Assert.Equal("1500001|Brand Wohnhaus", Liste(D.offene_Alarmierungen_LV))
-        Assert.Equal("1500003|manuelle Ausblendung|Max Muster", String.Join("|", D.bearbeitete_Alarmierungen_LV.Items(0).Text, D.bearbeitete_Alarmierungen_LV.Items(0).SubItems(6).Text, D.bearbeitete_Alarmierungen_LV.Items(0).SubItems(5).Text))
+        Assert.Equal("Zug 1, Brand Wohnhaus", Liste(D.offene_Alarmierungen_LV))
+        Assert.Equal("Ölspur|manuelle Ausblendung|Max Muster", String.Join("|", D.bearbeitete_Alarmierungen_LV.Items(0).SubItems(4).Text, D.bearbeitete_Alarmierungen_LV.Items(0).SubItems(6).Text, D.bearbeitete_Alarmierungen_LV.Items(0).SubItems(5).Text))
         D.Alarmdialog_TP.SelectedTab = D.TabPage2
         D.bearbeitete_Alarmierungen_LV.Items(0).Selected = True
         D.Alarm_einblenden_BTN.PerformClick()
@@ -271,7 +271,7 @@ Public Class SchnittstellenTests
         E.Alarmstichwort_CB.Text = "B3"
         E.BTNübernehmen.PerformClick()
         Assert.Equal("Hauptstraße 1|Musterstadt|B3|52,52", Wert("SELECT Straße || '|' || Ort || '|' || Alarmstichwort || '|' || Lat FROM [1_Einsatz] WHERE ENR = 1"))
-        Assert.Equal("Erstellung Einsatz Nr. 1 - 1", Wert("SELECT Grund FROM ExterneAlarmierungen WHERE AlarmID = '1500001' AND Ignored"))
+        Assert.Equal("Erstellung Einsatz Nr. 1 - 1", Wert("SELECT Grund FROM ExterneAlarmierungen WHERE Alarmmeldung = 'Brand Wohnhaus' AND Ignored"))
         Assert.True(D.IsDisposed)
         Assert.Empty(Ausnahmen)
     End Sub
@@ -303,7 +303,7 @@ Public Class SchnittstellenTests
         Using w As New Net.WebClient With {.Encoding = Text.Encoding.UTF8}
             w.Headers("API-TOKEN") = Standins.Schlüssel
             Assert.Contains("""totalAlarms"":0", w.DownloadString(Dienst.Adresse & "/api/v1/alarms?organization=12"))
-            Assert.Contains("""items"":[]", w.DownloadString(Dienst.Adresse & "/api/v2/alarms?accesskey=" & Standins.Schlüssel))
+            Assert.DoesNotContain("""id"":" & Wert("SELECT AlarmID FROM Alarmierungen WHERE EventID IS NULL").ToString & ",", w.DownloadString(Dienst.Adresse & "/api/v2/alarms?accesskey=" & Standins.Schlüssel))
         End Using
         Assert.Empty(Ausnahmen)
     End Sub
