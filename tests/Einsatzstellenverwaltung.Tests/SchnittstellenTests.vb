@@ -29,8 +29,20 @@ Public Class SchnittstellenTests
         Next
     End Sub
 
+    ''' <summary>The texts of the message boxes shown, in their order.</summary>
+    Private ReadOnly Meldungen As New List(Of String)
+    Private ReadOnly Gesehen As New HashSet(Of Form)
+    Private WithEvents Mitschrift As New Windows.Forms.Timer With {.Interval = 20, .Enabled = True}
+
+    Private Sub Mitschrift_Tick(sender As Object, e As EventArgs) Handles Mitschrift.Tick
+        For Each f In Application.OpenForms.Cast(Of Form).Where(Function(x) x.GetType().Name = "MessageBoxForm" AndAlso Gesehen.Add(x)).ToList()
+            Meldungen.Add(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f))
+        Next
+    End Sub
+
     ''' <summary>A role login or a loaded main window reaches no later test.</summary>
     Private Shadows Sub Dispose() Implements IDisposable.Dispose
+        Mitschrift.Dispose()
         MyBase.Dispose()
         Programm.Forms.Funkruf = Nothing
         Funkruf.ErsterAbrufErfolgt = False
@@ -307,6 +319,91 @@ Public Class SchnittstellenTests
         End Using
         Assert.Empty(Ausnahmen)
     End Sub
+
+    ''' <summary>
+    ''' IFC-13/14: Menü›"Nach Update suchen" without the updater library offers its download; the
+    ''' download window fetches it from the update server into the program folder, and the update
+    ''' check it then runs reads the update information: the demo looks at alpha releases only,
+    ''' where there is none.
+    ''' </summary>
+    <Fact>
+    Public Sub Update_suchen_lädt_erst_den_Updater()
+        Verbinden()
+        Seriennummer.Prog_Sperren("")
+        Dim Updater As String = Path.Combine(Application.StartupPath, "updateSystemDotNet.Controller.dll")
+        Dim Angebot As String = Path.Combine(Application.StartupPath, "Webdienste.Daten", "V1", GetArchitecture.GetAssemblyArchitecture, "dll", "updateSystemDotNet.Controller.dll")
+        Directory.CreateDirectory(Path.GetDirectoryName(Angebot))
+        File.Move(Updater, Angebot)
+        Try
+            ' The download window closes itself when done.
+            Antwort = Sub(f As Form)
+                          If Not TypeOf f Is downloader Then f.Close()
+                      End Sub
+            Dim H As Funkruf = Programm.Forms.Funkruf
+            H.Demo = True
+            H.NachUpdateSiucToolStripMenuItem.PerformClick()
+            Assert.Equal(File.ReadAllBytes(Angebot), File.ReadAllBytes(Updater))
+            Assert.Contains("Download erfolgreich", Hinweise())
+            Assert.Equal({"DLL nicht gefunden, möchten Sie diese herunterladen?", "Keine neuere Version gefunden"}, Meldungen.Select(Function(m) m.Split("("c)(0).TrimEnd()))
+        Finally
+            If Not File.Exists(Updater) Then File.Copy(Angebot, Updater)
+            File.Delete(Angebot)
+        End Try
+        Assert.Empty(Ausnahmen)
+    End Sub
+
+    ''' <summary>
+    ''' IFC-16: Konfiguration›Backup: the automatic backup into a chosen folder is refused with an
+    ''' interval of 0 minutes and saved with 5; its timer copies the database into the day's folder
+    ''' of the backup folder at each tick and logs it.
+    ''' </summary>
+    <Fact>
+    Public Sub Automatische_Sicherung()
+        Vorbereiten()
+        Einsatz_anlegen()
+        Variable.Einsatz_aktuell = "1"
+        For Each Eintrag In {"KonfigurationPW=Konfigurator", "EinsatzleitungPW=Einsatzleitung", "Manv1=1", "Manv2=10", "Manv3=25", "Manv4=50"}
+            XML_Verarbeitung.XML_Speichern(Eintrag.Split("="c)(0), Eintrag.Split("="c)(1))
+        Next
+        Dim Ordner As String = Path.Combine(Path.GetTempPath(), "Sicherung-" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(Ordner)
+        Dim Protokoll As String = Path.Combine(Application.StartupPath, "Backuplog.log")
+        File.Delete(Protokoll)
+        Try
+            Dim K As Konfiguration = Konfiguration_öffnen()
+            K.TabControlKonfig.SelectedTab = K.Backup
+            K.Backup_verwenden_CB.Checked = True
+            K.Computer_RB.Checked = True
+            K.Computerpfad_TXT.Text = Ordner
+            K.Backup_interval_TXT.Text = "0"
+            K.speichern_BTN.PerformClick()
+            Assert.Equal(Color.Yellow, K.Backup_interval_TXT.BackColor)
+            Assert.Empty(Sicherungsuhren())
+            K.Backup_interval_TXT.Text = "5"
+            K.speichern_BTN.PerformClick()
+            Dim Uhr As Windows.Forms.Timer = Sicherungsuhren().Single()
+            Assert.True(Uhr.Enabled)
+            Uhr.GetType().GetMethod("OnTick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Uhr, {EventArgs.Empty})
+            Dim Sicherung As String = Directory.GetFiles(Path.Combine(Ordner, Date.Now.ToString("dd.MM.yyyy")), "Backup*.backup").Single()
+            Assert.Equal(File.ReadAllBytes(Datenbankdatei), File.ReadAllBytes(Sicherung))
+            Assert.Contains("Backup erfolgreich." & vbNewLine & vbTab & "Von: " & Datenbankdatei, File.ReadAllText(Protokoll))
+            Uhr.Enabled = False
+        Finally
+            Directory.Delete(Ordner, True)
+        End Try
+        Assert.Empty(Ausnahmen)
+    End Sub
+
+    ''' <summary>The timers of the running message loops (Mono keeps them per thread) that tick every 5 minutes.</summary>
+    Private Shared Function Sicherungsuhren() As List(Of Windows.Forms.Timer)
+        Dim X11 As Type = GetType(Form).Assembly.GetType("System.Windows.Forms.XplatUIX11")
+        Dim Schlangen As Hashtable = X11.GetField("MessageQueues", BindingFlags.NonPublic Or BindingFlags.Static).GetValue(Nothing)
+        Dim Uhren As New List(Of Windows.Forms.Timer)
+        For Each Schlange In Schlangen.Values
+            Uhren.AddRange(CType(Schlange.GetType().GetField("timer_list", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Schlange), ArrayList).Cast(Of Windows.Forms.Timer))
+        Next
+        Return Uhren.Where(Function(u) u.Interval = 5 * 60000).ToList()
+    End Function
 
     ''' <summary>
     ''' Incident 1 with sub-incident 1 (B2 from the keywords, Hauptstraße 1, two units), the units on a Divera route
