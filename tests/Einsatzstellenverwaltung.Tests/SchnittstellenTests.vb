@@ -139,7 +139,8 @@ Public Class SchnittstellenTests
 
     ''' <summary>
     ''' IFC-03: Konfiguration›Alarmadressen: a GroupAlarm address taken in by the poll
-    ''' (ExterneAlarmierung) and a Divera one are added, the first changed; deleting the second
+    ''' (ExterneAlarmierung) and a Divera one are added (a second of the same name refused), the
+    ''' first changed; deleting the second
     ''' takes it from the vehicle and the medical post that used it.
     ''' </summary>
     <Fact>
@@ -150,7 +151,7 @@ Public Class SchnittstellenTests
         Wert("INSERT INTO San_UHS_EVT (Rufname, Typ, Alarmadresse) VALUES ('EVT Markt', 'EVT', '$2')")
         Dim K As Konfiguration = Konfiguration_öffnen()
         K.TabControlKonfig.SelectedTab = K.Schnittstellen_RTB
-        For Each Adresse In {({"Kreis", "Zug 1", "7"}), ({"Wache", "Zug 2", "1002"})}
+        For Each Adresse In {({"Kreis", "Zug 1", "7"}), ({"Wache", "Zug 1", "1002"}), ({"Wache", "Zug 2", "1002"})}
             K.Alarmadressen_TSM_NEU.PerformClick()
             K.Alarmadresse_Alarmweg_CB.SelectedItem = Adresse(0)
             K.Alarmadresse_Bezeichnung_TXT.Text = Adresse(1)
@@ -166,7 +167,7 @@ Public Class SchnittstellenTests
         K.Alarmadressen_speichern_BTN.PerformClick()
         Zeile_wählen(K.Alarmadresse_DGV, 1)
         K.Alarmadressen_TSM_LOESCHEN.PerformClick()
-        Assert.Equal({"Alarmadresse eingefügt", "Alarmadresse eingefügt", "Alarmadresse geändert", "Alarmadresse gelöscht"}, Hinweise())
+        Assert.Equal({"Alarmadresse eingefügt", "Alarmadresse bereits vorhanden", "Alarmadresse eingefügt", "Alarmadresse geändert", "Alarmadresse gelöscht"}, Hinweise())
         Assert.Equal("1|Zug 1 Nord|7|-1", Wert("SELECT group_concat(Alarmweg || '|' || Bezeichnung || '|' || Alarmlabel || '|' || ExterneAlarmierung) FROM Alarmadresse"))
         Assert.Equal("$1", Wert("SELECT Alarmadresse FROM Funkruf"))
         Assert.Equal("", Wert("SELECT Alarmadresse FROM San_UHS_EVT"))
@@ -289,8 +290,8 @@ Public Class SchnittstellenTests
     End Sub
 
     ''' <summary>
-    ''' IFC-10: a sub-incident alarmed through GroupAlarm and Divera is saved as closed; asked, the
-    ''' dispatcher closes its interface alarms: the GroupAlarm event and the Divera alarm are closed
+    ''' IFC-10: a sub-incident alarmed through GroupAlarm and Divera is saved as closed (first
+    ''' stopped for its end time); asked, the dispatcher closes its interface alarms: the GroupAlarm event and the Divera alarm are closed
     ''' at the services, the alarms stored as closed, and the success shown.
     ''' </summary>
     <Fact>
@@ -308,6 +309,10 @@ Public Class SchnittstellenTests
         E.Show()
         E.Koordinaten_ermitteln_CB.Checked = False
         E.Einsatzstatus_CB.Text = "abgeschlossen"
+        ' Asked for the missing end time, the dispatcher chooses to type it.
+        E.BTNübernehmen.PerformClick()
+        Assert.Equal(Programm.Forms.Funkruf.Pflichtfeldhinweisrot, E.Ende_MB.BackColor)
+        Assert.Equal(2L, Wert("SELECT COUNT(*) FROM Alarmierungen WHERE Offen"))
         E.Ende_MB.Text = Date.Now.ToString("dd.MM.yyyy HH:mm")
         E.BTNübernehmen.PerformClick()
         Assert.Equal(0L, Wert("SELECT COUNT(*) FROM Alarmierungen WHERE Offen"))
