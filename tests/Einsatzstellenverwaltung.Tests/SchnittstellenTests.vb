@@ -399,6 +399,20 @@ Public Class SchnittstellenTests
         Assert.Empty(Ausnahmen)
     End Sub
 
+    ''' <summary>
+    ''' The alarm text rule behind IFC-01/04: the longer placeholders win over those they start
+    ''' with ($SR_WAHR over $SR, $TZIELORT over $TZIEL), coordinates go out with a decimal point, and
+    ''' an incident without special rights gets no "SR".
+    ''' </summary>
+    <Fact>
+    Public Sub Alarmtext_ersetzt_die_Platzhalter()
+        Dim Schema As String = "$SR_WAHR|$SR|$TZIELORT|$TZIEL|$LAT|$FZ"
+        Assert.Equal("JA|SR|Musterstadt|Zentralkrankenhaus Musterstadt|53.12345|LF 1, RW 1", AlarmLib.Alarmtext_Generieren(Schema, "LF 1, RW 1", New AlarmLib.Einsatzdaten()))
+        Einsatz_mit_Alarmwegen()
+        Wert("UPDATE [1_Einsatz] SET SoSi = 0, Zielort = 'Nebenort', Transportziel = 'Klinikum' WHERE ENR = 1")
+        Assert.Equal("NEIN||Nebenort|Klinikum|52.52|", AlarmLib.Alarmtext_Generieren(Schema, "", New AlarmLib.Einsatzdaten("1")))
+    End Sub
+
     ''' <summary>The timers of the running message loops (Mono keeps them per thread) that tick every 5 minutes.</summary>
     Private Shared Function Sicherungsuhren() As List(Of Windows.Forms.Timer)
         Dim X11 As Type = GetType(Form).Assembly.GetType("System.Windows.Forms.XplatUIX11")
