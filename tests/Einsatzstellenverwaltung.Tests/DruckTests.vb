@@ -32,20 +32,8 @@ Public Class DruckTests
             Taste(R, "Fahrzeug_CB_KeyDown", R.Fahrzeug_CB)
             R.eintragen_BTN.PerformClick()
         Next
-        Dim Ordner As String = Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF")
-        Dim Vorher As New HashSet(Of String)(Directory.GetFiles(Ordner))
-        R.drucken_BTN.PerformClick()
-        Dim Wörter As Match() = Nothing
-        Dim Ende As Date = Date.Now.AddSeconds(20)
-        Do While Wörter Is Nothing AndAlso Date.Now < Ende
-            Threading.Thread.Sleep(200)
-            For Each Datei In Directory.GetFiles(Ordner, "*.pdf").Where(Function(d) Not Vorher.Contains(d) AndAlso File.ReadAllText(d).TrimEnd().EndsWith("%%EOF"))
-                Dim p As Process = Process.Start(New ProcessStartInfo("pdftotext", "-bbox -enc UTF-8 """ & Datei & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True, .StandardOutputEncoding = Text.Encoding.UTF8})
-                Dim Gefunden = Regex.Matches(p.StandardOutput.ReadToEnd(), "<word xMin=""[\d.]+"" yMin=""([\d.]+)"".*?>(.*?)</word>").Cast(Of Match).ToArray()
-                If Gefunden.Any(Function(w) w.Groups(2).Value = "Helfer18") Then Wörter = Gefunden
-            Next
-        Loop
-        Assert.NotNull(Wörter)
+        Dim Seiten As String = Gedruckt(AddressOf R.drucken_BTN.PerformClick, ">Helfer18</word>", "-bbox")
+        Dim Wörter As Match() = Regex.Matches(Seiten, "<word xMin=""[\d.]+"" yMin=""([\d.]+)"".*?>(.*?)</word>").Cast(Of Match).ToArray()
         Assert.All(Namen, Sub(n) Assert.Contains(n, Wörter.Select(Function(w) w.Groups(2).Value)))
         ' Each page 827 hundredths of an inch high, the footer at 827 - 50: 559 points from the top.
         Dim Stand = Wörter.Where(Function(w) w.Groups(2).Value = "Stand:").Select(Function(w) Double.Parse(w.Groups(1).Value, Globalization.CultureInfo.InvariantCulture)).ToArray()

@@ -337,28 +337,6 @@ Public Class EinsaetzeTests
         Assert.Subset(Offen.ToHashSet(), {"Voranmeldung", "Rückmeldung", "Funkmeldungen", "Wecker_anlegen"}.ToHashSet())
     End Sub
 
-    ''' <summary>The text of the next PDF from the printer (CUPS-PDF into ~/PDF) that holds Merkmal and was not read before, runs of blanks as one, ligatures as letters; "" after 30 s.</summary>
-    Private Shared ReadOnly Gelesen As New HashSet(Of String)
-    Private Shared Function Gedruckt(Merkmal As String) As String
-        Dim Ordner As String = Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF")
-        Dim Beginn As Date = Date.Now.AddSeconds(-2)
-        Dim Ende As Date = Date.Now.AddSeconds(30)
-        Using Wächter As New FileSystemWatcher(Ordner, "*.pdf")
-            Do
-                For Each Datei In Directory.GetFiles(Ordner, "*.pdf").Where(Function(d) File.GetLastWriteTime(d) >= Beginn)
-                    Dim p As Process = Process.Start(New ProcessStartInfo("pdftotext", "-enc UTF-8 -layout """ & Datei & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True, .StandardOutputEncoding = System.Text.Encoding.UTF8})
-                    Dim Text As String = p.StandardOutput.ReadToEnd()
-                    p.WaitForExit()
-                    ' Runs of blanks (the layout's columns) as one, ligatures (ﬀ) as letters.
-                    Text = System.Text.RegularExpressions.Regex.Replace(Text, " {2,}", " ").Replace("ﬀ", "ff").Replace("ﬁ", "fi").Replace("ﬂ", "fl")
-                    If Text.Contains(Merkmal) AndAlso Gelesen.Add(Datei) Then Return Text
-                Next
-                Wächter.WaitForChanged(WatcherChangeTypes.All, 100)
-            Loop Until Date.Now > Ende
-        End Using
-        Return ""
-    End Function
-
     ''' <summary>INC-13: a logged-in user deletes a closed sub-incident with the role password; it is logged and leaves the list.</summary>
     <Fact>
     Public Sub Abgeschlossenen_Untereinsatz_löschen()
@@ -385,8 +363,7 @@ Public Class EinsaetzeTests
         XML_Verarbeitung.XML_Speichern("Standarddrucker", True)
         Untereinsatz(1, "offen", "Florian 1/44-1", "Druckerweg 14")
         Dim Ü = Modul(New Einsatzübersicht)
-        Ü.Drucken_BTN.PerformClick()
-        Dim Text As String = Gedruckt("Druckerweg 14")
+        Dim Text As String = Gedruckt(AddressOf Ü.Drucken_BTN.PerformClick, "Druckerweg 14", Einfach:=True)
         Assert.Empty(Ausnahmen)
         Assert.Contains("Einsatzort: Hauptstraße 1", Text)
         Assert.Contains("Haupteinsatz", Text)
@@ -554,8 +531,7 @@ Public Class EinsaetzeTests
         E.Show()
         E.Koordinaten_ermitteln_CB.Checked = False
         E.Bemerkungen_RTB.Text = "Zufahrt über den Hof"
-        E.Einsatzdrucken_BTN.PerformClick()
-        Dim Text As String = Gedruckt("Druckerweg 22")
+        Dim Text As String = Gedruckt(AddressOf E.Einsatzdrucken_BTN.PerformClick, "Druckerweg 22", Einfach:=True)
         Assert.Contains("Einsatznummer: 2", Text)
         Assert.Contains("Florian 1/44-1", Text)
         Assert.Contains("Zufahrt über den Hof", Text)
@@ -715,15 +691,15 @@ Public Class EinsaetzeTests
             L.übernehmen_BTN.PerformClick()
         Next
         Dim F As Funkruf = Programm.Forms.Funkruf
-        F.AlleLagemeldungenToolStripMenuItem.PerformClick()
+        Dim Seiten As String() = Gedruckt(AddressOf F.AlleLagemeldungenToolStripMenuItem.PerformClick, "Lage C Druckprobe 30", Einfach:=True).Split(vbFormFeed)
         Assert.Empty(Ausnahmen)
         Assert.Equal(3L, Wert("SELECT COUNT(*) FROM [1_Lagemeldung]"))
-        Dim Seiten As String() = Gedruckt("Lage C Druckprobe 30").Split(vbFormFeed)
         Assert.Contains("Gesamtstärke : 0", Seiten.Single(Function(s) s.Contains("Lage A")))
         Assert.Contains("Gesamtstärke : 9", Seiten.Single(Function(s) s.Contains("Lage B")))
-        F.MeldungenToolStripMenuItem.PerformClick()
-        F.UntereinsätzeToolStripMenuItem.DropDownItems.Cast(Of ToolStripItem).Single(Function(i) i.Tag.Equals("1")).PerformClick()
-        Dim Untereinsatz1 As String = Gedruckt("Lage C Druckprobe 30")
+        Dim Untereinsatz1 As String = Gedruckt(Sub()
+                                                   F.MeldungenToolStripMenuItem.PerformClick()
+                                                   F.UntereinsätzeToolStripMenuItem.DropDownItems.Cast(Of ToolStripItem).Single(Function(i) i.Tag.Equals("1")).PerformClick()
+                                               End Sub, "Lage C Druckprobe 30", Einfach:=True)
         Assert.Contains("Lage C", Untereinsatz1)
         Assert.DoesNotContain("Lage A", Untereinsatz1)
     End Sub
@@ -831,8 +807,7 @@ Public Class EinsaetzeTests
                   End Sub
         M.VorschauToolStripMenuItem.PerformClick()
         Assert.True(Vorschau)
-        M.DruckenToolStripMenuItem1.PerformClick()
-        Dim Text As String = Gedruckt("Eintreffen Einsatzstelle")
+        Dim Text As String = Gedruckt(AddressOf M.DruckenToolStripMenuItem1.PerformClick, "Eintreffen Einsatzstelle", Einfach:=True)
         Assert.Contains("Anfahrt über Nordring", Text)
         Assert.DoesNotContain("Florian 1/11-1", Text)
     End Sub
@@ -855,8 +830,7 @@ Public Class EinsaetzeTests
                   End Sub
         F.MeldungenVorschauTSMI.PerformClick()
         Assert.True(Vorschau)
-        F.DruckenToolStripMenuItem.PerformClick()
-        Dim Text As String = Gedruckt("Eintreffen Einsatzstelle")
+        Dim Text As String = Gedruckt(AddressOf F.DruckenToolStripMenuItem.PerformClick, "Eintreffen Einsatzstelle", Einfach:=True)
         Assert.Contains("Florian 1/11-1 sendet Status 4", Text)
         Assert.DoesNotContain("Standort Hof", Text)
         Assert.Contains("Max Muster", Text)
@@ -920,8 +894,7 @@ Public Class EinsaetzeTests
         Assert.Equal("17", M.Eingang_NR_TXT.Text)
         M.gelesen_CB.Checked = True
         Assert.Equal("Leiter", Wert("SELECT gelesen FROM [1_Meldung]"))
-        M.Meldung_Drucken_BTN.PerformClick()
-        Dim Text As String = Gedruckt("Wasserversorgung")
+        Dim Text As String = Gedruckt(AddressOf M.Meldung_Drucken_BTN.PerformClick, "Wasserversorgung", Einfach:=True)
         Assert.Contains("Einsatzleitung", Text)
         Assert.Matches("E +17", Text)
     End Sub
@@ -956,8 +929,7 @@ Public Class EinsaetzeTests
         Assert.Equal("", V.Diagnose_CB.Text)
         V.Voranmeldungen_CB.SelectedIndex = 0
         Assert.Equal("Verdacht auf Herzinfarkt", V.Diagnose_CB.Text)
-        V.voranmeldungdrucken.PerformClick()
-        Assert.Contains("Klinikum Mitte", Gedruckt("Verdacht auf Herzinfarkt"))
+        Assert.Contains("Klinikum Mitte", Gedruckt(AddressOf V.voranmeldungdrucken.PerformClick, "Verdacht auf Herzinfarkt", Einfach:=True))
     End Sub
 
     ''' <summary>The tiles (UHS_Modul) of an EVT or UHS panel of the medical-standby board.</summary>
@@ -1097,8 +1069,7 @@ Public Class EinsaetzeTests
         XML_Verarbeitung.XML_Speichern("Standarddrucker", True)
         Wert("UPDATE [1_Fahrzeuge] SET Besatzung = '1 / 2 / 6' WHERE Funkruf = 'Florian 1/44-1'")
         Wert("UPDATE [1_Fahrzeuge] SET Besatzung = '0 / 1 / 2' WHERE Funkruf = 'Rotkreuz 1/83-1'")
-        Programm.Forms.Funkruf.DruckenToolStripMenuItem1.PerformClick()
-        Dim Text As String = Gedruckt("Rotkreuz 1/83-1")
+        Dim Text As String = Gedruckt(AddressOf Programm.Forms.Funkruf.DruckenToolStripMenuItem1.PerformClick, "Rotkreuz 1/83-1", Einfach:=True)
         Assert.Contains("Florian 1/44-1", Text)
         Assert.DoesNotContain("Florian 1/11-1", Text)
         Assert.Contains("Feuerwehr 1/2/6/[9]", Text)
@@ -1216,8 +1187,7 @@ Public Class EinsaetzeTests
         B.Filter_Name_CB.Text = "Ordnungsamt"
         Auslösen(B.Filter_Name_CB, "OnKeyDown", New KeyEventArgs(Keys.Enter))
         Assert.True(Eintrag().Selected)
-        B.drucken_BTN.PerformClick()
-        Assert.Contains("0451 9989", Gedruckt("Ordnungsamt"))
+        Assert.Contains("0451 9989", Gedruckt(AddressOf B.drucken_BTN.PerformClick, "Ordnungsamt", Einfach:=True))
         B.LöschenToolStripMenuItem.PerformClick()
         Assert.Equal(0L, Wert("SELECT COUNT(*) FROM Telefon"))
         Assert.Equal(1L, Wert("SELECT COUNT(*) FROM Adminlog WHERE Info = 'Telefonnummer Ordnungsamt gelöscht'"))

@@ -910,30 +910,6 @@ Public Class FahrzeugeTests
         Assert.Empty(Ausnahmen)
     End Sub
 
-    ''' <summary>The text of the first PDF that CUPS-PDF writes to ~/PDF after Seit and that contains Merkmal (at most 30 s).</summary>
-    Private Shared Function Gedruckt(Seit As Date, Merkmal As String) As String
-        Dim Ordner As String = Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF")
-        Dim Ende As Date = Date.Now.AddSeconds(30)
-        Dim Gelesen As New HashSet(Of String)
-        Do
-            Application.DoEvents()
-            If Directory.Exists(Ordner) Then
-                For Each Datei In Directory.GetFiles(Ordner, "*.pdf").Where(Function(d) File.GetLastWriteTime(d) >= Seit.AddSeconds(-1) And Not Gelesen.Contains(d))
-                    Dim p = Process.Start(New ProcessStartInfo("pdftotext", "-layout """ & Datei & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True, .StandardOutputEncoding = System.Text.Encoding.UTF8})
-                    Dim Inhalt As String = p.StandardOutput.ReadToEnd()
-                    p.StandardError.ReadToEnd()
-                    p.WaitForExit()
-                    ' A file still being written does not read yet.
-                    If p.ExitCode <> 0 Then Continue For
-                    If Inhalt.Contains(Merkmal) Then Return Inhalt
-                    Gelesen.Add(Datei)
-                Next
-            End If
-            Threading.Thread.Yield()
-        Loop While Date.Now < Ende
-        Return ""
-    End Function
-
     ''' <summary>RES-25, RES-26: with the default printer set, the team sheet and the overview go to the printer (CUPS-PDF) with their data.</summary>
     <Fact>
     Public Sub Atemschutz_drucken()
@@ -943,14 +919,11 @@ Public Class FahrzeugeTests
         Dim Name As String = "Team " & Date.Now.Ticks Mod 100000000
         Trupp_anlegen(a, Name, "Angriffstrupp")
         Trupp_öffnen(a, Name)
-        Dim Beginn As Date = Date.Now
-        a.Atemschutzüberwachung_drucken_BTN.PerformClick()
-        Dim Blatt As String = Gedruckt(Beginn, "Atemschutztrupp " & Name)
+        Dim Blatt As String = Gedruckt(AddressOf a.Atemschutzüberwachung_drucken_BTN.PerformClick, "Atemschutztrupp " & Name)
         Assert.Contains("Truppführer", Blatt)
         Assert.Contains("Name: Meier", Blatt)
         Assert.Contains("Fahrzeug: Florian 46-1", Blatt)
-        a.ASÜ_Übersicht_drucken_BTN.PerformClick()
-        Dim Übersicht As String = Gedruckt(Beginn, Name & " ")
+        Dim Übersicht As String = Gedruckt(AddressOf a.ASÜ_Übersicht_drucken_BTN.PerformClick, Name & " ")
         Assert.Contains("Hauptstraße 1", Übersicht)
         Assert.Empty(Ausnahmen)
     End Sub
@@ -1110,14 +1083,11 @@ Public Class FahrzeugeTests
         h.Drucken_BTN.PerformClick()
         Assert.True(Gefragt)
         XML_Verarbeitung.XML_Speichern("Standarddrucker", True)
-        Dim Beginn As Date = Date.Now
-        h.Drucken_BTN.PerformClick()
-        Dim Blatt As String = Gedruckt(Beginn, "Hundeteam " & Name)
+        Dim Blatt As String = Gedruckt(AddressOf h.Drucken_BTN.PerformClick, "Hundeteam " & Name)
         Assert.Contains("Suchzone: 2A", Blatt)
         Assert.Contains("Kanal: DMO 1", Blatt)
-        h.Hundelistedrucken_BTN.PerformClick()
         ' The sheet's title line holds the name too: the overview is known by its column header.
-        Dim Übersicht As String = Gedruckt(Beginn, "Zum Suchgebiet")
+        Dim Übersicht As String = Gedruckt(AddressOf h.Hundelistedrucken_BTN.PerformClick, "Zum Suchgebiet")
         Assert.Matches(Name & " +Bereitstellung", Übersicht)
         Assert.Empty(Ausnahmen)
     End Sub
@@ -1230,12 +1200,9 @@ Public Class FahrzeugeTests
         Dim Name As String = "Trupp " & Date.Now.Ticks Mod 100000000
         Tauchtrupp_anlegen(t, Name, "Bereitstellung")
         Tauchtrupp_öffnen(t, Name)
-        Dim Beginn As Date = Date.Now
-        t.drucken_BTN.PerformClick()
-        Dim Blatt As String = Gedruckt(Beginn, Name)
+        Dim Blatt As String = Gedruckt(AddressOf t.drucken_BTN.PerformClick, Name)
         Assert.Contains("Taucher Anna", Blatt)
-        Programm.Forms.Funkruf.set_Druckanforderung("Taucher")
-        Dim Übersicht As String = Gedruckt(Beginn, Name & " ")
+        Dim Übersicht As String = Gedruckt(Sub() Programm.Forms.Funkruf.set_Druckanforderung("Taucher"), Name & " ")
         Assert.Contains("Bereitstellung", Übersicht)
         Assert.Contains("Hauptstraße 1", Übersicht)
         Assert.Empty(Ausnahmen)

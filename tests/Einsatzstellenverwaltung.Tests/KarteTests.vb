@@ -782,24 +782,6 @@ Public Class KarteTests
         Assert.Empty(Ausnahmen)
     End Sub
 
-    ''' <summary>The text of the next PDF that CUPS-PDF writes to ~/PDF holding Merkmal (at most 30 s).</summary>
-    Private Shared Function Gedruckt(Merkmal As String) As String
-        Dim Ordner As String = Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF")
-        Dim Beginn As Date = Date.Now.AddSeconds(-2), Ende As Date = Date.Now.AddSeconds(30)
-        Using Wächter As New FileSystemWatcher(Ordner, "*.pdf")
-            Do
-                For Each Datei In Directory.GetFiles(Ordner, "*.pdf").Where(Function(d) File.GetLastWriteTime(d) >= Beginn)
-                    Dim p As Process = Process.Start(New ProcessStartInfo("pdftotext", "-enc UTF-8 """ & Datei & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True, .StandardOutputEncoding = System.Text.Encoding.UTF8})
-                    Dim Text As String = p.StandardOutput.ReadToEnd()
-                    p.WaitForExit()
-                    If Text.Contains(Merkmal) Then Return Text
-                Next
-                Wächter.WaitForChanged(WatcherChangeTypes.All, 100)
-            Loop Until Date.Now > Ende
-        End Using
-        Return ""
-    End Function
-
     ''' <summary>MAP-33: the sheet of the selected object to the default printer.</summary>
     <Fact>
     Public Sub Objektblatt_drucken()
@@ -809,8 +791,7 @@ Public Class KarteTests
         Dim o As Objektverzeichnis = Objekte_zeigen()
         o.Objekt_LV.Items(0).Selected = True
         Assert.Equal("Chlorgas im Lager 4", o.Gefahrstoff_RB.Text)
-        o.Objektdrucken_BTN.PerformClick()
-        Dim Text As String = Gedruckt("Objektdaten Chemiewerk")
+        Dim Text As String = Gedruckt(AddressOf o.Objektdrucken_BTN.PerformClick, "Objektdaten Chemiewerk", "")
         Assert.Contains("Straße: Werkstraße 9", Text)
         Assert.Contains("Gefahrgut: ja", Text)
         Assert.Empty(Ausnahmen)

@@ -64,32 +64,6 @@ Public Class PersonenTests
     End Sub
 
     ''' <summary>
-    ''' Runs a print and returns the text of the PDF that CUPS-PDF makes of it: the new file in
-    ''' ~/PDF whose text holds Merkmal (other tests may print at the same time). CUPS works on its
-    ''' own; the wait for its complete file ends after 20 s.
-    ''' </summary>
-    Private Shared Function Gedruckt(Drucken As Action, Merkmal As String) As String
-        Dim Ordner As String = Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF")
-        Dim Vorher As New HashSet(Of String)(Directory.GetFiles(Ordner))
-        Drucken()
-        Dim Ende As Date = Date.Now.AddSeconds(20)
-        Do While Date.Now < Ende
-            For Each Datei In Directory.GetFiles(Ordner, "*.pdf").Where(Function(d) Not Vorher.Contains(d) AndAlso Fertig(d))
-                Dim Text As String = PdfText(Datei)
-                If Text.Contains(Merkmal) Then
-                    PDF = Datei
-                    Return Text
-                End If
-            Next
-            Threading.Thread.Sleep(100)
-        Loop
-        Throw New TimeoutException("Kein PDF mit """ & Merkmal & """")
-    End Function
-
-    ''' <summary>The file of the last print that Gedruckt found.</summary>
-    Private Shared PDF As String
-
-    ''' <summary>
     ''' A barcode on the first page of the last print, read by the scanner of ClientTests along the
     ''' line at height y from x1 to x2 (inches), and typed into the program's barcode prompt.
     ''' </summary>
@@ -105,19 +79,6 @@ Public Class PersonenTests
         End Using
         File.Delete(Bild & ".png")
     End Sub
-
-    ''' <summary>A PDF that CUPS-PDF has finished writing: it ends with %%EOF.</summary>
-    Private Shared Function Fertig(Datei As String) As Boolean
-        Dim Inhalt As Byte() = File.ReadAllBytes(Datei)
-        Return System.Text.Encoding.ASCII.GetString(Inhalt, Math.Max(0, Inhalt.Length - 32), Math.Min(32, Inhalt.Length)).Contains("%%EOF")
-    End Function
-
-    Private Shared Function PdfText(Datei As String) As String
-        Dim p As Process = Process.Start(New ProcessStartInfo("pdftotext", "-layout -enc UTF-8 """ & Datei & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True, .StandardOutputEncoding = System.Text.Encoding.UTF8})
-        Dim Text As String = p.StandardOutput.ReadToEnd()
-        p.WaitForExit()
-        Return Text
-    End Function
 
     ''' <summary>
     ''' PPL-01/02/03/04: the lists load; a helper taken from the master list and one found by name

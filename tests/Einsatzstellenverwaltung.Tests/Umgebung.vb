@@ -148,6 +148,46 @@ Public MustInherit Class Umgebung
         End Using
     End Function
 
+    ''' <summary>The file of the last print that Gedruckt found.</summary>
+    Protected Shared PDF As String
+
+    ''' <summary>
+    ''' Runs a print and returns the text of the PDF that CUPS-PDF makes of it: the new file in
+    ''' ~/PDF, complete (it ends with %%EOF), whose text (pdftotext with Optionen) holds Merkmal, as
+    ''' other tests may print at the same time. Einfach: runs of blanks (the layout's columns) as
+    ''' one and ligatures (ﬀ) as letters, before Merkmal is looked for. CUPS works on its own; the
+    ''' wait for its file ends after 30 s.
+    ''' </summary>
+    Protected Shared Function Gedruckt(Drucken As Action, Merkmal As String, Optional Optionen As String = "-layout", Optional Einfach As Boolean = False) As String
+        Dim Ordner As String = Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF")
+        Dim Gelesen As New HashSet(Of String)(Directory.GetFiles(Ordner))
+        Drucken()
+        Dim Ende As Date = Date.Now.AddSeconds(30)
+        Do While Date.Now < Ende
+            For Each Datei In Directory.GetFiles(Ordner, "*.pdf").Where(Function(d) Not Gelesen.Contains(d) AndAlso Fertig(d))
+                Dim Inhalt As String
+                Using p As Process = Process.Start(New ProcessStartInfo("pdftotext", Optionen & " -enc UTF-8 """ & Datei & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True, .StandardOutputEncoding = Text.Encoding.UTF8})
+                    Inhalt = p.StandardOutput.ReadToEnd()
+                    p.WaitForExit()
+                End Using
+                If Einfach Then Inhalt = Text.RegularExpressions.Regex.Replace(Inhalt, " {2,}", " ").Replace("ﬀ", "ff").Replace("ﬁ", "fi").Replace("ﬂ", "fl")
+                If Inhalt.Contains(Merkmal) Then
+                    PDF = Datei
+                    Return Inhalt
+                End If
+                Gelesen.Add(Datei)
+            Next
+            Thread.Sleep(100)
+        Loop
+        Throw New TimeoutException("Kein PDF mit """ & Merkmal & """")
+    End Function
+
+    ''' <summary>A PDF that CUPS-PDF has finished writing: it ends with %%EOF.</summary>
+    Private Shared Function Fertig(Datei As String) As Boolean
+        Dim Inhalt As Byte() = File.ReadAllBytes(Datei)
+        Return Text.Encoding.ASCII.GetString(Inhalt, Math.Max(0, Inhalt.Length - 32), Math.Min(32, Inhalt.Length)).Contains("%%EOF")
+    End Function
+
     ''' <summary>
     ''' Lets the program's work on the thread pool end (at most 10 s): what Delegate.BeginInvoke
     ''' started with EndInvoke as its callback (e.g. Funkruf_Load's
