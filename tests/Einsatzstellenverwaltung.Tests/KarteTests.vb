@@ -946,19 +946,8 @@ Public Class KarteTests
     ''' addresses (the map library's from GMAP_GEOCODER_URL). Ended on Dispose.
     ''' </summary>
     Private Shared Function Webdienst() As IDisposable
-        Dim l As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
-        l.Start()
-        Dim Port As Integer = CType(l.LocalEndpoint, Net.IPEndPoint).Port
-        l.Stop()
-        ' Built into the repository's bin/ (README), beside the tests where the test project copies it.
-        Dim Exe As String = Path.Combine(Application.StartupPath, "Webdienste.exe")
-        If Not File.Exists(Exe) Then Exe = Path.GetFullPath(Path.Combine(Application.StartupPath, "..", "..", "..", "bin", "Webdienste.exe"))
-        Dim p As Process = Process.Start(New ProcessStartInfo("mono", """" & Exe & """ " & Port & " Token-4711") With {.UseShellExecute = False, .RedirectStandardOutput = True})
-        Do
-            Dim Zeile As String = p.StandardOutput.ReadLine()
-            If Zeile Is Nothing Then Throw New InvalidOperationException("Webdienste.exe endete")
-            If Zeile.Contains("bereit") Then Exit Do
-        Loop
+        Dim Port As Integer = Freier_Port()
+        Dim p As Process = Standin_starten("Webdienste.exe", Port & " Token-4711")
         Dim Adresse As String = "http://127.0.0.1:" & Port
         XML_Verarbeitung.XML_Speichern("internet", True)
         XML_Verarbeitung.XML_Speichern("Internet_Host", "127.0.0.1")

@@ -816,34 +816,24 @@ Public Class KonfigurationTests
     End Sub
 
     ''' <summary>
-    ''' The web stand-in of the build (bin/Webdienste.exe at the root) started from a copy whose
+    ''' The web stand-in (beside the tests, as the build puts it there) started from a copy whose
     ''' data folder Daten may fill, on a free port; the settings point the program at it (README),
     ''' and each request it logs lands in Protokoll.
     ''' </summary>
     Private Shared Function Webdienste_starten(Daten As Action(Of String), Protokoll As List(Of String)) As Process
-        Dim Quelle As String = Path.GetFullPath(Path.Combine(Application.StartupPath, "..", "..", "..", "bin"))
         Dim Ordner As String = Path.Combine(Path.GetTempPath(), "Webdienste-" & Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(Path.Combine(Ordner, "Webdienste.Daten"))
         For Each Datei In {"Webdienste.exe", "Newtonsoft.Json.dll"}
-            File.Copy(Path.Combine(Quelle, Datei), Path.Combine(Ordner, Datei))
+            File.Copy(Path.Combine(Application.StartupPath, Datei), Path.Combine(Ordner, Datei))
         Next
         Daten(Path.Combine(Ordner, "Webdienste.Daten"))
-        Dim Frei As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
-        Frei.Start()
-        Dim Port As Integer = CType(Frei.LocalEndpoint, Net.IPEndPoint).Port
-        Frei.Stop()
-        Dim Bereit As New Threading.ManualResetEventSlim
-        Dim Dienst As New Process With {.StartInfo = New ProcessStartInfo("mono", """" & Path.Combine(Ordner, "Webdienste.exe") & """ " & Port & " Token-4711") With {.UseShellExecute = False, .RedirectStandardOutput = True, .WorkingDirectory = Ordner}}
-        AddHandler Dienst.OutputDataReceived, Sub(s, e)
-                                                  If e.Data Is Nothing Then Return
-                                                  SyncLock Protokoll
-                                                      Protokoll.Add(e.Data)
-                                                  End SyncLock
-                                                  If e.Data.StartsWith("Webdienste bereit") Then Bereit.Set()
-                                              End Sub
-        Dienst.Start()
-        Dienst.BeginOutputReadLine()
-        Assert.True(Bereit.Wait(30000))
+        Dim Port As Integer = Freier_Port()
+        Dim Dienst As Process = Standin_starten(Path.Combine(Ordner, "Webdienste.exe"), Port & " Token-4711",
+                                                Sub(Zeile)
+                                                    SyncLock Protokoll
+                                                        Protokoll.Add(Zeile)
+                                                    End SyncLock
+                                                End Sub)
         Dim Adresse As String = "http://127.0.0.1:" & Port
         For Each Eintrag In {"internet=True", "Server_Host=127.0.0.1", "Internet_Host=127.0.0.1", "URL_Download_common=" & Adresse & "/V1/common",
                              "URL_Kontakt_lesen=" & Adresse & "/intern/kontaktdaten_bearbeiten.php?id=", "URL_Kontakt_schreiben=" & Adresse & "/intern/kontaktdaten_bearbeiten.php?id=",

@@ -950,10 +950,10 @@ Public Class PersonenTests
     <Fact>
     Public Sub Adressen_nachschlagen()
         Wert("insert into Straßenverzeichnis (Straße, Stadt, Ortsteil) values ('Bahnhofstraße', 'Musterstadt', '')")
-        Dim Dienst As Process = Process.Start(New ProcessStartInfo("mono", """" & Path.GetFullPath(Path.Combine(Application.StartupPath, "..", "..", "..", "bin", "Webdienste.exe")) & """ 18615 Schlüssel") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        Dim Port As Integer = Freier_Port()
+        Dim Dienst As Process = Standin_starten("Webdienste.exe", Port & " Schlüssel")
         Try
-            Assert.StartsWith("Webdienste bereit", Dienst.StandardOutput.ReadLine())
-            For Each Einstellung In {"internet=True", "Internet_Host=127.0.0.1", "Server_Host=127.0.0.1", "URL_Geocoding=http://127.0.0.1:18615/maps/api/geocode/xml?address="}
+            For Each Einstellung In {"internet=True", "Internet_Host=127.0.0.1", "Server_Host=127.0.0.1", "URL_Geocoding=http://127.0.0.1:" & Port & "/maps/api/geocode/xml?address="}
                 XML_Verarbeitung.XML_Speichern(Einstellung.Split("="c)(0), Einstellung.Substring(Einstellung.IndexOf("="c) + 1))
             Next
             Dim P = Zwei_Patienten()

@@ -188,6 +188,40 @@ Public MustInherit Class Umgebung
         Return Text.Encoding.ASCII.GetString(Inhalt, Math.Max(0, Inhalt.Length - 32), Math.Min(32, Inhalt.Length)).Contains("%%EOF")
     End Function
 
+    ''' <summary>A free TCP port of this machine.</summary>
+    Friend Shared Function Freier_Port() As Integer
+        Dim l As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        l.Start()
+        Dim Port As Integer = CType(l.LocalEndpoint, Net.IPEndPoint).Port
+        l.Stop()
+        Return Port
+    End Function
+
+    ''' <summary>
+    ''' Starts a stand-in of stubs/ under Mono: Exe beside the tests (or where a path puts it), run in
+    ''' its folder; returns once it reports itself ready (at most 30 s). Each line it writes goes to
+    ''' Zeile, read on a thread of its own (Mono's BeginOutputReadLine keeps a pool thread blocked
+    ''' per process).
+    ''' </summary>
+    Friend Shared Function Standin_starten(Exe As String, Argumente As String, Optional Zeile As Action(Of String) = Nothing) As Process
+        Exe = Path.Combine(Application.StartupPath, Exe)
+        Dim p As Process = Process.Start(New ProcessStartInfo("mono", """" & Exe & """ " & Argumente) With {
+            .UseShellExecute = False, .RedirectStandardInput = True, .RedirectStandardOutput = True, .WorkingDirectory = Path.GetDirectoryName(Exe)})
+        Dim Bereit As New ManualResetEventSlim, Gemeldet As Boolean
+        Dim Leser As New Thread(Sub()
+                                    Dim z As String = p.StandardOutput.ReadLine()
+                                    Do Until z Is Nothing
+                                        If Zeile IsNot Nothing Then Zeile(z)
+                                        If z.Contains("bereit") Then Gemeldet = True : Bereit.Set()
+                                        z = p.StandardOutput.ReadLine()
+                                    Loop
+                                    Bereit.Set()
+                                End Sub) With {.IsBackground = True}
+        Leser.Start()
+        If Not Bereit.Wait(30000) OrElse Not Gemeldet Then Throw New TimeoutException(Path.GetFileName(Exe) & " meldet sich nicht bereit")
+        Return p
+    End Function
+
     ''' <summary>
     ''' Lets the program's work on the thread pool end (at most 10 s): what Delegate.BeginInvoke
     ''' started with EndInvoke as its callback (e.g. Funkruf_Load's

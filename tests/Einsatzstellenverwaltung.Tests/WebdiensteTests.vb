@@ -18,49 +18,20 @@ Public Class Standins
     Private ReadOnly FMSAusgabe As New BlockingCollection(Of String)
 
     Public Sub New()
-        Dim Port As Integer = FreierPort()
+        Dim Port As Integer = Umgebung.Freier_Port()
         ' The helpdesk key is the one the client sends (Ticket_anlegen.APICall).
-        Web = Starten("Webdienste.exe", Port & " " & Schlüssel & " <API_KEY>", New BlockingCollection(Of String))
+        Web = Umgebung.Standin_starten("Webdienste.exe", Port & " " & Schlüssel & " <API_KEY>")
         Adresse = "http://127.0.0.1:" & Port
-        FMSPort = FreierPort()
-        FMS = Starten("FMS32.exe", CStr(FMSPort), FMSAusgabe)
-    End Sub
-
-    Private Shared Function FreierPort() As Integer
-        Dim l As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
-        l.Start()
-        Dim Port As Integer = CType(l.LocalEndpoint, Net.IPEndPoint).Port
-        l.Stop()
-        Return Port
-    End Function
-
-    ''' <summary>Starts the exe under Mono; returns once it reports itself ready.</summary>
-    Private Shared Function Starten(Exe As String, Argumente As String, Ausgabe As BlockingCollection(Of String)) As Process
-        Dim p As Process = Process.Start(New ProcessStartInfo("mono", """" & Path.Combine(Application.StartupPath, Exe) & """ " & Argumente) With {
-            .UseShellExecute = False, .RedirectStandardInput = True, .RedirectStandardOutput = True})
-        ' Read on a thread of its own (Mono's BeginOutputReadLine keeps a pool thread blocked per process).
-        Dim Leser As New Threading.Thread(Sub()
-                                              Dim Zeile As String = p.StandardOutput.ReadLine()
-                                              While Zeile IsNot Nothing
-                                                  Ausgabe.Add(Zeile)
-                                                  Zeile = p.StandardOutput.ReadLine()
-                                              End While
-                                          End Sub) With {.IsBackground = True}
-        Leser.Start()
-        Warten(Ausgabe, "bereit")
-        Return p
-    End Function
-
-    Private Shared Sub Warten(Ausgabe As BlockingCollection(Of String), Text As String)
-        Dim Zeile As String = Nothing
-        Do
-            If Not Ausgabe.TryTake(Zeile, 20000) Then Throw New TimeoutException("keine Zeile """ & Text & """")
-        Loop Until Zeile.Contains(Text)
+        FMSPort = Umgebung.Freier_Port()
+        FMS = Umgebung.Standin_starten("FMS32.exe", CStr(FMSPort), AddressOf FMSAusgabe.Add)
     End Sub
 
     ''' <summary>Waits for the FMS32 stand-in's next line that holds Text.</summary>
     Public Sub FMSWarten(Text As String)
-        Warten(FMSAusgabe, Text)
+        Dim Zeile As String = Nothing
+        Do
+            If Not FMSAusgabe.TryTake(Zeile, 20000) Then Throw New TimeoutException("keine Zeile """ & Text & """")
+        Loop Until Zeile.Contains(Text)
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
