@@ -236,14 +236,6 @@ Public Class EinsaetzeTests
         Assert.Equal("Florian 1/44-1,Rotkreuz 1/83-1", Ü.DGV_Einsatzoffenlst.Rows(0).Cells(5).Value)
     End Sub
 
-    ''' <summary>Lets the message loop run until the condition holds (at most 20 s), for work that the program hands to a thread of its own.</summary>
-    Private Shared Sub Warten(Bis As Func(Of Boolean))
-        Dim Ende As Date = Date.Now.AddSeconds(20)
-        Do Until Bis() OrElse Date.Now > Ende
-            Application.DoEvents()
-        Loop
-    End Sub
-
     ''' <summary>INC-09: status 2 chosen from the vehicle menu for two vehicles takes them out of their incident, logs and stores their status.</summary>
     <Fact>
     Public Sub Fahrzeugstatus_aus_der_Übersicht()

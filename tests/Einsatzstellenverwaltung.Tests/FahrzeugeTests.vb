@@ -52,16 +52,6 @@ Public Class FahrzeugeTests
         c.GetType().GetMethod(Ereignis, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {New MouseEventArgs(Knopf, Klicks, Fläche.X + Fläche.Width \ 2, Fläche.Y + Fläche.Height \ 2, 0)})
     End Sub
 
-    ''' <summary>Runs the message loop until the condition holds (a worker thread's result), at most 20 s.</summary>
-    Private Shared Sub Warten(Bedingung As Func(Of Boolean))
-        Dim Ende As Date = Date.Now.AddSeconds(20)
-        While Not Bedingung() And Date.Now < Ende
-            Application.DoEvents()
-            Threading.Thread.Yield()
-        End While
-        Assert.True(Bedingung())
-    End Sub
-
     ''' <summary>The messages of the program's info windows now open.</summary>
     Private Shared Function Infos() As List(Of String)
         Return Application.OpenForms.OfType(Of Info_Dialog).Select(Function(i) i.Info_LBL.Text).ToList()
@@ -184,7 +174,7 @@ Public Class FahrzeugeTests
         Zeile(ü, "Rotkreuz 83-1").Selected = True
         Zeile(ü, "Florian 62-1").Selected = True
         ü.Status4TSMI.PerformClick()
-        Warten(Function() Zeile(ü, "Florian 62-1").SubItems(5).Text = "4" And Zeile(ü, "Rotkreuz 83-1").SubItems(5).Text = "4")
+        Assert.True(Warten(Function() Zeile(ü, "Florian 62-1").SubItems(5).Text = "4" And Zeile(ü, "Rotkreuz 83-1").SubItems(5).Text = "4"))
         Assert.Equal("EST 0", Wert("SELECT Standort FROM [1_Fahrzeuge] WHERE Funkruf = 'Rotkreuz 83-1'"))
         Assert.Equal("Florian 62-1,Rotkreuz 83-1", String.Join(",", CStr(Wert("SELECT Fahrzeuge FROM [1_Einsatz] WHERE ENR = 0")).Split(","c).OrderBy(Function(f) f)))
         Assert.Equal(2L, Wert("SELECT COUNT(*) FROM [1_Status] WHERE Status = '4'"))
@@ -193,7 +183,7 @@ Public Class FahrzeugeTests
         ü.LV_Fahrzeugliste.SelectedItems.Clear()
         Zeile(ü, "Florian 46-1").Selected = True
         ü.Status0TSMI.PerformClick()
-        Warten(Function() Zeile(ü, "Florian 46-1").SubItems(5).Text = "0")
+        Assert.True(Warten(Function() Zeile(ü, "Florian 46-1").SubItems(5).Text = "0"))
         Dim Notruf As Notruf = Application.OpenForms.OfType(Of Notruf).Single()
         Assert.False(Notruf.InvokeRequired)
         Assert.Equal("Florian 46-1", Notruf.Meldungvontxt.Text)
@@ -264,7 +254,7 @@ Public Class FahrzeugeTests
         Assert.True(Zeichen.Handled)
         ü.status_CB.Text = "6"
         Taste(ü.status_CB, Keys.Enter)
-        Warten(Function() HLF.SubItems(5).Text = "6")
+        Assert.True(Warten(Function() HLF.SubItems(5).Text = "6"))
         ü.standort_CB.Text = "Gerätehaus"
         Taste(ü.standort_CB, Keys.Enter)
         Assert.Equal("Gerätehaus", Wert("SELECT Standort FROM [1_Fahrzeuge] WHERE Funkruf = 'Florian 46-1'"))
@@ -397,7 +387,7 @@ Public Class FahrzeugeTests
             ü.AlleBesatzungenLöschenToolStripMenuItem.PerformClick()
             Assert.Equal(0L, Wert("SELECT COUNT(*) FROM [1_Fahrzeuge] WHERE Besatzung <> ''"))
             ü.AlleStatus2ToolStripMenuItem.PerformClick()
-            Warten(Function() ü.LV_Fahrzeugliste.Items.Cast(Of ListViewItem).All(Function(i) i.SubItems(5).Text = "2"))
+            Assert.True(Warten(Function() ü.LV_Fahrzeugliste.Items.Cast(Of ListViewItem).All(Function(i) i.SubItems(5).Text = "2")))
             Assert.Equal(3L, Wert("SELECT COUNT(*) FROM [1_Fahrzeuge] WHERE Standort = 'Wache'"))
             ü.LV_Fahrzeugliste.SelectedItems.Clear()
             Zeile(ü, "Florian 62-1").Selected = True

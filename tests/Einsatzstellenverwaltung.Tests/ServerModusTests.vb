@@ -23,15 +23,15 @@ Public Class ServerModusTests
             XML_Verarbeitung.XML_Speichern("Pfadeb", Geteilt)
             XML_Verarbeitung.XML_Speichern("Pfadmb", Geteilt)
             Dim Gefunden As String = Nothing, Gelb As Boolean
-            Als_Mehrbenutzer_starten(Sub(s As Start)
-                                         s.AnwendungsformCB.Text = "Anwender ( Client )"
-                                         s.BTN_Weiter.PerformClick()
-                                         Gelb = s.IPAdressetxt.BackColor = Color.Yellow
-                                         ServerTests.Warten(Function() s.IPAdressetxt.Items.Count > 0, 15)
-                                         Gefunden = s.IPAdressetxt.Text
-                                         ' The server is this machine: the station reaches it on 127.0.0.1.
-                                         s.IPAdressetxt.Text = "127.0.0.1"
-                                     End Sub)
+            Starten(Sub(s As Start)
+                        s.AnwendungsformCB.Text = "Anwender ( Client )"
+                        s.BTN_Weiter.PerformClick()
+                        Gelb = s.IPAdressetxt.BackColor = Color.Yellow
+                        Warten(Function() s.IPAdressetxt.Items.Count > 0, 15)
+                        Gefunden = s.IPAdressetxt.Text
+                        ' The server is this machine: the station reaches it on 127.0.0.1.
+                        s.IPAdressetxt.Text = "127.0.0.1"
+                    End Sub)
             Assert.True(Gelb)
             Assert.StartsWith(My.Computer.Name & " (", Gefunden)
             Assert.Empty(Ausnahmen)
@@ -58,7 +58,7 @@ Public Class ServerModusTests
     Public Sub Servermodus_startet_den_Server_und_verbindet()
         XML_Verarbeitung.XML_Speichern("Pfadmb", Datenbankdatei)
         Try
-            Als_Mehrbenutzer_starten(Sub(s As Start) s.AnwendungsformCB.Text = "Server")
+            Starten(Sub(s As Start) s.AnwendungsformCB.Text = "Server")
             Assert.Empty(Ausnahmen)
             Dim H As Funkruf = Programm.Forms.Funkruf
             Assert.Contains("Anwendungsform: Server", H.Nutzermodus_icon.ToolTipText)
@@ -125,7 +125,7 @@ Public Class ServerModusTests
             Assert.Contains("Anwendungsform: Anwender", H.Nutzermodus_icon.ToolTipText)
             Assert.Equal("/u Station_B (Funker)§" & Funkruf.Dispo_Name & " (Leiter)§", Station.Zeile())
             Dim Liste = {"Station_B (Funker)", Funkruf.Dispo_Name & " (Leiter)"}
-            ServerTests.Warten(Function() Liste.SequenceEqual(If(Funkruf.Userliste, New List(Of String))), 20)
+            Warten(Function() Liste.SequenceEqual(If(Funkruf.Userliste, New List(Of String))))
             Assert.Equal(Liste, Funkruf.Userliste)
 
             Dim Tabelle As New Dictionary(Of String, String()) From {
@@ -152,22 +152,22 @@ Public Class ServerModusTests
                 Gehört.Clear()
                 H.DB_Update_Senden(z.Key)
                 Assert.Equal(z.Key, Station.Zeile())
-                ServerTests.Warten(Function() Gehört.Count >= z.Value.Length, 20)
+                Warten(Function() Gehört.Count >= z.Value.Length)
                 Assert.Equal(z.Value, Gehört)
             Next
             H.DB_Update_Senden("MANV3")
             Assert.Equal("MANV3", Station.Zeile())
-            ServerTests.Warten(Function() H.Infofeld.Text <> "", 20)
+            Warten(Function() H.Infofeld.Text <> "")
             Assert.Equal("M A N V 3", H.Infofeld.Text)
             H.DB_Update_Senden("Wecker_global$7")
             Assert.Equal("Wecker_global$7", Station.Zeile())
-            ServerTests.Warten(Function() Application.OpenForms.OfType(Of Wecker_alarm).Any(), 20)
+            Warten(Function() Application.OpenForms.OfType(Of Wecker_alarm).Any())
             Assert.Single(Application.OpenForms.OfType(Of Wecker_alarm))
 
             ' "EXIT", as the server sends it when it shuts down, over the relay.
             Station.Senden("EXIT")
             Assert.Equal("EXIT", Station.Zeile())
-            ServerTests.Warten(Function() H.Nutzermodus_icon.ToolTipText.Contains("Einzelnutzer"), 20)
+            Warten(Function() H.Nutzermodus_icon.ToolTipText.Contains("Einzelnutzer"))
             Allein()
             Assert.Equal("/u Station_B (Funker)§", Station.Zeile())
             Client_wählen(Nothing)
@@ -196,7 +196,7 @@ Public Class ServerModusTests
         Try
             XML_Verarbeitung.XML_Speichern("ip-adresse", "127.0.0.1")
             Client_wählen(Nothing)
-            ServerTests.Warten(Function() S.user_LV.Items.Count = 1, 20)
+            Warten(Function() S.user_LV.Items.Count = 1)
             Assert.Equal(Funkruf.Dispo_Name & " (Leiter)", S.user_LV.Items(0).Text)
             Dim Station As New Station("Station_B (Funker)")
             Assert.Equal("/u " & Funkruf.Dispo_Name & " (Leiter)§Station_B (Funker)§", Station.Zeile())
@@ -211,7 +211,7 @@ Public Class ServerModusTests
             Assert.EndsWith(Funkruf.Dispo_Name & " (Leiter) wurde vom Server entfernt", S.Server_Meldungen_LV.Items.Cast(Of ListViewItem).Last().Text)
             ' The other station learns that the client has gone.
             Assert.Equal("/u Station_B (Funker)§", Station.Zeile())
-            ServerTests.Warten(Function() H.Nutzermodus_icon.ToolTipText.Contains("Einzelnutzer"), 20)
+            Warten(Function() H.Nutzermodus_icon.ToolTipText.Contains("Einzelnutzer"))
             Assert.Contains("Einzelnutzer", H.Nutzermodus_icon.ToolTipText)
             Assert.Empty(Ausnahmen)
         Finally
@@ -230,40 +230,6 @@ Public Class ServerModusTests
         Antwort = Nothing
     End Sub
 
-    ''' <summary>
-    ''' The start in multi-user mode: the test lifts the demo's single-user gate in the Start
-    ''' dialog (the program never does), Wahl chooses the form; then the dispatcher and the
-    ''' incident as Umgebung.Starten gives them.
-    ''' </summary>
-    Private Sub Als_Mehrbenutzer_starten(Wahl As Action(Of Start))
-        Antwort = Sub(f As Form)
-                      If TypeOf f Is Start Then
-                          Dim s As Start = f
-                          s.mehrbenutzersystemRB.Enabled = True
-                          s.mehrbenutzersystemRB.Checked = True
-                          Wahl(s)
-                          s.BTN_Weiter.PerformClick()
-                      ElseIf TypeOf f Is Dispowechsel Then
-                          Dim d As Dispowechsel = f
-                          Klicken(d.Disponenten_DGV, d.Disponenten_DGV.GetCellDisplayRectangle(1, 0, False))
-                          d.Funktion_CB.Text = "Leiter"
-                          d.Auswählen_BTN.PerformClick()
-                      ElseIf TypeOf f Is Einsatz Then
-                          Einsatz_anlegen()
-                          DirectCast(f, Einsatz).Einsatzwählen_RB.Checked = True
-                          DirectCast(f, Einsatz).erstellenWählen_BTN.PerformClick()
-                      Else
-                          f.Close()
-                      End If
-                  End Sub
-        Try
-            Programm.Forms.Funkruf.Show()
-        Catch ex As ObjectDisposedException
-            Ausnahmen.Add(ex)
-        End Try
-        Antwort = Nothing
-    End Sub
-
     ''' <summary>The other station: a plain TCP client on the relay that reads without stopping the windows.</summary>
     Private Class Station
         Private ReadOnly Lesen As StreamReader, Schreiben As StreamWriter
@@ -276,7 +242,7 @@ Public Class ServerModusTests
 
         Public Function Zeile() As String
             Dim t = Lesen.ReadLineAsync()
-            ServerTests.Warten(Function() t.IsCompleted, 20)
+            Warten(Function() t.IsCompleted)
             If Not t.IsCompleted Then Throw New TimeoutException("Die Station hat keine Zeile erhalten.")
             Return t.Result
         End Function

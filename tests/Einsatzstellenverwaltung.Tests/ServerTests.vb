@@ -41,7 +41,7 @@ Public Class ServerTests
             Dim Station = Station_verbinden("Station_A")
             Dim Lesen As New StreamReader(Station.GetStream())
             Dim Zeile = Lesen.ReadLineAsync()
-            Warten(Function() Zeile.IsCompleted, 20)
+            Warten(Function() Zeile.IsCompleted)
             Assert.Equal("/u Station_A§", Zeile.Result)
             Assert.Equal("Station_A", S.user_LV.Items(0).Text)
 
@@ -68,7 +68,7 @@ Public Class ServerTests
 
             Zeile = Lesen.ReadLineAsync()
             S.Server_close_BTN.PerformClick()
-            Warten(Function() Zeile.IsCompleted, 20)
+            Warten(Function() Zeile.IsCompleted)
             Assert.Equal("EXIT", Zeile.Result)
             Assert.Throws(Of SocketException)(Function() New TcpClient("127.0.0.1", 8000))
             Assert.Contains("Station_A wurde vom Server entfernt. Grund: Server ausgeschaltet", File.ReadAllText(Path.Combine(Environment.CurrentDirectory, "Serverlog.log")))
@@ -112,15 +112,6 @@ Public Class ServerTests
         server.Kill()
         server.WaitForExit()
         server.Dispose()
-    End Sub
-
-    ''' <summary>Lets the windows work until the condition holds (at most the given seconds).</summary>
-    Friend Shared Sub Warten(Bedingung As Func(Of Boolean), Sekunden As Integer)
-        Dim Ende = Date.Now.AddSeconds(Sekunden)
-        Do Until Bedingung() OrElse Date.Now > Ende
-            Application.DoEvents()
-            Thread.Sleep(20)
-        Loop
     End Sub
 
     ''' <summary>Connects as a station (first line = its name), retrying while the server starts.</summary>

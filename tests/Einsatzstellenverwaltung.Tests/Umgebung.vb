@@ -104,13 +104,22 @@ Public MustInherit Class Umgebung
     ''' Starts the program as My.Application does: the default instance of Funkruf is shown and its
     ''' Load runs the start sequence. Answers: single user; the dispatcher the program offers, as
     ''' "Leiter"; the incident made through Create_Einsatz once the incident dialog asks (the demo
-    ''' cannot make one there, Einsatz.vb:49).
+    ''' cannot make one there, Einsatz.vb:49). Mehrbenutzer: the start in multi-user mode instead,
+    ''' the test lifting the demo's single-user gate in the Start dialog (the program never does);
+    ''' Mehrbenutzer chooses the form.
     ''' </summary>
-    Protected Sub Starten()
+    Protected Sub Starten(Optional Mehrbenutzer As Action(Of Start) = Nothing)
         Antwort = Sub(f As Form)
                       If TypeOf f Is Start Then
-                          DirectCast(f, Start).einzelbenutzersystemRB.Checked = True
-                          DirectCast(f, Start).BTN_Weiter.PerformClick()
+                          Dim s As Start = f
+                          If Mehrbenutzer Is Nothing Then
+                              s.einzelbenutzersystemRB.Checked = True
+                          Else
+                              s.mehrbenutzersystemRB.Enabled = True
+                              s.mehrbenutzersystemRB.Checked = True
+                              Mehrbenutzer(s)
+                          End If
+                          s.BTN_Weiter.PerformClick()
                       ElseIf TypeOf f Is Dispowechsel Then
                           Dim d As Dispowechsel = f
                           Klicken(d.Disponenten_DGV, d.Disponenten_DGV.GetCellDisplayRectangle(1, 0, False))
@@ -186,6 +195,20 @@ Public MustInherit Class Umgebung
     Private Shared Function Fertig(Datei As String) As Boolean
         Dim Inhalt As Byte() = File.ReadAllBytes(Datei)
         Return Text.Encoding.ASCII.GetString(Inhalt, Math.Max(0, Inhalt.Length - 32), Math.Min(32, Inhalt.Length)).Contains("%%EOF")
+    End Function
+
+    ''' <summary>
+    ''' Lets the windows work until the condition holds (work that the program hands to a thread of
+    ''' its own, or another process's), at most Sekunden; whether it holds.
+    ''' </summary>
+    Protected Friend Shared Function Warten(Bedingung As Func(Of Boolean), Optional Sekunden As Integer = 20) As Boolean
+        Dim Ende As Date = Date.Now.AddSeconds(Sekunden)
+        Do Until Bedingung()
+            If Date.Now > Ende Then Return False
+            Application.DoEvents()
+            Thread.Sleep(20)
+        Loop
+        Return True
     End Function
 
     ''' <summary>A free TCP port of this machine.</summary>

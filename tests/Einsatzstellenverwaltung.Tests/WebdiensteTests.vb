@@ -79,16 +79,6 @@ Public Class WebdiensteTests
         WindowsFormsSynchronizationContext.AutoInstall = True
     End Sub
 
-    ''' <summary>Lets the windows work until the condition holds (a reply from another thread or process); fails after 30 s.</summary>
-    Private Shared Sub Bis(Bedingung As Func(Of Boolean))
-        Dim Ende As Date = Date.Now.AddSeconds(30)
-        Do Until Bedingung()
-            If Date.Now > Ende Then Throw New TimeoutException()
-            Application.DoEvents()
-            Threading.Thread.Sleep(20)
-        Loop
-    End Sub
-
     ''' <summary>The database at the program's version with one vehicle (FMS code 61234567); incident 1 made and current.</summary>
     Private Shared Sub Einsatz_mit_Fahrzeug()
         Verbinden()
@@ -126,7 +116,7 @@ Public Class WebdiensteTests
 
             Verbinden()
             Dim Abruf As IAsyncResult = New AlarmSchnittstelle().LoadOpenAlarmsToDB()
-            Bis(Function() Abruf.IsCompleted)
+            Assert.True(Warten(Function() Abruf.IsCompleted, 30))
             Assert.Equal("Brand Wohnhaus", Wert("SELECT Alarmmeldung FROM ExterneAlarmierungen"))
             Assert.Equal("Hauptstraße 1 Musterstadt", Wert("SELECT EO FROM ExterneAlarmierungen"))
             Assert.Equal("Zug 1, ", Wert("SELECT Alarmadressen FROM ExterneAlarmierungen"))
@@ -244,7 +234,7 @@ Public Class WebdiensteTests
             Dienste.FMSWarten("verbunden")
             Dienste.FMS.StandardInput.WriteLine("61234567 3 1")
             Dienste.FMS.StandardInput.WriteLine("61234567 6")
-            Bis(Function() "6".Equals(Wert("SELECT Status FROM [1_Fahrzeuge] WHERE FMSKennung = '61234567'")))
+            Assert.True(Warten(Function() "6".Equals(Wert("SELECT Status FROM [1_Fahrzeuge] WHERE FMSKennung = '61234567'")), 30))
             Assert.Equal(1L, Wert("SELECT COUNT(*) FROM [1_Status]"))
             Assert.Equal(Fahrzeug & " sendet Status 6", Wert("SELECT Meldung FROM [1] WHERE Typ = 'Status'"))
         Finally
