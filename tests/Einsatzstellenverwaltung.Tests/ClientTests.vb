@@ -59,18 +59,14 @@ Public Class ClientTests
     ''' <summary>MAIN-06: the Konfigurator gets in with his password; another password is refused.</summary>
     <Fact>
     Public Sub Anmelden_als_Konfigurator()
-        Dim Anmeldung = Function(Kennwort As String) As String
-                            Dim K As New Anmelden("Konfigurator", 0)
-                            Antwort = Sub(f As Form)
-                                          K.Kennwort_TXT.Text = Kennwort
-                                          K.OK_BTN.PerformClick()
-                                          If K.Visible Then K.Abbrechen_BTN.PerformClick()
-                                      End Sub
-                            K.ShowDialog()
-                            Return K.Result()
-                        End Function
-        Assert.Equal("Konfigurator", Anmeldung("Konfigurator"))
-        Assert.Equal("False", Anmeldung("Einsatzleitung"))
+        Dim Rolle = Function(Kennwort As String) As String
+                        Dim K As New Anmelden("Konfigurator", 0)
+                        Antwort = Anmeldung(Kennwort)
+                        K.ShowDialog()
+                        Return K.Result()
+                    End Function
+        Assert.Equal("Konfigurator", Rolle("Konfigurator"))
+        Assert.Equal("False", Rolle("Einsatzleitung"))
     End Sub
 
     ''' <summary>

@@ -143,11 +143,7 @@ Public Class EinsaetzeTests
         Anlegen("2", "Bahnhofstraße 5", "Neustadt", "02.03.2024 10:15")
         Programm.Forms.Funkruf.angemeldet = True
         Dim Dialog As New aendern(1)
-        Antwort = Sub(f As Form)
-                      Dim a As Anmelden = f
-                      a.Kennwort_TXT.Text = "Einsatzleitung"
-                      a.OK_BTN.PerformClick()
-                  End Sub
+        Antwort = Anmeldung("Einsatzleitung")
         Dialog.Show()
         Application.DoEvents()
         Assert.True(Dialog.Löschen.Visible)
@@ -338,11 +334,7 @@ Public Class EinsaetzeTests
         Ü.DGV_Einsatzabgeschlossenlst.Rows(0).Selected = True
         Auslösen(Ü.DGV_Einsatzabgeschlossenlst, "OnMouseUp", New MouseEventArgs(MouseButtons.Right, 1, 5, 5, 0))
         Assert.True(Ü.EinsatzLöschenToolStripMenuItem.Enabled)
-        Antwort = Sub(f As Form)
-                      Dim a As Anmelden = f
-                      a.Kennwort_TXT.Text = "Einsatzleitung"
-                      a.OK_BTN.PerformClick()
-                  End Sub
+        Antwort = Anmeldung("Einsatzleitung")
         Ü.EinsatzLöschenToolStripMenuItem.PerformClick()
         Assert.Equal(0L, Wert("SELECT COUNT(*) FROM [1_Einsatz] WHERE ENR = 3"))
         Assert.Equal(1L, Wert("SELECT COUNT(*) FROM [1] WHERE Meldung = 'Einsatz: 3 Am Markt 3 Musterstadt gelöscht'"))
@@ -832,11 +824,7 @@ Public Class EinsaetzeTests
     <Fact>
     Public Sub Alle_Funksprüche_löschen()
         Funksprüche()
-        Antwort = Sub(f As Form)
-                      Dim a As Anmelden = f
-                      a.Kennwort_TXT.Text = "Konfigurator"
-                      a.OK_BTN.PerformClick()
-                  End Sub
+        Antwort = Anmeldung("Konfigurator")
         Programm.Forms.Funkruf.LöschenToolStripMenuItem1.PerformClick()
         Assert.Equal("Alle Meldungen gelöscht!", Wert("SELECT group_concat(Meldung) FROM [1]"))
         Assert.Contains("4 Meldungen gelöscht", Hinweise())

@@ -726,17 +726,11 @@ Public Class FahrzeugeTests
         Hauptfenster.Konfigurator = True
         Try
             Programm.Forms.AB.Show()
-            Dim Kennwort As String = "falsch"
-            Antwort = Sub(f As Form)
-                          Dim k As Anmelden = f
-                          k.Kennwort_TXT.Text = Kennwort
-                          k.OK_BTN.PerformClick()
-                          If k.Visible Then k.Abbrechen_BTN.PerformClick()
-                      End Sub
+            Antwort = Anmeldung("falsch")
             Programm.Forms.AB.AlleLöschenToolStripMenuItem.PerformClick()
             Assert.Contains("Das Löschen aller  Abrollbehälter / Anhänge ist nicht möglich !", Infos())
             Assert.Equal(1L, Wert("SELECT COUNT(*) FROM [1_AB]"))
-            Kennwort = "Konfigurator"
+            Antwort = Anmeldung("Konfigurator")
             Programm.Forms.AB.AlleLöschenToolStripMenuItem.PerformClick()
             Assert.Equal(0L, Wert("SELECT COUNT(*) FROM AB") + Wert("SELECT COUNT(*) FROM [1_AB]"))
             Assert.Equal(0, Programm.Forms.AB.Abrollbehälter_DGV.Rows.Count)

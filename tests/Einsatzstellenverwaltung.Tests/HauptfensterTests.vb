@@ -110,13 +110,7 @@ Public Class HauptfensterTests
         Funkruf.Dispo_Kürzel = "ext"
         Wert("UPDATE [1_Gesperrt] SET Name = 'Anna Muster', Status = -1")
         Wert("INSERT INTO [1_alarmierteSchleifen] (Name, Schleife, Uhrzeit) VALUES ('FF Musterstadt', '12345', '10:00'), ('FF Nebenort', '23456', '10:01')")
-        Dim Kennwort As String = "Einsatzleitung"
-        Antwort = Sub(f As Form)
-                      Dim k As Anmelden = f
-                      k.Kennwort_TXT.Text = Kennwort
-                      k.OK_BTN.PerformClick()
-                      If k.Visible Then k.Abbrechen_BTN.PerformClick()
-                  End Sub
+        Antwort = Anmeldung("Einsatzleitung")
         Dim h As Funkruf = Hauptfenster
         h.AnmeldenToolStripMenuItem.PerformClick()
         Assert.Equal("Sie sind als Einsatzleitung angemeldet!", h.HinweisAngemeldet.Text)
@@ -126,11 +120,11 @@ Public Class HauptfensterTests
         Assert.Contains("Alle Sperren aufgehoben", Hinweise())
 
         Assert.True(h.TonAlarmierungToolStripMenuItem.Available)
-        Kennwort = "Konfiguration"
+        Antwort = Anmeldung("Konfiguration")
         h.AlarmierteSchleifenLöchenToolStripMenuItem.PerformClick()
         Assert.Equal(2L, Wert("SELECT COUNT(*) FROM [1_alarmierteSchleifen]"))
         Assert.Contains("Alarmierte Schleifen löschen nicht möglich", Hinweise())
-        Kennwort = "Einsatzleitung"
+        Antwort = Anmeldung("Einsatzleitung")
         h.AlarmierteSchleifenLöchenToolStripMenuItem.PerformClick()
         Assert.Equal(0L, Wert("SELECT COUNT(*) FROM [1_alarmierteSchleifen]"))
         Assert.Equal("EL", Wert("SELECT Von FROM [1] WHERE Meldung = 'Alle Alarmierten Schleifen  gelöscht!' AND Disponent = 'ext'"))
@@ -179,11 +173,7 @@ Public Class HauptfensterTests
 
     ''' <summary>Verwaltung›Anmelden with a role's password, as a user logs in.</summary>
     Private Sub Anmelden_als(Kennwort As String)
-        Antwort = Sub(f As Form)
-                      Dim k As Anmelden = f
-                      k.Kennwort_TXT.Text = Kennwort
-                      k.OK_BTN.PerformClick()
-                  End Sub
+        Antwort = Anmeldung(Kennwort)
         Hauptfenster.AnmeldenToolStripMenuItem.PerformClick()
         Antwort = Nothing
     End Sub

@@ -714,16 +714,6 @@ Public Class KarteTests
         Assert.Empty(Ausnahmen)
     End Sub
 
-    ''' <summary>Answers the role login with this password (OK, then Cancel if the dialog stays).</summary>
-    Private Sub Anmelden_antworten(Kennwort As String)
-        Antwort = Sub(f As Form)
-                      Dim a As Anmelden = f
-                      a.Kennwort_TXT.Text = Kennwort
-                      a.OK_BTN.PerformClick()
-                      If a.Visible Then a.Abbrechen_BTN.PerformClick()
-                  End Sub
-    End Sub
-
     ''' <summary>
     ''' MAP-28: deleting an object takes its files and symbols along; deleting all needs the
     ''' Konfigurator's login: a wrong password refuses, the right one empties the directory.
@@ -741,11 +731,11 @@ Public Class KarteTests
         o.LöschenToolStripMenuItem.PerformClick()
         Assert.Equal("Kirche,Schule", Wert("SELECT group_concat(Objekt) FROM (SELECT Objekt FROM Objektverzeichnis ORDER BY Objekt)"))
         Assert.Equal(0L, Wert("SELECT (SELECT COUNT(*) FROM Verweise) + (SELECT COUNT(*) FROM Objektzeichen)"))
-        Anmelden_antworten("falsch")
+        Antwort = Anmeldung("falsch")
         o.AlleObjekteLöschenToolStripMenuItem.PerformClick()
         Assert.True(Hinweis(" Löschen aller Objekte ist nicht möglich"))
         Assert.Equal(2L, Wert("SELECT COUNT(*) FROM Objektverzeichnis"))
-        Anmelden_antworten("Konfigurator")
+        Antwort = Anmeldung("Konfigurator")
         o.AlleObjekteLöschenToolStripMenuItem.PerformClick()
         Assert.Equal(0L, Wert("SELECT COUNT(*) FROM Objektverzeichnis"))
         Assert.Empty(o.Objekt_LV.Items)
@@ -931,7 +921,7 @@ Public Class KarteTests
             r.Übersicht_neu_laden_BTN.Visible = True
             r.Übersicht_neu_laden_BTN.PerformClick()
             Assert.Equal(3, r.Rettungskarten_TV.Nodes.Count)
-            Anmelden_antworten("Konfigurator")
+            Antwort = Anmeldung("Konfigurator")
             r.AlleEinträgeLöschenToolStripMenuItem.PerformClick()
             Assert.Empty(Directory.GetFiles(Ordner, "*", SearchOption.AllDirectories))
             Assert.Empty(Ausnahmen)

@@ -888,15 +888,6 @@ Public Class KonfigurationTests
         c.Close()
     End Sub
 
-    ''' <summary>Answers the role login with this password.</summary>
-    Private Shared Function Anmeldung(Kennwort As String) As Action(Of Form)
-        Return Sub(f As Form)
-                   Dim A As Anmelden = DirectCast(f, Anmelden)
-                   A.Kennwort_TXT.Text = Kennwort
-                   A.OK_BTN.PerformClick()
-               End Sub
-    End Function
-
     ''' <summary>A button of the configuration window pressed: its tab is chosen first, as Mono presses only what can be seen.</summary>
     Private Shared Sub Drücken(Knopf As Button)
         Dim Seite As Control = Knopf

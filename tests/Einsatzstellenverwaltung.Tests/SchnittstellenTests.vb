@@ -106,10 +106,7 @@ Public Class SchnittstellenTests
         XML_Verarbeitung.XML_Speichern("ELAlarmadressen", True)
         ' The role login of the menu, which the demo does not offer: a main window not yet loaded.
         Programm.Forms.Funkruf = Nothing
-        Antwort = Sub(f As Form)
-                      DirectCast(f, Anmelden).Kennwort_TXT.Text = "Einsatzleitung"
-                      DirectCast(f, Anmelden).OK_BTN.PerformClick()
-                  End Sub
+        Antwort = Anmeldung("Einsatzleitung")
         Dim H As Funkruf = Programm.Forms.Funkruf
         H.AnmeldenToolStripMenuItem.PerformClick()
         Antwort = Nothing
@@ -200,10 +197,7 @@ Public Class SchnittstellenTests
                           a.AlarmButton.PerformClick()
                           a.AlarmButton.PerformClick()
                       ElseIf TypeOf f Is Anmelden Then
-                          Dim k As Anmelden = f
-                          k.Kennwort_TXT.Text = Kennwort.Dequeue()
-                          k.OK_BTN.PerformClick()
-                          If k.Visible Then k.Abbrechen_BTN.PerformClick()
+                          Anmeldung(Kennwort.Dequeue())(f)
                       Else
                           f.Close()
                       End If

@@ -142,6 +142,16 @@ Public MustInherit Class Umgebung
         Antwort = Nothing
     End Sub
 
+    ''' <summary>The answer to the role login (Anmelden): the password typed, OK; Cancel where it is refused.</summary>
+    Protected Shared Function Anmeldung(Kennwort As String) As Action(Of Form)
+        Return Sub(f As Form)
+                   Dim a As Anmelden = f
+                   a.Kennwort_TXT.Text = Kennwort
+                   a.OK_BTN.PerformClick()
+                   If a.Visible Then a.Abbrechen_BTN.PerformClick()
+               End Sub
+    End Function
+
     ''' <summary>A left click into the middle of an area of the control, as the mouse gives it.</summary>
     Protected Shared Sub Klicken(c As Control, Fläche As Rectangle)
         For Each Ereignis In {"OnMouseDown", "OnMouseUp", "OnMouseClick"}
