@@ -85,11 +85,6 @@ Public Class EinsaetzeTests
         Return Liste.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).Select(Function(r) r.Cells(0).Value.ToString()).ToArray()
     End Function
 
-    ''' <summary>The texts of the notices (Info_Dialog) open now.</summary>
-    Private Shared Function Hinweise() As List(Of String)
-        Return Application.OpenForms.OfType(Of Info_Dialog).Select(Function(i) i.Info_LBL.Text).ToList()
-    End Function
-
     ''' <summary>INC-01: the incident dialog lists every incident; choosing none is refused, a double-click chooses; the server's incident alone is offered.</summary>
     <Fact>
     Public Sub Einsatz_wählen()

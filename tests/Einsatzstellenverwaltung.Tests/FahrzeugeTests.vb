@@ -52,11 +52,6 @@ Public Class FahrzeugeTests
         c.GetType().GetMethod(Ereignis, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {New MouseEventArgs(Knopf, Klicks, Fläche.X + Fläche.Width \ 2, Fläche.Y + Fläche.Height \ 2, 0)})
     End Sub
 
-    ''' <summary>The messages of the program's info windows now open.</summary>
-    Private Shared Function Infos() As List(Of String)
-        Return Application.OpenForms.OfType(Of Info_Dialog).Select(Function(i) i.Info_LBL.Text).ToList()
-    End Function
-
     Private Shared Function Zeile(ü As Fahrzeugübersicht, Funkruf As String) As ListViewItem
         Return ü.LV_Fahrzeugliste.Items.Cast(Of ListViewItem).Single(Function(i) i.Text = Funkruf)
     End Function
@@ -108,7 +103,7 @@ Public Class FahrzeugeTests
         Assert.Equal("", ü.Organisationlist_CB.Text)
         ü.Kennzeichen_txt.Text = "XX"
         Taste(ü.Kennzeichen_txt, Keys.Enter)
-        Assert.Contains("Kein passendes Fahrzeug gefunden", Infos())
+        Assert.Contains("Kein passendes Fahrzeug gefunden", Hinweise())
         Assert.Equal(3, ü.LV_Fahrzeugliste.Items.Count)
         Assert.Empty(Ausnahmen)
     End Sub
@@ -198,7 +193,7 @@ Public Class FahrzeugeTests
         Zeile(ü, "Florian 46-1").Selected = True
         Zeile(ü, "Florian 62-1").Selected = True
         Taste(ü.StandortändernTSTB, Keys.Enter)
-        Assert.Contains("Standort eintragen", Infos())
+        Assert.Contains("Standort eintragen", Hinweise())
         ü.StandortändernTSTB.Text = "Marktplatz"
         Taste(ü.StandortändernTSTB, Keys.Enter)
         Assert.Equal(2L, Wert("SELECT COUNT(*) FROM [1_Fahrzeuge] WHERE Standort = 'Marktplatz'"))
@@ -304,7 +299,7 @@ Public Class FahrzeugeTests
         Dim RTW = Zeile(ü, "Rotkreuz 83-1")
         RTW.Selected = True
         ü.LagemeldungendungAufnehmenToolStripMenuItem.PerformClick()
-        Assert.Contains("Fahrzeug nicht eingeteilt oder Einsatz abgeschlossen", Infos())
+        Assert.Contains("Fahrzeug nicht eingeteilt oder Einsatz abgeschlossen", Hinweise())
         Wert("UPDATE [1_Einsatz] SET Fahrzeuge = 'Rotkreuz 83-1' WHERE ENR = 0")
         For Each Eintrag In {ü.FunksprücheMarkierenToolStripMenuItem, ü.RückmeldungToolStripMenuItem, ü.LagemeldungendungAufnehmenToolStripMenuItem, ü.WeckerToolStripMenuItem}
             Eintrag.PerformClick()
@@ -342,20 +337,20 @@ Public Class FahrzeugeTests
         ü.NeuToolStripMenuItem.PerformClick()
         Assert.Equal({"Zug 1", "Zug 2"}, ü.Alarmadressen_LV.Items.Cast(Of ListViewItem).Select(Function(i) i.Text))
         ü.Fahrzeug_variabel_BTN.PerformClick()
-        Assert.Contains("Eingaben überprüfen", Infos())
+        Assert.Contains("Eingaben überprüfen", Hinweise())
         Assert.Equal(Color.Red, ü.typ_CB.BackColor)
         Ausfüllen()
         Assert.Equal(Color.Gold, ü.typ_CB.BackColor)
         ü.Trägerfahrzeug_CB.Checked = True
         ü.Alarmadressen_LV.Items(1).Checked = True
         Taste(ü.Kennzeichen_txt, Keys.Enter)
-        Assert.Contains("Fahrzeug erfolgreich angelegt", Infos())
+        Assert.Contains("Fahrzeug erfolgreich angelegt", Hinweise())
         Assert.Equal("$2", Wert("SELECT Alarmadresse FROM Funkruf WHERE Funkruf = 'Heros 52-1'"))
         Assert.Equal({"GKW", "2", "Wache", "-1"}, {Wert("SELECT Typ FROM [1_Fahrzeuge] WHERE Funkruf = 'Heros 52-1'"), Wert("SELECT Status FROM [1_Fahrzeuge] WHERE Funkruf = 'Heros 52-1'"), Wert("SELECT Standort FROM [1_Fahrzeuge] WHERE Funkruf = 'Heros 52-1'"), Wert("SELECT Trägerfahrzeug FROM [1_Fahrzeuge] WHERE Funkruf = 'Heros 52-1'").ToString()})
         Assert.Equal(4, ü.LV_Fahrzeugliste.Items.Count)
         Ausfüllen()
         ü.Fahrzeug_variabel_BTN.PerformClick()
-        Assert.Contains("Funkrufname bereits vorhanden", Infos())
+        Assert.Contains("Funkrufname bereits vorhanden", Hinweise())
         ü.Fahrzeugabbruch_BTN.PerformClick()
         Zeile(ü, "Heros 52-1").Selected = True
         ü.ÄndernToolStripMenuItem.PerformClick()
@@ -398,7 +393,7 @@ Public Class FahrzeugeTests
             Hauptfenster.angemeldet_sub()
             ü.AlleEintägeLöschenToolStripMenuItem.PerformClick()
             Assert.Equal(0L, Wert("SELECT COUNT(*) FROM Funkruf") + Wert("SELECT COUNT(*) FROM [1_Fahrzeuge]"))
-            Assert.Contains("Keine Fahrzeuge vorhanden", Infos())
+            Assert.Contains("Keine Fahrzeuge vorhanden", Hinweise())
         Finally
             Hauptfenster.angemeldet = False
             Hauptfenster.Konfigurator = False
@@ -426,14 +421,14 @@ Public Class FahrzeugeTests
                                  b.hinzufügen_BTN.PerformClick()
                              End Sub
         b.hinzufügen_BTN.PerformClick()
-        Assert.Contains("Eingaben überprüfen", Infos())
+        Assert.Contains("Eingaben überprüfen", Hinweise())
         Zeile_eingeben("Florian 46-1", "HLF 20", False)
-        Assert.Contains("Fahrzeug in Datenbank bereits vorhanden", Infos())
+        Assert.Contains("Fahrzeug in Datenbank bereits vorhanden", Hinweise())
         Zeile_eingeben("Florian 23-1", "TLF", False)
         Zeile_eingeben("Florian 24-1", "MTW", True)
         Assert.Equal("2", b.Fahrzeuge_Zahl_LBL.Text)
         b.BTN_Übernehmen.PerformClick()
-        Assert.Contains("2 Fahrzeuge erfolgreich gespeichert", Infos())
+        Assert.Contains("2 Fahrzeuge erfolgreich gespeichert", Hinweise())
         Assert.Equal(4L, Wert("SELECT COUNT(*) FROM Funkruf"))
         Assert.Equal("Wache", Wert("SELECT Standort FROM [1_Fahrzeuge] WHERE Funkruf = 'Florian 24-1'"))
         Assert.Equal(5, ü.LV_Fahrzeugliste.Items.Count)
@@ -475,7 +470,7 @@ Public Class FahrzeugeTests
         Ansicht("Typ", "")
         Assert.Equal({"HLF 20", "RTW", "WLF"}, k.Bezeichnung1_CB.Items.Cast(Of String))
         k.übernehmen_normal_BTN.PerformClick()
-        Assert.Contains("Eingaben überprüfen", Infos())
+        Assert.Contains("Eingaben überprüfen", Hinweise())
         k.Bezeichnung1_CB.Text = "HLF"
         k.Filter_als_Favorit_CB.Checked = True
         k.übernehmen_normal_BTN.PerformClick()
@@ -562,7 +557,7 @@ Public Class FahrzeugeTests
             k.Favoriten_CB.Checked = True
             k.Favoriten_DGV.Rows(0).Selected = True
             k.umbennen_BTN.PerformClick()
-            Assert.Contains("Es können nur dynamische Seiten umbenannt werden", Infos())
+            Assert.Contains("Es können nur dynamische Seiten umbenannt werden", Hinweise())
             k.Löschen_BTN.PerformClick()
             Assert.Equal(0L, Wert("SELECT COUNT(*) FROM KachelnFavoriten"))
             Assert.Equal(0, k.Favoriten_DGV.Rows.Count)
@@ -593,7 +588,7 @@ Public Class FahrzeugeTests
                       End Sub
             k.BTN_Neu.Checked = True
             k.neue_dynamische_Seite_BTN.PerformClick()
-            Assert.Contains("Abbruch gedrückt", Infos())
+            Assert.Contains("Abbruch gedrückt", Hinweise())
             Name = "Lage Nord"
             k.neue_dynamische_Seite_BTN.PerformClick()
             Assert.Equal("10", Wert("SELECT Daten FROM KachelnFavoriten WHERE Typ = 'P' AND Bezeichnung = 'Lage Nord'"))
@@ -668,7 +663,7 @@ Public Class FahrzeugeTests
             Neu("AB-Atemschutz")
             Neu("Anhänger Boot")
             Neu("Anhänger Boot")
-            Assert.Contains("Abrollbehälter bereits Vorhanden", Infos())
+            Assert.Contains("Abrollbehälter bereits Vorhanden", Hinweise())
             Neu("Anhänger Licht")
             Assert.Equal({3L, 3L}, {Wert("SELECT COUNT(*) FROM AB"), Wert("SELECT COUNT(*) FROM [1_AB]")})
             Dim Zeile_AB = Function(Name As String) a.Abrollbehälter_DGV.Rows.Cast(Of DataGridViewRow).Single(Function(r) r.Cells(0).Value.ToString() = Name)
@@ -728,7 +723,7 @@ Public Class FahrzeugeTests
             Programm.Forms.AB.Show()
             Antwort = Anmeldung("falsch")
             Programm.Forms.AB.AlleLöschenToolStripMenuItem.PerformClick()
-            Assert.Contains("Das Löschen aller  Abrollbehälter / Anhänge ist nicht möglich !", Infos())
+            Assert.Contains("Das Löschen aller  Abrollbehälter / Anhänge ist nicht möglich !", Hinweise())
             Assert.Equal(1L, Wert("SELECT COUNT(*) FROM [1_AB]"))
             Antwort = Anmeldung("Konfigurator")
             Programm.Forms.AB.AlleLöschenToolStripMenuItem.PerformClick()
@@ -790,7 +785,7 @@ Public Class FahrzeugeTests
         Assert.Equal({"Florian 46-1"}, a.Funkruftxt.Items.Cast(Of Object).Select(Function(o) o.ToString()))
         Assert.Equal({"Meier", "Schulz"}, a.Name_TF_CB.Items.Cast(Of String))
         a.speichern_BTN.PerformClick()
-        Assert.Contains("Bitte Eingaben überprüfen!", Infos())
+        Assert.Contains("Bitte Eingaben überprüfen!", Hinweise())
         Assert.Equal(Color.Red, a.Teamname_TXT.BackColor)
         Trupp_anlegen(a, "Team Nord", "Angriffstrupp")
         Assert.Equal({"Bereitstellung", "290", "0"}, {Wert("SELECT Richtung FROM [1_Atemschutz]"), Wert("SELECT niedrigsterWert FROM [1_Atemschutz]"), Wert("SELECT Einsatz FROM [1_Atemschutz]").ToString()})
@@ -828,7 +823,7 @@ Public Class FahrzeugeTests
         Trupp_anlegen(a, "Team Süd", "Sicherungstrupp")
         a.Atemschutz_notfall_BTN.Enabled = True
         a.Atemschutz_notfall_BTN.PerformClick()
-        Assert.Contains("Erst Atemschutztrupp auswählen!", Infos())
+        Assert.Contains("Erst Atemschutztrupp auswählen!", Hinweise())
         Trupp_öffnen(a, "Team Nord")
         a.Atemschutz_notfall_BTN.PerformClick()
         Assert.NotEqual(0L, Wert("SELECT Atemschutznotfall FROM [1_Atemschutz] WHERE Teamname = 'Team Nord'"))
@@ -959,7 +954,7 @@ Public Class FahrzeugeTests
         h.Neu_BTN.PerformClick()
         Assert.Equal({"Müller", "Schmidt"}, h.Einsatzhelfer_CB.Items.Cast(Of String))
         h.speichern_BTN.PerformClick()
-        Assert.Contains("Eingaben überprüfen", Infos())
+        Assert.Contains("Eingaben überprüfen", Hinweise())
         Assert.Equal(Color.Red, h.Kanal_TXt.BackColor)
         Hundeteam_anlegen(h, "Staffel Nord", "Bereitstellung")
         Assert.Equal({"Müller", "Rex", "0", "DMO 1"}, {Wert("SELECT Hundeführer FROM [1_Hunde]"), Wert("SELECT Hund FROM [1_Hunde]"), Wert("SELECT ENR FROM [1_Hunde]"), Wert("SELECT Kanal FROM [1_Hunde]")})
@@ -972,7 +967,7 @@ Public Class FahrzeugeTests
         h.Einsatzstatus_CB.SelectedItem = "Suche läuft"
         Assert.True(h.Läuft_MB.MaskCompleted)
         h.Pause_übernehmen_BTN.PerformClick()
-        Assert.Contains("Pausenzeit überprüfen", Infos())
+        Assert.Contains("Pausenzeit überprüfen", Hinweise())
         h.Pause_TXT.Text = "15"
         h.Pause_übernehmen_BTN.PerformClick()
         h.Pause_TXT.Text = "10"
@@ -1124,7 +1119,7 @@ Public Class FahrzeugeTests
         Assert.Equal({"Florian 46-1"}, t.Funkruf_CB.Items.Cast(Of Object).Select(Function(o) o.ToString()))
         Assert.Equal({"Wasserwacht 1"}, t.Sicherrungsboot_CB.Items.Cast(Of Object).Select(Function(o) o.ToString()))
         t.speichern_BTN.PerformClick()
-        Assert.Contains("Eingaben überprüfen", Infos())
+        Assert.Contains("Eingaben überprüfen", Hinweise())
         Assert.Equal(Color.Red, t.Teamname_TXT.BackColor)
         Tauchtrupp_anlegen(t, "Tauchtrupp Nord", "Bereitstellung")
         Assert.Equal({"Tauchtrupp Nord", "Wasserwacht 1", "Taucher Anna", "0"}, {Wert("SELECT Truppname FROM [1_Taucher]"), Wert("SELECT Boot FROM [1_Taucher]"), Wert("SELECT ET1Name FROM [1_Taucher]"), Wert("SELECT ENR FROM [1_Taucher]")})

@@ -30,11 +30,6 @@ Public Class HauptfensterTests
         Variable.Einsatz_aktuell = "1"
     End Sub
 
-    ''' <summary>The texts of the toasts (Info_Dialog) now open.</summary>
-    Private Shared Function Hinweise() As List(Of String)
-        Return Application.OpenForms.OfType(Of Info_Dialog).Select(Function(i) i.Info_LBL.Text).ToList()
-    End Function
-
     ''' <summary>Dark pixels of a cell as the grid draws it: none when its text is not drawn.</summary>
     Private Shared Function Tinte(Tabelle As DataGridView, Spalte As Integer, Zeile As Integer) As Integer
         Dim r As Rectangle = Tabelle.GetCellDisplayRectangle(Spalte, Zeile, False)

@@ -844,20 +844,6 @@ Public Class KonfigurationTests
         Return Dienst
     End Function
 
-    ''' <summary>
-    ''' What the start leaves behind (Funkruf.5.vb:24-86): the settings file, the database at
-    ''' Pfadeb and Pfad, connected and brought up to date.
-    ''' </summary>
-    Private Shared Sub Vorbereiten()
-        ' A window shown modally by an earlier test is closed but not disposed: a new one each time.
-        Programm.Forms.Konfiguration = Nothing
-        XML_Verarbeitung.XML_prüfen(Nothing)
-        XML_Verarbeitung.XML_Speichern("Pfadeb", Datenbankdatei)
-        XML_Verarbeitung.XML_Speichern("Pfad", Datenbankdatei)
-        Verbinden()
-        Call New Datenbank().DB_Update()
-    End Sub
-
     ''' <summary>What an earlier save leaves and the next one checks for: the role passwords and the MANV stages.</summary>
     Private Shared Sub Eingerichtet()
         For Each Eintrag In {"KonfigurationPW=Konfigurator", "EinsatzleitungPW=Einsatzleitung", "Manv1=1", "Manv2=10", "Manv3=25", "Manv4=50"}

@@ -67,7 +67,7 @@ Public Class SchnittstellenTests
             If Weg(2) <> "" Then K.Alarmweg_OrganisationsID_TXT.Text = Weg(2)
             K.Alarmweg_speichern_BTN.PerformClick()
         Next
-        Assert.Equal({"Alarmweg eingefügt", "Alarmweg eingefügt", "Alarmweg bereits vorhanden"}, Hinweise())
+        Assert.Equal({"Alarmweg eingefügt", "Alarmweg eingefügt", "Alarmweg bereits vorhanden"}, Hinweise_schließen())
         Assert.Equal("GroupAlarm|Kreis|12,Divera24/7|Wache|0", Wert("SELECT group_concat(Anbieter || '|' || Bezeichnung || '|' || LizenzID) FROM Alarmweg"))
 
         K.Alarmweg_abbruch_BTN.PerformClick()
@@ -121,7 +121,7 @@ Public Class SchnittstellenTests
             A.Alarmadressen_speichern_BTN.PerformClick()
         Next
         Assert.Equal("Kürzel der Gruppe eintragen.", A.Alarmadresse_Ausloesen_LBL.Text)
-        Assert.Equal({"Alarmadresse eingefügt", "Bezeichnung eintragen", "Alarmadresse eingefügt"}, Hinweise())
+        Assert.Equal({"Alarmadresse eingefügt", "Bezeichnung eintragen", "Alarmadresse eingefügt"}, Hinweise_schließen())
         Zeile_wählen(A.Alarmadresse_DGV, 1)
         Assert.Equal("Landkreis", A.Alarmadresse_Alarmweg_CB.Text)
         A.Alarmadressen_TSM_AENDERN.PerformClick()
@@ -164,7 +164,7 @@ Public Class SchnittstellenTests
         K.Alarmadressen_speichern_BTN.PerformClick()
         Zeile_wählen(K.Alarmadresse_DGV, 1)
         K.Alarmadressen_TSM_LOESCHEN.PerformClick()
-        Assert.Equal({"Alarmadresse eingefügt", "Alarmadresse bereits vorhanden", "Alarmadresse eingefügt", "Alarmadresse geändert", "Alarmadresse gelöscht"}, Hinweise())
+        Assert.Equal({"Alarmadresse eingefügt", "Alarmadresse bereits vorhanden", "Alarmadresse eingefügt", "Alarmadresse geändert", "Alarmadresse gelöscht"}, Hinweise_schließen())
         Assert.Equal("1|Zug 1 Nord|7|-1", Wert("SELECT group_concat(Alarmweg || '|' || Bezeichnung || '|' || Alarmlabel || '|' || ExterneAlarmierung) FROM Alarmadresse"))
         Assert.Equal("$1", Wert("SELECT Alarmadresse FROM Funkruf"))
         Assert.Equal("", Wert("SELECT Alarmadresse FROM San_UHS_EVT"))
@@ -273,7 +273,7 @@ Public Class SchnittstellenTests
         Dim E As Einsatzbearbeitung = Application.OpenForms.OfType(Of Einsatzbearbeitung).Single()
         Assert.Equal({"1", "Hauptstraße 1", "Musterstadt", "Brand Wohnhaus"}, {E.Einsatznummer_TXT.Text, E.Straße_TXT.Text, E.Einsatzort_txt.Text, E.Alarmmeldung_lbl.Text})
         E.BTNübernehmen.PerformClick()
-        Assert.Equal({"Bitte Eingaben überprüfen"}, Hinweise())
+        Assert.Equal({"Bitte Eingaben überprüfen"}, Hinweise_schließen())
         E.Prio_CB.Text = "hoch"
         E.Alarmstichwort_CB.Text = "B3"
         E.BTNübernehmen.PerformClick()
@@ -298,7 +298,7 @@ Public Class SchnittstellenTests
         Assert.True(New DiveraSchnittstelle().CreateDiveraAlarm("B2", "1", "B2", "Hauptstraße 1, Musterstadt", True, "Florian 1", "52,52", "13,405",
             New Alarmierungen.DiveraAlarmierung(Standins.Schlüssel, "Wache", New List(Of String) From {"1001"}, New List(Of String) From {"Florian 1"}, Einheit, "1", "1", "")))
         Assert.Equal(2L, Wert("SELECT COUNT(*) FROM Alarmierungen WHERE Offen"))
-        Hinweise()
+        Hinweise_schließen()
         Dim E As New Einsatzbearbeitung(1)
         E.Show()
         E.Koordinaten_ermitteln_CB.Checked = False
@@ -310,7 +310,7 @@ Public Class SchnittstellenTests
         E.Ende_MB.Text = Date.Now.ToString("dd.MM.yyyy HH:mm")
         E.BTNübernehmen.PerformClick()
         Assert.Equal(0L, Wert("SELECT COUNT(*) FROM Alarmierungen WHERE Offen"))
-        Assert.Contains("Schnittstellen-Alarmierungen abgeschlossen", Hinweise())
+        Assert.Contains("Schnittstellen-Alarmierungen abgeschlossen", Hinweise_schließen())
         Using w As New Net.WebClient With {.Encoding = Text.Encoding.UTF8}
             w.Headers("API-TOKEN") = Standins.Schlüssel
             Assert.Contains("""totalAlarms"":0", w.DownloadString(Dienst.Adresse & "/api/v1/alarms?organization=12"))
@@ -342,7 +342,7 @@ Public Class SchnittstellenTests
             H.Demo = True
             H.NachUpdateSiucToolStripMenuItem.PerformClick()
             Assert.Equal(File.ReadAllBytes(Angebot), File.ReadAllBytes(Updater))
-            Assert.Contains("Download erfolgreich", Hinweise())
+            Assert.Contains("Download erfolgreich", Hinweise_schließen())
             Assert.Equal({"DLL nicht gefunden, möchten Sie diese herunterladen?", "Keine neuere Version gefunden"}, Meldungen.Select(Function(m) m.Split("("c)(0).TrimEnd()))
         Finally
             If Not File.Exists(Updater) Then File.Copy(Angebot, Updater)
@@ -444,16 +444,6 @@ Public Class SchnittstellenTests
         End Using
     End Sub
 
-    ''' <summary>What the start leaves behind: the settings file, the database at Pfadeb, connected and brought up to date.</summary>
-    Private Shared Sub Vorbereiten()
-        Programm.Forms.Konfiguration = Nothing
-        XML_Verarbeitung.XML_prüfen(Nothing)
-        XML_Verarbeitung.XML_Speichern("Pfadeb", Datenbankdatei)
-        XML_Verarbeitung.XML_Speichern("Pfad", Datenbankdatei)
-        Verbinden()
-        Call New Datenbank().DB_Update()
-    End Sub
-
     ''' <summary>The configuration window as Verwaltung›"Konfigurationmenü öffnen" opens it, in the demo.</summary>
     Private Shared Function Konfiguration_öffnen() As Konfiguration
         Seriennummer.Prog_Sperren("")
@@ -463,7 +453,7 @@ Public Class SchnittstellenTests
     End Function
 
     ''' <summary>The texts of the info toasts shown so far, oldest first; they are closed.</summary>
-    Private Shared Function Hinweise() As String()
+    Private Shared Function Hinweise_schließen() As String()
         Dim Offen = Application.OpenForms.OfType(Of Info_Dialog).ToList()
         Dim Texte As String() = Offen.Select(Function(d) d.Info_LBL.Text).ToArray()
         For Each d In Offen

@@ -152,6 +152,25 @@ Public MustInherit Class Umgebung
                End Sub
     End Function
 
+    ''' <summary>The texts of the notices (Info_Dialog) open now.</summary>
+    Protected Shared Function Hinweise() As List(Of String)
+        Return Application.OpenForms.OfType(Of Info_Dialog).Select(Function(i) i.Info_LBL.Text).ToList()
+    End Function
+
+    ''' <summary>
+    ''' What the start leaves behind (Funkruf.5.vb:24-86): the settings file, the database at
+    ''' Pfadeb and Pfad, connected and brought up to date.
+    ''' </summary>
+    Protected Shared Sub Vorbereiten()
+        ' A window shown modally by an earlier test is closed but not disposed: a new one each time.
+        Programm.Forms.Konfiguration = Nothing
+        XML_Verarbeitung.XML_prüfen(Nothing)
+        XML_Verarbeitung.XML_Speichern("Pfadeb", Datenbankdatei)
+        XML_Verarbeitung.XML_Speichern("Pfad", Datenbankdatei)
+        Verbinden()
+        Call New Datenbank().DB_Update()
+    End Sub
+
     ''' <summary>A left click into the middle of an area of the control, as the mouse gives it.</summary>
     Protected Shared Sub Klicken(c As Control, Fläche As Rectangle)
         For Each Ereignis In {"OnMouseDown", "OnMouseUp", "OnMouseClick"}
