@@ -68,11 +68,6 @@ Public Class EinsaetzeTests
         Return Steuerelement
     End Function
 
-    ''' <summary>Raises an event of a control as Windows Forms does (its protected On… method).</summary>
-    Private Shared Sub Auslösen(c As Object, Methode As String, e As EventArgs)
-        c.GetType().GetMethod(Methode, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance, Nothing, {e.GetType()}, Nothing).Invoke(c, {e})
-    End Sub
-
     ''' <summary>Drops text (the drag payload) onto a row of a grid, or below its rows (Zeile -1).</summary>
     Private Shared Sub Ablegen(Liste As DataGridView, Zeile As Integer, Text As String)
         Dim Punkt As Point = Liste.PointToScreen(New Point(5, Liste.Height - 5))
@@ -98,7 +93,7 @@ Public Class EinsaetzeTests
         Assert.Contains("Einsatz wählen", Hinweise())
         Dim Zeile As ListViewItem = Dialog.Einsatzliste_LV.Items.Cast(Of ListViewItem).Single(Function(i) i.Text = "Bahnhofstraße 5")
         Zeile.Selected = True
-        Dialog.Einsatzliste_LV.GetType().GetMethod("OnMouseDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Dialog.Einsatzliste_LV, {New MouseEventArgs(MouseButtons.Left, 2, 5, 5, 0)})
+        Auslösen(Dialog.Einsatzliste_LV, "OnMouseDoubleClick", New MouseEventArgs(MouseButtons.Left, 2, 5, 5, 0))
         Assert.Equal("2", Dialog.Result())
         Dim Server As New Einsatz("2", False)
         Server.Show()
@@ -143,7 +138,7 @@ Public Class EinsaetzeTests
         Application.DoEvents()
         Assert.True(Dialog.Löschen.Visible)
         For Each Reihe In {({"Hauptstraße 1", "Bahnhofstraße 5"}), ({"Bahnhofstraße 5", "Hauptstraße 1"})}
-            Dialog.Einsatzliste.GetType().GetMethod("OnColumnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Dialog.Einsatzliste, {New ColumnClickEventArgs(0)})
+            Auslösen(Dialog.Einsatzliste, "OnColumnClick", New ColumnClickEventArgs(0))
             Assert.Equal(Reihe, Dialog.Einsatzliste.Items.Cast(Of ListViewItem).Select(Function(i) i.Text))
         Next
         Dialog.Einsatzliste.Items.Cast(Of ListViewItem).Single(Function(i) i.SubItems(3).Text = "2").Selected = True
@@ -350,18 +345,6 @@ Public Class EinsaetzeTests
         Assert.DoesNotContain(vbFormFeed, Text.TrimEnd(vbFormFeed))
     End Sub
 
-    ''' <summary>The symbol folder (zeichen) as the program's symbol download installs it, with two symbols; its path.</summary>
-    Private Shared Function Zeichen_anlegen() As String
-        Dim Zeichen As String = Path.Combine(Application.StartupPath, "zeichen")
-        For Each Datei In {"einheiten/allgemein/B_Gefahr Schaden/Brand.png", "einheiten/Feuerwehr/LF.png"}
-            Directory.CreateDirectory(Path.GetDirectoryName(Path.Combine(Zeichen, Datei)))
-            Using b As New Bitmap(16, 16)
-                b.Save(Path.Combine(Zeichen, Datei), Imaging.ImageFormat.Png)
-            End Using
-        Next
-        Return Zeichen
-    End Function
-
     ''' <summary>The open window of a type (the last one opened).</summary>
     Private Shared Function Fenster(Of T As Form)() As T
         Return Application.OpenForms.OfType(Of T).LastOrDefault()
@@ -425,8 +408,7 @@ Public Class EinsaetzeTests
     ''' </summary>
     <Fact>
     Public Sub Einsatzbearbeitung_Patient_Einheiten_Schaden_Wecker()
-        Dim Zeichen As String = Zeichen_anlegen()
-        Try
+        Using Zeichen_anlegen("allgemein/B_Gefahr Schaden/Brand.png", "Feuerwehr/LF.png")
             Untereinsatz(2, "offen", "", "Am Markt 2")
             Wert("UPDATE [1_Fahrzeuge] SET Bereitschaft = 'Zug 1' WHERE Funkruf LIKE 'Florian%'")
             Wert("INSERT INTO [1_Patientendokumentation] (PatID, Nachname, Vorname, Geschlecht, Sichtung, Ende) VALUES (17, 'Meier', 'Anna', 'weiblich', '', '')")
@@ -466,9 +448,7 @@ Public Class EinsaetzeTests
             E.BTNübernehmen.PerformClick()
             Assert.Equal(Bleibt, Wert("SELECT Fahrzeuge FROM [1_Einsatz] WHERE ENR = 2"))
             Assert.Equal(Wert("SELECT ID FROM [1_Patientendokumentation]").ToString(), Wert("SELECT Patienten FROM [1_Einsatz] WHERE ENR = 2"))
-        Finally
-            Directory.Delete(Zeichen, True)
-        End Try
+        End Using
     End Sub
 
     ''' <summary>
@@ -1054,8 +1034,7 @@ Public Class EinsaetzeTests
     ''' <summary>INC-54: the map opens the damage account of an incident: its damages with their symbols, its task and its vehicles.</summary>
     <Fact>
     Public Sub Schadenskonto_aus_der_Karte()
-        Dim Zeichen As String = Zeichen_anlegen()
-        Try
+        Using Zeichen_anlegen("allgemein/B_Gefahr Schaden/Brand.png", "Feuerwehr/LF.png")
             Untereinsatz(2, "läuft", "Florian 1/44-1", "Am Markt 2")
             Wert("INSERT INTO [1_Schäden] (Schadenskonto, Schaden, Bemerkung, erstellt_von) VALUES ('2', 'Brand', 'Dachstuhl', 'MM')")
             Dim K As New karte
@@ -1065,9 +1044,7 @@ Public Class EinsaetzeTests
             Assert.Equal("Brand", S.Aufgabe_TXT.Text)
             Assert.Contains("Florian 1/44-1", S.Einheiten_LV.Items(0).Text)
             K.Dispose()
-        Finally
-            Directory.Delete(Zeichen, True)
-        End Try
+        End Using
     End Sub
 
     ''' <summary>

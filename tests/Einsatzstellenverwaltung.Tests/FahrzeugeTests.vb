@@ -44,12 +44,12 @@ Public Class FahrzeugeTests
 
     ''' <summary>Raises a key as the keyboard gives it to the control.</summary>
     Private Shared Sub Taste(c As Object, k As Keys)
-        c.GetType().GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {New KeyEventArgs(k)})
+        Auslösen(c, "OnKeyDown", New KeyEventArgs(k))
     End Sub
 
     ''' <summary>A mouse button released over the middle of an area of the control.</summary>
     Private Shared Sub Maus(c As Control, Knopf As MouseButtons, Fläche As Rectangle, Optional Ereignis As String = "OnMouseUp", Optional Klicks As Integer = 1)
-        c.GetType().GetMethod(Ereignis, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {New MouseEventArgs(Knopf, Klicks, Fläche.X + Fläche.Width \ 2, Fläche.Y + Fläche.Height \ 2, 0)})
+        Auslösen(c, Ereignis, New MouseEventArgs(Knopf, Klicks, Fläche.X + Fläche.Width \ 2, Fläche.Y + Fläche.Height \ 2, 0))
     End Sub
 
     Private Shared Function Zeile(ü As Fahrzeugübersicht, Funkruf As String) As ListViewItem

@@ -341,7 +341,7 @@ Public Class HauptfensterTests
         a = Programm.Forms.About
         Assert.Equal("31.12.2099", a.Vereinsmitgliedschaft_gültig_lbl.Text)
         Assert.Equal(Color.Green, a.Vereinsmitgliedschaft_gültig_lbl.ForeColor)
-        a.GetType().GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(a.LabelVersion, {EventArgs.Empty})
+        Auslösen(a.LabelVersion, "OnClick", EventArgs.Empty)
         Dim c As Changelog = Application.OpenForms.OfType(Of Changelog).Single()
         Assert.NotEqual("", c.Changelog_txt.Text)
         c.Close()
@@ -360,7 +360,7 @@ Public Class HauptfensterTests
         Einsatz_offen()
         Wert("INSERT INTO [1_Fahrzeuge] (Funkruf, Besatzung) VALUES ('Florian Musterstadt 1/10-1', '1 / 2 / 6'), ('Florian Musterstadt 1/44-1', '0 / 1 / 5')")
         Dim h As Funkruf = Hauptfenster
-        Dim Rechtsklick = Sub() h.GeStärke_LBL.GetType().GetMethod("OnMouseUp", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(h.GeStärke_LBL, {New MouseEventArgs(MouseButtons.Right, 1, 5, 5, 0)})
+        Dim Rechtsklick = Sub() Auslösen(h.GeStärke_LBL, "OnMouseUp", New MouseEventArgs(MouseButtons.Right, 1, 5, 5, 0))
         Rechtsklick()
         Assert.Null(h.GeStärke_LBL.ContextMenuStrip)
         Anmelden_als("Einsatzleitung")
@@ -566,7 +566,7 @@ Public Class HauptfensterTests
         Dim Mitte As Point = h.Hauptform.PointToScreen(Center(h.Hauptform.GetTabRect(IndexNach)))
         Cursor.Position = Mitte
         Dim Ziehen As New DragEventArgs(New DataObject(Von), 0, Mitte.X, Mitte.Y, DragDropEffects.All, DragDropEffects.None)
-        h.Hauptform.GetType().GetMethod("OnDragOver", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(h.Hauptform, {Ziehen})
+        Auslösen(h.Hauptform, "OnDragOver", Ziehen)
         Assert.Equal(DragDropEffects.Move, Ziehen.Effect)
         Assert.Equal(IndexNach, h.Hauptform.TabPages.IndexOf(Von))
         Assert.Equal(IndexVon, h.Hauptform.TabPages.IndexOf(Nach))

@@ -78,9 +78,7 @@ Public Class KarteTests
 
     ''' <summary>A click of this button on the control at x/y, as the mouse gives it (down, up, click).</summary>
     Private Shared Sub Maus(c As Control, Knopf As MouseButtons, x As Integer, y As Integer)
-        For Each Ereignis In {"OnMouseDown", "OnMouseUp", "OnMouseClick"}
-            c.GetType().GetMethod(Ereignis, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {New MouseEventArgs(Knopf, 1, x, y, 0)})
-        Next
+        Klicken(c, New Rectangle(x, y, 0, 0), Knopf)
     End Sub
 
     ''' <summary>
@@ -178,34 +176,6 @@ Public Class KarteTests
         Assert.Equal(New PointLatLng(50.1, 8.6), Ebene(k, "overlayMarker").Markers.Single().Position)
         Assert.Empty(Ausnahmen)
     End Sub
-
-    ''' <summary>
-    ''' A symbol library as Zeichen.zip installs it below the program (CFG-23): one image per
-    ''' folder, named as the vehicle type it shows. Removed again after the test.
-    ''' </summary>
-    Private Shared Function Zeichen_anlegen(ParamArray Dateien As String()) As IDisposable
-        Dim Ordner As String = Path.Combine(Application.StartupPath, "zeichen")
-        If Directory.Exists(Ordner) Then Directory.Delete(Ordner, True)
-        For Each Datei In Dateien
-            Dim Voll As String = Path.Combine(Ordner, "einheiten", Datei)
-            Directory.CreateDirectory(Path.GetDirectoryName(Voll))
-            Using b As New Bitmap(24, 16)
-                b.Save(Voll, Imaging.ImageFormat.Png)
-            End Using
-        Next
-        Return New Aufräumen(Sub() Directory.Delete(Ordner, True))
-    End Function
-
-    Private Class Aufräumen
-        Implements IDisposable
-        Private ReadOnly Tun As Action
-        Public Sub New(Tun As Action)
-            Me.Tun = Tun
-        End Sub
-        Public Sub Dispose() Implements IDisposable.Dispose
-            Tun()
-        End Sub
-    End Class
 
     ''' <summary>
     ''' MAP-08: a symbol picked from the tree (a folder of the library, and the incident's own
@@ -481,11 +451,6 @@ Public Class KarteTests
         Dim Linie As GMapRoute = Ebene(k, "overlayLinie").Routes.Single()
         Assert.Equal({50.1234, 50.125, 50.1261}, Linie.Points.Select(Function(p) p.Lat))
         Assert.Equal({"GPSTRACKER"}, k.LV_Linie.Items.Cast(Of ListViewItem).Select(Function(i) i.Text))
-    End Sub
-
-    ''' <summary>Calls a protected handler of a control, as its event would (e.g. OnMouseDoubleClick).</summary>
-    Private Shared Sub Auslösen(c As Control, Ereignis As String, e As EventArgs)
-        c.GetType().GetMethod(Ereignis, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {e})
     End Sub
 
     ''' <summary>MAP-17: the list of drawn items: a double click flies to one, deleting another removes its row and refreshes the map.</summary>

@@ -636,7 +636,7 @@ Public Class KonfigurationTests
                          Dim Zeile As Integer = K.Einsatzliste_DGV.Rows.Cast(Of DataGridViewRow).Single(Function(r) r.Cells(0).Value.ToString = Nummer).Index
                          Klicken(K.Einsatzliste_DGV, K.Einsatzliste_DGV.GetCellDisplayRectangle(1, Zeile, False))
                          K.Einsatzliste_DGV.Rows(Zeile).Selected = True
-                         K.Einsatzliste_DGV.GetType().GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(K.Einsatzliste_DGV, {EventArgs.Empty})
+                         Auslösen(K.Einsatzliste_DGV, "OnClick", EventArgs.Empty)
                      End Sub
         K.offene_Einsätze_RB.Checked = True
         Assert.Equal("1,2", Liste())
@@ -730,7 +730,7 @@ Public Class KonfigurationTests
         Assert.Equal("True", XML_Verarbeitung.XML_lesen("StadtaktCB"))
         Assert.True(Programm.Forms.Funkruf.NurStadtToolStripMenuItem.Enabled And Programm.Forms.Funkruf.örtlich)
         K.TabControlKonfig.SelectedTab = K.Informationen
-        K.Version_LBL.GetType().GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(K.Version_LBL, {EventArgs.Empty})
+        Auslösen(K.Version_LBL, "OnClick", EventArgs.Empty)
         Assert.Single(Application.OpenForms.OfType(Of Changelog))
         Dim Gezeigt As String = Nothing
         Antwort = Sub(f)
@@ -792,7 +792,7 @@ Public Class KonfigurationTests
                 Assert.Equal("bearbeiten", K.Kontaktperson_ändern_BTN.Text)
                 Antwort = Nothing
                 K.TabControlKonfig.SelectedTab = K.Informationen
-                K.Testzugang_LBL.GetType().GetMethod("OnLinkClicked", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(K.Testzugang_LBL, {New LinkLabelLinkClickedEventArgs(K.Testzugang_LBL.Links(0))})
+                Auslösen(K.Testzugang_LBL, "OnLinkClicked", New LinkLabelLinkClickedEventArgs(K.Testzugang_LBL.Links(0)))
                 Assert.Contains(Application.OpenForms.OfType(Of Info_Dialog), Function(d) d.Controls.OfType(Of Label).Any(Function(l) l.Text = "Fehler bei der Aktivierung"))
                 Drücken(K.Datum_Überprüfen_BTN)
                 Assert.Equal("Kein Mitglied", K.Vereinsmitgliedschaft_LBL.Text)
@@ -906,7 +906,7 @@ Public Class KonfigurationTests
     ''' <summary>A key pressed and let go in a control, as the keyboard gives it.</summary>
     Private Shared Sub Taste(c As Control, k As Keys, Optional Ereignisse As String() = Nothing)
         For Each Ereignis In If(Ereignisse, {"OnKeyDown", "OnKeyUp"})
-            c.GetType().GetMethod(Ereignis, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {New KeyEventArgs(k)})
+            Auslösen(c, Ereignis, New KeyEventArgs(k))
         Next
     End Sub
 

@@ -302,7 +302,7 @@ Public Class PersonenTests
 
     ''' <summary>A click on a button, also on one that the window's design hides.</summary>
     Private Shared Sub Verborgen_klicken(Knopf As Button)
-        Knopf.GetType().GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Knopf, {EventArgs.Empty})
+        Auslösen(Knopf, "OnClick", EventArgs.Empty)
     End Sub
 
     ''' <summary>The answer to the program's text prompt (InputBox).</summary>
@@ -377,7 +377,7 @@ Public Class PersonenTests
         Assert.Equal("1 Zug 1 Nord Helfer;2 Zug 2 Helfer", Wert("select group_concat(GruppenID||' '||GruppenName||' '||Gruppenfreigabe, ';') from BarcodeGruppen"))
         H.cmb_gruppierung.SelectedIndex = 0
         H.DGV_Helfer.CurrentCell = H.DGV_Helfer.Rows(1).Cells(2)
-        H.DGV_Helfer.GetType().GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(H.DGV_Helfer, {EventArgs.Empty})
+        Auslösen(H.DGV_Helfer, "OnClick", EventArgs.Empty)
         H.btn_helfer_löschen.PerformClick()
         Assert.Equal("1-2", Wert("select group_concat(Gruppen_ID||'-'||Helfer_ID) from BarcodeHelfer"))
         H.btn_gruppe_löschen.PerformClick()
@@ -745,7 +745,7 @@ Public Class PersonenTests
         B.verbrauch_hinzufügen_BTN.PerformClick()
         B.verbrauch_hinzufügen_BTN.PerformClick()
         Assert.Equal("Kein Verbrauch / keine Anzahl eingegeben", Hinweis())
-        B.GetType().GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(B, {New KeyEventArgs(Keys.Control Or Keys.S)})
+        Auslösen(B, "OnKeyDown", New KeyEventArgs(Keys.Control Or Keys.S))
         Assert.Matches("^1§Stück§Wolldecke§[0-9. :]+§ext$", Wert("select verbrauch from [1_Betroffenendokumentation] where PatID = 1"))
         Assert.Equal("1 Wolldecke Betr. Doku Turnhalle", Wert("select Anzahl||' '||Material||' '||FZ from [1_Verbrauch]"))
         Betroffenen_öffnen(B, 1)

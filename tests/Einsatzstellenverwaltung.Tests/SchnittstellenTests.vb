@@ -241,14 +241,14 @@ Public Class SchnittstellenTests
                           """optionalContent"":{""address"":""" & Alarm(1) & """,""latitude"":" & Alarm(2) & ",""longitude"":" & Alarm(2) & "}}")
         Next
         Dim Timer As Windows.Forms.Timer = Programm.Forms.Funkruf.SchnittstelleAbrufen_Timer
-        Timer.GetType().GetMethod("OnTick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Timer, {EventArgs.Empty})
+        Auslösen(Timer, "OnTick", EventArgs.Empty)
         Assert.True(Threading.SpinWait.SpinUntil(Function() Funkruf.ErsterAbrufErfolgt, 20000))
         Assert.True(Funkruf.CheckOpenAlarmsHandle.AsyncWaitHandle.WaitOne(20000))
         Dim Ü As New Einsatzübersicht
         Dim Fenster As New Form
         Fenster.Controls.Add(Ü)
         Fenster.Show()
-        Ü.Schnittstelle_Timer.GetType().GetMethod("OnTick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Ü.Schnittstelle_Timer, {EventArgs.Empty})
+        Auslösen(Ü.Schnittstelle_Timer, "OnTick", EventArgs.Empty)
         Assert.True(Ü.AlarmAusSchnittstelle_BTN.Visible)
         Assert.Equal(Color.Red, Ü.AlarmAusSchnittstelle_BTN.BackColor)
         Ü.AlarmAusSchnittstelle_BTN.PerformClick()
@@ -382,7 +382,7 @@ Public Class SchnittstellenTests
             K.speichern_BTN.PerformClick()
             Dim Uhr As Windows.Forms.Timer = Sicherungsuhren().Single()
             Assert.True(Uhr.Enabled)
-            Uhr.GetType().GetMethod("OnTick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Uhr, {EventArgs.Empty})
+            Auslösen(Uhr, "OnTick", EventArgs.Empty)
             Dim Sicherung As String = Directory.GetFiles(Path.Combine(Ordner, Date.Now.ToString("dd.MM.yyyy")), "Backup*.backup").Single()
             Assert.Equal(File.ReadAllBytes(Datenbankdatei), File.ReadAllBytes(Sicherung))
             Assert.Contains("Backup erfolgreich." & vbNewLine & vbTab & "Von: " & Datenbankdatei, File.ReadAllText(Protokoll))
@@ -465,6 +465,6 @@ Public Class SchnittstellenTests
     ''' <summary>A grid row clicked by the user.</summary>
     Private Shared Sub Zeile_wählen(g As DataGridView, Zeile As Integer)
         Klicken(g, g.GetCellDisplayRectangle(1, Zeile, False))
-        g.GetType().GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(g, {EventArgs.Empty})
+        Auslösen(g, "OnClick", EventArgs.Empty)
     End Sub
 End Class

@@ -200,7 +200,7 @@ Public Class ServerModusTests
             Assert.Equal(Funkruf.Dispo_Name & " (Leiter)", S.user_LV.Items(0).Text)
             Dim Station As New Station("Station_B (Funker)")
             Assert.Equal("/u " & Funkruf.Dispo_Name & " (Leiter)§Station_B (Funker)§", Station.Zeile())
-            Dim Rechtsklick = Sub() GetType(Control).GetMethod("OnMouseUp", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(S.user_LV, {New MouseEventArgs(MouseButtons.Right, 1, 5, 5, 0)})
+            Dim Rechtsklick = Sub() Auslösen(S.user_LV, "OnMouseUp", New MouseEventArgs(MouseButtons.Right, 1, 5, 5, 0))
             Rechtsklick()
             Assert.Null(S.user_LV.ContextMenuStrip)
             S.user_LV.Items(0).Selected = True

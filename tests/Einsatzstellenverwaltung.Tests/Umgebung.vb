@@ -171,10 +171,44 @@ Public MustInherit Class Umgebung
         Call New Datenbank().DB_Update()
     End Sub
 
-    ''' <summary>A left click into the middle of an area of the control, as the mouse gives it.</summary>
-    Protected Shared Sub Klicken(c As Control, Fläche As Rectangle)
+    ''' <summary>
+    ''' A symbol library as Zeichen.zip installs it below the program (CFG-23): one image per
+    ''' folder, named as the vehicle type it shows. Removed again after the test.
+    ''' </summary>
+    Protected Shared Function Zeichen_anlegen(ParamArray Dateien As String()) As IDisposable
+        Dim Ordner As String = Path.Combine(Application.StartupPath, "zeichen")
+        If Directory.Exists(Ordner) Then Directory.Delete(Ordner, True)
+        For Each Datei In Dateien
+            Dim Voll As String = Path.Combine(Ordner, "einheiten", Datei)
+            Directory.CreateDirectory(Path.GetDirectoryName(Voll))
+            Using b As New Bitmap(24, 16)
+                b.Save(Voll, Imaging.ImageFormat.Png)
+            End Using
+        Next
+        Return New Aufräumen(Sub() Directory.Delete(Ordner, True))
+    End Function
+
+    ''' <summary>What a Using block does at its end.</summary>
+    Protected Class Aufräumen
+        Implements IDisposable
+        Private ReadOnly Tun As Action
+        Public Sub New(Tun As Action)
+            Me.Tun = Tun
+        End Sub
+        Public Sub Dispose() Implements IDisposable.Dispose
+            Tun()
+        End Sub
+    End Class
+
+    ''' <summary>Raises an event of a control as Windows Forms does (its protected On… method, e.g. OnMouseDoubleClick).</summary>
+    Protected Shared Sub Auslösen(c As Object, Methode As String, e As EventArgs)
+        c.GetType().GetMethod(Methode, BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {e.GetType()}, Nothing).Invoke(c, {e})
+    End Sub
+
+    ''' <summary>A click (left unless Knopf says) into the middle of an area of the control, as the mouse gives it.</summary>
+    Protected Shared Sub Klicken(c As Control, Fläche As Rectangle, Optional Knopf As MouseButtons = MouseButtons.Left)
         For Each Ereignis In {"OnMouseDown", "OnMouseUp", "OnMouseClick"}
-            c.GetType().GetMethod(Ereignis, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {New MouseEventArgs(MouseButtons.Left, 1, Fläche.X + Fläche.Width \ 2, Fläche.Y + Fläche.Height \ 2, 0)})
+            Auslösen(c, Ereignis, New MouseEventArgs(Knopf, 1, Fläche.X + Fläche.Width \ 2, Fläche.Y + Fläche.Height \ 2, 0))
         Next
     End Sub
 
