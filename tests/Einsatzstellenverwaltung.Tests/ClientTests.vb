@@ -77,10 +77,7 @@ Public Class ClientTests
     Public Sub Code128_Helferbarcode_wird_wieder_gelesen()
         Assert.Equal({104, 55, 73, 75, 73, 80, 69, 68, 73, 65, 88, 106}, Code128Logic.Symbolwerte("Wikipedia").ToArray())
         Dim Gescannt As String = Scannen(Code128Logic.BarcodeErstellenSave("hel", "0", "17"))
-        Antwort = Sub(f As Form)
-                      f.Controls.OfType(Of TextBox).Single().Text = Gescannt
-                      CType(f.AcceptButton, Button).PerformClick()
-                  End Sub
+        Antwort = Eingeben(Gescannt)
         Assert.Equal("hel.0.17", Code128Logic.BarcodeLesen(True, False, "hel"))
         Assert.Equal("17", Code128Logic.IdReturn)
     End Sub

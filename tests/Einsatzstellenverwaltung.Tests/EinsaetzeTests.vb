@@ -552,12 +552,6 @@ Public Class EinsaetzeTests
         Assert.Equal("Lage von Florian 1/44-1", L.Lagetext_TXT.Text)
     End Sub
 
-    ''' <summary>Answers a text input (InputBox) with the text.</summary>
-    Private Shared Sub Eingeben(f As Form, Text As String)
-        f.Controls.OfType(Of TextBox).Single().Text = Text
-        CType(f.AcceptButton, Button).PerformClick()
-    End Sub
-
     ''' <summary>
     ''' INC-27/29: further forces for the situation report: the fire brigade's vehicle types from the incident's list
     ''' (a missing count is refused), and the police by a text asked for; the counts of patients still on site by
@@ -579,7 +573,7 @@ Public Class EinsaetzeTests
         W.Typ_TXT.Text = "LF"
         W.Typ_Eintragen_BTN.PerformClick()
         W.Text_an_Lagemeldung_BTN.PerformClick()
-        Antwort = Sub(f As Form) Eingeben(f, "Absperrung B7")
+        Antwort = Eingeben("Absperrung B7")
         Auslösen(L.Polizei_CB, "OnClick", EventArgs.Empty)
         L.Patdoku1_CB.Checked = True
         Assert.Equal({"1", "1"}, {L.rot1_TXT.Text, L.gelb1_TXT.Text})
@@ -616,9 +610,9 @@ Public Class EinsaetzeTests
                           B.Stichwort_TXT.AppendText(" Verletzte.")
                           B.übernehmen_BTN.PerformClick()
                       ElseIf f.Text = "" OrElse f.Controls.OfType(Of Label).Any(Function(x) x.Text.StartsWith("Name")) Then
-                          Eingeben(f, "Brand")
+                          Eingeben("Brand")(f)
                       Else
-                          Eingeben(f, "4")
+                          Eingeben("4")(f)
                       End If
                   End Sub
         L.Stichworte_BTN.PerformClick()

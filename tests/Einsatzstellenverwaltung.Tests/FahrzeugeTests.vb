@@ -581,15 +581,11 @@ Public Class FahrzeugeTests
         Hauptfenster.angemeldet = True
         Try
             Dim k = Kachelansicht()
-            Dim Name As String = ""
-            Antwort = Sub(f As Form)
-                          f.Controls.OfType(Of TextBox).Single().Text = Name
-                          CType(f.AcceptButton, Button).PerformClick()
-                      End Sub
+            Antwort = Eingeben("")
             k.BTN_Neu.Checked = True
             k.neue_dynamische_Seite_BTN.PerformClick()
             Assert.Contains("Abbruch gedrückt", Hinweise())
-            Name = "Lage Nord"
+            Antwort = Eingeben("Lage Nord")
             k.neue_dynamische_Seite_BTN.PerformClick()
             Assert.Equal("10", Wert("SELECT Daten FROM KachelnFavoriten WHERE Typ = 'P' AND Bezeichnung = 'Lage Nord'"))
             Dim p As Fahrzeugpanel = k.TabControl1.SelectedTab.Controls.OfType(Of Fahrzeugpanel).Single()
@@ -1010,10 +1006,7 @@ Public Class FahrzeugeTests
             h.Hund_zeigt_an_BTN.PerformClick()
             Assert.True(h.Hund_zeigt_an_MB.MaskCompleted)
             Assert.Equal(1L, Wert("SELECT COUNT(*) FROM [1] WHERE Meldung = 'Hundeteam  Staffel Nord  meldet Hund zeigt an in Suchzone 2A' AND Verweis = 'Hundeübersicht1'"))
-            Antwort = Sub(f As Form)
-                          f.Controls.OfType(Of TextBox).Single().Text = "Frau Beispiel"
-                          CType(f.AcceptButton, Button).PerformClick()
-                      End Sub
+            Antwort = Eingeben("Frau Beispiel")
             h.Person_gefunden_BTN.PerformClick()
             Assert.Equal(1L, Wert("SELECT COUNT(*) FROM [1] WHERE Meldung = 'Hundeteam  Staffel Nord  meldet Person gefunden Frau Beispiel  in Suchzone 2A'"))
             h.speichern_BTN.PerformClick()

@@ -366,10 +366,7 @@ Public Class HauptfensterTests
         Anmelden_als("Einsatzleitung")
         Rechtsklick()
         Assert.Same(h.Stärke_CMS, h.GeStärke_LBL.ContextMenuStrip)
-        Antwort = Sub(f As Form)
-                      f.Controls.OfType(Of TextBox).Single().Text = "42"
-                      CType(f.AcceptButton, Button).PerformClick()
-                  End Sub
+        Antwort = Eingeben("42")
         h.GesamtstärkeÄndernToolStripMenuItem.PerformClick()
         Assert.Equal("42", Wert("SELECT Gesamtstärke FROM Einsatz WHERE Einsatznummer = 1"))
         Assert.Equal("42", h.gesamtstärke_Zahl_LBL.Text)

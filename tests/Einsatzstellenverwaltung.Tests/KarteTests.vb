@@ -263,10 +263,7 @@ Public Class KarteTests
             Assert.Equal(Neu, m.Position)
             Rechtsklick(k, m)
             Assert.Equal(Neu.Lat.ToString() & "|" & Neu.Lng.ToString(), Wert("SELECT lat || '|' || lng FROM [1_tblTaktZeichen]"))
-            Antwort = Sub(f As Form)
-                          f.Controls.OfType(Of TextBox).Single().Text = "Gefahrenbereich"
-                          CType(f.AcceptButton, Button).PerformClick()
-                      End Sub
+            Antwort = Eingeben("Gefahrenbereich")
             k.TaktischesZeichenUmbenennenToolStripMenuItem.PerformClick()
             Assert.Equal("Gefahrenbereich", Wert("SELECT Name FROM [1_tblTaktZeichen]"))
             Assert.Equal("Gefahrenbereich", Ebene(k, "overlayTaktZeichen").Markers.Single().ToolTipText)
@@ -420,14 +417,6 @@ Public Class KarteTests
         Assert.Empty(Ebene(k, "overlayKreis").Markers)
     End Sub
 
-    ''' <summary>Answers Mono's file dialog (open or save): the path into its file-name box, then Open/Save.</summary>
-    Private Sub Datei_antworten(Pfad As String)
-        Antwort = Sub(f As Form)
-                      f.Controls.OfType(Of ComboBox).Single(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = Pfad
-                      CType(f.AcceptButton, Button).PerformClick()
-                  End Sub
-    End Sub
-
     ''' <summary>
     ''' MAP-16: a GPX track of the tracker account set in the settings file becomes one line of
     ''' its points; without a tracker chosen the code's hint.
@@ -444,7 +433,7 @@ Public Class KarteTests
         File.WriteAllText(Gpx, "<?xml version=""1.0""?><gpx version=""1.1"" xmlns=""http://www.topografix.com/GPX/1/1""><trk><name>Suche</name><trkseg>" &
                           "<trkpt lat=""50.1234"" lon=""8.6543""><ele>110</ele></trkpt><trkpt lat=""50.125"" lon=""8.656""/><trkpt lat=""50.1261"" lon=""8.6601""/></trkseg></trk></gpx>")
         k.GPS_Tracker_CB.SelectedIndex = 0
-        Datei_antworten(Gpx)
+        Antwort = Dateiwahl(Gpx)
         k.GPS_Tracker_Datei_wählen_BTN.PerformClick()
         Assert.Empty(Ausnahmen)
         Assert.Equal("50,1234|8,6543;50,125|8,656;50,1261|8,6601", Wert("SELECT group_concat(lat || '|' || lng, ';') FROM [1_tblTaktZeichen] WHERE Typ = 'Linie' AND Name = 'GPSTRACKER'"))
@@ -497,7 +486,7 @@ Public Class KarteTests
         k.btnPrefetch.PerformClick()
         Dim Export As String = Path.Combine(Path.GetTempPath(), "map_export.gmdb")
         File.Delete(Export)
-        Datei_antworten(Export)
+        Antwort = Dateiwahl(Export)
         k.btnExport.PerformClick()
         Assert.True(File.Exists(Export))
         File.WriteAllText(Export, "Kacheln")
@@ -514,7 +503,7 @@ Public Class KarteTests
         Dim k As karte = Karte_zeigen()
         Dim Bild As String = Path.Combine(Path.GetTempPath(), "Karte.png")
         File.Delete(Bild)
-        Datei_antworten(Bild)
+        Antwort = Dateiwahl(Bild)
         k.Bildspeichern_BTN.PerformClick()
         Assert.Empty(Ausnahmen)
         Using b As New Bitmap(Bild)
@@ -722,7 +711,7 @@ Public Class KarteTests
         Programm.Forms.Funkruf.angemeldet = False
         Dim Plan As String = Path.Combine(Path.GetTempPath(), "Alarmplan.txt")
         File.WriteAllText(Plan, "Plan")
-        Datei_antworten(Plan)
+        Antwort = Dateiwahl(Plan)
         o.Datei_hinzufügen_BTN.PerformClick()
         Assert.Equal("Alarmplan.txt|1|" & Plan, Wert("SELECT Name || '|' || Objekt_ID || '|' || Pfad FROM Verweise"))
         Assert.Equal({"Alarmplan.txt"}, o.Dateien_LB.Items.Cast(Of String))

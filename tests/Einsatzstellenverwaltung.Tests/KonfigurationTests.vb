@@ -66,7 +66,7 @@ Public Class KonfigurationTests
         Seriennummer.Prog_Sperren("")
         Dim Datei As String = Path.Combine(Application.StartupPath, "Ungültig.key")
         File.WriteAllText(Datei, "kein Produktschlüssel")
-        Antwort = Sub(f) Datei_wählen(f, Datei)
+        Antwort = Dateiwahl(Datei)
         Programm.Forms.Funkruf.AnmeldenToolStripMenuItem.PerformClick()
         Assert.True(Programm.Forms.Funkruf.Demo)
         Assert.False(File.Exists(Path.Combine(Application.StartupPath, "Keyfile.key")))
@@ -112,7 +112,7 @@ Public Class KonfigurationTests
             c.ExecuteNonQuery()
         End Using
         Dim Gewählt As New Queue(Of String)({Kaputt, Zweite})
-        Antwort = Sub(f) Datei_wählen(f, Gewählt.Dequeue())
+        Antwort = Sub(f) Dateiwahl(Gewählt.Dequeue())(f)
         Programm.Forms.Funkruf.DatenbankWählenToolStripMenuItem.PerformClick()
         Assert.Empty(Gewählt)
         Assert.Equal(Zweite, XML_Verarbeitung.XML_lesen("Pfadeb"))
@@ -206,7 +206,7 @@ Public Class KonfigurationTests
         Dim Geöffnet As Boolean = False
         Antwort = Sub(f)
                       Geöffnet = True
-                      Datei_wählen(f, Datei)
+                      Dateiwahl(Datei)(f)
                   End Sub
         D.TXBOXDelimiter.Text = ""
         D.BTNOpenFile.PerformClick()
@@ -441,7 +441,7 @@ Public Class KonfigurationTests
             Assert.Equal({"GKW", "HLF 20/16"}, K.Lagekarte_LV.Items.Cast(Of ListViewItem).Select(Function(i) i.Text).OrderBy(Function(t) t))
             K.Lagekarte_LV.Items.Cast(Of ListViewItem).Single(Function(i) i.Text = "HLF 20/16").Selected = True
             K.TV_Takt_Zeichen.SelectedNode = K.TV_Takt_Zeichen.Nodes(0)
-            Antwort = Sub(f) Datei_wählen(f, Bild)
+            Antwort = Dateiwahl(Bild)
             Drücken(K.Lagekarte_Datei_wählen_BTN)
             Assert.True(File.Exists(Path.Combine(Zeichen, "einheiten", "Feuerwehr", "Fahrzeuge", "HLF 20-16.png")))
             Dim Eintrag As ListViewItem = K.Lagekarte_LV.Items.Cast(Of ListViewItem).Single(Function(i) i.Text = "HLF 20/16")
@@ -600,7 +600,7 @@ Public Class KonfigurationTests
         K.Mehrbenutzer_Pfad_DB_RTB.Text = ""
         K.speichern_BTN.PerformClick()
         Assert.Null(XML_Verarbeitung.XML_lesen("benutzersystem"))
-        Antwort = Sub(f) Datei_wählen(f, Datenbankdatei)
+        Antwort = Dateiwahl(Datenbankdatei)
         Drücken(K.mehrbenutzer_DB_BTN)
         K.IP_TXT.Text = "127.0.0.1"
         K.speichern_BTN.PerformClick()
@@ -681,7 +681,7 @@ Public Class KonfigurationTests
         Wert("INSERT INTO Helfer (Name, Funktion, Organisation, BOSTyp) VALUES ('Anna Alt', 'Sanitäter', 'DLRG', '')")
         Dim K As Konfiguration = Öffnen()
         K.TabControlKonfig.SelectedTab = K.Datenbank
-        Antwort = Sub(f) Datei_wählen(f, Austausch)
+        Antwort = Dateiwahl(Austausch)
         K.DB_importieren_RB.Checked = True
         Drücken(K.DB_import_BTN)
         K.DB_importieren_CB.SelectedItem = "Funktion"
@@ -717,7 +717,7 @@ Public Class KonfigurationTests
         Dim Programmdatei As String = Path.Combine(Application.StartupPath, "Gefahrstoffe.exe")
         File.WriteAllText(Programmdatei, "")
         K.TabControlKonfig.SelectedTab = K.Einsätze
-        Antwort = Sub(f) Datei_wählen(f, Programmdatei)
+        Antwort = Dateiwahl(Programmdatei)
         Drücken(K.Gefahrstoffdatenbank_BTN)
         Assert.Equal(Programmdatei, XML_Verarbeitung.XML_lesen("GSG"))
         Assert.Equal("Gefahrstoffdatenbank löschen", K.Gefahrstoffdatenbank_BTN.Text)
@@ -908,12 +908,5 @@ Public Class KonfigurationTests
         For Each Ereignis In If(Ereignisse, {"OnKeyDown", "OnKeyUp"})
             Auslösen(c, Ereignis, New KeyEventArgs(k))
         Next
-    End Sub
-
-    ''' <summary>Answers Mono's file dialog: the name typed into its box and confirmed.</summary>
-    Private Shared Sub Datei_wählen(f As Form, Datei As String)
-        Dim Dialog As Object = f.GetType().GetField("owner", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)
-        CType(GetType(FileDialog).GetField("fileNameComboBox", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Dialog), ComboBox).Text = Datei
-        CType(f.AcceptButton, Button).PerformClick()
     End Sub
 End Class

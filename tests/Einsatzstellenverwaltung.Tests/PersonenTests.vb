@@ -55,14 +55,6 @@ Public Class PersonenTests
         Return Application.OpenForms.OfType(Of Info_Dialog).Last().Info_LBL.Text
     End Function
 
-    ''' <summary>The scanner types Code into the program's barcode prompt.</summary>
-    Private Sub Scanner(Code As String)
-        Antwort = Sub(f As Form)
-                      f.Controls.OfType(Of TextBox).Single().Text = Code
-                      CType(f.AcceptButton, Button).PerformClick()
-                  End Sub
-    End Sub
-
     ''' <summary>
     ''' A barcode on the first page of the last print, read by the scanner of ClientTests along the
     ''' line at height y from x1 to x2 (inches), and typed into the program's barcode prompt.
@@ -75,7 +67,7 @@ Public Class PersonenTests
         Assert.Equal(0, Umwandlung.ExitCode)
         Using Seite As New Bitmap(Bild & ".png")
             Dim Streifen As Bitmap = Seite.Clone(New Rectangle(CInt(x1 * dpi), CInt(y * dpi) - 2, CInt((x2 - x1) * dpi), 5), Seite.PixelFormat)
-            Scanner(GetType(ClientTests).GetMethod("Scannen", BindingFlags.NonPublic Or BindingFlags.Static).Invoke(Nothing, {Streifen}))
+            Antwort = Eingeben(GetType(ClientTests).GetMethod("Scannen", BindingFlags.NonPublic Or BindingFlags.Static).Invoke(Nothing, {Streifen}))
         End Using
         File.Delete(Bild & ".png")
     End Sub
@@ -195,12 +187,12 @@ Public Class PersonenTests
     <Fact>
     Public Sub Einsatzkraft_per_Barcode_finden()
         Dim R = Zwei_registriert()
-        Scanner("hel.0.2")
+        Antwort = Eingeben("hel.0.2")
         R.Barcode_BTN.PerformClick()
         Assert.Equal("Ahrens", R.Einsatzkräfte_DGV.SelectedRows(0).Cells(2).Value)
         Assert.Equal("Ahrens", R.Helfer_DGV.SelectedRows(0).Cells(1).Value)
         R.Einsatzkräfte_DGV.ClearSelection()
-        Scanner("ver.0.2")
+        Antwort = Eingeben("ver.0.2")
         R.Barcode_BTN.PerformClick()
         Assert.Empty(R.Einsatzkräfte_DGV.SelectedRows)
     End Sub
@@ -292,10 +284,10 @@ Public Class PersonenTests
     Public Sub Verbrauch_per_Barcode()
         Wert("insert into Verbrauch (Name, Einheit) values ('Bindemittel', 'Sack'), ('Wasser', 'Liter')")
         Dim V = Öffnen(Of Verbrauch)()
-        Scanner("hel.0.2")
+        Antwort = Eingeben("hel.0.2")
         V.Barcode_BTN.PerformClick()
         Assert.Equal("", V.Verbrauch_CB.Text)
-        Scanner("ver.0.2")
+        Antwort = Eingeben("ver.0.2")
         V.Barcode_BTN.PerformClick()
         Assert.Equal("Wasser Liter", V.Verbrauch_CB.Text & " " & V.Mengeneinheit_CB.Text)
     End Sub
@@ -303,11 +295,6 @@ Public Class PersonenTests
     ''' <summary>A click on a button, also on one that the window's design hides.</summary>
     Private Shared Sub Verborgen_klicken(Knopf As Button)
         Auslösen(Knopf, "OnClick", EventArgs.Empty)
-    End Sub
-
-    ''' <summary>The answer to the program's text prompt (InputBox).</summary>
-    Private Sub Eingabe(Text As String)
-        Scanner(Text)
     End Sub
 
     ''' <summary>
@@ -346,7 +333,7 @@ Public Class PersonenTests
         Hauptfenster.angemeldet = True
         Hauptfenster.HelferToolStripMenuItem.PerformClick()
         Dim H As Barcode128HelferDrucken = Programm.Forms.Barcode128HelferDrucken
-        Eingabe("Zug 1")
+        Antwort = Eingeben("Zug 1")
         H.btn_gruppe_hinzufügen.PerformClick()
         H.cmb_gruppierung.SelectedIndex = 0
         For i = 0 To 1
@@ -366,13 +353,13 @@ Public Class PersonenTests
         Assert.Equal({"Ahrens", "Meier"}, H.DGV_Helfer.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells(2).Value))
         H.btn_helfer_hinzufügen.PerformClick()
         Assert.Equal("Helfer ist schon in der Liste!", Hinweis())
-        Eingabe("")
+        Antwort = Eingeben("")
         H.btn_gruppe_hinzufügen.PerformClick()
         Assert.Equal("Keine Eingabe gemacht!", Hinweis())
-        Eingabe("Zug 2")
+        Antwort = Eingeben("Zug 2")
         H.btn_gruppe_hinzufügen.PerformClick()
         H.cmb_gruppierung.SelectedIndex = 0
-        Eingabe("Zug 1 Nord")
+        Antwort = Eingeben("Zug 1 Nord")
         H.btn_gruppe_bearbeiten.PerformClick()
         Assert.Equal("1 Zug 1 Nord Helfer;2 Zug 2 Helfer", Wert("select group_concat(GruppenID||' '||GruppenName||' '||Gruppenfreigabe, ';') from BarcodeGruppen"))
         H.cmb_gruppierung.SelectedIndex = 0
@@ -432,7 +419,7 @@ Public Class PersonenTests
         Programm.Forms.BarcodeKonfig.Dispose()
         Hauptfenster.VerbrauchToolStripMenuItem.PerformClick()
         Dim V As Barcode128VerbrauchDrucken = Programm.Forms.Barcode128VerbrauchDrucken
-        Eingabe("Löschzug")
+        Antwort = Eingeben("Löschzug")
         V.btn_gruppe_hinzufügen.PerformClick()
         V.cmb_gruppierung.SelectedIndex = 0
         For Each i In {0, 1, 1}
@@ -655,9 +642,7 @@ Public Class PersonenTests
         File.Delete(Datei)
         Antwort = Sub(f As Form)
                       If f.Text <> "Save As" Then f.Close() : Return
-                      ' Mono's file dialog: the file name box is the empty combo box.
-                      f.Controls.OfType(Of ComboBox).First(Function(c) c.Text = "").Text = Datei
-                      CType(f.AcceptButton, Button).PerformClick()
+                      Dateiwahl(Datei)(f)
                   End Sub
         P.Xenios_BTN.PerformClick()
         Dim Zeilen As String() = File.ReadAllLines(Datei)
@@ -825,7 +810,7 @@ Public Class PersonenTests
         Assert.Equal("Schmidt", S.Suche_DGV.Rows.Cast(Of DataGridViewRow).Single().Cells(2).Value)
         S.Suchenin_CB.Text = "Betroffenen- / Patientendokumentation"
         S.Suchenin_CB.Text = "Patientendokumentation"
-        Scanner("pat.1.2")
+        Antwort = Eingeben("pat.1.2")
         S.Barcode_BTN.PerformClick()
         Assert.Equal("unbekannt", S.Suche_DGV.SelectedRows(0).Cells(2).Value)
         Klicken(S.Suche_DGV, S.Suche_DGV.GetRowDisplayRectangle(1, False))

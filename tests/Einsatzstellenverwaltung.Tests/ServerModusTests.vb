@@ -222,10 +222,7 @@ Public Class ServerModusTests
 
     ''' <summary>The status bar's Client item; the address box is answered with Adresse (Nothing: as offered).</summary>
     Private Sub Client_wählen(Adresse As String)
-        Antwort = Sub(f As Form)
-                      If Adresse IsNot Nothing Then f.Controls.OfType(Of TextBox).Single().Text = Adresse
-                      CType(f.AcceptButton, Button).PerformClick()
-                  End Sub
+        Antwort = Eingeben(Adresse)
         Programm.Forms.Funkruf.ClientToolStripMenuItem.PerformClick()
         Antwort = Nothing
     End Sub

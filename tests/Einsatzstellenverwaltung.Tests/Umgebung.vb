@@ -152,6 +152,23 @@ Public MustInherit Class Umgebung
                End Sub
     End Function
 
+    ''' <summary>The answer to a text prompt (InputBox, the barcode prompt): the text typed (Nothing: as offered), OK.</summary>
+    Protected Shared Function Eingeben(Text As String) As Action(Of Form)
+        Return Sub(f As Form)
+                   If Text IsNot Nothing Then f.Controls.OfType(Of TextBox).Single().Text = Text
+                   CType(f.AcceptButton, Button).PerformClick()
+               End Sub
+    End Function
+
+    ''' <summary>The answer to Mono's file dialog (open or save): the name typed into its file-name box, then Open/Save.</summary>
+    Protected Shared Function Dateiwahl(Datei As String) As Action(Of Form)
+        Return Sub(f As Form)
+                   Dim Dialog As Object = f.GetType().GetField("owner", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)
+                   CType(GetType(FileDialog).GetField("fileNameComboBox", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Dialog), ComboBox).Text = Datei
+                   CType(f.AcceptButton, Button).PerformClick()
+               End Sub
+    End Function
+
     ''' <summary>The texts of the notices (Info_Dialog) open now.</summary>
     Protected Shared Function Hinweise() As List(Of String)
         Return Application.OpenForms.OfType(Of Info_Dialog).Select(Function(i) i.Info_LBL.Text).ToList()
