@@ -1,4 +1,3 @@
-Imports System.Reflection
 Imports System.Text.RegularExpressions
 Imports Einsatzstellenverwaltung
 
@@ -21,17 +20,8 @@ Public Class DruckTests
         Dim Namen = Enumerable.Range(1, 18).Select(Function(i) "Helfer" & i.ToString("00")).ToArray()
         Wert("insert into [1_Fahrzeuge] (Funkruf, Stadt, Ortswehr, BOS, BOSTyp, Status, Besatzung) values ('HLF 1', 'Musterstadt', 'Mitte', 'Feuerwehr', 'FF', '3', '')")
         Wert("insert into Helfer (Name, Funktion, Organisation, BOSTyp) values " & String.Join(", ", Namen.Select(Function(n) "('" & n & "', 'TF', 'Feuerwehr', 'FF')")))
-        Dim R As New Einsatzkräfte_Registrierung With {.Dock = DockStyle.Fill}
-        Dim Fenster As New Form With {.Width = 1200, .Height = 800}
-        Fenster.Controls.Add(R)
-        Fenster.Show()
-        For Each Name In Namen
-            R.Name_CB.Text = Name
-            Taste(R, "Name_CB_KeyDown", R.Name_CB)
-            R.Fahrzeug_CB.Text = "HLF 1"
-            Taste(R, "Fahrzeug_CB_KeyDown", R.Fahrzeug_CB)
-            R.eintragen_BTN.PerformClick()
-        Next
+        Dim R = Modul(New Einsatzkräfte_Registrierung)
+        PersonenTests.Registrieren(R, Namen)
         Dim Seiten As String = Gedruckt(AddressOf R.drucken_BTN.PerformClick, ">Helfer18</word>", "-bbox")
         Dim Wörter As Match() = Regex.Matches(Seiten, "<word xMin=""[\d.]+"" yMin=""([\d.]+)"".*?>(.*?)</word>").Cast(Of Match).ToArray()
         Assert.All(Namen, Sub(n) Assert.Contains(n, Wörter.Select(Function(w) w.Groups(2).Value)))
@@ -39,10 +29,5 @@ Public Class DruckTests
         Dim Stand = Wörter.Where(Function(w) w.Groups(2).Value = "Stand:").Select(Function(w) Double.Parse(w.Groups(1).Value, Globalization.CultureInfo.InvariantCulture)).ToArray()
         Assert.Equal(2, Stand.Length)
         Assert.All(Stand, Sub(y) Assert.InRange(y, 555.0, 565.0))
-    End Sub
-
-    ''' <summary>A key pressed in a control, to the handler that the control's KeyDown runs.</summary>
-    Private Shared Sub Taste(Modul As Control, Handler As String, Sender As Control)
-        Modul.GetType().GetMethod(Handler, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Modul, {Sender, New KeyEventArgs(Keys.Enter)})
     End Sub
 End Class

@@ -58,16 +58,6 @@ Public Class EinsaetzeTests
         Wert("INSERT INTO [1_Gesperrt] (ID, Status) VALUES ('Einsatzbearbeitung" & ENR & "', 0)")
     End Sub
 
-    ''' <summary>A module tab of the main window (get_Usercontrol) in a window of its own, shown.</summary>
-    Private Shared Function Modul(Of T As Control)(Steuerelement As T) As T
-        Dim f As New Form With {.Size = New Size(1200, 800)}
-        Steuerelement.Dock = DockStyle.Fill
-        f.Controls.Add(Steuerelement)
-        f.Show()
-        Application.DoEvents()
-        Return Steuerelement
-    End Function
-
     ''' <summary>Drops text (the drag payload) onto a row of a grid, or below its rows (Zeile -1).</summary>
     Private Shared Sub Ablegen(Liste As DataGridView, Zeile As Integer, Text As String)
         Dim Punkt As Point = Liste.PointToScreen(New Point(5, Liste.Height - 5))

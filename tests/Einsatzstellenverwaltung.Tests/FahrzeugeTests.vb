@@ -34,12 +34,7 @@ Public Class FahrzeugeTests
     End Sub
 
     Private Function Übersicht() As Fahrzeugübersicht
-        Dim f As New Form With {.Size = New Size(1000, 700)}
-        Dim ü As New Fahrzeugübersicht With {.Dock = DockStyle.Fill}
-        f.Controls.Add(ü)
-        f.Show()
-        Application.DoEvents()
-        Return ü
+        Return Modul(New Fahrzeugübersicht, 1000, 700)
     End Function
 
     ''' <summary>Raises a key as the keyboard gives it to the control.</summary>
@@ -436,12 +431,7 @@ Public Class FahrzeugeTests
     End Sub
 
     Private Function Kachelansicht() As Fahrzeugpanel_Tabcontrol
-        Dim f As New Form With {.Size = New Size(1000, 700)}
-        Dim k As New Fahrzeugpanel_Tabcontrol With {.Dock = DockStyle.Fill}
-        f.Controls.Add(k)
-        f.Show()
-        Application.DoEvents()
-        Return k
+        Return Modul(New Fahrzeugpanel_Tabcontrol, 1000, 700)
     End Function
 
     Private Shared Function Kacheln(k As Fahrzeugpanel_Tabcontrol) As List(Of Fahrzeugpanel_Fahrzeug)
@@ -732,12 +722,7 @@ Public Class FahrzeugeTests
     End Sub
 
     Private Function Atemschutz() As Atemschutzüberwachung
-        Dim f As New Form With {.Size = New Size(1200, 800)}
-        Dim a As New Atemschutzüberwachung With {.Dock = DockStyle.Fill}
-        f.Controls.Add(a)
-        f.Show()
-        Application.DoEvents()
-        Return a
+        Return Modul(New Atemschutzüberwachung)
     End Function
 
     ''' <summary>A new team as the dispatcher enters it: Neu, incident, vehicle, names, pressures, stage, save.</summary>
@@ -904,12 +889,7 @@ Public Class FahrzeugeTests
     End Sub
 
     Private Function Hunde() As Hundeübersicht
-        Dim f As New Form With {.Size = New Size(1200, 800)}
-        Dim h As New Hundeübersicht With {.Dock = DockStyle.Fill}
-        f.Controls.Add(h)
-        f.Show()
-        Application.DoEvents()
-        Return h
+        Return Modul(New Hundeübersicht)
     End Function
 
     ''' <summary>A new dog team as the dispatcher enters it: Neu, team from the master list (Enter), the rest of the fields, save.</summary>
@@ -1065,12 +1045,7 @@ Public Class FahrzeugeTests
     End Sub
 
     Private Function Taucher() As Taucherübersicht
-        Dim f As New Form With {.Size = New Size(1300, 900)}
-        Dim t As New Taucherübersicht With {.Dock = DockStyle.Fill}
-        f.Controls.Add(t)
-        f.Show()
-        Application.DoEvents()
-        Return t
+        Return Modul(New Taucherübersicht, 1300, 900)
     End Function
 
     ''' <summary>A new dive team as the dispatcher enters it: Neu, incident, vehicle, channel, names, cylinder, status, save.</summary>

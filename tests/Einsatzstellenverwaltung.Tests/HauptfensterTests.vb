@@ -606,7 +606,7 @@ Public Class HauptfensterTests
         h.gültige_Mitgliedschaft = True
         h.ModulverwaltungProfilToolStripMenuItem.PerformClick()
         Dim Profil As Dispo_Profil = Application.OpenForms.OfType(Of Dispo_Profil).Single()
-        For Each Modul In {"Funkprotokoll", "Hunde", "Telefon"}
+        For Each Modul As String In {"Funkprotokoll", "Hunde", "Telefon"}
             Profil.Module_CLB.SetItemChecked(Profil.Module_CLB.Items.IndexOf(Modul), True)
         Next
         Profil.Speichern_BTN.PerformClick()

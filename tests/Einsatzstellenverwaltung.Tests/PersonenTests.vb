@@ -36,14 +36,16 @@ Public Class PersonenTests
     ''' <summary>The database above, made once per run: each test starts on a copy; and the fresh one from the schema.</summary>
     Private Shared Vorlage, Schema As String
 
-    ''' <summary>A module in a window of its own, as the main window's tab holds it.</summary>
-    Private Shared Function Öffnen(Of T As {Control, New})() As T
-        Dim Modul As New T With {.Dock = DockStyle.Fill}
-        Dim Fenster As New Form With {.Width = 1200, .Height = 800}
-        Fenster.Controls.Add(Modul)
-        Fenster.Show()
-        Return Modul
-    End Function
+    ''' <summary>Helpers registered through the form on the fire engine (PPL-02): name and vehicle, each with Enter, then "eintragen".</summary>
+    Friend Shared Sub Registrieren(R As Einsatzkräfte_Registrierung, ParamArray Namen As String())
+        For Each Name In Namen
+            R.Name_CB.Text = Name
+            Taste(R, "Name_CB_KeyDown", R.Name_CB)
+            R.Fahrzeug_CB.Text = "HLF 1"
+            Taste(R, "Fahrzeug_CB_KeyDown", R.Fahrzeug_CB)
+            R.eintragen_BTN.PerformClick()
+        Next
+    End Sub
 
     ''' <summary>A key pressed in a control, to the handler that the control's KeyDown runs.</summary>
     Private Shared Sub Taste(Modul As Control, Handler As String, Sender As Control, Optional Key As Keys = Keys.Enter)
@@ -79,7 +81,7 @@ Public Class PersonenTests
     ''' </summary>
     <Fact>
     Public Sub Einsatzkräfte_registrieren()
-        Dim R = Öffnen(Of Einsatzkräfte_Registrierung)()
+        Dim R = Modul(New Einsatzkräfte_Registrierung)
         Assert.Equal(2, R.Helfer_DGV.RowCount)
         Assert.Equal({"HLF 1", "RTW 1"}, R.Fahrzeug_CB.Items.Cast(Of String))
         R.Helfer_DGV.Rows(1).Selected = True
@@ -112,14 +114,8 @@ Public Class PersonenTests
 
     ''' <summary>Two registrations made through the form (PPL-02), the form open on them.</summary>
     Private Function Zwei_registriert() As Einsatzkräfte_Registrierung
-        Dim R = Öffnen(Of Einsatzkräfte_Registrierung)()
-        For Each Name In {"Meier", "Ahrens"}
-            R.Name_CB.Text = Name
-            Taste(R, "Name_CB_KeyDown", R.Name_CB)
-            R.Fahrzeug_CB.Text = "HLF 1"
-            Taste(R, "Fahrzeug_CB_KeyDown", R.Fahrzeug_CB)
-            R.eintragen_BTN.PerformClick()
-        Next
+        Dim R = Modul(New Einsatzkräfte_Registrierung)
+        Registrieren(R, "Meier", "Ahrens")
         Return R
     End Function
 
@@ -201,7 +197,7 @@ Public Class PersonenTests
     Private Function Verbrauch_erfasst() As Verbrauch
         Wert("update [1_Einsatz] set Fahrzeuge = 'HLF 1' where ENR = 0")
         Wert("insert into Verbrauch (Name, Einheit) values ('Bindemittel', 'Sack')")
-        Dim V = Öffnen(Of Verbrauch)()
+        Dim V = Modul(New Verbrauch)
         For Each Anzahl In {"3", "2"}
             V.Verbrauch_CB.Text = "Bindemittel"
             Taste(V, "Verbrauch_CB_KeyDown", V.Verbrauch_CB)
@@ -283,7 +279,7 @@ Public Class PersonenTests
     <Fact>
     Public Sub Verbrauch_per_Barcode()
         Wert("insert into Verbrauch (Name, Einheit) values ('Bindemittel', 'Sack'), ('Wasser', 'Liter')")
-        Dim V = Öffnen(Of Verbrauch)()
+        Dim V = Modul(New Verbrauch)
         Antwort = Eingeben("hel.0.2")
         V.Barcode_BTN.PerformClick()
         Assert.Equal("", V.Verbrauch_CB.Text)
@@ -452,7 +448,7 @@ Public Class PersonenTests
     ''' <summary>The patient module with Anna Schmidt (PatID 1, yellow) and an unknown patient (PatID 2, red) saved through it (PPL-28/30).</summary>
     Private Function Zwei_Patienten() As Patientendokumentation
         Patientenstammdaten()
-        Dim P = Öffnen(Of Patientendokumentation)()
+        Dim P = Modul(New Patientendokumentation)
         P.Neu_BTN.PerformClick()
         P.Einsatz_CB.SelectedIndex = 0
         P.Nummer_automatisch_RB.Checked = True
@@ -667,7 +663,7 @@ Public Class PersonenTests
     ''' <summary>The affected-person module with Lena Berg (no. 1, found at the station, Polish, 10 years) and Paul Weber (no. 2) saved through it (PPL-47/49).</summary>
     Private Function Zwei_Betroffene() As Betroffenendokumentation
         Patientenstammdaten()
-        Dim B = Öffnen(Of Betroffenendokumentation)()
+        Dim B = Modul(New Betroffenendokumentation)
         For Each Person In {"Berg Lena w 01.03.2016 polnisch", "Weber Paul m 05.06.1970 deutsch"}
             Dim Teile As String() = Person.Split(" "c)
             B.Neu_BTN.PerformClick()
@@ -775,7 +771,7 @@ Public Class PersonenTests
         XML_Verarbeitung.XML_Speichern("betroffenendokumentation", "True")
         XML_Verarbeitung.XML_Speichern("patientendokumentation", "True")
         Dim P = Zwei_Patienten()
-        Dim B = Öffnen(Of Betroffenendokumentation)()
+        Dim B = Modul(New Betroffenendokumentation)
         P.Patienten_DGV.Rows(0).Selected = True
         P.VorlageBetroffendokumentationToolStripMenuItem.PerformClick()
         Assert.True(Hauptfenster.Hauptform.TabPages.ContainsKey("Betroffenendokumentation"))

@@ -152,6 +152,16 @@ Public MustInherit Class Umgebung
                End Sub
     End Function
 
+    ''' <summary>A module (a tab of the main window) in a window of its own, shown as a user sees it.</summary>
+    Protected Shared Function Modul(Of T As Control)(Steuerelement As T, Optional Breite As Integer = 1200, Optional Höhe As Integer = 800) As T
+        Dim f As New Form With {.Size = New Size(Breite, Höhe)}
+        Steuerelement.Dock = DockStyle.Fill
+        f.Controls.Add(Steuerelement)
+        f.Show()
+        Application.DoEvents()
+        Return Steuerelement
+    End Function
+
     ''' <summary>The answer to a text prompt (InputBox, the barcode prompt): the text typed (Nothing: as offered), OK.</summary>
     Protected Shared Function Eingeben(Text As String) As Action(Of Form)
         Return Sub(f As Form)
