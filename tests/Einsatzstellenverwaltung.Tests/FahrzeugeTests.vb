@@ -907,9 +907,10 @@ Public Class FahrzeugeTests
         h.speichern_BTN.PerformClick()
     End Sub
 
-    Private Shared Function Hundeteam_öffnen(h As Hundeübersicht, Teamname As String) As ListViewItem
-        Dim t = h.Hundeübersicht_LV.Items.Cast(Of ListViewItem).Single(Function(i) i.SubItems(2).Text = Teamname)
-        h.Hundeübersicht_LV.SelectedItems.Clear()
+    ''' <summary>A team (dog or dive team, its name in column 2) selected alone in its list, which opens it.</summary>
+    Private Shared Function Team_öffnen(Liste As ListView, Name As String) As ListViewItem
+        Dim t = Liste.Items.Cast(Of ListViewItem).Single(Function(i) i.SubItems(2).Text = Name)
+        Liste.SelectedItems.Clear()
         t.Selected = True
         Return t
     End Function
@@ -938,7 +939,7 @@ Public Class FahrzeugeTests
         Assert.Equal(1L, Wert("SELECT COUNT(*) FROM [1_gesperrt] WHERE ID = 'Hundeübersicht1'"))
         Dim t = h.Hundeübersicht_LV.Items.Cast(Of ListViewItem).Single()
         Assert.Equal({"Bereitstellung", "1", "Staffel Nord", "2A"}, {t.Group.Header, t.SubItems(1).Text, t.SubItems(2).Text, t.SubItems(4).Text})
-        Hundeteam_öffnen(h, "Staffel Nord")
+        Team_öffnen(h.Hundeübersicht_LV, "Staffel Nord")
         Assert.Equal({"Staffel Nord", "Müller", "Rex", "Fläche"}, {h.Teamname_CB.Text, h.Hundeführer_CB.Text, h.Hund_CB.Text, h.HundeArt_CB.Text})
         h.Einsatzstatus_CB.SelectedItem = "Suche läuft"
         Assert.True(h.Läuft_MB.MaskCompleted)
@@ -953,7 +954,7 @@ Public Class FahrzeugeTests
         Assert.NotEqual("", Wert("SELECT Läuft FROM [1_Hunde]"))
         Assert.Equal(1L, Wert("SELECT COUNT(*) FROM [1] WHERE Meldung = 'Hundeteam  Staffel Nord  meldet Suche in Suchzone 2Aläuft'"))
         Assert.Equal("Suche läuft", h.Hundeübersicht_LV.Items(0).Group.Header)
-        Hundeteam_öffnen(h, "Staffel Nord")
+        Team_öffnen(h.Hundeübersicht_LV, "Staffel Nord")
         Assert.Equal(2, h.Pausenzeit_DGV.Rows.Count)
         h.Läuft_MB.Text = "15.12.2026 10:00"
         h.Sucheabgeschlossen_MB.Text = "15.12.2026 12:30"
@@ -982,7 +983,7 @@ Public Class FahrzeugeTests
             Dim h = Hunde()
             Hundeteam_anlegen(h, "Staffel Nord", "Bereitstellung")
             Hundeteam_anlegen(h, "Staffel Süd", "Ende")
-            Hundeteam_öffnen(h, "Staffel Nord")
+            Team_öffnen(h.Hundeübersicht_LV, "Staffel Nord")
             h.Hund_zeigt_an_BTN.PerformClick()
             Assert.True(h.Hund_zeigt_an_MB.MaskCompleted)
             Assert.Equal(1L, Wert("SELECT COUNT(*) FROM [1] WHERE Meldung = 'Hundeteam  Staffel Nord  meldet Hund zeigt an in Suchzone 2A' AND Verweis = 'Hundeübersicht1'"))
@@ -996,13 +997,13 @@ Public Class FahrzeugeTests
             Assert.Equal("Staffel Süd", h.Teamname_CB.Text)
             h.Wecker_BTN.PerformClick()
             Assert.Single(Application.OpenForms.OfType(Of Wecker_anlegen))
-            Dim Süd = Hundeteam_öffnen(h, "Staffel Süd")
+            Dim Süd = Team_öffnen(h.Hundeübersicht_LV, "Staffel Süd")
             Maus(h.Hundeübersicht_LV, MouseButtons.Right, Süd.Bounds)
             Assert.Same(h.Hunde_Strip, h.Hundeübersicht_LV.ContextMenuStrip)
             h.TruppdatenAlsVorlageToolStripMenuItem.PerformClick()
             Assert.Equal({"Staffel Süd", "Schmidt", "Bella", "DMO 1", ""}, {h.Teamname_CB.Text, h.Hundeführer_CB.Text, h.Hund_CB.Text, h.Kanal_TXt.Text, h.Einsatzstatus_CB.Text})
             Assert.True(h.speichern_BTN.Enabled)
-            Hundeteam_öffnen(h, "Staffel Süd")
+            Team_öffnen(h.Hundeübersicht_LV, "Staffel Süd")
             h.Löschen_BTN.PerformClick()
             Assert.Equal(0L, Wert("SELECT COUNT(*) FROM [1_Hunde] WHERE ID = 2") + Wert("SELECT COUNT(*) FROM [1_gesperrt] WHERE ID = 'Hundeübersicht2'"))
             ' The list of this station follows once the open team is cleared.
@@ -1025,7 +1026,7 @@ Public Class FahrzeugeTests
         Dim Name As String = "Rudel " & Date.Now.Ticks Mod 100000000
         Wert("INSERT INTO Hunde (Teamname, Hund, Hundeführer) VALUES ('" & Name & "', 'Rex', 'Müller')")
         Hundeteam_anlegen(h, Name, "Bereitstellung")
-        Hundeteam_öffnen(h, Name)
+        Team_öffnen(h.Hundeübersicht_LV, Name)
         Dim Gefragt As Boolean
         Antwort = Sub(f As Form)
                       ' Mono's print dialog is a common dialog's form.
@@ -1064,13 +1065,6 @@ Public Class FahrzeugeTests
         t.speichern_BTN.PerformClick()
     End Sub
 
-    Private Shared Function Tauchtrupp_öffnen(t As Taucherübersicht, Truppname As String) As ListViewItem
-        Dim e = t.Taucher_Übersicht_LV.Items.Cast(Of ListViewItem).Single(Function(i) i.SubItems(2).Text = Truppname)
-        t.Taucher_Übersicht_LV.SelectedItems.Clear()
-        e.Selected = True
-        Return e
-    End Function
-
     ''' <summary>
     ''' RES-50, RES-51, RES-52, RES-53, RES-56, RES-57: the dive-team tab opens with its teams; a new
     ''' team lists vehicles in status 4 and the boats, is refused while fields are missing, then
@@ -1094,7 +1088,7 @@ Public Class FahrzeugeTests
         Assert.Equal(1L, Wert("SELECT COUNT(*) FROM [1] WHERE Typ = 'Taucher' AND Meldung = 'Trauchtrupp  Tauchtrupp Nord meldet sich in Bereitstellung' AND Verweis = 'Taucherübersicht1'"))
         Assert.Equal(1L, Wert("SELECT COUNT(*) FROM [1_gesperrt] WHERE ID = 'Taucherübersicht1'"))
         Assert.Equal("Bereitstellung", t.Taucher_Übersicht_LV.Items.Cast(Of ListViewItem).Single().Group.Header)
-        Tauchtrupp_öffnen(t, "Tauchtrupp Nord")
+        Team_öffnen(t.Taucher_Übersicht_LV, "Tauchtrupp Nord")
         Assert.Equal({"Tauchtrupp Nord", "Taucher Anna", "200"}, {t.Teamname_TXT.Text, t.Einsatztaucher1_CB.Text, t.Bar1_CB.Text})
         t.Einsatzstatus_CB.SelectedItem = "Anfang"
         Assert.True(t.Anfangzeit_TXt.MaskCompleted)
@@ -1105,7 +1099,7 @@ Public Class FahrzeugeTests
         Assert.NotEqual("", Wert("SELECT ET1Einstiegszeit FROM [1_Taucher]"))
         Assert.Equal(1L, Wert("SELECT COUNT(*) FROM [1] WHERE Meldung = 'Trauchtrupp  Tauchtrupp Nord meldet Einsatz Anfang'"))
         Assert.Equal("Anfang", t.Taucher_Übersicht_LV.Items(0).Group.Header)
-        Tauchtrupp_öffnen(t, "Tauchtrupp Nord")
+        Team_öffnen(t.Taucher_Übersicht_LV, "Tauchtrupp Nord")
         t.E1_einstiegZeit_MB.Text = "15.12.2026 10:00"
         t.E1_AussteigZeit_MB.Text = "15.12.2026 10:35"
         t.GetType().GetMethod("Timer1_Tick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(t, {t.Timer1, EventArgs.Empty})
@@ -1146,7 +1140,7 @@ Public Class FahrzeugeTests
         Dim t = Taucher()
         Dim Name As String = "Trupp " & Date.Now.Ticks Mod 100000000
         Tauchtrupp_anlegen(t, Name, "Bereitstellung")
-        Tauchtrupp_öffnen(t, Name)
+        Team_öffnen(t.Taucher_Übersicht_LV, Name)
         Dim Blatt As String = Gedruckt(AddressOf t.drucken_BTN.PerformClick, Name)
         Assert.Contains("Taucher Anna", Blatt)
         Dim Übersicht As String = Gedruckt(Sub() Programm.Forms.Funkruf.set_Druckanforderung("Taucher"), Name & " ")

@@ -465,11 +465,14 @@ Public Class PersonenTests
         Return P
     End Function
 
-    ''' <summary>A patient opened from the list (PPL-29).</summary>
-    Private Shared Sub Patient_öffnen(P As Patientendokumentation, Zeile As Integer)
-        P.Patienten_DGV.ClearSelection()
-        P.Patienten_DGV.Rows(Zeile).Selected = True
-        P.GetType().GetMethod("Patienten_DGV_Click", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(P, {P.Patienten_DGV, EventArgs.Empty})
+    ''' <summary>
+    ''' A row of a module's list opened as a click opens it (the module's handler [list's name]_Click):
+    ''' a patient (PPL-29), an affected person (PPL-48), a substance of the sheet (PPL-67).
+    ''' </summary>
+    Private Shared Sub Zeile_öffnen(Modul As Control, Liste As DataGridView, Zeile As Integer)
+        Liste.ClearSelection()
+        Liste.Rows(Zeile).Selected = True
+        Modul.GetType().GetMethod(Liste.Name & "_Click", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Modul, {Liste, EventArgs.Empty})
     End Sub
 
     ''' <summary>
@@ -506,7 +509,7 @@ Public Class PersonenTests
     <Fact>
     Public Sub Patient_Besatzung_Material_UHS()
         Dim P = Zwei_Patienten()
-        Patient_öffnen(P, 0)
+        Zeile_öffnen(P, P.Patienten_DGV, 0)
         P.HelferTB.Text = "Ahrens (NotSan)" : P.HelferHinzuButton.PerformClick()
         P.HelferTB.Text = "Meier (GF)" : P.HelferHinzuButton.PerformClick()
         P.HelferHinzuButton.PerformClick()
@@ -532,7 +535,7 @@ Public Class PersonenTests
         Assert.Matches("^2§Stück§Verband§[0-9. :]+§ext\$1§Stück§Kühlpack§[0-9. :]+§ext$", Wert("select verbrauch from [1_Patientendokumentation] where PatID = 1"))
         Assert.Equal("2 Verband Pat. Doku;1 Kühlpack Pat. Doku;1 Decke Pat. Doku", Wert("select group_concat(Anzahl||' '||Material||' '||FZ, ';') from [1_Verbrauch]"))
         Assert.Equal("Verband,Kühlpack,Decke", Wert("select group_concat(Name) from Verbrauch"))
-        Patient_öffnen(P, 0)
+        Zeile_öffnen(P, P.Patienten_DGV, 0)
         Assert.Equal(2, P.Verbrauch_DGV.RowCount)
         Assert.Equal(Color.LightCoral, P.UHS_DGV.Rows(0).Cells(1).Style.BackColor)
         Assert.Equal("1 / 10", P.UHS_DGV.Rows(0).Cells(2).Value)
@@ -547,9 +550,9 @@ Public Class PersonenTests
     Public Sub Patient_öffnen_Wecker_löschen()
         Dim P = Zwei_Patienten()
         Wert("update [1_gesperrt] set Name = 'Kollege', Status = -1 where ID = 'Patientendokumentation1'")
-        Patient_öffnen(P, 0)
+        Zeile_öffnen(P, P.Patienten_DGV, 0)
         Assert.False(P.speichern_BTN.Enabled)
-        Patient_öffnen(P, 1)
+        Zeile_öffnen(P, P.Patienten_DGV, 1)
         Assert.Equal("unbekannt", P.PatNameTB.Text)
         Assert.Equal("Disponent", Wert("select Name from [1_gesperrt] where ID = 'Patientendokumentation2'"))
         P.Wecker_BTN.PerformClick()
@@ -559,7 +562,7 @@ Public Class PersonenTests
         Hauptfenster.set_Wecker_Abfrage("Patientendokumentation2", "1")
         Assert.Equal("Wecker Patient unbekannt , unbekannt  ( 2 )", Application.OpenForms.OfType(Of Wecker_alarm).Single().Text)
         Hauptfenster.angemeldet = True
-        Patient_öffnen(P, 1)
+        Zeile_öffnen(P, P.Patienten_DGV, 1)
         P.Löschen_BTN.PerformClick()
         Assert.Equal("Schmidt", Wert("select group_concat(nachname) from [1_Patientendokumentation]"))
         Assert.Equal("0", Wert("select Status from [1_Wecker]").ToString())
@@ -576,7 +579,7 @@ Public Class PersonenTests
         Hauptfenster.KonfigurierenToolStripMenuItem.PerformClick()
         Programm.Forms.BarcodeKonfig.Dispose()
         Dim P = Zwei_Patienten()
-        Patient_öffnen(P, 0)
+        Zeile_öffnen(P, P.Patienten_DGV, 0)
         P.Bemerkung_RTB.Text = "Sturz vom Rad"
         P.Verbrauch_CB.Text = "Verband" : P.Mengeneinheit_CB.Text = "Stück" : P.anzahl_Verbrauch_TXT.Text = "2"
         P.verbrauch_hinzufügen_BTN.PerformClick()
@@ -601,7 +604,7 @@ Public Class PersonenTests
     <Fact>
     Public Sub Transportverweigerung()
         Dim P = Zwei_Patienten()
-        Patient_öffnen(P, 0)
+        Zeile_öffnen(P, P.Patienten_DGV, 0)
         Dim Text As String = Gedruckt(AddressOf P.Transportverweigerung_BTN.PerformClick, "Refusal of transportation")
         Assert.Contains("Transportverweigerung Schmidt, Anna", Text)
         Assert.Contains("Hiermit erkläre ich: Schmidt, Anna geb. am 01.02.1980", Text)
@@ -617,7 +620,7 @@ Public Class PersonenTests
     <Fact>
     Public Sub Transportauftrag_und_Adresse()
         Dim P = Zwei_Patienten()
-        Patient_öffnen(P, 0)
+        Zeile_öffnen(P, P.Patienten_DGV, 0)
         P.Adresse_Einsatzort_Vorlage_BTN.PerformClick()
         Assert.Equal("Hauptstraße 1 Musterstadt", P.PatStrTB.Text & " " & P.PatOrtTB.Text)
         P.Transportziel_TC.SelectTab("Krankenhaus")
@@ -680,13 +683,6 @@ Public Class PersonenTests
         Return B
     End Function
 
-    ''' <summary>An affected person opened from the list (PPL-48).</summary>
-    Private Shared Sub Betroffenen_öffnen(B As Betroffenendokumentation, Zeile As Integer)
-        B.Betroffenen_DGV.ClearSelection()
-        B.Betroffenen_DGV.Rows(Zeile).Selected = True
-        B.GetType().GetMethod("Betroffenen_DGV_Click", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(B, {B.Betroffenen_DGV, EventArgs.Empty})
-    End Sub
-
     ''' <summary>
     ''' PPL-46/47/49/58/54: new affected persons get the next number and are saved with assembly
     ''' point, place found and nationality; a minor shows the guardian panel; the list, the
@@ -719,7 +715,7 @@ Public Class PersonenTests
     <Fact>
     Public Sub Betroffene_öffnen_Material_Wecker_löschen()
         Dim B = Zwei_Betroffene()
-        Betroffenen_öffnen(B, 0)
+        Zeile_öffnen(B, B.Betroffenen_DGV, 0)
         Assert.Equal("Berg", B.PatNameTB.Text)
         Assert.Equal("Disponent", Wert("select Name from [1_gesperrt] where ID = 'Betroffenendokumentation1'"))
         B.Verbrauch_CB.Text = "Wolldecke" : B.Mengeneinheit_CB.Text = "Stück" : B.anzahl_Verbrauch_TXT.Text = "1"
@@ -729,7 +725,7 @@ Public Class PersonenTests
         Auslösen(B, "OnKeyDown", New KeyEventArgs(Keys.Control Or Keys.S))
         Assert.Matches("^1§Stück§Wolldecke§[0-9. :]+§ext$", Wert("select verbrauch from [1_Betroffenendokumentation] where PatID = 1"))
         Assert.Equal("1 Wolldecke Betr. Doku Turnhalle", Wert("select Anzahl||' '||Material||' '||FZ from [1_Verbrauch]"))
-        Betroffenen_öffnen(B, 1)
+        Zeile_öffnen(B, B.Betroffenen_DGV, 1)
         B.Wecker_BTN.PerformClick()
         Dim W = Application.OpenForms.OfType(Of Wecker_anlegen).Single()
         W.Weckerzeit_TXT.Text = Date.Now.ToString("dd.MM.yyyy HH:mm")
@@ -737,7 +733,7 @@ Public Class PersonenTests
         Hauptfenster.set_Wecker_Abfrage("Betroffenendokumentation2", "1")
         Assert.Equal("Wecker Betroffener Weber , Paul  ( 2 )", Application.OpenForms.OfType(Of Wecker_alarm).Single().Text)
         Hauptfenster.angemeldet = True
-        Betroffenen_öffnen(B, 1)
+        Zeile_öffnen(B, B.Betroffenen_DGV, 1)
         B.Löschen_BTN.PerformClick()
         Assert.Equal("Berg", Wert("select group_concat(nachname) from [1_Betroffenendokumentation]"))
         Assert.Equal("0", Wert("select Status from [1_Wecker]").ToString())
@@ -749,7 +745,7 @@ Public Class PersonenTests
         Hauptfenster.KonfigurierenToolStripMenuItem.PerformClick()
         Programm.Forms.BarcodeKonfig.Dispose()
         Dim B = Zwei_Betroffene()
-        Betroffenen_öffnen(B, 0)
+        Zeile_öffnen(B, B.Betroffenen_DGV, 0)
         B.Bemerkung_RTB.Text = "sucht Mutter"
         Dim Text As String = Gedruckt(AddressOf B.Betroffenendokumentation_Drucken_BTN.PerformClick, "sucht Mutter")
         Assert.Contains("Berg", Text)
@@ -836,13 +832,6 @@ Public Class PersonenTests
         Return Application.OpenForms.OfType(Of Gefährliche_Stoffe_Güter).Single()
     End Function
 
-    ''' <summary>A substance opened from the sheet's list (PPL-67).</summary>
-    Private Shared Sub Stoff_öffnen(G As Gefährliche_Stoffe_Güter, Zeile As Integer)
-        G.Übersicht_DGV.ClearSelection()
-        G.Übersicht_DGV.Rows(Zeile).Selected = True
-        G.GetType().GetMethod("Übersicht_DGV_Click", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(G, {G.Übersicht_DGV, EventArgs.Empty})
-    End Sub
-
     ''' <summary>A substance recorded on the sheet (PPL-66): name, UN number, TRK value, liquid, up to 10 kg, skin-resorptive.</summary>
     Private Shared Sub Stoff_erfassen(G As Gefährliche_Stoffe_Güter, Name As String, UN As String)
         G.Neu_BTN.PerformClick()
@@ -882,9 +871,9 @@ Public Class PersonenTests
         G.speichern_BTN.PerformClick()
         Assert.Equal("0|Benzin|1203|flüssig|bis 10 kg|-1|;0|Chlor||gasförmig|über 1.000 kg|0|3", Wert("select group_concat(ENR||'|'||Stoffname||'|'||UNNummer||'|'||Stoffart||'|'||Menge||'|'||Hautresorptiv||'|'||Gesundheitsgefahr, ';') from [1_Stoffinfo]"))
         Assert.Equal({"Benzin", "Chlor"}, G.Übersicht_DGV.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells(1).Value))
-        Stoff_öffnen(G, 1)
+        Zeile_öffnen(G, G.Übersicht_DGV, 1)
         Assert.Equal("Chlor True True 3", String.Join(" ", G.Stoffname_RTB.Text, G.gasförmig_RB.Checked, G.Menge_über_1000kg.Checked, G.Gefahrendiamant1.Gesundheitsgefahr))
-        Stoff_öffnen(G, 0)
+        Zeile_öffnen(G, G.Übersicht_DGV, 0)
         Assert.Equal("1203 5 ml/m³ True", G.UnNummer_txt.Text & " " & G.TRK_Wert_TXT.Text & " " & G.Hautresorptiv_CB.Checked)
     End Sub
 
@@ -893,7 +882,7 @@ Public Class PersonenTests
     Public Sub Gefahrstoff_drucken()
         Dim G = Gefahrstoffblatt()
         Stoff_erfassen(G, "Benzin", "1203")
-        Stoff_öffnen(G, 0)
+        Zeile_öffnen(G, G.Übersicht_DGV, 0)
         Dim Text As String = Gedruckt(AddressOf G.Drucken_BTN.PerformClick, "Benzin")
         Assert.Contains("1203", Text)
         Assert.True(Text.Count(Function(Zeichen) Zeichen = vbFormFeed) >= 2)
@@ -938,7 +927,7 @@ Public Class PersonenTests
                 XML_Verarbeitung.XML_Speichern(Einstellung.Split("="c)(0), Einstellung.Substring(Einstellung.IndexOf("="c) + 1))
             Next
             Dim P = Zwei_Patienten()
-            Patient_öffnen(P, 0)
+            Zeile_öffnen(P, P.Patienten_DGV, 0)
             P.PatStrTB.Text = "Bahnh"
             Taste(P, "PatOrtTB_KeyDown", P.PatStrTB)
             Assert.Equal("Bahnhofstraße Musterstadt", P.PatStrTB.Text & " " & P.PatOrtTB.Text)
@@ -946,7 +935,7 @@ Public Class PersonenTests
             Taste(P, "PatPLZMTB_KeyDown", P.PatPLZMTB)
             Assert.Equal("12345", P.PatPLZMTB.Text)
             Dim B = Zwei_Betroffene()
-            Betroffenen_öffnen(B, 0)
+            Zeile_öffnen(B, B.Betroffenen_DGV, 0)
             B.PatOrtTB.Text = "Beispieldorf"
             Taste(B, "PatPLZMTB_KeyDown", B.PatPLZMTB)
             Assert.Equal("Straße / Ort eingeben", Hinweis())
