@@ -743,13 +743,7 @@ Public Class EinsaetzeTests
         Dim M As Funkmeldungen = Fenster(Of Funkmeldungen)()
         Assert.Equal({"Leitstelle", "", "", "", "Florian 1/44-1"}, Spalte0(M.Meldungen_DGV))
         Assert.StartsWith("Tageswechsel", M.Meldungen_DGV.Rows(2).Cells(2).Value.ToString())
-        Dim Vorschau As Boolean = False
-        Antwort = Sub(f As Form)
-                      Vorschau = TypeOf f Is PrintPreviewDialog
-                      f.Close()
-                  End Sub
-        M.VorschauToolStripMenuItem.PerformClick()
-        Assert.True(Vorschau)
+        Assert.True(TypeOf Dialog_bei(AddressOf M.VorschauToolStripMenuItem.PerformClick) Is PrintPreviewDialog)
         Dim Text As String = Gedruckt(AddressOf M.DruckenToolStripMenuItem1.PerformClick, "Eintreffen Einsatzstelle", Einfach:=True)
         Assert.Contains("Anfahrt über Nordring", Text)
         Assert.DoesNotContain("Florian 1/11-1", Text)
@@ -766,13 +760,7 @@ Public Class EinsaetzeTests
         Wert("INSERT INTO Disponent (Name, Kürzel) VALUES ('Max Muster', 'MM')")
         Funksprüche()
         Dim F As Funkruf = Programm.Forms.Funkruf
-        Dim Vorschau As Boolean = False
-        Antwort = Sub(f2 As Form)
-                      Vorschau = TypeOf f2 Is PrintPreviewDialog
-                      f2.Close()
-                  End Sub
-        F.MeldungenVorschauTSMI.PerformClick()
-        Assert.True(Vorschau)
+        Assert.True(TypeOf Dialog_bei(AddressOf F.MeldungenVorschauTSMI.PerformClick) Is PrintPreviewDialog)
         Dim Text As String = Gedruckt(AddressOf F.DruckenToolStripMenuItem.PerformClick, "Eintreffen Einsatzstelle", Einfach:=True)
         Assert.Contains("Florian 1/11-1 sendet Status 4", Text)
         Assert.DoesNotContain("Standort Hof", Text)

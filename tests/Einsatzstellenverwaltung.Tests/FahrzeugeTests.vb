@@ -512,12 +512,7 @@ Public Class FahrzeugeTests
         Assert.Equal("Bahnhof", Wert("SELECT Standort FROM [1_Fahrzeuge] WHERE Funkruf = 'Florian 46-1'"))
         Assert.Equal(1L, Wert("SELECT COUNT(*) FROM [1] WHERE Meldung = 'Florian 46-1 sendet Standort Bahnhof'"))
         Assert.Equal("Bahnhof", HLF.Standort)
-        Dim Dialog As Form = Nothing
-        Antwort = Sub(f As Form)
-                      Dialog = f
-                      f.Close()
-                  End Sub
-        p.BesatzungToolStripMenuItem.PerformClick()
+        Dim Dialog As Form = Dialog_bei(AddressOf p.BesatzungToolStripMenuItem.PerformClick)
         Assert.Equal("Besatzung", Dialog.GetType().Name)
         Assert.EndsWith("Florian 46-1", Dialog.Text)
         Dialog.Dispose()
@@ -1027,14 +1022,8 @@ Public Class FahrzeugeTests
         Wert("INSERT INTO Hunde (Teamname, Hund, Hundeführer) VALUES ('" & Name & "', 'Rex', 'Müller')")
         Hundeteam_anlegen(h, Name, "Bereitstellung")
         Team_öffnen(h.Hundeübersicht_LV, Name)
-        Dim Gefragt As Boolean
-        Antwort = Sub(f As Form)
-                      ' Mono's print dialog is a common dialog's form.
-                      Gefragt = f.GetType().FullName = "System.Windows.Forms.CommonDialog+DialogForm"
-                      f.Close()
-                  End Sub
-        h.Drucken_BTN.PerformClick()
-        Assert.True(Gefragt)
+        ' Mono's print dialog is a common dialog's form.
+        Assert.True(Dialog_bei(AddressOf h.Drucken_BTN.PerformClick)?.GetType().FullName = "System.Windows.Forms.CommonDialog+DialogForm")
         XML_Verarbeitung.XML_Speichern("Standarddrucker", True)
         Dim Blatt As String = Gedruckt(AddressOf h.Drucken_BTN.PerformClick, "Hundeteam " & Name)
         Assert.Contains("Suchzone: 2A", Blatt)

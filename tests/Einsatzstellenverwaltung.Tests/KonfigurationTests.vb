@@ -140,13 +140,7 @@ Public Class KonfigurationTests
         A.KonfigPW.Text = "neues Kennwort"
         Taste(A.KonfigPW, Keys.Enter)
         Assert.Equal("neues Kennwort", XML_Verarbeitung.XML_lesen("KonfigurationPW"))
-        Dim Gefragt As Boolean = False
-        Antwort = Sub(f)
-                      Gefragt = TypeOf f Is Einsatz
-                      f.Close()
-                  End Sub
-        A.Alle_Einsätze_löschen_BTN.PerformClick()
-        Assert.True(Gefragt)
+        Assert.True(TypeOf Dialog_bei(AddressOf A.Alle_Einsätze_löschen_BTN.PerformClick) Is Einsatz)
         Assert.Equal(0L, Wert("SELECT COUNT(*) FROM Einsatz"))
         Assert.Equal(0L, Wert("SELECT COUNT(*) FROM sqlite_master WHERE name = '1_Einsatz'"))
         Assert.Equal("Alle Einsätze gelöscht.", Wert("SELECT Info FROM Adminlog"))
@@ -304,13 +298,8 @@ Public Class KonfigurationTests
         Assert.True(H.Drucken_FuPro_StatusToolStripMenuItem.Checked)
         Assert.True(H.Hunde_TSMI.Available)
         Assert.False(H.TaucherToolStripMenuItem.Available)
-        Dim Druckwahl As String = Nothing
-        Antwort = Sub(f)
-                      Druckwahl = f.GetType().GetField("owner", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f).GetType().Name
-                      f.Close()
-                  End Sub
-        Call New mehrfachverwendet().drucker(New Printing.PrintDocument)
-        Assert.Equal("PrintDialog", Druckwahl)
+        Dim Druckwahl As Form = Dialog_bei(Sub() Call New mehrfachverwendet().drucker(New Printing.PrintDocument))
+        Assert.Equal("PrintDialog", Druckwahl.GetType().GetField("owner", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Druckwahl).GetType().Name)
         Antwort = Anmeldung("Geheim2")
         Dim Einsatzleitung As New Anmelden(Nothing, 0)
         Einsatzleitung.ShowDialog()
@@ -640,14 +629,8 @@ Public Class KonfigurationTests
                      End Sub
         K.offene_Einsätze_RB.Checked = True
         Assert.Equal("1,2", Liste())
-        Dim Nachtragen As String = Nothing
-        Antwort = Sub(f)
-                      Nachtragen = f.GetType().Name
-                      f.Close()
-                  End Sub
         Wählen("2")
-        Drücken(K.Einsatz_abgeschlossen_var_BTN)
-        Assert.Equal("aendern", Nachtragen)
+        Assert.Equal("aendern", Dialog_bei(Sub() Drücken(K.Einsatz_abgeschlossen_var_BTN)).GetType().Name)
         Assert.Equal("1", Liste())
         K.abgeschlossene_Einsätze_RB.Checked = True
         Assert.Equal("2", Liste())
@@ -732,14 +715,8 @@ Public Class KonfigurationTests
         K.TabControlKonfig.SelectedTab = K.Informationen
         Auslösen(K.Version_LBL, "OnClick", EventArgs.Empty)
         Assert.Single(Application.OpenForms.OfType(Of Changelog))
-        Dim Gezeigt As String = Nothing
-        Antwort = Sub(f)
-                      Gezeigt = DirectCast(f, gewerblich_Dialog).Lizenz_LBL.Text
-                      f.Close()
-                  End Sub
         K.Lizenzinfo_BTN.Visible = True
-        Drücken(K.Lizenzinfo_BTN)
-        Assert.StartsWith("Lizenznehmer: Unlizensierte Demoversion", Gezeigt)
+        Assert.StartsWith("Lizenznehmer: Unlizensierte Demoversion", DirectCast(Dialog_bei(Sub() Drücken(K.Lizenzinfo_BTN)), gewerblich_Dialog).Lizenz_LBL.Text)
         Assert.Empty(Ausnahmen)
     End Sub
 

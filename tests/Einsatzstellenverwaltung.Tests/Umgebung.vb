@@ -162,6 +162,18 @@ Public MustInherit Class Umgebung
         Return Steuerelement
     End Function
 
+    ''' <summary>The modal window that Tun shows, closed unanswered (of several the last; Nothing: none).</summary>
+    Protected Function Dialog_bei(Tun As Action) As Form
+        Dim Dialog As Form = Nothing
+        Antwort = Sub(f As Form)
+                      Dialog = f
+                      f.Close()
+                  End Sub
+        Tun()
+        Antwort = Nothing
+        Return Dialog
+    End Function
+
     ''' <summary>The answer to a text prompt (InputBox, the barcode prompt): the text typed (Nothing: as offered), OK.</summary>
     Protected Shared Function Eingeben(Text As String) As Action(Of Form)
         Return Sub(f As Form)

@@ -198,13 +198,7 @@ Public Class WebdiensteTests
             Assert.Equal("01.01.0001", Hauptfenster.verein())
             Assert.False(Hauptfenster.gültige_Mitgliedschaft)
             Assert.Equal("4711/01.01.0001", XML_Verarbeitung.XML_lesen("mitglied", False))
-            Dim Dialog As Form = Nothing
-            Antwort = Sub(f As Form)
-                          Dialog = f
-                          f.Close()
-                      End Sub
-            Hauptfenster.DatenimporterToolStripMenuItem.PerformClick()
-            Assert.IsType(Of FehlendeMitgliedschaftDialog)(Dialog)
+            Assert.IsType(Of FehlendeMitgliedschaftDialog)(Dialog_bei(AddressOf Hauptfenster.DatenimporterToolStripMenuItem.PerformClick))
         Finally
             Seriennummer.Prog_Sperren("")
         End Try
