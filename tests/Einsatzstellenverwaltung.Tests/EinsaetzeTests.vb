@@ -158,7 +158,7 @@ Public Class EinsaetzeTests
         Assert.Equal({"Florian 1/44-1"}, Spalte0(Ü.DGV_Fahrzeuge))
         Ü.Nur_FZ_über2_CB.Checked = False
         Ü.Fahrzeugfilter_CB.Text = "Florian 1/44-1"
-        Auslösen(Ü.Fahrzeugfilter_CB, "OnKeyDown", New KeyEventArgs(Keys.Return))
+        Taste(Ü.Fahrzeugfilter_CB, Keys.Return)
         Assert.Equal("Florian 1/44-1", Ü.DGV_Fahrzeuge.SelectedRows(0).Cells(0).Value)
         Auslösen(Ü.DGV_Fahrzeuge, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 2, 5, 5, 0))
         Assert.Equal("2", Ü.DGV_Einsatzlaeuftlst.SelectedRows(0).Cells(0).Value)
@@ -236,10 +236,10 @@ Public Class EinsaetzeTests
         For Each r As DataGridViewRow In Ü.DGV_Fahrzeuge.Rows
             r.Selected = r.Index < 2
         Next
-        Auslösen(Ü.Einsatz_StandortändernTSTB, "OnKeyDown", New KeyEventArgs(Keys.Return))
+        Taste(Ü.Einsatz_StandortändernTSTB, Keys.Return)
         Assert.Contains("Bitte Standort eintragen", Hinweise())
         Ü.Einsatz_StandortändernTSTB.Text = "Gerätehaus Nord"
-        Auslösen(Ü.Einsatz_StandortändernTSTB, "OnKeyDown", New KeyEventArgs(Keys.Return))
+        Taste(Ü.Einsatz_StandortändernTSTB, Keys.Return)
         Assert.Equal(2L, Wert("SELECT COUNT(*) FROM [1_Fahrzeuge] WHERE Standort = 'Gerätehaus Nord'"))
         Assert.Equal(1L, Wert("SELECT COUNT(*) FROM [1] WHERE Typ = 'Standort' AND Meldung = 'Florian 1/44-1 sendet Standort Gerätehaus Nord'"))
     End Sub
@@ -407,7 +407,7 @@ Public Class EinsaetzeTests
             E.Koordinaten_ermitteln_CB.Checked = False
             For i = 1 To 2
                 E.Pat_Nr_CB.Text = "17"
-                Auslösen(E.Pat_Nr_CB, "OnKeyDown", New KeyEventArgs(Keys.Enter))
+                Taste(E.Pat_Nr_CB, Keys.Enter)
             Next
             Assert.Contains("Patientin Meier , Anna bereits registriert.", Hinweise())
             Assert.Equal(1, E.Patienten_DGV.RowCount)
@@ -664,10 +664,10 @@ Public Class EinsaetzeTests
         P.rufvon_CB.Text = "Florian 1/44-1"
         P.rufan_CB.Text = "Florian 1/44-1"
         P.Funkspruch.Text = "Lage erkundet"
-        Auslösen(P.Funkspruch, "OnKeyDown", New KeyEventArgs(Keys.Return))
+        Taste(P.Funkspruch, Keys.Return)
         Assert.Contains("""Von"" und ""An"" identisch", Hinweise())
         P.rufan_CB.Text = "Leitstelle"
-        Auslösen(P.Funkspruch, "OnKeyDown", New KeyEventArgs(Keys.Return))
+        Taste(P.Funkspruch, Keys.Return)
         Warten(Function() Not CBool(Lädt.GetValue(P)) AndAlso P.Meldungen_DGV.Rows.Cast(Of DataGridViewRow).Count(Function(r) r.Cells(4).Value IsNot Nothing) = 2)
         Dim Zeile As DataGridViewRow = P.Meldungen_DGV.Rows(P.Meldungen_DGV.RowCount - 1)
         Assert.Equal("Lage erkundet", Zeile.Cells(2).Value)
@@ -676,7 +676,7 @@ Public Class EinsaetzeTests
         P.MeldungÄndernToolStripMenuItem.PerformClick()
         Assert.Equal("Florian 1/44-1", P.rufvon_CB.Text)
         P.Funkspruch.Text = "Lage erkundet, keine Verletzten"
-        Auslösen(P.Funkspruch, "OnKeyDown", New KeyEventArgs(Keys.Return))
+        Taste(P.Funkspruch, Keys.Return)
         Assert.Equal(1L, Wert("SELECT COUNT(*) FROM [1] WHERE Meldung = 'Lage erkundet' AND edit LIKE 'MM@%'"))
         Assert.Equal(Wert("SELECT Zeit FROM [1] WHERE Meldung = 'Lage erkundet'"), Wert("SELECT order_zeit FROM [1] WHERE Meldung = 'Lage erkundet, keine Verletzten'"))
         Warten(Function() Not CBool(Lädt.GetValue(P)) AndAlso P.Meldungen_DGV.Rows.Cast(Of DataGridViewRow).Count(Function(r) r.Cells(4).Value IsNot Nothing) = 3)
@@ -927,10 +927,10 @@ Public Class EinsaetzeTests
         Assert.Equal(1L, Wert("SELECT COUNT(*) FROM [1_Status] WHERE Funkrufname = 'EVT Süd' AND Status = '3'"))
         Kachel = Kacheln(S.EVT_Panel).Single()
         Auslösen(Kachel, "OnMouseDown", New MouseEventArgs(MouseButtons.Right, 1, 5, 5, 0))
-        Auslösen(S.EVT_Panel.Standort_TXT, "OnKeyDown", New KeyEventArgs(Keys.Enter))
+        Taste(S.EVT_Panel.Standort_TXT, Keys.Enter)
         Assert.Contains("Standort eingeben", Hinweise())
         S.EVT_Panel.Standort_TXT.Text = "Tribüne West"
-        Auslösen(S.EVT_Panel.Standort_TXT, "OnKeyDown", New KeyEventArgs(Keys.Enter))
+        Taste(S.EVT_Panel.Standort_TXT, Keys.Enter)
         Assert.Equal("Tribüne West", Wert("SELECT Standort FROM San_UHS_EVT"))
         Kachel = Kacheln(S.EVT_Panel).Single()
         Auslösen(Kachel, "OnMouseDown", New MouseEventArgs(MouseButtons.Right, 1, 5, 5, 0))
@@ -1109,7 +1109,7 @@ Public Class EinsaetzeTests
         B.variabel.PerformClick()
         Assert.Equal("0451 9989", Wert("SELECT Telefon2 FROM Telefon WHERE Name = 'Ordnungsamt'"))
         B.Filter_Name_CB.Text = "Ordnungsamt"
-        Auslösen(B.Filter_Name_CB, "OnKeyDown", New KeyEventArgs(Keys.Enter))
+        Taste(B.Filter_Name_CB, Keys.Enter)
         Assert.True(Eintrag().Selected)
         Assert.Contains("0451 9989", Gedruckt(AddressOf B.drucken_BTN.PerformClick, "Ordnungsamt", Einfach:=True))
         B.LöschenToolStripMenuItem.PerformClick()

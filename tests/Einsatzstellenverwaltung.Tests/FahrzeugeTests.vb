@@ -37,11 +37,6 @@ Public Class FahrzeugeTests
         Return Modul(New Fahrzeugübersicht, 1000, 700)
     End Function
 
-    ''' <summary>Raises a key as the keyboard gives it to the control.</summary>
-    Private Shared Sub Taste(c As Object, k As Keys)
-        Auslösen(c, "OnKeyDown", New KeyEventArgs(k))
-    End Sub
-
     ''' <summary>A mouse button released over the middle of an area of the control.</summary>
     Private Shared Sub Maus(c As Control, Knopf As MouseButtons, Fläche As Rectangle, Optional Ereignis As String = "OnMouseUp", Optional Klicks As Integer = 1)
         Auslösen(c, Ereignis, New MouseEventArgs(Knopf, Klicks, Fläche.X + Fläche.Width \ 2, Fläche.Y + Fläche.Height \ 2, 0))

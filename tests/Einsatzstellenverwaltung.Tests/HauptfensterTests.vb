@@ -259,7 +259,7 @@ Public Class HauptfensterTests
     End Sub
 
     ''' <summary>A key pressed in the main window (its menu shortcuts, KeyPreview).</summary>
-    Private Shared Sub Taste(Tasten As Keys)
+    Private Overloads Shared Sub Taste(Tasten As Keys)
         Dim h As Funkruf = Hauptfenster
         Dim Nachricht As Message = Message.Create(h.Handle, &H100, IntPtr.Zero, IntPtr.Zero)
         h.GetType().GetMethod("ProcessCmdKey", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(h, {Nachricht, Tasten})

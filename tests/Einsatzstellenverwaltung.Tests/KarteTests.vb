@@ -615,12 +615,12 @@ Public Class KarteTests
         Assert.Equal({"Altenheim Linde"}, Liste())
         o.Filter_Notunterkunft_CB.Checked = False
         o.Filter_Objekt_CB.Text = "schule"
-        Auslösen(o.Filter_Objekt_CB, "OnKeyDown", New KeyEventArgs(Keys.Enter))
+        Taste(o.Filter_Objekt_CB, Keys.Enter)
         Assert.Equal({"Grundschule", "Realschule"}, Liste())
-        Auslösen(o.Filter_Objekt_CB, "OnKeyDown", New KeyEventArgs(Keys.Escape))
+        Taste(o.Filter_Objekt_CB, Keys.Escape)
         Assert.Equal(3, Liste().Length)
         o.Filter_Art_CB.Text = "Pflege"
-        Auslösen(o.Filter_Art_CB, "OnKeyDown", New KeyEventArgs(Keys.Enter))
+        Taste(o.Filter_Art_CB, Keys.Enter)
         Assert.Equal({"Altenheim Linde"}, Liste())
         Assert.Empty(Ausnahmen)
     End Sub
@@ -779,7 +779,7 @@ Public Class KarteTests
         o.NeuToolStripMenuItem.PerformClick()
         o.Straße_TXT.Text = "Bahnh"
         o.Ort_TXT.Text = "Muster"
-        Auslösen(o.Straße_TXT, "OnKeyDown", New KeyEventArgs(Keys.Enter))
+        Taste(o.Straße_TXT, Keys.Enter)
         Assert.Equal("Bahnhofstraße|Musterstadt", o.Straße_TXT.Text & "|" & o.Ort_TXT.Text)
         Dim Zeilen As Integer
         Antwort = Sub(f As Form)
@@ -865,7 +865,7 @@ Public Class KarteTests
             r.Rettungskarten_TV.SelectedNode = r.Rettungskarten_TV.Nodes.Cast(Of TreeNode).Single(Function(n) n.Text = "VW")
             Assert.Equal({"Golf", "Passat"}, r.Rettungskarten_LV.Items.Cast(Of ListViewItem).Select(Function(i) i.Text).OrderBy(Function(n) n))
             r.Filter_CB.Text = "Passat"
-            Auslösen(r.Filter_CB, "OnKeyDown", New KeyEventArgs(Keys.Enter))
+            Taste(r.Filter_CB, Keys.Enter)
             Assert.Equal("Passat", r.Rettungskarten_LV.SelectedItems.Cast(Of ListViewItem).Single().Text)
             Assert.True(r.öffnenBTN.Enabled)
             ' öffnenBTN hands this file to the PDF viewer (Process.Start).

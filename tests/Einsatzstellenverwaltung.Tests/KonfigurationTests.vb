@@ -138,7 +138,7 @@ Public Class KonfigurationTests
         A.Show()
         Assert.Equal("Aktuelle DB Version 1.2.1.1", A.DB_Version_LBL.Text)
         A.KonfigPW.Text = "neues Kennwort"
-        Taste(A.KonfigPW, Keys.Enter)
+        Taste(A.KonfigPW, Keys.Enter, Loslassen:=True)
         Assert.Equal("neues Kennwort", XML_Verarbeitung.XML_lesen("KonfigurationPW"))
         Assert.True(TypeOf Dialog_bei(AddressOf A.Alle_Einsätze_löschen_BTN.PerformClick) Is Einsatz)
         Assert.Equal(0L, Wert("SELECT COUNT(*) FROM Einsatz"))
@@ -320,9 +320,9 @@ Public Class KonfigurationTests
         Vorbereiten()
         Dim K As Konfiguration = Öffnen()
         K.TabControlKonfig.SelectedTab = K.Passwörter
-        Taste(K.KonfigPW_TXT, Keys.Menu, {"OnKeyDown"})
+        Taste(K.KonfigPW_TXT, Keys.Menu)
         Assert.False(K.KonfigPW_TXT.UseSystemPasswordChar)
-        Taste(K.KonfigPW_TXT, Keys.Menu, {"OnKeyUp"})
+        Auslösen(K.KonfigPW_TXT, "OnKeyUp", New KeyEventArgs(Keys.Menu))
         Assert.True(K.KonfigPW_TXT.UseSystemPasswordChar)
         K.PW_Hinweis_CB.Checked = False
         Assert.False(K.HinweisLabel.Visible)
@@ -879,11 +879,4 @@ Public Class KonfigurationTests
         Dim Liste As [Delegate] = GetType(Funkruf).GetField(Ereignis & "Event", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Programm.Forms.Funkruf)
         Return If(Liste Is Nothing, {}, Liste.GetInvocationList())
     End Function
-
-    ''' <summary>A key pressed and let go in a control, as the keyboard gives it.</summary>
-    Private Shared Sub Taste(c As Control, k As Keys, Optional Ereignisse As String() = Nothing)
-        For Each Ereignis In If(Ereignisse, {"OnKeyDown", "OnKeyUp"})
-            Auslösen(c, Ereignis, New KeyEventArgs(k))
-        Next
-    End Sub
 End Class

@@ -48,7 +48,7 @@ Public Class PersonenTests
     End Sub
 
     ''' <summary>A key pressed in a control, to the handler that the control's KeyDown runs.</summary>
-    Private Shared Sub Taste(Modul As Control, Handler As String, Sender As Control, Optional Key As Keys = Keys.Enter)
+    Private Overloads Shared Sub Taste(Modul As Control, Handler As String, Sender As Control, Optional Key As Keys = Keys.Enter)
         Modul.GetType().GetMethod(Handler, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Modul, {Sender, New KeyEventArgs(Key)})
     End Sub
 
@@ -722,7 +722,7 @@ Public Class PersonenTests
         B.verbrauch_hinzufügen_BTN.PerformClick()
         B.verbrauch_hinzufügen_BTN.PerformClick()
         Assert.Equal("Kein Verbrauch / keine Anzahl eingegeben", Hinweis())
-        Auslösen(B, "OnKeyDown", New KeyEventArgs(Keys.Control Or Keys.S))
+        Taste(B, Keys.Control Or Keys.S)
         Assert.Matches("^1§Stück§Wolldecke§[0-9. :]+§ext$", Wert("select verbrauch from [1_Betroffenendokumentation] where PatID = 1"))
         Assert.Equal("1 Wolldecke Betr. Doku Turnhalle", Wert("select Anzahl||' '||Material||' '||FZ from [1_Verbrauch]"))
         Zeile_öffnen(B, B.Betroffenen_DGV, 1)

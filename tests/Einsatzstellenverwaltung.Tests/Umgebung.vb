@@ -244,6 +244,12 @@ Public MustInherit Class Umgebung
         c.GetType().GetMethod(Methode, BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {e.GetType()}, Nothing).Invoke(c, {e})
     End Sub
 
+    ''' <summary>A key pressed in a control (or a tool strip's box) as the keyboard gives it; Loslassen: and let go.</summary>
+    Protected Shared Sub Taste(c As Object, k As Keys, Optional Loslassen As Boolean = False)
+        Auslösen(c, "OnKeyDown", New KeyEventArgs(k))
+        If Loslassen Then Auslösen(c, "OnKeyUp", New KeyEventArgs(k))
+    End Sub
+
     ''' <summary>A click (left unless Knopf says) into the middle of an area of the control, as the mouse gives it.</summary>
     Protected Shared Sub Klicken(c As Control, Fläche As Rectangle, Optional Knopf As MouseButtons = MouseButtons.Left)
         For Each Ereignis In {"OnMouseDown", "OnMouseUp", "OnMouseClick"}
