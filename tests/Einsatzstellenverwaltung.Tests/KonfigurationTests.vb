@@ -25,8 +25,6 @@ Public Class KonfigurationTests
         MyBase.Dispose()
     End Sub
 
-    Private Shared ReadOnly Verbindung As String = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & Datenbankdatei & ";Persist Security Info=False;Jet OLEDB:Database Password="
-
     ''' <summary>CFG-01/02: the licence check without a key file leaves the demo, with the demo's licence fields.</summary>
     <Fact>
     Public Sub Lizenzprüfung_ohne_Schlüsseldatei_gibt_die_Demo()
@@ -83,7 +81,7 @@ Public Class KonfigurationTests
         Kennwort_setzen("AB-EL")
         XML_Verarbeitung.XML_Speichern("KonfigurationPW", "geheim")
         XML_Verarbeitung.XML_Speichern("EinsatzleitungPW", "auch geheim")
-        Dim K As Konfiguration = Öffnen("AB-EL")
+        Dim K As Konfiguration = Konfiguration_öffnen("AB-EL")
         Antwort = Anmeldung("geheim")
         K.Seriennummer_entfernen_BTN.PerformClick()
         Assert.Equal("Konfigurator", XML_Verarbeitung.XML_lesen("KonfigurationPW"))
@@ -154,7 +152,7 @@ Public Class KonfigurationTests
     <Fact>
     Public Sub Disponenten_anlegen_ändern_löschen()
         Vorbereiten()
-        Dim K As Konfiguration = Öffnen()
+        Dim K As Konfiguration = Konfiguration_öffnen()
         Dim H As Funkruf = Programm.Forms.Funkruf
         H.angemeldet = True
         H.Konfigurator = True
@@ -273,7 +271,7 @@ Public Class KonfigurationTests
         Vorbereiten()
         Einsatz_anlegen()
         Variable.Einsatz_aktuell = "1"
-        Dim K As Konfiguration = Öffnen()
+        Dim K As Konfiguration = Konfiguration_öffnen()
         K.KonfigPW_TXT.Text = ""
         K.speichern_BTN.PerformClick()
         Assert.Equal(Color.Yellow, K.KonfigPW_TXT.BackColor)
@@ -318,7 +316,7 @@ Public Class KonfigurationTests
     <Fact>
     Public Sub Passwortfelder_und_Schließen()
         Vorbereiten()
-        Dim K As Konfiguration = Öffnen()
+        Dim K As Konfiguration = Konfiguration_öffnen()
         K.TabControlKonfig.SelectedTab = K.Passwörter
         Taste(K.KonfigPW_TXT, Keys.Menu)
         Assert.False(K.KonfigPW_TXT.UseSystemPasswordChar)
@@ -348,7 +346,7 @@ Public Class KonfigurationTests
         Einsatz_anlegen()
         Variable.Einsatz_aktuell = "1"
         Eingerichtet()
-        Dim K As Konfiguration = Öffnen()
+        Dim K As Konfiguration = Konfiguration_öffnen()
         K.TabControlKonfig.SelectedTab = K.FMS
         K.FMS32ProverwendenCB.Checked = True
         K.fremderPC_RB.Checked = True
@@ -380,7 +378,7 @@ Public Class KonfigurationTests
     <Fact>
     Public Sub Hydranten_anlegen_ändern_löschen()
         Vorbereiten()
-        Dim K As Konfiguration = Öffnen()
+        Dim K As Konfiguration = Konfiguration_öffnen()
         K.TabControlKonfig.SelectedTab = K.Hydrantenübersicht
         K.Hydranten_neu_TSMI.PerformClick()
         K.Hydrant_Typ_CB.SelectedItem = "Überflurhydrant"
@@ -425,7 +423,7 @@ Public Class KonfigurationTests
                 b.Save(Bild, Imaging.ImageFormat.Png)
             End Using
             Eingerichtet()
-            Dim K As Konfiguration = Öffnen()
+            Dim K As Konfiguration = Konfiguration_öffnen()
             K.TabControlKonfig.SelectedTab = K.Lagekarte
             Assert.Equal({"GKW", "HLF 20/16"}, K.Lagekarte_LV.Items.Cast(Of ListViewItem).Select(Function(i) i.Text).OrderBy(Function(t) t))
             K.Lagekarte_LV.Items.Cast(Of ListViewItem).Single(Function(i) i.Text = "HLF 20/16").Selected = True
@@ -462,7 +460,7 @@ Public Class KonfigurationTests
     <Fact>
     Public Sub Stammdaten_pflegen()
         Vorbereiten()
-        Dim K As Konfiguration = Öffnen()
+        Dim K As Konfiguration = Konfiguration_öffnen()
         Dim Pflegen = Sub(Seite As TabPage, Neu As ToolStripItem, Ändern As ToolStripItem, Löschen As ToolStripItem, Knopf As Button, Liste As DataGridView, Eintragen As Action(Of String))
                           K.TabControlKonfig.SelectedTab = Seite
                           Dim Wählen = Sub(Name As String)
@@ -548,7 +546,7 @@ Public Class KonfigurationTests
         Dim Protokoll As String = Path.Combine(Application.StartupPath, "Backuplog.log")
         File.Delete(Protokoll)
         If Directory.Exists(Ordner) Then Directory.Delete(Ordner, True)
-        Dim K As Konfiguration = Öffnen()
+        Dim K As Konfiguration = Konfiguration_öffnen()
         K.Backup_deaktiviert_RB.Checked = True
         Drücken(K.Backupjetzt_BTN)
         Assert.False(Directory.Exists(Ordner))
@@ -578,7 +576,7 @@ Public Class KonfigurationTests
         Einsatz_anlegen()
         Variable.Einsatz_aktuell = "1"
         Eingerichtet()
-        Dim K As Konfiguration = Öffnen()
+        Dim K As Konfiguration = Konfiguration_öffnen()
         K.TabControlKonfig.SelectedTab = K.Menü
         K.Modulverwaltung_CB.Checked = True
         Drücken(K.Modul_alle_deaktivieren_BTN)
@@ -618,7 +616,7 @@ Public Class KonfigurationTests
             .Anfangzeit = Date.Now.ToString("dd.MM.yyyy HH:mm"), .Einsatzleiter = "unbekannt", .Wetter = "trocken",
             .Alarmstichwort = "undefinierties Alarmstichwort", .Disponent = "externer Disponent", .Lat = "", .Lng = "", .koord_abfrage = True}
         Zweiter.create()
-        Dim K As Konfiguration = Öffnen()
+        Dim K As Konfiguration = Konfiguration_öffnen()
         K.TabControlKonfig.SelectedTab = K.abgeschlossene_Einsätze
         Dim Liste = Function() String.Join(",", K.Einsatzliste_DGV.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells(0).Value))
         Dim Wählen = Sub(Nummer As String)
@@ -662,7 +660,7 @@ Public Class KonfigurationTests
             c.ExecuteNonQuery()
         End Using
         Wert("INSERT INTO Helfer (Name, Funktion, Organisation, BOSTyp) VALUES ('Anna Alt', 'Sanitäter', 'DLRG', '')")
-        Dim K As Konfiguration = Öffnen()
+        Dim K As Konfiguration = Konfiguration_öffnen()
         K.TabControlKonfig.SelectedTab = K.Datenbank
         Antwort = Dateiwahl(Austausch)
         K.DB_importieren_RB.Checked = True
@@ -696,7 +694,7 @@ Public Class KonfigurationTests
     <Fact>
     Public Sub Gefahrstoffdatenbank_Stadtfilter_Version_Lizenz()
         Vorbereiten()
-        Dim K As Konfiguration = Öffnen()
+        Dim K As Konfiguration = Konfiguration_öffnen()
         Dim Programmdatei As String = Path.Combine(Application.StartupPath, "Gefahrstoffe.exe")
         File.WriteAllText(Programmdatei, "")
         K.TabControlKonfig.SelectedTab = K.Einsätze
@@ -745,7 +743,7 @@ Public Class KonfigurationTests
                                                              GetMethod("CreateFromDirectory", {GetType(String), GetType(String)}).Invoke(Nothing, {Inhalt, Path.Combine(Daten, "V1", "common", "Rettungskarten.zip")})
                                                      End Sub, Protokoll)
             Try
-                Dim K As Konfiguration = Öffnen()
+                Dim K As Konfiguration = Konfiguration_öffnen()
                 Assert.True(K.Ansprechpartner_PNL.Visible And K.Nutzermeinung_PNL.Enabled)
                 Assert.Contains(Protokoll, Function(z) z.StartsWith("GET /intern/kontaktdaten_bearbeiten.php?id=0 -> 200"))
                 Assert.Contains(Protokoll, Function(z) z.StartsWith("GET /intern/Nutzermeinung.php?id=0 -> 200"))
@@ -819,25 +817,6 @@ Public Class KonfigurationTests
             XML_Verarbeitung.XML_Speichern(Eintrag.Substring(0, Eintrag.IndexOf("="c)), Eintrag.Substring(Eintrag.IndexOf("="c) + 1))
         Next
         Return Dienst
-    End Function
-
-    ''' <summary>What an earlier save leaves and the next one checks for: the role passwords and the MANV stages.</summary>
-    Private Shared Sub Eingerichtet()
-        For Each Eintrag In {"KonfigurationPW=Konfigurator", "EinsatzleitungPW=Einsatzleitung", "Manv1=1", "Manv2=10", "Manv3=25", "Manv4=50"}
-            XML_Verarbeitung.XML_Speichern(Eintrag.Split("="c)(0), Eintrag.Split("="c)(1))
-        Next
-    End Sub
-
-    ''' <summary>
-    ''' The configuration window as Verwaltung›"Konfigurationmenü öffnen" opens it, in the demo,
-    ''' after Vorbereiten; Kennwort: the database's password.
-    ''' </summary>
-    Private Shared Function Öffnen(Optional Kennwort As String = "") As Konfiguration
-        Seriennummer.Prog_Sperren("")
-        Programm.Forms.Funkruf.set_DB_CON_Text(Verbindung & Kennwort)
-        Programm.Forms.Konfiguration.Show()
-        Application.DoEvents()
-        Return Programm.Forms.Konfiguration
     End Function
 
     ''' <summary>The database file gets a password, as ALTER DATABASE PASSWORD gives it on an exclusive connection.</summary>

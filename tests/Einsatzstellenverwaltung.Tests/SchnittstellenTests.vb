@@ -361,9 +361,7 @@ Public Class SchnittstellenTests
         Vorbereiten()
         Einsatz_anlegen()
         Variable.Einsatz_aktuell = "1"
-        For Each Eintrag In {"KonfigurationPW=Konfigurator", "EinsatzleitungPW=Einsatzleitung", "Manv1=1", "Manv2=10", "Manv3=25", "Manv4=50"}
-            XML_Verarbeitung.XML_Speichern(Eintrag.Split("="c)(0), Eintrag.Split("="c)(1))
-        Next
+        Eingerichtet()
         Dim Ordner As String = Path.Combine(Path.GetTempPath(), "Sicherung-" & Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(Ordner)
         Dim Protokoll As String = Path.Combine(Application.StartupPath, "Backuplog.log")
@@ -443,14 +441,6 @@ Public Class SchnittstellenTests
             w.UploadString(Dienst.Adresse & Pfad, Json)
         End Using
     End Sub
-
-    ''' <summary>The configuration window as Verwaltung›"Konfigurationmenü öffnen" opens it, in the demo.</summary>
-    Private Shared Function Konfiguration_öffnen() As Konfiguration
-        Seriennummer.Prog_Sperren("")
-        Programm.Forms.Konfiguration.Show()
-        Application.DoEvents()
-        Return Programm.Forms.Konfiguration
-    End Function
 
     ''' <summary>The texts of the info toasts shown so far, oldest first; they are closed.</summary>
     Private Shared Function Hinweise_schließen() As String()

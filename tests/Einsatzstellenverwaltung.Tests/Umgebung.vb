@@ -86,9 +86,12 @@ Public MustInherit Class Umgebung
         Next
     End Sub
 
-    ''' <summary>The connection string as Funkruf_Load builds it (Funkruf.5.vb:78), set as Funkruf.6.vb:549 does; the fresh database has no password.</summary>
+    ''' <summary>The connection string as Funkruf_Load builds it (Funkruf.5.vb:78), up to the database's password.</summary>
+    Protected Shared ReadOnly Verbindung As String = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & Datenbankdatei & ";Persist Security Info=False;Jet OLEDB:Database Password="
+
+    ''' <summary>The connection string set as Funkruf.6.vb:549 does; the fresh database has no password.</summary>
     Protected Shared Sub Verbinden()
-        Programm.Forms.Funkruf.set_DB_CON_Text("Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & Datenbankdatei & ";Persist Security Info=False;Jet OLEDB:Database Password=")
+        Programm.Forms.Funkruf.set_DB_CON_Text(Verbindung)
     End Sub
 
     ''' <summary>A new incident as the incident dialog makes it (Einsatz.vb:266-285), here on this thread.</summary>
@@ -209,6 +212,25 @@ Public MustInherit Class Umgebung
         Verbinden()
         Call New Datenbank().DB_Update()
     End Sub
+
+    ''' <summary>What an earlier save of the configuration leaves and the next one checks for: the role passwords and the MANV stages.</summary>
+    Protected Shared Sub Eingerichtet()
+        For Each Eintrag In {"KonfigurationPW=Konfigurator", "EinsatzleitungPW=Einsatzleitung", "Manv1=1", "Manv2=10", "Manv3=25", "Manv4=50"}
+            XML_Verarbeitung.XML_Speichern(Eintrag.Split("="c)(0), Eintrag.Split("="c)(1))
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' The configuration window as Verwaltung›"Konfigurationmenü öffnen" opens it, in the demo,
+    ''' after Vorbereiten; Kennwort: the database's password.
+    ''' </summary>
+    Protected Shared Function Konfiguration_öffnen(Optional Kennwort As String = "") As Konfiguration
+        Seriennummer.Prog_Sperren("")
+        Programm.Forms.Funkruf.set_DB_CON_Text(Verbindung & Kennwort)
+        Programm.Forms.Konfiguration.Show()
+        Application.DoEvents()
+        Return Programm.Forms.Konfiguration
+    End Function
 
     ''' <summary>
     ''' A symbol library as Zeichen.zip installs it below the program (CFG-23): one image per
