@@ -27,12 +27,7 @@ Public Class KarteTests
 
     ''' <summary>The map tab as set_fenster makes it (get_lagekarte), in a window of its own.</summary>
     Private Function Karte_zeigen() As karte
-        Dim f As New Form With {.Size = New Size(1200, 800)}
-        Dim k As karte = Programm.Forms.Funkruf.get_lagekarte()
-        f.Controls.Add(k)
-        f.Show()
-        Application.DoEvents()
-        Return k
+        Return Modul(Programm.Forms.Funkruf.get_lagekarte())
     End Function
 
     ''' <summary>A private layer of the map tab (karte.2.vb), e.g. "overlayEinsätze".</summary>

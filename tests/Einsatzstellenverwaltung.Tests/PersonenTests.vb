@@ -54,7 +54,7 @@ Public Class PersonenTests
 
     ''' <summary>The message of the newest info box.</summary>
     Private Shared Function Hinweis() As String
-        Return Application.OpenForms.OfType(Of Info_Dialog).Last().Info_LBL.Text
+        Return Hinweise().Last()
     End Function
 
     ''' <summary>
