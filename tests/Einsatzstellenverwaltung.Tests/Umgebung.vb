@@ -298,7 +298,7 @@ Public MustInherit Class Umgebung
     ''' wait for its file ends after 30 s.
     ''' </summary>
     Protected Shared Function Gedruckt(Drucken As Action, Merkmal As String, Optional Optionen As String = "-layout", Optional Einfach As Boolean = False) As String
-        Dim Ordner As String = Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF")
+        Dim Ordner As String = Directory.CreateDirectory(Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF")).FullName
         Dim Gelesen As New HashSet(Of String)(Directory.GetFiles(Ordner))
         Drucken()
         Dim Ende As Date = Date.Now.AddSeconds(30)
