@@ -59,18 +59,14 @@ Public Class ClientTests
     ''' <summary>MAIN-06: the Konfigurator gets in with his password; another password is refused.</summary>
     <Fact>
     Public Sub Anmelden_als_Konfigurator()
-        Dim Anmeldung = Function(Kennwort As String) As String
-                            Dim K As New Anmelden("Konfigurator", 0)
-                            Antwort = Sub(f As Form)
-                                          K.Kennwort_TXT.Text = Kennwort
-                                          K.OK_BTN.PerformClick()
-                                          If K.Visible Then K.Abbrechen_BTN.PerformClick()
-                                      End Sub
-                            K.ShowDialog()
-                            Return K.Result()
-                        End Function
-        Assert.Equal("Konfigurator", Anmeldung("Konfigurator"))
-        Assert.Equal("False", Anmeldung("Einsatzleitung"))
+        Dim Rolle = Function(Kennwort As String) As String
+                        Dim K As New Anmelden("Konfigurator", 0)
+                        Antwort = Anmeldung(Kennwort)
+                        K.ShowDialog()
+                        Return K.Result()
+                    End Function
+        Assert.Equal("Konfigurator", Rolle("Konfigurator"))
+        Assert.Equal("False", Rolle("Einsatzleitung"))
     End Sub
 
     ''' <summary>
@@ -81,10 +77,7 @@ Public Class ClientTests
     Public Sub Code128_Helferbarcode_wird_wieder_gelesen()
         Assert.Equal({104, 55, 73, 75, 73, 80, 69, 68, 73, 65, 88, 106}, Code128Logic.Symbolwerte("Wikipedia").ToArray())
         Dim Gescannt As String = Scannen(Code128Logic.BarcodeErstellenSave("hel", "0", "17"))
-        Antwort = Sub(f As Form)
-                      f.Controls.OfType(Of TextBox).Single().Text = Gescannt
-                      CType(f.AcceptButton, Button).PerformClick()
-                  End Sub
+        Antwort = Eingeben(Gescannt)
         Assert.Equal("hel.0.17", Code128Logic.BarcodeLesen(True, False, "hel"))
         Assert.Equal("17", Code128Logic.IdReturn)
     End Sub

@@ -58,21 +58,6 @@ Public Class EinsaetzeTests
         Wert("INSERT INTO [1_Gesperrt] (ID, Status) VALUES ('Einsatzbearbeitung" & ENR & "', 0)")
     End Sub
 
-    ''' <summary>A module tab of the main window (get_Usercontrol) in a window of its own, shown.</summary>
-    Private Shared Function Modul(Of T As Control)(Steuerelement As T) As T
-        Dim f As New Form With {.Size = New Size(1200, 800)}
-        Steuerelement.Dock = DockStyle.Fill
-        f.Controls.Add(Steuerelement)
-        f.Show()
-        Application.DoEvents()
-        Return Steuerelement
-    End Function
-
-    ''' <summary>Raises an event of a control as Windows Forms does (its protected On… method).</summary>
-    Private Shared Sub Auslösen(c As Object, Methode As String, e As EventArgs)
-        c.GetType().GetMethod(Methode, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance, Nothing, {e.GetType()}, Nothing).Invoke(c, {e})
-    End Sub
-
     ''' <summary>Drops text (the drag payload) onto a row of a grid, or below its rows (Zeile -1).</summary>
     Private Shared Sub Ablegen(Liste As DataGridView, Zeile As Integer, Text As String)
         Dim Punkt As Point = Liste.PointToScreen(New Point(5, Liste.Height - 5))
@@ -83,11 +68,6 @@ Public Class EinsaetzeTests
     ''' <summary>The column 0 values of the rows of a grid.</summary>
     Private Shared Function Spalte0(Liste As DataGridView) As String()
         Return Liste.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).Select(Function(r) r.Cells(0).Value.ToString()).ToArray()
-    End Function
-
-    ''' <summary>The texts of the notices (Info_Dialog) open now.</summary>
-    Private Shared Function Hinweise() As List(Of String)
-        Return Application.OpenForms.OfType(Of Info_Dialog).Select(Function(i) i.Info_LBL.Text).ToList()
     End Function
 
     ''' <summary>INC-01: the incident dialog lists every incident; choosing none is refused, a double-click chooses; the server's incident alone is offered.</summary>
@@ -103,7 +83,7 @@ Public Class EinsaetzeTests
         Assert.Contains("Einsatz wählen", Hinweise())
         Dim Zeile As ListViewItem = Dialog.Einsatzliste_LV.Items.Cast(Of ListViewItem).Single(Function(i) i.Text = "Bahnhofstraße 5")
         Zeile.Selected = True
-        Dialog.Einsatzliste_LV.GetType().GetMethod("OnMouseDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Dialog.Einsatzliste_LV, {New MouseEventArgs(MouseButtons.Left, 2, 5, 5, 0)})
+        Auslösen(Dialog.Einsatzliste_LV, "OnMouseDoubleClick", New MouseEventArgs(MouseButtons.Left, 2, 5, 5, 0))
         Assert.Equal("2", Dialog.Result())
         Dim Server As New Einsatz("2", False)
         Server.Show()
@@ -143,16 +123,12 @@ Public Class EinsaetzeTests
         Anlegen("2", "Bahnhofstraße 5", "Neustadt", "02.03.2024 10:15")
         Programm.Forms.Funkruf.angemeldet = True
         Dim Dialog As New aendern(1)
-        Antwort = Sub(f As Form)
-                      Dim a As Anmelden = f
-                      a.Kennwort_TXT.Text = "Einsatzleitung"
-                      a.OK_BTN.PerformClick()
-                  End Sub
+        Antwort = Anmeldung("Einsatzleitung")
         Dialog.Show()
         Application.DoEvents()
         Assert.True(Dialog.Löschen.Visible)
         For Each Reihe In {({"Hauptstraße 1", "Bahnhofstraße 5"}), ({"Bahnhofstraße 5", "Hauptstraße 1"})}
-            Dialog.Einsatzliste.GetType().GetMethod("OnColumnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Dialog.Einsatzliste, {New ColumnClickEventArgs(0)})
+            Auslösen(Dialog.Einsatzliste, "OnColumnClick", New ColumnClickEventArgs(0))
             Assert.Equal(Reihe, Dialog.Einsatzliste.Items.Cast(Of ListViewItem).Select(Function(i) i.Text))
         Next
         Dialog.Einsatzliste.Items.Cast(Of ListViewItem).Single(Function(i) i.SubItems(3).Text = "2").Selected = True
@@ -182,7 +158,7 @@ Public Class EinsaetzeTests
         Assert.Equal({"Florian 1/44-1"}, Spalte0(Ü.DGV_Fahrzeuge))
         Ü.Nur_FZ_über2_CB.Checked = False
         Ü.Fahrzeugfilter_CB.Text = "Florian 1/44-1"
-        Auslösen(Ü.Fahrzeugfilter_CB, "OnKeyDown", New KeyEventArgs(Keys.Return))
+        Taste(Ü.Fahrzeugfilter_CB, Keys.Return)
         Assert.Equal("Florian 1/44-1", Ü.DGV_Fahrzeuge.SelectedRows(0).Cells(0).Value)
         Auslösen(Ü.DGV_Fahrzeuge, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 2, 5, 5, 0))
         Assert.Equal("2", Ü.DGV_Einsatzlaeuftlst.SelectedRows(0).Cells(0).Value)
@@ -236,14 +212,6 @@ Public Class EinsaetzeTests
         Assert.Equal("Florian 1/44-1,Rotkreuz 1/83-1", Ü.DGV_Einsatzoffenlst.Rows(0).Cells(5).Value)
     End Sub
 
-    ''' <summary>Lets the message loop run until the condition holds (at most 20 s), for work that the program hands to a thread of its own.</summary>
-    Private Shared Sub Warten(Bis As Func(Of Boolean))
-        Dim Ende As Date = Date.Now.AddSeconds(20)
-        Do Until Bis() OrElse Date.Now > Ende
-            Application.DoEvents()
-        Loop
-    End Sub
-
     ''' <summary>INC-09: status 2 chosen from the vehicle menu for two vehicles takes them out of their incident, logs and stores their status.</summary>
     <Fact>
     Public Sub Fahrzeugstatus_aus_der_Übersicht()
@@ -268,10 +236,10 @@ Public Class EinsaetzeTests
         For Each r As DataGridViewRow In Ü.DGV_Fahrzeuge.Rows
             r.Selected = r.Index < 2
         Next
-        Auslösen(Ü.Einsatz_StandortändernTSTB, "OnKeyDown", New KeyEventArgs(Keys.Return))
+        Taste(Ü.Einsatz_StandortändernTSTB, Keys.Return)
         Assert.Contains("Bitte Standort eintragen", Hinweise())
         Ü.Einsatz_StandortändernTSTB.Text = "Gerätehaus Nord"
-        Auslösen(Ü.Einsatz_StandortändernTSTB, "OnKeyDown", New KeyEventArgs(Keys.Return))
+        Taste(Ü.Einsatz_StandortändernTSTB, Keys.Return)
         Assert.Equal(2L, Wert("SELECT COUNT(*) FROM [1_Fahrzeuge] WHERE Standort = 'Gerätehaus Nord'"))
         Assert.Equal(1L, Wert("SELECT COUNT(*) FROM [1] WHERE Typ = 'Standort' AND Meldung = 'Florian 1/44-1 sendet Standort Gerätehaus Nord'"))
     End Sub
@@ -337,28 +305,6 @@ Public Class EinsaetzeTests
         Assert.Subset(Offen.ToHashSet(), {"Voranmeldung", "Rückmeldung", "Funkmeldungen", "Wecker_anlegen"}.ToHashSet())
     End Sub
 
-    ''' <summary>The text of the next PDF from the printer (CUPS-PDF into ~/PDF) that holds Merkmal and was not read before, runs of blanks as one, ligatures as letters; "" after 30 s.</summary>
-    Private Shared ReadOnly Gelesen As New HashSet(Of String)
-    Private Shared Function Gedruckt(Merkmal As String) As String
-        Dim Ordner As String = Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF")
-        Dim Beginn As Date = Date.Now.AddSeconds(-2)
-        Dim Ende As Date = Date.Now.AddSeconds(30)
-        Using Wächter As New FileSystemWatcher(Ordner, "*.pdf")
-            Do
-                For Each Datei In Directory.GetFiles(Ordner, "*.pdf").Where(Function(d) File.GetLastWriteTime(d) >= Beginn)
-                    Dim p As Process = Process.Start(New ProcessStartInfo("pdftotext", "-enc UTF-8 -layout """ & Datei & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True, .StandardOutputEncoding = System.Text.Encoding.UTF8})
-                    Dim Text As String = p.StandardOutput.ReadToEnd()
-                    p.WaitForExit()
-                    ' Runs of blanks (the layout's columns) as one, ligatures (ﬀ) as letters.
-                    Text = System.Text.RegularExpressions.Regex.Replace(Text, " {2,}", " ").Replace("ﬀ", "ff").Replace("ﬁ", "fi").Replace("ﬂ", "fl")
-                    If Text.Contains(Merkmal) AndAlso Gelesen.Add(Datei) Then Return Text
-                Next
-                Wächter.WaitForChanged(WatcherChangeTypes.All, 100)
-            Loop Until Date.Now > Ende
-        End Using
-        Return ""
-    End Function
-
     ''' <summary>INC-13: a logged-in user deletes a closed sub-incident with the role password; it is logged and leaves the list.</summary>
     <Fact>
     Public Sub Abgeschlossenen_Untereinsatz_löschen()
@@ -368,11 +314,7 @@ Public Class EinsaetzeTests
         Ü.DGV_Einsatzabgeschlossenlst.Rows(0).Selected = True
         Auslösen(Ü.DGV_Einsatzabgeschlossenlst, "OnMouseUp", New MouseEventArgs(MouseButtons.Right, 1, 5, 5, 0))
         Assert.True(Ü.EinsatzLöschenToolStripMenuItem.Enabled)
-        Antwort = Sub(f As Form)
-                      Dim a As Anmelden = f
-                      a.Kennwort_TXT.Text = "Einsatzleitung"
-                      a.OK_BTN.PerformClick()
-                  End Sub
+        Antwort = Anmeldung("Einsatzleitung")
         Ü.EinsatzLöschenToolStripMenuItem.PerformClick()
         Assert.Equal(0L, Wert("SELECT COUNT(*) FROM [1_Einsatz] WHERE ENR = 3"))
         Assert.Equal(1L, Wert("SELECT COUNT(*) FROM [1] WHERE Meldung = 'Einsatz: 3 Am Markt 3 Musterstadt gelöscht'"))
@@ -385,26 +327,13 @@ Public Class EinsaetzeTests
         XML_Verarbeitung.XML_Speichern("Standarddrucker", True)
         Untereinsatz(1, "offen", "Florian 1/44-1", "Druckerweg 14")
         Dim Ü = Modul(New Einsatzübersicht)
-        Ü.Drucken_BTN.PerformClick()
-        Dim Text As String = Gedruckt("Druckerweg 14")
+        Dim Text As String = Gedruckt(AddressOf Ü.Drucken_BTN.PerformClick, "Druckerweg 14", Einfach:=True)
         Assert.Empty(Ausnahmen)
         Assert.Contains("Einsatzort: Hauptstraße 1", Text)
         Assert.Contains("Haupteinsatz", Text)
         ' Both rows on one page.
         Assert.DoesNotContain(vbFormFeed, Text.TrimEnd(vbFormFeed))
     End Sub
-
-    ''' <summary>The symbol folder (zeichen) as the program's symbol download installs it, with two symbols; its path.</summary>
-    Private Shared Function Zeichen_anlegen() As String
-        Dim Zeichen As String = Path.Combine(Application.StartupPath, "zeichen")
-        For Each Datei In {"einheiten/allgemein/B_Gefahr Schaden/Brand.png", "einheiten/Feuerwehr/LF.png"}
-            Directory.CreateDirectory(Path.GetDirectoryName(Path.Combine(Zeichen, Datei)))
-            Using b As New Bitmap(16, 16)
-                b.Save(Path.Combine(Zeichen, Datei), Imaging.ImageFormat.Png)
-            End Using
-        Next
-        Return Zeichen
-    End Function
 
     ''' <summary>The open window of a type (the last one opened).</summary>
     Private Shared Function Fenster(Of T As Form)() As T
@@ -469,8 +398,7 @@ Public Class EinsaetzeTests
     ''' </summary>
     <Fact>
     Public Sub Einsatzbearbeitung_Patient_Einheiten_Schaden_Wecker()
-        Dim Zeichen As String = Zeichen_anlegen()
-        Try
+        Using Zeichen_anlegen("allgemein/B_Gefahr Schaden/Brand.png", "Feuerwehr/LF.png")
             Untereinsatz(2, "offen", "", "Am Markt 2")
             Wert("UPDATE [1_Fahrzeuge] SET Bereitschaft = 'Zug 1' WHERE Funkruf LIKE 'Florian%'")
             Wert("INSERT INTO [1_Patientendokumentation] (PatID, Nachname, Vorname, Geschlecht, Sichtung, Ende) VALUES (17, 'Meier', 'Anna', 'weiblich', '', '')")
@@ -479,7 +407,7 @@ Public Class EinsaetzeTests
             E.Koordinaten_ermitteln_CB.Checked = False
             For i = 1 To 2
                 E.Pat_Nr_CB.Text = "17"
-                Auslösen(E.Pat_Nr_CB, "OnKeyDown", New KeyEventArgs(Keys.Enter))
+                Taste(E.Pat_Nr_CB, Keys.Enter)
             Next
             Assert.Contains("Patientin Meier , Anna bereits registriert.", Hinweise())
             Assert.Equal(1, E.Patienten_DGV.RowCount)
@@ -510,9 +438,7 @@ Public Class EinsaetzeTests
             E.BTNübernehmen.PerformClick()
             Assert.Equal(Bleibt, Wert("SELECT Fahrzeuge FROM [1_Einsatz] WHERE ENR = 2"))
             Assert.Equal(Wert("SELECT ID FROM [1_Patientendokumentation]").ToString(), Wert("SELECT Patienten FROM [1_Einsatz] WHERE ENR = 2"))
-        Finally
-            Directory.Delete(Zeichen, True)
-        End Try
+        End Using
     End Sub
 
     ''' <summary>
@@ -554,8 +480,7 @@ Public Class EinsaetzeTests
         E.Show()
         E.Koordinaten_ermitteln_CB.Checked = False
         E.Bemerkungen_RTB.Text = "Zufahrt über den Hof"
-        E.Einsatzdrucken_BTN.PerformClick()
-        Dim Text As String = Gedruckt("Druckerweg 22")
+        Dim Text As String = Gedruckt(AddressOf E.Einsatzdrucken_BTN.PerformClick, "Druckerweg 22", Einfach:=True)
         Assert.Contains("Einsatznummer: 2", Text)
         Assert.Contains("Florian 1/44-1", Text)
         Assert.Contains("Zufahrt über den Hof", Text)
@@ -617,12 +542,6 @@ Public Class EinsaetzeTests
         Assert.Equal("Lage von Florian 1/44-1", L.Lagetext_TXT.Text)
     End Sub
 
-    ''' <summary>Answers a text input (InputBox) with the text.</summary>
-    Private Shared Sub Eingeben(f As Form, Text As String)
-        f.Controls.OfType(Of TextBox).Single().Text = Text
-        CType(f.AcceptButton, Button).PerformClick()
-    End Sub
-
     ''' <summary>
     ''' INC-27/29: further forces for the situation report: the fire brigade's vehicle types from the incident's list
     ''' (a missing count is refused), and the police by a text asked for; the counts of patients still on site by
@@ -644,7 +563,7 @@ Public Class EinsaetzeTests
         W.Typ_TXT.Text = "LF"
         W.Typ_Eintragen_BTN.PerformClick()
         W.Text_an_Lagemeldung_BTN.PerformClick()
-        Antwort = Sub(f As Form) Eingeben(f, "Absperrung B7")
+        Antwort = Eingeben("Absperrung B7")
         Auslösen(L.Polizei_CB, "OnClick", EventArgs.Empty)
         L.Patdoku1_CB.Checked = True
         Assert.Equal({"1", "1"}, {L.rot1_TXT.Text, L.gelb1_TXT.Text})
@@ -681,9 +600,9 @@ Public Class EinsaetzeTests
                           B.Stichwort_TXT.AppendText(" Verletzte.")
                           B.übernehmen_BTN.PerformClick()
                       ElseIf f.Text = "" OrElse f.Controls.OfType(Of Label).Any(Function(x) x.Text.StartsWith("Name")) Then
-                          Eingeben(f, "Brand")
+                          Eingeben("Brand")(f)
                       Else
-                          Eingeben(f, "4")
+                          Eingeben("4")(f)
                       End If
                   End Sub
         L.Stichworte_BTN.PerformClick()
@@ -715,15 +634,15 @@ Public Class EinsaetzeTests
             L.übernehmen_BTN.PerformClick()
         Next
         Dim F As Funkruf = Programm.Forms.Funkruf
-        F.AlleLagemeldungenToolStripMenuItem.PerformClick()
+        Dim Seiten As String() = Gedruckt(AddressOf F.AlleLagemeldungenToolStripMenuItem.PerformClick, "Lage C Druckprobe 30", Einfach:=True).Split(vbFormFeed)
         Assert.Empty(Ausnahmen)
         Assert.Equal(3L, Wert("SELECT COUNT(*) FROM [1_Lagemeldung]"))
-        Dim Seiten As String() = Gedruckt("Lage C Druckprobe 30").Split(vbFormFeed)
         Assert.Contains("Gesamtstärke : 0", Seiten.Single(Function(s) s.Contains("Lage A")))
         Assert.Contains("Gesamtstärke : 9", Seiten.Single(Function(s) s.Contains("Lage B")))
-        F.MeldungenToolStripMenuItem.PerformClick()
-        F.UntereinsätzeToolStripMenuItem.DropDownItems.Cast(Of ToolStripItem).Single(Function(i) i.Tag.Equals("1")).PerformClick()
-        Dim Untereinsatz1 As String = Gedruckt("Lage C Druckprobe 30")
+        Dim Untereinsatz1 As String = Gedruckt(Sub()
+                                                   F.MeldungenToolStripMenuItem.PerformClick()
+                                                   F.UntereinsätzeToolStripMenuItem.DropDownItems.Cast(Of ToolStripItem).Single(Function(i) i.Tag.Equals("1")).PerformClick()
+                                               End Sub, "Lage C Druckprobe 30", Einfach:=True)
         Assert.Contains("Lage C", Untereinsatz1)
         Assert.DoesNotContain("Lage A", Untereinsatz1)
     End Sub
@@ -745,10 +664,10 @@ Public Class EinsaetzeTests
         P.rufvon_CB.Text = "Florian 1/44-1"
         P.rufan_CB.Text = "Florian 1/44-1"
         P.Funkspruch.Text = "Lage erkundet"
-        Auslösen(P.Funkspruch, "OnKeyDown", New KeyEventArgs(Keys.Return))
+        Taste(P.Funkspruch, Keys.Return)
         Assert.Contains("""Von"" und ""An"" identisch", Hinweise())
         P.rufan_CB.Text = "Leitstelle"
-        Auslösen(P.Funkspruch, "OnKeyDown", New KeyEventArgs(Keys.Return))
+        Taste(P.Funkspruch, Keys.Return)
         Warten(Function() Not CBool(Lädt.GetValue(P)) AndAlso P.Meldungen_DGV.Rows.Cast(Of DataGridViewRow).Count(Function(r) r.Cells(4).Value IsNot Nothing) = 2)
         Dim Zeile As DataGridViewRow = P.Meldungen_DGV.Rows(P.Meldungen_DGV.RowCount - 1)
         Assert.Equal("Lage erkundet", Zeile.Cells(2).Value)
@@ -757,7 +676,7 @@ Public Class EinsaetzeTests
         P.MeldungÄndernToolStripMenuItem.PerformClick()
         Assert.Equal("Florian 1/44-1", P.rufvon_CB.Text)
         P.Funkspruch.Text = "Lage erkundet, keine Verletzten"
-        Auslösen(P.Funkspruch, "OnKeyDown", New KeyEventArgs(Keys.Return))
+        Taste(P.Funkspruch, Keys.Return)
         Assert.Equal(1L, Wert("SELECT COUNT(*) FROM [1] WHERE Meldung = 'Lage erkundet' AND edit LIKE 'MM@%'"))
         Assert.Equal(Wert("SELECT Zeit FROM [1] WHERE Meldung = 'Lage erkundet'"), Wert("SELECT order_zeit FROM [1] WHERE Meldung = 'Lage erkundet, keine Verletzten'"))
         Warten(Function() Not CBool(Lädt.GetValue(P)) AndAlso P.Meldungen_DGV.Rows.Cast(Of DataGridViewRow).Count(Function(r) r.Cells(4).Value IsNot Nothing) = 3)
@@ -824,15 +743,8 @@ Public Class EinsaetzeTests
         Dim M As Funkmeldungen = Fenster(Of Funkmeldungen)()
         Assert.Equal({"Leitstelle", "", "", "", "Florian 1/44-1"}, Spalte0(M.Meldungen_DGV))
         Assert.StartsWith("Tageswechsel", M.Meldungen_DGV.Rows(2).Cells(2).Value.ToString())
-        Dim Vorschau As Boolean = False
-        Antwort = Sub(f As Form)
-                      Vorschau = TypeOf f Is PrintPreviewDialog
-                      f.Close()
-                  End Sub
-        M.VorschauToolStripMenuItem.PerformClick()
-        Assert.True(Vorschau)
-        M.DruckenToolStripMenuItem1.PerformClick()
-        Dim Text As String = Gedruckt("Eintreffen Einsatzstelle")
+        Assert.True(TypeOf Dialog_bei(AddressOf M.VorschauToolStripMenuItem.PerformClick) Is PrintPreviewDialog)
+        Dim Text As String = Gedruckt(AddressOf M.DruckenToolStripMenuItem1.PerformClick, "Eintreffen Einsatzstelle", Einfach:=True)
         Assert.Contains("Anfahrt über Nordring", Text)
         Assert.DoesNotContain("Florian 1/11-1", Text)
     End Sub
@@ -848,15 +760,8 @@ Public Class EinsaetzeTests
         Wert("INSERT INTO Disponent (Name, Kürzel) VALUES ('Max Muster', 'MM')")
         Funksprüche()
         Dim F As Funkruf = Programm.Forms.Funkruf
-        Dim Vorschau As Boolean = False
-        Antwort = Sub(f2 As Form)
-                      Vorschau = TypeOf f2 Is PrintPreviewDialog
-                      f2.Close()
-                  End Sub
-        F.MeldungenVorschauTSMI.PerformClick()
-        Assert.True(Vorschau)
-        F.DruckenToolStripMenuItem.PerformClick()
-        Dim Text As String = Gedruckt("Eintreffen Einsatzstelle")
+        Assert.True(TypeOf Dialog_bei(AddressOf F.MeldungenVorschauTSMI.PerformClick) Is PrintPreviewDialog)
+        Dim Text As String = Gedruckt(AddressOf F.DruckenToolStripMenuItem.PerformClick, "Eintreffen Einsatzstelle", Einfach:=True)
         Assert.Contains("Florian 1/11-1 sendet Status 4", Text)
         Assert.DoesNotContain("Standort Hof", Text)
         Assert.Contains("Max Muster", Text)
@@ -866,11 +771,7 @@ Public Class EinsaetzeTests
     <Fact>
     Public Sub Alle_Funksprüche_löschen()
         Funksprüche()
-        Antwort = Sub(f As Form)
-                      Dim a As Anmelden = f
-                      a.Kennwort_TXT.Text = "Konfigurator"
-                      a.OK_BTN.PerformClick()
-                  End Sub
+        Antwort = Anmeldung("Konfigurator")
         Programm.Forms.Funkruf.LöschenToolStripMenuItem1.PerformClick()
         Assert.Equal("Alle Meldungen gelöscht!", Wert("SELECT group_concat(Meldung) FROM [1]"))
         Assert.Contains("4 Meldungen gelöscht", Hinweise())
@@ -920,8 +821,7 @@ Public Class EinsaetzeTests
         Assert.Equal("17", M.Eingang_NR_TXT.Text)
         M.gelesen_CB.Checked = True
         Assert.Equal("Leiter", Wert("SELECT gelesen FROM [1_Meldung]"))
-        M.Meldung_Drucken_BTN.PerformClick()
-        Dim Text As String = Gedruckt("Wasserversorgung")
+        Dim Text As String = Gedruckt(AddressOf M.Meldung_Drucken_BTN.PerformClick, "Wasserversorgung", Einfach:=True)
         Assert.Contains("Einsatzleitung", Text)
         Assert.Matches("E +17", Text)
     End Sub
@@ -956,8 +856,7 @@ Public Class EinsaetzeTests
         Assert.Equal("", V.Diagnose_CB.Text)
         V.Voranmeldungen_CB.SelectedIndex = 0
         Assert.Equal("Verdacht auf Herzinfarkt", V.Diagnose_CB.Text)
-        V.voranmeldungdrucken.PerformClick()
-        Assert.Contains("Klinikum Mitte", Gedruckt("Verdacht auf Herzinfarkt"))
+        Assert.Contains("Klinikum Mitte", Gedruckt(AddressOf V.voranmeldungdrucken.PerformClick, "Verdacht auf Herzinfarkt", Einfach:=True))
     End Sub
 
     ''' <summary>The tiles (UHS_Modul) of an EVT or UHS panel of the medical-standby board.</summary>
@@ -1028,10 +927,10 @@ Public Class EinsaetzeTests
         Assert.Equal(1L, Wert("SELECT COUNT(*) FROM [1_Status] WHERE Funkrufname = 'EVT Süd' AND Status = '3'"))
         Kachel = Kacheln(S.EVT_Panel).Single()
         Auslösen(Kachel, "OnMouseDown", New MouseEventArgs(MouseButtons.Right, 1, 5, 5, 0))
-        Auslösen(S.EVT_Panel.Standort_TXT, "OnKeyDown", New KeyEventArgs(Keys.Enter))
+        Taste(S.EVT_Panel.Standort_TXT, Keys.Enter)
         Assert.Contains("Standort eingeben", Hinweise())
         S.EVT_Panel.Standort_TXT.Text = "Tribüne West"
-        Auslösen(S.EVT_Panel.Standort_TXT, "OnKeyDown", New KeyEventArgs(Keys.Enter))
+        Taste(S.EVT_Panel.Standort_TXT, Keys.Enter)
         Assert.Equal("Tribüne West", Wert("SELECT Standort FROM San_UHS_EVT"))
         Kachel = Kacheln(S.EVT_Panel).Single()
         Auslösen(Kachel, "OnMouseDown", New MouseEventArgs(MouseButtons.Right, 1, 5, 5, 0))
@@ -1097,8 +996,7 @@ Public Class EinsaetzeTests
         XML_Verarbeitung.XML_Speichern("Standarddrucker", True)
         Wert("UPDATE [1_Fahrzeuge] SET Besatzung = '1 / 2 / 6' WHERE Funkruf = 'Florian 1/44-1'")
         Wert("UPDATE [1_Fahrzeuge] SET Besatzung = '0 / 1 / 2' WHERE Funkruf = 'Rotkreuz 1/83-1'")
-        Programm.Forms.Funkruf.DruckenToolStripMenuItem1.PerformClick()
-        Dim Text As String = Gedruckt("Rotkreuz 1/83-1")
+        Dim Text As String = Gedruckt(AddressOf Programm.Forms.Funkruf.DruckenToolStripMenuItem1.PerformClick, "Rotkreuz 1/83-1", Einfach:=True)
         Assert.Contains("Florian 1/44-1", Text)
         Assert.DoesNotContain("Florian 1/11-1", Text)
         Assert.Contains("Feuerwehr 1/2/6/[9]", Text)
@@ -1108,8 +1006,7 @@ Public Class EinsaetzeTests
     ''' <summary>INC-54: the map opens the damage account of an incident: its damages with their symbols, its task and its vehicles.</summary>
     <Fact>
     Public Sub Schadenskonto_aus_der_Karte()
-        Dim Zeichen As String = Zeichen_anlegen()
-        Try
+        Using Zeichen_anlegen("allgemein/B_Gefahr Schaden/Brand.png", "Feuerwehr/LF.png")
             Untereinsatz(2, "läuft", "Florian 1/44-1", "Am Markt 2")
             Wert("INSERT INTO [1_Schäden] (Schadenskonto, Schaden, Bemerkung, erstellt_von) VALUES ('2', 'Brand', 'Dachstuhl', 'MM')")
             Dim K As New karte
@@ -1119,9 +1016,7 @@ Public Class EinsaetzeTests
             Assert.Equal("Brand", S.Aufgabe_TXT.Text)
             Assert.Contains("Florian 1/44-1", S.Einheiten_LV.Items(0).Text)
             K.Dispose()
-        Finally
-            Directory.Delete(Zeichen, True)
-        End Try
+        End Using
     End Sub
 
     ''' <summary>
@@ -1214,10 +1109,9 @@ Public Class EinsaetzeTests
         B.variabel.PerformClick()
         Assert.Equal("0451 9989", Wert("SELECT Telefon2 FROM Telefon WHERE Name = 'Ordnungsamt'"))
         B.Filter_Name_CB.Text = "Ordnungsamt"
-        Auslösen(B.Filter_Name_CB, "OnKeyDown", New KeyEventArgs(Keys.Enter))
+        Taste(B.Filter_Name_CB, Keys.Enter)
         Assert.True(Eintrag().Selected)
-        B.drucken_BTN.PerformClick()
-        Assert.Contains("0451 9989", Gedruckt("Ordnungsamt"))
+        Assert.Contains("0451 9989", Gedruckt(AddressOf B.drucken_BTN.PerformClick, "Ordnungsamt", Einfach:=True))
         B.LöschenToolStripMenuItem.PerformClick()
         Assert.Equal(0L, Wert("SELECT COUNT(*) FROM Telefon"))
         Assert.Equal(1L, Wert("SELECT COUNT(*) FROM Adminlog WHERE Info = 'Telefonnummer Ordnungsamt gelöscht'"))

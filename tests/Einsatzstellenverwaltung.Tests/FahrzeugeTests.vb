@@ -34,38 +34,13 @@ Public Class FahrzeugeTests
     End Sub
 
     Private Function Übersicht() As Fahrzeugübersicht
-        Dim f As New Form With {.Size = New Size(1000, 700)}
-        Dim ü As New Fahrzeugübersicht With {.Dock = DockStyle.Fill}
-        f.Controls.Add(ü)
-        f.Show()
-        Application.DoEvents()
-        Return ü
+        Return Modul(New Fahrzeugübersicht, 1000, 700)
     End Function
-
-    ''' <summary>Raises a key as the keyboard gives it to the control.</summary>
-    Private Shared Sub Taste(c As Object, k As Keys)
-        c.GetType().GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {New KeyEventArgs(k)})
-    End Sub
 
     ''' <summary>A mouse button released over the middle of an area of the control.</summary>
     Private Shared Sub Maus(c As Control, Knopf As MouseButtons, Fläche As Rectangle, Optional Ereignis As String = "OnMouseUp", Optional Klicks As Integer = 1)
-        c.GetType().GetMethod(Ereignis, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {New MouseEventArgs(Knopf, Klicks, Fläche.X + Fläche.Width \ 2, Fläche.Y + Fläche.Height \ 2, 0)})
+        Auslösen(c, Ereignis, New MouseEventArgs(Knopf, Klicks, Fläche.X + Fläche.Width \ 2, Fläche.Y + Fläche.Height \ 2, 0))
     End Sub
-
-    ''' <summary>Runs the message loop until the condition holds (a worker thread's result), at most 20 s.</summary>
-    Private Shared Sub Warten(Bedingung As Func(Of Boolean))
-        Dim Ende As Date = Date.Now.AddSeconds(20)
-        While Not Bedingung() And Date.Now < Ende
-            Application.DoEvents()
-            Threading.Thread.Yield()
-        End While
-        Assert.True(Bedingung())
-    End Sub
-
-    ''' <summary>The messages of the program's info windows now open.</summary>
-    Private Shared Function Infos() As List(Of String)
-        Return Application.OpenForms.OfType(Of Info_Dialog).Select(Function(i) i.Info_LBL.Text).ToList()
-    End Function
 
     Private Shared Function Zeile(ü As Fahrzeugübersicht, Funkruf As String) As ListViewItem
         Return ü.LV_Fahrzeugliste.Items.Cast(Of ListViewItem).Single(Function(i) i.Text = Funkruf)
@@ -118,7 +93,7 @@ Public Class FahrzeugeTests
         Assert.Equal("", ü.Organisationlist_CB.Text)
         ü.Kennzeichen_txt.Text = "XX"
         Taste(ü.Kennzeichen_txt, Keys.Enter)
-        Assert.Contains("Kein passendes Fahrzeug gefunden", Infos())
+        Assert.Contains("Kein passendes Fahrzeug gefunden", Hinweise())
         Assert.Equal(3, ü.LV_Fahrzeugliste.Items.Count)
         Assert.Empty(Ausnahmen)
     End Sub
@@ -184,7 +159,7 @@ Public Class FahrzeugeTests
         Zeile(ü, "Rotkreuz 83-1").Selected = True
         Zeile(ü, "Florian 62-1").Selected = True
         ü.Status4TSMI.PerformClick()
-        Warten(Function() Zeile(ü, "Florian 62-1").SubItems(5).Text = "4" And Zeile(ü, "Rotkreuz 83-1").SubItems(5).Text = "4")
+        Assert.True(Warten(Function() Zeile(ü, "Florian 62-1").SubItems(5).Text = "4" And Zeile(ü, "Rotkreuz 83-1").SubItems(5).Text = "4"))
         Assert.Equal("EST 0", Wert("SELECT Standort FROM [1_Fahrzeuge] WHERE Funkruf = 'Rotkreuz 83-1'"))
         Assert.Equal("Florian 62-1,Rotkreuz 83-1", String.Join(",", CStr(Wert("SELECT Fahrzeuge FROM [1_Einsatz] WHERE ENR = 0")).Split(","c).OrderBy(Function(f) f)))
         Assert.Equal(2L, Wert("SELECT COUNT(*) FROM [1_Status] WHERE Status = '4'"))
@@ -193,7 +168,7 @@ Public Class FahrzeugeTests
         ü.LV_Fahrzeugliste.SelectedItems.Clear()
         Zeile(ü, "Florian 46-1").Selected = True
         ü.Status0TSMI.PerformClick()
-        Warten(Function() Zeile(ü, "Florian 46-1").SubItems(5).Text = "0")
+        Assert.True(Warten(Function() Zeile(ü, "Florian 46-1").SubItems(5).Text = "0"))
         Dim Notruf As Notruf = Application.OpenForms.OfType(Of Notruf).Single()
         Assert.False(Notruf.InvokeRequired)
         Assert.Equal("Florian 46-1", Notruf.Meldungvontxt.Text)
@@ -208,7 +183,7 @@ Public Class FahrzeugeTests
         Zeile(ü, "Florian 46-1").Selected = True
         Zeile(ü, "Florian 62-1").Selected = True
         Taste(ü.StandortändernTSTB, Keys.Enter)
-        Assert.Contains("Standort eintragen", Infos())
+        Assert.Contains("Standort eintragen", Hinweise())
         ü.StandortändernTSTB.Text = "Marktplatz"
         Taste(ü.StandortändernTSTB, Keys.Enter)
         Assert.Equal(2L, Wert("SELECT COUNT(*) FROM [1_Fahrzeuge] WHERE Standort = 'Marktplatz'"))
@@ -264,7 +239,7 @@ Public Class FahrzeugeTests
         Assert.True(Zeichen.Handled)
         ü.status_CB.Text = "6"
         Taste(ü.status_CB, Keys.Enter)
-        Warten(Function() HLF.SubItems(5).Text = "6")
+        Assert.True(Warten(Function() HLF.SubItems(5).Text = "6"))
         ü.standort_CB.Text = "Gerätehaus"
         Taste(ü.standort_CB, Keys.Enter)
         Assert.Equal("Gerätehaus", Wert("SELECT Standort FROM [1_Fahrzeuge] WHERE Funkruf = 'Florian 46-1'"))
@@ -314,7 +289,7 @@ Public Class FahrzeugeTests
         Dim RTW = Zeile(ü, "Rotkreuz 83-1")
         RTW.Selected = True
         ü.LagemeldungendungAufnehmenToolStripMenuItem.PerformClick()
-        Assert.Contains("Fahrzeug nicht eingeteilt oder Einsatz abgeschlossen", Infos())
+        Assert.Contains("Fahrzeug nicht eingeteilt oder Einsatz abgeschlossen", Hinweise())
         Wert("UPDATE [1_Einsatz] SET Fahrzeuge = 'Rotkreuz 83-1' WHERE ENR = 0")
         For Each Eintrag In {ü.FunksprücheMarkierenToolStripMenuItem, ü.RückmeldungToolStripMenuItem, ü.LagemeldungendungAufnehmenToolStripMenuItem, ü.WeckerToolStripMenuItem}
             Eintrag.PerformClick()
@@ -352,20 +327,20 @@ Public Class FahrzeugeTests
         ü.NeuToolStripMenuItem.PerformClick()
         Assert.Equal({"Zug 1", "Zug 2"}, ü.Alarmadressen_LV.Items.Cast(Of ListViewItem).Select(Function(i) i.Text))
         ü.Fahrzeug_variabel_BTN.PerformClick()
-        Assert.Contains("Eingaben überprüfen", Infos())
+        Assert.Contains("Eingaben überprüfen", Hinweise())
         Assert.Equal(Color.Red, ü.typ_CB.BackColor)
         Ausfüllen()
         Assert.Equal(Color.Gold, ü.typ_CB.BackColor)
         ü.Trägerfahrzeug_CB.Checked = True
         ü.Alarmadressen_LV.Items(1).Checked = True
         Taste(ü.Kennzeichen_txt, Keys.Enter)
-        Assert.Contains("Fahrzeug erfolgreich angelegt", Infos())
+        Assert.Contains("Fahrzeug erfolgreich angelegt", Hinweise())
         Assert.Equal("$2", Wert("SELECT Alarmadresse FROM Funkruf WHERE Funkruf = 'Heros 52-1'"))
         Assert.Equal({"GKW", "2", "Wache", "-1"}, {Wert("SELECT Typ FROM [1_Fahrzeuge] WHERE Funkruf = 'Heros 52-1'"), Wert("SELECT Status FROM [1_Fahrzeuge] WHERE Funkruf = 'Heros 52-1'"), Wert("SELECT Standort FROM [1_Fahrzeuge] WHERE Funkruf = 'Heros 52-1'"), Wert("SELECT Trägerfahrzeug FROM [1_Fahrzeuge] WHERE Funkruf = 'Heros 52-1'").ToString()})
         Assert.Equal(4, ü.LV_Fahrzeugliste.Items.Count)
         Ausfüllen()
         ü.Fahrzeug_variabel_BTN.PerformClick()
-        Assert.Contains("Funkrufname bereits vorhanden", Infos())
+        Assert.Contains("Funkrufname bereits vorhanden", Hinweise())
         ü.Fahrzeugabbruch_BTN.PerformClick()
         Zeile(ü, "Heros 52-1").Selected = True
         ü.ÄndernToolStripMenuItem.PerformClick()
@@ -397,7 +372,7 @@ Public Class FahrzeugeTests
             ü.AlleBesatzungenLöschenToolStripMenuItem.PerformClick()
             Assert.Equal(0L, Wert("SELECT COUNT(*) FROM [1_Fahrzeuge] WHERE Besatzung <> ''"))
             ü.AlleStatus2ToolStripMenuItem.PerformClick()
-            Warten(Function() ü.LV_Fahrzeugliste.Items.Cast(Of ListViewItem).All(Function(i) i.SubItems(5).Text = "2"))
+            Assert.True(Warten(Function() ü.LV_Fahrzeugliste.Items.Cast(Of ListViewItem).All(Function(i) i.SubItems(5).Text = "2")))
             Assert.Equal(3L, Wert("SELECT COUNT(*) FROM [1_Fahrzeuge] WHERE Standort = 'Wache'"))
             ü.LV_Fahrzeugliste.SelectedItems.Clear()
             Zeile(ü, "Florian 62-1").Selected = True
@@ -408,7 +383,7 @@ Public Class FahrzeugeTests
             Hauptfenster.angemeldet_sub()
             ü.AlleEintägeLöschenToolStripMenuItem.PerformClick()
             Assert.Equal(0L, Wert("SELECT COUNT(*) FROM Funkruf") + Wert("SELECT COUNT(*) FROM [1_Fahrzeuge]"))
-            Assert.Contains("Keine Fahrzeuge vorhanden", Infos())
+            Assert.Contains("Keine Fahrzeuge vorhanden", Hinweise())
         Finally
             Hauptfenster.angemeldet = False
             Hauptfenster.Konfigurator = False
@@ -436,14 +411,14 @@ Public Class FahrzeugeTests
                                  b.hinzufügen_BTN.PerformClick()
                              End Sub
         b.hinzufügen_BTN.PerformClick()
-        Assert.Contains("Eingaben überprüfen", Infos())
+        Assert.Contains("Eingaben überprüfen", Hinweise())
         Zeile_eingeben("Florian 46-1", "HLF 20", False)
-        Assert.Contains("Fahrzeug in Datenbank bereits vorhanden", Infos())
+        Assert.Contains("Fahrzeug in Datenbank bereits vorhanden", Hinweise())
         Zeile_eingeben("Florian 23-1", "TLF", False)
         Zeile_eingeben("Florian 24-1", "MTW", True)
         Assert.Equal("2", b.Fahrzeuge_Zahl_LBL.Text)
         b.BTN_Übernehmen.PerformClick()
-        Assert.Contains("2 Fahrzeuge erfolgreich gespeichert", Infos())
+        Assert.Contains("2 Fahrzeuge erfolgreich gespeichert", Hinweise())
         Assert.Equal(4L, Wert("SELECT COUNT(*) FROM Funkruf"))
         Assert.Equal("Wache", Wert("SELECT Standort FROM [1_Fahrzeuge] WHERE Funkruf = 'Florian 24-1'"))
         Assert.Equal(5, ü.LV_Fahrzeugliste.Items.Count)
@@ -451,12 +426,7 @@ Public Class FahrzeugeTests
     End Sub
 
     Private Function Kachelansicht() As Fahrzeugpanel_Tabcontrol
-        Dim f As New Form With {.Size = New Size(1000, 700)}
-        Dim k As New Fahrzeugpanel_Tabcontrol With {.Dock = DockStyle.Fill}
-        f.Controls.Add(k)
-        f.Show()
-        Application.DoEvents()
-        Return k
+        Return Modul(New Fahrzeugpanel_Tabcontrol, 1000, 700)
     End Function
 
     Private Shared Function Kacheln(k As Fahrzeugpanel_Tabcontrol) As List(Of Fahrzeugpanel_Fahrzeug)
@@ -485,7 +455,7 @@ Public Class FahrzeugeTests
         Ansicht("Typ", "")
         Assert.Equal({"HLF 20", "RTW", "WLF"}, k.Bezeichnung1_CB.Items.Cast(Of String))
         k.übernehmen_normal_BTN.PerformClick()
-        Assert.Contains("Eingaben überprüfen", Infos())
+        Assert.Contains("Eingaben überprüfen", Hinweise())
         k.Bezeichnung1_CB.Text = "HLF"
         k.Filter_als_Favorit_CB.Checked = True
         k.übernehmen_normal_BTN.PerformClick()
@@ -537,12 +507,7 @@ Public Class FahrzeugeTests
         Assert.Equal("Bahnhof", Wert("SELECT Standort FROM [1_Fahrzeuge] WHERE Funkruf = 'Florian 46-1'"))
         Assert.Equal(1L, Wert("SELECT COUNT(*) FROM [1] WHERE Meldung = 'Florian 46-1 sendet Standort Bahnhof'"))
         Assert.Equal("Bahnhof", HLF.Standort)
-        Dim Dialog As Form = Nothing
-        Antwort = Sub(f As Form)
-                      Dialog = f
-                      f.Close()
-                  End Sub
-        p.BesatzungToolStripMenuItem.PerformClick()
+        Dim Dialog As Form = Dialog_bei(AddressOf p.BesatzungToolStripMenuItem.PerformClick)
         Assert.Equal("Besatzung", Dialog.GetType().Name)
         Assert.EndsWith("Florian 46-1", Dialog.Text)
         Dialog.Dispose()
@@ -572,7 +537,7 @@ Public Class FahrzeugeTests
             k.Favoriten_CB.Checked = True
             k.Favoriten_DGV.Rows(0).Selected = True
             k.umbennen_BTN.PerformClick()
-            Assert.Contains("Es können nur dynamische Seiten umbenannt werden", Infos())
+            Assert.Contains("Es können nur dynamische Seiten umbenannt werden", Hinweise())
             k.Löschen_BTN.PerformClick()
             Assert.Equal(0L, Wert("SELECT COUNT(*) FROM KachelnFavoriten"))
             Assert.Equal(0, k.Favoriten_DGV.Rows.Count)
@@ -596,15 +561,11 @@ Public Class FahrzeugeTests
         Hauptfenster.angemeldet = True
         Try
             Dim k = Kachelansicht()
-            Dim Name As String = ""
-            Antwort = Sub(f As Form)
-                          f.Controls.OfType(Of TextBox).Single().Text = Name
-                          CType(f.AcceptButton, Button).PerformClick()
-                      End Sub
+            Antwort = Eingeben("")
             k.BTN_Neu.Checked = True
             k.neue_dynamische_Seite_BTN.PerformClick()
-            Assert.Contains("Abbruch gedrückt", Infos())
-            Name = "Lage Nord"
+            Assert.Contains("Abbruch gedrückt", Hinweise())
+            Antwort = Eingeben("Lage Nord")
             k.neue_dynamische_Seite_BTN.PerformClick()
             Assert.Equal("10", Wert("SELECT Daten FROM KachelnFavoriten WHERE Typ = 'P' AND Bezeichnung = 'Lage Nord'"))
             Dim p As Fahrzeugpanel = k.TabControl1.SelectedTab.Controls.OfType(Of Fahrzeugpanel).Single()
@@ -678,7 +639,7 @@ Public Class FahrzeugeTests
             Neu("AB-Atemschutz")
             Neu("Anhänger Boot")
             Neu("Anhänger Boot")
-            Assert.Contains("Abrollbehälter bereits Vorhanden", Infos())
+            Assert.Contains("Abrollbehälter bereits Vorhanden", Hinweise())
             Neu("Anhänger Licht")
             Assert.Equal({3L, 3L}, {Wert("SELECT COUNT(*) FROM AB"), Wert("SELECT COUNT(*) FROM [1_AB]")})
             Dim Zeile_AB = Function(Name As String) a.Abrollbehälter_DGV.Rows.Cast(Of DataGridViewRow).Single(Function(r) r.Cells(0).Value.ToString() = Name)
@@ -736,17 +697,11 @@ Public Class FahrzeugeTests
         Hauptfenster.Konfigurator = True
         Try
             Programm.Forms.AB.Show()
-            Dim Kennwort As String = "falsch"
-            Antwort = Sub(f As Form)
-                          Dim k As Anmelden = f
-                          k.Kennwort_TXT.Text = Kennwort
-                          k.OK_BTN.PerformClick()
-                          If k.Visible Then k.Abbrechen_BTN.PerformClick()
-                      End Sub
+            Antwort = Anmeldung("falsch")
             Programm.Forms.AB.AlleLöschenToolStripMenuItem.PerformClick()
-            Assert.Contains("Das Löschen aller  Abrollbehälter / Anhänge ist nicht möglich !", Infos())
+            Assert.Contains("Das Löschen aller  Abrollbehälter / Anhänge ist nicht möglich !", Hinweise())
             Assert.Equal(1L, Wert("SELECT COUNT(*) FROM [1_AB]"))
-            Kennwort = "Konfigurator"
+            Antwort = Anmeldung("Konfigurator")
             Programm.Forms.AB.AlleLöschenToolStripMenuItem.PerformClick()
             Assert.Equal(0L, Wert("SELECT COUNT(*) FROM AB") + Wert("SELECT COUNT(*) FROM [1_AB]"))
             Assert.Equal(0, Programm.Forms.AB.Abrollbehälter_DGV.Rows.Count)
@@ -757,12 +712,7 @@ Public Class FahrzeugeTests
     End Sub
 
     Private Function Atemschutz() As Atemschutzüberwachung
-        Dim f As New Form With {.Size = New Size(1200, 800)}
-        Dim a As New Atemschutzüberwachung With {.Dock = DockStyle.Fill}
-        f.Controls.Add(a)
-        f.Show()
-        Application.DoEvents()
-        Return a
+        Return Modul(New Atemschutzüberwachung)
     End Function
 
     ''' <summary>A new team as the dispatcher enters it: Neu, incident, vehicle, names, pressures, stage, save.</summary>
@@ -806,7 +756,7 @@ Public Class FahrzeugeTests
         Assert.Equal({"Florian 46-1"}, a.Funkruftxt.Items.Cast(Of Object).Select(Function(o) o.ToString()))
         Assert.Equal({"Meier", "Schulz"}, a.Name_TF_CB.Items.Cast(Of String))
         a.speichern_BTN.PerformClick()
-        Assert.Contains("Bitte Eingaben überprüfen!", Infos())
+        Assert.Contains("Bitte Eingaben überprüfen!", Hinweise())
         Assert.Equal(Color.Red, a.Teamname_TXT.BackColor)
         Trupp_anlegen(a, "Team Nord", "Angriffstrupp")
         Assert.Equal({"Bereitstellung", "290", "0"}, {Wert("SELECT Richtung FROM [1_Atemschutz]"), Wert("SELECT niedrigsterWert FROM [1_Atemschutz]"), Wert("SELECT Einsatz FROM [1_Atemschutz]").ToString()})
@@ -844,7 +794,7 @@ Public Class FahrzeugeTests
         Trupp_anlegen(a, "Team Süd", "Sicherungstrupp")
         a.Atemschutz_notfall_BTN.Enabled = True
         a.Atemschutz_notfall_BTN.PerformClick()
-        Assert.Contains("Erst Atemschutztrupp auswählen!", Infos())
+        Assert.Contains("Erst Atemschutztrupp auswählen!", Hinweise())
         Trupp_öffnen(a, "Team Nord")
         a.Atemschutz_notfall_BTN.PerformClick()
         Assert.NotEqual(0L, Wert("SELECT Atemschutznotfall FROM [1_Atemschutz] WHERE Teamname = 'Team Nord'"))
@@ -910,30 +860,6 @@ Public Class FahrzeugeTests
         Assert.Empty(Ausnahmen)
     End Sub
 
-    ''' <summary>The text of the first PDF that CUPS-PDF writes to ~/PDF after Seit and that contains Merkmal (at most 30 s).</summary>
-    Private Shared Function Gedruckt(Seit As Date, Merkmal As String) As String
-        Dim Ordner As String = Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF")
-        Dim Ende As Date = Date.Now.AddSeconds(30)
-        Dim Gelesen As New HashSet(Of String)
-        Do
-            Application.DoEvents()
-            If Directory.Exists(Ordner) Then
-                For Each Datei In Directory.GetFiles(Ordner, "*.pdf").Where(Function(d) File.GetLastWriteTime(d) >= Seit.AddSeconds(-1) And Not Gelesen.Contains(d))
-                    Dim p = Process.Start(New ProcessStartInfo("pdftotext", "-layout """ & Datei & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True, .StandardOutputEncoding = System.Text.Encoding.UTF8})
-                    Dim Inhalt As String = p.StandardOutput.ReadToEnd()
-                    p.StandardError.ReadToEnd()
-                    p.WaitForExit()
-                    ' A file still being written does not read yet.
-                    If p.ExitCode <> 0 Then Continue For
-                    If Inhalt.Contains(Merkmal) Then Return Inhalt
-                    Gelesen.Add(Datei)
-                Next
-            End If
-            Threading.Thread.Yield()
-        Loop While Date.Now < Ende
-        Return ""
-    End Function
-
     ''' <summary>RES-25, RES-26: with the default printer set, the team sheet and the overview go to the printer (CUPS-PDF) with their data.</summary>
     <Fact>
     Public Sub Atemschutz_drucken()
@@ -943,25 +869,17 @@ Public Class FahrzeugeTests
         Dim Name As String = "Team " & Date.Now.Ticks Mod 100000000
         Trupp_anlegen(a, Name, "Angriffstrupp")
         Trupp_öffnen(a, Name)
-        Dim Beginn As Date = Date.Now
-        a.Atemschutzüberwachung_drucken_BTN.PerformClick()
-        Dim Blatt As String = Gedruckt(Beginn, "Atemschutztrupp " & Name)
+        Dim Blatt As String = Gedruckt(AddressOf a.Atemschutzüberwachung_drucken_BTN.PerformClick, "Atemschutztrupp " & Name)
         Assert.Contains("Truppführer", Blatt)
         Assert.Contains("Name: Meier", Blatt)
         Assert.Contains("Fahrzeug: Florian 46-1", Blatt)
-        a.ASÜ_Übersicht_drucken_BTN.PerformClick()
-        Dim Übersicht As String = Gedruckt(Beginn, Name & " ")
+        Dim Übersicht As String = Gedruckt(AddressOf a.ASÜ_Übersicht_drucken_BTN.PerformClick, Name & " ")
         Assert.Contains("Hauptstraße 1", Übersicht)
         Assert.Empty(Ausnahmen)
     End Sub
 
     Private Function Hunde() As Hundeübersicht
-        Dim f As New Form With {.Size = New Size(1200, 800)}
-        Dim h As New Hundeübersicht With {.Dock = DockStyle.Fill}
-        f.Controls.Add(h)
-        f.Show()
-        Application.DoEvents()
-        Return h
+        Return Modul(New Hundeübersicht)
     End Function
 
     ''' <summary>A new dog team as the dispatcher enters it: Neu, team from the master list (Enter), the rest of the fields, save.</summary>
@@ -979,9 +897,10 @@ Public Class FahrzeugeTests
         h.speichern_BTN.PerformClick()
     End Sub
 
-    Private Shared Function Hundeteam_öffnen(h As Hundeübersicht, Teamname As String) As ListViewItem
-        Dim t = h.Hundeübersicht_LV.Items.Cast(Of ListViewItem).Single(Function(i) i.SubItems(2).Text = Teamname)
-        h.Hundeübersicht_LV.SelectedItems.Clear()
+    ''' <summary>A team (dog or dive team, its name in column 2) selected alone in its list, which opens it.</summary>
+    Private Shared Function Team_öffnen(Liste As ListView, Name As String) As ListViewItem
+        Dim t = Liste.Items.Cast(Of ListViewItem).Single(Function(i) i.SubItems(2).Text = Name)
+        Liste.SelectedItems.Clear()
         t.Selected = True
         Return t
     End Function
@@ -1002,7 +921,7 @@ Public Class FahrzeugeTests
         h.Neu_BTN.PerformClick()
         Assert.Equal({"Müller", "Schmidt"}, h.Einsatzhelfer_CB.Items.Cast(Of String))
         h.speichern_BTN.PerformClick()
-        Assert.Contains("Eingaben überprüfen", Infos())
+        Assert.Contains("Eingaben überprüfen", Hinweise())
         Assert.Equal(Color.Red, h.Kanal_TXt.BackColor)
         Hundeteam_anlegen(h, "Staffel Nord", "Bereitstellung")
         Assert.Equal({"Müller", "Rex", "0", "DMO 1"}, {Wert("SELECT Hundeführer FROM [1_Hunde]"), Wert("SELECT Hund FROM [1_Hunde]"), Wert("SELECT ENR FROM [1_Hunde]"), Wert("SELECT Kanal FROM [1_Hunde]")})
@@ -1010,12 +929,12 @@ Public Class FahrzeugeTests
         Assert.Equal(1L, Wert("SELECT COUNT(*) FROM [1_gesperrt] WHERE ID = 'Hundeübersicht1'"))
         Dim t = h.Hundeübersicht_LV.Items.Cast(Of ListViewItem).Single()
         Assert.Equal({"Bereitstellung", "1", "Staffel Nord", "2A"}, {t.Group.Header, t.SubItems(1).Text, t.SubItems(2).Text, t.SubItems(4).Text})
-        Hundeteam_öffnen(h, "Staffel Nord")
+        Team_öffnen(h.Hundeübersicht_LV, "Staffel Nord")
         Assert.Equal({"Staffel Nord", "Müller", "Rex", "Fläche"}, {h.Teamname_CB.Text, h.Hundeführer_CB.Text, h.Hund_CB.Text, h.HundeArt_CB.Text})
         h.Einsatzstatus_CB.SelectedItem = "Suche läuft"
         Assert.True(h.Läuft_MB.MaskCompleted)
         h.Pause_übernehmen_BTN.PerformClick()
-        Assert.Contains("Pausenzeit überprüfen", Infos())
+        Assert.Contains("Pausenzeit überprüfen", Hinweise())
         h.Pause_TXT.Text = "15"
         h.Pause_übernehmen_BTN.PerformClick()
         h.Pause_TXT.Text = "10"
@@ -1025,7 +944,7 @@ Public Class FahrzeugeTests
         Assert.NotEqual("", Wert("SELECT Läuft FROM [1_Hunde]"))
         Assert.Equal(1L, Wert("SELECT COUNT(*) FROM [1] WHERE Meldung = 'Hundeteam  Staffel Nord  meldet Suche in Suchzone 2Aläuft'"))
         Assert.Equal("Suche läuft", h.Hundeübersicht_LV.Items(0).Group.Header)
-        Hundeteam_öffnen(h, "Staffel Nord")
+        Team_öffnen(h.Hundeübersicht_LV, "Staffel Nord")
         Assert.Equal(2, h.Pausenzeit_DGV.Rows.Count)
         h.Läuft_MB.Text = "15.12.2026 10:00"
         h.Sucheabgeschlossen_MB.Text = "15.12.2026 12:30"
@@ -1054,14 +973,11 @@ Public Class FahrzeugeTests
             Dim h = Hunde()
             Hundeteam_anlegen(h, "Staffel Nord", "Bereitstellung")
             Hundeteam_anlegen(h, "Staffel Süd", "Ende")
-            Hundeteam_öffnen(h, "Staffel Nord")
+            Team_öffnen(h.Hundeübersicht_LV, "Staffel Nord")
             h.Hund_zeigt_an_BTN.PerformClick()
             Assert.True(h.Hund_zeigt_an_MB.MaskCompleted)
             Assert.Equal(1L, Wert("SELECT COUNT(*) FROM [1] WHERE Meldung = 'Hundeteam  Staffel Nord  meldet Hund zeigt an in Suchzone 2A' AND Verweis = 'Hundeübersicht1'"))
-            Antwort = Sub(f As Form)
-                          f.Controls.OfType(Of TextBox).Single().Text = "Frau Beispiel"
-                          CType(f.AcceptButton, Button).PerformClick()
-                      End Sub
+            Antwort = Eingeben("Frau Beispiel")
             h.Person_gefunden_BTN.PerformClick()
             Assert.Equal(1L, Wert("SELECT COUNT(*) FROM [1] WHERE Meldung = 'Hundeteam  Staffel Nord  meldet Person gefunden Frau Beispiel  in Suchzone 2A'"))
             h.speichern_BTN.PerformClick()
@@ -1071,13 +987,13 @@ Public Class FahrzeugeTests
             Assert.Equal("Staffel Süd", h.Teamname_CB.Text)
             h.Wecker_BTN.PerformClick()
             Assert.Single(Application.OpenForms.OfType(Of Wecker_anlegen))
-            Dim Süd = Hundeteam_öffnen(h, "Staffel Süd")
+            Dim Süd = Team_öffnen(h.Hundeübersicht_LV, "Staffel Süd")
             Maus(h.Hundeübersicht_LV, MouseButtons.Right, Süd.Bounds)
             Assert.Same(h.Hunde_Strip, h.Hundeübersicht_LV.ContextMenuStrip)
             h.TruppdatenAlsVorlageToolStripMenuItem.PerformClick()
             Assert.Equal({"Staffel Süd", "Schmidt", "Bella", "DMO 1", ""}, {h.Teamname_CB.Text, h.Hundeführer_CB.Text, h.Hund_CB.Text, h.Kanal_TXt.Text, h.Einsatzstatus_CB.Text})
             Assert.True(h.speichern_BTN.Enabled)
-            Hundeteam_öffnen(h, "Staffel Süd")
+            Team_öffnen(h.Hundeübersicht_LV, "Staffel Süd")
             h.Löschen_BTN.PerformClick()
             Assert.Equal(0L, Wert("SELECT COUNT(*) FROM [1_Hunde] WHERE ID = 2") + Wert("SELECT COUNT(*) FROM [1_gesperrt] WHERE ID = 'Hundeübersicht2'"))
             ' The list of this station follows once the open team is cleared.
@@ -1100,35 +1016,21 @@ Public Class FahrzeugeTests
         Dim Name As String = "Rudel " & Date.Now.Ticks Mod 100000000
         Wert("INSERT INTO Hunde (Teamname, Hund, Hundeführer) VALUES ('" & Name & "', 'Rex', 'Müller')")
         Hundeteam_anlegen(h, Name, "Bereitstellung")
-        Hundeteam_öffnen(h, Name)
-        Dim Gefragt As Boolean
-        Antwort = Sub(f As Form)
-                      ' Mono's print dialog is a common dialog's form.
-                      Gefragt = f.GetType().FullName = "System.Windows.Forms.CommonDialog+DialogForm"
-                      f.Close()
-                  End Sub
-        h.Drucken_BTN.PerformClick()
-        Assert.True(Gefragt)
+        Team_öffnen(h.Hundeübersicht_LV, Name)
+        ' Mono's print dialog is a common dialog's form.
+        Assert.True(Dialog_bei(AddressOf h.Drucken_BTN.PerformClick)?.GetType().FullName = "System.Windows.Forms.CommonDialog+DialogForm")
         XML_Verarbeitung.XML_Speichern("Standarddrucker", True)
-        Dim Beginn As Date = Date.Now
-        h.Drucken_BTN.PerformClick()
-        Dim Blatt As String = Gedruckt(Beginn, "Hundeteam " & Name)
+        Dim Blatt As String = Gedruckt(AddressOf h.Drucken_BTN.PerformClick, "Hundeteam " & Name)
         Assert.Contains("Suchzone: 2A", Blatt)
         Assert.Contains("Kanal: DMO 1", Blatt)
-        h.Hundelistedrucken_BTN.PerformClick()
         ' The sheet's title line holds the name too: the overview is known by its column header.
-        Dim Übersicht As String = Gedruckt(Beginn, "Zum Suchgebiet")
+        Dim Übersicht As String = Gedruckt(AddressOf h.Hundelistedrucken_BTN.PerformClick, "Zum Suchgebiet")
         Assert.Matches(Name & " +Bereitstellung", Übersicht)
         Assert.Empty(Ausnahmen)
     End Sub
 
     Private Function Taucher() As Taucherübersicht
-        Dim f As New Form With {.Size = New Size(1300, 900)}
-        Dim t As New Taucherübersicht With {.Dock = DockStyle.Fill}
-        f.Controls.Add(t)
-        f.Show()
-        Application.DoEvents()
-        Return t
+        Return Modul(New Taucherübersicht, 1300, 900)
     End Function
 
     ''' <summary>A new dive team as the dispatcher enters it: Neu, incident, vehicle, channel, names, cylinder, status, save.</summary>
@@ -1147,13 +1049,6 @@ Public Class FahrzeugeTests
         t.speichern_BTN.PerformClick()
     End Sub
 
-    Private Shared Function Tauchtrupp_öffnen(t As Taucherübersicht, Truppname As String) As ListViewItem
-        Dim e = t.Taucher_Übersicht_LV.Items.Cast(Of ListViewItem).Single(Function(i) i.SubItems(2).Text = Truppname)
-        t.Taucher_Übersicht_LV.SelectedItems.Clear()
-        e.Selected = True
-        Return e
-    End Function
-
     ''' <summary>
     ''' RES-50, RES-51, RES-52, RES-53, RES-56, RES-57: the dive-team tab opens with its teams; a new
     ''' team lists vehicles in status 4 and the boats, is refused while fields are missing, then
@@ -1170,14 +1065,14 @@ Public Class FahrzeugeTests
         Assert.Equal({"Florian 46-1"}, t.Funkruf_CB.Items.Cast(Of Object).Select(Function(o) o.ToString()))
         Assert.Equal({"Wasserwacht 1"}, t.Sicherrungsboot_CB.Items.Cast(Of Object).Select(Function(o) o.ToString()))
         t.speichern_BTN.PerformClick()
-        Assert.Contains("Eingaben überprüfen", Infos())
+        Assert.Contains("Eingaben überprüfen", Hinweise())
         Assert.Equal(Color.Red, t.Teamname_TXT.BackColor)
         Tauchtrupp_anlegen(t, "Tauchtrupp Nord", "Bereitstellung")
         Assert.Equal({"Tauchtrupp Nord", "Wasserwacht 1", "Taucher Anna", "0"}, {Wert("SELECT Truppname FROM [1_Taucher]"), Wert("SELECT Boot FROM [1_Taucher]"), Wert("SELECT ET1Name FROM [1_Taucher]"), Wert("SELECT ENR FROM [1_Taucher]")})
         Assert.Equal(1L, Wert("SELECT COUNT(*) FROM [1] WHERE Typ = 'Taucher' AND Meldung = 'Trauchtrupp  Tauchtrupp Nord meldet sich in Bereitstellung' AND Verweis = 'Taucherübersicht1'"))
         Assert.Equal(1L, Wert("SELECT COUNT(*) FROM [1_gesperrt] WHERE ID = 'Taucherübersicht1'"))
         Assert.Equal("Bereitstellung", t.Taucher_Übersicht_LV.Items.Cast(Of ListViewItem).Single().Group.Header)
-        Tauchtrupp_öffnen(t, "Tauchtrupp Nord")
+        Team_öffnen(t.Taucher_Übersicht_LV, "Tauchtrupp Nord")
         Assert.Equal({"Tauchtrupp Nord", "Taucher Anna", "200"}, {t.Teamname_TXT.Text, t.Einsatztaucher1_CB.Text, t.Bar1_CB.Text})
         t.Einsatzstatus_CB.SelectedItem = "Anfang"
         Assert.True(t.Anfangzeit_TXt.MaskCompleted)
@@ -1188,7 +1083,7 @@ Public Class FahrzeugeTests
         Assert.NotEqual("", Wert("SELECT ET1Einstiegszeit FROM [1_Taucher]"))
         Assert.Equal(1L, Wert("SELECT COUNT(*) FROM [1] WHERE Meldung = 'Trauchtrupp  Tauchtrupp Nord meldet Einsatz Anfang'"))
         Assert.Equal("Anfang", t.Taucher_Übersicht_LV.Items(0).Group.Header)
-        Tauchtrupp_öffnen(t, "Tauchtrupp Nord")
+        Team_öffnen(t.Taucher_Übersicht_LV, "Tauchtrupp Nord")
         t.E1_einstiegZeit_MB.Text = "15.12.2026 10:00"
         t.E1_AussteigZeit_MB.Text = "15.12.2026 10:35"
         t.GetType().GetMethod("Timer1_Tick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(t, {t.Timer1, EventArgs.Empty})
@@ -1229,13 +1124,10 @@ Public Class FahrzeugeTests
         Dim t = Taucher()
         Dim Name As String = "Trupp " & Date.Now.Ticks Mod 100000000
         Tauchtrupp_anlegen(t, Name, "Bereitstellung")
-        Tauchtrupp_öffnen(t, Name)
-        Dim Beginn As Date = Date.Now
-        t.drucken_BTN.PerformClick()
-        Dim Blatt As String = Gedruckt(Beginn, Name)
+        Team_öffnen(t.Taucher_Übersicht_LV, Name)
+        Dim Blatt As String = Gedruckt(AddressOf t.drucken_BTN.PerformClick, Name)
         Assert.Contains("Taucher Anna", Blatt)
-        Programm.Forms.Funkruf.set_Druckanforderung("Taucher")
-        Dim Übersicht As String = Gedruckt(Beginn, Name & " ")
+        Dim Übersicht As String = Gedruckt(Sub() Programm.Forms.Funkruf.set_Druckanforderung("Taucher"), Name & " ")
         Assert.Contains("Bereitstellung", Übersicht)
         Assert.Contains("Hauptstraße 1", Übersicht)
         Assert.Empty(Ausnahmen)

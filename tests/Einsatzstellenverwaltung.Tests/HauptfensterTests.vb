@@ -30,11 +30,6 @@ Public Class HauptfensterTests
         Variable.Einsatz_aktuell = "1"
     End Sub
 
-    ''' <summary>The texts of the toasts (Info_Dialog) now open.</summary>
-    Private Shared Function Hinweise() As List(Of String)
-        Return Application.OpenForms.OfType(Of Info_Dialog).Select(Function(i) i.Info_LBL.Text).ToList()
-    End Function
-
     ''' <summary>Dark pixels of a cell as the grid draws it: none when its text is not drawn.</summary>
     Private Shared Function Tinte(Tabelle As DataGridView, Spalte As Integer, Zeile As Integer) As Integer
         Dim r As Rectangle = Tabelle.GetCellDisplayRectangle(Spalte, Zeile, False)
@@ -110,13 +105,7 @@ Public Class HauptfensterTests
         Funkruf.Dispo_Kürzel = "ext"
         Wert("UPDATE [1_Gesperrt] SET Name = 'Anna Muster', Status = -1")
         Wert("INSERT INTO [1_alarmierteSchleifen] (Name, Schleife, Uhrzeit) VALUES ('FF Musterstadt', '12345', '10:00'), ('FF Nebenort', '23456', '10:01')")
-        Dim Kennwort As String = "Einsatzleitung"
-        Antwort = Sub(f As Form)
-                      Dim k As Anmelden = f
-                      k.Kennwort_TXT.Text = Kennwort
-                      k.OK_BTN.PerformClick()
-                      If k.Visible Then k.Abbrechen_BTN.PerformClick()
-                  End Sub
+        Antwort = Anmeldung("Einsatzleitung")
         Dim h As Funkruf = Hauptfenster
         h.AnmeldenToolStripMenuItem.PerformClick()
         Assert.Equal("Sie sind als Einsatzleitung angemeldet!", h.HinweisAngemeldet.Text)
@@ -126,11 +115,11 @@ Public Class HauptfensterTests
         Assert.Contains("Alle Sperren aufgehoben", Hinweise())
 
         Assert.True(h.TonAlarmierungToolStripMenuItem.Available)
-        Kennwort = "Konfiguration"
+        Antwort = Anmeldung("Konfiguration")
         h.AlarmierteSchleifenLöchenToolStripMenuItem.PerformClick()
         Assert.Equal(2L, Wert("SELECT COUNT(*) FROM [1_alarmierteSchleifen]"))
         Assert.Contains("Alarmierte Schleifen löschen nicht möglich", Hinweise())
-        Kennwort = "Einsatzleitung"
+        Antwort = Anmeldung("Einsatzleitung")
         h.AlarmierteSchleifenLöchenToolStripMenuItem.PerformClick()
         Assert.Equal(0L, Wert("SELECT COUNT(*) FROM [1_alarmierteSchleifen]"))
         Assert.Equal("EL", Wert("SELECT Von FROM [1] WHERE Meldung = 'Alle Alarmierten Schleifen  gelöscht!' AND Disponent = 'ext'"))
@@ -179,11 +168,7 @@ Public Class HauptfensterTests
 
     ''' <summary>Verwaltung›Anmelden with a role's password, as a user logs in.</summary>
     Private Sub Anmelden_als(Kennwort As String)
-        Antwort = Sub(f As Form)
-                      Dim k As Anmelden = f
-                      k.Kennwort_TXT.Text = Kennwort
-                      k.OK_BTN.PerformClick()
-                  End Sub
+        Antwort = Anmeldung(Kennwort)
         Hauptfenster.AnmeldenToolStripMenuItem.PerformClick()
         Antwort = Nothing
     End Sub
@@ -274,7 +259,7 @@ Public Class HauptfensterTests
     End Sub
 
     ''' <summary>A key pressed in the main window (its menu shortcuts, KeyPreview).</summary>
-    Private Shared Sub Taste(Tasten As Keys)
+    Private Overloads Shared Sub Taste(Tasten As Keys)
         Dim h As Funkruf = Hauptfenster
         Dim Nachricht As Message = Message.Create(h.Handle, &H100, IntPtr.Zero, IntPtr.Zero)
         h.GetType().GetMethod("ProcessCmdKey", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(h, {Nachricht, Tasten})
@@ -356,7 +341,7 @@ Public Class HauptfensterTests
         a = Programm.Forms.About
         Assert.Equal("31.12.2099", a.Vereinsmitgliedschaft_gültig_lbl.Text)
         Assert.Equal(Color.Green, a.Vereinsmitgliedschaft_gültig_lbl.ForeColor)
-        a.GetType().GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(a.LabelVersion, {EventArgs.Empty})
+        Auslösen(a.LabelVersion, "OnClick", EventArgs.Empty)
         Dim c As Changelog = Application.OpenForms.OfType(Of Changelog).Single()
         Assert.NotEqual("", c.Changelog_txt.Text)
         c.Close()
@@ -375,16 +360,13 @@ Public Class HauptfensterTests
         Einsatz_offen()
         Wert("INSERT INTO [1_Fahrzeuge] (Funkruf, Besatzung) VALUES ('Florian Musterstadt 1/10-1', '1 / 2 / 6'), ('Florian Musterstadt 1/44-1', '0 / 1 / 5')")
         Dim h As Funkruf = Hauptfenster
-        Dim Rechtsklick = Sub() h.GeStärke_LBL.GetType().GetMethod("OnMouseUp", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(h.GeStärke_LBL, {New MouseEventArgs(MouseButtons.Right, 1, 5, 5, 0)})
+        Dim Rechtsklick = Sub() Auslösen(h.GeStärke_LBL, "OnMouseUp", New MouseEventArgs(MouseButtons.Right, 1, 5, 5, 0))
         Rechtsklick()
         Assert.Null(h.GeStärke_LBL.ContextMenuStrip)
         Anmelden_als("Einsatzleitung")
         Rechtsklick()
         Assert.Same(h.Stärke_CMS, h.GeStärke_LBL.ContextMenuStrip)
-        Antwort = Sub(f As Form)
-                      f.Controls.OfType(Of TextBox).Single().Text = "42"
-                      CType(f.AcceptButton, Button).PerformClick()
-                  End Sub
+        Antwort = Eingeben("42")
         h.GesamtstärkeÄndernToolStripMenuItem.PerformClick()
         Assert.Equal("42", Wert("SELECT Gesamtstärke FROM Einsatz WHERE Einsatznummer = 1"))
         Assert.Equal("42", h.gesamtstärke_Zahl_LBL.Text)
@@ -581,7 +563,7 @@ Public Class HauptfensterTests
         Dim Mitte As Point = h.Hauptform.PointToScreen(Center(h.Hauptform.GetTabRect(IndexNach)))
         Cursor.Position = Mitte
         Dim Ziehen As New DragEventArgs(New DataObject(Von), 0, Mitte.X, Mitte.Y, DragDropEffects.All, DragDropEffects.None)
-        h.Hauptform.GetType().GetMethod("OnDragOver", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(h.Hauptform, {Ziehen})
+        Auslösen(h.Hauptform, "OnDragOver", Ziehen)
         Assert.Equal(DragDropEffects.Move, Ziehen.Effect)
         Assert.Equal(IndexNach, h.Hauptform.TabPages.IndexOf(Von))
         Assert.Equal(IndexVon, h.Hauptform.TabPages.IndexOf(Nach))
@@ -624,7 +606,7 @@ Public Class HauptfensterTests
         h.gültige_Mitgliedschaft = True
         h.ModulverwaltungProfilToolStripMenuItem.PerformClick()
         Dim Profil As Dispo_Profil = Application.OpenForms.OfType(Of Dispo_Profil).Single()
-        For Each Modul In {"Funkprotokoll", "Hunde", "Telefon"}
+        For Each Modul As String In {"Funkprotokoll", "Hunde", "Telefon"}
             Profil.Module_CLB.SetItemChecked(Profil.Module_CLB.Items.IndexOf(Modul), True)
         Next
         Profil.Speichern_BTN.PerformClick()

@@ -27,12 +27,7 @@ Public Class KarteTests
 
     ''' <summary>The map tab as set_fenster makes it (get_lagekarte), in a window of its own.</summary>
     Private Function Karte_zeigen() As karte
-        Dim f As New Form With {.Size = New Size(1200, 800)}
-        Dim k As karte = Programm.Forms.Funkruf.get_lagekarte()
-        f.Controls.Add(k)
-        f.Show()
-        Application.DoEvents()
-        Return k
+        Return Modul(Programm.Forms.Funkruf.get_lagekarte())
     End Function
 
     ''' <summary>A private layer of the map tab (karte.2.vb), e.g. "overlayEinsätze".</summary>
@@ -78,9 +73,7 @@ Public Class KarteTests
 
     ''' <summary>A click of this button on the control at x/y, as the mouse gives it (down, up, click).</summary>
     Private Shared Sub Maus(c As Control, Knopf As MouseButtons, x As Integer, y As Integer)
-        For Each Ereignis In {"OnMouseDown", "OnMouseUp", "OnMouseClick"}
-            c.GetType().GetMethod(Ereignis, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {New MouseEventArgs(Knopf, 1, x, y, 0)})
-        Next
+        Klicken(c, New Rectangle(x, y, 0, 0), Knopf)
     End Sub
 
     ''' <summary>
@@ -180,34 +173,6 @@ Public Class KarteTests
     End Sub
 
     ''' <summary>
-    ''' A symbol library as Zeichen.zip installs it below the program (CFG-23): one image per
-    ''' folder, named as the vehicle type it shows. Removed again after the test.
-    ''' </summary>
-    Private Shared Function Zeichen_anlegen(ParamArray Dateien As String()) As IDisposable
-        Dim Ordner As String = Path.Combine(Application.StartupPath, "zeichen")
-        If Directory.Exists(Ordner) Then Directory.Delete(Ordner, True)
-        For Each Datei In Dateien
-            Dim Voll As String = Path.Combine(Ordner, "einheiten", Datei)
-            Directory.CreateDirectory(Path.GetDirectoryName(Voll))
-            Using b As New Bitmap(24, 16)
-                b.Save(Voll, Imaging.ImageFormat.Png)
-            End Using
-        Next
-        Return New Aufräumen(Sub() Directory.Delete(Ordner, True))
-    End Function
-
-    Private Class Aufräumen
-        Implements IDisposable
-        Private ReadOnly Tun As Action
-        Public Sub New(Tun As Action)
-            Me.Tun = Tun
-        End Sub
-        Public Sub Dispose() Implements IDisposable.Dispose
-            Tun()
-        End Sub
-    End Class
-
-    ''' <summary>
     ''' MAP-08: a symbol picked from the tree (a folder of the library, and the incident's own
     ''' vehicles of a service) is placed by a left click where the click was, stored and drawn.
     ''' </summary>
@@ -293,10 +258,7 @@ Public Class KarteTests
             Assert.Equal(Neu, m.Position)
             Rechtsklick(k, m)
             Assert.Equal(Neu.Lat.ToString() & "|" & Neu.Lng.ToString(), Wert("SELECT lat || '|' || lng FROM [1_tblTaktZeichen]"))
-            Antwort = Sub(f As Form)
-                          f.Controls.OfType(Of TextBox).Single().Text = "Gefahrenbereich"
-                          CType(f.AcceptButton, Button).PerformClick()
-                      End Sub
+            Antwort = Eingeben("Gefahrenbereich")
             k.TaktischesZeichenUmbenennenToolStripMenuItem.PerformClick()
             Assert.Equal("Gefahrenbereich", Wert("SELECT Name FROM [1_tblTaktZeichen]"))
             Assert.Equal("Gefahrenbereich", Ebene(k, "overlayTaktZeichen").Markers.Single().ToolTipText)
@@ -450,14 +412,6 @@ Public Class KarteTests
         Assert.Empty(Ebene(k, "overlayKreis").Markers)
     End Sub
 
-    ''' <summary>Answers Mono's file dialog (open or save): the path into its file-name box, then Open/Save.</summary>
-    Private Sub Datei_antworten(Pfad As String)
-        Antwort = Sub(f As Form)
-                      f.Controls.OfType(Of ComboBox).Single(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = Pfad
-                      CType(f.AcceptButton, Button).PerformClick()
-                  End Sub
-    End Sub
-
     ''' <summary>
     ''' MAP-16: a GPX track of the tracker account set in the settings file becomes one line of
     ''' its points; without a tracker chosen the code's hint.
@@ -474,18 +428,13 @@ Public Class KarteTests
         File.WriteAllText(Gpx, "<?xml version=""1.0""?><gpx version=""1.1"" xmlns=""http://www.topografix.com/GPX/1/1""><trk><name>Suche</name><trkseg>" &
                           "<trkpt lat=""50.1234"" lon=""8.6543""><ele>110</ele></trkpt><trkpt lat=""50.125"" lon=""8.656""/><trkpt lat=""50.1261"" lon=""8.6601""/></trkseg></trk></gpx>")
         k.GPS_Tracker_CB.SelectedIndex = 0
-        Datei_antworten(Gpx)
+        Antwort = Dateiwahl(Gpx)
         k.GPS_Tracker_Datei_wählen_BTN.PerformClick()
         Assert.Empty(Ausnahmen)
         Assert.Equal("50,1234|8,6543;50,125|8,656;50,1261|8,6601", Wert("SELECT group_concat(lat || '|' || lng, ';') FROM [1_tblTaktZeichen] WHERE Typ = 'Linie' AND Name = 'GPSTRACKER'"))
         Dim Linie As GMapRoute = Ebene(k, "overlayLinie").Routes.Single()
         Assert.Equal({50.1234, 50.125, 50.1261}, Linie.Points.Select(Function(p) p.Lat))
         Assert.Equal({"GPSTRACKER"}, k.LV_Linie.Items.Cast(Of ListViewItem).Select(Function(i) i.Text))
-    End Sub
-
-    ''' <summary>Calls a protected handler of a control, as its event would (e.g. OnMouseDoubleClick).</summary>
-    Private Shared Sub Auslösen(c As Control, Ereignis As String, e As EventArgs)
-        c.GetType().GetMethod(Ereignis, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {e})
     End Sub
 
     ''' <summary>MAP-17: the list of drawn items: a double click flies to one, deleting another removes its row and refreshes the map.</summary>
@@ -532,7 +481,7 @@ Public Class KarteTests
         k.btnPrefetch.PerformClick()
         Dim Export As String = Path.Combine(Path.GetTempPath(), "map_export.gmdb")
         File.Delete(Export)
-        Datei_antworten(Export)
+        Antwort = Dateiwahl(Export)
         k.btnExport.PerformClick()
         Assert.True(File.Exists(Export))
         File.WriteAllText(Export, "Kacheln")
@@ -549,7 +498,7 @@ Public Class KarteTests
         Dim k As karte = Karte_zeigen()
         Dim Bild As String = Path.Combine(Path.GetTempPath(), "Karte.png")
         File.Delete(Bild)
-        Datei_antworten(Bild)
+        Antwort = Dateiwahl(Bild)
         k.Bildspeichern_BTN.PerformClick()
         Assert.Empty(Ausnahmen)
         Using b As New Bitmap(Bild)
@@ -661,12 +610,12 @@ Public Class KarteTests
         Assert.Equal({"Altenheim Linde"}, Liste())
         o.Filter_Notunterkunft_CB.Checked = False
         o.Filter_Objekt_CB.Text = "schule"
-        Auslösen(o.Filter_Objekt_CB, "OnKeyDown", New KeyEventArgs(Keys.Enter))
+        Taste(o.Filter_Objekt_CB, Keys.Enter)
         Assert.Equal({"Grundschule", "Realschule"}, Liste())
-        Auslösen(o.Filter_Objekt_CB, "OnKeyDown", New KeyEventArgs(Keys.Escape))
+        Taste(o.Filter_Objekt_CB, Keys.Escape)
         Assert.Equal(3, Liste().Length)
         o.Filter_Art_CB.Text = "Pflege"
-        Auslösen(o.Filter_Art_CB, "OnKeyDown", New KeyEventArgs(Keys.Enter))
+        Taste(o.Filter_Art_CB, Keys.Enter)
         Assert.Equal({"Altenheim Linde"}, Liste())
         Assert.Empty(Ausnahmen)
     End Sub
@@ -714,16 +663,6 @@ Public Class KarteTests
         Assert.Empty(Ausnahmen)
     End Sub
 
-    ''' <summary>Answers the role login with this password (OK, then Cancel if the dialog stays).</summary>
-    Private Sub Anmelden_antworten(Kennwort As String)
-        Antwort = Sub(f As Form)
-                      Dim a As Anmelden = f
-                      a.Kennwort_TXT.Text = Kennwort
-                      a.OK_BTN.PerformClick()
-                      If a.Visible Then a.Abbrechen_BTN.PerformClick()
-                  End Sub
-    End Sub
-
     ''' <summary>
     ''' MAP-28: deleting an object takes its files and symbols along; deleting all needs the
     ''' Konfigurator's login: a wrong password refuses, the right one empties the directory.
@@ -741,11 +680,11 @@ Public Class KarteTests
         o.LöschenToolStripMenuItem.PerformClick()
         Assert.Equal("Kirche,Schule", Wert("SELECT group_concat(Objekt) FROM (SELECT Objekt FROM Objektverzeichnis ORDER BY Objekt)"))
         Assert.Equal(0L, Wert("SELECT (SELECT COUNT(*) FROM Verweise) + (SELECT COUNT(*) FROM Objektzeichen)"))
-        Anmelden_antworten("falsch")
+        Antwort = Anmeldung("falsch")
         o.AlleObjekteLöschenToolStripMenuItem.PerformClick()
         Assert.True(Hinweis(" Löschen aller Objekte ist nicht möglich"))
         Assert.Equal(2L, Wert("SELECT COUNT(*) FROM Objektverzeichnis"))
-        Anmelden_antworten("Konfigurator")
+        Antwort = Anmeldung("Konfigurator")
         o.AlleObjekteLöschenToolStripMenuItem.PerformClick()
         Assert.Equal(0L, Wert("SELECT COUNT(*) FROM Objektverzeichnis"))
         Assert.Empty(o.Objekt_LV.Items)
@@ -767,7 +706,7 @@ Public Class KarteTests
         Programm.Forms.Funkruf.angemeldet = False
         Dim Plan As String = Path.Combine(Path.GetTempPath(), "Alarmplan.txt")
         File.WriteAllText(Plan, "Plan")
-        Datei_antworten(Plan)
+        Antwort = Dateiwahl(Plan)
         o.Datei_hinzufügen_BTN.PerformClick()
         Assert.Equal("Alarmplan.txt|1|" & Plan, Wert("SELECT Name || '|' || Objekt_ID || '|' || Pfad FROM Verweise"))
         Assert.Equal({"Alarmplan.txt"}, o.Dateien_LB.Items.Cast(Of String))
@@ -782,24 +721,6 @@ Public Class KarteTests
         Assert.Empty(Ausnahmen)
     End Sub
 
-    ''' <summary>The text of the next PDF that CUPS-PDF writes to ~/PDF holding Merkmal (at most 30 s).</summary>
-    Private Shared Function Gedruckt(Merkmal As String) As String
-        Dim Ordner As String = Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF")
-        Dim Beginn As Date = Date.Now.AddSeconds(-2), Ende As Date = Date.Now.AddSeconds(30)
-        Using Wächter As New FileSystemWatcher(Ordner, "*.pdf")
-            Do
-                For Each Datei In Directory.GetFiles(Ordner, "*.pdf").Where(Function(d) File.GetLastWriteTime(d) >= Beginn)
-                    Dim p As Process = Process.Start(New ProcessStartInfo("pdftotext", "-enc UTF-8 """ & Datei & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True, .StandardOutputEncoding = System.Text.Encoding.UTF8})
-                    Dim Text As String = p.StandardOutput.ReadToEnd()
-                    p.WaitForExit()
-                    If Text.Contains(Merkmal) Then Return Text
-                Next
-                Wächter.WaitForChanged(WatcherChangeTypes.All, 100)
-            Loop Until Date.Now > Ende
-        End Using
-        Return ""
-    End Function
-
     ''' <summary>MAP-33: the sheet of the selected object to the default printer.</summary>
     <Fact>
     Public Sub Objektblatt_drucken()
@@ -809,8 +730,7 @@ Public Class KarteTests
         Dim o As Objektverzeichnis = Objekte_zeigen()
         o.Objekt_LV.Items(0).Selected = True
         Assert.Equal("Chlorgas im Lager 4", o.Gefahrstoff_RB.Text)
-        o.Objektdrucken_BTN.PerformClick()
-        Dim Text As String = Gedruckt("Objektdaten Chemiewerk")
+        Dim Text As String = Gedruckt(AddressOf o.Objektdrucken_BTN.PerformClick, "Objektdaten Chemiewerk", "")
         Assert.Contains("Straße: Werkstraße 9", Text)
         Assert.Contains("Gefahrgut: ja", Text)
         Assert.Empty(Ausnahmen)
@@ -854,7 +774,7 @@ Public Class KarteTests
         o.NeuToolStripMenuItem.PerformClick()
         o.Straße_TXT.Text = "Bahnh"
         o.Ort_TXT.Text = "Muster"
-        Auslösen(o.Straße_TXT, "OnKeyDown", New KeyEventArgs(Keys.Enter))
+        Taste(o.Straße_TXT, Keys.Enter)
         Assert.Equal("Bahnhofstraße|Musterstadt", o.Straße_TXT.Text & "|" & o.Ort_TXT.Text)
         Dim Zeilen As Integer
         Antwort = Sub(f As Form)
@@ -940,7 +860,7 @@ Public Class KarteTests
             r.Rettungskarten_TV.SelectedNode = r.Rettungskarten_TV.Nodes.Cast(Of TreeNode).Single(Function(n) n.Text = "VW")
             Assert.Equal({"Golf", "Passat"}, r.Rettungskarten_LV.Items.Cast(Of ListViewItem).Select(Function(i) i.Text).OrderBy(Function(n) n))
             r.Filter_CB.Text = "Passat"
-            Auslösen(r.Filter_CB, "OnKeyDown", New KeyEventArgs(Keys.Enter))
+            Taste(r.Filter_CB, Keys.Enter)
             Assert.Equal("Passat", r.Rettungskarten_LV.SelectedItems.Cast(Of ListViewItem).Single().Text)
             Assert.True(r.öffnenBTN.Enabled)
             ' öffnenBTN hands this file to the PDF viewer (Process.Start).
@@ -950,7 +870,7 @@ Public Class KarteTests
             r.Übersicht_neu_laden_BTN.Visible = True
             r.Übersicht_neu_laden_BTN.PerformClick()
             Assert.Equal(3, r.Rettungskarten_TV.Nodes.Count)
-            Anmelden_antworten("Konfigurator")
+            Antwort = Anmeldung("Konfigurator")
             r.AlleEinträgeLöschenToolStripMenuItem.PerformClick()
             Assert.Empty(Directory.GetFiles(Ordner, "*", SearchOption.AllDirectories))
             Assert.Empty(Ausnahmen)
@@ -965,19 +885,8 @@ Public Class KarteTests
     ''' addresses (the map library's from GMAP_GEOCODER_URL). Ended on Dispose.
     ''' </summary>
     Private Shared Function Webdienst() As IDisposable
-        Dim l As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
-        l.Start()
-        Dim Port As Integer = CType(l.LocalEndpoint, Net.IPEndPoint).Port
-        l.Stop()
-        ' Built into the repository's bin/ (README), beside the tests where the test project copies it.
-        Dim Exe As String = Path.Combine(Application.StartupPath, "Webdienste.exe")
-        If Not File.Exists(Exe) Then Exe = Path.GetFullPath(Path.Combine(Application.StartupPath, "..", "..", "..", "bin", "Webdienste.exe"))
-        Dim p As Process = Process.Start(New ProcessStartInfo("mono", """" & Exe & """ " & Port & " Token-4711") With {.UseShellExecute = False, .RedirectStandardOutput = True})
-        Do
-            Dim Zeile As String = p.StandardOutput.ReadLine()
-            If Zeile Is Nothing Then Throw New InvalidOperationException("Webdienste.exe endete")
-            If Zeile.Contains("bereit") Then Exit Do
-        Loop
+        Dim Port As Integer = Freier_Port()
+        Dim p As Process = Standin_starten("Webdienste.exe", Port & " Token-4711")
         Dim Adresse As String = "http://127.0.0.1:" & Port
         XML_Verarbeitung.XML_Speichern("internet", True)
         XML_Verarbeitung.XML_Speichern("Internet_Host", "127.0.0.1")

@@ -25,8 +25,6 @@ Public Class KonfigurationTests
         MyBase.Dispose()
     End Sub
 
-    Private Shared ReadOnly Verbindung As String = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & Datenbankdatei & ";Persist Security Info=False;Jet OLEDB:Database Password="
-
     ''' <summary>CFG-01/02: the licence check without a key file leaves the demo, with the demo's licence fields.</summary>
     <Fact>
     Public Sub Lizenzprüfung_ohne_Schlüsseldatei_gibt_die_Demo()
@@ -66,7 +64,7 @@ Public Class KonfigurationTests
         Seriennummer.Prog_Sperren("")
         Dim Datei As String = Path.Combine(Application.StartupPath, "Ungültig.key")
         File.WriteAllText(Datei, "kein Produktschlüssel")
-        Antwort = Sub(f) Datei_wählen(f, Datei)
+        Antwort = Dateiwahl(Datei)
         Programm.Forms.Funkruf.AnmeldenToolStripMenuItem.PerformClick()
         Assert.True(Programm.Forms.Funkruf.Demo)
         Assert.False(File.Exists(Path.Combine(Application.StartupPath, "Keyfile.key")))
@@ -83,7 +81,7 @@ Public Class KonfigurationTests
         Kennwort_setzen("AB-EL")
         XML_Verarbeitung.XML_Speichern("KonfigurationPW", "geheim")
         XML_Verarbeitung.XML_Speichern("EinsatzleitungPW", "auch geheim")
-        Dim K As Konfiguration = Öffnen("AB-EL")
+        Dim K As Konfiguration = Konfiguration_öffnen("AB-EL")
         Antwort = Anmeldung("geheim")
         K.Seriennummer_entfernen_BTN.PerformClick()
         Assert.Equal("Konfigurator", XML_Verarbeitung.XML_lesen("KonfigurationPW"))
@@ -112,7 +110,7 @@ Public Class KonfigurationTests
             c.ExecuteNonQuery()
         End Using
         Dim Gewählt As New Queue(Of String)({Kaputt, Zweite})
-        Antwort = Sub(f) Datei_wählen(f, Gewählt.Dequeue())
+        Antwort = Sub(f) Dateiwahl(Gewählt.Dequeue())(f)
         Programm.Forms.Funkruf.DatenbankWählenToolStripMenuItem.PerformClick()
         Assert.Empty(Gewählt)
         Assert.Equal(Zweite, XML_Verarbeitung.XML_lesen("Pfadeb"))
@@ -138,15 +136,9 @@ Public Class KonfigurationTests
         A.Show()
         Assert.Equal("Aktuelle DB Version 1.2.1.1", A.DB_Version_LBL.Text)
         A.KonfigPW.Text = "neues Kennwort"
-        Taste(A.KonfigPW, Keys.Enter)
+        Taste(A.KonfigPW, Keys.Enter, Loslassen:=True)
         Assert.Equal("neues Kennwort", XML_Verarbeitung.XML_lesen("KonfigurationPW"))
-        Dim Gefragt As Boolean = False
-        Antwort = Sub(f)
-                      Gefragt = TypeOf f Is Einsatz
-                      f.Close()
-                  End Sub
-        A.Alle_Einsätze_löschen_BTN.PerformClick()
-        Assert.True(Gefragt)
+        Assert.True(TypeOf Dialog_bei(AddressOf A.Alle_Einsätze_löschen_BTN.PerformClick) Is Einsatz)
         Assert.Equal(0L, Wert("SELECT COUNT(*) FROM Einsatz"))
         Assert.Equal(0L, Wert("SELECT COUNT(*) FROM sqlite_master WHERE name = '1_Einsatz'"))
         Assert.Equal("Alle Einsätze gelöscht.", Wert("SELECT Info FROM Adminlog"))
@@ -160,7 +152,7 @@ Public Class KonfigurationTests
     <Fact>
     Public Sub Disponenten_anlegen_ändern_löschen()
         Vorbereiten()
-        Dim K As Konfiguration = Öffnen()
+        Dim K As Konfiguration = Konfiguration_öffnen()
         Dim H As Funkruf = Programm.Forms.Funkruf
         H.angemeldet = True
         H.Konfigurator = True
@@ -206,7 +198,7 @@ Public Class KonfigurationTests
         Dim Geöffnet As Boolean = False
         Antwort = Sub(f)
                       Geöffnet = True
-                      Datei_wählen(f, Datei)
+                      Dateiwahl(Datei)(f)
                   End Sub
         D.TXBOXDelimiter.Text = ""
         D.BTNOpenFile.PerformClick()
@@ -279,7 +271,7 @@ Public Class KonfigurationTests
         Vorbereiten()
         Einsatz_anlegen()
         Variable.Einsatz_aktuell = "1"
-        Dim K As Konfiguration = Öffnen()
+        Dim K As Konfiguration = Konfiguration_öffnen()
         K.KonfigPW_TXT.Text = ""
         K.speichern_BTN.PerformClick()
         Assert.Equal(Color.Yellow, K.KonfigPW_TXT.BackColor)
@@ -304,13 +296,8 @@ Public Class KonfigurationTests
         Assert.True(H.Drucken_FuPro_StatusToolStripMenuItem.Checked)
         Assert.True(H.Hunde_TSMI.Available)
         Assert.False(H.TaucherToolStripMenuItem.Available)
-        Dim Druckwahl As String = Nothing
-        Antwort = Sub(f)
-                      Druckwahl = f.GetType().GetField("owner", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f).GetType().Name
-                      f.Close()
-                  End Sub
-        Call New mehrfachverwendet().drucker(New Printing.PrintDocument)
-        Assert.Equal("PrintDialog", Druckwahl)
+        Dim Druckwahl As Form = Dialog_bei(Sub() Call New mehrfachverwendet().drucker(New Printing.PrintDocument))
+        Assert.Equal("PrintDialog", Druckwahl.GetType().GetField("owner", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Druckwahl).GetType().Name)
         Antwort = Anmeldung("Geheim2")
         Dim Einsatzleitung As New Anmelden(Nothing, 0)
         Einsatzleitung.ShowDialog()
@@ -329,11 +316,11 @@ Public Class KonfigurationTests
     <Fact>
     Public Sub Passwortfelder_und_Schließen()
         Vorbereiten()
-        Dim K As Konfiguration = Öffnen()
+        Dim K As Konfiguration = Konfiguration_öffnen()
         K.TabControlKonfig.SelectedTab = K.Passwörter
-        Taste(K.KonfigPW_TXT, Keys.Menu, {"OnKeyDown"})
+        Taste(K.KonfigPW_TXT, Keys.Menu)
         Assert.False(K.KonfigPW_TXT.UseSystemPasswordChar)
-        Taste(K.KonfigPW_TXT, Keys.Menu, {"OnKeyUp"})
+        Auslösen(K.KonfigPW_TXT, "OnKeyUp", New KeyEventArgs(Keys.Menu))
         Assert.True(K.KonfigPW_TXT.UseSystemPasswordChar)
         K.PW_Hinweis_CB.Checked = False
         Assert.False(K.HinweisLabel.Visible)
@@ -359,7 +346,7 @@ Public Class KonfigurationTests
         Einsatz_anlegen()
         Variable.Einsatz_aktuell = "1"
         Eingerichtet()
-        Dim K As Konfiguration = Öffnen()
+        Dim K As Konfiguration = Konfiguration_öffnen()
         K.TabControlKonfig.SelectedTab = K.FMS
         K.FMS32ProverwendenCB.Checked = True
         K.fremderPC_RB.Checked = True
@@ -391,7 +378,7 @@ Public Class KonfigurationTests
     <Fact>
     Public Sub Hydranten_anlegen_ändern_löschen()
         Vorbereiten()
-        Dim K As Konfiguration = Öffnen()
+        Dim K As Konfiguration = Konfiguration_öffnen()
         K.TabControlKonfig.SelectedTab = K.Hydrantenübersicht
         K.Hydranten_neu_TSMI.PerformClick()
         K.Hydrant_Typ_CB.SelectedItem = "Überflurhydrant"
@@ -436,12 +423,12 @@ Public Class KonfigurationTests
                 b.Save(Bild, Imaging.ImageFormat.Png)
             End Using
             Eingerichtet()
-            Dim K As Konfiguration = Öffnen()
+            Dim K As Konfiguration = Konfiguration_öffnen()
             K.TabControlKonfig.SelectedTab = K.Lagekarte
             Assert.Equal({"GKW", "HLF 20/16"}, K.Lagekarte_LV.Items.Cast(Of ListViewItem).Select(Function(i) i.Text).OrderBy(Function(t) t))
             K.Lagekarte_LV.Items.Cast(Of ListViewItem).Single(Function(i) i.Text = "HLF 20/16").Selected = True
             K.TV_Takt_Zeichen.SelectedNode = K.TV_Takt_Zeichen.Nodes(0)
-            Antwort = Sub(f) Datei_wählen(f, Bild)
+            Antwort = Dateiwahl(Bild)
             Drücken(K.Lagekarte_Datei_wählen_BTN)
             Assert.True(File.Exists(Path.Combine(Zeichen, "einheiten", "Feuerwehr", "Fahrzeuge", "HLF 20-16.png")))
             Dim Eintrag As ListViewItem = K.Lagekarte_LV.Items.Cast(Of ListViewItem).Single(Function(i) i.Text = "HLF 20/16")
@@ -473,7 +460,7 @@ Public Class KonfigurationTests
     <Fact>
     Public Sub Stammdaten_pflegen()
         Vorbereiten()
-        Dim K As Konfiguration = Öffnen()
+        Dim K As Konfiguration = Konfiguration_öffnen()
         Dim Pflegen = Sub(Seite As TabPage, Neu As ToolStripItem, Ändern As ToolStripItem, Löschen As ToolStripItem, Knopf As Button, Liste As DataGridView, Eintragen As Action(Of String))
                           K.TabControlKonfig.SelectedTab = Seite
                           Dim Wählen = Sub(Name As String)
@@ -559,7 +546,7 @@ Public Class KonfigurationTests
         Dim Protokoll As String = Path.Combine(Application.StartupPath, "Backuplog.log")
         File.Delete(Protokoll)
         If Directory.Exists(Ordner) Then Directory.Delete(Ordner, True)
-        Dim K As Konfiguration = Öffnen()
+        Dim K As Konfiguration = Konfiguration_öffnen()
         K.Backup_deaktiviert_RB.Checked = True
         Drücken(K.Backupjetzt_BTN)
         Assert.False(Directory.Exists(Ordner))
@@ -589,7 +576,7 @@ Public Class KonfigurationTests
         Einsatz_anlegen()
         Variable.Einsatz_aktuell = "1"
         Eingerichtet()
-        Dim K As Konfiguration = Öffnen()
+        Dim K As Konfiguration = Konfiguration_öffnen()
         K.TabControlKonfig.SelectedTab = K.Menü
         K.Modulverwaltung_CB.Checked = True
         Drücken(K.Modul_alle_deaktivieren_BTN)
@@ -600,7 +587,7 @@ Public Class KonfigurationTests
         K.Mehrbenutzer_Pfad_DB_RTB.Text = ""
         K.speichern_BTN.PerformClick()
         Assert.Null(XML_Verarbeitung.XML_lesen("benutzersystem"))
-        Antwort = Sub(f) Datei_wählen(f, Datenbankdatei)
+        Antwort = Dateiwahl(Datenbankdatei)
         Drücken(K.mehrbenutzer_DB_BTN)
         K.IP_TXT.Text = "127.0.0.1"
         K.speichern_BTN.PerformClick()
@@ -629,25 +616,19 @@ Public Class KonfigurationTests
             .Anfangzeit = Date.Now.ToString("dd.MM.yyyy HH:mm"), .Einsatzleiter = "unbekannt", .Wetter = "trocken",
             .Alarmstichwort = "undefinierties Alarmstichwort", .Disponent = "externer Disponent", .Lat = "", .Lng = "", .koord_abfrage = True}
         Zweiter.create()
-        Dim K As Konfiguration = Öffnen()
+        Dim K As Konfiguration = Konfiguration_öffnen()
         K.TabControlKonfig.SelectedTab = K.abgeschlossene_Einsätze
         Dim Liste = Function() String.Join(",", K.Einsatzliste_DGV.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells(0).Value))
         Dim Wählen = Sub(Nummer As String)
                          Dim Zeile As Integer = K.Einsatzliste_DGV.Rows.Cast(Of DataGridViewRow).Single(Function(r) r.Cells(0).Value.ToString = Nummer).Index
                          Klicken(K.Einsatzliste_DGV, K.Einsatzliste_DGV.GetCellDisplayRectangle(1, Zeile, False))
                          K.Einsatzliste_DGV.Rows(Zeile).Selected = True
-                         K.Einsatzliste_DGV.GetType().GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(K.Einsatzliste_DGV, {EventArgs.Empty})
+                         Auslösen(K.Einsatzliste_DGV, "OnClick", EventArgs.Empty)
                      End Sub
         K.offene_Einsätze_RB.Checked = True
         Assert.Equal("1,2", Liste())
-        Dim Nachtragen As String = Nothing
-        Antwort = Sub(f)
-                      Nachtragen = f.GetType().Name
-                      f.Close()
-                  End Sub
         Wählen("2")
-        Drücken(K.Einsatz_abgeschlossen_var_BTN)
-        Assert.Equal("aendern", Nachtragen)
+        Assert.Equal("aendern", Dialog_bei(Sub() Drücken(K.Einsatz_abgeschlossen_var_BTN)).GetType().Name)
         Assert.Equal("1", Liste())
         K.abgeschlossene_Einsätze_RB.Checked = True
         Assert.Equal("2", Liste())
@@ -679,9 +660,9 @@ Public Class KonfigurationTests
             c.ExecuteNonQuery()
         End Using
         Wert("INSERT INTO Helfer (Name, Funktion, Organisation, BOSTyp) VALUES ('Anna Alt', 'Sanitäter', 'DLRG', '')")
-        Dim K As Konfiguration = Öffnen()
+        Dim K As Konfiguration = Konfiguration_öffnen()
         K.TabControlKonfig.SelectedTab = K.Datenbank
-        Antwort = Sub(f) Datei_wählen(f, Austausch)
+        Antwort = Dateiwahl(Austausch)
         K.DB_importieren_RB.Checked = True
         Drücken(K.DB_import_BTN)
         K.DB_importieren_CB.SelectedItem = "Funktion"
@@ -713,11 +694,11 @@ Public Class KonfigurationTests
     <Fact>
     Public Sub Gefahrstoffdatenbank_Stadtfilter_Version_Lizenz()
         Vorbereiten()
-        Dim K As Konfiguration = Öffnen()
+        Dim K As Konfiguration = Konfiguration_öffnen()
         Dim Programmdatei As String = Path.Combine(Application.StartupPath, "Gefahrstoffe.exe")
         File.WriteAllText(Programmdatei, "")
         K.TabControlKonfig.SelectedTab = K.Einsätze
-        Antwort = Sub(f) Datei_wählen(f, Programmdatei)
+        Antwort = Dateiwahl(Programmdatei)
         Drücken(K.Gefahrstoffdatenbank_BTN)
         Assert.Equal(Programmdatei, XML_Verarbeitung.XML_lesen("GSG"))
         Assert.Equal("Gefahrstoffdatenbank löschen", K.Gefahrstoffdatenbank_BTN.Text)
@@ -730,16 +711,10 @@ Public Class KonfigurationTests
         Assert.Equal("True", XML_Verarbeitung.XML_lesen("StadtaktCB"))
         Assert.True(Programm.Forms.Funkruf.NurStadtToolStripMenuItem.Enabled And Programm.Forms.Funkruf.örtlich)
         K.TabControlKonfig.SelectedTab = K.Informationen
-        K.Version_LBL.GetType().GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(K.Version_LBL, {EventArgs.Empty})
+        Auslösen(K.Version_LBL, "OnClick", EventArgs.Empty)
         Assert.Single(Application.OpenForms.OfType(Of Changelog))
-        Dim Gezeigt As String = Nothing
-        Antwort = Sub(f)
-                      Gezeigt = DirectCast(f, gewerblich_Dialog).Lizenz_LBL.Text
-                      f.Close()
-                  End Sub
         K.Lizenzinfo_BTN.Visible = True
-        Drücken(K.Lizenzinfo_BTN)
-        Assert.StartsWith("Lizenznehmer: Unlizensierte Demoversion", Gezeigt)
+        Assert.StartsWith("Lizenznehmer: Unlizensierte Demoversion", DirectCast(Dialog_bei(Sub() Drücken(K.Lizenzinfo_BTN)), gewerblich_Dialog).Lizenz_LBL.Text)
         Assert.Empty(Ausnahmen)
     End Sub
 
@@ -768,7 +743,7 @@ Public Class KonfigurationTests
                                                              GetMethod("CreateFromDirectory", {GetType(String), GetType(String)}).Invoke(Nothing, {Inhalt, Path.Combine(Daten, "V1", "common", "Rettungskarten.zip")})
                                                      End Sub, Protokoll)
             Try
-                Dim K As Konfiguration = Öffnen()
+                Dim K As Konfiguration = Konfiguration_öffnen()
                 Assert.True(K.Ansprechpartner_PNL.Visible And K.Nutzermeinung_PNL.Enabled)
                 Assert.Contains(Protokoll, Function(z) z.StartsWith("GET /intern/kontaktdaten_bearbeiten.php?id=0 -> 200"))
                 Assert.Contains(Protokoll, Function(z) z.StartsWith("GET /intern/Nutzermeinung.php?id=0 -> 200"))
@@ -792,7 +767,7 @@ Public Class KonfigurationTests
                 Assert.Equal("bearbeiten", K.Kontaktperson_ändern_BTN.Text)
                 Antwort = Nothing
                 K.TabControlKonfig.SelectedTab = K.Informationen
-                K.Testzugang_LBL.GetType().GetMethod("OnLinkClicked", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(K.Testzugang_LBL, {New LinkLabelLinkClickedEventArgs(K.Testzugang_LBL.Links(0))})
+                Auslösen(K.Testzugang_LBL, "OnLinkClicked", New LinkLabelLinkClickedEventArgs(K.Testzugang_LBL.Links(0)))
                 Assert.Contains(Application.OpenForms.OfType(Of Info_Dialog), Function(d) d.Controls.OfType(Of Label).Any(Function(l) l.Text = "Fehler bei der Aktivierung"))
                 Drücken(K.Datum_Überprüfen_BTN)
                 Assert.Equal("Kein Mitglied", K.Vereinsmitgliedschaft_LBL.Text)
@@ -816,34 +791,24 @@ Public Class KonfigurationTests
     End Sub
 
     ''' <summary>
-    ''' The web stand-in of the build (bin/Webdienste.exe at the root) started from a copy whose
+    ''' The web stand-in (beside the tests, as the build puts it there) started from a copy whose
     ''' data folder Daten may fill, on a free port; the settings point the program at it (README),
     ''' and each request it logs lands in Protokoll.
     ''' </summary>
     Private Shared Function Webdienste_starten(Daten As Action(Of String), Protokoll As List(Of String)) As Process
-        Dim Quelle As String = Path.GetFullPath(Path.Combine(Application.StartupPath, "..", "..", "..", "bin"))
         Dim Ordner As String = Path.Combine(Path.GetTempPath(), "Webdienste-" & Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(Path.Combine(Ordner, "Webdienste.Daten"))
         For Each Datei In {"Webdienste.exe", "Newtonsoft.Json.dll"}
-            File.Copy(Path.Combine(Quelle, Datei), Path.Combine(Ordner, Datei))
+            File.Copy(Path.Combine(Application.StartupPath, Datei), Path.Combine(Ordner, Datei))
         Next
         Daten(Path.Combine(Ordner, "Webdienste.Daten"))
-        Dim Frei As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
-        Frei.Start()
-        Dim Port As Integer = CType(Frei.LocalEndpoint, Net.IPEndPoint).Port
-        Frei.Stop()
-        Dim Bereit As New Threading.ManualResetEventSlim
-        Dim Dienst As New Process With {.StartInfo = New ProcessStartInfo("mono", """" & Path.Combine(Ordner, "Webdienste.exe") & """ " & Port & " Token-4711") With {.UseShellExecute = False, .RedirectStandardOutput = True, .WorkingDirectory = Ordner}}
-        AddHandler Dienst.OutputDataReceived, Sub(s, e)
-                                                  If e.Data Is Nothing Then Return
-                                                  SyncLock Protokoll
-                                                      Protokoll.Add(e.Data)
-                                                  End SyncLock
-                                                  If e.Data.StartsWith("Webdienste bereit") Then Bereit.Set()
-                                              End Sub
-        Dienst.Start()
-        Dienst.BeginOutputReadLine()
-        Assert.True(Bereit.Wait(30000))
+        Dim Port As Integer = Freier_Port()
+        Dim Dienst As Process = Standin_starten(Path.Combine(Ordner, "Webdienste.exe"), Port & " Token-4711",
+                                                Sub(Zeile)
+                                                    SyncLock Protokoll
+                                                        Protokoll.Add(Zeile)
+                                                    End SyncLock
+                                                End Sub)
         Dim Adresse As String = "http://127.0.0.1:" & Port
         For Each Eintrag In {"internet=True", "Server_Host=127.0.0.1", "Internet_Host=127.0.0.1", "URL_Download_common=" & Adresse & "/V1/common",
                              "URL_Kontakt_lesen=" & Adresse & "/intern/kontaktdaten_bearbeiten.php?id=", "URL_Kontakt_schreiben=" & Adresse & "/intern/kontaktdaten_bearbeiten.php?id=",
@@ -852,39 +817,6 @@ Public Class KonfigurationTests
             XML_Verarbeitung.XML_Speichern(Eintrag.Substring(0, Eintrag.IndexOf("="c)), Eintrag.Substring(Eintrag.IndexOf("="c) + 1))
         Next
         Return Dienst
-    End Function
-
-    ''' <summary>
-    ''' What the start leaves behind (Funkruf.5.vb:24-86): the settings file, the database at
-    ''' Pfadeb and Pfad, connected and brought up to date.
-    ''' </summary>
-    Private Shared Sub Vorbereiten()
-        ' A window shown modally by an earlier test is closed but not disposed: a new one each time.
-        Programm.Forms.Konfiguration = Nothing
-        XML_Verarbeitung.XML_prüfen(Nothing)
-        XML_Verarbeitung.XML_Speichern("Pfadeb", Datenbankdatei)
-        XML_Verarbeitung.XML_Speichern("Pfad", Datenbankdatei)
-        Verbinden()
-        Call New Datenbank().DB_Update()
-    End Sub
-
-    ''' <summary>What an earlier save leaves and the next one checks for: the role passwords and the MANV stages.</summary>
-    Private Shared Sub Eingerichtet()
-        For Each Eintrag In {"KonfigurationPW=Konfigurator", "EinsatzleitungPW=Einsatzleitung", "Manv1=1", "Manv2=10", "Manv3=25", "Manv4=50"}
-            XML_Verarbeitung.XML_Speichern(Eintrag.Split("="c)(0), Eintrag.Split("="c)(1))
-        Next
-    End Sub
-
-    ''' <summary>
-    ''' The configuration window as Verwaltung›"Konfigurationmenü öffnen" opens it, in the demo,
-    ''' after Vorbereiten; Kennwort: the database's password.
-    ''' </summary>
-    Private Shared Function Öffnen(Optional Kennwort As String = "") As Konfiguration
-        Seriennummer.Prog_Sperren("")
-        Programm.Forms.Funkruf.set_DB_CON_Text(Verbindung & Kennwort)
-        Programm.Forms.Konfiguration.Show()
-        Application.DoEvents()
-        Return Programm.Forms.Konfiguration
     End Function
 
     ''' <summary>The database file gets a password, as ALTER DATABASE PASSWORD gives it on an exclusive connection.</summary>
@@ -897,15 +829,6 @@ Public Class KonfigurationTests
         Befehl.ExecuteNonQuery()
         c.Close()
     End Sub
-
-    ''' <summary>Answers the role login with this password.</summary>
-    Private Shared Function Anmeldung(Kennwort As String) As Action(Of Form)
-        Return Sub(f As Form)
-                   Dim A As Anmelden = DirectCast(f, Anmelden)
-                   A.Kennwort_TXT.Text = Kennwort
-                   A.OK_BTN.PerformClick()
-               End Sub
-    End Function
 
     ''' <summary>A button of the configuration window pressed: its tab is chosen first, as Mono presses only what can be seen.</summary>
     Private Shared Sub Drücken(Knopf As Button)
@@ -935,18 +858,4 @@ Public Class KonfigurationTests
         Dim Liste As [Delegate] = GetType(Funkruf).GetField(Ereignis & "Event", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Programm.Forms.Funkruf)
         Return If(Liste Is Nothing, {}, Liste.GetInvocationList())
     End Function
-
-    ''' <summary>A key pressed and let go in a control, as the keyboard gives it.</summary>
-    Private Shared Sub Taste(c As Control, k As Keys, Optional Ereignisse As String() = Nothing)
-        For Each Ereignis In If(Ereignisse, {"OnKeyDown", "OnKeyUp"})
-            c.GetType().GetMethod(Ereignis, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {New KeyEventArgs(k)})
-        Next
-    End Sub
-
-    ''' <summary>Answers Mono's file dialog: the name typed into its box and confirmed.</summary>
-    Private Shared Sub Datei_wählen(f As Form, Datei As String)
-        Dim Dialog As Object = f.GetType().GetField("owner", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)
-        CType(GetType(FileDialog).GetField("fileNameComboBox", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Dialog), ComboBox).Text = Datei
-        CType(f.AcceptButton, Button).PerformClick()
-    End Sub
 End Class

@@ -36,58 +36,26 @@ Public Class PersonenTests
     ''' <summary>The database above, made once per run: each test starts on a copy; and the fresh one from the schema.</summary>
     Private Shared Vorlage, Schema As String
 
-    ''' <summary>A module in a window of its own, as the main window's tab holds it.</summary>
-    Private Shared Function Öffnen(Of T As {Control, New})() As T
-        Dim Modul As New T With {.Dock = DockStyle.Fill}
-        Dim Fenster As New Form With {.Width = 1200, .Height = 800}
-        Fenster.Controls.Add(Modul)
-        Fenster.Show()
-        Return Modul
-    End Function
+    ''' <summary>Helpers registered through the form on the fire engine (PPL-02): name and vehicle, each with Enter, then "eintragen".</summary>
+    Friend Shared Sub Registrieren(R As Einsatzkräfte_Registrierung, ParamArray Namen As String())
+        For Each Name In Namen
+            R.Name_CB.Text = Name
+            Taste(R, "Name_CB_KeyDown", R.Name_CB)
+            R.Fahrzeug_CB.Text = "HLF 1"
+            Taste(R, "Fahrzeug_CB_KeyDown", R.Fahrzeug_CB)
+            R.eintragen_BTN.PerformClick()
+        Next
+    End Sub
 
     ''' <summary>A key pressed in a control, to the handler that the control's KeyDown runs.</summary>
-    Private Shared Sub Taste(Modul As Control, Handler As String, Sender As Control, Optional Key As Keys = Keys.Enter)
+    Private Overloads Shared Sub Taste(Modul As Control, Handler As String, Sender As Control, Optional Key As Keys = Keys.Enter)
         Modul.GetType().GetMethod(Handler, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Modul, {Sender, New KeyEventArgs(Key)})
     End Sub
 
     ''' <summary>The message of the newest info box.</summary>
     Private Shared Function Hinweis() As String
-        Return Application.OpenForms.OfType(Of Info_Dialog).Last().Info_LBL.Text
+        Return Hinweise().Last()
     End Function
-
-    ''' <summary>The scanner types Code into the program's barcode prompt.</summary>
-    Private Sub Scanner(Code As String)
-        Antwort = Sub(f As Form)
-                      f.Controls.OfType(Of TextBox).Single().Text = Code
-                      CType(f.AcceptButton, Button).PerformClick()
-                  End Sub
-    End Sub
-
-    ''' <summary>
-    ''' Runs a print and returns the text of the PDF that CUPS-PDF makes of it: the new file in
-    ''' ~/PDF whose text holds Merkmal (other tests may print at the same time). CUPS works on its
-    ''' own; the wait for its complete file ends after 20 s.
-    ''' </summary>
-    Private Shared Function Gedruckt(Drucken As Action, Merkmal As String) As String
-        Dim Ordner As String = Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF")
-        Dim Vorher As New HashSet(Of String)(Directory.GetFiles(Ordner))
-        Drucken()
-        Dim Ende As Date = Date.Now.AddSeconds(20)
-        Do While Date.Now < Ende
-            For Each Datei In Directory.GetFiles(Ordner, "*.pdf").Where(Function(d) Not Vorher.Contains(d) AndAlso Fertig(d))
-                Dim Text As String = PdfText(Datei)
-                If Text.Contains(Merkmal) Then
-                    PDF = Datei
-                    Return Text
-                End If
-            Next
-            Threading.Thread.Sleep(100)
-        Loop
-        Throw New TimeoutException("Kein PDF mit """ & Merkmal & """")
-    End Function
-
-    ''' <summary>The file of the last print that Gedruckt found.</summary>
-    Private Shared PDF As String
 
     ''' <summary>
     ''' A barcode on the first page of the last print, read by the scanner of ClientTests along the
@@ -101,23 +69,10 @@ Public Class PersonenTests
         Assert.Equal(0, Umwandlung.ExitCode)
         Using Seite As New Bitmap(Bild & ".png")
             Dim Streifen As Bitmap = Seite.Clone(New Rectangle(CInt(x1 * dpi), CInt(y * dpi) - 2, CInt((x2 - x1) * dpi), 5), Seite.PixelFormat)
-            Scanner(GetType(ClientTests).GetMethod("Scannen", BindingFlags.NonPublic Or BindingFlags.Static).Invoke(Nothing, {Streifen}))
+            Antwort = Eingeben(GetType(ClientTests).GetMethod("Scannen", BindingFlags.NonPublic Or BindingFlags.Static).Invoke(Nothing, {Streifen}))
         End Using
         File.Delete(Bild & ".png")
     End Sub
-
-    ''' <summary>A PDF that CUPS-PDF has finished writing: it ends with %%EOF.</summary>
-    Private Shared Function Fertig(Datei As String) As Boolean
-        Dim Inhalt As Byte() = File.ReadAllBytes(Datei)
-        Return System.Text.Encoding.ASCII.GetString(Inhalt, Math.Max(0, Inhalt.Length - 32), Math.Min(32, Inhalt.Length)).Contains("%%EOF")
-    End Function
-
-    Private Shared Function PdfText(Datei As String) As String
-        Dim p As Process = Process.Start(New ProcessStartInfo("pdftotext", "-layout -enc UTF-8 """ & Datei & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True, .StandardOutputEncoding = System.Text.Encoding.UTF8})
-        Dim Text As String = p.StandardOutput.ReadToEnd()
-        p.WaitForExit()
-        Return Text
-    End Function
 
     ''' <summary>
     ''' PPL-01/02/03/04: the lists load; a helper taken from the master list and one found by name
@@ -126,7 +81,7 @@ Public Class PersonenTests
     ''' </summary>
     <Fact>
     Public Sub Einsatzkräfte_registrieren()
-        Dim R = Öffnen(Of Einsatzkräfte_Registrierung)()
+        Dim R = Modul(New Einsatzkräfte_Registrierung)
         Assert.Equal(2, R.Helfer_DGV.RowCount)
         Assert.Equal({"HLF 1", "RTW 1"}, R.Fahrzeug_CB.Items.Cast(Of String))
         R.Helfer_DGV.Rows(1).Selected = True
@@ -159,14 +114,8 @@ Public Class PersonenTests
 
     ''' <summary>Two registrations made through the form (PPL-02), the form open on them.</summary>
     Private Function Zwei_registriert() As Einsatzkräfte_Registrierung
-        Dim R = Öffnen(Of Einsatzkräfte_Registrierung)()
-        For Each Name In {"Meier", "Ahrens"}
-            R.Name_CB.Text = Name
-            Taste(R, "Name_CB_KeyDown", R.Name_CB)
-            R.Fahrzeug_CB.Text = "HLF 1"
-            Taste(R, "Fahrzeug_CB_KeyDown", R.Fahrzeug_CB)
-            R.eintragen_BTN.PerformClick()
-        Next
+        Dim R = Modul(New Einsatzkräfte_Registrierung)
+        Registrieren(R, "Meier", "Ahrens")
         Return R
     End Function
 
@@ -234,12 +183,12 @@ Public Class PersonenTests
     <Fact>
     Public Sub Einsatzkraft_per_Barcode_finden()
         Dim R = Zwei_registriert()
-        Scanner("hel.0.2")
+        Antwort = Eingeben("hel.0.2")
         R.Barcode_BTN.PerformClick()
         Assert.Equal("Ahrens", R.Einsatzkräfte_DGV.SelectedRows(0).Cells(2).Value)
         Assert.Equal("Ahrens", R.Helfer_DGV.SelectedRows(0).Cells(1).Value)
         R.Einsatzkräfte_DGV.ClearSelection()
-        Scanner("ver.0.2")
+        Antwort = Eingeben("ver.0.2")
         R.Barcode_BTN.PerformClick()
         Assert.Empty(R.Einsatzkräfte_DGV.SelectedRows)
     End Sub
@@ -248,7 +197,7 @@ Public Class PersonenTests
     Private Function Verbrauch_erfasst() As Verbrauch
         Wert("update [1_Einsatz] set Fahrzeuge = 'HLF 1' where ENR = 0")
         Wert("insert into Verbrauch (Name, Einheit) values ('Bindemittel', 'Sack')")
-        Dim V = Öffnen(Of Verbrauch)()
+        Dim V = Modul(New Verbrauch)
         For Each Anzahl In {"3", "2"}
             V.Verbrauch_CB.Text = "Bindemittel"
             Taste(V, "Verbrauch_CB_KeyDown", V.Verbrauch_CB)
@@ -330,23 +279,18 @@ Public Class PersonenTests
     <Fact>
     Public Sub Verbrauch_per_Barcode()
         Wert("insert into Verbrauch (Name, Einheit) values ('Bindemittel', 'Sack'), ('Wasser', 'Liter')")
-        Dim V = Öffnen(Of Verbrauch)()
-        Scanner("hel.0.2")
+        Dim V = Modul(New Verbrauch)
+        Antwort = Eingeben("hel.0.2")
         V.Barcode_BTN.PerformClick()
         Assert.Equal("", V.Verbrauch_CB.Text)
-        Scanner("ver.0.2")
+        Antwort = Eingeben("ver.0.2")
         V.Barcode_BTN.PerformClick()
         Assert.Equal("Wasser Liter", V.Verbrauch_CB.Text & " " & V.Mengeneinheit_CB.Text)
     End Sub
 
     ''' <summary>A click on a button, also on one that the window's design hides.</summary>
     Private Shared Sub Verborgen_klicken(Knopf As Button)
-        Knopf.GetType().GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Knopf, {EventArgs.Empty})
-    End Sub
-
-    ''' <summary>The answer to the program's text prompt (InputBox).</summary>
-    Private Sub Eingabe(Text As String)
-        Scanner(Text)
+        Auslösen(Knopf, "OnClick", EventArgs.Empty)
     End Sub
 
     ''' <summary>
@@ -385,7 +329,7 @@ Public Class PersonenTests
         Hauptfenster.angemeldet = True
         Hauptfenster.HelferToolStripMenuItem.PerformClick()
         Dim H As Barcode128HelferDrucken = Programm.Forms.Barcode128HelferDrucken
-        Eingabe("Zug 1")
+        Antwort = Eingeben("Zug 1")
         H.btn_gruppe_hinzufügen.PerformClick()
         H.cmb_gruppierung.SelectedIndex = 0
         For i = 0 To 1
@@ -405,18 +349,18 @@ Public Class PersonenTests
         Assert.Equal({"Ahrens", "Meier"}, H.DGV_Helfer.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells(2).Value))
         H.btn_helfer_hinzufügen.PerformClick()
         Assert.Equal("Helfer ist schon in der Liste!", Hinweis())
-        Eingabe("")
+        Antwort = Eingeben("")
         H.btn_gruppe_hinzufügen.PerformClick()
         Assert.Equal("Keine Eingabe gemacht!", Hinweis())
-        Eingabe("Zug 2")
+        Antwort = Eingeben("Zug 2")
         H.btn_gruppe_hinzufügen.PerformClick()
         H.cmb_gruppierung.SelectedIndex = 0
-        Eingabe("Zug 1 Nord")
+        Antwort = Eingeben("Zug 1 Nord")
         H.btn_gruppe_bearbeiten.PerformClick()
         Assert.Equal("1 Zug 1 Nord Helfer;2 Zug 2 Helfer", Wert("select group_concat(GruppenID||' '||GruppenName||' '||Gruppenfreigabe, ';') from BarcodeGruppen"))
         H.cmb_gruppierung.SelectedIndex = 0
         H.DGV_Helfer.CurrentCell = H.DGV_Helfer.Rows(1).Cells(2)
-        H.DGV_Helfer.GetType().GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(H.DGV_Helfer, {EventArgs.Empty})
+        Auslösen(H.DGV_Helfer, "OnClick", EventArgs.Empty)
         H.btn_helfer_löschen.PerformClick()
         Assert.Equal("1-2", Wert("select group_concat(Gruppen_ID||'-'||Helfer_ID) from BarcodeHelfer"))
         H.btn_gruppe_löschen.PerformClick()
@@ -471,7 +415,7 @@ Public Class PersonenTests
         Programm.Forms.BarcodeKonfig.Dispose()
         Hauptfenster.VerbrauchToolStripMenuItem.PerformClick()
         Dim V As Barcode128VerbrauchDrucken = Programm.Forms.Barcode128VerbrauchDrucken
-        Eingabe("Löschzug")
+        Antwort = Eingeben("Löschzug")
         V.btn_gruppe_hinzufügen.PerformClick()
         V.cmb_gruppierung.SelectedIndex = 0
         For Each i In {0, 1, 1}
@@ -504,7 +448,7 @@ Public Class PersonenTests
     ''' <summary>The patient module with Anna Schmidt (PatID 1, yellow) and an unknown patient (PatID 2, red) saved through it (PPL-28/30).</summary>
     Private Function Zwei_Patienten() As Patientendokumentation
         Patientenstammdaten()
-        Dim P = Öffnen(Of Patientendokumentation)()
+        Dim P = Modul(New Patientendokumentation)
         P.Neu_BTN.PerformClick()
         P.Einsatz_CB.SelectedIndex = 0
         P.Nummer_automatisch_RB.Checked = True
@@ -521,11 +465,14 @@ Public Class PersonenTests
         Return P
     End Function
 
-    ''' <summary>A patient opened from the list (PPL-29).</summary>
-    Private Shared Sub Patient_öffnen(P As Patientendokumentation, Zeile As Integer)
-        P.Patienten_DGV.ClearSelection()
-        P.Patienten_DGV.Rows(Zeile).Selected = True
-        P.GetType().GetMethod("Patienten_DGV_Click", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(P, {P.Patienten_DGV, EventArgs.Empty})
+    ''' <summary>
+    ''' A row of a module's list opened as a click opens it (the module's handler [list's name]_Click):
+    ''' a patient (PPL-29), an affected person (PPL-48), a substance of the sheet (PPL-67).
+    ''' </summary>
+    Private Shared Sub Zeile_öffnen(Modul As Control, Liste As DataGridView, Zeile As Integer)
+        Liste.ClearSelection()
+        Liste.Rows(Zeile).Selected = True
+        Modul.GetType().GetMethod(Liste.Name & "_Click", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Modul, {Liste, EventArgs.Empty})
     End Sub
 
     ''' <summary>
@@ -562,7 +509,7 @@ Public Class PersonenTests
     <Fact>
     Public Sub Patient_Besatzung_Material_UHS()
         Dim P = Zwei_Patienten()
-        Patient_öffnen(P, 0)
+        Zeile_öffnen(P, P.Patienten_DGV, 0)
         P.HelferTB.Text = "Ahrens (NotSan)" : P.HelferHinzuButton.PerformClick()
         P.HelferTB.Text = "Meier (GF)" : P.HelferHinzuButton.PerformClick()
         P.HelferHinzuButton.PerformClick()
@@ -588,7 +535,7 @@ Public Class PersonenTests
         Assert.Matches("^2§Stück§Verband§[0-9. :]+§ext\$1§Stück§Kühlpack§[0-9. :]+§ext$", Wert("select verbrauch from [1_Patientendokumentation] where PatID = 1"))
         Assert.Equal("2 Verband Pat. Doku;1 Kühlpack Pat. Doku;1 Decke Pat. Doku", Wert("select group_concat(Anzahl||' '||Material||' '||FZ, ';') from [1_Verbrauch]"))
         Assert.Equal("Verband,Kühlpack,Decke", Wert("select group_concat(Name) from Verbrauch"))
-        Patient_öffnen(P, 0)
+        Zeile_öffnen(P, P.Patienten_DGV, 0)
         Assert.Equal(2, P.Verbrauch_DGV.RowCount)
         Assert.Equal(Color.LightCoral, P.UHS_DGV.Rows(0).Cells(1).Style.BackColor)
         Assert.Equal("1 / 10", P.UHS_DGV.Rows(0).Cells(2).Value)
@@ -603,9 +550,9 @@ Public Class PersonenTests
     Public Sub Patient_öffnen_Wecker_löschen()
         Dim P = Zwei_Patienten()
         Wert("update [1_gesperrt] set Name = 'Kollege', Status = -1 where ID = 'Patientendokumentation1'")
-        Patient_öffnen(P, 0)
+        Zeile_öffnen(P, P.Patienten_DGV, 0)
         Assert.False(P.speichern_BTN.Enabled)
-        Patient_öffnen(P, 1)
+        Zeile_öffnen(P, P.Patienten_DGV, 1)
         Assert.Equal("unbekannt", P.PatNameTB.Text)
         Assert.Equal("Disponent", Wert("select Name from [1_gesperrt] where ID = 'Patientendokumentation2'"))
         P.Wecker_BTN.PerformClick()
@@ -615,7 +562,7 @@ Public Class PersonenTests
         Hauptfenster.set_Wecker_Abfrage("Patientendokumentation2", "1")
         Assert.Equal("Wecker Patient unbekannt , unbekannt  ( 2 )", Application.OpenForms.OfType(Of Wecker_alarm).Single().Text)
         Hauptfenster.angemeldet = True
-        Patient_öffnen(P, 1)
+        Zeile_öffnen(P, P.Patienten_DGV, 1)
         P.Löschen_BTN.PerformClick()
         Assert.Equal("Schmidt", Wert("select group_concat(nachname) from [1_Patientendokumentation]"))
         Assert.Equal("0", Wert("select Status from [1_Wecker]").ToString())
@@ -632,7 +579,7 @@ Public Class PersonenTests
         Hauptfenster.KonfigurierenToolStripMenuItem.PerformClick()
         Programm.Forms.BarcodeKonfig.Dispose()
         Dim P = Zwei_Patienten()
-        Patient_öffnen(P, 0)
+        Zeile_öffnen(P, P.Patienten_DGV, 0)
         P.Bemerkung_RTB.Text = "Sturz vom Rad"
         P.Verbrauch_CB.Text = "Verband" : P.Mengeneinheit_CB.Text = "Stück" : P.anzahl_Verbrauch_TXT.Text = "2"
         P.verbrauch_hinzufügen_BTN.PerformClick()
@@ -657,7 +604,7 @@ Public Class PersonenTests
     <Fact>
     Public Sub Transportverweigerung()
         Dim P = Zwei_Patienten()
-        Patient_öffnen(P, 0)
+        Zeile_öffnen(P, P.Patienten_DGV, 0)
         Dim Text As String = Gedruckt(AddressOf P.Transportverweigerung_BTN.PerformClick, "Refusal of transportation")
         Assert.Contains("Transportverweigerung Schmidt, Anna", Text)
         Assert.Contains("Hiermit erkläre ich: Schmidt, Anna geb. am 01.02.1980", Text)
@@ -673,7 +620,7 @@ Public Class PersonenTests
     <Fact>
     Public Sub Transportauftrag_und_Adresse()
         Dim P = Zwei_Patienten()
-        Patient_öffnen(P, 0)
+        Zeile_öffnen(P, P.Patienten_DGV, 0)
         P.Adresse_Einsatzort_Vorlage_BTN.PerformClick()
         Assert.Equal("Hauptstraße 1 Musterstadt", P.PatStrTB.Text & " " & P.PatOrtTB.Text)
         P.Transportziel_TC.SelectTab("Krankenhaus")
@@ -694,9 +641,7 @@ Public Class PersonenTests
         File.Delete(Datei)
         Antwort = Sub(f As Form)
                       If f.Text <> "Save As" Then f.Close() : Return
-                      ' Mono's file dialog: the file name box is the empty combo box.
-                      f.Controls.OfType(Of ComboBox).First(Function(c) c.Text = "").Text = Datei
-                      CType(f.AcceptButton, Button).PerformClick()
+                      Dateiwahl(Datei)(f)
                   End Sub
         P.Xenios_BTN.PerformClick()
         Dim Zeilen As String() = File.ReadAllLines(Datei)
@@ -721,7 +666,7 @@ Public Class PersonenTests
     ''' <summary>The affected-person module with Lena Berg (no. 1, found at the station, Polish, 10 years) and Paul Weber (no. 2) saved through it (PPL-47/49).</summary>
     Private Function Zwei_Betroffene() As Betroffenendokumentation
         Patientenstammdaten()
-        Dim B = Öffnen(Of Betroffenendokumentation)()
+        Dim B = Modul(New Betroffenendokumentation)
         For Each Person In {"Berg Lena w 01.03.2016 polnisch", "Weber Paul m 05.06.1970 deutsch"}
             Dim Teile As String() = Person.Split(" "c)
             B.Neu_BTN.PerformClick()
@@ -737,13 +682,6 @@ Public Class PersonenTests
         Next
         Return B
     End Function
-
-    ''' <summary>An affected person opened from the list (PPL-48).</summary>
-    Private Shared Sub Betroffenen_öffnen(B As Betroffenendokumentation, Zeile As Integer)
-        B.Betroffenen_DGV.ClearSelection()
-        B.Betroffenen_DGV.Rows(Zeile).Selected = True
-        B.GetType().GetMethod("Betroffenen_DGV_Click", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(B, {B.Betroffenen_DGV, EventArgs.Empty})
-    End Sub
 
     ''' <summary>
     ''' PPL-46/47/49/58/54: new affected persons get the next number and are saved with assembly
@@ -777,17 +715,17 @@ Public Class PersonenTests
     <Fact>
     Public Sub Betroffene_öffnen_Material_Wecker_löschen()
         Dim B = Zwei_Betroffene()
-        Betroffenen_öffnen(B, 0)
+        Zeile_öffnen(B, B.Betroffenen_DGV, 0)
         Assert.Equal("Berg", B.PatNameTB.Text)
         Assert.Equal("Disponent", Wert("select Name from [1_gesperrt] where ID = 'Betroffenendokumentation1'"))
         B.Verbrauch_CB.Text = "Wolldecke" : B.Mengeneinheit_CB.Text = "Stück" : B.anzahl_Verbrauch_TXT.Text = "1"
         B.verbrauch_hinzufügen_BTN.PerformClick()
         B.verbrauch_hinzufügen_BTN.PerformClick()
         Assert.Equal("Kein Verbrauch / keine Anzahl eingegeben", Hinweis())
-        B.GetType().GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(B, {New KeyEventArgs(Keys.Control Or Keys.S)})
+        Taste(B, Keys.Control Or Keys.S)
         Assert.Matches("^1§Stück§Wolldecke§[0-9. :]+§ext$", Wert("select verbrauch from [1_Betroffenendokumentation] where PatID = 1"))
         Assert.Equal("1 Wolldecke Betr. Doku Turnhalle", Wert("select Anzahl||' '||Material||' '||FZ from [1_Verbrauch]"))
-        Betroffenen_öffnen(B, 1)
+        Zeile_öffnen(B, B.Betroffenen_DGV, 1)
         B.Wecker_BTN.PerformClick()
         Dim W = Application.OpenForms.OfType(Of Wecker_anlegen).Single()
         W.Weckerzeit_TXT.Text = Date.Now.ToString("dd.MM.yyyy HH:mm")
@@ -795,7 +733,7 @@ Public Class PersonenTests
         Hauptfenster.set_Wecker_Abfrage("Betroffenendokumentation2", "1")
         Assert.Equal("Wecker Betroffener Weber , Paul  ( 2 )", Application.OpenForms.OfType(Of Wecker_alarm).Single().Text)
         Hauptfenster.angemeldet = True
-        Betroffenen_öffnen(B, 1)
+        Zeile_öffnen(B, B.Betroffenen_DGV, 1)
         B.Löschen_BTN.PerformClick()
         Assert.Equal("Berg", Wert("select group_concat(nachname) from [1_Betroffenendokumentation]"))
         Assert.Equal("0", Wert("select Status from [1_Wecker]").ToString())
@@ -807,7 +745,7 @@ Public Class PersonenTests
         Hauptfenster.KonfigurierenToolStripMenuItem.PerformClick()
         Programm.Forms.BarcodeKonfig.Dispose()
         Dim B = Zwei_Betroffene()
-        Betroffenen_öffnen(B, 0)
+        Zeile_öffnen(B, B.Betroffenen_DGV, 0)
         B.Bemerkung_RTB.Text = "sucht Mutter"
         Dim Text As String = Gedruckt(AddressOf B.Betroffenendokumentation_Drucken_BTN.PerformClick, "sucht Mutter")
         Assert.Contains("Berg", Text)
@@ -829,7 +767,7 @@ Public Class PersonenTests
         XML_Verarbeitung.XML_Speichern("betroffenendokumentation", "True")
         XML_Verarbeitung.XML_Speichern("patientendokumentation", "True")
         Dim P = Zwei_Patienten()
-        Dim B = Öffnen(Of Betroffenendokumentation)()
+        Dim B = Modul(New Betroffenendokumentation)
         P.Patienten_DGV.Rows(0).Selected = True
         P.VorlageBetroffendokumentationToolStripMenuItem.PerformClick()
         Assert.True(Hauptfenster.Hauptform.TabPages.ContainsKey("Betroffenendokumentation"))
@@ -864,7 +802,7 @@ Public Class PersonenTests
         Assert.Equal("Schmidt", S.Suche_DGV.Rows.Cast(Of DataGridViewRow).Single().Cells(2).Value)
         S.Suchenin_CB.Text = "Betroffenen- / Patientendokumentation"
         S.Suchenin_CB.Text = "Patientendokumentation"
-        Scanner("pat.1.2")
+        Antwort = Eingeben("pat.1.2")
         S.Barcode_BTN.PerformClick()
         Assert.Equal("unbekannt", S.Suche_DGV.SelectedRows(0).Cells(2).Value)
         Klicken(S.Suche_DGV, S.Suche_DGV.GetRowDisplayRectangle(1, False))
@@ -893,13 +831,6 @@ Public Class PersonenTests
         L.Close()
         Return Application.OpenForms.OfType(Of Gefährliche_Stoffe_Güter).Single()
     End Function
-
-    ''' <summary>A substance opened from the sheet's list (PPL-67).</summary>
-    Private Shared Sub Stoff_öffnen(G As Gefährliche_Stoffe_Güter, Zeile As Integer)
-        G.Übersicht_DGV.ClearSelection()
-        G.Übersicht_DGV.Rows(Zeile).Selected = True
-        G.GetType().GetMethod("Übersicht_DGV_Click", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(G, {G.Übersicht_DGV, EventArgs.Empty})
-    End Sub
 
     ''' <summary>A substance recorded on the sheet (PPL-66): name, UN number, TRK value, liquid, up to 10 kg, skin-resorptive.</summary>
     Private Shared Sub Stoff_erfassen(G As Gefährliche_Stoffe_Güter, Name As String, UN As String)
@@ -940,9 +871,9 @@ Public Class PersonenTests
         G.speichern_BTN.PerformClick()
         Assert.Equal("0|Benzin|1203|flüssig|bis 10 kg|-1|;0|Chlor||gasförmig|über 1.000 kg|0|3", Wert("select group_concat(ENR||'|'||Stoffname||'|'||UNNummer||'|'||Stoffart||'|'||Menge||'|'||Hautresorptiv||'|'||Gesundheitsgefahr, ';') from [1_Stoffinfo]"))
         Assert.Equal({"Benzin", "Chlor"}, G.Übersicht_DGV.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells(1).Value))
-        Stoff_öffnen(G, 1)
+        Zeile_öffnen(G, G.Übersicht_DGV, 1)
         Assert.Equal("Chlor True True 3", String.Join(" ", G.Stoffname_RTB.Text, G.gasförmig_RB.Checked, G.Menge_über_1000kg.Checked, G.Gefahrendiamant1.Gesundheitsgefahr))
-        Stoff_öffnen(G, 0)
+        Zeile_öffnen(G, G.Übersicht_DGV, 0)
         Assert.Equal("1203 5 ml/m³ True", G.UnNummer_txt.Text & " " & G.TRK_Wert_TXT.Text & " " & G.Hautresorptiv_CB.Checked)
     End Sub
 
@@ -951,7 +882,7 @@ Public Class PersonenTests
     Public Sub Gefahrstoff_drucken()
         Dim G = Gefahrstoffblatt()
         Stoff_erfassen(G, "Benzin", "1203")
-        Stoff_öffnen(G, 0)
+        Zeile_öffnen(G, G.Übersicht_DGV, 0)
         Dim Text As String = Gedruckt(AddressOf G.Drucken_BTN.PerformClick, "Benzin")
         Assert.Contains("1203", Text)
         Assert.True(Text.Count(Function(Zeichen) Zeichen = vbFormFeed) >= 2)
@@ -989,14 +920,14 @@ Public Class PersonenTests
     <Fact>
     Public Sub Adressen_nachschlagen()
         Wert("insert into Straßenverzeichnis (Straße, Stadt, Ortsteil) values ('Bahnhofstraße', 'Musterstadt', '')")
-        Dim Dienst As Process = Process.Start(New ProcessStartInfo("mono", """" & Path.GetFullPath(Path.Combine(Application.StartupPath, "..", "..", "..", "bin", "Webdienste.exe")) & """ 18615 Schlüssel") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        Dim Port As Integer = Freier_Port()
+        Dim Dienst As Process = Standin_starten("Webdienste.exe", Port & " Schlüssel")
         Try
-            Assert.StartsWith("Webdienste bereit", Dienst.StandardOutput.ReadLine())
-            For Each Einstellung In {"internet=True", "Internet_Host=127.0.0.1", "Server_Host=127.0.0.1", "URL_Geocoding=http://127.0.0.1:18615/maps/api/geocode/xml?address="}
+            For Each Einstellung In {"internet=True", "Internet_Host=127.0.0.1", "Server_Host=127.0.0.1", "URL_Geocoding=http://127.0.0.1:" & Port & "/maps/api/geocode/xml?address="}
                 XML_Verarbeitung.XML_Speichern(Einstellung.Split("="c)(0), Einstellung.Substring(Einstellung.IndexOf("="c) + 1))
             Next
             Dim P = Zwei_Patienten()
-            Patient_öffnen(P, 0)
+            Zeile_öffnen(P, P.Patienten_DGV, 0)
             P.PatStrTB.Text = "Bahnh"
             Taste(P, "PatOrtTB_KeyDown", P.PatStrTB)
             Assert.Equal("Bahnhofstraße Musterstadt", P.PatStrTB.Text & " " & P.PatOrtTB.Text)
@@ -1004,7 +935,7 @@ Public Class PersonenTests
             Taste(P, "PatPLZMTB_KeyDown", P.PatPLZMTB)
             Assert.Equal("12345", P.PatPLZMTB.Text)
             Dim B = Zwei_Betroffene()
-            Betroffenen_öffnen(B, 0)
+            Zeile_öffnen(B, B.Betroffenen_DGV, 0)
             B.PatOrtTB.Text = "Beispieldorf"
             Taste(B, "PatPLZMTB_KeyDown", B.PatPLZMTB)
             Assert.Equal("Straße / Ort eingeben", Hinweis())

@@ -67,7 +67,7 @@ Public Class SchnittstellenTests
             If Weg(2) <> "" Then K.Alarmweg_OrganisationsID_TXT.Text = Weg(2)
             K.Alarmweg_speichern_BTN.PerformClick()
         Next
-        Assert.Equal({"Alarmweg eingefügt", "Alarmweg eingefügt", "Alarmweg bereits vorhanden"}, Hinweise())
+        Assert.Equal({"Alarmweg eingefügt", "Alarmweg eingefügt", "Alarmweg bereits vorhanden"}, Hinweise_schließen())
         Assert.Equal("GroupAlarm|Kreis|12,Divera24/7|Wache|0", Wert("SELECT group_concat(Anbieter || '|' || Bezeichnung || '|' || LizenzID) FROM Alarmweg"))
 
         K.Alarmweg_abbruch_BTN.PerformClick()
@@ -106,10 +106,7 @@ Public Class SchnittstellenTests
         XML_Verarbeitung.XML_Speichern("ELAlarmadressen", True)
         ' The role login of the menu, which the demo does not offer: a main window not yet loaded.
         Programm.Forms.Funkruf = Nothing
-        Antwort = Sub(f As Form)
-                      DirectCast(f, Anmelden).Kennwort_TXT.Text = "Einsatzleitung"
-                      DirectCast(f, Anmelden).OK_BTN.PerformClick()
-                  End Sub
+        Antwort = Anmeldung("Einsatzleitung")
         Dim H As Funkruf = Programm.Forms.Funkruf
         H.AnmeldenToolStripMenuItem.PerformClick()
         Antwort = Nothing
@@ -124,7 +121,7 @@ Public Class SchnittstellenTests
             A.Alarmadressen_speichern_BTN.PerformClick()
         Next
         Assert.Equal("Kürzel der Gruppe eintragen.", A.Alarmadresse_Ausloesen_LBL.Text)
-        Assert.Equal({"Alarmadresse eingefügt", "Bezeichnung eintragen", "Alarmadresse eingefügt"}, Hinweise())
+        Assert.Equal({"Alarmadresse eingefügt", "Bezeichnung eintragen", "Alarmadresse eingefügt"}, Hinweise_schließen())
         Zeile_wählen(A.Alarmadresse_DGV, 1)
         Assert.Equal("Landkreis", A.Alarmadresse_Alarmweg_CB.Text)
         A.Alarmadressen_TSM_AENDERN.PerformClick()
@@ -167,7 +164,7 @@ Public Class SchnittstellenTests
         K.Alarmadressen_speichern_BTN.PerformClick()
         Zeile_wählen(K.Alarmadresse_DGV, 1)
         K.Alarmadressen_TSM_LOESCHEN.PerformClick()
-        Assert.Equal({"Alarmadresse eingefügt", "Alarmadresse bereits vorhanden", "Alarmadresse eingefügt", "Alarmadresse geändert", "Alarmadresse gelöscht"}, Hinweise())
+        Assert.Equal({"Alarmadresse eingefügt", "Alarmadresse bereits vorhanden", "Alarmadresse eingefügt", "Alarmadresse geändert", "Alarmadresse gelöscht"}, Hinweise_schließen())
         Assert.Equal("1|Zug 1 Nord|7|-1", Wert("SELECT group_concat(Alarmweg || '|' || Bezeichnung || '|' || Alarmlabel || '|' || ExterneAlarmierung) FROM Alarmadresse"))
         Assert.Equal("$1", Wert("SELECT Alarmadresse FROM Funkruf"))
         Assert.Equal("", Wert("SELECT Alarmadresse FROM San_UHS_EVT"))
@@ -200,10 +197,7 @@ Public Class SchnittstellenTests
                           a.AlarmButton.PerformClick()
                           a.AlarmButton.PerformClick()
                       ElseIf TypeOf f Is Anmelden Then
-                          Dim k As Anmelden = f
-                          k.Kennwort_TXT.Text = Kennwort.Dequeue()
-                          k.OK_BTN.PerformClick()
-                          If k.Visible Then k.Abbrechen_BTN.PerformClick()
+                          Anmeldung(Kennwort.Dequeue())(f)
                       Else
                           f.Close()
                       End If
@@ -247,14 +241,14 @@ Public Class SchnittstellenTests
                           """optionalContent"":{""address"":""" & Alarm(1) & """,""latitude"":" & Alarm(2) & ",""longitude"":" & Alarm(2) & "}}")
         Next
         Dim Timer As Windows.Forms.Timer = Programm.Forms.Funkruf.SchnittstelleAbrufen_Timer
-        Timer.GetType().GetMethod("OnTick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Timer, {EventArgs.Empty})
+        Auslösen(Timer, "OnTick", EventArgs.Empty)
         Assert.True(Threading.SpinWait.SpinUntil(Function() Funkruf.ErsterAbrufErfolgt, 20000))
         Assert.True(Funkruf.CheckOpenAlarmsHandle.AsyncWaitHandle.WaitOne(20000))
         Dim Ü As New Einsatzübersicht
         Dim Fenster As New Form
         Fenster.Controls.Add(Ü)
         Fenster.Show()
-        Ü.Schnittstelle_Timer.GetType().GetMethod("OnTick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Ü.Schnittstelle_Timer, {EventArgs.Empty})
+        Auslösen(Ü.Schnittstelle_Timer, "OnTick", EventArgs.Empty)
         Assert.True(Ü.AlarmAusSchnittstelle_BTN.Visible)
         Assert.Equal(Color.Red, Ü.AlarmAusSchnittstelle_BTN.BackColor)
         Ü.AlarmAusSchnittstelle_BTN.PerformClick()
@@ -279,7 +273,7 @@ Public Class SchnittstellenTests
         Dim E As Einsatzbearbeitung = Application.OpenForms.OfType(Of Einsatzbearbeitung).Single()
         Assert.Equal({"1", "Hauptstraße 1", "Musterstadt", "Brand Wohnhaus"}, {E.Einsatznummer_TXT.Text, E.Straße_TXT.Text, E.Einsatzort_txt.Text, E.Alarmmeldung_lbl.Text})
         E.BTNübernehmen.PerformClick()
-        Assert.Equal({"Bitte Eingaben überprüfen"}, Hinweise())
+        Assert.Equal({"Bitte Eingaben überprüfen"}, Hinweise_schließen())
         E.Prio_CB.Text = "hoch"
         E.Alarmstichwort_CB.Text = "B3"
         E.BTNübernehmen.PerformClick()
@@ -304,7 +298,7 @@ Public Class SchnittstellenTests
         Assert.True(New DiveraSchnittstelle().CreateDiveraAlarm("B2", "1", "B2", "Hauptstraße 1, Musterstadt", True, "Florian 1", "52,52", "13,405",
             New Alarmierungen.DiveraAlarmierung(Standins.Schlüssel, "Wache", New List(Of String) From {"1001"}, New List(Of String) From {"Florian 1"}, Einheit, "1", "1", "")))
         Assert.Equal(2L, Wert("SELECT COUNT(*) FROM Alarmierungen WHERE Offen"))
-        Hinweise()
+        Hinweise_schließen()
         Dim E As New Einsatzbearbeitung(1)
         E.Show()
         E.Koordinaten_ermitteln_CB.Checked = False
@@ -316,7 +310,7 @@ Public Class SchnittstellenTests
         E.Ende_MB.Text = Date.Now.ToString("dd.MM.yyyy HH:mm")
         E.BTNübernehmen.PerformClick()
         Assert.Equal(0L, Wert("SELECT COUNT(*) FROM Alarmierungen WHERE Offen"))
-        Assert.Contains("Schnittstellen-Alarmierungen abgeschlossen", Hinweise())
+        Assert.Contains("Schnittstellen-Alarmierungen abgeschlossen", Hinweise_schließen())
         Using w As New Net.WebClient With {.Encoding = Text.Encoding.UTF8}
             w.Headers("API-TOKEN") = Standins.Schlüssel
             Assert.Contains("""totalAlarms"":0", w.DownloadString(Dienst.Adresse & "/api/v1/alarms?organization=12"))
@@ -348,7 +342,7 @@ Public Class SchnittstellenTests
             H.Demo = True
             H.NachUpdateSiucToolStripMenuItem.PerformClick()
             Assert.Equal(File.ReadAllBytes(Angebot), File.ReadAllBytes(Updater))
-            Assert.Contains("Download erfolgreich", Hinweise())
+            Assert.Contains("Download erfolgreich", Hinweise_schließen())
             Assert.Equal({"DLL nicht gefunden, möchten Sie diese herunterladen?", "Keine neuere Version gefunden"}, Meldungen.Select(Function(m) m.Split("("c)(0).TrimEnd()))
         Finally
             If Not File.Exists(Updater) Then File.Copy(Angebot, Updater)
@@ -367,9 +361,7 @@ Public Class SchnittstellenTests
         Vorbereiten()
         Einsatz_anlegen()
         Variable.Einsatz_aktuell = "1"
-        For Each Eintrag In {"KonfigurationPW=Konfigurator", "EinsatzleitungPW=Einsatzleitung", "Manv1=1", "Manv2=10", "Manv3=25", "Manv4=50"}
-            XML_Verarbeitung.XML_Speichern(Eintrag.Split("="c)(0), Eintrag.Split("="c)(1))
-        Next
+        Eingerichtet()
         Dim Ordner As String = Path.Combine(Path.GetTempPath(), "Sicherung-" & Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(Ordner)
         Dim Protokoll As String = Path.Combine(Application.StartupPath, "Backuplog.log")
@@ -388,7 +380,7 @@ Public Class SchnittstellenTests
             K.speichern_BTN.PerformClick()
             Dim Uhr As Windows.Forms.Timer = Sicherungsuhren().Single()
             Assert.True(Uhr.Enabled)
-            Uhr.GetType().GetMethod("OnTick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Uhr, {EventArgs.Empty})
+            Auslösen(Uhr, "OnTick", EventArgs.Empty)
             Dim Sicherung As String = Directory.GetFiles(Path.Combine(Ordner, Date.Now.ToString("dd.MM.yyyy")), "Backup*.backup").Single()
             Assert.Equal(File.ReadAllBytes(Datenbankdatei), File.ReadAllBytes(Sicherung))
             Assert.Contains("Backup erfolgreich." & vbNewLine & vbTab & "Von: " & Datenbankdatei, File.ReadAllText(Protokoll))
@@ -450,26 +442,8 @@ Public Class SchnittstellenTests
         End Using
     End Sub
 
-    ''' <summary>What the start leaves behind: the settings file, the database at Pfadeb, connected and brought up to date.</summary>
-    Private Shared Sub Vorbereiten()
-        Programm.Forms.Konfiguration = Nothing
-        XML_Verarbeitung.XML_prüfen(Nothing)
-        XML_Verarbeitung.XML_Speichern("Pfadeb", Datenbankdatei)
-        XML_Verarbeitung.XML_Speichern("Pfad", Datenbankdatei)
-        Verbinden()
-        Call New Datenbank().DB_Update()
-    End Sub
-
-    ''' <summary>The configuration window as Verwaltung›"Konfigurationmenü öffnen" opens it, in the demo.</summary>
-    Private Shared Function Konfiguration_öffnen() As Konfiguration
-        Seriennummer.Prog_Sperren("")
-        Programm.Forms.Konfiguration.Show()
-        Application.DoEvents()
-        Return Programm.Forms.Konfiguration
-    End Function
-
     ''' <summary>The texts of the info toasts shown so far, oldest first; they are closed.</summary>
-    Private Shared Function Hinweise() As String()
+    Private Shared Function Hinweise_schließen() As String()
         Dim Offen = Application.OpenForms.OfType(Of Info_Dialog).ToList()
         Dim Texte As String() = Offen.Select(Function(d) d.Info_LBL.Text).ToArray()
         For Each d In Offen
@@ -481,6 +455,6 @@ Public Class SchnittstellenTests
     ''' <summary>A grid row clicked by the user.</summary>
     Private Shared Sub Zeile_wählen(g As DataGridView, Zeile As Integer)
         Klicken(g, g.GetCellDisplayRectangle(1, Zeile, False))
-        g.GetType().GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(g, {EventArgs.Empty})
+        Auslösen(g, "OnClick", EventArgs.Empty)
     End Sub
 End Class

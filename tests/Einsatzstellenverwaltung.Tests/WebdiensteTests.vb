@@ -18,49 +18,20 @@ Public Class Standins
     Private ReadOnly FMSAusgabe As New BlockingCollection(Of String)
 
     Public Sub New()
-        Dim Port As Integer = FreierPort()
+        Dim Port As Integer = Umgebung.Freier_Port()
         ' The helpdesk key is the one the client sends (Ticket_anlegen.APICall).
-        Web = Starten("Webdienste.exe", Port & " " & Schlüssel & " <API_KEY>", New BlockingCollection(Of String))
+        Web = Umgebung.Standin_starten("Webdienste.exe", Port & " " & Schlüssel & " <API_KEY>")
         Adresse = "http://127.0.0.1:" & Port
-        FMSPort = FreierPort()
-        FMS = Starten("FMS32.exe", CStr(FMSPort), FMSAusgabe)
-    End Sub
-
-    Private Shared Function FreierPort() As Integer
-        Dim l As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
-        l.Start()
-        Dim Port As Integer = CType(l.LocalEndpoint, Net.IPEndPoint).Port
-        l.Stop()
-        Return Port
-    End Function
-
-    ''' <summary>Starts the exe under Mono; returns once it reports itself ready.</summary>
-    Private Shared Function Starten(Exe As String, Argumente As String, Ausgabe As BlockingCollection(Of String)) As Process
-        Dim p As Process = Process.Start(New ProcessStartInfo("mono", """" & Path.Combine(Application.StartupPath, Exe) & """ " & Argumente) With {
-            .UseShellExecute = False, .RedirectStandardInput = True, .RedirectStandardOutput = True})
-        ' Read on a thread of its own (Mono's BeginOutputReadLine keeps a pool thread blocked per process).
-        Dim Leser As New Threading.Thread(Sub()
-                                              Dim Zeile As String = p.StandardOutput.ReadLine()
-                                              While Zeile IsNot Nothing
-                                                  Ausgabe.Add(Zeile)
-                                                  Zeile = p.StandardOutput.ReadLine()
-                                              End While
-                                          End Sub) With {.IsBackground = True}
-        Leser.Start()
-        Warten(Ausgabe, "bereit")
-        Return p
-    End Function
-
-    Private Shared Sub Warten(Ausgabe As BlockingCollection(Of String), Text As String)
-        Dim Zeile As String = Nothing
-        Do
-            If Not Ausgabe.TryTake(Zeile, 20000) Then Throw New TimeoutException("keine Zeile """ & Text & """")
-        Loop Until Zeile.Contains(Text)
+        FMSPort = Umgebung.Freier_Port()
+        FMS = Umgebung.Standin_starten("FMS32.exe", CStr(FMSPort), AddressOf FMSAusgabe.Add)
     End Sub
 
     ''' <summary>Waits for the FMS32 stand-in's next line that holds Text.</summary>
     Public Sub FMSWarten(Text As String)
-        Warten(FMSAusgabe, Text)
+        Dim Zeile As String = Nothing
+        Do
+            If Not FMSAusgabe.TryTake(Zeile, 20000) Then Throw New TimeoutException("keine Zeile """ & Text & """")
+        Loop Until Zeile.Contains(Text)
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
@@ -108,16 +79,6 @@ Public Class WebdiensteTests
         WindowsFormsSynchronizationContext.AutoInstall = True
     End Sub
 
-    ''' <summary>Lets the windows work until the condition holds (a reply from another thread or process); fails after 30 s.</summary>
-    Private Shared Sub Bis(Bedingung As Func(Of Boolean))
-        Dim Ende As Date = Date.Now.AddSeconds(30)
-        Do Until Bedingung()
-            If Date.Now > Ende Then Throw New TimeoutException()
-            Application.DoEvents()
-            Threading.Thread.Sleep(20)
-        Loop
-    End Sub
-
     ''' <summary>The database at the program's version with one vehicle (FMS code 61234567); incident 1 made and current.</summary>
     Private Shared Sub Einsatz_mit_Fahrzeug()
         Verbinden()
@@ -155,7 +116,7 @@ Public Class WebdiensteTests
 
             Verbinden()
             Dim Abruf As IAsyncResult = New AlarmSchnittstelle().LoadOpenAlarmsToDB()
-            Bis(Function() Abruf.IsCompleted)
+            Assert.True(Warten(Function() Abruf.IsCompleted, 30))
             Assert.Equal("Brand Wohnhaus", Wert("SELECT Alarmmeldung FROM ExterneAlarmierungen"))
             Assert.Equal("Hauptstraße 1 Musterstadt", Wert("SELECT EO FROM ExterneAlarmierungen"))
             Assert.Equal("Zug 1, ", Wert("SELECT Alarmadressen FROM ExterneAlarmierungen"))
@@ -237,13 +198,7 @@ Public Class WebdiensteTests
             Assert.Equal("01.01.0001", Hauptfenster.verein())
             Assert.False(Hauptfenster.gültige_Mitgliedschaft)
             Assert.Equal("4711/01.01.0001", XML_Verarbeitung.XML_lesen("mitglied", False))
-            Dim Dialog As Form = Nothing
-            Antwort = Sub(f As Form)
-                          Dialog = f
-                          f.Close()
-                      End Sub
-            Hauptfenster.DatenimporterToolStripMenuItem.PerformClick()
-            Assert.IsType(Of FehlendeMitgliedschaftDialog)(Dialog)
+            Assert.IsType(Of FehlendeMitgliedschaftDialog)(Dialog_bei(AddressOf Hauptfenster.DatenimporterToolStripMenuItem.PerformClick))
         Finally
             Seriennummer.Prog_Sperren("")
         End Try
@@ -273,7 +228,7 @@ Public Class WebdiensteTests
             Dienste.FMSWarten("verbunden")
             Dienste.FMS.StandardInput.WriteLine("61234567 3 1")
             Dienste.FMS.StandardInput.WriteLine("61234567 6")
-            Bis(Function() "6".Equals(Wert("SELECT Status FROM [1_Fahrzeuge] WHERE FMSKennung = '61234567'")))
+            Assert.True(Warten(Function() "6".Equals(Wert("SELECT Status FROM [1_Fahrzeuge] WHERE FMSKennung = '61234567'")), 30))
             Assert.Equal(1L, Wert("SELECT COUNT(*) FROM [1_Status]"))
             Assert.Equal(Fahrzeug & " sendet Status 6", Wert("SELECT Meldung FROM [1] WHERE Typ = 'Status'"))
         Finally
