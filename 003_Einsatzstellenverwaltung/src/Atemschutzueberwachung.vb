@@ -10,9 +10,7 @@ Partial Public Class Atemschutzüberwachung
     ''' remain to be printed.
     ''' </summary>
     Private Sub PrintDocumentBrief_PrintPage(sender As Object, e As PrintPageEventArgs) Handles m_PrintDoc.PrintPage
-        ' Mono's printer Graphics (empty VisibleClipBounds) places text at its coordinates as points, whatever the PageUnit: in points
-        ' scaled by 0.72, text and lines both land in hundredths of an inch, the text as large as MeasureString measures it.
-        If e.Graphics.VisibleClipBounds.IsEmpty Then e.Graphics.PageUnit = GraphicsUnit.Point : e.Graphics.Transform = New Drawing2D.Matrix(0.72F, 0, 0, 0.72F, 0, 0)
+        mehrfachverwendet.Druckseite(e)
         Dim grafik As Graphics = e.Graphics
         Dim Schriftart_Standard As New System.Drawing.Font("Arial", 12)
         Dim hoehe As Integer = 100

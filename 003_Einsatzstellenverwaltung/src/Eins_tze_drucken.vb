@@ -103,9 +103,7 @@ Class Einsätze_drucken
     ''' PrintRows increments it, so the footer of the first page reads "Seite 1".
     ''' </summary>
     Private Sub m_PrintDoc_PrintPage(ByVal sender As Object, ByVal e As PrintPageEventArgs) Handles m_PrintDoc.PrintPage
-        ' Mono's printer Graphics (empty VisibleClipBounds) places text at its coordinates as points, whatever the PageUnit: in points
-        ' scaled by 0.72, text and lines both land in hundredths of an inch, the text as large as MeasureString measures it.
-        If e.Graphics.VisibleClipBounds.IsEmpty Then e.Graphics.PageUnit = GraphicsUnit.Point : e.Graphics.Transform = New Drawing2D.Matrix(0.72F, 0, 0, 0.72F, 0, 0)
+        mehrfachverwendet.Druckseite(e)
         m_intPageWidth = e.Graphics.VisibleClipBounds.Width
         m_intPageHeight = e.Graphics.VisibleClipBounds.Height
         ' Mono gives a printer's Graphics no visible bounds (0 x 0): the page is then the margin bounds and their margins.

@@ -85,11 +85,7 @@ Partial Public Class Einsatzbearbeitung
     End Sub
 
     Private Sub PrintDocumentBrief_PrintPage(ByVal sender As System.Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument1.PrintPage
-        ' Mono's printer Graphics (empty VisibleClipBounds) places text at its coordinates as points, whatever the PageUnit: in points
-        ' scaled by 0.72, text and lines both land in hundredths of an inch, the text as large as MeasureString measures it.
-        If e.Graphics.VisibleClipBounds.IsEmpty Then e.Graphics.PageUnit = GraphicsUnit.Point : e.Graphics.Transform = New Drawing2D.Matrix(0.72F, 0, 0, 0.72F, 0, 0)
-        ' Mono's print Graphics has an empty VisibleClipBounds: the page from the margin bounds and margins.
-        Dim Blatt As RectangleF = e.Graphics.VisibleClipBounds : If Blatt.IsEmpty Then Blatt = New RectangleF(0, 0, e.MarginBounds.Right + e.PageSettings.Margins.Right, e.MarginBounds.Bottom + e.PageSettings.Margins.Bottom)
+        Dim Blatt As RectangleF = mehrfachverwendet.Druckseite(e)
         ' Starts at 1, so the vehicle box is 10 units taller than one 30-unit line per printed
         ' row.
         zeilen = 1

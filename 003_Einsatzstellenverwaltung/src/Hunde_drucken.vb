@@ -91,13 +91,11 @@ Class Hunde_drucken
 
 
     Private Sub m_PrintDoc_PrintPage(ByVal sender As Object, ByVal e As PrintPageEventArgs) Handles m_PrintDoc.PrintPage
-        ' Mono's printer Graphics (empty VisibleClipBounds) places text at its coordinates as points, whatever the PageUnit: in points
-        ' scaled by 0.72, text and lines both land in hundredths of an inch, the text as large as MeasureString measures it.
-        If e.Graphics.VisibleClipBounds.IsEmpty Then e.Graphics.PageUnit = GraphicsUnit.Point : e.Graphics.Transform = New Drawing2D.Matrix(0.72F, 0, 0, 0.72F, 0, 0)
+        Dim Blatt As RectangleF = mehrfachverwendet.Druckseite(e)
         m_intPageWidth = CInt(e.Graphics.VisibleClipBounds.Width)
         m_intPageHeight = CInt(e.Graphics.VisibleClipBounds.Height)
-        ' Mono's print Graphics has an empty VisibleClipBounds: the page from the margin bounds and margins.
-        If m_intPageHeight = 0 Then m_intPageWidth = e.MarginBounds.Right + e.PageSettings.Margins.Right : m_intPageHeight = e.MarginBounds.Bottom + e.PageSettings.Margins.Bottom
+        ' Mono: no visible bounds, the page as Druckseite gives it.
+        If m_intPageHeight = 0 Then m_intPageWidth = Blatt.Width : m_intPageHeight = Blatt.Height
 
 
 

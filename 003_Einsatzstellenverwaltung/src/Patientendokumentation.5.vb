@@ -332,9 +332,7 @@ Partial Public Class Patientendokumentation
         End If
     End Sub
     Private Sub PrintDocument2_PrintPage(sender As Object, e As PrintPageEventArgs) Handles PrintDocument2.PrintPage
-        ' Mono's printer Graphics (empty VisibleClipBounds) places text at its coordinates as points, whatever the PageUnit: in points
-        ' scaled by 0.72, text and lines both land in hundredths of an inch, the text as large as MeasureString measures it.
-        If e.Graphics.VisibleClipBounds.IsEmpty Then e.Graphics.PageUnit = GraphicsUnit.Point : e.Graphics.Transform = New Drawing2D.Matrix(0.72F, 0, 0, 0.72F, 0, 0)
+        mehrfachverwendet.Druckseite(e)
         ' Both texts show the date of printing, not the date the record was saved.
         Dim txt As String = "dass ich heute, am " & Date.Now.ToString("dd.MM.yyyy") & " vom Sanitätsdienst / Rettungsdienst" & vbCrLf &
             "über meine Erkrankung bzw. Verletzung und deren Konsequenzen aufgeklärt worden bin" & vbCrLf &

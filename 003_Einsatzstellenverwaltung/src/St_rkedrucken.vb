@@ -124,9 +124,7 @@ Public Class Stärkedrucken
     End Sub
 
     Private Sub m_PrintDoc_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles m_PrintDoc.PrintPage
-        ' Mono's printer Graphics (empty VisibleClipBounds) places text at its coordinates as points, whatever the PageUnit: in points
-        ' scaled by 0.72, text and lines both land in hundredths of an inch, the text as large as MeasureString measures it.
-        If e.Graphics.VisibleClipBounds.IsEmpty Then e.Graphics.PageUnit = GraphicsUnit.Point : e.Graphics.Transform = New Drawing2D.Matrix(0.72F, 0, 0, 0.72F, 0, 0)
+        mehrfachverwendet.Druckseite(e)
         ' The connection string is read again on every page, so each page shows the current
         ' incident data.
         AddHandler Funkruf.update_DB_Pfad, AddressOf db_connection

@@ -19,6 +19,18 @@ Public Class mehrfachverwendet
             End If
         End If
     End Sub
+    ''' <summary>
+    ''' The page a PrintPage handler draws on. Mono's printer Graphics has an empty VisibleClipBounds
+    ''' and places text at its coordinates as points, whatever the PageUnit: there the page is drawn
+    ''' in points scaled by 0.72, so that text and lines both land in hundredths of an inch, the text
+    ''' as large as MeasureString measures it, and the page is the margin bounds and their margins.
+    ''' </summary>
+    Public Shared Function Druckseite(e As System.Drawing.Printing.PrintPageEventArgs) As RectangleF
+        If Not e.Graphics.VisibleClipBounds.IsEmpty Then Return e.Graphics.VisibleClipBounds
+        e.Graphics.PageUnit = GraphicsUnit.Point
+        e.Graphics.Transform = New Drawing2D.Matrix(0.72F, 0, 0, 0.72F, 0, 0)
+        Return New RectangleF(0, 0, e.MarginBounds.Right + e.PageSettings.Margins.Right, e.MarginBounds.Bottom + e.PageSettings.Margins.Bottom)
+    End Function
     Public Class Printers
 
         ''' <summary>
