@@ -69,6 +69,8 @@ Partial Public Class Funkruf
                 Case "-uninstall"
                     datenbankPWändern(Nothing, True, "AB-EL")
                     RemoveHandler FormClosing, AddressOf Form_FormClosing
+                    ' Mono's Form.SetVisibleCore, once Load returns, asks the handle of a maximized form that Application.Exit has disposed.
+                    WindowState = FormWindowState.Normal
                     Application.Exit()
                     Exit Sub
                 Case "-admin"
@@ -138,6 +140,8 @@ Partial Public Class Funkruf
             If Start.Result = "exit" Then
                 Connected = True
                 RemoveHandler FormClosing, AddressOf Form_FormClosing
+                ' As for -uninstall: Mono shows the maximized form disposed by Application.Exit once Load returns.
+                WindowState = FormWindowState.Normal
                 Application.Exit()
                 Exit Sub
             Else
