@@ -95,7 +95,8 @@ Partial Public Class Betroffenendokumentation
 #End Region
 
 
-    Private Sub Betroffenendokumentation_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
+    ' The UserControl's own KeyDown never fires while one of its fields has focus: the fields' keys come here too.
+    Private Sub Betroffenendokumentation_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown, Einsatz_CB.KeyDown, Betr_Iden_TXT.KeyDown, PatNameTB.KeyDown, PatVornameTB.KeyDown, Geb_TXT.KeyDown, Natioanlität_CB.KeyDown, PatStrTB.KeyDown, PatPLZMTB.KeyDown, PatOrtTB.KeyDown, Sammelstelle_CB.KeyDown, Fundort_TXT.KeyDown, Anfangtxt.KeyDown, Ende_txt.KeyDown, Transportziel_CB.KeyDown, verbleib_TXT.KeyDown, Erstellt_von_TXT.KeyDown, Benötigt_RTB.KeyDown, Bemerkung_RTB.KeyDown, Verbrauch_CB.KeyDown, Mengeneinheit_CB.KeyDown, anzahl_Verbrauch_TXT.KeyDown
         If e.KeyCode = Keys.S And e.Control = True Then
             speichern_BTN.PerformClick()
         End If
