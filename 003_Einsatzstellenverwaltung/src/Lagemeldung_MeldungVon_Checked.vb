@@ -241,6 +241,8 @@ Partial Public Class Lagemeldung
             manv = manv + (CInt(vermisst_TXT.Text) - CInt(gerettet_TXT.Text))
         End If
 
+        ' Wenn eine Einstellung leer ist nicht Prüfen (as the main window's manvAuslesen)
+        If XML_Verarbeitung.XML_lesen("Manv1", False) = Nothing Or XML_Verarbeitung.XML_lesen("Manv2", False) = Nothing Or XML_Verarbeitung.XML_lesen("Manv3", False) = Nothing Or XML_Verarbeitung.XML_lesen("Manv4", False) = Nothing Then Exit Sub
         ' Only when the selected entry's text starts with "0" is Manv_status set and the level
         ' sent via DB_Update_Senden; every other entry only updates the picture and box.
         ' SelectedItem must not be Nothing here, or ToString throws.

@@ -42,4 +42,30 @@ Public Class AblaufTests
         Taste(B.PatNameTB, Keys.Control Or Keys.S)
         Assert.Equal("Berg|Lena", Wert("select nachname||'|'||vorname from [1_Betroffenendokumentation]"))
     End Sub
+
+    ''' <summary>
+    ''' INC-25/30: with the MANV stages never saved, a situation report with 2 injured raises no
+    ''' MANV, as the main window's own check (Funkruf.5.vb manvAuslesen) skips unset stages, and
+    ''' its print shows none.
+    ''' </summary>
+    <Fact>
+    Public Sub Lagemeldung_ohne_MANV_Stufen_ohne_MANV()
+        Einsatz_offen()
+        Wert("INSERT INTO Alarmstichworte (Alarmstichwort) VALUES ('B2')")
+        XML_Verarbeitung.XML_Speichern("Standarddrucker", True)
+        Dim L As New Lagemeldung(0, "")
+        L.Show()
+        L.Neu_BTN.PerformClick()
+        L.Meldungvon_CB.Text = "Florian 1"
+        L.Meldungzeit_MB.Text = "10:00:00"
+        L.Stichwort_CB.SelectedItem = "B2"
+        L.verletzt_TXT.Text = "2"
+        Taste(L.verletzt_TXT, Keys.D2, Loslassen:=True)
+        Assert.Equal("", Programm.Forms.Funkruf.Infofeld.Text)
+        Assert.False(L.Manvbox.Visible)
+        L.übernehmen_BTN.PerformClick()
+        Dim Druck As String = Gedruckt(AddressOf L.Lagemeldungdrucken_BTN.PerformClick, "Florian 1")
+        Assert.Contains("Verletzte: 2", Druck)
+        Assert.DoesNotContain("MANV", Druck)
+    End Sub
 End Class
