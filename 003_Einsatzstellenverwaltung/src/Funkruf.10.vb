@@ -144,6 +144,9 @@ Partial Public Class Funkruf
         Sanitätswachdienst_TSMI.Checked = False
         TelefonToolStripMenuItem.Checked = False
 
+        ' Mono: the focus on the tab control first, as in set_fenster, or the removal of the page
+        ' that holds the focus leaves SelectedIndex past the end.
+        Hauptform.Focus()
         Hauptform.TabPages.Clear()
 
 

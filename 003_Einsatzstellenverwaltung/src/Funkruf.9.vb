@@ -276,6 +276,11 @@ Partial Public Class Funkruf
         Else
             ' Disposing the TabPage removes it from Hauptform and disposes the user control on it.
             ' If no tab has that name, only the check is cleared.
+            ' Mono's TabControl removes the selected page while its SelectedIndex still counts it and
+            ' moves a focus that lay on that page to the next control, whose Enter reads SelectedTab
+            ' past the end (ArgumentOutOfRangeException, then on every paint). With the focus on the
+            ' tab control itself no focus moves during the removal.
+            Hauptform.Focus()
             If Hauptform.TabPages.ContainsKey(name) = True Then Hauptform.TabPages(Hauptform.TabPages.IndexOfKey(name)).Dispose()
             TSMI.Checked = False
         End If
