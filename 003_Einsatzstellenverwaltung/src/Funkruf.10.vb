@@ -400,15 +400,17 @@ Partial Public Class Funkruf
 
 
     ''' <summary>
-    ''' Both pages must already be in Hauptform. Both indexes are read before either assignment, so
-    ''' the second write still uses the original position.
+    ''' Both pages must already be in Hauptform. Both indexes are read before either move, so
+    ''' the second move still uses the original position.
     ''' </summary>
     Private Sub SwapTabPages(tp1 As TabPage, tp2 As TabPage)
         Dim index1 As Integer = Hauptform.TabPages.IndexOf(tp1)
         Dim index2 As Integer = Hauptform.TabPages.IndexOf(tp2)
 
-        Hauptform.TabPages(index1) = tp2
-        Hauptform.TabPages(index2) = tp1
+        ' Mono's TabPages(index) = page removes the page that stood at index, so each page is
+        ' inserted at the other's place instead: Mono's Insert moves a page already in Hauptform.
+        Hauptform.TabPages.Insert(index2, tp1)
+        Hauptform.TabPages.Insert(index1, tp2)
     End Sub
 
 

@@ -68,4 +68,23 @@ Public Class ReiterTests
         Assert.Same(h.Hauptform.TabPages("Funkprotokoll"), h.Hauptform.SelectedTab)
         Assert.Empty(Ausnahmen)
     End Sub
+
+    ''' <summary>MAIN-15: the tab Wecker dragged onto the tab Funkprotokoll swaps places with it; both keep their module.</summary>
+    <Fact>
+    Public Sub Gezogener_Reiter_tauscht_den_Platz()
+        Dim h As Funkruf = Hauptfenster("funkprotokoll", "wecker")
+        h.Funkprotokoll_TSMI.PerformClick()
+        h.WeckerToolStripMenuItem.PerformClick()
+        Dim Von As TabPage = h.Hauptform.TabPages("Wecker"), Nach As TabPage = h.Hauptform.TabPages("Funkprotokoll")
+        Dim r As Rectangle = h.Hauptform.GetTabRect(h.Hauptform.TabPages.IndexOf(Nach))
+        Dim Mitte As Point = h.Hauptform.PointToScreen(New Point(r.X + r.Width \ 2, r.Y + r.Height \ 2))
+        Cursor.Position = Mitte
+        Auslösen(h.Hauptform, "OnDragOver", New DragEventArgs(New DataObject(Von), 0, Mitte.X, Mitte.Y, DragDropEffects.All, DragDropEffects.None))
+        Assert.Equal({"Fahrzeugübersicht", "Wecker", "Funkprotokoll"}, Reiter(h))
+        Assert.Same(Von, h.Hauptform.SelectedTab)
+        Assert.IsType(Of Wecker)(Von.Controls.Cast(Of Control).Single())
+        Assert.IsType(Of Funkprotokoll)(Nach.Controls.Cast(Of Control).Single())
+        Assert.True(h.Funkprotokoll_TSMI.Checked)
+        Assert.Empty(Ausnahmen)
+    End Sub
 End Class
