@@ -450,6 +450,13 @@ Partial Public Class karte
         End Try
     End Sub
 
+    Private Sub Lagekarte_map_MouseEnter(sender As Object, e As EventArgs) Handles Lagekarte_map.MouseEnter
+        ' Mono's X11 driver gives the wheel to the control with the focus, not to the one under the
+        ' mouse as Windows does: the map takes the focus, unless the map tab holds it already
+        ' (DisableFocusOnMouseEnter), so that the wheel over it reaches Lagekarte_MouseWheel.
+        If Not ContainsFocus Then Lagekarte_map.Focus()
+    End Sub
+
     Private Sub Zoom_TB_ValueChanged(sender As Object, e As EventArgs) Handles Zoom_TB.ValueChanged
         ' Every zoom change also rebuilds the overlays through overlays().
         Lagekarte_map.Zoom = CDbl(Zoom_TB.Value)
