@@ -24,6 +24,9 @@ Public Class Funkschlüssel
         ' The connection must be set before lesen runs its query.
         Call db_connection()
         Call lesen()
+        ' Mono's Form.OnLayout skips the docking while AutoSize is on and the size stays, so the
+        ' list kept covering the menu strip shown here and the edit panel.
+        AutoSize = False
         Call angemeldet()
 
     End Sub

@@ -51,4 +51,23 @@ Public Class DarstellungTests
         Assert.Equal(Stufe + 1, k.Zoom_TB.Value)
         Assert.Equal(Stufe + 1.0, k.Lagekarte_map.Zoom)
     End Sub
+
+    ''' <summary>
+    ''' MAIN-19: after login the radio codes' window shows its edit menu above the list, and "Neu"
+    ''' its edit panel below it, as the channel overview does.
+    ''' </summary>
+    <Fact>
+    Public Sub Funkschlüssel_Menü_und_Eingabe_neben_der_Liste()
+        Verbinden()
+        Call New Datenbank().DB_Update()
+        Antwort = Anmeldung("Einsatzleitung")
+        Programm.Forms.Funkruf.AnmeldenToolStripMenuItem.PerformClick()
+        Antwort = Nothing
+        Programm.Forms.Funkruf.FunkschlüsselRettungsdienstToolStripMenuItem.PerformClick()
+        Dim f As Funkschlüssel = Programm.Forms.Funkschlüssel
+        Assert.Equal(f.FunksschlüsselMenüStrip.Bottom, f.Funkschlüssellist.Top)
+        f.NeuToolStripMenuItem.PerformClick()
+        Assert.Equal(f.FunkschlüsselPanel.Top, f.Funkschlüssellist.Bottom)
+        Assert.Equal(f.ClientSize.Height, f.FunkschlüsselPanel.Bottom)
+    End Sub
 End Class
