@@ -70,4 +70,29 @@ Public Class DarstellungTests
         Assert.Equal(f.FunkschlüsselPanel.Top, f.Funkschlüssellist.Bottom)
         Assert.Equal(f.ClientSize.Height, f.FunkschlüsselPanel.Bottom)
     End Sub
+
+    ''' <summary>
+    ''' RES-04: after the program's start as My.Application runs it (OnInitialize first) the
+    ''' vehicle list grouped by type shows each group under its header (Mono lays out and draws
+    ''' ListView groups only with visual styles on): the second group's vehicle sits below a
+    ''' header, not right under the first group's.
+    ''' </summary>
+    <Fact>
+    Public Sub Fahrzeuggruppen_mit_Überschrift()
+        GetType(WindowsFormsApplicationBase).GetMethod("OnInitialize", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Programm.Application, {New ReadOnlyCollection(Of String)({})})
+        XML_Verarbeitung.XML_prüfen(Nothing)
+        Verbinden()
+        Call New Datenbank().DB_Update()
+        For Each z In {"'Florian 46-1','HLF 20'", "'Rotkreuz 83-1','RTW'"}
+            Wert("INSERT INTO Funkruf (Funkruf, Typ, Stadt, Status, Standort, Trägerfahrzeug, TrägerfahrzeugAnhänger) VALUES (" & z & ",'Musterstadt','2','Wache',0,0)")
+        Next
+        Einsatz_anlegen()
+        Variable.Einsatz_aktuell = "1"
+        Dim ü As Fahrzeugübersicht = Modul(New Fahrzeugübersicht, 1000, 700)
+        ü.CB_Gruppierung.Text = "Typ"
+        ü.BTN_Gruppieren.PerformClick()
+        Dim Erste As Rectangle = ü.LV_Fahrzeugliste.Items.Cast(Of ListViewItem).Single(Function(i) i.Text = "Florian 46-1").Bounds
+        Dim Zweite As Rectangle = ü.LV_Fahrzeugliste.Items.Cast(Of ListViewItem).Single(Function(i) i.Text = "Rotkreuz 83-1").Bounds
+        Assert.True(Zweite.Top > Erste.Bottom, "keine Gruppenüberschrift: " & Erste.ToString() & " " & Zweite.ToString())
+    End Sub
 End Class
