@@ -41,6 +41,7 @@ Public Class Einsatzkräfte_Registrierung
         RemoveHandler Funkruf.Druckanforderung, AddressOf druckenvorbereiten
     End Sub
     Private Sub Einsatzkräfte_Registrierung_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        mehrfachverwendet.Tasten_durchlassen(Name_CB, Suche_Name_Einsatzkräfte_CB, Suche_Name_Helfer_CB)
 
         AddHandler Funkruf.Update_Event_Einsatzkräfte, AddressOf Daten_laden
         AddHandler Funkruf.update_DB_Pfad, AddressOf db_connection

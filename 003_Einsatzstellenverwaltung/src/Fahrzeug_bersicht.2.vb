@@ -21,6 +21,7 @@ Partial Public Class Fahrzeugübersicht
     ''' stops calling into this panel after disposal.
     ''' </summary>
     Private Sub Fahrzeugübersicht_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        mehrfachverwendet.Tasten_durchlassen(typ_CB, stadt_CB, ortswehr_CB, Bereitschaften_CB, Organisationlist_CB)
         AddHandler Funkruf.update_DB_Pfad, AddressOf db_connection
         AddHandler Funkruf.Update_Fahrzeuge, Liste_neu_lesen
         AddHandler Funkruf.Update_Fahrzeug, AddressOf Fahrzeug_aktualisieren

@@ -31,6 +31,7 @@ Partial Public Class Hundeübersicht
     ''' below uses con and cmd.
     ''' </summary>
     Private Sub HundeÜbersicht_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
+        mehrfachverwendet.Tasten_durchlassen(Teamname_CB)
 
         AddHandler Funkruf.Update_Event_Hunde, AddressOf Einsatz_Daten_Laden
 

@@ -48,6 +48,7 @@ Partial Public Class Objektverzeichnis
     ''' loader uses cmd on con.
     ''' </summary>
     Private Sub Objektverzeichnis_Load(sender As Object, e As EventArgs) Handles Me.Load
+        mehrfachverwendet.Tasten_durchlassen(Filter_Objekt_CB, Filter_Art_CB)
         AddHandler Funkruf.angemeldet_event, AddressOf angemeldet
         AddHandler Funkruf.update_DB_Pfad, AddressOf db_connection
         AddHandler Funkruf.Ansicht, AddressOf Hintergrundfarbe

@@ -16,6 +16,7 @@ Public Class Telefonnummern
     ''' connection setup when Funkruf raises its events.
     ''' </summary>
     Private Sub Telefonnummern_Load(sender As Object, e As EventArgs) Handles Me.Load
+        mehrfachverwendet.Tasten_durchlassen(Filter_Name_CB, Filter_Gruppe_CB)
         AddHandler Funkruf.angemeldet_event, AddressOf angemeldet
         AddHandler Funkruf.update_DB_Pfad, AddressOf db_connection
         db_connection()

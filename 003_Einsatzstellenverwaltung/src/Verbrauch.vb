@@ -17,6 +17,7 @@ Public Class Verbrauch
     End Sub
 
     Private Sub Verbrauch_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        mehrfachverwendet.Tasten_durchlassen(Verbrauch_CB, Funkruf_filter_CB, Organisation_Filter_CB)
 
         ' The handlers are attached before the first load, so updates raised from then on also
         ' reach this view.

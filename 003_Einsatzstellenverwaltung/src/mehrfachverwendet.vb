@@ -31,6 +31,20 @@ Public Class mehrfachverwendet
         e.Graphics.Transform = New Drawing2D.Matrix(0.72F, 0, 0, 0.72F, 0, 0)
         Return New RectangleF(0, 0, e.MarginBounds.Right + e.PageSettings.Margins.Right, e.MarginBounds.Bottom + e.PageSettings.Margins.Bottom)
     End Function
+    ''' <summary>
+    ''' Mono 6.8's ComboBox hands its keys straight to its auto-complete text box while the typed
+    ''' text has matches, and raises no KeyDown then; PreviewKeyDown still comes first. For Enter and
+    ''' Escape the auto-complete of these boxes is off until KeyDown has been raised (the forms'
+    ''' handlers get the key), and on again before the text box takes the key and closes its list.
+    ''' </summary>
+    Public Shared Sub Tasten_durchlassen(ParamArray Felder() As ComboBox)
+        If Type.GetType("Mono.Runtime") Is Nothing Then Exit Sub
+        For Each Feld In Felder
+            Dim Modus As AutoCompleteMode = Feld.AutoCompleteMode
+            AddHandler Feld.PreviewKeyDown, Sub(s, e) If e.KeyCode = Keys.Enter OrElse e.KeyCode = Keys.Escape Then Feld.AutoCompleteMode = AutoCompleteMode.None
+            AddHandler Feld.KeyDown, Sub(s, e) Feld.AutoCompleteMode = Modus
+        Next
+    End Sub
     Public Class Printers
 
         ''' <summary>
