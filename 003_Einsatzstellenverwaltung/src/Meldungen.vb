@@ -123,6 +123,10 @@ Partial Public Class Meldung
         Funkruf_txt.SelectedIndex = -1
         Funkruf_txt.Text = ""
         Gesprächsnotiz_CB.Checked = False
+        ' Empty fields are a new message: without the loaded one's ID and read marks, unticking
+        ' gelesen stores nothing and the next Senden inserts.
+        Meldung_ID = ""
+        gelesen_CB.Tag = Nothing
         gelesen_CB.Checked = False
         ' The print skips these labels while they show their captions.
         Zeichen_LBL.Text = "Zeichen"
@@ -140,8 +144,6 @@ Partial Public Class Meldung
     ''' </summary>
     Private Sub neu_BTN_Click(sender As Object, e As EventArgs) Handles neu_BTN.Click
         Felder_leeren()
-        Meldung_ID = ""
-        gelesen_CB.Tag = Nothing
         zugeteilt_LV.Items.Clear()
         Funktion_laden()
         Abfassungszeit_MB.Text = DateTime.Now.ToString("dd.MM.yyyy HH:mm")
