@@ -419,6 +419,9 @@ Partial Public Class Fahrzeugübersicht
             Me.Organisationlist_CB.SelectedIndex = -1
             Me.Organisationlist_CB.SelectedItem = (reader.Item("BOS").ToString)
             Me.FMS_TXT.Text = (reader.Item("FMSKennung").ToString)
+            ' Likewise Mono keeps the chosen evaluation when the text is set to one not in the list
+            ' ("" for a vehicle without FMS).
+            Me.FMS_Auswerten_CB.SelectedIndex = -1
             Me.FMS_Auswerten_CB.Text = (reader.Item("FMSAuswertung").ToString)
             If CBool(reader.Item("Trägerfahrzeug").ToString) = False Then
                 Trägerfahrzeug_CB.Checked = False
@@ -460,6 +463,8 @@ Partial Public Class Fahrzeugübersicht
         Bereitschaften_CB.Text = ""
         status_CB.Text = Nothing
         besatzung_txt.Text = ""
+        FMS_TXT.Text = ""
+        FMS_Auswerten_CB.SelectedItem = Nothing
         standort_CB.Enabled = False
         status_CB.Enabled = False
         besatzung_txt.Enabled = False

@@ -33,4 +33,36 @@ Public Class HandlerTests
         Assert.Equal("1 Erste Meldung Leiter|2 Zweite Meldung ", Wert("SELECT group_concat(ID || ' ' || Inhalt || ' ' || gelesen, '|') FROM [1_Meldung]"))
         Assert.Equal(2L, Wert("SELECT COUNT(*) FROM [1] WHERE Typ = 'Meldung'"))
     End Sub
+
+    ''' <summary>
+    ''' RES-12/13: after a vehicle with FMS code and evaluation "ja" was shown, Neu starts with empty
+    ''' FMS fields, and a vehicle without evaluation shows and stores its own (none) on Ändern.
+    ''' </summary>
+    <Fact>
+    Public Sub Fahrzeug_FMS_bei_Neu_und_Ändern()
+        Wert("INSERT INTO Funkruf (Funkruf, Typ, Stadt, Ortswehr, BOS, FMSKennung, FMSAuswertung, Status, Standort, Trägerfahrzeug, TrägerfahrzeugAnhänger) VALUES " &
+             "('Florian 1','HLF','Musterstadt','Mitte','Feuerwehr','61234567','ja','2','Wache',0,0), ('Florian 3','TLF','Musterstadt','Süd','Feuerwehr','','','2','Wache',0,0)")
+        Einsatz_anlegen()
+        Variable.Einsatz_aktuell = "1"
+        Dim ü = Modul(New Fahrzeugübersicht, 1000, 700)
+        Dim Wählen = Sub(Name As String)
+                         For Each i As ListViewItem In ü.LV_Fahrzeugliste.Items
+                             i.Selected = i.Text = Name
+                         Next
+                         Klicken(ü.LV_Fahrzeugliste, ü.LV_Fahrzeugliste.SelectedItems(0).Bounds)
+                     End Sub
+        Wählen("Florian 1")
+        ü.NeuToolStripMenuItem.PerformClick()
+        ü.Organisationlist_CB.SelectedItem = "Feuerwehr"
+        ü.Funkruf_CB.Text = "Florian 2"
+        ü.typ_CB.Text = "LF"
+        ü.stadt_CB.Text = "Musterstadt"
+        ü.ortswehr_CB.Text = "Nord"
+        ü.Fahrzeug_variabel_BTN.PerformClick()
+        Wählen("Florian 1")
+        Wählen("Florian 3")
+        ü.ÄndernToolStripMenuItem.PerformClick()
+        ü.Fahrzeug_variabel_BTN.PerformClick()
+        Assert.Equal("Florian 2 /|Florian 3 /", Wert("SELECT group_concat(f, '|') FROM (SELECT Funkruf || ' ' || FMSKennung || '/' || FMSAuswertung AS f FROM Funkruf WHERE Funkruf <> 'Florian 1' ORDER BY Funkruf)"))
+    End Sub
 End Class
