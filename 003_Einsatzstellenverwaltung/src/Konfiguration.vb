@@ -302,6 +302,9 @@ Partial Public Class Konfiguration
         If Feld.Text <> "" Then
             Feld.BackColor = SystemColors.Window
             Feld.BorderStyle = BorderStyle.Fixed3D
+            ' Mono makes the box's window anew for the new BorderStyle, without the keyboard focus:
+            ' the keys typed after the first went nowhere.
+            Feld.Focus()
         End If
     End Sub
 

@@ -65,4 +65,20 @@ Public Class HandlerTests
         ü.Fahrzeug_variabel_BTN.PerformClick()
         Assert.Equal("Florian 2 /|Florian 3 /", Wert("SELECT group_concat(f, '|') FROM (SELECT Funkruf || ' ' || FMSKennung || '/' || FMSAuswertung AS f FROM Funkruf WHERE Funkruf <> 'Florian 1' ORDER BY Funkruf)"))
     End Sub
+
+    ''' <summary>
+    ''' CFG-14: the first character typed into the red Konfigurator box turns it normal and leaves
+    ''' the keyboard focus in it, so the next keys arrive. (Mono's dropping of those keys needs real
+    ''' input; the test sees the focus that decides where they go.)
+    ''' </summary>
+    <Fact>
+    Public Sub Passwort_behält_den_Fokus()
+        Dim K As Konfiguration = Konfiguration_öffnen()
+        K.TabControlKonfig.SelectedTab = K.Passwörter
+        Application.DoEvents()
+        K.KonfigPW_TXT.Focus()
+        K.KonfigPW_TXT.Text = "G"
+        Assert.Equal(BorderStyle.Fixed3D, K.KonfigPW_TXT.BorderStyle)
+        Assert.True(K.KonfigPW_TXT.Focused)
+    End Sub
 End Class
