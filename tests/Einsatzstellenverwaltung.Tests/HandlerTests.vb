@@ -3,7 +3,7 @@ Imports Einsatzstellenverwaltung
 ''' <summary>
 ''' Faults in added handlers (issue 23, cases 1 to 3): the message pad's "Felder leeren", the
 ''' vehicle overview's FMS fields on Neu and on a chosen vehicle, the configuration's password box.
-''' Each test begins with the database brought to the program's version and incident 1 chosen.
+''' Each test begins with the settings file and the database brought to the program's version.
 ''' </summary>
 Public Class HandlerTests
     Inherits Umgebung
