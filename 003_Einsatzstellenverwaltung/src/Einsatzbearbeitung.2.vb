@@ -124,6 +124,10 @@ Partial Public Class Einsatzbearbeitung
         AddHandler Funkruf.update_DB_Pfad, AddressOf db_connection
 
         AddHandler Funkruf.Ansicht, AddressOf Hintergrundfarbe
+        ' Mono's TextBox brings its own ContextMenu (Undo, Cut, Paste …), and Mono shows that one
+        ' before a ContextMenuStrip: without it a right click offers "Auf Koordinate warten".
+        Lat_TXT.ContextMenu = Nothing
+        Lng_TXT.ContextMenu = Nothing
 
         db_connection()
         Daten_laden()

@@ -24,6 +24,10 @@ Public Class textmarker
 
     Private Sub Textmarker_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         AddHandler Funkruf.update_DB_Pfad, AddressOf db_connection
+        ' Mono's TextBox brings its own ContextMenu (Undo, Cut, Paste …), and Mono shows that one
+        ' before a ContextMenuStrip: without it a right click offers "Auf Koordinate warten".
+        txtlat.ContextMenu = Nothing
+        txtlng.ContextMenu = Nothing
 
         db_connection()
         ' Replaces cmd with a command already bound to con.

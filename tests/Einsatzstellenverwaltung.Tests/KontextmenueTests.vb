@@ -1,0 +1,63 @@
+Imports System.Reflection
+Imports Einsatzstellenverwaltung
+Imports Programm = Einsatzstellenverwaltung.My.MyProject
+
+''' <summary>
+''' Right-click menus and the boxes in them as Mono's WinForms hands on the mouse and the keys
+''' (issue 22, cases 2 and 3). The database is brought to the program's version and holds
+''' incident 1 (made through Create_Einsatz, chosen) with one vehicle.
+''' </summary>
+Public Class KontextmenueTests
+    Inherits Umgebung
+
+    Public Sub New()
+        Vorbereiten()
+        Wert("INSERT INTO Funkruf (Funkruf, Typ, BOS, Status, Stadt) VALUES ('Florian 1/44-1', 'LF', 'Feuerwehr', '2', 'Musterstadt')")
+        Einsatz_anlegen()
+        Variable.Einsatz_aktuell = "1"
+        Funkruf.Dispo_Kürzel = "ext"
+    End Sub
+
+    ''' <summary>
+    ''' A right click on the box as Mono takes it: button down and up through the box's window
+    ''' procedure, and Mono sends WM_CONTEXTMENU on the release. Should Mono open the text box's own
+    ''' menu instead, that fails the test here rather than wait in the menu's loop.
+    ''' </summary>
+    Private Shared Sub Rechtsklick(Feld As TextBox)
+        Dim Eigenes As ContextMenu = GetType(Control).GetField("context_menu", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Feld)
+        If Eigenes IsNot Nothing Then AddHandler Eigenes.Popup, Sub() Throw New InvalidOperationException("Monos eigenes Menü des Textfelds")
+        For Each Nachricht In {&H204, &H205}
+            Dim m As Message = Message.Create(Feld.Handle, Nachricht, New IntPtr(If(Nachricht = &H204, 2, 0)), New IntPtr(5 + (5 << 16)))
+            GetType(TextBox).GetMethod("WndProc", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Feld, {m})
+        Next
+    End Sub
+
+    ''' <summary>Right click in the Lat box, "Auf Koordinate warten", then a coordinate read off the map (karte.6.vb:224).</summary>
+    Private Sub Koordinate_aus_der_Karte(Lat As TextBox, Lng As TextBox, Menü As ContextMenuStrip, Warten As ToolStripMenuItem)
+        Rechtsklick(Lat)
+        Assert.Empty(Ausnahmen)
+        Assert.True(Menü.Visible)
+        Warten.PerformClick()
+        Menü.Close()
+        Assert.Equal("warte auf Koordinate", Lat.Text)
+        Programm.Forms.Funkruf.set_koordinate("50,12345", "8,67890")
+        Assert.Equal({"50,12345", "8,67890"}, {Lat.Text, Lng.Text})
+    End Sub
+
+    ''' <summary>
+    ''' MAP-23, MAP-31, INC-21: a right click in the Lat box of the text markers, the object editor and
+    ''' the incident editor offers "Auf Koordinate warten", and the map's coordinate arrives.
+    ''' </summary>
+    <Fact>
+    Public Sub Koordinate_per_Rechtsklick_anfordern()
+        Dim t As textmarker = Programm.Forms.textmarker
+        t.Show()
+        Koordinate_aus_der_Karte(t.txtlat, t.txtlng, t.Koordinate_CMS, t.AufKoordinateWartenToolStripMenuItem)
+        Dim o = Modul(New Objektverzeichnis(""))
+        o.NeuToolStripMenuItem.PerformClick()
+        Koordinate_aus_der_Karte(o.Lat_TXT, o.Lng_TXT, o.Koordinate_CMS, o.AufKoordinateWartenToolStripMenuItem)
+        Dim E As New Einsatzbearbeitung(0)
+        E.Show()
+        Koordinate_aus_der_Karte(E.Lat_TXT, E.Lng_TXT, E.Koordinate_CMS, E.AufKoordinateWartenToolStripMenuItem)
+    End Sub
+End Class
