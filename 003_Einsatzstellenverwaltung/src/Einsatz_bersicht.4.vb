@@ -274,6 +274,14 @@ Partial Public Class Einsatzübersicht
             Funkruf.DB_Update_Senden("funkprotokoll")
         End If
     End Sub
+    ''' <summary>
+    ''' Mono's open menu takes Enter itself while the mouse is over the box: it clicks the box item
+    ''' and closes the menu, so KeyDown never comes and only the KeyUp reaches the box, the text
+    ''' still in it (after KeyDown has run, the box is empty).
+    ''' </summary>
+    Private Sub Einsatz_StandortändernTSTB_KeyUp(sender As Object, e As KeyEventArgs) Handles Einsatz_StandortändernTSTB.KeyUp
+        If Einsatz_StandortändernTSTB.Text <> "" Then Einsatz_StandortändernTSTB_KeyDown(sender, e)
+    End Sub
     Private Sub Einsatz_BesatzungTSMI_Click(sender As Object, e As EventArgs) Handles Einsatz_BesatzungTSMI.Click
         ' This assumes at least one vehicle row is selected, because SelectedRows(0) throws
         ' otherwise.

@@ -598,6 +598,14 @@ Partial Public Class Fahrzeugübersicht
             End If
         End If
     End Sub
+    ''' <summary>
+    ''' Mono's open menu takes Enter itself while the mouse is over the box: it clicks the box item
+    ''' and closes the menu, so KeyDown never comes and only the KeyUp reaches the box, the text
+    ''' still in it (after KeyDown has run, the box is empty).
+    ''' </summary>
+    Private Sub StandortändernTSTB_KeyUp(sender As Object, e As KeyEventArgs) Handles StandortändernTSTB.KeyUp
+        If StandortändernTSTB.Text <> "" Then StandortändernTSTB_KeyDown(sender, e)
+    End Sub
 
     Private Sub StandortToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles StandortToolStripMenuItem.Click
         StandortändernTSTB.Focus()

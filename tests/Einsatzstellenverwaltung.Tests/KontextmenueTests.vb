@@ -60,4 +60,36 @@ Public Class KontextmenueTests
         E.Show()
         Koordinate_aus_der_Karte(E.Lat_TXT, E.Lng_TXT, E.Koordinate_CMS, E.AufKoordinateWartenToolStripMenuItem)
     End Sub
+
+    ''' <summary>
+    ''' Enter in the menu's box with the mouse over the box, as Mono hands it on: the open menu takes
+    ''' the key first (PreProcessControlMessage, Application's keyboard capture), clicks the box item
+    ''' and closes; no KeyDown comes, only the KeyUp reaches the box.
+    ''' </summary>
+    Private Shared Sub Enter_im_Feld(Menü As ContextMenuStrip, Standort As ToolStripMenuItem, Feld As ToolStripTextBox, Text As String)
+        Menü.Show(Point.Empty)
+        Standort.ShowDropDown()
+        Feld.Text = Text
+        Feld.Select()
+        Dim Taste As Message = Message.Create(Standort.DropDown.Handle, &H100, New IntPtr(Keys.Return), IntPtr.Zero)
+        Assert.Equal(PreProcessControlState.MessageProcessed, Standort.DropDown.PreProcessControlMessage(Taste))
+        Assert.False(Menü.Visible)
+        Auslösen(Feld, "OnKeyUp", New KeyEventArgs(Keys.Return))
+    End Sub
+
+    ''' <summary>RES-07, INC-10: Enter in the location box of the vehicle menu (vehicle list, incident overview) stores the location.</summary>
+    <Fact>
+    Public Sub Standort_mit_Enter_im_Fahrzeugmenü()
+        Dim ü = Modul(New Fahrzeugübersicht, 1000, 700)
+        ü.LV_Fahrzeugliste.Items(0).Selected = True
+        Enter_im_Feld(ü.FahrzeugStrip, ü.StandortToolStripMenuItem, ü.StandortändernTSTB, "Bahnhof")
+        Assert.Equal("Bahnhof", Wert("SELECT Standort FROM [1_Fahrzeuge] WHERE Funkruf = 'Florian 1/44-1'"))
+        Assert.Equal("Bahnhof", ü.LV_Fahrzeugliste.Items(0).SubItems(7).Text)
+        Dim Ü2 = Modul(New Einsatzübersicht)
+        Ü2.DGV_Fahrzeuge.Rows(0).Selected = True
+        Enter_im_Feld(Ü2.Einsatz_FahrzeugStrip, Ü2.Einsatz_StandortTSMI, Ü2.Einsatz_StandortändernTSTB, "Nordtor")
+        Assert.Equal("Nordtor", Wert("SELECT Standort FROM [1_Fahrzeuge] WHERE Funkruf = 'Florian 1/44-1'"))
+        Assert.Equal(2L, Wert("SELECT COUNT(*) FROM [1] WHERE Typ = 'Standort'"))
+        Assert.Empty(Ausnahmen)
+    End Sub
 End Class
