@@ -282,6 +282,10 @@ Partial Public Class Funkruf
             ' tab control itself no focus moves during the removal.
             Hauptform.Focus()
             If Hauptform.TabPages.ContainsKey(name) = True Then Hauptform.TabPages(Hauptform.TabPages.IndexOfKey(name)).Dispose()
+            ' Mono's TabControl, removing the selected page that is not the last, keeps SelectedIndex,
+            ' so the next page moves into the selected slot but stays hidden (a click on it changes no
+            ' index and shows nothing). Show makes the page now selected visible.
+            Hauptform.SelectedTab?.Show()
             TSMI.Checked = False
         End If
 

@@ -49,6 +49,21 @@ Public Class ReiterTests
         Assert.Empty(Ausnahmen)
     End Sub
 
+    ''' <summary>MAIN-13: the selected middle one of three tabs closed through Modulverwaltung; the tab that takes its place shows its module.</summary>
+    <Fact>
+    Public Sub Geschlossener_mittlerer_Reiter_zeigt_den_folgenden()
+        Dim h As Funkruf = Hauptfenster("funkprotokoll", "wecker")
+        h.Funkprotokoll_TSMI.PerformClick()
+        h.WeckerToolStripMenuItem.PerformClick()
+        Klicken(h.Hauptform, h.Hauptform.GetTabRect(1))
+        Assert.Same(h.Hauptform.TabPages("Funkprotokoll"), h.Hauptform.SelectedTab)
+        h.Funkprotokoll_TSMI.PerformClick()
+        Assert.Equal({"Fahrzeugübersicht", "Wecker"}, Reiter(h))
+        Assert.Same(h.Hauptform.TabPages("Wecker"), h.Hauptform.SelectedTab)
+        Assert.True(h.Hauptform.SelectedTab.Controls.OfType(Of Wecker).Single().Visible)
+        Assert.Empty(Ausnahmen)
+    End Sub
+
     ''' <summary>MAIN-05: a dispatcher change with the focus in the vehicle list opens the new dispatcher's module profile.</summary>
     <Fact>
     Public Sub Disponentenwechsel_öffnet_die_Module_des_neuen_Disponenten()
