@@ -69,8 +69,6 @@ Partial Public Class Funkruf
                 Case "-uninstall"
                     datenbankPWändern(Nothing, True, "AB-EL")
                     RemoveHandler FormClosing, AddressOf Form_FormClosing
-                    ' Mono's Form.SetVisibleCore, once Load returns, asks the handle of a maximized form that Application.Exit has disposed.
-                    WindowState = FormWindowState.Normal
                     Application.Exit()
                     Exit Sub
                 Case "-admin"
@@ -140,8 +138,6 @@ Partial Public Class Funkruf
             If Start.Result = "exit" Then
                 Connected = True
                 RemoveHandler FormClosing, AddressOf Form_FormClosing
-                ' As for -uninstall: Mono shows the maximized form disposed by Application.Exit once Load returns.
-                WindowState = FormWindowState.Normal
                 Application.Exit()
                 Exit Sub
             Else
@@ -279,6 +275,11 @@ Partial Public Class Funkruf
 
         End If
 
+    End Sub
+
+    ' Mono's Form.SetVisibleCore, once Load returns, asks the handle of a maximized form that Application.Exit has disposed: every exit of Load leaves it Normal.
+    Private Sub Funkruf_Disposed(sender As Object, e As EventArgs) Handles Me.Disposed
+        WindowState = FormWindowState.Normal
     End Sub
 
     Private Sub CheckPrerequisites()
