@@ -59,6 +59,11 @@ Partial Public Class Konfiguration
             ' horizontally in the wide left-hand tabs.
             .DrawMode = TabDrawMode.OwnerDrawFixed
         End With
+        ' Mono's TextBox shows its own ContextMenu before the ContextMenuStrip (see Textmarker_Load).
+        Lagekarte_Lat_TXT.ContextMenu = Nothing
+        Lagekarte_Lng_TXT.ContextMenu = Nothing
+        Hydrant_position__lat_TXT.ContextMenu = Nothing
+        Hydrant_position__lng_TXT.ContextMenu = Nothing
 
         ' Each update_DB_Pfad event from Funkruf re-applies the connection string, so later
         ' queries use the new database path.

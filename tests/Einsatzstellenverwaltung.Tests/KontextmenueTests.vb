@@ -45,8 +45,9 @@ Public Class KontextmenueTests
     End Sub
 
     ''' <summary>
-    ''' MAP-23, MAP-31, INC-21: a right click in the Lat box of the text markers, the object editor and
-    ''' the incident editor offers "Auf Koordinate warten", and the map's coordinate arrives.
+    ''' MAP-23, MAP-31, INC-21, CFG-22: a right click in the Lat box of the text markers, the object
+    ''' editor, the incident editor and the configuration's map start point offers "Auf Koordinate
+    ''' warten", and the map's coordinate arrives.
     ''' </summary>
     <Fact>
     Public Sub Koordinate_per_Rechtsklick_anfordern()
@@ -59,6 +60,8 @@ Public Class KontextmenueTests
         Dim E As New Einsatzbearbeitung(0)
         E.Show()
         Koordinate_aus_der_Karte(E.Lat_TXT, E.Lng_TXT, E.Koordinate_CMS, E.AufKoordinateWartenToolStripMenuItem)
+        Dim K As Konfiguration = Konfiguration_öffnen()
+        Koordinate_aus_der_Karte(K.Lagekarte_Lat_TXT, K.Lagekarte_Lng_TXT, K.Koordinate_Lagekarte_CMS, K.Lagekarte_Auf_Koordinate_warten_TSMI)
     End Sub
 
     ''' <summary>
