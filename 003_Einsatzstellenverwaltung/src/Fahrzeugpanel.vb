@@ -1036,6 +1036,10 @@ Public Class Fahrzeugpanel
             Funkruf.DB_Update_Senden("funkprotokoll")
         End If
     End Sub
+    ''' <summary>Mono's open menu takes Enter over the box; only KeyUp comes (see Fahrzeugübersicht).</summary>
+    Private Sub StandortändernTSTB_KeyUp(sender As Object, e As KeyEventArgs) Handles StandortändernTSTB.KeyUp
+        If StandortändernTSTB.Text <> "" Then StandortändernTSTB_KeyDown(sender, e)
+    End Sub
 
     Private Sub StandortToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles StandortToolStripMenuItem.Click
         StandortändernTSTB.Focus()
