@@ -20,6 +20,7 @@ Partial Public Class Betroffenendokumentation
     ''' Each handler added here must also be removed in the Disposed handler.
     ''' </summary>
     Private Sub Betroffenendokumentation_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        mehrfachverwendet.Tasten_durchlassen(Verbrauch_CB)
         AddHandler Funkruf.Update_Event_Betroffene, AddressOf Betroffene_laden
         AddHandler Funkruf.Pat_zu_Betr, AddressOf Patient_laden
         AddHandler Funkruf.update_DB_Pfad, AddressOf db_connection

@@ -34,6 +34,7 @@ Public Class Checklist
         cmd.Connection = con
     End Sub
     Private Sub Checklist_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        mehrfachverwendet.Tasten_durchlassen(Funkruf_TXT)
 
 
         'Verbindung zur Datenbank beim Formular Laden herstellen

@@ -24,6 +24,7 @@ Public Class Dispowechsel
     ''' database path changes while the form is open.
     ''' </summary>
     Private Sub Dispowechsel_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        mehrfachverwendet.Tasten_durchlassen(Filter_CB)
         AddHandler Funkruf.angemeldet_event, AddressOf angemeldet
         AddHandler Funkruf.update_DB_Pfad, AddressOf db_connection
         db_connection()

@@ -4,6 +4,7 @@ Partial Public Class Patientendokumentation
     Inherits System.Windows.Forms.UserControl
 
     Private Sub Patientendokumentation_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        mehrfachverwendet.Tasten_durchlassen(Verbrauch_CB)
         ' Every handler added here must be removed in Disposed. Otherwise Funkruf keeps calling
         ' into this control after it is gone.
         AddHandler Funkruf.Update_Event_Patienten, AddressOf Patienten_laden

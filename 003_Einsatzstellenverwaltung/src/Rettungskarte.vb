@@ -13,6 +13,7 @@ Public Class Rettungskarte
 
 
     Private Sub Rettungskarte_Load(sender As Object, e As EventArgs) Handles Me.Load
+        mehrfachverwendet.Tasten_durchlassen(Filter_CB)
         ' Keeps the menu in step with sign-in changes while the form is open. The direct call
         ' below applies the state at load time.
         AddHandler Funkruf.angemeldet_event, AddressOf angemeldet

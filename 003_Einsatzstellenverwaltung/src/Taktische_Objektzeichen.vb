@@ -27,6 +27,7 @@ Public Class Taktische_Objektzeichen
         Me.Text &= ": " & Typ.ToString & " " & name.ToString
     End Sub
     Private Sub Taktische_Objektzeichen_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
+        mehrfachverwendet.Tasten_durchlassen(Filter_CB)
         ' The connection string is rebuilt whenever the database path changes, and it is also set
         ' once right away because Daten_Laden needs it below.
         AddHandler Funkruf.update_DB_Pfad, AddressOf db_connection

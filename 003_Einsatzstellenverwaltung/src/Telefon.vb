@@ -23,6 +23,7 @@ Public Class Telefon
     End Sub
 
     Private Sub Telefon1_Load(sender As Object, e As EventArgs)
+        mehrfachverwendet.Tasten_durchlassen(Filter_Name_CB, Filter_Gruppe_CB)
         AddHandler Funkruf.update_DB_Pfad, AddressOf db_connection
         AddHandler Funkruf.Update_Event_Telefonbuch, AddressOf Nummern_laden
         db_connection()

@@ -73,6 +73,7 @@ Public Class UHS_EVT
     End Sub
 
     Private Sub UHS_EVT_Load(sender As Object, e As EventArgs) Handles Me.Load
+        mehrfachverwendet.Tasten_durchlassen(UHS_Art_CB)
         AddHandler Funkruf.update_DB_Pfad, AddressOf db_connection
         AddHandler Funkruf.angemeldet_event, AddressOf angemeldet
         db_connection()

@@ -27,6 +27,7 @@ Public Class Voranmeldung
     End Sub
 
     Private Sub Voranmeldung_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        mehrfachverwendet.Tasten_durchlassen(KH_CB, Funkschlüssel_TXT, Pat_Nr_CB)
 
         ' Keeps the connection string in step when Funkruf reports a new database path.
         AddHandler Funkruf.update_DB_Pfad, AddressOf db_connection
