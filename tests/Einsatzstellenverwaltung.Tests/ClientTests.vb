@@ -20,6 +20,20 @@ Public Class ClientTests
         Assert.Equal("Dispo: ext", Hauptfenster.Dispo_LBL.Text)
     End Sub
 
+    ''' <summary>
+    ''' MAIN-01/04: the Start dialog closed and the question answered Yes ends the start as the
+    ''' program's own Run shows its main form, without an exception (Mono threw
+    ''' ObjectDisposedException out of Show).
+    ''' </summary>
+    <Fact>
+    Public Sub Start_geschlossen_endet_ohne_Ausnahme()
+        Dim Hauptfenster As Funkruf = Programm.Forms.Funkruf
+        ' No answer closes the Start dialog; its question, a message box, gets Yes.
+        Hauptfenster.Show()
+        Assert.True(Hauptfenster.IsDisposed)
+        Assert.Empty(Ausnahmen)
+    End Sub
+
     ''' <summary>CFG-09: the upgrade chain brings the shipped schema to the program's version.</summary>
     <Fact>
     Public Sub Datenbankupdate_bringt_die_Datenbank_auf_die_Programmversion()

@@ -35,10 +35,12 @@ Public Class EinsaetzeTests
         Funkruf.Dispo_Funktion = "Leiter"
     End Sub
 
-    ''' <summary>A main window that a test changed (tabs, menu checks, login) gives way to a new one, before and after each test.</summary>
+    ''' <summary>
+    ''' The main window that a test used gives way to a new one, before and after each test: no tabs, menu checks,
+    ''' login or status-bar info (Voranmeldung sets it to Nothing) reach the next test.
+    ''' </summary>
     Private Shared Sub Neues_Hauptfenster()
-        Dim F As Funkruf = Programm.Forms.Funkruf
-        If F.angemeldet OrElse F.Hauptform.TabCount > 0 OrElse F.Einsatzübersicht_TSMI.Checked Then F.Dispose()
+        Programm.Forms.Funkruf = Nothing
     End Sub
 
     Public Shadows Sub Dispose() Implements IDisposable.Dispose
@@ -648,6 +650,30 @@ Public Class EinsaetzeTests
     End Sub
 
     ''' <summary>
+    ''' INC-25/30: with the MANV stages never saved, a situation report with 2 injured raises no
+    ''' MANV, as the main window's own check (Funkruf.5.vb manvAuslesen) skips unset stages, and
+    ''' its print shows none.
+    ''' </summary>
+    <Fact>
+    Public Sub Lagemeldung_ohne_MANV_Stufen_ohne_MANV()
+        XML_Verarbeitung.XML_Speichern("Standarddrucker", True)
+        Dim L As New Lagemeldung(0, "")
+        L.Show()
+        L.Neu_BTN.PerformClick()
+        L.Meldungvon_CB.Text = "Florian 1"
+        L.Meldungzeit_MB.Text = "10:00:00"
+        L.Stichwort_CB.SelectedItem = "B2"
+        L.verletzt_TXT.Text = "2"
+        Taste(L.verletzt_TXT, Keys.D2, Loslassen:=True)
+        Assert.Equal("", Programm.Forms.Funkruf.Infofeld.Text)
+        Assert.False(L.Manvbox.Visible)
+        L.übernehmen_BTN.PerformClick()
+        Dim Druck As String = Gedruckt(AddressOf L.Lagemeldungdrucken_BTN.PerformClick, "Florian 1")
+        Assert.Contains("Verletzte: 2", Druck)
+        Assert.DoesNotContain("MANV", Druck)
+    End Sub
+
+    ''' <summary>
     ''' INC-31/32/33: the radio log tab shows a message entered with Enter (sender and receiver alike are refused);
     ''' the message is corrected (a new row in its time, the old one shown as changed) and deleted (marked), its details shown;
     ''' the filter panel counts the rows by type.
@@ -824,6 +850,25 @@ Public Class EinsaetzeTests
         Dim Text As String = Gedruckt(AddressOf M.Meldung_Drucken_BTN.PerformClick, "Wasserversorgung", Einfach:=True)
         Assert.Contains("Einsatzleitung", Text)
         Assert.Matches("E +17", Text)
+    End Sub
+
+    ''' <summary>
+    ''' INC-40: a stored message loaded and marked as read, then "Felder leeren": the message stays
+    ''' as it is, and the next Senden stores a new message with its radio-log row.
+    ''' </summary>
+    <Fact>
+    Public Sub Meldung_Felder_leeren()
+        Dim M = Modul(New Meldung)
+        M.Inhalt_RTB.Text = "Erste Meldung"
+        M.senden_btn.PerformClick()
+        M.Meldungen_LV.Items(0).Selected = True
+        Auslösen(M.Meldungen_LV, "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))
+        M.gelesen_CB.Checked = True
+        M.Felder_leeren_BTN.PerformClick()
+        M.Inhalt_RTB.Text = "Zweite Meldung"
+        M.senden_btn.PerformClick()
+        Assert.Equal("1 Erste Meldung Leiter|2 Zweite Meldung ", Wert("SELECT group_concat(ID || ' ' || Inhalt || ' ' || gelesen, '|') FROM [1_Meldung]"))
+        Assert.Equal(2L, Wert("SELECT COUNT(*) FROM [1] WHERE Typ = 'Meldung'"))
     End Sub
 
     ''' <summary>

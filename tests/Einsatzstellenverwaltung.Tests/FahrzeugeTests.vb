@@ -1,3 +1,5 @@
+Imports System.Collections.ObjectModel
+Imports Microsoft.VisualBasic.ApplicationServices
 Imports Einsatzstellenverwaltung
 Imports Programm = Einsatzstellenverwaltung.My.MyProject
 
@@ -140,6 +142,31 @@ Public Class FahrzeugeTests
         Spalte.Invoke(ü.LV_Fahrzeugliste, {New ColumnClickEventArgs(4)})
         Assert.Equal("MS-FW 2", ü.LV_Fahrzeugliste.Items(0).SubItems(4).Text)
         Assert.Empty(Ausnahmen)
+    End Sub
+
+    ''' <summary>
+    ''' RES-04: after the program's start as My.Application runs it (OnInitialize first) the
+    ''' vehicle list grouped by type shows each group under its header (Mono lays out and draws
+    ''' ListView groups only with visual styles on): the second group's vehicle sits below a
+    ''' header, not right under the first group's.
+    ''' </summary>
+    <Fact>
+    Public Sub Fahrzeuggruppen_mit_Überschrift()
+        GetType(WindowsFormsApplicationBase).GetMethod("OnInitialize", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Programm.Application, {New ReadOnlyCollection(Of String)({})})
+        XML_Verarbeitung.XML_prüfen(Nothing)
+        Verbinden()
+        Call New Datenbank().DB_Update()
+        For Each z In {"'Florian 46-1','HLF 20'", "'Rotkreuz 83-1','RTW'"}
+            Wert("INSERT INTO Funkruf (Funkruf, Typ, Stadt, Status, Standort, Trägerfahrzeug, TrägerfahrzeugAnhänger) VALUES (" & z & ",'Musterstadt','2','Wache',0,0)")
+        Next
+        Einsatz_anlegen()
+        Variable.Einsatz_aktuell = "1"
+        Dim ü = Übersicht()
+        ü.CB_Gruppierung.Text = "Typ"
+        ü.BTN_Gruppieren.PerformClick()
+        Dim Erste As Rectangle = Zeile(ü, "Florian 46-1").Bounds
+        Dim Zweite As Rectangle = Zeile(ü, "Rotkreuz 83-1").Bounds
+        Assert.True(Zweite.Top > Erste.Bottom, "keine Gruppenüberschrift: " & Erste.ToString() & " " & Zweite.ToString())
     End Sub
 
     ''' <summary>
@@ -351,6 +378,39 @@ Public Class FahrzeugeTests
         Assert.Equal("$2", Wert("SELECT Alarmadresse FROM [1_Fahrzeuge] WHERE Funkruf = 'Heros 52-1'"))
         Assert.Equal("GKW 1", Zeile(ü, "Heros 52-1").SubItems(1).Text)
         Assert.Empty(Ausnahmen)
+    End Sub
+
+    ''' <summary>
+    ''' RES-12/13: after a vehicle with FMS code and evaluation "ja" was shown, Neu starts with empty
+    ''' FMS fields, and a vehicle without evaluation shows and stores its own (none) on Ändern.
+    ''' </summary>
+    <Fact>
+    Public Sub Fahrzeug_FMS_bei_Neu_und_Ändern()
+        Vorbereiten()
+        Wert("INSERT INTO Funkruf (Funkruf, Typ, Stadt, Ortswehr, BOS, FMSKennung, FMSAuswertung, Status, Standort, Trägerfahrzeug, TrägerfahrzeugAnhänger) VALUES " &
+             "('Florian 1','HLF','Musterstadt','Mitte','Feuerwehr','61234567','ja','2','Wache',0,0), ('Florian 3','TLF','Musterstadt','Süd','Feuerwehr','','','2','Wache',0,0)")
+        Einsatz_anlegen()
+        Variable.Einsatz_aktuell = "1"
+        Dim ü = Übersicht()
+        Dim Wählen = Sub(Name As String)
+                         For Each i As ListViewItem In ü.LV_Fahrzeugliste.Items
+                             i.Selected = i.Text = Name
+                         Next
+                         Klicken(ü.LV_Fahrzeugliste, ü.LV_Fahrzeugliste.SelectedItems(0).Bounds)
+                     End Sub
+        Wählen("Florian 1")
+        ü.NeuToolStripMenuItem.PerformClick()
+        ü.Organisationlist_CB.SelectedItem = "Feuerwehr"
+        ü.Funkruf_CB.Text = "Florian 2"
+        ü.typ_CB.Text = "LF"
+        ü.stadt_CB.Text = "Musterstadt"
+        ü.ortswehr_CB.Text = "Nord"
+        ü.Fahrzeug_variabel_BTN.PerformClick()
+        Wählen("Florian 1")
+        Wählen("Florian 3")
+        ü.ÄndernToolStripMenuItem.PerformClick()
+        ü.Fahrzeug_variabel_BTN.PerformClick()
+        Assert.Equal("Florian 2 /|Florian 3 /", Wert("SELECT group_concat(f, '|') FROM (SELECT Funkruf || ' ' || FMSKennung || '/' || FMSAuswertung AS f FROM Funkruf WHERE Funkruf <> 'Florian 1' ORDER BY Funkruf)"))
     End Sub
 
     ''' <summary>

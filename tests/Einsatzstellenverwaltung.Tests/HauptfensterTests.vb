@@ -227,6 +227,23 @@ Public Class HauptfensterTests
     End Sub
 
     ''' <summary>
+    ''' MAIN-19: after login the radio codes' window shows its edit menu above the list, and "Neu"
+    ''' its edit panel below it, as the channel overview does.
+    ''' </summary>
+    <Fact>
+    Public Sub Funkschlüssel_Menü_und_Eingabe_neben_der_Liste()
+        Verbinden()
+        Call New Datenbank().DB_Update()
+        Anmelden_als("Einsatzleitung")
+        Hauptfenster.FunkschlüsselRettungsdienstToolStripMenuItem.PerformClick()
+        Dim f As Funkschlüssel = Programm.Forms.Funkschlüssel
+        Assert.Equal(f.FunksschlüsselMenüStrip.Bottom, f.Funkschlüssellist.Top)
+        f.NeuToolStripMenuItem.PerformClick()
+        Assert.Equal(f.FunkschlüsselPanel.Top, f.Funkschlüssellist.Bottom)
+        Assert.Equal(f.ClientSize.Height, f.FunkschlüsselPanel.Bottom)
+    End Sub
+
+    ''' <summary>
     ''' MAIN-20: Menü›Nachschlagewerk›Kanalübersicht, logged in: channel rows with their 4 m and 2 m
     ''' columns are added (an abbreviation already there is refused), changed and deleted.
     ''' </summary>
@@ -590,6 +607,73 @@ Public Class HauptfensterTests
         Return New Point(r.X + r.Width \ 2, r.Y + r.Height \ 2)
     End Function
 
+    ''' <summary>The program started with these modules switched on (as Konfiguration›Module saves them); its main window.</summary>
+    Private Function Gestartet_mit(ParamArray Schalter As String()) As Funkruf
+        For Each Schlüssel In {"modulverwaltung", "fahrzeuguebersicht"}.Concat(Schalter)
+            XML_Verarbeitung.XML_Speichern(Schlüssel, True.ToString)
+        Next
+        Starten()
+        Return Hauptfenster
+    End Function
+
+    ''' <summary>The names of the tabs; the selected one read and the window painted as the screen does.</summary>
+    Private Shared Function Reiter(h As Funkruf) As String()
+        Dim Gewählt As TabPage = h.Hauptform.SelectedTab
+        h.Refresh()
+        Application.DoEvents()
+        Assert.True(Gewählt Is Nothing OrElse Gewählt.Visible, "Der gewählte Reiter zeigt seinen Inhalt nicht")
+        Return h.Hauptform.TabPages.Cast(Of TabPage).Select(Function(t) t.Name).ToArray()
+    End Function
+
+    ''' <summary>MAIN-13: Modulverwaltung›Lagekarte chosen again, the focus on the map, closes its tab; the vehicle overview is shown.</summary>
+    <Fact>
+    Public Sub Lagekarte_schließt_ihren_Reiter()
+        Dim h As Funkruf = Gestartet_mit("lagekarte")
+        h.Lagekarte_TSMI.PerformClick()
+        Dim Karte As karte = h.Hauptform.TabPages("Lagekarte").Controls.OfType(Of karte).Single()
+        ' What Mono's click on the map does (Control.WmLButtonDown).
+        Karte.Lagekarte_map.Select()
+        Assert.Same(Karte, h.ActiveControl)
+        h.Lagekarte_TSMI.PerformClick()
+        Assert.Equal({"Fahrzeugübersicht"}, Reiter(h))
+        Assert.Same(h.Hauptform.TabPages("Fahrzeugübersicht"), h.Hauptform.SelectedTab)
+        Assert.False(h.Lagekarte_TSMI.Checked)
+        Assert.Empty(Ausnahmen)
+    End Sub
+
+    ''' <summary>MAIN-13: the selected middle one of three tabs closed through Modulverwaltung; the tab that takes its place shows its module.</summary>
+    <Fact>
+    Public Sub Geschlossener_mittlerer_Reiter_zeigt_den_folgenden()
+        Dim h As Funkruf = Gestartet_mit("funkprotokoll", "wecker")
+        h.Funkprotokoll_TSMI.PerformClick()
+        h.WeckerToolStripMenuItem.PerformClick()
+        Klicken(h.Hauptform, h.Hauptform.GetTabRect(1))
+        Assert.Same(h.Hauptform.TabPages("Funkprotokoll"), h.Hauptform.SelectedTab)
+        h.Funkprotokoll_TSMI.PerformClick()
+        Assert.Equal({"Fahrzeugübersicht", "Wecker"}, Reiter(h))
+        Assert.Same(h.Hauptform.TabPages("Wecker"), h.Hauptform.SelectedTab)
+        Assert.True(h.Hauptform.SelectedTab.Controls.OfType(Of Wecker).Single().Visible)
+        Assert.Empty(Ausnahmen)
+    End Sub
+
+    ''' <summary>MAIN-15: the tab Wecker dragged onto the tab Funkprotokoll swaps places with it; both keep their module.</summary>
+    <Fact>
+    Public Sub Gezogener_Reiter_tauscht_den_Platz()
+        Dim h As Funkruf = Gestartet_mit("funkprotokoll", "wecker")
+        h.Funkprotokoll_TSMI.PerformClick()
+        h.WeckerToolStripMenuItem.PerformClick()
+        Dim Von As TabPage = h.Hauptform.TabPages("Wecker"), Nach As TabPage = h.Hauptform.TabPages("Funkprotokoll")
+        Dim Mitte As Point = h.Hauptform.PointToScreen(Center(h.Hauptform.GetTabRect(h.Hauptform.TabPages.IndexOf(Nach))))
+        Cursor.Position = Mitte
+        Auslösen(h.Hauptform, "OnDragOver", New DragEventArgs(New DataObject(Von), 0, Mitte.X, Mitte.Y, DragDropEffects.All, DragDropEffects.None))
+        Assert.Equal({"Fahrzeugübersicht", "Wecker", "Funkprotokoll"}, Reiter(h))
+        Assert.Same(Von, h.Hauptform.SelectedTab)
+        Assert.IsType(Of Wecker)(Von.Controls.Cast(Of Control).Single())
+        Assert.IsType(Of Funkprotokoll)(Nach.Controls.Cast(Of Control).Single())
+        Assert.True(h.Funkprotokoll_TSMI.Checked)
+        Assert.Empty(Ausnahmen)
+    End Sub
+
     ''' <summary>
     ''' MAIN-12: Verwaltung›"Modulverwaltung - Profil" stores the modules the dispatcher checks; at
     ''' each dispatcher change (Dispo_Module) exactly those tabs are opened again.
@@ -616,6 +700,26 @@ Public Class HauptfensterTests
             Assert.Equal({"Funkprotokoll", "Hunde", "Telefon"}, h.Hauptform.TabPages.Cast(Of TabPage).Select(Function(t) t.Name))
         Next
         Assert.True(h.TelefonToolStripMenuItem.Checked)
+    End Sub
+
+    ''' <summary>MAIN-05: a dispatcher change with the focus in the vehicle list opens the new dispatcher's module profile.</summary>
+    <Fact>
+    Public Sub Disponentenwechsel_öffnet_die_Module_des_neuen_Disponenten()
+        Dim h As Funkruf = Gestartet_mit("funkprotokoll", "wecker")
+        Wert("INSERT INTO Disponent (Name, Kürzel, Modul) VALUES ('Anna Muster', 'AM', 'Funkprotokoll/Wecker')")
+        ' A click into the vehicle list, as on the map above.
+        h.Hauptform.TabPages("Fahrzeugübersicht").Controls.OfType(Of Fahrzeugübersicht).Single().LV_Fahrzeugliste.Select()
+        Antwort = Sub(f As Form)
+                      Dim d As Dispowechsel = f
+                      Klicken(d.Disponenten_DGV, d.Disponenten_DGV.GetCellDisplayRectangle(1, 0, False))
+                      d.Funktion_CB.Text = "S2"
+                      d.Auswählen_BTN.PerformClick()
+                  End Sub
+        h.DisponentenwechselToolStripMenuItem.PerformClick()
+        Assert.Equal("Dispo: AM", h.Dispo_LBL.Text)
+        Assert.Equal({"Funkprotokoll", "Wecker"}, Reiter(h))
+        Assert.Same(h.Hauptform.TabPages("Funkprotokoll"), h.Hauptform.SelectedTab)
+        Assert.Empty(Ausnahmen)
     End Sub
 
     ''' <summary>

@@ -555,6 +555,36 @@ Public Class KarteTests
         Assert.Empty(Ausnahmen)
     End Sub
 
+    ''' <summary>
+    ''' One notch of the wheel as Mono's X11 driver gives it: WM_MOUSEWHEEL to the control that
+    ''' has the focus (XplatUIX11's FocusWindow), whatever lies under the mouse.
+    ''' </summary>
+    Private Shared Sub Rad(Delta As Integer)
+        Dim XplatUI As Type = GetType(Control).Assembly.GetType("System.Windows.Forms.XplatUI")
+        Dim Fokus As IntPtr = XplatUI.GetMethod("GetFocus", BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Static).Invoke(Nothing, Nothing)
+        Dim Ziel As Control = Control.FromHandle(Fokus)
+        Assert.NotNull(Ziel)
+        GetType(Control).GetMethod("WndProc", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Ziel, {Message.Create(Fokus, &H20A, New IntPtr(Delta << 16), IntPtr.Zero)})
+    End Sub
+
+    ''' <summary>
+    ''' MAP-21: the wheel over the map zooms, also while the focus is outside the map tab (as after
+    ''' opening it from the main window): once the mouse is over the map, the wheel that Mono hands
+    ''' to the focused control reaches the map tab's wheel handler.
+    ''' </summary>
+    <Fact>
+    Public Sub Mausrad_über_der_Karte_zoomt()
+        Dim k As karte = Karte_öffnen()
+        Dim Außerhalb As New TextBox
+        k.FindForm().Controls.Add(Außerhalb)
+        Außerhalb.Focus()
+        Dim Stufe As Integer = k.Zoom_TB.Value
+        Auslösen(k.Lagekarte_map, "OnMouseEnter", EventArgs.Empty)
+        Rad(120)
+        Assert.Equal(Stufe + 1, k.Zoom_TB.Value)
+        Assert.Equal(Stufe + 1.0, k.Lagekarte_map.Zoom)
+    End Sub
+
     ''' <summary>MAP-22: the incident list of the map lists the located incidents (offline); taking one flies the map there.</summary>
     <Fact>
     Public Sub Einsatz_aus_der_Liste_anfliegen()

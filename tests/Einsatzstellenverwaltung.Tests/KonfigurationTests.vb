@@ -334,6 +334,23 @@ Public Class KonfigurationTests
     End Sub
 
     ''' <summary>
+    ''' CFG-14: the first character typed into the red Konfigurator box turns it normal and leaves
+    ''' the keyboard focus in it, so the next keys arrive. (Mono's dropping of those keys needs real
+    ''' input; the test sees the focus that decides where they go.)
+    ''' </summary>
+    <Fact>
+    Public Sub Passwort_behält_den_Fokus()
+        Vorbereiten()
+        Dim K As Konfiguration = Konfiguration_öffnen()
+        K.TabControlKonfig.SelectedTab = K.Passwörter
+        Application.DoEvents()
+        K.KonfigPW_TXT.Focus()
+        K.KonfigPW_TXT.Text = "G"
+        Assert.Equal(BorderStyle.Fixed3D, K.KonfigPW_TXT.BorderStyle)
+        Assert.True(K.KonfigPW_TXT.Focused)
+    End Sub
+
+    ''' <summary>
     ''' CFG-20: the FMS tab gives a vehicle its FMS code and evaluation (a code another vehicle
     ''' has is refused); the status decoder finds the vehicle by it. The FMS32 link, after the
     ''' legal notice, is saved with the other computer's address and port.

@@ -739,6 +739,19 @@ Public Class PersonenTests
         Assert.Equal("0", Wert("select Status from [1_Wecker]").ToString())
     End Sub
 
+    ''' <summary>PPL-61: Ctrl+S pressed in the Name field saves the affected person as Speichern does.</summary>
+    <Fact>
+    Public Sub Betroffene_Strg_S_im_Namensfeld_speichert()
+        Dim B = Modul(New Betroffenendokumentation)
+        B.Neu_BTN.PerformClick()
+        B.Einsatz_CB.SelectedIndex = 0
+        B.Nummer_automatisch_RB.Checked = True
+        B.PatNameTB.Text = "Berg" : B.PatVornameTB.Text = "Lena"
+        B.GeschlWRB.Checked = True
+        Taste(B.PatNameTB, Keys.Control Or Keys.S)
+        Assert.Equal("Berg|Lena", Wert("select nachname||'|'||vorname from [1_Betroffenendokumentation]"))
+    End Sub
+
     ''' <summary>PPL-51/52/53: an affected person's sheet with its barcode (scanned back), all sheets and the overview printed.</summary>
     <Fact>
     Public Sub Betroffene_drucken()
