@@ -101,6 +101,41 @@ Public Class FahrzeugeTests
     End Sub
 
     ''' <summary>
+    ''' Letters and then Enter typed into a control as Mono's message loop (Application.RunLoop)
+    ''' hands on the X server's key presses: each key's down, character and up message first to
+    ''' PreProcessControlMessage (PreviewKeyDown), then to the control's WndProc.
+    ''' </summary>
+    Private Shared Sub Tippen(c As Control, Text As String)
+        Dim WndProc As Reflection.MethodInfo = GetType(Control).GetMethod("WndProc", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        c.Focus()
+        For Each Zeichen In Text & vbCr
+            ' WM_KEYDOWN and WM_KEYUP carry the key (a letter's is the capital), WM_CHAR the character.
+            For Each Art In {&H100, &H102, &H101}
+                Dim m As Message = Message.Create(c.Handle, Art, New IntPtr(AscW(If(Art = &H102, Zeichen, Char.ToUpper(Zeichen)))), IntPtr.Zero)
+                If c.PreProcessControlMessage(m) <> PreProcessControlState.MessageProcessed Then WndProc.Invoke(c, {m})
+            Next
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' RES-01, issue 22 case 1: "R" typed into the type filter (auto-complete from its list) and Enter
+    ''' search, although Mono's ComboBox hands the keys of a text with matches to its auto-complete.
+    ''' </summary>
+    <Fact>
+    Public Sub Enter_in_einer_Auswahl_mit_AutoComplete_sucht()
+        XML_Verarbeitung.XML_prüfen(Nothing)
+        Verbinden()
+        Call New Datenbank().DB_Update()
+        Einsatz_anlegen()
+        Variable.Einsatz_aktuell = "1"
+        Wert("INSERT INTO [1_Fahrzeuge] (Funkruf, Typ, Stadt) VALUES ('RTW 1', 'RTW', 'Musterstadt'), ('RTW 2', 'RTW', 'Musterstadt'), ('LF 10', 'LF', 'Beispielheim')")
+        Dim ü = Übersicht()
+        Tippen(ü.typ_CB, "R")
+        Assert.Equal("RTW", ü.typ_CB.Text)
+        Assert.Equal({"RTW 1", "RTW 2"}, ü.LV_Fahrzeugliste.Items.Cast(Of ListViewItem).Select(Function(i) i.Text).OrderBy(Function(t) t))
+    End Sub
+
+    ''' <summary>
     ''' RES-03: a left click shows the vehicle's details; a right click gives the context menu with
     ''' its FMS mode and, for the ambulance with the setting on, the pre-notification.
     ''' </summary>
@@ -216,6 +251,44 @@ Public Class FahrzeugeTests
         Assert.Equal(2L, Wert("SELECT COUNT(*) FROM [1_Fahrzeuge] WHERE Standort = 'Marktplatz'"))
         Assert.Equal(1L, Wert("SELECT COUNT(*) FROM [1] WHERE Meldung = 'Florian 62-1 sendet Standort Marktplatz' AND Typ = 'Standort'"))
         Assert.Equal("Marktplatz", Zeile(ü, "Florian 62-1").SubItems(7).Text)
+        Assert.Empty(Ausnahmen)
+    End Sub
+
+    ''' <summary>
+    ''' Enter in the menu's box with the mouse over the box, as Mono hands it on: the open menu takes
+    ''' the key first (PreProcessControlMessage, Application's keyboard capture), clicks the box item
+    ''' and closes; no KeyDown comes, only the KeyUp reaches the box.
+    ''' </summary>
+    Private Shared Sub Enter_im_Feld(Menü As ContextMenuStrip, Standort As ToolStripMenuItem, Feld As ToolStripTextBox, Text As String)
+        Menü.Show(Point.Empty)
+        Standort.ShowDropDown()
+        Feld.Text = Text
+        Feld.Select()
+        Dim Taste As Message = Message.Create(Standort.DropDown.Handle, &H100, New IntPtr(Keys.Return), IntPtr.Zero)
+        Assert.Equal(PreProcessControlState.MessageProcessed, Standort.DropDown.PreProcessControlMessage(Taste))
+        Assert.False(Menü.Visible)
+        Auslösen(Feld, "OnKeyUp", New KeyEventArgs(Keys.Return))
+        ' Mono disposes a menu item without its drop-down and the box in it: left to the finalizer at
+        ' the end of the run, after the box's own font, the box's layout fails in GDI+ and ends the process.
+        Standort.DropDown.Dispose()
+    End Sub
+
+    ''' <summary>RES-07, INC-10: Enter in the location box of the vehicle menu (vehicle list, incident overview) stores the location.</summary>
+    <Fact>
+    Public Sub Standort_mit_Enter_im_Fahrzeugmenü()
+        Einsatz_mit_Fahrzeugen()
+        ' Both lists sort by call sign: this vehicle comes first in each.
+        Wert("INSERT INTO [1_Fahrzeuge] (Funkruf, Typ, BOS, Status, Stadt) VALUES ('Florian 1/44-1', 'LF', 'Feuerwehr', '2', 'Musterstadt')")
+        Dim ü = Übersicht()
+        ü.LV_Fahrzeugliste.Items(0).Selected = True
+        Enter_im_Feld(ü.FahrzeugStrip, ü.StandortToolStripMenuItem, ü.StandortändernTSTB, "Bahnhof")
+        Assert.Equal("Bahnhof", Wert("SELECT Standort FROM [1_Fahrzeuge] WHERE Funkruf = 'Florian 1/44-1'"))
+        Assert.Equal("Bahnhof", ü.LV_Fahrzeugliste.Items(0).SubItems(7).Text)
+        Dim Ü2 = Modul(New Einsatzübersicht)
+        Ü2.DGV_Fahrzeuge.Rows(0).Selected = True
+        Enter_im_Feld(Ü2.Einsatz_FahrzeugStrip, Ü2.Einsatz_StandortTSMI, Ü2.Einsatz_StandortändernTSTB, "Nordtor")
+        Assert.Equal("Nordtor", Wert("SELECT Standort FROM [1_Fahrzeuge] WHERE Funkruf = 'Florian 1/44-1'"))
+        Assert.Equal(2L, Wert("SELECT COUNT(*) FROM [1] WHERE Typ = 'Standort'"))
         Assert.Empty(Ausnahmen)
     End Sub
 

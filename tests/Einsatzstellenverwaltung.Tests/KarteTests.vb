@@ -173,6 +173,55 @@ Public Class KarteTests
     End Sub
 
     ''' <summary>
+    ''' A right click on the box as Mono takes it: button down and up through the box's window
+    ''' procedure, and Mono sends WM_CONTEXTMENU on the release. Should Mono open the text box's own
+    ''' menu instead, that fails the test here rather than wait in the menu's loop.
+    ''' </summary>
+    Private Shared Sub Rechtsklick(Feld As TextBox)
+        Dim Eigenes As ContextMenu = GetType(Control).GetField("context_menu", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Feld)
+        If Eigenes IsNot Nothing Then AddHandler Eigenes.Popup, Sub() Throw New InvalidOperationException("Monos eigenes Menü des Textfelds")
+        For Each Nachricht In {&H204, &H205}
+            Dim m As Message = Message.Create(Feld.Handle, Nachricht, New IntPtr(If(Nachricht = &H204, 2, 0)), New IntPtr(5 + (5 << 16)))
+            GetType(TextBox).GetMethod("WndProc", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Feld, {m})
+        Next
+    End Sub
+
+    ''' <summary>Right click in the Lat box, "Auf Koordinate warten", then a coordinate read off the map (karte.6.vb:224).</summary>
+    Private Sub Koordinate_aus_der_Karte(Lat As TextBox, Lng As TextBox, Menü As ContextMenuStrip, Warten As ToolStripMenuItem)
+        Rechtsklick(Lat)
+        Assert.Empty(Ausnahmen)
+        Assert.True(Menü.Visible)
+        Warten.PerformClick()
+        Menü.Close()
+        Assert.Equal("warte auf Koordinate", Lat.Text)
+        Programm.Forms.Funkruf.set_koordinate("50,12345", "8,67890")
+        Assert.Equal({"50,12345", "8,67890"}, {Lat.Text, Lng.Text})
+    End Sub
+
+    ''' <summary>
+    ''' MAP-23, MAP-31, INC-21, CFG-22: a right click in the Lat box of the text markers, the object
+    ''' editor, the incident editor and the configuration's map start point offers "Auf Koordinate
+    ''' warten", and the map's coordinate arrives.
+    ''' </summary>
+    <Fact>
+    Public Sub Koordinate_per_Rechtsklick_anfordern()
+        Einsatz_1()
+        Dim t As textmarker = Programm.Forms.textmarker
+        t.Show()
+        Koordinate_aus_der_Karte(t.txtlat, t.txtlng, t.Koordinate_CMS, t.AufKoordinateWartenToolStripMenuItem)
+        Dim o As Objektverzeichnis = Objekte_zeigen(False)
+        o.NeuToolStripMenuItem.PerformClick()
+        Koordinate_aus_der_Karte(o.Lat_TXT, o.Lng_TXT, o.Koordinate_CMS, o.AufKoordinateWartenToolStripMenuItem)
+        Dim E As New Einsatzbearbeitung(0)
+        E.Show()
+        Koordinate_aus_der_Karte(E.Lat_TXT, E.Lng_TXT, E.Koordinate_CMS, E.AufKoordinateWartenToolStripMenuItem)
+        ' The configuration reads the database's place from the settings, which Vorbereiten writes.
+        Vorbereiten()
+        Dim K As Konfiguration = Konfiguration_öffnen()
+        Koordinate_aus_der_Karte(K.Lagekarte_Lat_TXT, K.Lagekarte_Lng_TXT, K.Koordinate_Lagekarte_CMS, K.Lagekarte_Auf_Koordinate_warten_TSMI)
+    End Sub
+
+    ''' <summary>
     ''' MAP-08: a symbol picked from the tree (a folder of the library, and the incident's own
     ''' vehicles of a service) is placed by a left click where the click was, stored and drawn.
     ''' </summary>
