@@ -448,6 +448,11 @@ Partial Public Class Fahrzeugübersicht
     End Sub
 
     Public Sub groups_erstellen(parameter As String)
+        ' Mono's Groups.Clear leaves the rows in the removed groups, and its layout then fails
+        ' (IndexOutOfRange) on the next row given a new group: the rows leave their groups first.
+        For Each lvitem As ListViewItem In LV_Fahrzeugliste.Items
+            lvitem.Group = Nothing
+        Next
         LV_Fahrzeugliste.Groups.Clear()
         Try
             Dim existiert As Boolean
