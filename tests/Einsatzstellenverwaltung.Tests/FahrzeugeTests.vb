@@ -205,6 +205,30 @@ Public Class FahrzeugeTests
     End Sub
 
     ''' <summary>
+    ''' RES-04, issue 26: grouping again while the rows are in groups (Typ, then Stadt, Wehr / OV
+    ''' and Typ again) puts every vehicle under the header of its own value; Mono's Groups.Clear
+    ''' left the rows in the removed groups, and the next grouping threw IndexOutOfRange.
+    ''' </summary>
+    <Fact>
+    Public Sub Fahrzeuge_mehrmals_umgruppieren()
+        GetType(WindowsFormsApplicationBase).GetMethod("OnInitialize", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Programm.Application, {New ReadOnlyCollection(Of String)({})})
+        Einsatz_mit_Fahrzeugen()
+        ' Five vehicles in three towns and types as in the issue; with the fixture's three the fault does not show.
+        For Each z In {"'Rotkreuz 83-2','RTW','Anderdorf','West'", "'Florian 10-1','HLF 20','Anderdorf','West'"}
+            Wert("INSERT INTO [1_Fahrzeuge] (Funkruf, Typ, Stadt, Ortswehr, Status, Standort, Trägerfahrzeug, TrägerfahrzeugAnhänger) VALUES (" & z & ",'2','Wache',0,0)")
+        Next
+        Dim ü = Übersicht()
+        For Each Gruppierung In {"Typ", "Stadt", "Wehr / OV", "Typ"}
+            ü.CB_Gruppierung.Text = Gruppierung
+            ü.BTN_Gruppieren.PerformClick()
+            For Each Reihe As ListViewItem In ü.LV_Fahrzeugliste.Items
+                Assert.Equal(Reihe.SubItems(ü.get_spalte()).Text, Reihe.Group.Header)
+            Next
+        Next
+        Assert.Empty(Ausnahmen)
+    End Sub
+
+    ''' <summary>
     ''' RES-06 (list), X25: the status worker writes status, location, the status log and the radio
     ''' log for the selected vehicles; the windows it opens (the carrier's container dialog at
     ''' status 3, the emergency call at status 0) open on the UI thread.
