@@ -179,6 +179,11 @@ Public Class FahrzeugeTests
         Assert.Empty(Ausnahmen)
     End Sub
 
+    ''' <summary>The start as My.Application runs it: OnInitialize first, which turns visual styles on.</summary>
+    Private Shared Sub Wie_beim_Start()
+        GetType(WindowsFormsApplicationBase).GetMethod("OnInitialize", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Programm.Application, {New ReadOnlyCollection(Of String)({})})
+    End Sub
+
     ''' <summary>
     ''' RES-04: after the program's start as My.Application runs it (OnInitialize first) the
     ''' vehicle list grouped by type shows each group under its header (Mono lays out and draws
@@ -187,7 +192,7 @@ Public Class FahrzeugeTests
     ''' </summary>
     <Fact>
     Public Sub Fahrzeuggruppen_mit_Überschrift()
-        GetType(WindowsFormsApplicationBase).GetMethod("OnInitialize", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Programm.Application, {New ReadOnlyCollection(Of String)({})})
+        Wie_beim_Start()
         XML_Verarbeitung.XML_prüfen(Nothing)
         Verbinden()
         Call New Datenbank().DB_Update()
@@ -211,7 +216,7 @@ Public Class FahrzeugeTests
     ''' </summary>
     <Fact>
     Public Sub Fahrzeuge_mehrmals_umgruppieren()
-        GetType(WindowsFormsApplicationBase).GetMethod("OnInitialize", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Programm.Application, {New ReadOnlyCollection(Of String)({})})
+        Wie_beim_Start()
         Einsatz_mit_Fahrzeugen()
         ' Five vehicles in three towns and types as in the issue; with the fixture's three the fault does not show.
         For Each z In {"'Rotkreuz 83-2','RTW','Anderdorf','West'", "'Florian 10-1','HLF 20','Anderdorf','West'"}
@@ -221,8 +226,9 @@ Public Class FahrzeugeTests
         For Each Gruppierung In {"Typ", "Stadt", "Wehr / OV", "Typ"}
             ü.CB_Gruppierung.Text = Gruppierung
             ü.BTN_Gruppieren.PerformClick()
+            Dim Spalte As Integer = ü.get_spalte()
             For Each Reihe As ListViewItem In ü.LV_Fahrzeugliste.Items
-                Assert.Equal(Reihe.SubItems(ü.get_spalte()).Text, Reihe.Group.Header)
+                Assert.Equal(Reihe.SubItems(Spalte).Text, Reihe.Group.Header)
             Next
         Next
         Assert.Empty(Ausnahmen)
