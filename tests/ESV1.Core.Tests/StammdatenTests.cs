@@ -18,7 +18,7 @@ public class StammdatenTests
     /// <summary>
     /// IFC-18: the dialog shows the view model put into CurrentViewModel (the binding hears of it);
     /// the organisation entry's OK gives the organisation a new ID and the category "Zivilschutz"
-    /// and asks the window to close with OK; Abort asks it to close with Abort.
+    /// (a second OK keeps them) and asks the window to close with OK; Abort asks it to close with Abort.
     /// </summary>
     [Fact]
     public void Organisation_anlegen_und_abbrechen()
@@ -41,7 +41,7 @@ public class StammdatenTests
         Assert.Equal("Zivilschutz", eingabe.Organisation.Kategorie.Name);
         Assert.Equal(Oberkategorie.Organisation, eingabe.Organisation.Kategorie.Oberkategorie);
         eingabe.OkCommand.Execute(null);
-        Assert.NotEqual(erste, eingabe.Organisation.Id);
+        Assert.Equal(erste, eingabe.Organisation.Id);
         eingabe.AbortCommand.Execute(null);
         Assert.Equal(new[] { "OK", "OK", "Abbruch" }, antworten);
     }

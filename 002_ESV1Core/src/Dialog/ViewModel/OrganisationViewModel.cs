@@ -40,10 +40,13 @@ public class OrganisationViewModel : BaseDialogViewModel
     
     private void Ok()
     {
-        // Id and the category are assigned only on confirm, so every OK produces a new Id and a
-        // new "Zivilschutz" category object.
-        Organisation.Id = Guid.NewGuid();
-        Organisation.Kategorie = new Kategorie() { Id = Guid.NewGuid(), Name = "Zivilschutz", Oberkategorie = Core.Enum.Oberkategorie.Organisation };
+        // Id and the category are assigned only on confirm, and only for an organisation that has
+        // no Id yet, so an edited organisation keeps its identity.
+        if (Organisation.Id == default)
+        {
+            Organisation.Id = Guid.NewGuid();
+            Organisation.Kategorie = new Kategorie() { Id = Guid.NewGuid(), Name = "Zivilschutz", Oberkategorie = Core.Enum.Oberkategorie.Organisation };
+        }
        // This throws if no handler is subscribed, so the window must attach to the event before
        // the command can run.
        OkDialogResultRequest.Invoke(this, new EventArgs());
