@@ -17,7 +17,7 @@ namespace ESV1.Core.Helper
             var dbEngineInstalled = false;
             // Opening the key needs only read access. Under a 32-bit process this view may be
             // redirected, so it can differ from what a 64-bit process sees.
-            var keyLocal = Registry.LocalMachine.OpenSubKey(@"SOFTWARE\Classes\Installer\Products");
+            using (var keyLocal = Registry.LocalMachine.OpenSubKey(@"SOFTWARE\Classes\Installer\Products"))
             if (keyLocal != null)
             {
                 foreach (var item in keyLocal.GetSubKeyNames())
