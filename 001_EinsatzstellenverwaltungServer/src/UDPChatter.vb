@@ -37,6 +37,7 @@ Public Class UDPChatter
         Dim s As String = CType(o, String)
         Dim ept As New IPEndPoint(IPAddress.Broadcast, _Port)
         Dim loudspeaker As New UdpClient
+        Try
         loudspeaker.ExclusiveAddressUse = False
         loudspeaker.EnableBroadcast = True
         loudspeaker.DontFragment = True
@@ -48,7 +49,10 @@ Public Class UDPChatter
         ' with Encoding.Unicode.
         Dim qb() As Byte = Encoding.Unicode.GetBytes(s)
         loudspeaker.Send(qb, qb.Length, ept)
+        Catch ex As SocketException
+        Finally
         loudspeaker.Close()
+        End Try
     End Sub
 
 End Class
