@@ -12,6 +12,7 @@ Public Class AB
     ''' </summary>
     Dim modus As String = "read"
     Public WLF_AB As WLF
+    Dim Bearbeitung_PNL_Höhe As Integer
 
     Private Sub AB_Load(sender As Object, e As EventArgs) Handles Me.Load
         ' Login changes and database path changes raised by Funkruf reach this form through these
@@ -20,7 +21,12 @@ Public Class AB
         AddHandler Funkruf.update_DB_Pfad, AddressOf db_connection
         db_connection()
         Daten_laden()
+        Bearbeitung_PNL_Höhe = Bearbeitung_PNL.Height
         angemeldet()
+    End Sub
+    Private Sub AB_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
+        RemoveHandler Funkruf.angemeldet_event, AddressOf angemeldet
+        RemoveHandler Funkruf.update_DB_Pfad, AddressOf db_connection
     End Sub
     Private Sub db_connection()
         con.ConnectionString = Funkruf.con_text
@@ -103,6 +109,7 @@ Public Class AB
 
     Private Sub angemeldet()
         If Funkruf.angemeldet = True Then
+            Bearbeitung_PNL.Size = New Size(324, Bearbeitung_PNL_Höhe)
             ABMenüStrip.Visible = True
         Else
             ' A height of 0 keeps the edit panel collapsed while nobody is logged in.
