@@ -111,6 +111,7 @@ Friend Class ASÜ_drucken
         ' Mono: no visible bounds, the page as Druckseite gives it.
         If m_intPageHeight = 0 Then m_intPageWidth = Blatt.Width : m_intPageHeight = Blatt.Height
 
+        RemoveHandler Funkruf.update_DB_Pfad, AddressOf db_connection
         AddHandler Funkruf.update_DB_Pfad, AddressOf db_connection
         db_connection()
         ' Einsatz_aktuell must be numeric. CLng throws before the query runs if it is not.
@@ -190,11 +191,14 @@ Friend Class ASÜ_drucken
 
         e.Graphics.FillPath(Brushes.Red, gp)
 
-        e.Graphics.DrawString(Funkruf.Text, New Font("Arial", 12), Brushes.Black, m_PrintDoc.DefaultPageSettings.Margins.Left + 15, m_intPageHeight - 70)
+        e.Graphics.DrawString(Funkruf.Text, m_font, Brushes.Black, m_PrintDoc.DefaultPageSettings.Margins.Left + 15, m_intPageHeight - 70)
 
         e.Graphics.DrawString("Stand: " & Date.Now.ToString, m_font, Brushes.Black, m_PrintDoc.DefaultPageSettings.Margins.Left + 15, m_intPageHeight - 50)
         ' m_Pages has already been incremented in PrintRows, so the first page prints "Seite 1".
-        e.Graphics.DrawString("Seite " & (m_Pages).ToString, New Font("Arial", 12), Brushes.Blue, m_intPageWidth - 80, m_intPageHeight - 70)
+        e.Graphics.DrawString("Seite " & (m_Pages).ToString, m_font, Brushes.Blue, m_intPageWidth - 80, m_intPageHeight - 70)
+        m_font.Dispose()
+        mScale.Dispose()
+        gp.Dispose()
 
 
     End Sub
@@ -260,7 +264,7 @@ Friend Class ASÜ_drucken
             ' A row ends the page when the next row's top would pass the bottom margin minus 30.
             ' With top margin 100, page height 850 and bottom margin 100, rows print at 225, 255,
             ' … 705, so 17 rows fit on the first page and the next page resumes at i + 1.
-            If intTopPosition > m_intPageHeight - m_PrintDoc.DefaultPageSettings.Margins.Bottom - 30 Then
+            If intTopPosition > m_intPageHeight - m_PrintDoc.DefaultPageSettings.Margins.Bottom - 30 And i < intRowIndex Then
                 e.HasMorePages = True
                 m_intRowsToPrint = i + 1
                 Exit For
@@ -310,6 +314,7 @@ Friend Class ASÜ_drucken
 
     Private Sub EndPrint(ByVal sender As Object, ByVal e As Printing.PrintEventArgs)
         m_Pages = 0
+        RemoveHandler Funkruf.update_DB_Pfad, AddressOf db_connection
     End Sub
 
 End Class
