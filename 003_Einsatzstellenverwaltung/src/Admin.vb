@@ -34,6 +34,9 @@ Public Class Admin
         con.ConnectionString = Funkruf.con_text
         cmd.Connection = con
     End Sub
+    Private Sub Admin_FormClosed(sender As Object, e As FormClosedEventArgs) Handles MyBase.FormClosed
+        RemoveHandler Funkruf.update_DB_Pfad, AddressOf db_connection
+    End Sub
     Private Sub KonfigPW_KeyDown(sender As Object, e As KeyEventArgs) Handles KonfigPW.KeyDown
         ' Holding Alt (Keys.Menu) shows the password in plain text, and the KeyUp handler masks it
         ' again.
