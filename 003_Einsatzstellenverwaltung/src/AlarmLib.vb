@@ -193,6 +193,7 @@ Public Module AlarmLib
             Dim Verbindung As New DbHelper.DBConnection
             Dim LesereEinsatzdaten As OleDb.OleDbDataReader
 
+            Try
             LesereEinsatzdaten = Verbindung.ExecQuery("select * from " & Variable.Einsatz_aktuell & "_Einsatz  where ENR = " & einsatzNr)
             While LesereEinsatzdaten.Read()
                 enr_p = LesereEinsatzdaten("ENR").ToString()
@@ -224,7 +225,9 @@ Public Module AlarmLib
                 medis_gesuchter_p = LesereEinsatzdaten("Medis").ToString()
                 anzahl_gesuchte_p = LesereEinsatzdaten("Anzahlvermisste").ToString()
             End While
-            Verbindung.FreeDB()
+            Finally
+                Verbindung.FreeDB()
+            End Try
         End Sub
     End Class
 
