@@ -218,6 +218,7 @@ Public Class Alarmadressen_EL
         Dim nachfrage As String = ""
 
         If Alarmadresse_DGV.SelectedRows.Count = 1 Then
+            Alarmadresse_loeschen_DGV.Rows.Clear()
 
             ' First of two confirmations. Answering No here leaves the database untouched.
             If MsgBox("Wollen Sie die ausgewählte Alarmadresse  " & Alarmadresse_DGV.SelectedRows(0).Cells(1).Value.ToString & " wirklich löschen?", vbYesNo) = vbNo Then Return
@@ -241,7 +242,8 @@ Public Class Alarmadressen_EL
                     If Alarmadresse_DGV.SelectedRows(0).Cells(0).Value.ToString = CStr(Teil_Item_FZ) Then
                         ' Removes "$" plus the ID from the stored list. Deleting ID 12 from
                         ' "$3$12" leaves "$3".
-                        funkruf_neu = Replace(funkruf, "$" & Alarmadresse_DGV.SelectedRows(0).Cells(0).Value.ToString, Nothing)
+                        funkruf_neu = Replace(funkruf & "$", "$" & Alarmadresse_DGV.SelectedRows(0).Cells(0).Value.ToString & "$", "$")
+                        funkruf_neu = funkruf_neu.Substring(0, funkruf_neu.Length - 1)
                         ' The hidden grid holds the pending updates: column 0 is "FZ" or "EVT",
                         ' column 1 is the key used in the later update, column 2 is the new list.
                         ' For vehicles the key is the Funkruf name.
@@ -272,7 +274,8 @@ Public Class Alarmadressen_EL
                     Dim Teil_Item_San_UHS_EVT As String = Item_San_UHS_EVT
 
                     If Alarmadresse_DGV.SelectedRows(0).Cells(0).Value.ToString = CStr(Teil_Item_San_UHS_EVT) Then
-                        funkruf_neu = Replace(funkruf, "$" & Alarmadresse_DGV.SelectedRows(0).Cells(0).Value.ToString, Nothing)
+                        funkruf_neu = Replace(funkruf & "$", "$" & Alarmadresse_DGV.SelectedRows(0).Cells(0).Value.ToString & "$", "$")
+                        funkruf_neu = funkruf_neu.Substring(0, funkruf_neu.Length - 1)
                         ' For EVT rows the key is the numeric ID, which Alarmadresse_löschen
                         ' converts back with CInt.
                         Alarmadresse_loeschen_DGV.Rows.Add("EVT", ID_FZ_EVT, funkruf_neu)
@@ -366,7 +369,7 @@ Public Class Alarmadressen_EL
     Public Function AlarmwegID_ueber_Bezeichnung(ByVal Bezeichnung_Alarmadresse As String)
         con.Close()
         con.Open()
-        Parameter_setzen(Alarmadresse_Alarmweg_CB.Text)
+        Parameter_setzen(Bezeichnung_Alarmadresse)
         cmd.CommandText = "select * from Alarmweg where Bezeichnung = ?"
         reader = cmd.ExecuteReader
         Dim Alarmweg_ID As Integer
