@@ -87,14 +87,13 @@ Public Class AlarmierungDialog
                         ' The outer reader still holds con and cmd open, so each address ID is
                         ' looked up on its own connection, which is closed once that ID's rows are
                         ' read.
-                        Dim con_funk As New OleDbConnection
-                        Dim cmd_funk As New OleDbCommand
+                        Using con_funk As New OleDbConnection, cmd_funk As New OleDbCommand
                         con_funk.ConnectionString = Funkruf.con_text
                         con_funk.Open()
                         cmd_funk.Connection = con_funk
                         cmd_funk.CommandText = "select * from Alarmweg inner join Alarmadresse ON Alarmweg.ID = Alarmadresse.Alarmweg where Alarmadresse.ID = ?"
                         cmd_funk.Parameters.AddWithValue("?", alert_id.ToString)
-                        Dim reader_funk As OleDbDataReader = cmd_funk.ExecuteReader()
+                        Using reader_funk As OleDbDataReader = cmd_funk.ExecuteReader()
                         While reader_funk.Read
                             Dim anbieter = reader_funk("Anbieter").ToString
                             Dim alarmtext = reader_funk("Alarmtext").ToString
@@ -187,7 +186,9 @@ Public Class AlarmierungDialog
                                 pal.Alarmtext_Schema = alarmtext
                             End If
                         End While
+                        End Using
                         con_funk.Close()
+                        End Using
                     Next
                 End If
             End While
@@ -214,14 +215,13 @@ Public Class AlarmierungDialog
                     Dim gefilterteListe As List(Of String) = zerteilteAdressListe.Where(Function(x) Not String.IsNullOrEmpty(x)).ToList()
 
                     For Each alert_id In gefilterteListe
-                        Dim con_funk As New OleDbConnection
-                        Dim cmd_funk As New OleDbCommand
+                        Using con_funk As New OleDbConnection, cmd_funk As New OleDbCommand
                         con_funk.ConnectionString = Funkruf.con_text
                         con_funk.Open()
                         cmd_funk.Connection = con_funk
                         cmd_funk.CommandText = "select * from Alarmweg inner join Alarmadresse ON Alarmweg.ID = Alarmadresse.Alarmweg where Alarmadresse.ID = ?"
                         cmd_funk.Parameters.AddWithValue("?", alert_id.ToString)
-                        Dim reader_funk As OleDbDataReader = cmd_funk.ExecuteReader()
+                        Using reader_funk As OleDbDataReader = cmd_funk.ExecuteReader()
                         While reader_funk.Read
                             Dim anbieter = reader_funk("Anbieter").ToString
                             Dim alarmtext = reader_funk("Alarmtext").ToString
@@ -300,7 +300,9 @@ Public Class AlarmierungDialog
                                 pal.Alarmtext_Schema = alarmtext
                             End If
                         End While
+                        End Using
                         con_funk.Close()
+                        End Using
                     Next
                 End If
             End While
