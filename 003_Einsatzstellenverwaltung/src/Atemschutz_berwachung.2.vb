@@ -547,7 +547,7 @@ Partial Public Class Atemschutzüberwachung
     Private Sub niedrigster_Anfang_Druck_TXT_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles niedrigster_Anfang_Druck_TXT.TextChanged
         If niedrigster_Anfang_Druck_TXT.Text = "" Then
 
-            niedrigster_Anfang_Druck_TXT.BackColor = Color.Tan
+            niedrigster_Anfang_Druck__Hinweis_PN.BackColor = Color.Tan
             ToolTip_ASÜ.SetToolTip(niedrigster_Anfang_Druck_TXT, "")
 
         Else
@@ -578,7 +578,7 @@ Partial Public Class Atemschutzüberwachung
     Private Sub niedrigster_Ziel_Druck_TXT_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles niedrigster_Ziel_Druck_TXT.TextChanged
         If niedrigster_Ziel_Druck_TXT.Text = "" Then
 
-            niedrigster_Ziel_Druck_TXT.BackColor = Color.Tan
+            niedrigster_Ziel_Druck__Hinweis_PN.BackColor = Color.Tan
             ToolTip_ASÜ.SetToolTip(niedrigster_Ziel_Druck_TXT, "")
 
         Else
