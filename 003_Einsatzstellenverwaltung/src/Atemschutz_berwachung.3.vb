@@ -257,7 +257,7 @@ Partial Public Class Atemschutzüberwachung
     ''' </summary>
     Private Sub speichern_Drucken_Abfrage(ByVal Aktion As String)
         'Pflichtfelder werden abgefragt und je nach Eingabe entsprechende Hinweisfelder eingefärbt.
-        If Einsatz_CB.Text = "" Or beginn_txt.Text = "" Or Trupp_txt.Text = "" Or
+        If Einsatz_CB.Text = "" Or beginn_txt.MaskCompleted = False Or Trupp_txt.Text = "" Or
             Name_TF_CB.Text = "" Or Name_TM1_CB.Text = "" Or In_Bereitstellung_RB.Checked = False And Anfang_RB.Checked = False And
                         Ziel_Erreicht_RB.Checked = False And Rückmarsch_RB.Checked = False And Einsatzende_RB.Checked = False Or
             In_Bereitstellung_RB.Checked = True And TF_Anfang_TXT.Text = "" Or In_Bereitstellung_RB.Checked = True And TM1_Anfang_TXT.Text = "" Or
@@ -272,7 +272,7 @@ Partial Public Class Atemschutzüberwachung
             If Einsatz_CB.Text = "" Then
                 Einsatz_CB.BackColor = My.Forms.Funkruf.Pflichtfeldhinweisrot
             End If
-            If beginn_txt.Text = "  :" Then
+            If beginn_txt.MaskCompleted = False Then
                 beginn_txt.BackColor = My.Forms.Funkruf.Pflichtfeldhinweisrot
             End If
             If Funkruftxt.Text = "" Then
