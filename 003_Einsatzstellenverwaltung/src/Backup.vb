@@ -38,7 +38,7 @@ Public Class Backup
 
                 ' The destination is overwritten. Two copies made within the same second share one
                 ' file name.
-                IO.File.Copy(XML_lesen("Pfad", False), m_pfad & "\" & DateTime.Now.ToString("dd.MM.yyyy") & "\Backup" & DateTime.Now.ToString("HH_mm_ss") & ".backup", True)
+                IO.File.Copy(XML_lesen("Pfad", False), direct & "\Backup" & DateTime.Now.ToString("HH_mm_ss") & ".backup", True)
 
                 If MSG = True Then
                     MessageBox.Show("Backup erfolgreich.", "Backup erfolgreich", MessageBoxButtons.OK)
