@@ -74,7 +74,8 @@ Public Class Barcode128HelferDrucken
         con.Open()
         reader = cmd.ExecuteReader()
         While (reader.Read())
-            neue_gruppen_id += 1
+            Dim vorhandene_id As Integer = CInt(reader("GruppenID").ToString())
+            If vorhandene_id >= neue_gruppen_id Then neue_gruppen_id = vorhandene_id + 1
 
         End While
         reader.Close()
@@ -222,7 +223,9 @@ Public Class Barcode128HelferDrucken
             Next
 
         Catch ex As Exception
-
+            If cmb_gruppierung.SelectedValue IsNot Nothing Then
+                MessageBox.Show("Fehler.")
+            End If
         End Try
         Buttons_Freigeschaltet()
         DGV_Helfer.ClearSelection()
