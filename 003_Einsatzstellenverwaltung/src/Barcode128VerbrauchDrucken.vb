@@ -63,8 +63,8 @@ Public Class Barcode128VerbrauchDrucken
             Dim Info_Dialog As New Info_Dialog("Keine Eingabe gemacht!", Color.Red)
             Info_Dialog.Show()
         Else
-            ' Counts every row of BarcodeGruppen, whatever its Gruppenfreigabe, and takes count +
-            ' 1. With 4 rows the new ID is 5.
+            ' Reads every row of BarcodeGruppen, whatever its Gruppenfreigabe, and takes the
+            ' highest GruppenID + 1. With a highest ID of 4 the new ID is 5.
             Dim gruppenID As Integer = 1
             cmd.CommandText = "select * from BarcodeGruppen"
             ' Closing first keeps Open from throwing when an earlier call left the connection
@@ -73,7 +73,7 @@ Public Class Barcode128VerbrauchDrucken
             con.Open()
             reader = cmd.ExecuteReader()
             While reader.Read()
-                gruppenID = gruppenID + 1
+                gruppenID = Math.Max(gruppenID, CInt(reader("GruppenID")) + 1)
             End While
             reader.Close()
             con.Close()
@@ -173,7 +173,7 @@ Public Class Barcode128VerbrauchDrucken
     End Sub
 
     Private Sub DGVVerbrauchLaden()
-        ' Any exception ends the load quietly. The button states below are still refreshed.
+        ' Without a selected group the load ends quietly. The button states below are still refreshed.
         Try
             DGV_Verbrauch.Rows.Clear()
 
@@ -199,6 +199,9 @@ Public Class Barcode128VerbrauchDrucken
                 Next
             Next
         Catch ex As Exception
+            If cmb_gruppierung.SelectedValue IsNot Nothing Then
+                MessageBox.Show("Fehler.")
+            End If
         End Try
         Buttons_Freigeschaltet()
         DGV_Verbrauch.ClearSelection()
@@ -282,7 +285,7 @@ Public Class Barcode128VerbrauchDrucken
                 btn_Drucken_barcode.Enabled = False
                 btn_Drucken_liste.Enabled = False
             Else
-                If Not DGV_Verbrauch.CurrentCell.RowIndex <= 0 Then
+                If Not DGV_Verbrauch.CurrentCell.RowIndex < 0 Then
                     btn_verbrauch_löschen.Enabled = True
                 Else
                     btn_verbrauch_löschen.Enabled = False
