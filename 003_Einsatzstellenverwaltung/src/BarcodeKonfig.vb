@@ -19,6 +19,9 @@ Public Class BarcodeKonfig
         dt1.Columns.Add("Abstand Oben Unten", GetType(Int32))
         dt1.Columns.Add("Links Rand", GetType(Int32))
         dt1.Columns.Add("Oben Rand", GetType(Int32))
+        For c As Integer = 2 To dt1.Columns.Count - 1
+            dt1.Columns(c).AllowDBNull = False
+        Next
         Daten_laden()
     End Sub
     Private Sub Daten_laden()
@@ -137,7 +140,7 @@ Public Class BarcodeKonfig
             ' The Id column becomes the node name Code<Id>, and the loader only finds Code1 to
             ' Code<MaxEtiketten>.
             Write_knoten(KonfigFile, "Code" & CType(DataGridView1.Rows(i).Cells("Id").Value, String))
-            Write_Item(KonfigFile, "Etikettenbezeichnung", XML_ENCode(CType(DataGridView1.Rows(i).Cells("Etikettenbezeichnung").Value, String)))
+            Write_Item(KonfigFile, "Etikettenbezeichnung", XML_ENCode(Convert.ToString(DataGridView1.Rows(i).Cells("Etikettenbezeichnung").Value)))
             Write_Item(KonfigFile, "AnzahlReihe", XML_ENCode(CType(DataGridView1.Rows(i).Cells("Anzahl Reihe").Value, String)))
             Write_Item(KonfigFile, "AnzahlSpalte", XML_ENCode(CType(DataGridView1.Rows(i).Cells("Anzahl Spalte").Value, String)))
             Write_Item(KonfigFile, "EtikettenBreite", XML_ENCode(CType(DataGridView1.Rows(i).Cells("Etiketten Breite").Value, String)))
@@ -180,7 +183,16 @@ Public Class BarcodeKonfig
 
     Private Sub btn_vorlage_löschen_Click(sender As System.Object, e As System.EventArgs) Handles btn_vorlage_löschen.Click
         If DataGridView1.CurrentRow Is Nothing Then Exit Sub
-        DataGridView1.Rows.Remove(DataGridView1.CurrentRow)
+        Dim delId As Integer = CInt(DataGridView1.CurrentRow.Cells("Id").Value)
+        ' Mono: Rows.Remove on the bound grid keeps the table's row and drops the grid's last one,
+        ' so the bound row itself is deleted.
+        CType(DataGridView1.CurrentRow.DataBoundItem, DataRowView).Delete()
+        For Each cb As ComboBox In New ComboBox() {cb_helfer, cb_fahrzeuge, cb_patienten, cb_verbrauch}
+            If delId < cb.Items.Count Then cb.Items.RemoveAt(delId)
+        Next
+        For j As Integer = 0 To dt1.Rows.Count - 1
+            dt1.Rows(j)("Id") = (j + 1).ToString
+        Next
     End Sub
     ''' <summary>
     ''' Handling this event replaces the grid's default error dialog when a non-numeric value is
