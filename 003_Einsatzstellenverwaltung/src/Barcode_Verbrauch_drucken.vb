@@ -80,6 +80,7 @@ Class Barcode_Verbrauch_drucken
         ' at the same left edge as the rows.
         For iCol As Integer = 1 To m_DataGridView.ColumnCount - 1
             m_arColsWidth(iCol) = GetColumnsSize(iCol)
+            If iCol = 1 Then m_arColsWidth(iCol) = Math.Max(m_arColsWidth(iCol), 300)
             m_arHeaderText(iCol) = GetHeaderText(iCol)
             m_intTotalWidth += m_arColsWidth(iCol)
         Next
@@ -117,7 +118,9 @@ Class Barcode_Verbrauch_drucken
         Loop
         reader.Close()
         con.Close()
-        e.Graphics.DrawString("Barcode Verbrauchs Liste", New Font("Arial", 20, FontStyle.Regular), Brushes.Black, 115, 20)
+        Dim ftTitleFont As New Font("Arial", 20, FontStyle.Regular)
+        e.Graphics.DrawString("Barcode Verbrauchs Liste", ftTitleFont, Brushes.Black, 115, 20)
+        ftTitleFont.Dispose()
         e.Graphics.DrawString(name, ftHeaderFont, Brushes.Black, 115, 60)
         ' The header must run before PrintRows, which increments m_Pages, so the header still sees
         ' 0 on the first page.
@@ -134,10 +137,13 @@ Class Barcode_Verbrauch_drucken
 
         ePath.Transform(translateMatrix)
         e.Graphics.FillPath(Brushes.Red, ePath)
-        e.Graphics.DrawString(Funkruf.Text, New Font("Arial", 12), Brushes.Black, m_PrintDoc.DefaultPageSettings.Margins.Left + 15, m_intPageHeight - 70)
+        e.Graphics.DrawString(Funkruf.Text, ftHeaderFont, Brushes.Black, m_PrintDoc.DefaultPageSettings.Margins.Left + 15, m_intPageHeight - 70)
         e.Graphics.DrawString("Stand: " & Date.Now.ToString(), ftHeaderFont, Brushes.Black, m_PrintDoc.DefaultPageSettings.Margins.Left + 15, m_intPageHeight - 50)
         ' m_Pages was already incremented in PrintRows, so the first page shows "Seite 1".
-        e.Graphics.DrawString("Seite " & m_Pages.ToString(), New Font("Arial", 12), Brushes.Blue, m_intPageWidth - 80, m_intPageHeight - 70)
+        e.Graphics.DrawString("Seite " & m_Pages.ToString(), ftHeaderFont, Brushes.Blue, m_intPageWidth - 80, m_intPageHeight - 70)
+        ftHeaderFont.Dispose()
+        translateMatrix.Dispose()
+        ePath.Dispose()
 
     End Sub
     Private Sub PrintHeader(ByVal g As System.Drawing.Graphics)
@@ -187,8 +193,9 @@ Class Barcode_Verbrauch_drucken
 
                 If iCol = 1 Then
                     ' The barcode is built from column 0 and scaled to 300x60.
-                    Dim b As Bitmap = New System.Drawing.Bitmap(Code128Logic.BarcodeErstellenSave("ver", "0", CStr(m_DataGridView.Rows(iRow).Cells(0).Value)), 300, 60)
-                    e.Graphics.DrawImage(b, iLeftMargin, iTopMargin)
+                    Using src As Image = Code128Logic.BarcodeErstellenSave("ver", "0", CStr(m_DataGridView.Rows(iRow).Cells(0).Value)), b As Bitmap = New System.Drawing.Bitmap(src, 300, 60)
+                        e.Graphics.DrawImage(b, iLeftMargin, iTopMargin)
+                    End Using
                 Else
                     Dim strDataCell As String = m_DataGridView.Rows(iRow).Cells(iCol).Value.ToString()
                     e.Graphics.DrawString(strDataCell, m_fttabelleFont, Brushes.Black, iLeftMargin, iTopMargin)
@@ -202,7 +209,7 @@ Class Barcode_Verbrauch_drucken
             ' The check runs after a row is drawn. With height 850, bottom margin 100 and top
             ' margin 100, the limit is 720. First-page rows start at 225, 305, …, 705, so seven
             ' rows fit.
-            If iTopMargin > m_intPageHeight - m_PrintDoc.DefaultPageSettings.Margins.Bottom - 30 Then
+            If iTopMargin > m_intPageHeight - m_PrintDoc.DefaultPageSettings.Margins.Bottom - 30 AndAlso iRow < cntrow Then
                 'more rows exist
                 e.HasMorePages = True
                 ' The next page resumes with the row after the last one printed.
