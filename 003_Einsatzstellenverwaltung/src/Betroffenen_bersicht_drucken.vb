@@ -134,6 +134,7 @@ Class Betroffenenübersicht_drucken
         ' Mono: no visible bounds, the page as Druckseite gives it.
         If m_intPageHeight = 0 Then m_intPageWidth = Blatt.Width : m_intPageHeight = Blatt.Height
 
+        RemoveHandler Funkruf.update_DB_Pfad, AddressOf Me.db_connection
         AddHandler Funkruf.update_DB_Pfad, AddressOf Me.db_connection
         db_connection()
 
@@ -219,10 +220,13 @@ Class Betroffenenübersicht_drucken
         FpPathSteinmetz.Transform(myMappingMatrixSteinmetz)
         e.Graphics.FillPath(Brushes.Red, FpPathSteinmetz)
 
-        e.Graphics.DrawString(Funkruf.Text, New Font("Arial", 12), Brushes.Black, m_PrintDoc.DefaultPageSettings.Margins.Left + 15, m_intPageHeight - 70)
+        e.Graphics.DrawString(Funkruf.Text, ftStandFont, Brushes.Black, m_PrintDoc.DefaultPageSettings.Margins.Left + 15, m_intPageHeight - 70)
         e.Graphics.DrawString("Stand: " & Date.Now.ToString, ftStandFont, Brushes.Black, m_PrintDoc.DefaultPageSettings.Margins.Left + 15, m_intPageHeight - 50)
         ' m_Pages was already incremented in PrintRows, so the first page shows "Seite 1".
-        e.Graphics.DrawString("Seite " & m_Pages.ToString, New Font("Arial", 12), Brushes.Blue, m_intPageWidth - 80, m_intPageHeight - 70) ' Seitenzahlen
+        e.Graphics.DrawString("Seite " & m_Pages.ToString, ftStandFont, Brushes.Blue, m_intPageWidth - 80, m_intPageHeight - 70) ' Seitenzahlen
+        ftStandFont.Dispose()
+        myMappingMatrixSteinmetz.Dispose()
+        FpPathSteinmetz.Dispose()
 
     End Sub
 
@@ -288,7 +292,7 @@ Class Betroffenenübersicht_drucken
 
             ' Bedingung prüfen, ob wir die aktuelle Seite drucken können. 
             ' Wenn die Zeilen nicht in aktuelle Seite passen, neue Seite erstellen
-            If intRowsHeight > m_intPageHeight - m_PrintDoc.DefaultPageSettings.Margins.Bottom - 30 Then
+            If row < Rows AndAlso intRowsHeight > m_intPageHeight - m_PrintDoc.DefaultPageSettings.Margins.Bottom - 30 Then
                 e.HasMorePages = True
                 m_intRowsToPrint = row + 1
                 Exit For
@@ -330,6 +334,7 @@ Class Betroffenenübersicht_drucken
 
     Private Sub EndPrint(ByVal sender As Object, ByVal e As PrintEventArgs)
         m_Pages = 0
+        RemoveHandler Funkruf.update_DB_Pfad, AddressOf Me.db_connection
     End Sub
 
 #End Region
