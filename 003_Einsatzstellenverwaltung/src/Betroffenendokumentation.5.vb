@@ -203,7 +203,7 @@ Partial Public Class Betroffenendokumentation
             ' verbrauch_hinzufügen_BTN_Click. No is the default button.
             Dim fra As DialogResult = MessageBox.Show("Soll der ausgewählte Verbrauch  " & Verbrauch_DGV.SelectedRows(0).Cells(0).Value.ToString & " " & Verbrauch_DGV.SelectedRows(0).Cells(2).Value.ToString & "  entfernt werden ?", "Verbrauch entfernen ?", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2)
             If fra = Windows.Forms.DialogResult.Yes Then
-                Verbrauch_DGV.Rows.Remove(Verbrauch_DGV.CurrentRow)
+                Verbrauch_DGV.Rows.Remove(Verbrauch_DGV.SelectedRows(0))
                 Verbrauch_DGV.ClearSelection()
                 Dim info = New Info_Dialog("Verbrauch entfernt", Color.Green)
                 info.Show()
