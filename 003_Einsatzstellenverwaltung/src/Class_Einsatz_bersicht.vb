@@ -219,7 +219,7 @@ Partial Public Class Einsatzübersicht
         Dim rowType As Type = GetType(DataGridViewRow)
 
         ' Daten aus e.Data in Zeichenfolgen extrahieren
-        Dim dropString As String = e.Data.GetData(DataFormats.StringFormat).ToString
+        Dim dropString As String = Convert.ToString(e.Data.GetData(DataFormats.StringFormat))
 
         ' Only the grid names below set a value. A drop on DGV_Haupteinsatzlst leaves it at 0, and
         ' that 0 is what einsatz_bearbeitung receives.
