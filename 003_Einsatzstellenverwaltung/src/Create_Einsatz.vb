@@ -55,10 +55,11 @@ Public Class Create_Einsatz
 
     ''' <summary>
     ''' Runs every step on one connection and one shared command in a fixed order. If a step throws,
-    ''' the earlier rows and tables stay in the database, Done stays False and the connection may
-    ''' stay open.
+    ''' the earlier rows and tables stay in the database, Done stays False and the connection is
+    ''' closed.
     ''' </summary>
     Public Sub create()
+        Try
         con.ConnectionString = _Con
         cmd.Connection = con
 
@@ -273,6 +274,9 @@ Public Class Create_Einsatz
         If einsatz_Öffnen = True Then
             Funkruf.einsatz_öffnen(ENR.ToString)
         End If
+        Finally
+            con.Close()
+        End Try
 
     End Sub
 
