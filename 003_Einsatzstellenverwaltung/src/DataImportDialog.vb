@@ -66,7 +66,7 @@ Public Class DataImportDialog
                     ' Spaltentitel in neue Grid übertragen
                     For Each c As DataColumn In dt.Columns
                         ' One mapping row per CSV column. The first cell holds the CSV column
-                        ' name, which the check step uses to find the column in dt.
+                        ' name; the check step finds the column in dt by the row's position.
                         DGVAllocateCSVToDatabase.Rows.Add(c.ColumnName)
                     Next
                 Else
@@ -191,10 +191,10 @@ Public Class DataImportDialog
         isError = False
 
         For Each r As DataGridViewRow In DGVAllocateCSVToDatabase.Rows
-            If Not String.IsNullOrEmpty(r.Cells(1).Value.ToString) Then
+            If Not String.IsNullOrEmpty(Convert.ToString(r.Cells(1).Value)) Then
                 ' Renames the CSV column in dt in place to the chosen database field name. The
                 ' mapping grid keeps showing the original CSV name in its first cell.
-                dt.Columns.Item(r.Cells(0).Value.ToString).ColumnName = r.Cells(1).Value.ToString
+                dt.Columns.Item(r.Index).ColumnName = r.Cells(1).Value.ToString
                 columnsName.Add(r.Cells(1).Value.ToString)
             End If
         Next
@@ -347,7 +347,7 @@ Public Class DataImportDialog
                 Dim errorMsg As New Text.StringBuilder(String.Empty)
 
                 For Each c As DataGridViewColumn In DGVDataCheck.Columns
-                    If r.Cells(c.Index).Value.ToString IsNot Nothing Then
+                    If r.Cells(c.Index).Value IsNot Nothing Then
                         Dim cellValue As String = r.Cells(c.Index).Value.ToString
                         Dim cellHeader As String = c.Name.ToString
 
@@ -417,6 +417,7 @@ Public Class DataImportDialog
                 Return "no"
             End If
         Catch ex As Exception
+            con.Close()
             MsgBox("Beim importieren der Helfer gab es einen Fehler: " & Environment.NewLine & ex.Message)
             Return "error"
         End Try
@@ -443,7 +444,7 @@ Public Class DataImportDialog
                 Dim errorMsg As New Text.StringBuilder(String.Empty)
 
                 For Each c As DataGridViewColumn In DGVDataCheck.Columns
-                    If r.Cells(c.Index).Value.ToString IsNot Nothing Then
+                    If r.Cells(c.Index).Value IsNot Nothing Then
                         Dim cellValue As String = r.Cells(c.Index).Value.ToString
                         Dim cellHeader As String = c.Name.ToString
 
@@ -524,6 +525,7 @@ Public Class DataImportDialog
                 Return "no"
             End If
         Catch ex As Exception
+            con.Close()
             MsgBox("Beim importieren der Helfer gab es einen Fehler: " & Environment.NewLine & ex.Message)
             Return "error"
         End Try
@@ -554,7 +556,7 @@ Public Class DataImportDialog
                 Dim errorMsg As New Text.StringBuilder(String.Empty)
 
                 For Each c As DataGridViewColumn In DGVDataCheck.Columns
-                    If r.Cells(c.Index).Value.ToString IsNot Nothing Then
+                    If r.Cells(c.Index).Value IsNot Nothing Then
                         Dim cellValue As String = r.Cells(c.Index).Value.ToString
                         Dim cellName As String = c.Name.ToString
 
@@ -657,6 +659,7 @@ Public Class DataImportDialog
                 Return "no"
             End If
         Catch ex As Exception
+            con.Close()
             MsgBox("Beim importieren der Straßen gab es einen Fehler: " & Environment.NewLine & ex.Message)
             Return "error"
         End Try
@@ -703,7 +706,7 @@ Public Class DataImportDialog
 
             For Each r As DataGridViewRow In DGVDataCheck.Rows
                 For Each c As DataGridViewColumn In DGVDataCheck.Columns
-                    If r.Cells(c.Index).Value.ToString IsNot Nothing Then
+                    If r.Cells(c.Index).Value IsNot Nothing Then
                         Dim cellName As String = c.Name.ToString
 
                         Select Case cellName
@@ -782,9 +785,10 @@ Public Class DataImportDialog
                 ' check ob schon existiert
                 con.Close()
                 ' Closing an already closed connection does nothing, so con is in a known state
-                ' before it opens. This query reuses cmd, which is still bound to con, instead of
-                ' creating a new command.
+                ' before it opens. This query gets a new command, so no earlier parameters carry
+                ' over.
                 con.Open()
+                cmd = con.CreateCommand()
                 ' Objects are matched by Objekt, Objektart and Nummer together.
                 cmd.CommandText = "SELECT * FROM Objektverzeichnis WHERE Objekt = @objObjekt AND Objektart = @objObjektArt AND Nummer = @objNummer"
                 cmd.Parameters.AddWithValue("@objObjekt", obj)
@@ -854,6 +858,7 @@ Public Class DataImportDialog
                 Return "no"
             End If
         Catch ex As Exception
+            con.Close()
             MsgBox("Beim importieren der Alarmstichworte gab es einen Fehler: " & Environment.NewLine & ex.Message)
             Return "error"
         End Try
@@ -885,7 +890,7 @@ Public Class DataImportDialog
 
             For Each r As DataGridViewRow In DGVDataCheck.Rows
                 For Each c As DataGridViewColumn In DGVDataCheck.Columns
-                    If r.Cells(c.Index).Value.ToString IsNot Nothing Then
+                    If r.Cells(c.Index).Value IsNot Nothing Then
                         Dim cellHeader As String = c.Name.ToString
 
                         Select Case cellHeader
@@ -976,6 +981,7 @@ Public Class DataImportDialog
                 Return "no"
             End If
         Catch ex As Exception
+            con.Close()
             MsgBox("Beim importieren der Telefonbucheinträge gab es einen Fehler: " & Environment.NewLine & ex.Message)
             Return "error"
         End Try
@@ -995,7 +1001,7 @@ Public Class DataImportDialog
 
             For Each r As DataGridViewRow In DGVDataCheck.Rows
                 For Each c As DataGridViewColumn In DGVDataCheck.Columns
-                    If r.Cells(c.Index).Value.ToString IsNot Nothing Then
+                    If r.Cells(c.Index).Value IsNot Nothing Then
                         Dim cellHeader As String = c.Name.ToString
 
                         Select Case cellHeader
@@ -1042,6 +1048,7 @@ Public Class DataImportDialog
                 Return "no"
             End If
         Catch ex As Exception
+            con.Close()
             MsgBox("Beim importieren der Alarmstichworte gab es einen Fehler: " & Environment.NewLine & ex.Message)
             Return "error"
         End Try
@@ -1063,7 +1070,7 @@ Public Class DataImportDialog
 
             For Each r As DataGridViewRow In DGVDataCheck.Rows
                 For Each c As DataGridViewColumn In DGVDataCheck.Columns
-                    If r.Cells(c.Index).Value.ToString IsNot Nothing Then
+                    If r.Cells(c.Index).Value IsNot Nothing Then
                         Dim cellHeader As String = c.Name.ToString
 
                         Select Case cellHeader
@@ -1124,6 +1131,7 @@ Public Class DataImportDialog
         Catch ex As Exception
             ' Rows inserted before the exception stay in the database, because each row is written
             ' by its own statement without a transaction. A retry reports those rows as existing.
+            con.Close()
             MsgBox("Beim importieren der Straßen gab es einen Fehler: " & Environment.NewLine & ex.Message)
             Return "error"
         End Try
