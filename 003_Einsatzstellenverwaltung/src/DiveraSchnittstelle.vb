@@ -48,10 +48,10 @@ Public Class DiveraSchnittstelle
                     f.Alarm.Group.Add(ric)
                 Next
 
-                ' String.Split keeps spaces and empty entries: "LF1, RW1" gives "LF1" and " RW1",
-                ' and an empty string gives one empty entry.
+                ' The names are trimmed and empty entries dropped: "LF1, RW1" gives "LF1" and "RW1",
+                ' and an empty string gives no vehicle.
                 Dim iEinheiten As String() = fahrzeuge.Split(","c)
-                Dim lEinheiten As List(Of String) = iEinheiten.Select(Function(s) s).ToList
+                Dim lEinheiten As List(Of String) = iEinheiten.Select(Function(s) s.Trim()).Where(Function(s) s.Length > 0).ToList
 
                 f.Alarm.Vehicle = lEinheiten
 
@@ -160,7 +160,7 @@ Public Class DiveraSchnittstelle
                 Next
 
                 Dim iEinheiten As String() = fahrzeuge.Split(","c)
-                Dim lEinheiten As List(Of String) = iEinheiten.Select(Function(s) s).ToList
+                Dim lEinheiten As List(Of String) = iEinheiten.Select(Function(s) s.Trim()).Where(Function(s) s.Length > 0).ToList
 
                 f.Alarm.Vehicle = lEinheiten
 
