@@ -105,9 +105,10 @@ Public Class Download
 
         If Netzwerk.internet(True) And Remote_uri <> "" And local_URI <> "" Then
 
-            Dim download As New downloader(Remote_uri, local_URI)
-            download.ShowDialog()
-            Return download.Result
+            Using download As New downloader(Remote_uri, local_URI)
+                download.ShowDialog()
+                Return download.Result
+            End Using
         End If
 
         Return False
