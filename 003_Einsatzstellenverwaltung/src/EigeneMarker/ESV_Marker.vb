@@ -38,19 +38,19 @@ Public Class Einheit
         format.Alignment = StringAlignment.Center
         Dim sans As New Font("Arial", 10)
         Dim sans_bold As New Font(sans, FontStyle.Bold)
-        Dim nFarbe As Color
+        Dim nFarbe As Color = Color.DarkBlue
         If FileIO.FileSystem.FileExists(Me.cBild) Then
             Dim grafik As Image
             ' FileShare.ReadWrite lets the image file be opened while another process holds it for
             ' writing.
             Using stream As New FileStream(Me.cBild, FileMode.Open, FileAccess.Read, FileShare.ReadWrite)
                 grafik = Image.FromStream(stream)
+                ' Size takes the image dimensions so label position and Offset below follow the image.
+                Me.Size = New Size(grafik.Width, grafik.Height)
+                Dim punkt As New Point(Me.LocalPosition.X, Me.LocalPosition.Y)
+                g.DrawImage(grafik, punkt)
+                grafik.Dispose()
             End Using
-            ' Size takes the image dimensions so label position and Offset below follow the image.
-            Me.Size = New Size(grafik.Width, grafik.Height)
-            Dim punkt As New Point(Me.LocalPosition.X, Me.LocalPosition.Y)
-            g.DrawImage(grafik, punkt)
-            grafik.Dispose()
         Else
             Dim posm As New Matrix
             Dim p As New GraphicsPath
@@ -66,7 +66,9 @@ Public Class Einheit
             p.Transform(posm)
             gp.Transform(posm)
             g.FillPath(Brushes.White, gp)
-            g.DrawPath(New Pen(Brushes.Red, 5), p)
+            Dim kreuzStift As New Pen(Brushes.Red, 5)
+            g.DrawPath(kreuzStift, p)
+            kreuzStift.Dispose()
         End If
 
         ' Comparing with Nothing also treats an empty path as no image. The label color comes from
@@ -83,9 +85,13 @@ Public Class Einheit
         ' Recomputed because Size may have changed above.
         Me.Offset = New Point(-Me.Size.Width / 2, -Me.Size.Height / 2)
         ' Label is centred under the symbol, 6 px below its bottom edge.
-        g.DrawString(Me.p2, sans_bold, New SolidBrush(nFarbe), Me.LocalPosition.X + Me.Size.Width / 2, Me.LocalPosition.Y + Me.Size.Height + 6, format)
+        Dim schrift As New SolidBrush(nFarbe)
+        g.DrawString(Me.p2, sans_bold, schrift, Me.LocalPosition.X + Me.Size.Width / 2, Me.LocalPosition.Y + Me.Size.Height + 6, format)
 
         format.Dispose()
+        schrift.Dispose()
+        sans_bold.Dispose()
+        sans.Dispose()
         Exit Sub
 FEHLER:
         Resume Next
@@ -102,6 +108,7 @@ Public Class Schadenskonto
         ' Otherwise it will be just empty, placed as 1x1 px
         Me.Offset = New Point(-Me.Size.Width / 2, -Me.Size.Height / 2)
         Me.Size = New Size(30, 30)
+        grundGroesse = Me.Size
         rotation = m_rotation
         ' The trailing period is part of the label text.
         p2 = m_name & "."
@@ -110,10 +117,12 @@ Public Class Schadenskonto
     Private _point As GMap.NET.PointLatLng
     Dim p2 As String
     Dim rotation As Single
+    Dim grundGroesse As Size
 
     Private Property Bitmap As Bitmap
     Public Overrides Sub OnRender(g As Graphics)
         On Error GoTo FEHLER
+        Me.Size = grundGroesse
         Dim stift As New Pen(Color.Black, 3)
         Dim A, B, C, D, E As Point
         ' At 30x30 this gives A(15,30), B(30,15), C(30,0), D(0,0), E(0,15), a five-sided sign with
@@ -159,6 +168,9 @@ Public Class Schadenskonto
 
         g.DrawString(p2, sans_bold, Brushes.Black, gp.GetBounds.X + gp.GetBounds.Width / 2, gp.GetBounds.Y + gp.GetBounds.Height / 2, format)
         format.Dispose()
+        sans_bold.Dispose()
+        sans.Dispose()
+        stift.Dispose()
         Exit Sub
 FEHLER: MsgBox("Es ist ein Fehler aufgetreten: " & vbNewLine & Err.Description, MsgBoxStyle.Exclamation, "Hydranten")
         Resume Next
@@ -219,8 +231,11 @@ Public Class Bereitstellungsraum
                 Farbe = Color.Gray
         End Select
 
-        g.FillPath(New SolidBrush(Farbe), Fläche)
+        Dim füllung As New SolidBrush(Farbe)
+        g.FillPath(füllung, Fläche)
         g.DrawPath(stift, P_1)
+        füllung.Dispose()
+        stift.Dispose()
 
         Exit Sub
 FEHLER1: MsgBox("Es ist ein Fehler aufgetreten: " & vbNewLine & Err.Description, MsgBoxStyle.Exclamation, "Hydranten")
@@ -262,6 +277,7 @@ Public Class Behandlungsplatz
 
         g.FillPath(Brushes.White, Fläche)
         g.DrawPath(stift, P_1)
+        stift.Dispose()
 
         Exit Sub
 FEHLER: MsgBox("Es ist ein Fehler aufgetreten: " & vbNewLine & Err.Description, MsgBoxStyle.Exclamation, "Hydranten")
@@ -308,6 +324,7 @@ Public Class Betreuungsstelle
 
         g.FillPath(Brushes.White, Fläche)
         g.DrawPath(stift, Dreieck)
+        stift.Dispose()
 
         Exit Sub
 FEHLER: MsgBox("Es ist ein Fehler aufgetreten: " & vbNewLine & Err.Description, MsgBoxStyle.Exclamation, "Hydranten")
