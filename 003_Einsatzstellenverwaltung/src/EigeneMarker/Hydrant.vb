@@ -82,6 +82,10 @@ Public Class Hydrant
         g.DrawPath(p, path)
         g.DrawString(Durchmesser, drawFont, Brushes.Black, LocalPosition.X + Size.Width / 2, LocalPosition.Y + Size.Height / 2, drawFormat)
         drawFormat.Dispose()
+        drawFont.Dispose()
+        p.Dispose()
+        myMatrix.Dispose()
+        path.Dispose()
         Exit Sub
 ErrHandle:
         MsgBox("Es ist ein Fehler aufgetreten: " & vbNewLine & Err.Description, vbExclamation, "Hydranten")
