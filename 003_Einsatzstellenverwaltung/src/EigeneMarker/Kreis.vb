@@ -41,7 +41,9 @@ Public Class Kreis
         g.DrawLine(m_OutlinePen, LocalPosition.X - 1 + 25, LocalPosition.Y + 25, LocalPosition.X + 1 + 25, LocalPosition.Y + 25)
         g.DrawLine(m_OutlinePen, LocalPosition.X + 25, LocalPosition.Y - 1 + 25, LocalPosition.X + 25, LocalPosition.Y + 1 + 25)
         ' An angle of about pi places the caption centred at the bottom of the circle.
-        DrawCurvedText(g, m_Bemerkung, New Point(LocalPosition.X + 25, LocalPosition.Y + 25), RadiusPoint \ 2, 3.1415, New Font("Arial", 12, FontStyle.Bold), m_OutlinePen.Brush)
+        Using captionFont As New Font("Arial", 12, FontStyle.Bold), captionBrush As Brush = m_OutlinePen.Brush
+            DrawCurvedText(g, m_Bemerkung, New Point(LocalPosition.X + 25, LocalPosition.Y + 25), RadiusPoint \ 2, 3.1415, captionFont, captionBrush)
+        End Using
         ' Size and offset only cover a 50 x 50 area around the centre, not the whole circle.
         Me.Size = New Size(50, 50)
         Me.Offset() = New System.Drawing.Point(-25, -25)
@@ -84,6 +86,7 @@ Public Class Kreis
                 ' rests on the circle.
                 matrix.Translate(-rectangleOfPath.Width / 2, -textHeight)
                 path.Transform(matrix)
+                matrix.Dispose()
 
                 graphics.FillPath(brush, path)
 
