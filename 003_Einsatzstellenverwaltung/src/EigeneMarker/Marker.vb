@@ -82,6 +82,7 @@ Public Class Marker
         Brush.Dispose()
         path.Dispose()
         inner.Dispose()
+        transform.Dispose()
     End Sub
 
 End Class
