@@ -42,6 +42,7 @@ Public Class PolyPunkt
 
 
         path.Transform(transform)
+        transform.Dispose()
 
         ' Bounds of the 10 x 10 ellipse give Size 10 x 10 and so an offset of (-5, -5).
         Size = New System.Drawing.Size(CInt(path.GetBounds().Width), CInt(path.GetBounds().Height))
@@ -49,6 +50,7 @@ Public Class PolyPunkt
 
         g.FillPath(Brushes.White, path)
         g.DrawPath(m_OutlinePen, path)
+        path.Dispose()
     End Sub
 
 End Class
