@@ -60,6 +60,10 @@ Public Class Sucheinsatz
 
         g.FillPath(Brushes.White, pathOuter)
         g.DrawPath(p, path)
+        p.Dispose()
+        transform.Dispose()
+        path.Dispose()
+        pathOuter.Dispose()
         Exit Sub
 
 ErrHandle:
