@@ -27,6 +27,8 @@ Public Class TextMarker
         Dim myBoldFont = New Font(myFont, FontStyle.Bold)
         ' The text position is a fixed offset, not measured, so longer labels run past the box.
         g.DrawString(p2, myBoldFont, Brushes.Black, LocalPosition.X - 13, LocalPosition.Y - 8)
+        myBoldFont.Dispose()
+        myFont.Dispose()
     End Sub
 
 End Class
