@@ -78,6 +78,7 @@ Class Einsätze
                         dlgModusENDINFO.Show()
                 End Select
         End Select
+        RemoveHandler Funkruf.update_DB_Pfad, AddressOf db_connection
 
     End Sub
 
@@ -206,6 +207,8 @@ Class Einsätze
             Dim cultureInfo As New System.Globalization.CultureInfo("de-DE")
             ' Input that does not parse in exactly that pattern ends without any change.
             If DateTime.TryParseExact(dtuhrzeit.Datum & " " & dtuhrzeit.fv, "dd.MM.yyyy HH:mm", cultureInfo, Globalization.DateTimeStyles.None, result) = False Then
+                reader.Close()
+                con.Close()
                 Exit Sub
             End If
             ' The end time is reformatted from the parsed value, so the stored text always has the
