@@ -112,6 +112,7 @@ Class Einsätze_drucken
         Dim Einsatzinfo As String
 
         ' Keeps the connection string current when the database path changes.
+        RemoveHandler Funkruf.update_DB_Pfad, AddressOf db_connection
         AddHandler Funkruf.update_DB_Pfad, AddressOf db_connection
         db_connection()
         'Einsatzinformationen abrufen
@@ -173,9 +174,12 @@ Class Einsätze_drucken
         myPath.Transform(mymatrix)
         e.Graphics.FillPath(Brushes.Red, myPath)
 
-        e.Graphics.DrawString(Funkruf.Text, New Font("Arial", 12), Brushes.Black, m_PrintDoc.DefaultPageSettings.Margins.Left + 15, m_intPageHeight - 70)
+        e.Graphics.DrawString(Funkruf.Text, EinsatzinfoFont, Brushes.Black, m_PrintDoc.DefaultPageSettings.Margins.Left + 15, m_intPageHeight - 70)
         e.Graphics.DrawString("Stand: " & DateTime.Now.ToString, EinsatzinfoFont, Brushes.Black, m_PrintDoc.DefaultPageSettings.Margins.Left + 15, m_intPageHeight - 50)
-        e.Graphics.DrawString("Seite " & m_Pages.ToString, New Font("Arial", 12), Brushes.Blue, m_intPageWidth - 80, m_intPageHeight - 70)
+        e.Graphics.DrawString("Seite " & m_Pages.ToString, EinsatzinfoFont, Brushes.Blue, m_intPageWidth - 80, m_intPageHeight - 70)
+        EinsatzinfoFont.Dispose()
+        mymatrix.Dispose()
+        myPath.Dispose()
     End Sub
 
 
@@ -246,12 +250,10 @@ Class Einsätze_drucken
             inttopPos += 30
             ' The row is drawn before this check. With a height of 850 and a bottom margin of 100,
             ' the page ends once the next top passes 720.
-            bNewPage = m_intPageHeight - (m_PrintDoc.DefaultPageSettings.Margins.Bottom + 30) < inttopPos
+            bNewPage = m_intPageHeight - (m_PrintDoc.DefaultPageSettings.Margins.Bottom + 30) < inttopPos And Reihe < numRows
 
             If (bNewPage) Then
                 e.HasMorePages = True
-                ' When the last row fills the page exactly, one more page with only headers and
-                ' footer follows.
                 m_intRowsToPrint = Reihe + 1
                 Exit For
             Else
@@ -297,5 +299,7 @@ Class Einsätze_drucken
     ''' </summary>
     Private Sub EndPrint(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintEventArgs)
         m_Pages = 0
+        m_intRowsToPrint = 0
+        RemoveHandler Funkruf.update_DB_Pfad, AddressOf db_connection
     End Sub
 End Class
