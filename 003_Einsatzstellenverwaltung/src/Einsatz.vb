@@ -66,6 +66,10 @@ Public Class Einsatz
 
     End Sub
 
+    Private Sub Einsatz_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
+        RemoveHandler Funkruf.update_DB_Pfad, AddressOf db_connection
+    End Sub
+
     Private Sub abbruchBTN_Click(sender As Object, e As EventArgs) Handles abbruch_BTN.Click
 
         Me.Close()
@@ -176,6 +180,8 @@ Public Class Einsatz
 
 
         Catch ex As Exception
+            If reader IsNot Nothing AndAlso Not reader.IsClosed Then reader.Close()
+            con.Close()
             Log.Fehlerlog(ex.Message, System.Reflection.MethodBase.GetCurrentMethod().Name, Me.Name)
 
             If Funkruf.debug Then
@@ -229,6 +235,7 @@ Public Class Einsatz
             Catch ex As Exception
                 con.Close()
                 MsgBox(ex.Message)
+                Exit Sub
             End Try
 
             Dim Uhrzeit As DateTime
