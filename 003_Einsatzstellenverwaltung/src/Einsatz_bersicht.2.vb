@@ -31,6 +31,9 @@ Partial Public Class Einsatzübersicht
             If disposing AndAlso components IsNot Nothing Then
                 components.Dispose()
             End If
+            If disposing Then
+                _BackBrush.Dispose()
+            End If
         Finally
             ' This sits in Finally so the base control is still disposed if disposing the
             ' components throws.
