@@ -79,9 +79,7 @@ Partial Public Class Einsatzübersicht
             DGV_Fahrzeuge.Columns(1).AutoSizeMode = DataGridViewAutoSizeColumnMode.Fill
         Catch ex As OleDb.OleDbException
             ' Only OLE DB errors are caught here. Other exceptions propagate.
-            MessageBox.Show("To run this example, replace the value of the " &
-                  "connectionString variable with a connection string that is " &
-                  "valid for your system.")
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -627,10 +625,14 @@ Partial Public Class Einsatzübersicht
     Private Sub EinsatzstatusStrip_Opening(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles EinsatzstatusStrip.Opening
         ' The main list is not checked, so a selection there alone does not keep the strip open.
         If DGV_Einsatzoffenlst.SelectedRows.Count = 0 And DGV_Einsatzabgeschlossenlst.SelectedRows.Count = 0 And DGV_Einsatzlaeuftlst.SelectedRows.Count = 0 Then
-            EinsatzstatusStrip.Close()
+            e.Cancel = True
         End If
     End Sub
     Private Sub Einsatz_FahrzeugStrip_Opening(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles Einsatz_FahrzeugStrip.Opening
+        If DGV_Fahrzeuge.SelectedRows.Count = 0 Then
+            e.Cancel = True
+            Exit Sub
+        End If
         If XML_lesen("voranmeldungrd", False) = True Then
 
             con.Close()
