@@ -277,12 +277,18 @@ Public Class Einsatz_wahl
             NR = CInt(cmd.ExecuteScalar) + 1
             con.Close()
         Catch ex As Exception
+            con.Close()
         End Try
 
 
         Dim neuereinsatz As New Einsatzbearbeitung(NR, True, Fahrzeug, "läuft", "Einsatz", "", "", "", "", EVT, Date.MinValue, "", Nothing, Nothing, Nothing)
         neuereinsatz.ShowDialog()
         Me.Close()
+    End Sub
+
+    Private Sub Einsatz_wahl_FormClosed(sender As Object, e As FormClosedEventArgs) Handles MyBase.FormClosed
+        RemoveHandler Funkruf.update_DB_Pfad, AddressOf db_connection
+        RemoveHandler Funkruf.Ansicht, AddressOf Hintergrundfarbe
     End Sub
 
     Private Sub Hintergrundfarbe(_Hintergrund As Color)
