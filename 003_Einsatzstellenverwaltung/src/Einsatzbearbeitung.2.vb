@@ -135,6 +135,13 @@ Partial Public Class Einsatzbearbeitung
         Pflichtfelder_einfärben(Funkruf.Pflichtfeldbackground)
     End Sub
 
+    Private Sub Einsatzbearbeitung_FormClosed(sender As Object, e As FormClosedEventArgs) Handles MyBase.FormClosed
+        RemoveHandler Funkruf.update_DB_Pfad, AddressOf db_connection
+        RemoveHandler Funkruf.Ansicht, AddressOf Hintergrundfarbe
+        RemoveHandler Funkruf.Event_get_koordinate, AddressOf get_koordinate
+        RemoveHandler Funkruf.Einsatzvorlage, AddressOf EOrtVorlage
+    End Sub
+
     Private Sub Hintergrundfarbe(_Hintergrund As Color)
         BackColor = _Hintergrund
     End Sub
@@ -170,6 +177,9 @@ Partial Public Class Einsatzbearbeitung
         Einheiten_LV.Items.Clear()
         Schäden_LV.Items.Clear()
         Vorlage_Schäden_LV.Items.Clear()
+        Schäden_Filter_CB.Items.Clear()
+        ListEinheiten.Images.Clear()
+        List_Vorlage_schäden.Images.Clear()
 
         Schadenstelle_TXT.Text = Einsatzort_txt.Text & " " & Straße_TXT.Text
         Aufgabe_LBL.Text = Aufgabe_txt.Text
@@ -182,7 +192,7 @@ Partial Public Class Einsatzbearbeitung
         'Vorhanden Schäden anzeigen
         Dim ziel As Integer = 0
         Dim f As Integer = 0
-        Dim Files() As String = Nothing
+        Dim Files() As String = {}
         Dim Gefahr() As String
 
         Dim tp As Collection = New Microsoft.VisualBasic.Collection
