@@ -48,6 +48,7 @@ Partial Public Class Einsatzbearbeitung
         If (Zugeteilt_Bereitschaft_DGV.Rows.Count <> 0 And Zugeteilt_Bereitschaft_DGV.BackColor = Funkruf.Pflichtfeldhinweisrot) Or (Fahrzeuge_zugeteilt_DGV.RowCount <> 0 And Fahrzeuge_zugeteilt_DGV.BackColor = Funkruf.Pflichtfeldhinweisrot) Then
             Zugeteilt_Bereitschaft_DGV.BackColor = SystemColors.Window
             Fahrzeuge_zugeteilt_DGV.BackgroundColor = SystemColors.Window
+            Fahrzeuge_zugeteilt_DGV.BackColor = SystemColors.Window
         End If
 
         verfügbar_Funkruf_txt.Text = ""
