@@ -88,6 +88,11 @@ Partial Public Class Einsatzbearbeitung
         ' follow the placeholders.
         reader = cmd.ExecuteReader
         cmd.Parameters.Clear()
+        Nachmame = ""
+        Vorname = ""
+        Pat_id = ""
+        Geschlecht = ""
+        Sichtung = ""
         ' If several rows match, the fields hold the last row read.
         While reader.Read
             Nachmame = reader.Item("Nachname").ToString
@@ -205,7 +210,7 @@ Partial Public Class Einsatzbearbeitung
         If Response = MsgBoxResult.No Then
             Patienten_DGV.ClearSelection()
         Else
-            Patienten_DGV.Rows.Remove(Patienten_DGV.CurrentRow)
+            Patienten_DGV.Rows.Remove(Patienten_DGV.SelectedRows(0))
             Patienten_DGV.ClearSelection()
         End If
     End Sub
