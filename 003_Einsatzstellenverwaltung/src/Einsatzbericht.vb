@@ -241,7 +241,7 @@ Public Class Einsatzbericht
             con.Close()
             Einsätze_text = "Einsätze" & vbNewLine & "Einsätze gesamt: " & Einsätze & vbNewLine
         Else
-
+            con.Close()
             Einsätze_text = ""
         End If
 
