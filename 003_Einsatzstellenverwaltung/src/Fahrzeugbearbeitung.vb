@@ -28,6 +28,13 @@ Public Class Fahrzeugbearbeitung
     End Sub
 
     ''' <summary>
+    ''' FormClosed
+    ''' </summary>
+    Private Sub Fahrzeugbearbeitung_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
+        RemoveHandler Funkruf.update_DB_Pfad, AddressOf db_connection
+    End Sub
+
+    ''' <summary>
     ''' Form Load
     ''' </summary>
     Private Sub Fahrzeugbearbeitung_Load(sender As Object, e As EventArgs) Handles MyBase.Load
@@ -265,6 +272,8 @@ Public Class Fahrzeugbearbeitung
                 If Funkruf_txt.Text = reader.Item("Funkruf").ToString Then
                     Dim Info_Dialog1 As New Info_Dialog("Fahrzeug in Datenbank bereits vorhanden", System.Drawing.Color.Red)
                     Info_Dialog1.Show()
+                    reader.Close()
+                    con.Close()
                     Exit Sub
                 End If
             End While
@@ -407,7 +416,7 @@ Public Class Fahrzeugbearbeitung
     Private Sub Löschen_BTN_Click(sender As Object, e As EventArgs) Handles Löschen_BTN.Click
         Dim Antwort As DialogResult = MessageBox.Show("Soll das ausgewählte Fahrzeug " & " " & Fahrzeugliste_DGV.SelectedRows(0).Cells(0).Value.ToString & " " & " entfernt werden ?", "Fahrzeug entfernen ?", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2)
         If Antwort = DialogResult.Yes Then
-            Fahrzeugliste_DGV.Rows.Remove(Fahrzeugliste_DGV.CurrentRow)
+            Fahrzeugliste_DGV.Rows.Remove(Fahrzeugliste_DGV.SelectedRows(0))
             Fahrzeugliste_DGV.ClearSelection()
             Statistik()
             Dim Info_Dialog1 As New Info_Dialog("Fahrzeug entfernt", System.Drawing.Color.Black)
