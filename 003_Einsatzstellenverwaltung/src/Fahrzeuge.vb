@@ -19,8 +19,14 @@ Module Fahrzeuge
         con.ConnectionString = Funkruf.con_text
         cmd.Connection = con
     End Sub
+    Function FZ_aus_Liste(ByVal liste As String, ByVal FZ As String) As String
+        Dim teile As New List(Of String)(liste.Split(","c))
+        teile.RemoveAll(Function(t) t = FZ)
+        Return String.Join(",", teile.ToArray())
+    End Function
     Function FZ_Frei(ByVal fz As String) As String
         ' The connection string is set now, and again each time Funkruf raises update_DB_Pfad.
+        RemoveHandler Funkruf.update_DB_Pfad, AddressOf db_connection
         AddHandler Funkruf.update_DB_Pfad, AddressOf db_connection
         db_connection()
         FZ_Frei = ""
@@ -47,6 +53,7 @@ Module Fahrzeuge
     ''' </summary>
     Dim aktualisieren As Boolean = False
     Function FZzuordnen(ByVal FZ As String, Optional ByVal update As Boolean = True, Optional ByVal ENR_NEU As String = "", Optional ByVal igno_vorhanden As Boolean = False, Optional ByVal status As String = "", Optional ByVal FMS As Boolean = False, Optional ByVal FMSAuswertung As String = "") As String
+        RemoveHandler Funkruf.update_DB_Pfad, AddressOf db_connection
         AddHandler Funkruf.update_DB_Pfad, AddressOf db_connection
         db_connection()
         'Gibt Einsatznummer des zuzuordnenden Einsatzes zurück
@@ -284,6 +291,7 @@ Module Fahrzeuge
 
     Sub FZentfernen(ByVal FZ As String, Optional ByVal update As Boolean = True, Optional ByVal _ENR As String = "")
 
+        RemoveHandler Funkruf.update_DB_Pfad, AddressOf db_connection
         AddHandler Funkruf.update_DB_Pfad, AddressOf db_connection
         db_connection()
         ' Variablen aller gefundenen Einsätze des FZ
@@ -337,14 +345,14 @@ Module Fahrzeuge
             'OK UNTER UMSTÄNDEN
 
         Else
-            ' Removing "FZ," first keeps the separators intact, and Trim drops a leftover edge
-            ' comma. Removing B from "A,B,C" gives "A,C". Removing C gives "A,B," and then "A,B".
+            ' Only exact list entries are removed, and Trim drops a leftover edge
+            ' comma. Removing B from "A,B,C" gives "A,C". Removing C gives "A,B".
             ' An empty altefz becomes ",C" and then "C".
             If alt_FZh.Contains(FZ & ",") Then
-                alt_FZh = alt_FZh.Replace(FZ & ",", "")
+                alt_FZh = FZ_aus_Liste(alt_FZh, FZ)
                 alteFZaltH = alteFZaltH & "," & FZ
             Else
-                alt_FZh = alt_FZh.Replace(FZ, "")
+                alt_FZh = FZ_aus_Liste(alt_FZh, FZ)
                 alteFZaltH = alteFZaltH & "," & FZ
             End If
 
@@ -367,11 +375,11 @@ Module Fahrzeuge
 
             ' Same removal pattern as for the main incident.
             If alt_FZ.Contains(FZ & ",") Then
-                alt_FZ = alt_FZ.Replace(FZ + ",", "")
+                alt_FZ = FZ_aus_Liste(alt_FZ, FZ)
                 alteFZalt = alteFZalt & "," & FZ
 
             Else
-                alt_FZ = alt_FZ.Replace(FZ, "")
+                alt_FZ = FZ_aus_Liste(alt_FZ, FZ)
                 alteFZalt = alteFZalt & "," & FZ
 
             End If
@@ -454,8 +462,10 @@ Module Fahrzeuge
         Dim ENR As String = get_FZ_ENR_from_Funkruf(funkrufname)
         ' Abfragen ob es Patienten gibt, aus Klasse löschen, in Datenbank neue Endzeit eintragen
 
+        RemoveHandler Funkruf.update_DB_Pfad, AddressOf db_connection
         AddHandler Funkruf.update_DB_Pfad, AddressOf db_connection
         db_connection()
+        Pat_Transport.Clear()
         If ENR <> "" Then
             con.Close()
             con.Open()
