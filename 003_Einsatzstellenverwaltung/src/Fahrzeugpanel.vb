@@ -189,10 +189,14 @@ Public Class Fahrzeugpanel
     End Sub
 
     ''' <summary>
-    ''' The handler added for the current mode stays attached until the control is disposed. It is
-    ''' added only when parameter actually changes.
+    ''' The handler added for the current mode stays attached until the mode changes or the control
+    ''' is disposed. Handlers of earlier modes are removed first.
     ''' </summary>
     Public Sub daten_laden()
+        RemoveHandler Funkruf.Update_Fahrzeuge, AddressOf Fahrzeugliste_lesen_where
+        RemoveHandler Funkruf.Update_Fahrzeuge, AddressOf Fahrzeugliste_lesen_list
+        RemoveHandler Funkruf.Update_Fahrzeuge, AddressOf Fahrzeugliste_lesen_page
+        RemoveHandler Funkruf.Update_Einsätze, AddressOf Fahrzeugliste_lesen_einsatz
         Select Case p_e_parameter
             Case e_parameter.where
                 Bearbeiten_CB.Visible = True
@@ -414,14 +418,14 @@ Public Class Fahrzeugpanel
             kachelPos.X += PNL_Breite + PNL_Abstand_x
             posx += 1
             If kachelPos.X + PNL_Breite >= Fahrzeug_PNL.ClientSize.Width - 10 Then
-                kachelPos.X = 10
+                kachelPos.X = PNL_Abstand_x
                 kachelPos.Y += PNL_Höhe + PNL_Abstand_y
                 posy += 1
                 posx = 1
                 Fahrzeug_PNL.Height = kachelPos.Y
             End If
         Next
-        Fahrzeug_PNL.Height = kachelPos.Y
+        Fahrzeug_PNL.Height = kachelPos.Y + PNL_Höhe + PNL_Abstand_y
         Fahrzeug_PNL.Invalidate()
     End Sub
 
@@ -444,6 +448,9 @@ Public Class Fahrzeugpanel
             Dim len3 As SizeF = g.MeasureString(Box.Standort, Font)
             If len3.Width + 60 > PNL_Breite Then PNL_Breite = len3.Width + 60
         Next
+        g.Dispose()
+        Schrift.Dispose()
+        Font.Dispose()
         ' CInt(True) is -1 in VB, hence Math.Abs. Each checked detail line adds 10 px to a 30 px
         ' base. Example: Typ and Standort checked gives 30 + 2 * 10 = 50.
         PNL_Höhe = 30 + (Math.Abs(CInt(BOS_Visible.Checked)) + Math.Abs(CInt(Stärke_Visible.Checked)) + Math.Abs(CInt(Typ_Visible.Checked)) + Math.Abs(CInt(Standort_Visible.Checked))) * 10
@@ -489,6 +496,9 @@ Public Class Fahrzeugpanel
 
 
     Public Sub Fahrzeuge_laden()
+        Do While Me.Fahrzeug_PNL.Controls.Count > 0
+            Me.Fahrzeug_PNL.Controls(0).Dispose()
+        Loop
         Me.Fahrzeug_PNL.Controls.Clear()
         Dim Schrift As Font = New Font("Arial", 10, FontStyle.Bold)
         Dim Font As Font = New Font("Arial", 8)
@@ -510,6 +520,9 @@ Public Class Fahrzeugpanel
                 PNL_Breite = len1.Width + 60
             End If
         Next
+        g.Dispose()
+        Schrift.Dispose()
+        Font.Dispose()
 
         Dim posx As Integer = 1
         Dim posy As Integer = 1
@@ -660,10 +673,10 @@ Public Class Fahrzeugpanel
         ' 155, so ziel.X = 320 gives xn = 320 \ 155 + 1 = 3.
         Dim xn As Integer = (ziel.X) \ (PNL_Breite + PNL_Abstand_x) + 1
         Dim yn As Integer = (ziel.Y) \ (PNL_Höhe + PNL_Abstand_y) + 1
-        ' Because xn already includes the +1, this is the fractional cell position minus one. For
-        ' a non-negative ziel it lies between -1 and 0.
-        Dim xn_3 As Double = (ziel.X) / (PNL_Breite + PNL_Abstand_x) - xn
-        Dim yn_3 As Double = (ziel.Y) / (PNL_Höhe + PNL_Abstand_y) - yn
+        ' Because xn already includes the +1, it is reduced by one here, giving the fractional
+        ' part of the cell position. For a non-negative ziel it lies between 0 and 1.
+        Dim xn_3 As Double = (ziel.X) / (PNL_Breite + PNL_Abstand_x) - (xn - 1)
+        Dim yn_3 As Double = (ziel.Y) / (PNL_Höhe + PNL_Abstand_y) - (yn - 1)
 
         If xn_3 < 0.3 Then
             ' Snapped pixel position of column xn. Adding AutoScrollPosition turns it back into
@@ -737,9 +750,9 @@ Public Class Fahrzeugpanel
                 cmd.Parameters.Clear()
                 con.Close()
                 con.Open()
-                ' The new row's ID is read back by its grid coordinates alone. If several rows
+                ' The new row's ID is read back by its page and grid coordinates. If several rows
                 ' match, the last one read wins.
-                cmd.CommandText = "select ID from FahrzeugKacheln where x=" & CStr(xn) & " and y=" & CStr(yn) & ";"
+                cmd.CommandText = "select ID from FahrzeugKacheln where SiteID=" & Page & " and x=" & CStr(xn) & " and y=" & CStr(yn) & ";"
                 reader = cmd.ExecuteReader
                 Do While reader.Read
                     cw.Tag = reader!ID.ToString
@@ -788,6 +801,7 @@ Public Class Fahrzeugpanel
     Public Sub Fahrzeuge_TV_Laden()
         ' The node keys "LBL", "Stadt" and "Ortswehr" are what TV_Fahrzeugauswahl_AfterSelect
         ' tests to build its filter.
+        TV_Fahrzeugauswahl.Nodes.Clear()
         TV_Fahrzeugauswahl.Nodes.Add("LBL", "Beschriftung")
         con.Open()
         cmd.CommandText = "select distinct Stadt from " & Einsatz_aktuell & "_Fahrzeuge  order by Stadt"
@@ -909,11 +923,14 @@ Public Class Fahrzeugpanel
         Dim antwort = MessageBox.Show("Wollen Sie die ausgewählten Datensätze wirklich löschen?", "Löschen", MessageBoxButtons.YesNo)
         If antwort = DialogResult.No Then Exit Sub
         'Datenbank
-        con.Close()
-        con.Open()
-        cmd.CommandText = "delete from FahrzeugKacheln where ID =" & cw.Tag.ToString
-        cmd.ExecuteNonQuery()
-        con.Close()
+        ' Only in page mode is Tag the ID of a FahrzeugKacheln row.
+        If p_e_parameter = e_parameter.page Then
+            con.Close()
+            con.Open()
+            cmd.CommandText = "delete from FahrzeugKacheln where ID =" & cw.Tag.ToString
+            cmd.ExecuteNonQuery()
+            con.Close()
+        End If
         If cw.UC_Typ = "LBL" Then
             ' If Find returns Nothing, Remove returns False and leaves the list unchanged.
             LBLliste.Remove(LBLliste.Find(Function(x) x.ID = cw.Tag.ToString))
@@ -951,6 +968,7 @@ Public Class Fahrzeugpanel
 
     Private Sub Papierkorb_LBL_DragDrop(sender As Object, e As DragEventArgs) Handles Papierkorb_LBL.DragDrop
         Dim cw As Fahrzeugpanel_Fahrzeug = DirectCast(e.Data.GetData(Me.dragtype), Fahrzeugpanel_Fahrzeug)
+        If cw.Tag.ToString = "NEW" Then Exit Sub
         'datenbank
         con.Close()
         con.Open()
