@@ -26,6 +26,7 @@ Public Class Fahrzeugpanel_Tabcontrol
 
         RemoveHandler Funkruf.Wecker_Abfrage, AddressOf Wecker_Alarm
         RemoveHandler Funkruf.update_DB_Pfad, AddressOf db_connection
+        RemoveHandler Funkruf.Fahrzeug_Favoriten, AddressOf Tabpage_öffnen
     End Sub
 
     ''' <summary>
@@ -61,10 +62,10 @@ Public Class Fahrzeugpanel_Tabcontrol
             ' Ziehbox verlassen?
             If Not dragBoxFromMouseDown.Contains(e.X, e.Y) Then
                 TabControl1.DoDragDrop(tabPage, DragDropEffects.All)
+                ' Aufräumen
+                DragStartPosition = Point.Empty
             End If
         End If
-        ' Aufräumen
-        DragStartPosition = Point.Empty
     End Sub
 
     Private Sub Hauptform_DragOver(ByVal sender As Object,
