@@ -479,6 +479,8 @@ Partial Public Class Fahrzeugübersicht
             reader.Close()
             con.Close()
         Catch ex As Exception
+            If reader IsNot Nothing Then reader.Close()
+            con.Close()
             MsgBox(ex.Message)
         End Try
 
@@ -491,6 +493,7 @@ Partial Public Class Fahrzeugübersicht
             ' matches the database column, e.g. "bos" goes with column 10.
             Dim spalten_index = get_spalte()
             groups_erstellen(parameter)
+            If LV_Fahrzeugliste.Groups.Count = 0 Then Exit Sub
             For Each lvitem As ListViewItem In LV_Fahrzeugliste.Items
                 ' A row whose value matches no group header falls into the first group.
                 Dim Gruppenhinzufüghilfe As Integer = 0
