@@ -6,6 +6,7 @@ Public Class Funkalphabet
     Dim reader As OleDbDataReader
 
     Private Sub db_connection()
+        con.Close()
         con.ConnectionString = Funkruf.con_text
         cmd.Connection = con
     End Sub
@@ -36,6 +37,9 @@ Public Class Funkalphabet
             Else
                 MsgBox("Fehler beim Lesen der Daten!")
             End If
+        Finally
+            If reader IsNot Nothing Then reader.Close()
+            con.Close()
         End Try
         ' Rows are shaded alternately, starting at row 0: rows 0, 2 and 4 get InactiveBorder, and
         ' rows 1 and 3 get Control.
@@ -55,23 +59,31 @@ Public Class Funkalphabet
         End If
         Funkalphabetlist.[Select]()
     End Sub
+    Private Sub Funkalphabet_FormClosed(sender As Object, e As FormClosedEventArgs) Handles MyBase.FormClosed
+        RemoveHandler Funkruf.update_DB_Pfad, AddressOf db_connection
+    End Sub
     Public Sub suchen()
-        con.Close()
-        con.Open()
-        cmd.CommandText = "select * from Funkalphabet where Buchstabe = ?"
-        ' The command is reused, so old parameters are cleared first. OLE DB binds "?" by position
-        ' and ignores the name.
-        cmd.Parameters.Clear()
-        cmd.Parameters.AddWithValue("?", Such_Buchstabetxt.Text)
-        reader = cmd.ExecuteReader()
-        ' If several rows match, the last one wins. If none match, both fields keep their old
-        ' text.
-        Do While reader.Read = True
-            Such_deutschtxt.Text = reader("deutsch").ToString
-            Such_internationaltxt.Text = reader("international").ToString
-        Loop
-        reader.Close()
-        con.Close()
+        Try
+            con.Close()
+            con.Open()
+            cmd.CommandText = "select * from Funkalphabet where Buchstabe = ?"
+            ' The command is reused, so old parameters are cleared first. OLE DB binds "?" by position
+            ' and ignores the name.
+            cmd.Parameters.Clear()
+            cmd.Parameters.AddWithValue("?", Such_Buchstabetxt.Text)
+            reader = cmd.ExecuteReader()
+            ' If several rows match, the last one wins. If none match, both fields keep their old
+            ' text.
+            Do While reader.Read = True
+                Such_deutschtxt.Text = reader("deutsch").ToString
+                Such_internationaltxt.Text = reader("international").ToString
+            Loop
+        Catch ex As Exception
+            Log.Fehlerlog(ex.Message, System.Reflection.MethodBase.GetCurrentMethod().Name, Me.Name)
+        Finally
+            If reader IsNot Nothing Then reader.Close()
+            con.Close()
+        End Try
     End Sub
     ''' <summary>
     ''' KeyDown fires before the key changes the text, so it queries the previous text.
