@@ -12,6 +12,10 @@ Public Class Funkmeldungen
         lesen()
     End Sub
 
+    Private Sub Funkmeldungen_FormClosed(sender As Object, e As FormClosedEventArgs) Handles MyBase.FormClosed
+        RemoveHandler Funkruf.update_DB_Pfad, AddressOf db_connection
+    End Sub
+
     Private Sub db_connection()
         con.ConnectionString = Funkruf.con_text
         cmd.Connection = con
