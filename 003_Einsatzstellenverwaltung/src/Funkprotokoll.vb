@@ -410,7 +410,7 @@ Public Class Funkprotokoll
                 End If
                 ' zeit holds the old date and time, in the same position as the Tag in
                 ' Meldung_aendern.
-                meldungen.Meldung_Funkptrotokoll_eintragen(rufvon, rufan, meldung, dateValue.ToString("dd.MM.yyyy HH:mm:ss"), Funkruf.Dispo_Kürzel, "Meldung", Fahrzeuge.get_FZ_ENR_from_Funkruf(rufvon_CB.Text), True, zeit, "")
+                meldungen.Meldung_Funkptrotokoll_eintragen(rufvon, rufan, meldung, dateValue.ToString("dd.MM.yyyy HH:mm:ss"), Funkruf.Dispo_Kürzel, "Meldung", Fahrzeuge.get_FZ_ENR_from_Funkruf(rufvon), True, zeit, "")
                 con.Close()
                 con.Open()
                 cmd.Parameters.Clear()
@@ -434,6 +434,7 @@ Public Class Funkprotokoll
             e.SuppressKeyPress = True
             meldung()
         ElseIf e.KeyCode = Keys.Return And e.Control = False And EinsatzmeldungändernBTN.Visible Then
+            e.SuppressKeyPress = True
             Meldung_aendern(False)
         ElseIf e.KeyCode = Keys.Escape Then
             Meldung_aendern(True)
@@ -486,7 +487,7 @@ Public Class Funkprotokoll
         db.FreeDB()
     End Sub
     Private Sub ReadEtb(ByVal source As Object, ByVal e As ElapsedEventArgs)
-        funkprotokoll_auslesen()
+        Me.Invoke(New Action(AddressOf funkprotokoll_auslesen))
     End Sub
     Private Sub EtbAddRows(entry As EtbEntry)
         If Me.InvokeRequired Then
@@ -581,8 +582,8 @@ Public Class Funkprotokoll
             ' only poll, so no second load clears ETB while it is being read.
             EtbLoadQueed = True
 
-            ' One-shot timer. After a second, ReadEtb calls this method again on a thread-pool
-            ' thread, which is why grid changes below go through the Invoke wrappers.
+            ' One-shot timer. After a second, ReadEtb calls this method again, marshalled to
+            ' the UI thread so con and cmd are only used there.
             EtbLoadTimer = New System.Timers.Timer(1000)
             AddHandler EtbLoadTimer.Elapsed, AddressOf ReadEtb
             EtbLoadTimer.Enabled = True
@@ -602,8 +603,8 @@ Public Class Funkprotokoll
                     EtbAddRows(entry)
                 Next
 
-                ' Unlike the other handlers there is no con.Close() first, so con must already be
-                ' closed here or Open throws.
+                ' Closing first keeps Open from throwing if the shared connection was left open.
+                con.Close()
                 con.Open()
                 cmd.CommandText = "select * from Checklist where ID = " & Einsatz_aktuell
                 reader = cmd.ExecuteReader
