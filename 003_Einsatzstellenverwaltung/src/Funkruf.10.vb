@@ -262,7 +262,7 @@ Partial Public Class Funkruf
 
                 Case "Einsatzkräfte Registrierung"
                     If XML_lesen("einsatzkräfteregistrierung", False) = True Then
-                        If Not Hauptform.TabPages.ContainsKey("Einsatzkräfte Registration") Then
+                        If Not Hauptform.TabPages.ContainsKey("Einsatzkräfte Registrierung") Then
                             set_fenster(EinsatzkräfteRegistrierungTSMI, "Einsatzkräfte Registrierung", False)
                         End If
                     End If
