@@ -25,8 +25,9 @@ Partial Public Class Funkruf
             ' An empty table yields DBNull, CInt throws and the catch leaves ENR at 1; otherwise
             ' the number is max plus one, e.g. 41 gives 42.
             ENR = CInt(cmd.ExecuteScalar) + 1
-            con.Close()
         Catch ex As Exception
+        Finally
+            con.Close()
         End Try
         Dim f3 As New Einsatzbearbeitung(ENR, True, Fahrzeug, "läuft", "Einsatz", "", "", "", "", "", Nothing, "", Nothing, Nothing, Nothing)
         f3.ShowDialog()
