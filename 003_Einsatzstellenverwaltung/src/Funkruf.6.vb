@@ -350,6 +350,8 @@ Partial Public Class Funkruf
             If debug = True Then
                 MsgBox("Fehler: """ & ex.Message.Replace(vbNewLine, "") & """ in """ & System.Reflection.MethodInfo.GetCurrentMethod.Name & """")
             End If
+            con.Close()
+            Exit Sub
         End Try
         con.Close()
         ' Recovers the role from the label text. For example, "Sie sind als Konfigurator
