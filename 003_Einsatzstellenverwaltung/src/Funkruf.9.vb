@@ -13,10 +13,10 @@ Partial Public Class Funkruf
                     ' Download.bo are not checked.
                     Download.bo(Download.files_vorgabe.bass)
                     Download.bo(Download.files_vorgabe.bass_net)
+                Else
+                    Dim info As New Info_Dialog("benötigte DLL nicht vorhanden", Color.Red)
+                    info.Show()
                 End If
-            Else
-                Dim info As New Info_Dialog("benötigte DLL nicht vorhanden", Color.Red)
-                info.Show()
             End If
         End If
     End Sub
@@ -41,11 +41,12 @@ Partial Public Class Funkruf
         If Netzwerk.internet(True) Then
             If (Not IO.File.Exists(Application.StartupPath & "\MySql.Data.dll")) And XML_Verarbeitung.XML_lesen("internet", True) Then
                 If MessageBox.Show("DLL nicht gefunden, möchten Sie diese herunterladen?", "DLL nicht gefunden", MessageBoxButtons.YesNo, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button1) = DialogResult.Yes Then
-                    Download.bo(Download.files_vorgabe.mysql)
-                    ' The action that needed MySql is not repeated. The user has to start it
-                    ' again.
-                    Dim info As New Info_Dialog("Bitte versuchen Sie es jetzt erneut", Color.Green)
-                    info.Show()
+                    If Download.bo(Download.files_vorgabe.mysql) Then
+                        ' The action that needed MySql is not repeated. The user has to start it
+                        ' again.
+                        Dim info As New Info_Dialog("Bitte versuchen Sie es jetzt erneut", Color.Green)
+                        info.Show()
+                    End If
                 Else
                     Dim info As New Info_Dialog("benötigte DLL nicht vorhanden", Color.Red)
                     info.Show()
