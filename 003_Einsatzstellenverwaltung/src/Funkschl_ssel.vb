@@ -30,6 +30,10 @@ Public Class Funkschlüssel
         Call angemeldet()
 
     End Sub
+    Private Sub Funkschlüssel_FormClosed(sender As Object, e As FormClosedEventArgs) Handles MyBase.FormClosed
+        RemoveHandler Funkruf.angemeldet_event, AddressOf angemeldet
+        RemoveHandler Funkruf.update_DB_Pfad, AddressOf db_connection
+    End Sub
     Private Sub angemeldet()
         If Funkruf.angemeldet = True Then
             FunksschlüsselMenüStrip.Visible = True
@@ -91,11 +95,12 @@ Public Class Funkschlüssel
             Log.Adminlog(Name.ToString, "Funkschlüssel " & codetxt.Text & " hinzugefügt")
         End If
         If modus = "change" Then
-            If bedeutungtxt.Text = "" Or codetxt.Text = "" Then
+            If bedeutungtxt.Text = "" Or codetxt.Text = "" Or Funkschlüssellist.SelectedItems.Count = 0 Then
                 Dim ask = New Info_Dialog("Datensatz auswählen", Color.Red)
                 ask.Show()
                 Exit Sub
             End If
+            con.Close()
             con.Open()
             cmd.Parameters.Clear()
             ' The WHERE value is the code of the selected row, not the text box, so the code
@@ -114,7 +119,7 @@ Public Class Funkschlüssel
             Log.Adminlog(Name.ToString, "Funkschlüssel" & Funkschlüssellist.SelectedItems.Item(0).SubItems(0).Text & " in " & codetxt.Text & " geändert")
         End If
         If modus = "del" Then
-            If bedeutungtxt.Text = "" Or codetxt.Text = "" Then
+            If bedeutungtxt.Text = "" Or codetxt.Text = "" Or Funkschlüssellist.SelectedItems.Count = 0 Then
                 Dim ask = New Info_Dialog("Datensatz auswählen", Color.Red)
                 ask.Show()
                 Exit Sub
@@ -161,6 +166,8 @@ Public Class Funkschlüssel
                 item.SubItems.Add(reader("Bedeutung").ToString)
                 Funkschlüssellist.Items.Add(item)
             Loop
+            reader.Close()
+            con.Close()
         Catch ex As Exception
             Log.Fehlerlog(ex.Message, System.Reflection.MethodInfo.GetCurrentMethod.Name, Name)
             If Funkruf.debug = True Then
@@ -230,8 +237,15 @@ Public Class Funkschlüssel
                 reader.Close()
                 con.Close()
             Catch ex As Exception
+                If reader IsNot Nothing Then reader.Close()
+                con.Close()
+                codetxt.Text = ""
+                bedeutungtxt.Text = ""
+                Log.Fehlerlog(ex.Message, System.Reflection.MethodInfo.GetCurrentMethod.Name, Name)
                 If Funkruf.debug = True Then
                     MsgBox(ex.Message)
+                Else
+                    MsgBox("Fehler beim Lesen des Datensatzes!")
                 End If
             End Try
         End If
