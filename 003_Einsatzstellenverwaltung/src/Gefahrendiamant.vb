@@ -3,7 +3,7 @@ Public Class Gefahrendiamant
     Private p_Brandgefahr As String = ""
     Private p_Reaktionsgefahr As String = ""
     Private p_Besondere_Anweisungen As String = ""
-    <System.ComponentModel.DefaultValue(CSng(1))> _
+    <System.ComponentModel.DefaultValue("")> _
     <System.ComponentModel.Description("Gesundheitsgefahr")> _
     Public Property Gesundheitsgefahr() As String
         Get
@@ -16,7 +16,7 @@ Public Class Gefahrendiamant
             End If
         End Set
     End Property
-    <System.ComponentModel.DefaultValue(CSng(1))> _
+    <System.ComponentModel.DefaultValue("")> _
        <System.ComponentModel.Description("Brandgefahr")> _
     Public Property Brandgefahr() As String
         Get
@@ -29,7 +29,7 @@ Public Class Gefahrendiamant
             End If
         End Set
     End Property
-    <System.ComponentModel.DefaultValue(CSng(1))> _
+    <System.ComponentModel.DefaultValue("")> _
        <System.ComponentModel.Description("Reaktionsgefahr")> _
     Public Property Reaktionsgefahr() As String
         Get
@@ -42,7 +42,7 @@ Public Class Gefahrendiamant
             End If
         End Set
     End Property
-    <System.ComponentModel.DefaultValue(CSng(1))> _
+    <System.ComponentModel.DefaultValue("")> _
    <System.ComponentModel.Description("Besondere Anweisungen")> _
 Public Property Besondere_Anweisungen() As String
     Get
@@ -82,6 +82,7 @@ End Property
                                                  New PointF(pix_w \ 2, h)}
         Dim myMatrix As New System.Drawing.Drawing2D.Matrix
         Dim myPath As New System.Drawing.Drawing2D.GraphicsPath
+        Dim myPen As New Pen(Brushes.Black, dicke)
         myPath.AddPolygon(myPoints)
         ' Because Scale is prepended, the points are halved first and then shifted; (25, 1) puts
         ' this copy in the top quadrant.
@@ -89,7 +90,7 @@ End Property
         myMatrix.Scale(0.5, 0.5)
         myPath.Transform(myMatrix)
         e.Graphics.FillPath(Brushes.Red, myPath)
-        e.Graphics.DrawPath(New Pen(Brushes.Black, dicke), myPath)
+        e.Graphics.DrawPath(myPen, myPath)
         ' An empty value leaves the quadrant blank. Text is centred on the quadrant's bounds.
         If Not Brandgefahr = "" Then e.Graphics.DrawString(Brandgefahr, myFontSetBold, Brushes.Black, myPath.GetBounds.X + (myPath.GetBounds.Width / 2), myPath.GetBounds.Y + (myPath.GetBounds.Height / 2), myText)
         ' Both the matrix and the path are reset so the next quadrant's transform does not stack
@@ -103,7 +104,7 @@ End Property
         myMatrix.Scale(0.5, 0.5)
         myPath.Transform(myMatrix)
         e.Graphics.FillPath(Brushes.Yellow, myPath)
-        e.Graphics.DrawPath(New Pen(Brushes.Black, dicke), myPath)
+        e.Graphics.DrawPath(myPen, myPath)
         If Not Reaktionsgefahr = "" Then e.Graphics.DrawString(Reaktionsgefahr, myFontSetBold, Brushes.Black, myPath.GetBounds.X + (myPath.GetBounds.Width / 2), myPath.GetBounds.Y + (myPath.GetBounds.Height / 2), myText)
         myMatrix.Reset()
         myPath.Reset()
@@ -114,25 +115,31 @@ End Property
         myMatrix.Scale(0.5, 0.5)
         myPath.Transform(myMatrix)
         e.Graphics.FillPath(Brushes.White, myPath)
-        e.Graphics.DrawPath(New Pen(Brushes.Black, dicke), myPath)
+        e.Graphics.DrawPath(myPen, myPath)
         If Not Besondere_Anweisungen = "" Then
             ' "ATOM" draws a dot with three arcs, and "W" draws a W crossed by a horizontal line.
             ' Any other text is drawn at a tenth of the control height.
             Select Case Besondere_Anweisungen
                 Case "ATOM"
                     e.Graphics.FillEllipse(Brushes.Black, myPath.GetBounds.X + (myPath.GetBounds.Width / 2) - 3, myPath.GetBounds.Y + (myPath.GetBounds.Height / 2) - 3, 6, 6)
-                    e.Graphics.DrawArc(New Pen(Brushes.Black, 4), myPath.GetBounds.X + (myPath.GetBounds.Width / 4), myPath.GetBounds.Y + (myPath.GetBounds.Height / 4), myPath.GetBounds.Width / 2, myPath.GetBounds.Height / 2, 300, 60)
-                    e.Graphics.DrawArc(New Pen(Brushes.Black, 4), myPath.GetBounds.X + (myPath.GetBounds.Width / 4), myPath.GetBounds.Y + (myPath.GetBounds.Height / 4), myPath.GetBounds.Width / 2, myPath.GetBounds.Height / 2, 180, 60)
-                    e.Graphics.DrawArc(New Pen(Brushes.Black, 4), myPath.GetBounds.X + (myPath.GetBounds.Width / 4), myPath.GetBounds.Y + (myPath.GetBounds.Height / 4), myPath.GetBounds.Width / 2, myPath.GetBounds.Height / 2, 60, 60)
+                    Using atomPen As New Pen(Brushes.Black, 4)
+                        e.Graphics.DrawArc(atomPen, myPath.GetBounds.X + (myPath.GetBounds.Width / 4), myPath.GetBounds.Y + (myPath.GetBounds.Height / 4), myPath.GetBounds.Width / 2, myPath.GetBounds.Height / 2, 300, 60)
+                        e.Graphics.DrawArc(atomPen, myPath.GetBounds.X + (myPath.GetBounds.Width / 4), myPath.GetBounds.Y + (myPath.GetBounds.Height / 4), myPath.GetBounds.Width / 2, myPath.GetBounds.Height / 2, 180, 60)
+                        e.Graphics.DrawArc(atomPen, myPath.GetBounds.X + (myPath.GetBounds.Width / 4), myPath.GetBounds.Y + (myPath.GetBounds.Height / 4), myPath.GetBounds.Width / 2, myPath.GetBounds.Height / 2, 60, 60)
+                    End Using
                 Case "W"
                     ' Drawn at 1/1.8 of the height, slightly below centre, so the line drawn at
                     ' half height crosses it.
-                    e.Graphics.DrawString(Besondere_Anweisungen, New Font("Arial", CInt(myFont.SizeInPoints * 0.8), FontStyle.Bold), Brushes.Black, myPath.GetBounds.X + (myPath.GetBounds.Width / 2), myPath.GetBounds.Y + (myPath.GetBounds.Height / 1.8), myText)
-                    e.Graphics.DrawLine(New Pen(Brushes.Black, dicke), myPath.GetBounds.X + (myPath.GetBounds.Width * 0.2F), myPath.GetBounds.Y + (myPath.GetBounds.Height / 2), myPath.GetBounds.X + (myPath.GetBounds.Width * 0.8F), myPath.GetBounds.Y + (myPath.GetBounds.Height / 2))
+                    Using wFont As New Font("Arial", CInt(myFont.SizeInPoints * 0.8), FontStyle.Bold)
+                        e.Graphics.DrawString(Besondere_Anweisungen, wFont, Brushes.Black, myPath.GetBounds.X + (myPath.GetBounds.Width / 2), myPath.GetBounds.Y + (myPath.GetBounds.Height / 1.8), myText)
+                    End Using
+                    e.Graphics.DrawLine(myPen, myPath.GetBounds.X + (myPath.GetBounds.Width * 0.2F), myPath.GetBounds.Y + (myPath.GetBounds.Height / 2), myPath.GetBounds.X + (myPath.GetBounds.Width * 0.8F), myPath.GetBounds.Y + (myPath.GetBounds.Height / 2))
                 Case Else
                     Dim myFont_BesondereAnweisungen As New Font("Arial", CInt(Me.Height / 10))
                     Dim myFointSetBold_BesondereAnweisungen As New Font(myFont_BesondereAnweisungen, FontStyle.Bold)
                     e.Graphics.DrawString(Besondere_Anweisungen, myFointSetBold_BesondereAnweisungen, Brushes.Black, myPath.GetBounds.X + (myPath.GetBounds.Width / 2), myPath.GetBounds.Y + (myPath.GetBounds.Height / 2), myText)
+                    myFointSetBold_BesondereAnweisungen.Dispose()
+                    myFont_BesondereAnweisungen.Dispose()
             End Select
         End If
 
@@ -145,12 +152,17 @@ End Property
         myMatrix.Scale(0.5, 0.5)
         myPath.Transform(myMatrix)
         e.Graphics.FillPath(Brushes.RoyalBlue, myPath)
-        e.Graphics.DrawPath(New Pen(Brushes.Black, dicke), myPath)
+        e.Graphics.DrawPath(myPen, myPath)
         If Not Gesundheitsgefahr = "" Then e.Graphics.DrawString(Gesundheitsgefahr, myFontSetBold, Brushes.Black, myPath.GetBounds.X + (myPath.GetBounds.Width / 2), myPath.GetBounds.Y + (myPath.GetBounds.Height / 2), myText)
 
         ' Drawn last so the outer border lies on top of the quadrant edges.
-        e.Graphics.DrawPolygon(New Pen(Brushes.Black, dicke), myPoints)
+        e.Graphics.DrawPolygon(myPen, myPoints)
         myText.Dispose()
+        myPen.Dispose()
+        myMatrix.Dispose()
+        myPath.Dispose()
+        myFontSetBold.Dispose()
+        myFont.Dispose()
 
     End Sub
 End Class
