@@ -496,11 +496,11 @@ Public Class GroupAlarmSchnittstelle
                         End If
                     End While
 
-                    ' When all attempts fail the admin log gets an entry, and the loop condition
-                    ' below keeps using the resp from the last successful answer.
+                    ' When all attempts fail the admin log gets an entry and Nothing is returned.
                     If valid = False Then
                         Dim log As New LoggingHelper
                         log.SaveToAdminLog("GroupAlarm-Schnittstelle", "Zu viele Fehlversuche auf der GroupAlarm-Schnittstelle: " & Aw.Bezeichnung, Funkruf.Dispo_Kürzel)
+                        Return Nothing
                     End If
 
                     If apiAnswerBad = True Then
