@@ -67,6 +67,7 @@ Class Helferliste_drucken
         For i As Integer = 1 To m_DataGridView.ColumnCount - 1
 
             m_arColsWidth(i) = GetColumnsSize(i)
+            If i = 1 Then m_arColsWidth(i) = Math.Max(m_arColsWidth(i), 300)
             m_arHeaderText(i) = GetHeaderText(i)
             m_intTotalWidth += m_arColsWidth(i)
 
@@ -111,7 +112,9 @@ Class Helferliste_drucken
         reader.Close()
         con.Close()
 
-        e.Graphics.DrawString($"Barcode Helfer Liste", New Font("Arial", 20, FontStyle.Regular), Brushes.Black, 115, 20)
+        Using titleFont As New Font("Arial", 20, FontStyle.Regular)
+            e.Graphics.DrawString($"Barcode Helfer Liste", titleFont, Brushes.Black, 115, 20)
+        End Using
         e.Graphics.DrawString($"{gruppierung}", drukFont, Brushes.Black, 115, 60)
         PrintHeader(e.Graphics)
 
@@ -140,9 +143,12 @@ Class Helferliste_drucken
         ' Draw the result.
         e.Graphics.FillPath(Brushes.Red, path)
 
-        e.Graphics.DrawString(Funkruf.Text, New Font("Arial", 12), Brushes.Black, m_PrintDoc.DefaultPageSettings.Margins.Left + 15, m_intPageHeight - 70)
+        e.Graphics.DrawString(Funkruf.Text, drukFont, Brushes.Black, m_PrintDoc.DefaultPageSettings.Margins.Left + 15, m_intPageHeight - 70)
         e.Graphics.DrawString("Stand: " + DateTime.Now.ToString, drukFont, Brushes.Black, m_PrintDoc.DefaultPageSettings.Margins.Left + 15, m_intPageHeight - 50)
-        e.Graphics.DrawString("Seite " + m_Pages.ToString, New Font("Arial", 12), Brushes.Blue, m_intPageWidth - 80, m_intPageHeight - 70)
+        e.Graphics.DrawString("Seite " + m_Pages.ToString, drukFont, Brushes.Blue, m_intPageWidth - 80, m_intPageHeight - 70)
+        path.Dispose()
+        m.Dispose()
+        drukFont.Dispose()
     End Sub
 
     Private Sub PrintHeader(ByVal g As Graphics)
@@ -179,7 +185,9 @@ Class Helferliste_drucken
                 ' The column-1 slot shows the barcode of the column-0 ID in place of column 1's
                 ' own text.
                 If x = 1 Then
-                    e.Graphics.DrawImage(New Bitmap(Code128Logic.BarcodeErstellenSave("hel", "0", m_DataGridView.Rows(row).Cells(0).Value), 300, 60), leftMargin, topMargin)
+                    Using src As Image = Code128Logic.BarcodeErstellenSave("hel", "0", m_DataGridView.Rows(row).Cells(0).Value), bmp As New Bitmap(src, 300, 60)
+                        e.Graphics.DrawImage(bmp, leftMargin, topMargin)
+                    End Using
                 Else
                     Dim bb As String = m_DataGridView.Rows(row).Cells(x).Value.ToString()
                     e.Graphics.DrawString(bb, m_fttabelleFont, Brushes.Black, leftMargin, topMargin)
@@ -191,7 +199,7 @@ Class Helferliste_drucken
             ' Each row takes 80 units: a 60-high barcode plus spacing. Example: page height 850
             ' and bottom margin 100 put the limit at 720. Once a row passes it, the next page
             ' resumes at row + 1.
-            If topMargin > m_intPageHeight - m_PrintDoc.DefaultPageSettings.Margins.Bottom - 30 Then
+            If topMargin > m_intPageHeight - m_PrintDoc.DefaultPageSettings.Margins.Bottom - 30 AndAlso row < m_DataGridView.RowCount - 1 Then
                 e.HasMorePages = True
                 m_intRowsToPrint = row + 1
                 Exit For
