@@ -337,7 +337,7 @@ Partial Public Class Hundeübersicht
             If result = DialogResult.Yes Then
 
 
-                Pausenzeit_DGV.Rows.Remove(Pausenzeit_DGV.CurrentRow)
+                Pausenzeit_DGV.Rows.Remove(Pausenzeit_DGV.SelectedRows.Item(0))
                 Pausenzeit_DGV.ClearSelection()
 
                 Dim info As New Info_Dialog("Pause entfernt", Color.Green)
