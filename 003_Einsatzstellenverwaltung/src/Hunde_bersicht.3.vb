@@ -45,13 +45,13 @@ Partial Public Class Hundeübersicht
     Private Sub speichern()
 
 
-        ' With status "läuft" the start time is required, and with "abgeschlossen" the end time is
+        ' With status "Suche läuft" the start time is required, and with "Ende" the end time is
         ' required. If it is missing, nothing is saved.
-        If Einsatzstatus_CB.Text = "läuft" And Läuft_MB.MaskCompleted = False Then
+        If Einsatzstatus_CB.Text = "Suche läuft" And Läuft_MB.MaskCompleted = False Then
             Läuft_MB.BackColor = Color.Yellow
             Dim frm = New Info_Dialog("Läuftzeit kontrolliere", Color.Red)
             frm.Show()
-        ElseIf Einsatzstatus_CB.Text = "abgeschlossen" And Ende_TXT.MaskCompleted = False Then
+        ElseIf Einsatzstatus_CB.Text = "Ende" And Ende_TXT.MaskCompleted = False Then
             Ende_TXT.BackColor = Color.Yellow
             Dim frm = New Info_Dialog("Endzeit kontrollieren", Color.Red)
             frm.Show()
@@ -163,17 +163,16 @@ Partial Public Class Hundeübersicht
             End If
             cmd.ExecuteNonQuery()
             cmd.Parameters.Clear()
-            con.Close()
-
-            ' After an insert, the new record is locked under the control name plus the highest ID
-            ' in the table. The same key is passed to the radio log entries below.
             If Speichermodus = "neu" Then
                 'Hier ID abrufen
-                con.Close()
-                con.Open()
-                cmd.CommandText = "select max(ID) from " + Einsatz_aktuell + "_Hunde"
+                cmd.CommandText = "select @@IDENTITY"
                 gesperrt_id = Me.Name & cmd.ExecuteScalar
-                con.Close()
+            End If
+            con.Close()
+
+            ' After an insert, the new record is locked under the control name plus the ID that
+            ' this insert generated. The same key is passed to the radio log entries below.
+            If Speichermodus = "neu" Then
                 gesperrte_Einträge.DB_insert(gesperrt_id)
             End If
 
