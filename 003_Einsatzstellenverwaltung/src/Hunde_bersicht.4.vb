@@ -143,6 +143,7 @@ Partial Public Class Hundeübersicht
         If Rückmarsch_MB.MaskCompleted = True Then vomSuchgebiet = Rückmarsch_MB.Text Else vomSuchgebiet = ""
         If Hund_zeigt_an_MB.MaskCompleted = True Then zeigtan = Hund_zeigt_an_MB.Text Else zeigtan = ""
         If Person_gefunden_Zeit_MB.MaskCompleted = True Then Person_gefunden = Person_gefunden_Zeit_MB.Text Else Person_gefunden = ""
+        If Sucheabgeschlossen_MB.MaskCompleted = True Then Suchende = Sucheabgeschlossen_MB.Text Else Suchende = ""
 
         ' The timestamp uses underscores in place of dots and colons.
         Dim _Dokumenten_Name As String = "Hundeteam " & Teamname_CB.Text & " " & Funkruftxt.Text & " " & Date.Now.ToString("dd_MM_yyyy HH_mm")
