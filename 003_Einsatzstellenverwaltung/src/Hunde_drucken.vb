@@ -99,6 +99,7 @@ Class Hunde_drucken
 
 
 
+        RemoveHandler Funkruf.update_DB_Pfad, AddressOf db_connection
         AddHandler Funkruf.update_DB_Pfad, AddressOf db_connection
         ' The connection string is read again on each page, so a changed database path takes
         ' effect.
@@ -166,9 +167,12 @@ Class Hunde_drucken
         graf.Translate(m_PrintDoc.DefaultPageSettings.Margins.Left - 30, m_intPageHeight - 70)
         path.Transform(graf)
         e.Graphics.FillPath(Brushes.Red, path)
-        e.Graphics.DrawString(Funkruf.Text, New Font("Arial", 12), Brushes.Black, m_PrintDoc.DefaultPageSettings.Margins.Left + 15, m_intPageHeight - 70)
+        e.Graphics.DrawString(Funkruf.Text, standFont, Brushes.Black, m_PrintDoc.DefaultPageSettings.Margins.Left + 15, m_intPageHeight - 70)
         e.Graphics.DrawString("Stand: " & Date.Now.ToString, standFont, Brushes.Black, m_PrintDoc.DefaultPageSettings.Margins.Left + 15, m_intPageHeight - 50)
-        e.Graphics.DrawString("Seite " & m_Pages.ToString, New Font("Arial", 12), Brushes.Blue, m_intPageWidth - 80, m_intPageHeight - 70)
+        e.Graphics.DrawString("Seite " & m_Pages.ToString, standFont, Brushes.Blue, m_intPageWidth - 80, m_intPageHeight - 70)
+        standFont.Dispose()
+        graf.Dispose()
+        path.Dispose()
 
     End Sub
 
@@ -232,7 +236,7 @@ Class Hunde_drucken
             ' Rows are 30 apart. The page ends when the next row's top would fall within 30 of the
             ' bottom margin. With a height of 850 and a bottom margin of 100, a page breaks once
             ' the top passes 720.
-            If m_intTopMargin > m_intPageHeight - m_PrintDoc.DefaultPageSettings.Margins.Bottom - 30 Then
+            If m_intTopMargin > m_intPageHeight - m_PrintDoc.DefaultPageSettings.Margins.Bottom - 30 And i < numRows Then
 
                 e.HasMorePages = True
                 ' Resume at the row after the last one drawn. The next PrintPage call starts its
@@ -285,5 +289,6 @@ Class Hunde_drucken
     Private Sub EndPrint(ByVal sender As Object, ByVal e As PrintEventArgs)
         ' Resetting the counter makes the next print job use the first-page layout again.
         m_Pages = 0
+        RemoveHandler Funkruf.update_DB_Pfad, AddressOf db_connection
     End Sub
 End Class
