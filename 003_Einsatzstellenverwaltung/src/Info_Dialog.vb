@@ -19,7 +19,10 @@ Public Class Info_Dialog
         Using G As Graphics = Graphics.FromHwnd(Handle)
 
             'Die Länge der Zeichenfolge in Pixel messen
-            Dim SIZE As Size = G.MeasureString(Info, New Font("Microsoft Sans Serife", 12, FontStyle.Bold)).ToSize()
+            Dim SIZE As Size
+            Using MessFont As New Font("Microsoft Sans Serife", 12, FontStyle.Bold)
+                SIZE = G.MeasureString(Info, MessFont).ToSize()
+            End Using
 
 
             'Das Form an die Länge der Meldung anpassen
