@@ -340,6 +340,7 @@ Partial Public Class karte
             currentmarker = lastmarker
         Else
 
+            con.Close()
             con.Open()
             cmd.CommandText = "Update " & Einsatz_aktuell & "_tblTaktZeichen set lat = '" & currentmarker.Position.Lat & "', lng= '" & currentmarker.Position.Lng & "' where ID = " & currentmarker.Tag.ToString
             cmd.ExecuteNonQuery()
@@ -406,6 +407,7 @@ Partial Public Class karte
         ' An empty result comes from Cancel or a blank entry, and it leaves the name unchanged.
         If neuer_name = "" Then
         Else
+            con.Close()
             con.Open()
             ' OleDb binds parameters by position to "?", so the name "@Name" is never matched.
             ' Clearing before and after keeps this value from going along with later commands on
