@@ -11,7 +11,7 @@ Public Class Map
     ''' <summary>
     ''' Fonts and brush are created once and reused on every paint.
     ''' </summary>
-    Private fontCustomScale As New Font("Arial", 6), fontCustomScaleBold As New Font("Arial", 10, FontStyle.Bold)
+    Private fontCustomScale As New Font("Arial", 6), fontCustomScaleBold As New Font("Arial", 10, FontStyle.Bold), fontCustomScaleNorth As New Font("Arial", 12, FontStyle.Bold)
     Private brushCustomScaleBackColor As Brush = New SolidBrush(Color.FromArgb(200, 185, 215, 255))
     Private colorCustomScaleText As Color = Color.FromArgb(20, 65, 140)
     ''' <summary>
@@ -100,6 +100,7 @@ Public Class Map
         g.FillRectangle(brushCustomScaleBackColor, shared_rect)
 
         Dim shared_pen As Pen = New Pen(colorCustomScaleText, 1)
+        Dim shared_brush As Brush = shared_pen.Brush
 
         g.DrawRectangle(shared_pen, shared_rect)
 
@@ -113,7 +114,7 @@ Public Class Map
         ' Integer division centres the header in the box.
         shared_startPoint = New Point(shared_pointStart.X + (shared_rect.Width - CInt(Fix(shared_dimensionText.Width))) \ 2, shared_pointStart.Y + 3)
 
-        g.DrawString(shared_scaleHeaderText, fontCustomScaleBold, shared_pen.Brush, shared_startPoint)
+        g.DrawString(shared_scaleHeaderText, fontCustomScaleBold, shared_brush, shared_startPoint)
 
         'Start point for the straight line
         shared_startPoint = New Point(shared_pointStart.X + intScaleLeftPadding, shared_startPoint.Y + 30)
@@ -134,7 +135,7 @@ Public Class Map
 
             ' Steps alternate between filled and outlined so each can be counted.
             If shared_counter Mod 2 = 0 Then
-                g.FillRectangle(shared_pen.Brush, shared_bar)
+                g.FillRectangle(shared_brush, shared_bar)
             Else
                 g.DrawRectangle(shared_pen, shared_bar)
             End If
@@ -150,7 +151,7 @@ Public Class Map
             ' step index times the step size, e.g. 0 km, 1 km, 2 km.
             g.DrawString(offsetCounter & " " & unit,
                          fontCustomScale,
-                         shared_pen.Brush,
+                         shared_brush,
                          New Point(shared_startPoint.X - CInt(Fix(shared_dimensionText.Width)) \ 2, shared_startPoint.Y - (7 + CInt(Fix(shared_dimensionText.Height)))))
 
 
@@ -169,7 +170,7 @@ Public Class Map
 
         g.DrawString(offsetCounter & " " & unit,
                      fontCustomScale,
-                     shared_pen.Brush,
+                     shared_brush,
                      New Point(shared_startPoint.X - CInt(Fix(shared_dimensionText.Width)) \ 2, shared_startPoint.Y - (7 + CInt(Fix(shared_dimensionText.Height)))))
 
 
@@ -186,9 +187,12 @@ Public Class Map
         g.FillPolygon(Brushes.Black, {New Point(Me.Width - 35, shared_pointStart.Y + 5), New Point(Me.Width - 20, shared_pointStart.Y + 40), New Point(Me.Width - 35, shared_pointStart.Y + 25)})
 
         'Buchstaben N malen
-        shared_dimensionText = g.MeasureString("N", New Font("Arial", 12, FontStyle.Bold))
+        shared_dimensionText = g.MeasureString("N", fontCustomScaleNorth)
         ' The N is centred under the arrow's base, at box top + 40.
-        g.DrawString("N", New Font("Arial", 12, FontStyle.Bold), Brushes.Black, Me.Width - 35 - CInt(Fix(shared_dimensionText.Width)) \ 2, shared_pointStart.Y + 40 - CInt(Fix(shared_dimensionText.Height)) \ 2)
+        g.DrawString("N", fontCustomScaleNorth, Brushes.Black, Me.Width - 35 - CInt(Fix(shared_dimensionText.Width)) \ 2, shared_pointStart.Y + 40 - CInt(Fix(shared_dimensionText.Height)) \ 2)
+
+        shared_brush.Dispose()
+        shared_pen.Dispose()
 
     End Sub
 End Class
