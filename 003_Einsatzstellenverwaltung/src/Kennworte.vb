@@ -31,6 +31,10 @@ Public Class Kennworte
         Next
         OrgaListe.Sort()
     End Sub
+    Private Sub Kennworte_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
+        RemoveHandler Funkruf.angemeldet_event, AddressOf anmelden
+        RemoveHandler Funkruf.update_DB_Pfad, AddressOf db_connection
+    End Sub
     Private Sub db_connection()
         con.ConnectionString = Funkruf.con_text
         cmd.Connection = con
@@ -113,6 +117,7 @@ Public Class Kennworte
                 cmd.CommandText = "select * from KennworteFunk where Name = ?"
                 cmd.Parameters.Clear()
                 cmd.Parameters.AddWithValue("@Name", OrgaListe.SelectedItems(0).Text)
+                con.Close()
                 con.Open()
                 reader = cmd.ExecuteReader
                 ' If several rows share this name, the text boxes end up holding the last one.
@@ -128,6 +133,7 @@ Public Class Kennworte
                 reader.Close()
                 con.Close()
             Catch ex As Exception
+                con.Close()
                 If Funkruf.debug = True Then
                     MsgBox(ex.Message)
                 End If
