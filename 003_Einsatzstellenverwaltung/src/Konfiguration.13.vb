@@ -65,6 +65,7 @@ Partial Public Class Konfiguration
         ' Deletion needs exactly one selected row. Cell 0 holds the ID and cell 1 the name shown
         ' in the prompts.
         If Alarmadresse_DGV.SelectedRows.Count = 1 Then
+            Alarmadresse_loeschen_DGV.Rows.Clear()
             If MsgBox("Wollen Sie die ausgewählte Alarmadresse  " & Alarmadresse_DGV.SelectedRows(0).Cells(1).Value.ToString & " wirklich löschen?", vbYesNo) = vbNo Then Exit Sub
 
             'Alarmadresse überall entfernen
@@ -287,7 +288,7 @@ Partial Public Class Konfiguration
         con.Open()
         cmd.Parameters.Clear()
         cmd.CommandText = "select * from Alarmweg where Bezeichnung = ?"
-        cmd.Parameters.AddWithValue("@Bezeichnung", Alarmadresse_Alarmweg_CB.Text)
+        cmd.Parameters.AddWithValue("@Bezeichnung", Bezeichnung_Alarmadresse)
         reader = cmd.ExecuteReader
         cmd.Parameters.Clear()
 
