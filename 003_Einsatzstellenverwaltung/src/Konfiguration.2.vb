@@ -254,7 +254,7 @@ Partial Public Class Konfiguration
         Dim rec As Rectangle = TabControlKonfig.GetTabRect(e.Index)
         ' The selected tab gets a gray background and red text; the others use the default
         ' background and text colour.
-        If e.State = DrawItemState.Selected Then
+        If (e.State And DrawItemState.Selected) = DrawItemState.Selected Then
             sb = New SolidBrush(Color.Red)
             g.FillRectangle(Brushes.Gray, e.Bounds)
         Else
@@ -270,7 +270,12 @@ Partial Public Class Konfiguration
         sf.LineAlignment = StringAlignment.Center
 
         ' The caption is centred both ways in the tab rectangle.
-        g.DrawString(tp.Text, ft, sb, rec, New StringFormat(sf))
+        Using sfKopie As New StringFormat(sf)
+            g.DrawString(tp.Text, ft, sb, rec, sfKopie)
+        End Using
+        sb.Dispose()
+        ft.Dispose()
+        sf.Dispose()
     End Sub
 
     Private Sub db_connection()
