@@ -75,9 +75,9 @@ Partial Public Class Konfiguration
 
 
                 Dim rgx As Predicate(Of String)
-                ' The extension test is case-sensitive, so only lowercase .jpg, .png and .gif
-                ' files count.
-                rgx = (Function(x) unterstuetzteDateitypen.Contains(System.IO.Path.GetExtension(x)))
+                ' The extension test ignores case, so .jpg, .png and .gif files count in any
+                ' spelling.
+                rgx = (Function(x) unterstuetzteDateitypen.Contains(System.IO.Path.GetExtension(x).ToLowerInvariant()))
 
                 Dim bb As String() = Array.FindAll(Alleinheiten, rgx)
                 If (bb.Length = 0) Then
@@ -99,7 +99,9 @@ Partial Public Class Konfiguration
 
                         Using fs As Stream = New FileStream(Datei, FileMode.Open, FileAccess.Read, FileShare.ReadWrite)
 
-                            Fahrzeugzeichen = Image.FromStream(fs)
+                            Using tmpZeichen As Image = Image.FromStream(fs)
+                                Fahrzeugzeichen = New Bitmap(tmpZeichen)
+                            End Using
                         End Using
 
                         ' The image key and index both follow zz, which counts every image added
