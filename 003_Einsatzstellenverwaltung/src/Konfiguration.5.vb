@@ -338,7 +338,9 @@ Partial Public Class Konfiguration
         Dim status As Label
         status = CType(sender, Label)
         Do
-            Statusfarben_CD.ShowDialog()
+            If Statusfarben_CD.ShowDialog() <> DialogResult.OK Then
+                Exit Sub
+            End If
             ' White and black are rejected, and the dialog reopens until another colour is chosen.
             If Statusfarben_CD.Color = Color.White Or Statusfarben_CD.Color = Color.Black Then
                 Dim InfoDialog As New Info_Dialog("Farbe " & Statusfarben_CD.Color.ToString & " soll nicht verwendet werden.", Color.Red)
