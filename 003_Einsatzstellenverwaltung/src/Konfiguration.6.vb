@@ -251,6 +251,7 @@ Partial Public Class Konfiguration
             End If
 
         Catch ex As Exception
+            If reader IsNot Nothing AndAlso Not reader.IsClosed Then reader.Close()
             Log.Fehlerlog(ex.Message, System.Reflection.MethodBase.GetCurrentMethod().Name, Me.Name)
             If Funkruf.debug = True Then MsgBox("Fehler: """ & ex.Message.Replace(vbNewLine, "") & """ in """ & System.Reflection.MethodBase.GetCurrentMethod().Name & """") Else MsgBox("Fehler beim Lesen der nicht zugeordneten Fahrzeuge!")
         End Try
@@ -381,15 +382,14 @@ Partial Public Class Konfiguration
 
         Dim aktDB As New FileInfo(XML_Verarbeitung.XML_lesen("Pfad", False))
 
-        ' The divisor is the same in both places, so the bar gets half of the label's number, e.g.
-        ' 102,508,333 bytes gives 100 in the label and 50 in the bar. CInt rounds before the
-        ' integer halving.
-        Dim dbGröße As Integer = CInt(aktDB.Length / 1025083.333333333) \ 2
+        ' The divisor is the same in both places, and the bar gets the label's number as a percent
+        ' of 2048 MB, e.g. 102,508,333 bytes gives 100 in the label and 5 in the bar.
+        Dim dbGröße As Integer = CInt(aktDB.Length / 1025083.333333333 * 100 / 2048)
         DB_Größe_PB.Value = dbGröße
         DB_Größe_LBL.Text = Math.Round(aktDB.Length / 1025083.333333333, 2) & " / 2048 MB"
 
         DB_Größe_PB.PercentageShow = True
-        ' The warning label appears only above 90 on the halved scale. Clicking it opens the
+        ' The warning label appears only above 90 percent. Clicking it opens the
         ' Backup tab.
         If dbGröße > 90 Then
             DatenbankauslastungLBL.Visible = True
@@ -518,7 +518,7 @@ Partial Public Class Konfiguration
 
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message.ToString(), "Info")
         End Try
     End Sub
 
