@@ -164,6 +164,8 @@ Partial Public Class Konfiguration
                 If Helfer_Name_CB.Text = reader("Name").ToString Then
                     Dim infodia2 As New Info_Dialog("Name in Datenbank bereits vorhanden", Color.Red)
                     infodia2.Show()
+                    reader.Close()
+                    con.Close()
                     Exit Sub
                 End If
             End While
@@ -363,6 +365,8 @@ Partial Public Class Konfiguration
                 If Hund_Teamname_TXT.Text = reader("Teamname").ToString Then
                     Dim infodia2 As New Info_Dialog("Team bereits vorhanden", Color.Red)
                     infodia2.Show()
+                    reader.Close()
+                    con.Close()
                     Exit Sub
                 End If
             End While
