@@ -99,6 +99,7 @@ Public Class Lagekarte_GEO_werkzeug
         Dim pointB As New System.Drawing.Point(93, 25 - Me.TB_Liniendicke.Value \ 2)
 
         ' Variable für die spätere Verwendung selbst festlegen
+        If Me.Linie IsNot Nothing Then Me.Linie.Dispose()
         Me.Linie = pen1
 
         e.Graphics.DrawLine(pen1, pointA, pointB)
@@ -125,12 +126,19 @@ Public Class Lagekarte_GEO_werkzeug
                     End If
                     Exit Sub
                 Else
+                    Dim Wert As Integer
+                    If Not Integer.TryParse(Me.TXT_Radius.Text, Wert) OrElse (Me.CB_Radius_Multiplikator.Text = "km" AndAlso Math.Abs(CLng(Wert)) > Integer.MaxValue \ 1000) Then
+                        Me.TXT_Radius.BackColor = Funkruf.Pflichtfeldhinweisrot
+                        Dim Info As New Info_Dialog("Eingaben überprüfen", Color.Red)
+                        Info.Show()
+                        Exit Sub
+                    End If
                     Select Case Me.CB_Radius_Multiplikator.Text.ToString
                         Case "m" ' meter
-                            Me.Radius = CInt(Me.TXT_Radius.Text)
+                            Me.Radius = Wert
                         Case "km" ' kilometer
                             ' The value is stored in metres, so 5 km gives 5000.
-                            Me.Radius = CInt(Me.TXT_Radius.Text) * 1000
+                            Me.Radius = Wert * 1000
                     End Select
                 End If
             End If
