@@ -25,6 +25,7 @@ Partial Public Class Lagemeldung
         ' colons further along do not matter.
         Dim ENR() As String = Me.Einsatz_CB.Text.Split(":")
         Dim ENR_ As String = ENR(0)
+        If ENR_ = Nothing Then ENR_ = "0"
         Dim fzStärke As String = ""
         Dim gesamtstaerke As String = ""
         Dim Lagewiegemeldet As String = CInt(Lagewiegemeldet_CB.CheckState).ToString
@@ -142,24 +143,26 @@ Partial Public Class Lagemeldung
         cmd.CommandText = Letzteiddefehl
         Dim lageid As String = cmd.ExecuteScalar.ToString
         con.Close()
-        ' The report row is already inserted at this point. The keyword comes from SelectedItem,
-        ' so an item must be selected in the list, or ToString throws.
-        If ENR_ = 0 Then
+        ' The report row is already inserted at this point. The keyword is taken from the text of
+        ' the keyword box; an empty box (e.g. the incident's keyword is not in the list) leaves the
+        ' stored keyword as it is.
+        If Stichwort_CB.Text = "" Then
+        ElseIf ENR_ = 0 Then
 
             ' Only for incident 0 is the keyword also written to the Einsatz row of the current
             ' operation; both branches update the incident's own row.
-            cmd.CommandText = "update Einsatz set Alarmstichwort = '" & Replace(Stichwort_CB.SelectedItem.ToString, "'", "''") & "' where Einsatznummer = " & Einsatz_aktuell & ""
+            cmd.CommandText = "update Einsatz set Alarmstichwort = '" & Replace(Stichwort_CB.Text, "'", "''") & "' where Einsatznummer = " & Einsatz_aktuell & ""
             con.Open()
             cmd.ExecuteNonQuery()
             con.Close()
 
-            cmd.CommandText = "update " & Einsatz_aktuell & "_Einsatz set Alarmstichwort = '" & Replace(Stichwort_CB.SelectedItem.ToString, "'", "''") & "' where ENR = " & ENR_ & ""
+            cmd.CommandText = "update " & Einsatz_aktuell & "_Einsatz set Alarmstichwort = '" & Replace(Stichwort_CB.Text, "'", "''") & "' where ENR = " & ENR_ & ""
             con.Open()
             cmd.ExecuteNonQuery()
             con.Close()
 
         Else
-            cmd.CommandText = "update " & Einsatz_aktuell & "_Einsatz set Alarmstichwort = '" & Replace(Stichwort_CB.SelectedItem.ToString, "'", "''") & "' where ENR = " & ENR_ & ""
+            cmd.CommandText = "update " & Einsatz_aktuell & "_Einsatz set Alarmstichwort = '" & Replace(Stichwort_CB.Text, "'", "''") & "' where ENR = " & ENR_ & ""
             con.Open()
             cmd.ExecuteNonQuery()
             con.Close()
