@@ -209,6 +209,7 @@ Partial Public Class Lagemeldung
     Private Sub Lagemeldungdrucken_Click(sender As Object, e As EventArgs) Handles Lagemeldungdrucken_BTN.Click
         ' The first cell of the selected version row holds the ID that is printed. Comparing with
         ' Nothing also exits when it is "".
+        If Lagemeldung_Version_DGV.SelectedRows.Count = 0 Then Exit Sub
         If Lagemeldung_Version_DGV.SelectedRows(0).Cells(0).Value.ToString = Nothing Then Exit Sub
 
         Dim lm As New Lagemeldung_Drucken
@@ -358,6 +359,8 @@ Partial Public Class Lagemeldung
     End Sub
     ' Nachforderungen
 
+    Private Nachforderung_offen As Integer = 0
+
     Private Sub Nachforderung(ByVal Nachforderung_String As String)
 
 
@@ -372,10 +375,18 @@ Partial Public Class Lagemeldung
             Nachforderung_TXT.Text &= vbNewLine & vbNewLine & Nachforderung_String.ToString
 
         End If
-        ' Each checkbox click adds one subscription, and each received request removes one, so
-        ' every opened request form is paired with one handler.
-        RemoveHandler Funkruf.Event_Nachforderung, AddressOf Nachforderung
+        ' Each checkbox click counts one open request form, and each received request counts one
+        ' down. A single handler stays subscribed while any request form is still open.
+        Nachforderung_offen -= 1
+        If Nachforderung_offen <= 0 Then
+            Nachforderung_offen = 0
+            RemoveHandler Funkruf.Event_Nachforderung, AddressOf Nachforderung
+        End If
 
+    End Sub
+
+    Private Sub Lagemeldung_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
+        RemoveHandler Funkruf.Event_Nachforderung, AddressOf Nachforderung
     End Sub
 
     Private Sub Feuerwehr_CB_Click(sender As Object, e As EventArgs) Handles Feuerwehr_CB.Click
@@ -385,7 +396,8 @@ Partial Public Class Lagemeldung
         If Feuerwehr_CB.Checked = True Then
             Dim FW = New weitere_benötigte_Kräfte("Feuerwehr")
             FW.Show(Me)
-            AddHandler Funkruf.Event_Nachforderung, AddressOf Nachforderung
+            If Nachforderung_offen = 0 Then AddHandler Funkruf.Event_Nachforderung, AddressOf Nachforderung
+            Nachforderung_offen += 1
         End If
     End Sub
 
@@ -393,7 +405,8 @@ Partial Public Class Lagemeldung
         If RD_CB.Checked = True Then
             Dim RD = New weitere_benötigte_Kräfte("Rettungsdienst")
             RD.Show(Me)
-            AddHandler Funkruf.Event_Nachforderung, AddressOf Nachforderung
+            If Nachforderung_offen = 0 Then AddHandler Funkruf.Event_Nachforderung, AddressOf Nachforderung
+            Nachforderung_offen += 1
         End If
     End Sub
 
@@ -401,7 +414,8 @@ Partial Public Class Lagemeldung
         If THW_CB.Checked = True Then
             Dim THW = New weitere_benötigte_Kräfte("THW")
             THW.Show(Me)
-            AddHandler Funkruf.Event_Nachforderung, AddressOf Nachforderung
+            If Nachforderung_offen = 0 Then AddHandler Funkruf.Event_Nachforderung, AddressOf Nachforderung
+            Nachforderung_offen += 1
         End If
     End Sub
 
@@ -409,7 +423,8 @@ Partial Public Class Lagemeldung
         If DLRG_CB.Checked = True Then
             Dim DLRG = New weitere_benötigte_Kräfte("DLRG")
             DLRG.Show(Me)
-            AddHandler Funkruf.Event_Nachforderung, AddressOf Nachforderung
+            If Nachforderung_offen = 0 Then AddHandler Funkruf.Event_Nachforderung, AddressOf Nachforderung
+            Nachforderung_offen += 1
         End If
     End Sub
 
@@ -417,7 +432,8 @@ Partial Public Class Lagemeldung
         If Rettungshundestaffel_CB.Checked = True Then
             Dim RHS = New weitere_benötigte_Kräfte("Rettungshundestaffel")
             RHS.Show(Me)
-            AddHandler Funkruf.Event_Nachforderung, AddressOf Nachforderung
+            If Nachforderung_offen = 0 Then AddHandler Funkruf.Event_Nachforderung, AddressOf Nachforderung
+            Nachforderung_offen += 1
         End If
     End Sub
 
@@ -425,7 +441,8 @@ Partial Public Class Lagemeldung
         If Wasserwacht_CB.Checked = True Then
             Dim WW = New weitere_benötigte_Kräfte("Wasserwacht")
             WW.Show(Me)
-            AddHandler Funkruf.Event_Nachforderung, AddressOf Nachforderung
+            If Nachforderung_offen = 0 Then AddHandler Funkruf.Event_Nachforderung, AddressOf Nachforderung
+            Nachforderung_offen += 1
         End If
     End Sub
 
