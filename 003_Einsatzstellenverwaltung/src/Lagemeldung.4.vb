@@ -49,7 +49,11 @@ Partial Public Class Lagemeldung
         Dim ENR As Integer
 
         s = Einsatz_CB.Text.Split(":")
-        ENR = CType(s(0), Integer)
+        Try
+            ENR = CType(s(0), Integer)
+        Catch ex As InvalidCastException
+            Exit Sub
+        End Try
 
         Dim gs As New Gefährliche_Stoffe_Güter(ENR)
         gs.Show()
