@@ -67,6 +67,7 @@ Public Class Lagemeldung_Drucken3
     Dim Nachforderung As String
     Dim aufgenommenvon As String
     Dim Manv_status As String
+    Dim MeldungID As String
 
     Property Typ() As Typ_enum
         Get
@@ -132,8 +133,10 @@ Public Class Lagemeldung_Drucken3
         ' query.
         con.Close()
         con.Open()
+        Meldungvon = Nothing
         reader = cmd.ExecuteReader()
         While reader.Read
+            MeldungID = reader("ID").ToString()
             Stichwort = reader("Alarmstichwort").ToString()
             einsatznummer = reader("ENR").ToString()
             einsatzbezeichnung = reader("Straße").ToString() & " " & reader("Ort").ToString()
@@ -183,8 +186,10 @@ Public Class Lagemeldung_Drucken3
         End While
         reader.Close()
         con.Close()
+        If Meldungvon Is Nothing Then Exit Sub
 
         ' The mass-casualty level is only derived for reports with incident number "0".
+        Manv_status = ""
         If einsatznummer = "0" Then
             Dim Anzahl_vollstaendig As Integer
             ' The count is injured, plus dead and plus (missing − found) when the settings say so.
@@ -312,7 +317,7 @@ Public Class Lagemeldung_Drucken3
         If einsatznummer.ToString = "0" Then
             cmd.Parameters.Clear()
             cmd.CommandText = "select * from " & Variable.Einsatz_aktuell & "_Lagemeldung where ID = ?"
-            cmd.Parameters.AddWithValue("?", ID)
+            cmd.Parameters.AddWithValue("?", MeldungID)
             con.Close()
             con.Open()
             reader = cmd.ExecuteReader()
