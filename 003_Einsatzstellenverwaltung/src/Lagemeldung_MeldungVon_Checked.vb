@@ -245,8 +245,8 @@ Partial Public Class Lagemeldung
         If XML_Verarbeitung.XML_lesen("Manv1", False) = Nothing Or XML_Verarbeitung.XML_lesen("Manv2", False) = Nothing Or XML_Verarbeitung.XML_lesen("Manv3", False) = Nothing Or XML_Verarbeitung.XML_lesen("Manv4", False) = Nothing Then Exit Sub
         ' Only when the selected entry's text starts with "0" is Manv_status set and the level
         ' sent via DB_Update_Senden; every other entry only updates the picture and box.
-        ' SelectedItem must not be Nothing here, or ToString throws.
-        If Einsatz_CB.SelectedItem.ToString.StartsWith("0") Then
+        ' With no entry selected, only the picture and box are updated.
+        If Einsatz_CB.SelectedItem IsNot Nothing AndAlso Einsatz_CB.SelectedItem.ToString.StartsWith("0") Then
 
             ' The levels are half-open bands [Manv1, Manv2), [Manv2, Manv3), [Manv3, Manv4), and
             ' Manv4 upward. Example with thresholds 5/10/20/50: a count of 18 gives MANV 2. Below
