@@ -7,6 +7,10 @@ Public Class Lagemeldung_Stichworte
         angemeldet()
         Treeview_laden()
     End Sub
+    Private Sub Lagemeldung_Stichworte_Disposed(sender As Object, e As EventArgs) Handles MyBase.Disposed
+        RemoveHandler Funkruf.angemeldet_event, AddressOf angemeldet
+        RemoveHandler Funkruf.update_DB_Pfad, AddressOf db_connection
+    End Sub
     Dim con As New Data.OleDb.OleDbConnection
     Dim cmd As New Data.OleDb.OleDbCommand
     Dim reader As Data.OleDb.OleDbDataReader
@@ -188,6 +192,8 @@ Public Class Lagemeldung_Stichworte
             con.Close()
 
         Catch ex As Exception
+            Log.Fehlerlog(ex.Message, System.Reflection.MethodBase.GetCurrentMethod().Name, Me.Name)
+            MsgBox("Fehler beim Laden der Stichworte!")
         End Try
         For Each dItem In treeitems
             Dim TNode As TreeNode = New TreeNode(dItem.Bezeichnung)
@@ -226,6 +232,7 @@ Public Class Lagemeldung_Stichworte
             con.Close()
 
         Catch ex As Exception
+            Log.Fehlerlog(ex.Message, System.Reflection.MethodBase.GetCurrentMethod().Name, Me.Name)
         End Try
         Try
             For Each dItem In treeitems
@@ -236,6 +243,7 @@ Public Class Lagemeldung_Stichworte
                 FillTreeNode(TNode, dItem.ID)
             Next
         Catch ex As Exception
+            Log.Fehlerlog(ex.Message, System.Reflection.MethodBase.GetCurrentMethod().Name, Me.Name)
         End Try
 
     End Sub
@@ -272,6 +280,8 @@ Public Class Lagemeldung_Stichworte
             con.Close()
 
         Catch ex As Exception
+            Log.Fehlerlog(ex.Message, System.Reflection.MethodBase.GetCurrentMethod().Name, Me.Name)
+            MsgBox("Fehler beim Laden der Stichworte!")
         End Try
         Try
             For Each dItem In treeitems
@@ -280,6 +290,7 @@ Public Class Lagemeldung_Stichworte
                 Stichworte_LV.Items.Add(entry)
             Next
         Catch ex As Exception
+            Log.Fehlerlog(ex.Message, System.Reflection.MethodBase.GetCurrentMethod().Name, Me.Name)
         End Try
     End Sub
     Private Sub Treeview1_ItemDrag(sender As Object, e As ItemDragEventArgs) Handles TV_Übersicht.ItemDrag
@@ -293,6 +304,11 @@ Public Class Lagemeldung_Stichworte
         Dim ptNodePos As Point = CType(sender, TreeView).PointToClient(New Point(e.X, e.Y))
         Dim MovedNode As Windows.Forms.TreeNode = CType(e.Data.GetData(GetType(TreeNode)), TreeNode)
         Dim DroppedNode As Windows.Forms.TreeNode = CType(sender, TreeView).GetNodeAt(ptNodePos)
+        Dim pruefNode As Windows.Forms.TreeNode = DroppedNode
+        While pruefNode IsNot Nothing
+            If pruefNode Is MovedNode Then Exit Sub
+            pruefNode = pruefNode.Parent
+        End While
 
         Dim NewParent As String = "0"
         Dim MovedItem As String = "0"
@@ -442,6 +458,7 @@ Public Class Lagemeldung_Stichworte
             End If
             con.Close()
             con.Open()
+            Unterpunkte_loeschen(TV_Übersicht.SelectedNode.Tag.ToString)
             cmd.CommandText = "Delete from Stichworte WHERE ID = ?"
             cmd.Parameters.Clear()
             cmd.Parameters.AddWithValue("?", TV_Übersicht.SelectedNode.Tag.ToString)
@@ -449,6 +466,25 @@ Public Class Lagemeldung_Stichworte
             con.Close()
             Treeview_laden()
         End If
+    End Sub
+
+    Private Sub Unterpunkte_loeschen(ByVal parent As String)
+        Dim ids As New List(Of String)
+        cmd.CommandText = "select ID from Stichworte where Parent = ?"
+        cmd.Parameters.Clear()
+        cmd.Parameters.AddWithValue("?", parent)
+        reader = cmd.ExecuteReader
+        While reader.Read
+            ids.Add(reader.Item("ID").ToString)
+        End While
+        reader.Close()
+        For Each unterpunkt As String In ids
+            Unterpunkte_loeschen(unterpunkt)
+        Next
+        cmd.CommandText = "Delete from Stichworte WHERE Parent = ?"
+        cmd.Parameters.Clear()
+        cmd.Parameters.AddWithValue("?", parent)
+        cmd.ExecuteNonQuery()
     End Sub
 
     Private Sub VerschiebenToolStripMenuItem_TV_Click(sender As Object, e As EventArgs) Handles VerschiebenToolStripMenuItem_TV.Click
