@@ -66,14 +66,17 @@ Module Log
         cmd.Connection = con
         con.Close()
         con.Open()
-        cmd.CommandText = "insert into Adminlog (Form, Info, Dispo, Datum ) values (?, ?, ?, ? )"
-        cmd.Parameters.Clear()
-        cmd.Parameters.AddWithValue("Form", Form & "")
-        cmd.Parameters.AddWithValue("Info", Info & "")
-        cmd.Parameters.AddWithValue("Dispo", Funkruf.Dispo_Kürzel & "")
-        cmd.Parameters.AddWithValue("Datum", Date.Now.ToString("dd.MM.yyyy"))
-        cmd.ExecuteNonQuery()
-        con.Close()
+        Try
+            cmd.CommandText = "insert into Adminlog (Form, Info, Dispo, Datum ) values (?, ?, ?, ? )"
+            cmd.Parameters.Clear()
+            cmd.Parameters.AddWithValue("Form", Form & "")
+            cmd.Parameters.AddWithValue("Info", Info & "")
+            cmd.Parameters.AddWithValue("Dispo", Funkruf.Dispo_Kürzel & "")
+            cmd.Parameters.AddWithValue("Datum", Date.Now.ToString("dd.MM.yyyy"))
+            cmd.ExecuteNonQuery()
+        Finally
+            con.Close()
+        End Try
         If Konfiguration.Created = True Then
             Konfiguration.Adminlog_laden()
             Konfiguration.statistik_auslesen()
