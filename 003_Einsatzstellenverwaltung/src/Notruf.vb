@@ -22,6 +22,10 @@ Public Class Notruf
         Notruf_aufgenommen_von.Text = "Notruf aufgenommen von " & Funkruf.Dispo_Kürzel
     End Sub
 
+    Private Sub Notruf_FormClosed(sender As Object, e As FormClosedEventArgs) Handles MyBase.FormClosed
+        RemoveHandler Funkruf.update_DB_Pfad, AddressOf db_connection
+    End Sub
+
     ''' <summary>
     ''' Only the three Angriff/Unfall options show WFragen and benötigteKräfte. Choosing verdrückt
     ''' unchecks the previous option, whose handler then hides both groups.
@@ -188,7 +192,7 @@ Public Class Notruf
         'AUFNAHME SPEICHERN:==========================================================
         If Filename.Length > 0 Then
             ' An empty file name skips saving. The close below then discards the recording.
-            buff = "save recwave " & Filename
+            buff = "save recwave """ & Filename & """"
             ret = mciSendString(buff, RetStr, 256, 0)         'speichern
             If ret <> 0 Then
                 MsgBox("Fehler beim Speichern der Aufnahme.", MsgBoxStyle.Exclamation)
@@ -220,6 +224,7 @@ Public Class Notruf
     Public Sub Drucken()
         MsgBox("ich habe noch keine Funktion ;)")
 
+        Try
         con.Open()
         ' OLE DB parameters are positional ("?"). The AddWithValue calls must stay in the order
         ' Meldung, Zeit, Disponent, and their names are ignored.
@@ -233,7 +238,9 @@ Public Class Notruf
         ' & "" turns Nothing into an empty string, so the parameter always carries a value.
         cmd.Parameters.AddWithValue("@Disponent", Funkruf.Dispo_Kürzel & "")
         cmd.ExecuteNonQuery()
+        Finally
         con.Close()
+        End Try
 
         ' Reloads the radio log so the new entry shows.
         Funkruf.funkprotokoll_auslesen()
