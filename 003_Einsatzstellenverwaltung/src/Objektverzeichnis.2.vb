@@ -66,7 +66,7 @@ Partial Public Class Objektverzeichnis
         Filter_Laden()
         angemeldet()
 
-        If Not ID = "" Then
+        If Not ID = "" AndAlso Objekt_LV.Items.ContainsKey(ID) Then
             ' ID must match a loaded item's Name, which objekte_laden sets from the ID column, so
             ' this has to run after objekte_laden. IndexOfKey returns -1 for an unknown key.
             Objekt_LV.Items(Objekt_LV.Items.IndexOfKey(ID)).Selected = True
