@@ -499,12 +499,13 @@ Partial Public Class Objektverzeichnis
                 Dim s As New Info_Dialog("Objekt gelöscht", Color.Green)
                 s.Show()
                 con.Close()
+                ' The name and type are read from the selection before objekte_laden reloads the list
+                ' and the selected item disappears.
+                Log.Adminlog(Me.Name.ToString, "Objekt " & Objekt_LV.SelectedItems(0).SubItems(2).Text & " ( " & Objekt_LV.SelectedItems(0).SubItems(1).Text & " )  gelöscht")
             Catch ex As Exception
-
+                Log.Fehlerlog(ex.Message, System.Reflection.MethodBase.GetCurrentMethod().Name, Me.Name)
+                MsgBox(ex.Message)
             End Try
-            ' The name and type are read from the selection before objekte_laden reloads the list
-            ' and the selected item disappears.
-            Log.Adminlog(Me.Name.ToString, "Objekt " & Objekt_LV.SelectedItems(0).SubItems(2).Text & " ( " & Objekt_LV.SelectedItems(0).SubItems(1).Text & " )  gelöscht")
 
             con.Close()
             objekte_laden()
@@ -528,6 +529,10 @@ Partial Public Class Objektverzeichnis
                     Dim Anzahl As Integer = 0
                     con.Close()
                     con.Open()
+                    cmd.CommandText = "delete from Verweise"
+                    cmd.ExecuteNonQuery()
+                    cmd.CommandText = "delete from Objektzeichen"
+                    cmd.ExecuteNonQuery()
                     cmd.CommandText = "delete from Objektverzeichnis"
                     ' ExecuteNonQuery returns the number of deleted rows. With an empty table it
                     ' is 0 and no count dialog is shown.
