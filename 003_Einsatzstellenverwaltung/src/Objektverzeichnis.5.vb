@@ -295,12 +295,12 @@ Partial Public Class Objektverzeichnis
     ''' <summary>
     ''' Great-circle distance by the spherical law of cosines. Takes degrees and returns metres on a
     ''' sphere of radius 6378.137 km. Example: (0, 0) to (0, 1) gives 1° = 0.017453 rad × 6378.137 ≈
-    ''' 111.32 km, so about 111319 m. For identical points the Acos argument is 1, or slightly above
-    ''' after rounding, which yields NaN.
+    ''' 111.32 km, so about 111319 m. For identical points the Acos argument is 1; a value pushed
+    ''' slightly above 1 by rounding is limited to 1, giving zero.
     ''' </summary>
     Public Function entfernung(a_lat As Double, a_long As Double, b_lat As Double, b_long As Double) As Double
         Dim erdradius As Double = 6378.137
-        Dim distanz_km As Double = Math.Acos(Math.Sin(b_lat / 180 * Math.PI) * Math.Sin(a_lat / 180 * Math.PI) + Math.Cos(b_lat / 180 * Math.PI) * Math.Cos(a_lat / 180 * Math.PI) * Math.Cos(b_long / 180 * Math.PI - a_long / 180 * Math.PI)) * erdradius
+        Dim distanz_km As Double = Math.Acos(Math.Min(1.0, Math.Sin(b_lat / 180 * Math.PI) * Math.Sin(a_lat / 180 * Math.PI) + Math.Cos(b_lat / 180 * Math.PI) * Math.Cos(a_lat / 180 * Math.PI) * Math.Cos(b_long / 180 * Math.PI - a_long / 180 * Math.PI))) * erdradius
         Return distanz_km * 1000
     End Function
 #End Region
@@ -325,19 +325,21 @@ Partial Public Class Objektverzeichnis
     ''' ID with no row.
     ''' </summary>
     Private Function Objekte_überpüfen(ID As String) As Boolean
+        Dim ergebnis As Boolean = False
         con.Close() : con.Open()
         cmd.CommandText = "select * from Objektverzeichnis where  ID = " & ID & ""
         reader = cmd.ExecuteReader
         Do While reader.Read
             If reader("lat").ToString = "" Or reader("lng").ToString = "" Then
-                Return False
+                ergebnis = False
             Else
-                Return True
+                ergebnis = True
             End If
+            Exit Do
         Loop
         reader.Close()
         con.Close()
-        Return False
+        Return ergebnis
     End Function
 
     Private Sub AufKoordinateWartenToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles AufKoordinateWartenToolStripMenuItem.Click
