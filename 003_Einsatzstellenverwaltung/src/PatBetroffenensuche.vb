@@ -42,6 +42,9 @@ Public Class PatBetroffenensuche
         End Select
 
     End Sub
+    Private Sub PatBetroffenensuche_FormClosed(sender As Object, e As FormClosedEventArgs) Handles MyBase.FormClosed
+        RemoveHandler Funkruf.update_DB_Pfad, AddressOf db_connection
+    End Sub
     Private Sub Suchenin_CB_SelectedIndexChanged(sender As Object, e As EventArgs) Handles Suchenin_CB.SelectedIndexChanged
         If Suchenin_CB.Text = "Betroffenendokumentation" Then
             Betroffene_Laden()
