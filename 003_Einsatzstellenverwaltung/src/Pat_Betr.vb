@@ -16,6 +16,14 @@ Module Pat_Betr
         cmd_.Connection = con_
 
     End Sub
+    '____________________________________________________________________________________________________________________
+    Private Function Abfragen(cmd As OleDbCommand) As Object
+        Try
+            Return cmd.ExecuteScalar
+        Finally
+            cmd.Connection.Close()
+        End Try
+    End Function
     '#################################################################################################################
     '#################################################################################################################
     Public Function Patienten_Gesamt(Optional ENR As String = "") As String
@@ -43,7 +51,7 @@ Module Pat_Betr
 
         ' ExecuteScalar returns the count as an Object, which is converted to String on return, so
         ' a count of 3 becomes "3".
-        Return cmd_.ExecuteScalar
+        Return Abfragen(cmd_)
 
     End Function
     '#################################################################################################################
@@ -67,7 +75,7 @@ Module Pat_Betr
             cmd_.Parameters.AddWithValue("?", ENR)
         End If
 
-        Return cmd_.ExecuteScalar
+        Return Abfragen(cmd_)
 
     End Function
     '#################################################################################################################
@@ -94,7 +102,7 @@ Module Pat_Betr
                     cmd_.Parameters.AddWithValue("?", ENR.ToString)
                 End If
 
-                Return cmd_.ExecuteScalar
+                Return Abfragen(cmd_)
 
 
             Case "gelb"
@@ -108,7 +116,7 @@ Module Pat_Betr
                     cmd_.Parameters.AddWithValue("?", ENR.ToString)
                 End If
 
-                Return cmd_.ExecuteScalar
+                Return Abfragen(cmd_)
 
             Case "grün"
 
@@ -121,7 +129,7 @@ Module Pat_Betr
                     cmd_.Parameters.AddWithValue("?", ENR.ToString)
                 End If
 
-                Return cmd_.ExecuteScalar
+                Return Abfragen(cmd_)
 
 
             Case "blau"
@@ -135,7 +143,7 @@ Module Pat_Betr
                     cmd_.Parameters.AddWithValue("?", ENR.ToString)
                 End If
 
-                Return cmd_.ExecuteScalar
+                Return Abfragen(cmd_)
 
             ' An unknown category returns "0" without touching the database.
             Case Else
@@ -166,7 +174,7 @@ Module Pat_Betr
             cmd_.Parameters.AddWithValue("?", ENR.ToString)
         End If
 
-        Return cmd_.ExecuteScalar
+        Return Abfragen(cmd_)
     End Function
     '#################################################################################################################
     Public Function Betroffene_VorOrt(Optional ENR As String = "") As String
@@ -186,7 +194,7 @@ Module Pat_Betr
             cmd_.Parameters.AddWithValue("?", ENR)
         End If
 
-        Return cmd_.ExecuteScalar
+        Return Abfragen(cmd_)
     End Function
     '#################################################################################################################
     Public Function Betroffene_Geschlecht_Statistik(Geschlecht As String, Optional ENR As String = "") As String
@@ -210,7 +218,7 @@ Module Pat_Betr
             cmd_.Parameters.AddWithValue("?", ENR.ToString)
         End If
 
-        Return cmd_.ExecuteScalar
+        Return Abfragen(cmd_)
 
     End Function
     '#################################################################################################################
@@ -235,7 +243,7 @@ Module Pat_Betr
             cmd_.Parameters.AddWithValue("?", Nationalität.ToString)
         End If
 
-        Return cmd_.ExecuteScalar
+        Return Abfragen(cmd_)
     End Function
     '#################################################################################################################
     '#################################################################################################################
@@ -254,7 +262,7 @@ Module Pat_Betr
         cmd_.CommandText = "SELECT COUNT (*) FROM " & Variable.Einsatz_aktuell & "_Patientendokumentation where UHS = ?" & " and Ende =" & "''"
         cmd_.Parameters.AddWithValue("?", ID)
 
-        Return cmd_.ExecuteScalar
+        Return Abfragen(cmd_)
     End Function
     '#################################################################################################################
     Public Function UHS_Name(ID As String) As String
@@ -272,7 +280,7 @@ Module Pat_Betr
         cmd_.CommandText = "SELECT Rufname FROM San_UHS_EVT where ID = ?"
         cmd_.Parameters.AddWithValue("?", ID)
 
-        Return cmd_.ExecuteScalar
+        Return Abfragen(cmd_)
     End Function
     '#################################################################################################################
     Public Function Patienten_UHS_Triage(Sichtung As String, Optional ID As String = "") As String
@@ -294,7 +302,7 @@ Module Pat_Betr
                 ' patients whose UHS is empty.
                 cmd_.Parameters.AddWithValue("?", ID.ToString)
 
-                Return cmd_.ExecuteScalar
+                Return Abfragen(cmd_)
 
             Case "gelb"
 
@@ -304,7 +312,7 @@ Module Pat_Betr
                 cmd_.CommandText = "SELECT COUNT(*) FROM " & Variable.Einsatz_aktuell & "_Patientendokumentation WHERE Sichtung = 'II  | schwer verletzt/erkrankt  | gelb' and Ende =  '' and UHS = ?"
                 cmd_.Parameters.AddWithValue("?", ID.ToString)
 
-                Return cmd_.ExecuteScalar
+                Return Abfragen(cmd_)
 
             Case "grün"
 
@@ -314,7 +322,7 @@ Module Pat_Betr
                 cmd_.CommandText = "SELECT COUNT(*) FROM " & Variable.Einsatz_aktuell & "_Patientendokumentation WHERE Sichtung = 'III | leicht verletzt/erkrankt     | grün' and Ende =  '' and UHS = ?"
                 cmd_.Parameters.AddWithValue("?", ID.ToString)
 
-                Return cmd_.ExecuteScalar
+                Return Abfragen(cmd_)
 
             Case Else
 
