@@ -354,7 +354,7 @@ Partial Public Class Patientendokumentation
             Dim auswahl As DialogResult = MessageBox.Show("Soll der ausgewählte Verbrauch  " & Verbrauch_DGV.SelectedRows(0).Cells(0).Value.ToString & " " & Verbrauch_DGV.SelectedRows(0).Cells(2).Value.ToString & "  entfernt werden ?", "Verbrauch entfernen ?", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2)
             If auswahl = DialogResult.Yes Then
                 'Eintrag entfernen
-                Verbrauch_DGV.Rows.Remove(Verbrauch_DGV.CurrentRow)
+                Verbrauch_DGV.Rows.Remove(Verbrauch_DGV.SelectedRows(0))
                 Verbrauch_DGV.ClearSelection()
 
                 'Meldung "Eintrag gelöscht"
