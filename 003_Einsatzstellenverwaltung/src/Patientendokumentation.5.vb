@@ -40,7 +40,7 @@ Partial Public Class Patientendokumentation
         Else
             ' The date is only checked when the mask is complete, so a partly typed birth date is
             ' neither checked nor saved.
-            If Geb_TXT.MaskCompleted = True Then
+            If Geb_TXT.MaskCompleted = True AndAlso IsDate(Geb_TXT.Text) Then
                 If CDate(Geb_TXT.Text) > Date.Now Then
                     ' Only Yes returns to the field; No continues with the future date.
                     If MsgBox("Geburtsdatum liegt in der Zukunft." & vbNewLine & " Möchten Sie dieses ändern ?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
@@ -52,10 +52,16 @@ Partial Public Class Patientendokumentation
 
             If Aktion = "drucken" Then
                 ' If the record is not locked, it is saved first with Druck = True, which
-                ' suppresses the success dialogs. Printing then reads the record by the ID in cell
-                ' 0 of the selected row.
+                ' suppresses the success dialogs. Printing then reads a new record by its stored
+                ' ID, any other record by the ID in cell 0 of the selected row.
                 If gesperrt_status = False Then
-                    speichern(True)
+                    If Not speichern(True) Then
+                        Exit Sub
+                    End If
+                    If Modus = "neu" Then
+                        drucken(gesperrt_id.ToString)
+                        Exit Sub
+                    End If
                 End If
                 drucken(Patienten_DGV.SelectedRows(0).Cells(0).Value.ToString)
             End If
@@ -178,6 +184,8 @@ Partial Public Class Patientendokumentation
             cmd.Parameters.AddWithValue("@Transportfz", Transportfz_CB.Text)
             cmd.ExecuteNonQuery()
             cmd.Parameters.Clear()
+            cmd.CommandText = "select @@IDENTITY"
+            gesperrt_id = (cmd.ExecuteScalar)
             con.Close()
 
             If Druck = False Then
@@ -262,15 +270,9 @@ Partial Public Class Patientendokumentation
 
         End If
 
-        ' The new record's ID is taken as the highest ID in the table and then locked under the
-        ' key Me.Name followed by that ID. This runs after the insert, so the table is not empty
-        ' at this point.
+        ' The ID that the insert generated on its connection is locked under the key Me.Name
+        ' followed by that ID.
         If Modus = "neu" Then
-            con.Close()
-            con.Open()
-            cmd.CommandText = "select max(ID) from " & Einsatz_aktuell & "_Patientendokumentation"
-            gesperrt_id = (cmd.ExecuteScalar)
-            con.Close()
             gesperrte_Einträge.DB_insert(Me.Name & gesperrt_id)
         End If
 
@@ -304,7 +306,12 @@ Partial Public Class Patientendokumentation
             Funkruf.DB_Update_Senden("funkprotokoll")
             ' This goes straight to speichern, so the required-field checks in Abfrage_vor_Aktion
             ' are not applied here.
-            speichern()
+            If speichern() AndAlso Modus = "neu" Then
+                Modus = ""
+                leeren()
+                Funkruf.DB_Update_Senden("patientenladen")
+                Funkruf.DB_Update_Senden("Sanitätswachdienst")
+            End If
 
             ' Geschlecht is only used within this handler and is reset afterwards.
             Geschlecht = ""
@@ -347,18 +354,20 @@ Partial Public Class Patientendokumentation
             "situation."
 
         Dim Font As New System.Drawing.Font("Arial", 12)
+        Dim Titelschrift As New System.Drawing.Font("Arial", 20, System.Drawing.FontStyle.Regular)
+        Dim Datumsschrift As New System.Drawing.Font("Arial", 10)
         Dim g As System.Drawing.Graphics = e.Graphics
         ' The body lines are placed relative to obererRand. The titles, the timestamp and the
         ' footer use fixed positions and do not move when obererRand changes.
         Dim obererRand As Integer = 100
-        g.DrawString("Transportverweigerung " & PatNameTB.Text & ", " & PatVornameTB.Text & "", New System.Drawing.Font("Arial", 20, System.Drawing.FontStyle.Regular), Brushes.Black, 60, 20)
-        g.DrawString(Date.Now.ToString("dd.MM.yyyy   HH:mm:ss"), New System.Drawing.Font("Arial", 10), Brushes.Black, 650, 20)
+        g.DrawString("Transportverweigerung " & PatNameTB.Text & ", " & PatVornameTB.Text & "", Titelschrift, Brushes.Black, 60, 20)
+        g.DrawString(Date.Now.ToString("dd.MM.yyyy   HH:mm:ss"), Datumsschrift, Brushes.Black, 650, 20)
         g.DrawString("Hiermit erkläre ich: " & PatNameTB.Text & ", " & PatVornameTB.Text & " geb. am " & Geb_TXT.Text, Font, Brushes.Black, 60, obererRand + 20)
         g.DrawString(txt, Font, Brushes.Black, 60, obererRand + 40)
         g.DrawString("___________________     " & Date.Now.ToString("dd.MM.yyyy") & "     ______________________  ____________________", Font, Brushes.Black, 60, obererRand + 170)
         g.DrawString("    Ort                                    Datum                    Unterschrift Patient           Unterschrift Zeuge", Font, Brushes.Black, 60, obererRand + 188)
 
-        g.DrawString("Refusal of transportation " & PatNameTB.Text & ", " & PatVornameTB.Text & "", New System.Drawing.Font("Arial", 20, System.Drawing.FontStyle.Regular), Brushes.Black, 60, 330)
+        g.DrawString("Refusal of transportation " & PatNameTB.Text & ", " & PatVornameTB.Text & "", Titelschrift, Brushes.Black, 60, 330)
         g.DrawString("herewith I declare: " & PatNameTB.Text & ", " & PatVornameTB.Text & " born " & Geb_TXT.Text, Font, Brushes.Black, 60, obererRand + 300)
         g.DrawString(txt_eng, Font, Brushes.Black, 60, obererRand + 320)
         g.DrawString("___________________     " & Date.Now.ToString("dd.MM.yyyy") & "     ______________________  ____________________", Font, Brushes.Black, 60, obererRand + 440)
@@ -377,13 +386,19 @@ Partial Public Class Patientendokumentation
         gp.Transform(matrix)
         e.Graphics.FillPath(Brushes.Red, gp)
 
-        e.Graphics.DrawString(Funkruf.Text, New System.Drawing.Font("Arial", 12), Brushes.Black, PrintDocument2.DefaultPageSettings.Margins.Left + 15, PrintDocument2.DefaultPageSettings.PaperSize.Height - 70)
+        e.Graphics.DrawString(Funkruf.Text, Font, Brushes.Black, PrintDocument2.DefaultPageSettings.Margins.Left + 15, PrintDocument2.DefaultPageSettings.PaperSize.Height - 70)
         e.Graphics.DrawString("Stand: " & Date.Now.ToString, Font, Brushes.Black, PrintDocument2.DefaultPageSettings.Margins.Left + 15, PrintDocument2.DefaultPageSettings.PaperSize.Height - 50)
 
         ' HasMorePages is never set, so a single page is printed. nummer only advances for the
         ' next job.
-        e.Graphics.DrawString("Seite " & nummer.ToString, New System.Drawing.Font("Arial", 12), Brushes.Blue, PrintDocument2.DefaultPageSettings.PaperSize.Width - 80, PrintDocument2.DefaultPageSettings.PaperSize.Height - 70)
+        e.Graphics.DrawString("Seite " & nummer.ToString, Font, Brushes.Blue, PrintDocument2.DefaultPageSettings.PaperSize.Width - 80, PrintDocument2.DefaultPageSettings.PaperSize.Height - 70)
         nummer += 1
+
+        gp.Dispose()
+        matrix.Dispose()
+        Datumsschrift.Dispose()
+        Titelschrift.Dispose()
+        Font.Dispose()
     End Sub
     Private Sub PatNameTB_TextChanged(sender As Object, e As EventArgs) Handles PatNameTB.TextChanged
         ' The colour is only reset while it is still the required-field red, so other colours set
