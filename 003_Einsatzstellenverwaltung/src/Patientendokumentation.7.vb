@@ -48,6 +48,9 @@ Partial Public Class Patientendokumentation
             If Transportfz_CB.Text = "" Or Transportziel_CB.Text = "" Then
                 Dim info As New Info_Dialog("Transport FZ / Ziel überprüfen", Color.Red)
                 info.Show()
+            ElseIf Patienten_DGV.SelectedRows.Count = 0 Then
+                Dim info As New Info_Dialog("Patient wählen", Color.Red)
+                info.Show()
             Else
                 Dim t As Integer = 1
                 Try
