@@ -151,15 +151,15 @@ Public Class Rückmeldung
         Dim Zeit As Date = Date.Now.ToString("HH:mm:ss")
         ' Mask 00:00:99 makes seconds optional, so "14:05:" becomes "14:05:00"; an incomplete
         ' entry keeps the current time.
-        If Zeit_TXT.MaskFull = True Then
+        If Zeit_TXT.MaskFull = True And IsDate(Zeit_TXT.Text) Then
             Zeit = Zeit_TXT.Text
-        ElseIf Zeit_TXT.MaskCompleted = True And Zeit_TXT.MaskFull = False Then
+        ElseIf Zeit_TXT.MaskCompleted = True And Zeit_TXT.MaskFull = False And IsDate(Zeit_TXT.Text & "00") Then
             Zeit = Zeit_TXT.Text & "00"
         End If
         'Datum des Betriebsmeldungseintrages auslesen
         Dim Datum_Timestamp1 As Date = Date.Now.ToString("dd.MM.yyyy")
         ' An incomplete date keeps today's date.
-        If DatumTXT.MaskFull = True Then
+        If DatumTXT.MaskFull = True And IsDate(DatumTXT.Text) Then
             Datum_Timestamp1 = DatumTXT.Text
         End If
 
