@@ -24,6 +24,10 @@ Public Class Rettungskarte
         End If
     End Sub
 
+    Private Sub Rettungskarte_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
+        RemoveHandler Funkruf.angemeldet_event, AddressOf angemeldet
+    End Sub
+
     Public Sub ShowTree(Path As String)
         Dim dir As DirectoryInfo = New DirectoryInfo(Path)
         For Each subdir In dir.GetDirectories()
@@ -58,7 +62,13 @@ Public Class Rettungskarte
         Filter_CB.Items.Clear()
         Dim strarFiles(), strarmatch() As String
         Dim allowablefileTypes() As String = {".pdf"}
-        strarFiles = IO.Directory.GetFiles(Rettungskarten_path & Rettungskarten_TV.SelectedNode.FullPath)
+        Try
+            strarFiles = IO.Directory.GetFiles(Rettungskarten_path & Rettungskarten_TV.SelectedNode.FullPath)
+        Catch ex As IOException
+            Exit Sub
+        Catch ex As UnauthorizedAccessException
+            Exit Sub
+        End Try
         ' Keeps only .pdf files, ignoring case, so "Karte.PDF" also matches.
         strarmatch = Array.FindAll(strarFiles, Function(pfad As String) Array.Exists(allowablefileTypes, Function(extension As String) String.Equals(IO.Path.GetExtension(pfad), extension, StringComparison.InvariantCultureIgnoreCase)))
 
