@@ -270,7 +270,7 @@ Public Class Sanitätswachdienst
         antwort = MessageBox.Show("Soll das ausgewählte Fahrzeug  " & Fahrzeuge_zugeteilt_DGV.SelectedRows.Item(0).Cells(0).Value.ToString & "  entfernt werden ?", "Fahrzeug entfernen ?", MessageBoxButtons.YesNo,
                                    MessageBoxIcon.Question, MessageBoxDefaultButton.Button2)
         If antwort = System.Windows.Forms.DialogResult.Yes Then
-            Fahrzeuge_zugeteilt_DGV.Rows.Remove(Fahrzeuge_zugeteilt_DGV.CurrentRow)
+            Fahrzeuge_zugeteilt_DGV.Rows.Remove(Fahrzeuge_zugeteilt_DGV.SelectedRows.Item(0))
             Fahrzeuge_zugeteilt_DGV.ClearSelection()
         End If
 
