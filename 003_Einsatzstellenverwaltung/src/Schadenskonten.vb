@@ -46,7 +46,7 @@ Public Class Schadenskonten
         Dim i As Integer = 0
         Dim erlaubeneMuster = New String() {".jpg", ".png", ".gif"}
 
-        Dim ordnerSchäden As String() = Nothing
+        Dim ordnerSchäden As String() = New String() {}
         Dim bildDateienSchaden As String() = Nothing
 
         ' The newer folder layout is checked first, then the older one.
@@ -72,6 +72,11 @@ Public Class Schadenskonten
             i += 1
         Next
         schadenskonto_laden()
+    End Sub
+
+    Private Sub Schadenskonten_Disposed(sender As Object, e As EventArgs) Handles MyBase.Disposed
+        RemoveHandler Funkruf.update_DB_Pfad, AddressOf db_connection
+        RemoveHandler Funkruf.Update_Einsätze, AddressOf schadenskonto_laden
     End Sub
 
     Sub schadenskonto_laden()
@@ -130,6 +135,7 @@ Public Class Schadenskonten
         'Erkennung der Fahrzeugstärke
         Dim alarmierteEinsätze = Split(stärke, ",")
         Dim einsatz As String
+        Stärke_LBL.Text = GF & "/" & ZF & "/" & MA & " [ " & (GF + ZF + MA) & " ] "
         For Each einsatz In alarmierteEinsätze
             con.Close()
             con.Open()
@@ -167,6 +173,7 @@ Public Class Schadenskonten
 
         Next
         'Fahrzeuge LV füllen
+        ListEinheiten.Images.Clear()
         Dim imgindex = 0
 
         'Gruppen LV durchgehen und nach Gruppe suchen, wenn diese nicht da ist hinzufügen
