@@ -12,6 +12,11 @@ Public Class Sprechwunsch_Form
         add_sprechwunsch()
     End Sub
 
+    Private Sub Sprechwunsch_FormClosed(sender As Object, e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
+        RemoveHandler Funkruf.update_DB_Pfad, AddressOf db_connection
+        RemoveHandler Funkruf.add_sprechwunsch, AddressOf add_sprechwunsch
+    End Sub
+
     Private Sub db_connection()
         con.ConnectionString = Funkruf.con_text
         cmd.Connection = con
