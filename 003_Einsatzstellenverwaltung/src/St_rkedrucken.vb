@@ -127,6 +127,7 @@ Public Class Stärkedrucken
         mehrfachverwendet.Druckseite(e)
         ' The connection string is read again on every page, so each page shows the current
         ' incident data.
+        RemoveHandler Funkruf.update_DB_Pfad, AddressOf db_connection
         AddHandler Funkruf.update_DB_Pfad, AddressOf db_connection
         db_connection()
 
@@ -342,6 +343,7 @@ Public Class Stärkedrucken
     Private Sub EndPrint(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintEventArgs)
         m_Pages = 0
         last_orga = ""
+        RemoveHandler Funkruf.update_DB_Pfad, AddressOf db_connection
     End Sub
 
 End Class
