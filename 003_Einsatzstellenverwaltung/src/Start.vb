@@ -47,6 +47,9 @@ Public Class Start
         If formResult = "exit" Then
             If Funkruf.Verbindungen_schließen = False Then
                 e.Cancel = True
+                If mehrbenutzersystemRB.Checked And AnwendungsformCB.Text = "Anwender ( Client )" Then
+                    c.Listen()
+                End If
             End If
         End If
     End Sub
@@ -198,12 +201,14 @@ Public Class Start
 
     Private Sub einzelbenutzersystemRB_CheckedChanged(sender As Object, e As EventArgs) Handles einzelbenutzersystemRB.CheckedChanged
 #Disable Warning BC42016
+        RemoveHandler AnwendungsformCB.SelectedIndexChanged, AddressOf AnwendungsformCB_SelectedIndexChanged
         AddHandler AnwendungsformCB.SelectedIndexChanged, AddressOf AnwendungsformCB_SelectedIndexChanged
 #Enable Warning BC42016
     End Sub
 
     Private Sub mehrbenutzersystemRB_CheckedChanged(sender As Object, e As EventArgs) Handles mehrbenutzersystemRB.CheckedChanged
 #Disable Warning BC42016
+        RemoveHandler AnwendungsformCB.SelectedIndexChanged, AddressOf AnwendungsformCB_SelectedIndexChanged
         AddHandler AnwendungsformCB.SelectedIndexChanged, AddressOf AnwendungsformCB_SelectedIndexChanged
 #Enable Warning BC42016
     End Sub
