@@ -51,19 +51,20 @@ Public Class Status_ändern_Neu
         ' All vehicles in one batch share this timestamp. It is later parsed back with CDate and
         ' stored as HH:mm, e.g. 14:07.
         Dim Statuszeit As String = Date.Now.ToString
-        ' ENR is not reset per vehicle. A value found for one vehicle stays for the next unless
-        ' status 1 or 2 reassigns it, or it is still empty at the lookup below.
+        ' ENR is reset per vehicle. Status 1 or 2 assigns it before removal, otherwise it is
+        ' filled by the lookup below.
         Dim ENR As String = ""
         ' The first assignment result other than "-1" is reused as the station for every later
         ' status 3/4 vehicle in this batch.
         Dim StatusWache As String = ""
         con.Close()
-        Dim i As Integer = 1
+        Dim i As Integer = 0
         For Each u As cls_Fahrzeuge In items
             ' This field is never cleared, so names from earlier calls stay in the list. Each name
             ' gets a trailing ";", e.g. "A;B;".
             _Fahrzeuge += (u.Funkrufname) & ";"
             Dim Standort As String = ""
+            ENR = ""
 
             If u.FMS = True Then
                 ' This overwrites the public Disponent property. From the first FMS vehicle
@@ -210,8 +211,8 @@ Public Class Status_ändern_Neu
                 End If
             End If
             i += 1
-            ' With four vehicles, the first pass gives (2 / 4) * 100 = 50, and the last gives 125,
-            ' which the setter clamps to 100. An empty list skips the loop, so there is no
+            ' With four vehicles, the first pass gives (1 / 4) * 100 = 25, and the last gives 100.
+            ' An empty list skips the loop, so there is no
             ' division by zero.
             progress = (i / items.Count) * 100
         Next
