@@ -67,7 +67,6 @@ Public Class Straßenverzeichnis
     Dim DV_Straßenverzeichnis As DataView
 
     Private Sub Strassenverzeichnis_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        AddHandler Funkruf.update_DB_Pfad, AddressOf db_connection
         db_connection()
 
         Me.Cursor = Cursors.WaitCursor
@@ -89,6 +88,9 @@ Public Class Straßenverzeichnis
             Straßensuche_txt.Text = _Straße
             suchen()
         End If
+    End Sub
+    Private Sub Strassenverzeichnis_Disposed(sender As Object, e As EventArgs) Handles MyBase.Disposed
+        RemoveHandler Funkruf.update_DB_Pfad, AddressOf db_connection
     End Sub
     Public Sub items_Straßenverzeichis_laden()
         Straßensuche_txt.BeginUpdate()
