@@ -505,7 +505,7 @@ Partial Public Class Taucherübersicht
         '---- Tauchtrupp 1 ----
         '-- Ermittlung des Endes
         If E1_AussteigZeit_MB.MaskCompleted Then
-            Ausstieg_datum = CDate(E1_AussteigZeit_MB.Text)
+            DateTime.TryParse(E1_AussteigZeit_MB.Text, Ausstieg_datum)
         Else
             ' With no complete exit time, the span is measured against now, so the clock keeps
             ' running while the diver is in the water.
@@ -534,7 +534,7 @@ Partial Public Class Taucherübersicht
         Dim ausstieg2_datum As DateTime
         '-- Ermittlung des Endes
         If E2_AussteigZeit_MB.MaskCompleted Then
-            ausstieg2_datum = CDate(E2_AussteigZeit_MB.Text)
+            DateTime.TryParse(E2_AussteigZeit_MB.Text, ausstieg2_datum)
         Else
             ausstieg2_datum = DateTime.Now
         End If
@@ -558,7 +558,7 @@ Partial Public Class Taucherübersicht
         Dim ausstieg3_datum As DateTime
         '-- Ermittlung des Endes
         If ST_AussteigZeit_MB.MaskCompleted Then
-            ausstieg3_datum = CDate(ST_AussteigZeit_MB.Text)
+            DateTime.TryParse(ST_AussteigZeit_MB.Text, ausstieg3_datum)
         Else
             ausstieg3_datum = DateTime.Now
         End If
