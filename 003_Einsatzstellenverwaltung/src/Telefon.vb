@@ -57,10 +57,9 @@ Public Class Telefon
             Rufnummer = Replace(Rufnummer, " ", Nothing)
         End If
 
-        ' CInt reads only the first character. A missing leading zero is added, so "301234"
-        ' becomes "0301234". An empty number, or one starting with "*" or "#", makes CInt throw
-        ' here, and the caller's Try handles it.
-        If CInt(Rufnummer.Substring(0, 1)) <> 0 Then
+        ' Only the first character is checked. A missing leading zero is added, so "301234"
+        ' becomes "0301234". An empty number, or one not starting with a digit, is left as it is.
+        If Rufnummer.Length > 0 AndAlso Char.IsDigit(Rufnummer(0)) AndAlso Rufnummer(0) <> "0"c Then
             Rufnummer = "0" & Rufnummer
         End If
 
@@ -384,7 +383,7 @@ Public Class Telefon
                 SetControlEnabled(btn_Verbinden, True)
                 SetControlEnabled(btn_Trennen, False)
 
-                AppendListBox(ListBox1, "Gesprächszeit: " & String.Format("{0:00}:{1:00}:{2:00}", timeDiff.TotalHours, timeDiff.Minutes, timeDiff.Seconds))
+                AppendListBox(ListBox1, "Gesprächszeit: " & String.Format("{0:00}:{1:00}:{2:00}", Math.Floor(timeDiff.TotalHours), timeDiff.Minutes, timeDiff.Seconds))
 
 
 
@@ -588,7 +587,7 @@ Public Class Telefon
             MsgBox("ERROR")
         End Try
 
-        Timer_LBL.Text = String.Format("{0:00}:{1:00}:{2:00}", AktuelleZeitVerbunden.TotalHours, AktuelleZeitVerbunden.Minutes, AktuelleZeitVerbunden.Seconds)
+        Timer_LBL.Text = String.Format("{0:00}:{1:00}:{2:00}", Math.Floor(AktuelleZeitVerbunden.TotalHours), AktuelleZeitVerbunden.Minutes, AktuelleZeitVerbunden.Seconds)
 
 
     End Sub
@@ -757,6 +756,7 @@ Public Class Telefon
                     Gruppe_LBL.Text = reader("Objektart").ToString
                     Name_LBL.Text = reader("Objekt").ToString
                     Bemerkung_LBL.Text = "Objekt"
+                    E_Mail_LBL.Text = ""
 
                 Else
 
