@@ -30,23 +30,24 @@ Public Class UDPChatter
     Dim e As New IPEndPoint(IPAddress.Any, _Port)
     Try
       Dim receiveBytes As [Byte]() = u.EndReceive(ar, e)
-      If receiveBytes.Length > 0 Then
+      If receiveBytes.Length > 0 AndAlso GotMessageEvent IsNot Nothing Then
         ' Bytes are read as UTF-16LE, so "Hi" arrives as 4 bytes.
         Dim receiveString As String = Encoding.Unicode.GetString(receiveBytes)
         For Each d As [Delegate] In GotMessageEvent.GetInvocationList()
           If TypeOf d.Target Is Control Then
             ' Invoke runs Control subscribers on their UI thread and blocks until they return.
-            DirectCast(d.Target, Control).Invoke(GotMessageEvent, receiveString, e)
+            DirectCast(d.Target, Control).Invoke(d, receiveString, e)
           Else
-            RaiseEvent GotMessage(receiveString, e)
+            DirectCast(d, GotMessageEventHandler).Invoke(receiveString, e)
           End If
 
 
         Next
       End If
+    Catch
+    Finally
       ' Wakes the loop to post the next receive, keeping one outstanding at a time.
       ars.Set()
-    Catch
     End Try
   End Sub
 
@@ -59,10 +60,11 @@ Public Class UDPChatter
     u.Client.SetSocketOption(SocketOptionLevel.Socket, SocketOptionName.ReuseAddress, True)
     u.Client.Bind(e)
     Do
-      u.BeginReceive(New AsyncCallback(AddressOf Me.ReadCallback), u)
       ars.Reset()
+      u.BeginReceive(New AsyncCallback(AddressOf Me.ReadCallback), u)
       ars.WaitOne()
     Loop Until stoplisten
+    u.Close()
   End Sub
 
   Public Event GotMessage(m As String, remoteip As System.Net.IPEndPoint)
