@@ -81,6 +81,11 @@ Public Class UHS_EVT
 
     End Sub
 
+    Private Sub UHS_EVT_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
+        RemoveHandler Funkruf.update_DB_Pfad, AddressOf db_connection
+        RemoveHandler Funkruf.angemeldet_event, AddressOf angemeldet
+    End Sub
+
 
     ''' <summary>
     ''' Alarm addresses can be changed only while logged in. The hint label says so otherwise.
@@ -376,7 +381,7 @@ Public Class UHS_EVT
         Dim löschen_nachfrage As DialogResult = MessageBox.Show("Soll der ausgewählte Helfer  " & EVT_Team_DGV.SelectedRows.Item(0).Cells(0).Value.ToString & "  gelöscht werden ?", "Helfer löschen ?", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2)
 
         If löschen_nachfrage = Windows.Forms.DialogResult.Yes Then
-            EVT_Team_DGV.Rows.Remove(EVT_Team_DGV.CurrentRow)
+            EVT_Team_DGV.Rows.Remove(EVT_Team_DGV.SelectedRows.Item(0))
             EVT_Team_DGV.ClearSelection()
 
         End If
@@ -528,7 +533,7 @@ Public Class UHS_EVT
         Dim löschen_nachfrage As DialogResult = MessageBox.Show("Soll der ausgewählte Helfer  " & UHS_Team_DGV.SelectedRows.Item(0).Cells(0).Value.ToString & "  gelöscht werden ?", "Helfer löschen ?", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2)
 
         If löschen_nachfrage = Windows.Forms.DialogResult.Yes Then
-            UHS_Team_DGV.Rows.Remove(UHS_Team_DGV.CurrentRow)
+            UHS_Team_DGV.Rows.Remove(UHS_Team_DGV.SelectedRows.Item(0))
             UHS_Team_DGV.ClearSelection()
 
         End If
@@ -706,14 +711,11 @@ Public Class UHS_EVT
             Parameter_hinzufügen(alarmadresse)
 
             cmd.ExecuteNonQuery()
-            con.Close()
-            con.Close()
 
-            con.Open()
             cmd.Parameters.Clear()
-            ' The new record's ID is taken as the highest ID in San_UHS_EVT. Both ID and the lock
-            ' key come from it, so staff rows and the reminder attach to that record.
-            cmd.CommandText = "select max(ID) from San_UHS_EVT"
+            ' The new record's ID is read with @@IDENTITY on the same open connection as the
+            ' insert. Both ID and the lock key come from it, so staff rows and the reminder attach to that record.
+            cmd.CommandText = "select @@IDENTITY"
             gesperrt_id = "EVT/UHS" & cmd.ExecuteScalar()
             ID = cmd.ExecuteScalar
 
@@ -1016,14 +1018,16 @@ Public Class UHS_EVT
     ''' </summary>
     Function AlarmwegName_ueber_ID(ByVal ID_Alarmweg As Integer) As String
         Dim _name As String = ""
-        con.Close()
-        con.Open()
-        cmd.Parameters.Clear()
-        cmd.CommandText = "select * from Alarmweg where ID = " & ID_Alarmweg & ""
-        reader = cmd.ExecuteReader
-        Do While reader.Read = True
-            _name = reader.Item("Bezeichnung").ToString
-        Loop
+        Using _con As New OleDbConnection(Funkruf.con_text)
+            _con.Open()
+            Using _cmd As New OleDbCommand("select * from Alarmweg where ID = " & ID_Alarmweg & "", _con)
+                Using _reader As OleDbDataReader = _cmd.ExecuteReader
+                    Do While _reader.Read = True
+                        _name = _reader.Item("Bezeichnung").ToString
+                    Loop
+                End Using
+            End Using
+        End Using
         Return _name
 
     End Function
