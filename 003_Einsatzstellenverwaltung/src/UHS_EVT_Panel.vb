@@ -1,5 +1,6 @@
 Imports System.ComponentModel
 Imports System.Data.OleDb
+Imports System.Linq
 
 ''' <summary>
 ''' Panel that lists the aid stations (UHS) or response teams (EVT) of the current operation as
@@ -189,6 +190,10 @@ Imports System.Data.OleDb
     ''' </summary>
     Public Sub Fahrzeuge_laden()
 
+        For Each alt As UHS_Modul In UHS_EVT_PNL.Controls.OfType(Of UHS_Modul)().ToList()
+            RemoveHandler alt.MouseDown, AddressOf childs_MouseDown
+            alt.Dispose()
+        Next
         UHS_EVT_PNL.Controls.Clear()
 
         'Schriftart
@@ -221,6 +226,9 @@ Imports System.Data.OleDb
             If komm.Width + 60 > PNL_Breite Then PNL_Breite = komm.Width + 60
 
         Next
+        gr.Dispose()
+        ArtText.Dispose()
+        ArtKom.Dispose()
 
 
         Dim point_x As Integer = 1
