@@ -499,6 +499,10 @@ Public Class Verbrauch
     End Sub
 
     Private Sub Löschen_BTN_Click(sender As Object, e As EventArgs) Handles Löschen_BTN.Click
+        If Verbrauch_DGV.SelectedRows.Count = 0 Then
+            Löschen_BTN.Enabled = False
+            Exit Sub
+        End If
         If MsgBox("Wollen Sie den ausgewählten Datensatz wirklich löschen?", MsgBoxStyle.YesNo) = MsgBoxResult.No Then
             Exit Sub
         End If
