@@ -88,6 +88,7 @@ Friend Class Verbrauch_drucken
         m_intPageHeight = e.Graphics.VisibleClipBounds.Height
         ' Mono: no visible bounds, the page as Druckseite gives it.
         If m_intPageHeight = 0 Then m_intPageWidth = Blatt.Width : m_intPageHeight = Blatt.Height
+        RemoveHandler Funkruf.update_DB_Pfad, AddressOf db_connection
         AddHandler Funkruf.update_DB_Pfad, AddressOf db_connection
         db_connection()
         ' OLE DB binds "?" by position, so the parameter name does not matter, only the order.
@@ -142,8 +143,9 @@ Friend Class Verbrauch_drucken
         'Unten rechts soll noch die Seitenzahl erscheinen
         e.Graphics.DrawString("Die Verbrauchsübersicht wurde von " + Funkruf.Dispo_Name + " am " + DateTime.Now.ToString("dd.MM.yyyy") + " um " + DateTime.Now.ToString("HH:mm:ss") + " ausgedruckt", Font12, Brushes.Black, 115, m_intPageHeight - 95)
         e.Graphics.DrawImage(Funkruf.Icon.ToBitmap, 115, m_intPageHeight - 70, 40, 40)
-        e.Graphics.DrawString(Funkruf.Text, New Font("Arial", 12), Brushes.Black, 160, m_intPageHeight - 70)
-        e.Graphics.DrawString("Seite " & m_Pages.ToString, New Font("Arial", 12), Brushes.Blue, 750, m_intPageHeight - 70)
+        e.Graphics.DrawString(Funkruf.Text, Font12, Brushes.Black, 160, m_intPageHeight - 70)
+        e.Graphics.DrawString("Seite " & m_Pages.ToString, Font12, Brushes.Blue, 750, m_intPageHeight - 70)
+        Font12.Dispose()
     End Sub
     Private Sub PrintHeader(ByVal g As Graphics)
         Dim X As Integer = m_PrintDoc.DefaultPageSettings.Margins.Left - 30
@@ -188,7 +190,7 @@ Friend Class Verbrauch_drucken
             ' Break when the next row would reach within 30 of the bottom margin. Example: page
             ' height 800 and bottom margin 100 break once Y passes 670. Printing then resumes at
             ' the following row.
-            If (Y > m_intPageHeight - m_PrintDoc.DefaultPageSettings.Margins.Bottom - 30) Then
+            If (Y > m_intPageHeight - m_PrintDoc.DefaultPageSettings.Margins.Bottom - 30) AndAlso intRow < rows Then
                 e.HasMorePages = True
                 m_intRowsToPrint = intRow + 1
                 Exit For
@@ -231,6 +233,7 @@ Friend Class Verbrauch_drucken
     Private Sub EndPrint(ByVal sender As Object, ByVal e As PrintEventArgs)
         ' Resets the page count so the next print gets the first-page layout again.
         m_Pages = 0
+        RemoveHandler Funkruf.update_DB_Pfad, AddressOf db_connection
     End Sub
 
 End Class
