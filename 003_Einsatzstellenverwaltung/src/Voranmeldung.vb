@@ -145,6 +145,10 @@ Public Class Voranmeldung
         cmd.Connection = con
     End Sub
 
+    Private Sub Voranmeldung_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
+        RemoveHandler Funkruf.update_DB_Pfad, AddressOf db_connection
+    End Sub
+
     Private Sub voranmeldungen_laden()
 
         Voranmeldungen_CB.Items.Clear()
@@ -519,7 +523,7 @@ Public Class Voranmeldung
 
         ' Either the age or a complete birth date is enough; the missing one is derived from the
         ' other.
-        If Me.Alter_TXT.Text = "" And Me.Geburtstag_TXT.MaskCompleted = False Then
+        If Me.Alter_TXT.Text = "" And (Me.Geburtstag_TXT.MaskCompleted = False OrElse Not IsDate(Me.Geburtstag_TXT.Text)) Then
             Me.Alter_TXT.BackColor = Funkruf.Pflichtfeldhinweisrot
             Me.Geburtstag_TXT.BackColor = Funkruf.Pflichtfeldhinweisrot
             fehler = True
@@ -658,7 +662,7 @@ Public Class Voranmeldung
     End Sub
     Private Sub Alter_berechnen()
 
-        If Geburtstag_TXT.MaskCompleted = True Then
+        If Geburtstag_TXT.MaskCompleted = True AndAlso IsDate(Geburtstag_TXT.Text) Then
             Alter_TXT.Text = ExactAge(Geburtstag_TXT.Text)
         Else
             Dim info As New Info_Dialog("Geburtsdatum überprüfen", Color.Red)
@@ -907,7 +911,7 @@ Public Class Voranmeldung
         End If
 
     End Sub
-    Private Sub Geburtstag_TextChanged(sender As Object, e As EventArgs) Handles Geburtstag.TextChanged
+    Private Sub Geburtstag_TextChanged(sender As Object, e As EventArgs) Handles Geburtstag_TXT.TextChanged
         If Me.Alter_TXT.Text <> "" And Me.Alter_TXT.BackColor = Funkruf.Pflichtfeldhinweisrot Then
             Me.Alter_TXT.BackColor = Funkruf.Pflichtfeldbackground
         End If
@@ -1244,8 +1248,8 @@ Public Class Voranmeldung
             neurologisch_RB.Checked = True
         End If
         If fahrzeug <> "internistischer" And fahrzeug <> "chirurgischer" And fahrzeug <> "neurologischer" Then
-            sonstige_TXT.Text = fahrzeug
             sonstiges_RB.Checked = True
+            sonstige_TXT.Text = fahrzeug
         End If
 
         ' Anything other than "weiblich" loads as männlich.
