@@ -60,7 +60,7 @@ Public Class WLF
         AddHandler Funkruf.update_DB_Pfad, AddressOf db_connection
         Call db_connection()
         change = False
-        varriableBTN.Text = "Absatteln"
+        If Typ = "sonstige" Then varriableBTN.Text = "Abhängen" Else varriableBTN.Text = "Absatteln"
         modus = "abladen"
 
 
@@ -202,15 +202,13 @@ Public Class WLF
             ' Kept before ABCB is cleared, because ausgabe needs the item name for the log text.
             Objekt = ABCB.Text
 
-            ' Unloading: WLF is emptied and the entered location is stored. This path returns
-            ' after ausgabe, so the protocol refresh and send at the end of this method run only
-            ' after a load or an error.
+            ' Unloading: WLF is emptied and the entered location is stored. This path refreshes
+            ' and sends the protocol itself and returns after ausgabe.
             If modus = "abladen" Then
                 FZCB.Enabled = True
                 modus = "aufladen"
                 If Typ = "sonstige" Then varriableBTN.Text = "Anhängen" Else varriableBTN.Text = "Aufsatteln"
 
-                change = True
 
                 'Datenbank Abrollbehltaer - Trägerfahrzeug: löschen
                 con.Open()
@@ -218,11 +216,14 @@ Public Class WLF
                 parameter_setzen(standorttxt.Text, ABCB.Text)
                 cmd.ExecuteNonQuery()
                 con.Close()
+                change = True
 
                 ABCB.Text = Nothing
 
 
                 ausgabe()
+                Call Funkruf.funkprotokoll_auslesen()
+                Call Funkruf.DB_Update_Senden("funkprotokoll")
                 Exit Sub
 
             ElseIf modus = "aufladen" Then
@@ -288,6 +289,8 @@ Public Class WLF
         Catch ex As Exception
             Log.Fehlerlog(ex.Message, System.Reflection.MethodBase.GetCurrentMethod().Name, Me.Name)
             If Funkruf.debug = True Then MsgBox("Fehler: """ & ex.Message.Replace(vbNewLine, "") & """ in """ & System.Reflection.MethodBase.GetCurrentMethod.Name & """")
+        Finally
+            con.Close()
         End Try
 
         ausgabe()
@@ -442,6 +445,11 @@ Public Class WLF
         Me.Close()
     End Sub
 
+    Private Sub WLF_Geschlossen(sender As Object, e As FormClosedEventArgs) Handles MyBase.FormClosed
+        RemoveHandler Funkruf.update_DB_Pfad, AddressOf db_connection
+        con.Dispose()
+    End Sub
+
     ''' <summary>
     ''' ABCB lists only free items, so whatever this vehicle carries is added and selected to show
     ''' its current load.
@@ -449,6 +457,7 @@ Public Class WLF
     Private Sub FZCB_SelectedIndexChanged(sender As Object, e As EventArgs) Handles FZCB.SelectedIndexChanged
         If laden Then Exit Sub
         Try 'Überprüfen ob Fahrzeug mit Abrollbehälter beladen ist
+            laden = True
             con.Open()
             cmd.CommandText = "select * from " & Einsatz_aktuell & "_AB where WLF = ?"
             parameter_setzen(FZCB.Text)
@@ -462,6 +471,7 @@ Public Class WLF
             reader.Close()
         Catch
         End Try
+        laden = False
 
 
         Try
