@@ -24,8 +24,8 @@ Public Class WebHelper
 
     Public Class Web
         Public Function SendPost(url As System.Uri, body As Byte(), contentType As String, Optional header As Dictionary(Of String, String) = Nothing, Optional timeout As Integer = 5000, Optional agent As String = "") As WebHelper.WebResponse
-            ' Any failure ends in the empty Catch and returns Nothing. This includes a 4xx or 5xx
-            ' status, which GetResponse raises as a WebException.
+            ' A failure with no HTTP answer ends in the empty Catch and returns Nothing. A 4xx or 5xx
+            ' status, which GetResponse raises as a WebException, is returned with its status and body.
             Try
                 ' Or-ing adds TLS 1.2 without dropping protocols already enabled. The setting is
                 ' process-wide and affects every later request.
@@ -66,6 +66,8 @@ Public Class WebHelper
                 End Using
 
                 Return New WebHelper.WebResponse(response.StatusCode, response.StatusDescription, returnMessage)
+            Catch ex As WebException When ex.Response IsNot Nothing
+                Return ErrorResponse(ex)
             Catch ex As Exception
             End Try
 
@@ -114,6 +116,8 @@ Public Class WebHelper
                     End Using
                 End If
                 Return New WebHelper.WebResponse(response.StatusCode, response.StatusDescription, responseBody)
+            Catch ex As WebException When ex.Response IsNot Nothing
+                Return ErrorResponse(ex)
             Catch ex As Exception
             End Try
 
@@ -122,6 +126,21 @@ Public Class WebHelper
         Public Function SendGet(url As String, Optional body As Byte() = Nothing, Optional contentType As String = Nothing, Optional header As Dictionary(Of String, String) = Nothing) As WebHelper.WebResponse
             ' As in SendPost, a malformed url throws to the caller.
             Return Me.SendGet(New System.Uri(url), body, contentType, header)
+        End Function
+
+        Private Function ErrorResponse(ex As WebException) As WebHelper.WebResponse
+            Dim errResponse As HttpWebResponse = TryCast(ex.Response, HttpWebResponse)
+            If errResponse Is Nothing Then Return Nothing
+            Dim errorBody As String = Nothing
+            Try
+                Using sr As StreamReader = New StreamReader(errResponse.GetResponseStream())
+                    errorBody = sr.ReadToEnd()
+                End Using
+            Catch
+            End Try
+            Dim result As New WebHelper.WebResponse(errResponse.StatusCode, errResponse.StatusDescription, errorBody)
+            errResponse.Close()
+            Return result
         End Function
 
     End Class
