@@ -31,6 +31,7 @@ Public Class Wecker
         ' Open throws on an open connection; Close on a closed one does nothing.
         con.Close()
         con.Open()
+        Try
         Wecker_DGV.Rows.Clear()
         cmd.CommandText = "select * from " & Variable.Einsatz_aktuell & "_Wecker order by Zeit desc"
         reader = cmd.ExecuteReader
@@ -38,8 +39,10 @@ Public Class Wecker
             ' Values must follow the grid's column order.
             Wecker_DGV.Rows.Add(reader.Item("ID").ToString, reader.Item("WeckerID").ToString, Wecker_code.Wecker_Bezeichnung(reader.Item("ID").ToString, ""), reader.Item("Zeit").ToString, reader.Item("Bemerkung").ToString, reader.Item("dispo").ToString, reader.Item("bearbeitet_von").ToString, reader.Item("bearbeitet_um").ToString, reader.Item("Status").ToString)
         End While
-        reader.Close()
-        con.Close()
+        Finally
+            If reader IsNot Nothing Then reader.Close()
+            con.Close()
+        End Try
         Wecker_DGV.ClearSelection()
         For Each r As DataGridViewRow In Wecker_DGV.Rows
             ' Cells(8) is the hidden Status column; other values keep the default colour.
