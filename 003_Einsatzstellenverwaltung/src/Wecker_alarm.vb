@@ -16,6 +16,10 @@ Public Class Wecker_alarm
 
     End Sub
 
+    Private Sub Wecker_alarm_FormClosed(sender As Object, e As FormClosedEventArgs) Handles MyBase.FormClosed
+        RemoveHandler Funkruf.Update_Event_Wecker, AddressOf wecker_prüfen
+    End Sub
+
     Public Sub New(ByRef _ID As String, ByVal _global As Boolean)
         con.ConnectionString = Funkruf.con_text
         cmd.Connection = con
