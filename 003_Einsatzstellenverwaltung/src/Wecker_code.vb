@@ -162,6 +162,7 @@ Module Wecker_code
             While reader2.Read
                 name = reader2.Item("WeckerID").ToString
             End While
+            reader2.Close()
         Else
             name = Weckerid
         End If
@@ -169,7 +170,9 @@ Module Wecker_code
 
         ' Contains is checked in this order, so the first prefix found in the name picks the
         ' branch. If no branch matches or no row is found, "" is returned.
-        If name.ToString.Contains("Hundeübersicht") Then
+        If name.Contains("delete") Then
+            Wecker_Bezeichnung = name.ToString.Replace("delete", "")
+        ElseIf name.ToString.Contains("Hundeübersicht") Then
             con2.Close()
             con2.Open()
             cmd2.CommandText = "select * from " & Einsatz_aktuell & "_Hunde where ID = ?"
@@ -266,9 +269,8 @@ Module Wecker_code
             con2.Close()
         ElseIf name.Contains("Fahrzeug") Then
             Wecker_Bezeichnung = "Fahrzeug " & name.ToString.Replace("Fahrzeug", "")
-        ElseIf name.Contains("delete") Then
-            Wecker_Bezeichnung = name.ToString.Replace("delete", "")
         End If
+        con2.Close()
 
     End Function
 
