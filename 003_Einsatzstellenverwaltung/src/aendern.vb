@@ -81,6 +81,8 @@ Public Class aendern
             Catch ex As Exception
                 Fehlerlog(ex.Message, System.Reflection.MethodBase.GetCurrentMethod.Name, Me.Name)
                 If Funkruf.debug Then MsgBox("Fehler: """ & ex.Message.Replace(vbCrLf, "") & """ in """ & System.Reflection.MethodBase.GetCurrentMethod.Name & """") Else MsgBox("Fehler beim Speichern der Daten!")
+                con.Close()
+                Exit Sub
             End Try
 
             Funkruf.EST_LBL.Text = "EST: " & StraßeTXT.Text & " " & ort.Text
@@ -240,6 +242,7 @@ Public Class aendern
                     EL.Text = reader("Einsatzleiter").ToString
                     Wetter.Text = reader("Witterung").ToString
                     Erstellt_von_TXT.Text = reader("erstelltvon").ToString
+                    Koordinaten_ermitteln_CB.Checked = reader("koord_abfrage")
                 End While
                 reader.Close()
                 con.Close()
@@ -300,8 +303,11 @@ Public Class aendern
             End While
             reader.Close()
             con.Close()
-        Catch
+        Catch ex As Exception
             con.Close()
+            Fehlerlog(ex.Message, System.Reflection.MethodBase.GetCurrentMethod.Name, Me.Name)
+            If Funkruf.debug Then MsgBox("Fehler: """ & ex.Message.Replace(vbCrLf, "") & """ in """ & System.Reflection.MethodBase.GetCurrentMethod.Name & """") Else MsgBox("Fehler beim Laden der Alarmstichworte!")
+            übernehmen.Enabled = False
         End Try
 
         ' This runs after the keyword list is filled, so the stored keyword can be matched as the
@@ -334,7 +340,9 @@ Public Class aendern
 
         Catch ex As Exception
             con.Close()
-            If Funkruf.debug Then MsgBox(ex.Message)
+            Fehlerlog(ex.Message, System.Reflection.MethodBase.GetCurrentMethod.Name, Me.Name)
+            If Funkruf.debug Then MsgBox(ex.Message) Else MsgBox("Fehler beim Laden des Einsatzes!")
+            übernehmen.Enabled = False
         End Try
 
     End Sub
@@ -342,5 +350,8 @@ Public Class aendern
         con.ConnectionString = Funkruf.con_text
         cmd.Connection = con
 
+    End Sub
+    Private Sub aendern_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
+        RemoveHandler Funkruf.update_DB_Pfad, AddressOf db_connection
     End Sub
 End Class
