@@ -73,12 +73,13 @@ Public Class downloader
 
         ' Get the size of file
         Dim length As Long = response.ContentLength
-        Dim file As System.IO.FileStream
+        Dim file As System.IO.FileStream = Nothing
 
         ' Initialize the labels so we have an initial value to work with
         Dim ChangeTextCallback As New ChangeTextsSafe(AddressOf ChangeTexts)
         Me.Invoke(ChangeTextCallback, length, 0, 0, 0)
 
+        Try
         ' Create a stream to write to
         file = New System.IO.FileStream(whereToSave, System.IO.FileMode.Create)
 
@@ -87,6 +88,7 @@ Public Class downloader
         Dim stopWatch As New Stopwatch()
         Dim speed As Double = -1
         Dim timer As Integer = 0
+        Dim lastPosition As Integer = 0
 
         While 1
             ' if the user clicked 'cancel' the program checks the CancellationPending property periodically
@@ -98,7 +100,7 @@ Public Class downloader
             Dim reader(4095) As Byte
             Dim bytesRead As Integer = response.GetResponseStream().Read(reader, 0, 4096)
             position += bytesRead
-            Dim percent As Int16 = ((position / length) * 100)
+            Dim percent As Int16 = If(length > 0, ((position / length) * 100), 0)
 
             If (bytesRead = 0) Then
                 Exit While
@@ -109,7 +111,8 @@ Public Class downloader
             timer += 1
             If timer >= 30 Then
                 Me.Invoke(ChangeTextCallback, length, position, percent, speed)
-                speed = Math.Round(length / 1024, 2) / (stopWatch.ElapsedMilliseconds / 1000)
+                speed = (position - lastPosition) / (stopWatch.ElapsedMilliseconds / 1000)
+                lastPosition = position
                 stopWatch.Reset()
                 timer = 0
             End If
@@ -118,6 +121,13 @@ Public Class downloader
         End While
         response.GetResponseStream().Close()
         file.Close()
+        Catch ex As Exception
+            If file IsNot Nothing Then file.Close()
+            response.Close()
+            Dim a As New DownloadCompleteSafe(AddressOf DownloadComplete)
+            Me.Invoke(a, {True})
+            Exit Sub
+        End Try
 
         If BackgroundWorker1.CancellationPending Then
             System.IO.File.Delete(whereToSave)
