@@ -165,7 +165,8 @@ Partial Public Class karte
                             LV_FzgVorauswahl_Status3.SelectedItems.Clear()
                             LV_FzgVorauswahl_Status4.SelectedItems.Clear()
                         End If
-                    Catch
+                    Catch ex As Exception
+                        MessageBox.Show(ex.Message)
                     End Try
                     ' The map is refreshed only after a marker was added.
                     If InsertTZ = True Then
@@ -329,6 +330,7 @@ Partial Public Class karte
 
                                 If LW_Kreis.geschlossenX = True Then
                                     BTN_Radius.Checked = False
+                                    LW_Kreis.Dispose()
                                     Exit Select
                                 End If
 
@@ -421,6 +423,7 @@ Partial Public Class karte
                 ' A right click while dragging ends the move. The marker's current position is
                 ' written to the row whose ID is in its Tag, and then the drag state is cleared.
                 If Me.isDraggingMarker = True Then
+                    Me.con.Close()
                     Me.con.Open()
 
                     Me.cmd.CommandText = "Update " & Einsatz_aktuell & "_tblTaktZeichen set lat = ?, lng= ? where ID = ?"
