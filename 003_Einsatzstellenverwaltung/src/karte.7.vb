@@ -95,15 +95,14 @@ Partial Public Class karte
 
         ' Schadenskonto 
 
+        ' These are cleared on every refresh, so with an empty incident table no previous
+        ' markers or grid rows stay.
+        overlaySchadenskonten.Markers.Clear()
+        Schadenskonto_DGV.Rows.Clear()
+
+        overlayEinsätze.Markers.Clear()
+
         If liste1.Count > 0 Then
-
-
-            ' These are cleared only when at least one entry was read. With an empty incident
-            ' table, the previous markers and grid rows stay.
-            overlaySchadenskonten.Markers.Clear()
-            Schadenskonto_DGV.Rows.Clear()
-
-            overlayEinsätze.Markers.Clear()
 
             For Each i1 As Karte_marker In liste1
 
@@ -143,6 +142,8 @@ Partial Public Class karte
                     Schadenskonto_DGV.Rows.Add(i1.ENR)
 
                 End If
+
+                If aktuellerPunkt.IsEmpty Then Continue For
 
                 ' text1 is only filled in the "Einsatz" branch for status "abgeschlossen". All
                 ' other types append it while it is still Nothing, so their tooltips never show an
@@ -620,7 +621,9 @@ Partial Public Class karte
                 ' Online, a stored address takes precedence and is geocoded with ", Germany"
                 ' appended. Only when it is empty are the stored coordinates used.
                 If XML_Verarbeitung.XML_lesen("karte") <> "" Then
-                    Adresse = Geocoding.Geocode(XML_Verarbeitung.XML_lesen("karte", False) & ", Germany", "").Value
+                    Dim ergebnis As PointLatLng? = Geocoding.Geocode(XML_Verarbeitung.XML_lesen("karte", False) & ", Germany", "")
+                    If Not ergebnis.HasValue Then Exit Sub
+                    Adresse = ergebnis.Value
 
                 Else
                     If XML_Verarbeitung.XML_lesen("kartelng") <> "" Then
@@ -683,10 +686,10 @@ Partial Public Class karte
 
             Else
                 ' Offline there is no geocoding, so the two text fields are read as latitude
-                ' (straße) and longitude (ort). "." is swapped for the UI culture's decimal
+                ' (straße) and longitude (ort). "." is swapped for the current culture's decimal
                 ' separator, so "50.1" becomes "50,1" under a German culture before the conversion
                 ' to Double.
-                .Position = New PointLatLng(straße.Replace(".", System.Globalization.CultureInfo.CurrentUICulture.NumberFormat.NumberDecimalSeparator), ort.Replace(".", System.Globalization.CultureInfo.CurrentUICulture.NumberFormat.NumberDecimalSeparator))
+                .Position = New PointLatLng(straße.Replace(".", System.Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator), ort.Replace(".", System.Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator))
             End If
 
             Zoom_TB.Value = 17
