@@ -26,10 +26,10 @@ Partial Public Class karte
 
     Public Sub anfliegen_koordinate(ByVal lat As String, ByVal lng As String)
         With Lagekarte_map
-            ' The coordinate strings use a dot. Swapping it for the UI culture's decimal separator
+            ' The coordinate strings use a dot. Swapping it for the current culture's decimal separator
             ' lets VB's culture-aware string-to-Double conversion read them. For example, "51.23"
             ' becomes "51,23" under a German culture and still yields 51.23.
-            .Position = New PointLatLng(lat.ToString.Replace(".", CurrentUICulture.NumberFormat.NumberDecimalSeparator), lng.ToString.Replace(".", CurrentUICulture.NumberFormat.NumberDecimalSeparator))
+            .Position = New PointLatLng(lat.ToString.Replace(".", CurrentCulture.NumberFormat.NumberDecimalSeparator), lng.ToString.Replace(".", CurrentCulture.NumberFormat.NumberDecimalSeparator))
             Zoom_TB.Value = 17
             .FromLatLngToLocal(.Position)
             point.Lat = .Position.Lat
@@ -348,9 +348,9 @@ Partial Public Class karte
         LIstFzgVorauswahl_3.Images.Clear()
         Dim zaehler As Integer = 0
         For Each Fzg_4 As Fahrzeuge In Fzg4
-            ' This is a substring match, so a call sign contained anywhere in any symbol name
-            ' counts as placed. For example, "Florian 1" is hidden if "Florian 11" exists.
-            If test.Contains(Fzg_4.Funkruf) = False Then
+            ' A vehicle counts as placed only if a symbol name equals its call sign. For example,
+            ' "Florian 1" is not hidden just because "Florian 11" exists.
+            If (";" & test).Contains(";" & Fzg_4.Funkruf & ";") = False Then
                 labStatus_4.Visible = True
                 FzgVorauswahl_PNL.Visible = True
                 labStatus_4.BackColor = Global.Einsatzstellenverwaltung.Fahrzeuge.get_farbe("4")
@@ -372,7 +372,9 @@ Partial Public Class karte
                         For Each dieDatei In Datei
                             Dim img As System.Drawing.Image
                             Using str As Stream = New FileStream(dieDatei, FileMode.Open, FileAccess.Read, FileShare.ReadWrite)
-                                img = System.Drawing.Image.FromStream(str)
+                                Using tmpZeichen As System.Drawing.Image = System.Drawing.Image.FromStream(str)
+                                    img = New Bitmap(tmpZeichen)
+                                End Using
                             End Using
                             ' zaehler is both the image key and the list item's image index, so
                             ' images and items must be added in step.
@@ -404,7 +406,7 @@ Partial Public Class karte
         ' Status 3 uses its own ImageList, so the index starts again at 0.
         zaehler = 0
         For Each Fzg_3 As Fahrzeuge In Fzg3
-            If test.Contains(Fzg_3.Funkruf) = False Then
+            If (";" & test).Contains(";" & Fzg_3.Funkruf & ";") = False Then
                 labStatus_3.Visible = True
                 FzgVorauswahl_PNL.Visible = True
                 labStatus_3.BackColor = Global.Einsatzstellenverwaltung.Fahrzeuge.get_farbe("3")
@@ -419,7 +421,9 @@ Partial Public Class karte
                         For Each dieDatei In Datei
                             Dim img As System.Drawing.Image
                             Using str As Stream = New FileStream(dieDatei, FileMode.Open, FileAccess.Read, FileShare.ReadWrite)
-                                img = System.Drawing.Image.FromStream(str)
+                                Using tmpZeichen As System.Drawing.Image = System.Drawing.Image.FromStream(str)
+                                    img = New Bitmap(tmpZeichen)
+                                End Using
                             End Using
                             LIstFzgVorauswahl_3.Images.Add(zaehler.ToString, img)
                             With LV_FzgVorauswahl_Status3.Items
@@ -487,8 +491,8 @@ Partial Public Class karte
     Private Sub TrappedKeyDown(ByVal e As KeyEventArgs)
         If My.Computer.Keyboard.CtrlKeyDown Then
             ' Ctrl with plus or minus, on the main keyboard or the keypad, steps Zoom_TB by one.
-            If e.KeyCode = Keys.Add Or e.KeyCode = Keys.Oemplus Then Zoom_TB.Value += 1
-            If e.KeyCode = Keys.Subtract Or e.KeyCode = Keys.OemMinus Then Zoom_TB.Value -= 1
+            If e.KeyCode = Keys.Add Or e.KeyCode = Keys.Oemplus Then Zoom_TB.Value = Math.Min(Zoom_TB.Value + 1, Zoom_TB.Maximum)
+            If e.KeyCode = Keys.Subtract Or e.KeyCode = Keys.OemMinus Then Zoom_TB.Value = Math.Max(Zoom_TB.Value - 1, Zoom_TB.Minimum)
         End If
     End Sub
 #End Region
