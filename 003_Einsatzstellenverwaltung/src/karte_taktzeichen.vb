@@ -20,6 +20,10 @@ Public Class karte_taktzeichen
         db_connection()
         DatenHolen()
     End Sub
+    Private Sub karte_taktzeichen_FormClosed(sender As Object, e As FormClosedEventArgs) Handles MyBase.FormClosed
+        RemoveHandler Funkruf.update_DB_Pfad, AddressOf db_connection
+        RemoveHandler Funkruf.Update_Event_Karte, AddressOf DatenHolen
+    End Sub
     Sub DatenHolen()
         ' Fill appends to the reused table, so without clearing, every reload would duplicate the
         ' rows.
@@ -49,11 +53,14 @@ Public Class karte_taktzeichen
             End If
             For Each z As DataGridViewRow In Taktische_Zeichen_DGV.SelectedRows
                 con.Open()
-                cmd.CommandText = "delete from " & Einsatz_aktuell & "_tblTaktZeichen where AutoID = ?"
-                cmd.Parameters.Clear()
-                cmd.Parameters.AddWithValue("@AutoID", z.Cells(0).Value)
-                cmd.ExecuteNonQuery()
-                con.Close()
+                Try
+                    cmd.CommandText = "delete from " & Einsatz_aktuell & "_tblTaktZeichen where AutoID = ?"
+                    cmd.Parameters.Clear()
+                    cmd.Parameters.AddWithValue("@AutoID", z.Cells(0).Value)
+                    cmd.ExecuteNonQuery()
+                Finally
+                    con.Close()
+                End Try
             Next
             DatenHolen()
             ' The reload clears the selection, so nothing is left to delete.
