@@ -34,7 +34,7 @@ public abstract class EntityViewModel<T> : BaseDialogViewModel where T : class, 
         Entity = new T();
     }
 
-    /// <summary>Gives the entity its new Id on confirm.</summary>
+    /// <summary>Gives a new entity its Id on confirm; an edited entity keeps its own.</summary>
     protected abstract void NeueId();
 
     private void Ok()
@@ -52,17 +52,17 @@ public abstract class EntityViewModel<T> : BaseDialogViewModel where T : class, 
 public class WacheViewModel : EntityViewModel<Wache>
 {
     public WacheViewModel(string title) : base(title) { }
-    protected override void NeueId() => Entity.Id = Guid.NewGuid();
+    protected override void NeueId() => Entity.Id = Entity.Id == Guid.Empty ? Guid.NewGuid() : Entity.Id;
 }
 
 public class FahrzeugViewModel : EntityViewModel<Fahrzeug>
 {
     public FahrzeugViewModel(string title) : base(title) { }
-    protected override void NeueId() => Entity.Id = Guid.NewGuid();
+    protected override void NeueId() => Entity.Id = Entity.Id == Guid.Empty ? Guid.NewGuid() : Entity.Id;
 }
 
 public class KontaktViewModel : EntityViewModel<Kontakt>
 {
     public KontaktViewModel(string title) : base(title) { }
-    protected override void NeueId() => Entity.Id = Guid.NewGuid();
+    protected override void NeueId() => Entity.Id = Entity.Id == Guid.Empty ? Guid.NewGuid() : Entity.Id;
 }
