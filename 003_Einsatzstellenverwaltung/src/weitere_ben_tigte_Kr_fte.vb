@@ -15,6 +15,9 @@ Public Class weitere_benötigte_Kräfte
         db_connection()
 
     End Sub
+    Private Sub weitere_benötigte_Kräfte_FormClosed(sender As Object, e As FormClosedEventArgs) Handles MyBase.FormClosed
+        RemoveHandler Funkruf.update_DB_Pfad, AddressOf db_connection
+    End Sub
     Private Sub db_connection()
         'zur Datenbank verbinden
         con.ConnectionString = Funkruf.con_text
