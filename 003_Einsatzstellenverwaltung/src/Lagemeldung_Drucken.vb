@@ -140,6 +140,7 @@ Public Class Lagemeldung_Drucken
             ' the full layout.
             nummer = 1
             Dim meldung As Integer
+            Manv_Status = ""
             ' The casualty level is worked out only for rows with ENR "0", and not while a MANV
             ' stage is unset (as the main window's manvAuslesen). Empty counts are skipped because CInt would throw on them.
             If row("ENR").ToString = "0" And Not (XML_lesen("Manv1", False) = Nothing Or XML_lesen("Manv2", False) = Nothing Or XML_lesen("Manv3", False) = Nothing Or XML_lesen("Manv4", False) = Nothing) Then
