@@ -115,6 +115,7 @@ Class einsatzkräfte_drucken
         m_intPageHeight = e.Graphics.VisibleClipBounds.Height
         ' Mono: no visible bounds, the page as Druckseite gives it.
         If m_intPageHeight = 0 Then m_intPageWidth = Blatt.Width : m_intPageHeight = Blatt.Height
+        RemoveHandler Funkruf.update_DB_Pfad, AddressOf db_connection
         AddHandler Funkruf.update_DB_Pfad, AddressOf db_connection
         db_connection()
         ' The query runs again on every page. If several rows match, the last one wins; if none
@@ -188,10 +189,13 @@ Class einsatzkräfte_drucken
         myPath.Transform(matrix)
         e.Graphics.FillPath(Brushes.Red, myPath)
 
-        e.Graphics.DrawString(Funkruf.Text, New Font("Arial", 12), Brushes.Black, m_PrintDoc.DefaultPageSettings.Margins.Left + 15, (m_intPageHeight - 70))
+        e.Graphics.DrawString(Funkruf.Text, drucktext_schrift, Brushes.Black, m_PrintDoc.DefaultPageSettings.Margins.Left + 15, (m_intPageHeight - 70))
 
         e.Graphics.DrawString("Stand: " + Date.Now.ToString, drucktext_schrift, Brushes.Black, m_PrintDoc.DefaultPageSettings.Margins.Left + 15, (m_intPageHeight - 50))
-        e.Graphics.DrawString("Seite " & m_Pages.ToString, New Font("Arial", 12), Brushes.Blue, m_intPageWidth - 80, (m_intPageHeight - 70))
+        e.Graphics.DrawString("Seite " & m_Pages.ToString, drucktext_schrift, Brushes.Blue, m_intPageWidth - 80, (m_intPageHeight - 70))
+        drucktext_schrift.Dispose()
+        matrix.Dispose()
+        myPath.Dispose()
     End Sub
 
     Private Sub PrintHeader(ByVal g As Graphics)
@@ -279,7 +283,7 @@ Class einsatzkräfte_drucken
 
             intTopPos += 30
             ' Check to see if you reach the bottom margin
-            If intTopPos > m_intPageHeight - m_PrintDoc.DefaultPageSettings.Margins.Bottom - 30 Then
+            If intTopPos > m_intPageHeight - m_PrintDoc.DefaultPageSettings.Margins.Bottom - 30 And Row < Rows Then
                 ' If so, then store the rowts that have already been printed 
                 e.HasMorePages = True
                 ' Store the last row that has been printed, row currently being processed is not 
@@ -334,6 +338,7 @@ Class einsatzkräfte_drucken
         ' Resets the counter so the next Print starts again with the first-page layout and
         ' numbering.
         m_Pages = 0
+        RemoveHandler Funkruf.update_DB_Pfad, AddressOf db_connection
     End Sub
 
 End Class
