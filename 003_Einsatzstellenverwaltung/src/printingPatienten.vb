@@ -111,6 +111,7 @@ Class Patientenübersicht_drucken
         ' Mono: no visible bounds, the page as Druckseite gives it.
         If m_intPageHeight = 0 Then m_intPageWidth = Blatt.Width : m_intPageHeight = Blatt.Height
         Dim Zeile_drucken As Integer = 0
+        RemoveHandler Funkruf.update_DB_Pfad, AddressOf db_connection
         AddHandler Funkruf.update_DB_Pfad, AddressOf db_connection
         db_connection()
 
@@ -175,11 +176,14 @@ Class Patientenübersicht_drucken
         m.Translate(m_PrintDoc.DefaultPageSettings.Margins.Left - 30, m_intPageHeight - 70)
         shape.Transform(m)
         e.Graphics.FillPath(Brushes.Red, shape)
-        e.Graphics.DrawString(Funkruf.Text, New Font("Arial", 12), System.Drawing.Brushes.Black, m_PrintDoc.DefaultPageSettings.Margins.Left + 15, m_intPageHeight - 70)
+        e.Graphics.DrawString(Funkruf.Text, fteinsatzFont, System.Drawing.Brushes.Black, m_PrintDoc.DefaultPageSettings.Margins.Left + 15, m_intPageHeight - 70)
         e.Graphics.DrawString("Stand: " + DateTime.Now.ToString, fteinsatzFont, System.Drawing.Brushes.Black, m_PrintDoc.DefaultPageSettings.Margins.Left + 15, m_intPageHeight - 50)
 
         ' m_Pages has already been raised, so the first page shows "Seite 1".
-        e.Graphics.DrawString("Seite " + m_Pages.ToString, New Font("Arial", 12), System.Drawing.Brushes.Blue, m_intPageWidth - 80, m_intPageHeight - 70)
+        e.Graphics.DrawString("Seite " + m_Pages.ToString, fteinsatzFont, System.Drawing.Brushes.Blue, m_intPageWidth - 80, m_intPageHeight - 70)
+        fteinsatzFont.Dispose()
+        m.Dispose()
+        shape.Dispose()
     End Sub
 
     Private Sub PrintHeader(ByVal g As Graphics)
@@ -255,7 +259,7 @@ Class Patientenübersicht_drucken
             ' 100, the limit is 720, and starting at 225 the first page holds 17 rows.
             yTop += 30
             'Check whether we can fit the next row on current page, if not will stop and let know the print controller that we have more pages to print
-            If yTop > m_intPageHeight - m_PrintDoc.DefaultPageSettings.Margins.Bottom - 30 Then 'small-bis-footer
+            If yTop > m_intPageHeight - m_PrintDoc.DefaultPageSettings.Margins.Bottom - 30 And intRow < Rows Then 'small-bis-footer
                 e.HasMorePages = True
                 m_intRowsToPrint = intRow + 1
                 Exit For
@@ -298,5 +302,6 @@ Class Patientenübersicht_drucken
 
     Private Sub EndPrint(ByVal sender As Object, ByVal e As Printing.PrintEventArgs)
         m_Pages = 0
+        RemoveHandler Funkruf.update_DB_Pfad, AddressOf db_connection
     End Sub
 End Class
