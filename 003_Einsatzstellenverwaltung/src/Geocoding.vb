@@ -27,10 +27,10 @@ Friend Module Geocoding
 
                         If status = "OK" Then
                             ' The reply always uses "." as decimal point. It is swapped for the
-                            ' current UI culture's separator before the implicit conversion to
+                            ' current culture's separator before the implicit conversion to
                             ' Double, so "52.52" becomes "52,52" under German settings.
-                            geoPkt.Lat = m_Dom.<GeocodeResponse>.<result>.<geometry>.<location>.<lat>.Value.Replace(".", Globalization.CultureInfo.CurrentUICulture.NumberFormat.NumberDecimalSeparator)
-                            geoPkt.Lng = m_Dom.<GeocodeResponse>.<result>.<geometry>.<location>.<lng>.Value.Replace(".", Globalization.CultureInfo.CurrentUICulture.NumberFormat.NumberDecimalSeparator)
+                            geoPkt.Lat = m_Dom.<GeocodeResponse>.<result>.<geometry>.<location>.<lat>.Value.Replace(".", Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator)
+                            geoPkt.Lng = m_Dom.<GeocodeResponse>.<result>.<geometry>.<location>.<lng>.Value.Replace(".", Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator)
 
                             Return geoPkt
                         Else
