@@ -981,7 +981,8 @@ Public Class KarteTests
     ''' <summary>
     ''' MAP-42, MAP-01, MAP-03, MAP-04 online: incidents without coordinates are geocoded from
     ''' street and town (an unknown address gets the code's message and no place); home flies to
-    ''' the configured address; an address typed into the map is flown to.
+    ''' the configured address, an unknown one leaves the map where it is; an address typed into
+    ''' the map is flown to.
     ''' </summary>
     <Fact>
     Public Sub Geocoding_der_Einsätze_Startposition_und_Adresse()
@@ -994,6 +995,9 @@ Public Class KarteTests
             Assert.Equal(New PointLatLng(52.5169, 13.4102), Einsätze.Single(Function(m) m.Tag = "1").Position)
             Assert.Equal({"0", "1"}, k.Schadenskonto_DGV.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells(0).Value.ToString()))
             XML_Verarbeitung.XML_Speichern("Karte", "Am Markt 1, Musterstadt")
+            k.btn_home.PerformClick()
+            Assert.Equal(New PointLatLng(52.5198, 13.4069), k.Lagekarte_map.Position)
+            XML_Verarbeitung.XML_Speichern("Karte", "Nirgendwo 9, Musterstadt")
             k.btn_home.PerformClick()
             Assert.Equal(New PointLatLng(52.5198, 13.4069), k.Lagekarte_map.Position)
             k.txtStraße.Text = "Bahnhofstraße 5"
