@@ -544,6 +544,19 @@ Public Class EinsaetzeTests
         Assert.Equal("Lage von Florian 1/44-1", L.Lagetext_TXT.Text)
     End Sub
 
+    ''' <summary>INC-25: a situation report saved with Ctrl+S while the incident's keyword is not in the list (the keyword box stays empty) is stored and logged, and the incident keeps its keyword.</summary>
+    <Fact>
+    Public Sub Lagemeldung_mit_Stichwort_außerhalb_der_Liste()
+        Wert("UPDATE [1_Einsatz] SET Alarmstichwort = 'Sturm' WHERE ENR = 0")
+        Dim L As New Lagemeldung(0, "")
+        L.Show()
+        L.Neu_BTN.PerformClick()
+        L.Meldungvon_CB.Text = "Florian 1/44-1"
+        Taste(L, Keys.Control Or Keys.S)
+        Assert.Equal(1L, Wert("SELECT COUNT(*) FROM [1] WHERE Meldung = 'Lagemeldung von Florian 1/44-1 gespeichert'"))
+        Assert.Equal("Sturm", Wert("SELECT Alarmstichwort FROM [1_Einsatz] WHERE ENR = 0"))
+    End Sub
+
     ''' <summary>
     ''' INC-27/29: further forces for the situation report: the fire brigade's vehicle types from the incident's list
     ''' (a missing count is refused), and the police by a text asked for; the counts of patients still on site by
@@ -573,6 +586,19 @@ Public Class EinsaetzeTests
         L.Betr_Doku_CB.Checked = True
         Assert.Equal({"2", "2"}, {L.verletzt_TXT.Text, L.Betroffene_TXT.Text})
         Assert.Equal("Weitere Einsatzkräfte Feuerwehr erforderlich:" & vbLf & "2 LF" & vbLf & vbLf & "Weitere Einsatzkräfte Polizei erforderlich:" & vbLf & "Absperrung B7", L.Nachforderung_TXT.Text.Replace(vbCr, ""))
+    End Sub
+
+    ''' <summary>INC-28: a category dragged onto its own sub-category stays where it is, so neither leaves the catalogue.</summary>
+    <Fact>
+    Public Sub Stichwortkategorie_auf_eigene_Unterkategorie()
+        Wert("INSERT INTO Stichworte (Parent, Bezeichnung, Kategorie) VALUES ('0', 'Brand', -1)")
+        Wert("INSERT INTO Stichworte (Parent, Bezeichnung, Kategorie) VALUES ('" & Wert("SELECT ID FROM Stichworte WHERE Bezeichnung = 'Brand'").ToString() & "', 'Wohnung', -1)")
+        Dim S As New Lagemeldung_Stichworte
+        S.Show()
+        S.TV_Übersicht.ExpandAll()
+        Dim Punkt As Point = S.TV_Übersicht.PointToScreen(S.TV_Übersicht.Nodes(0).Nodes(0).Bounds.Location + New Size(2, 2))
+        Auslösen(S.TV_Übersicht, "OnDragDrop", New DragEventArgs(New DataObject(S.TV_Übersicht.Nodes(0)), 0, Punkt.X, Punkt.Y, DragDropEffects.Move, DragDropEffects.Move))
+        Assert.Equal("0", Wert("SELECT Parent FROM Stichworte WHERE Bezeichnung = 'Brand'"))
     End Sub
 
     ''' <summary>
