@@ -239,16 +239,15 @@ Module EVT_abfragen
         reader.Close()
         con.Close()
         If EVT_haupt <> "" Then
-            ' Removing "name," first takes the separator with it for a first or middle entry. The
-            ' else branch leaves a trailing comma, which Trim strips. Example: "A,B,C" minus B
-            ' gives "A,C"; minus C gives "A,B," and then "A,B".
+            ' Only exact list entries are removed (as in FZentfernen), and Trim strips a leftover
+            ' edge comma. Example: "A,B,C" minus B gives "A,C"; minus C gives "A,B".
             If EVT_haupt.Contains(EVT & ",") Then
-                EVT_haupt = EVT_haupt.Replace(EVT & ",", "")
+                EVT_haupt = FZ_aus_Liste(EVT_haupt, EVT)
                 ' The removed name is appended to alteEVT, so the row keeps a record of units that
                 ' left it.
                 ALT_EVT_haupt_neu = ALT_EVT_haupt_neu & "," & EVT
             Else
-                EVT_haupt = EVT_haupt.Replace(EVT, "")
+                EVT_haupt = FZ_aus_Liste(EVT_haupt, EVT)
                 ALT_EVT_haupt_neu = ALT_EVT_haupt_neu & "," & EVT
             End If
 
@@ -265,10 +264,10 @@ Module EVT_abfragen
         ' was found.
         If ENR <> Nothing And EVT_neu <> "" Then
             If EVT_neu.Contains(EVT & ",") Then
-                EVT_neu = EVT_neu.Replace(EVT & ",", "")
+                EVT_neu = FZ_aus_Liste(EVT_neu, EVT)
                 ALT_EVT_neu = ALT_EVT_neu & "," & EVT
             Else
-                EVT_neu = EVT_neu.Replace(EVT, "")
+                EVT_neu = FZ_aus_Liste(EVT_neu, EVT)
                 ALT_EVT_neu = ALT_EVT_neu & "," & EVT
             End If
             EVT_neu = EVT_neu.Trim(",")
