@@ -267,6 +267,32 @@ Public Class FahrzeugeTests
         Assert.Empty(Ausnahmen)
     End Sub
 
+    ''' <summary>RES-06 (list): status 1 takes the vehicle out of the main incident's list as a whole entry; a vehicle whose name contains it stays listed.</summary>
+    <Fact>
+    Public Sub Status_1_lässt_ähnliche_Namen_im_Einsatz()
+        Einsatz_mit_Fahrzeugen()
+        Wert("UPDATE [1_Einsatz] SET Fahrzeuge = 'Florian 46-11,Florian 46-1' WHERE ENR = 0")
+        Dim ü = Übersicht()
+        Zeile(ü, "Florian 46-1").Selected = True
+        ü.Status1TSMI.PerformClick()
+        Assert.True(Warten(Function() Zeile(ü, "Florian 46-1").SubItems(5).Text = "1"))
+        Assert.Equal("Florian 46-11", Wert("SELECT Fahrzeuge FROM [1_Einsatz] WHERE ENR = 0"))
+    End Sub
+
+    ''' <summary>RES-06 (list): in one status change of several vehicles, each status row carries that vehicle's own incident, none where it has none.</summary>
+    <Fact>
+    Public Sub Status_mehrerer_Fahrzeuge_mit_eigenem_Einsatz()
+        Einsatz_mit_Fahrzeugen()
+        Wert("UPDATE [1_Einsatz] SET Fahrzeuge = 'Florian 46-1' WHERE ENR = 0")
+        Dim ü = Übersicht()
+        Zeile(ü, "Florian 46-1").Selected = True
+        Zeile(ü, "Rotkreuz 83-1").Selected = True
+        ü.Status6TSMI.PerformClick()
+        Assert.True(Warten(Function() Zeile(ü, "Florian 46-1").SubItems(5).Text = "6" And Zeile(ü, "Rotkreuz 83-1").SubItems(5).Text = "6"))
+        Assert.Equal("0", Wert("SELECT ENR FROM [1_Status] WHERE Funkrufname = 'Florian 46-1'"))
+        Assert.Equal("", Wert("SELECT ENR FROM [1_Status] WHERE Funkrufname = 'Rotkreuz 83-1'"))
+    End Sub
+
     ''' <summary>RES-07 (list): a location typed into the context menu goes to every selected vehicle with a log row; an empty one is refused.</summary>
     <Fact>
     Public Sub Standort_aus_der_Liste()
