@@ -85,19 +85,17 @@ Partial Public Class Taucherübersicht
         End If
         cmd.ExecuteNonQuery()
         cmd.Parameters.Clear()
-        con.Close()
 
 
         If Speichermodus = "neu" Then
-            con.Close()
-            con.Open()
-            ' The new row's ID is taken as the highest ID in the table, so this must run right
-            ' after the insert, before any other insert into that table.
-            cmd.CommandText = "select max(ID) from " & Einsatz_aktuell & "_Taucher"
+            ' The new row's ID is the one this insert generated on the still open connection.
+            cmd.CommandText = "select @@IDENTITY"
             ' The key is the control name followed by the row ID, e.g. row 17 gives Me.Name &
             ' "17".
             gesperrt_id = Me.Name & CStr(cmd.ExecuteScalar)
-            con.Close()
+        End If
+        con.Close()
+        If Speichermodus = "neu" Then
             'DB-Eintrag in gesperrte_einträge-DB erstellen
             gesperrte_Einträge.DB_insert(gesperrt_id)
         End If
