@@ -752,6 +752,20 @@ Public Class PersonenTests
         Assert.Equal("Berg|Lena", Wert("select nachname||'|'||vorname from [1_Betroffenendokumentation]"))
     End Sub
 
+    ''' <summary>PPL-46: a mistyped birth date that is no date (31 February) is saved as typed, without a crash.</summary>
+    <Fact>
+    Public Sub Betroffene_unmögliches_Geburtsdatum()
+        Dim B = Modul(New Betroffenendokumentation)
+        B.Neu_BTN.PerformClick()
+        B.Einsatz_CB.SelectedIndex = 0
+        B.Nummer_automatisch_RB.Checked = True
+        B.PatNameTB.Text = "Berg" : B.PatVornameTB.Text = "Lena"
+        B.GeschlWRB.Checked = True
+        B.Geb_TXT.Text = "31.02.2016"
+        B.speichern_BTN.PerformClick()
+        Assert.Equal("Berg|31.02.2016", Wert("select nachname||'|'||geb from [1_Betroffenendokumentation]"))
+    End Sub
+
     ''' <summary>PPL-51/52/53: an affected person's sheet with its barcode (scanned back), all sheets and the overview printed.</summary>
     <Fact>
     Public Sub Betroffene_drucken()
