@@ -744,7 +744,8 @@ Public Class KarteTests
 
     ''' <summary>
     ''' MAP-28: deleting an object takes its files and symbols along; deleting all needs the
-    ''' Konfigurator's login: a wrong password refuses, the right one empties the directory.
+    ''' Konfigurator's login: a wrong password refuses, the right one empties the directory with
+    ''' its files and symbols.
     ''' </summary>
     <Fact>
     Public Sub Objekt_löschen_und_alle_Objekte_löschen()
@@ -763,9 +764,12 @@ Public Class KarteTests
         o.AlleObjekteLöschenToolStripMenuItem.PerformClick()
         Assert.True(Hinweis(" Löschen aller Objekte ist nicht möglich"))
         Assert.Equal(2L, Wert("SELECT COUNT(*) FROM Objektverzeichnis"))
+        Wert("INSERT INTO Verweise (Name, Objekt_ID, Pfad) VALUES ('Plan.pdf', '1', '/tmp/Plan.pdf')")
+        Wert("INSERT INTO Objektzeichen (Objektid, Name) VALUES ('3', 'Sammelstelle')")
         Antwort = Anmeldung("Konfigurator")
         o.AlleObjekteLöschenToolStripMenuItem.PerformClick()
         Assert.Equal(0L, Wert("SELECT COUNT(*) FROM Objektverzeichnis"))
+        Assert.Equal(0L, Wert("SELECT (SELECT COUNT(*) FROM Verweise) + (SELECT COUNT(*) FROM Objektzeichen)"))
         Assert.Empty(o.Objekt_LV.Items)
         Assert.Empty(Ausnahmen)
     End Sub
