@@ -83,6 +83,8 @@ Public Class AlarmSchnittstelle
                         Dim objGroupAlarmAlarmierung As New GroupAlarmSchnittstelle
                         Dim NewExtAlarms As List(Of GroupAlarmSchnittstelle.GroupAlarmDBAlarm) = New List(Of GroupAlarmSchnittstelle.GroupAlarmDBAlarm)()
                         Dim ListNewGroupAlarms As List(Of ESV1.Core.Model.GroupAlarm.GroupAlarmAlarm) = objGroupAlarmAlarmierung.GetAlarms(Alarmweg)
+                        ' Nothing: the service could not be asked, so the stored alarms stay as they are.
+                        If ListNewGroupAlarms Is Nothing Then Continue For
                         Dim rs As OleDbDataReader = conn.ExecQuery($"SELECT * FROM ExterneAlarmierungen WHERE AlarmwegID IN ({String.Join(",", Alarmweg.IDs)})")
                         While rs.Read()
                             Dim DBAlarm As New GroupAlarmSchnittstelle.GroupAlarmDBAlarm
