@@ -284,6 +284,21 @@ Public Class SchnittstellenTests
     End Sub
 
     ''' <summary>
+    ''' IFC-08: a poll that the service refuses on every try (a GroupAlarm route with a wrong key)
+    ''' keeps the alarms taken in before; none is deleted as vanished.
+    ''' </summary>
+    <Fact>
+    Public Sub Abgewiesener_Abruf_behält_die_übernommenen_Alarme()
+        Vorbereiten()
+        XML_Verarbeitung.XML_Speichern("AlarmUebernahme", True)
+        Wert("INSERT INTO Alarmweg (Anbieter, Bezeichnung, APIKey, LizenzID, Alarmtext) VALUES ('GroupAlarm', 'Kreis', 'falsch', 21, '$FZ')")
+        Wert("INSERT INTO ExterneAlarmierungen (AlarmwegID, AlarmID, EventID, ESV_ENR, Offen, HaupteinsatzID, StartDate, AbrufDate, Alarmmeldung) VALUES (1, 5, 6, -1, -1, -1, '2026-01-01T10:00:00Z', '2026-01-01T10:00:05Z', 'Brand Wohnhaus')")
+        Assert.True(New AlarmSchnittstelle().LoadOpenAlarmsToDB().AsyncWaitHandle.WaitOne(20000))
+        Assert.Equal(1L, Wert("SELECT COUNT(*) FROM ExterneAlarmierungen"))
+        Assert.Empty(Ausnahmen)
+    End Sub
+
+    ''' <summary>
     ''' IFC-10: a sub-incident alarmed through GroupAlarm and Divera is saved as closed (first
     ''' stopped for its end time); asked, the dispatcher closes its interface alarms: the GroupAlarm event and the Divera alarm are closed
     ''' at the services, the alarms stored as closed, and the success shown.
