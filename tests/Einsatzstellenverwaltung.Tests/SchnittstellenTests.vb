@@ -96,13 +96,14 @@ Public Class SchnittstellenTests
     ''' <summary>
     ''' IFC-02: Verwaltung›"Alarmadressen - Verwaltung", offered after the Einsatzleitung's login:
     ''' two addresses added on their routes (the label's hint follows the route; one without a name
-    ''' refused), one changed, and one deleted, which also takes it from the vehicle that used it.
+    ''' refused), one changed, and one deleted, which also takes it from the vehicles that used it
+    ''' and leaves their other addresses (12 beside 1) as they were.
     ''' </summary>
     <Fact>
     Public Sub Alarmadressen_der_Einsatzleitung()
         Vorbereiten()
         Wert("INSERT INTO Alarmweg (Anbieter, Bezeichnung, APIKey, LizenzID, Alarmtext) VALUES ('Divera24/7', 'Wache', 'k', 0, '$FZ'), ('PowerAlarm', 'Landkreis', 'k', 0, '$FZ')")
-        Wert("INSERT INTO Funkruf (Funkruf, Alarmadresse) VALUES ('Florian 1', '$1$2')")
+        Wert("INSERT INTO Funkruf (Funkruf, Alarmadresse) VALUES ('Florian 1', '$1$2'), ('Florian 2', '$12$1')")
         XML_Verarbeitung.XML_Speichern("ELAlarmadressen", True)
         ' The role login of the menu, which the demo does not offer: a main window not yet loaded.
         Programm.Forms.Funkruf = Nothing
@@ -131,6 +132,7 @@ Public Class SchnittstellenTests
         A.Alarmadressen_TSM_LOESCHEN.PerformClick()
         Assert.Equal("2|Zug 2|LK-Z2", Wert("SELECT group_concat(Alarmweg || '|' || Bezeichnung || '|' || Alarmlabel) FROM Alarmadresse"))
         Assert.Equal("$2", Wert("SELECT Alarmadresse FROM Funkruf"))
+        Assert.Equal("$12", Wert("SELECT Alarmadresse FROM Funkruf WHERE Funkruf = 'Florian 2'"))
         Assert.Empty(Ausnahmen)
     End Sub
 
