@@ -25,6 +25,11 @@ Public Class Telefonnummern
         Dim Farbe As Color = Funkruf.Pflichtfeldbackground
         Pflichtfelder_einfärben(Farbe)
     End Sub
+
+    Private Sub Telefonnummern_FormClosed(sender As Object, e As FormClosedEventArgs) Handles MyBase.FormClosed
+        RemoveHandler Funkruf.angemeldet_event, AddressOf angemeldet
+        RemoveHandler Funkruf.update_DB_Pfad, AddressOf db_connection
+    End Sub
     ''' <summary>
     ''' One connection and one command serve the whole form, so each query clears Parameters before
     ''' it sets its own CommandText.
