@@ -35,6 +35,11 @@ Public Class Dispowechsel
         lesen()
     End Sub
 
+    Private Sub Dispowechsel_FormClosed(sender As Object, e As FormClosedEventArgs) Handles MyBase.FormClosed
+        RemoveHandler Funkruf.angemeldet_event, AddressOf angemeldet
+        RemoveHandler Funkruf.update_DB_Pfad, AddressOf db_connection
+    End Sub
+
     ''' <summary>
     ''' OleDbConnection throws if ConnectionString is set while the connection is open. This relies
     ''' on every method here closing con after use.
