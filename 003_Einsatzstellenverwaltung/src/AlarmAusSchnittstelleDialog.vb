@@ -22,6 +22,10 @@ Public Class AlarmAusSchnittstelleDialog
 
     End Sub
 
+    Private Sub AlarmAusSchnittstelleDialog_FormClosed(sender As Object, e As FormClosedEventArgs) Handles MyBase.FormClosed
+        RemoveHandler Funkruf.update_DB_Pfad, AddressOf db_connection
+    End Sub
+
     Private Sub db_connection() 'auf Datenbank verbinden
 
         con.ConnectionString = Funkruf.con_text 'Verbinden mit dem Pfad in con-Text; hier wird übergeben, welchen Provider für die Datenbank verwendet wird und in welchem Pfad die MDB liegt.
