@@ -26,6 +26,10 @@ Partial Public Class Dispologin
         AddHandler Funkruf.update_DB_Pfad, AddressOf db_connection
         db_connection()
     End Sub
+
+    Private Sub Dispologin_FormClosed(sender As Object, e As FormClosedEventArgs) Handles MyBase.FormClosed
+        RemoveHandler Funkruf.update_DB_Pfad, AddressOf db_connection
+    End Sub
     Private Sub db_connection()
         con.ConnectionString = Funkruf.con_text
         cmd.Connection = con
