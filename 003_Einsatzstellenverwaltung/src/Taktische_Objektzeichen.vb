@@ -48,6 +48,10 @@ Public Class Taktische_Objektzeichen
 
     End Sub
 
+    Private Sub Taktische_Objektzeichen_FormClosed(sender As Object, e As FormClosedEventArgs) Handles MyBase.FormClosed
+        RemoveHandler Funkruf.update_DB_Pfad, AddressOf db_connection
+    End Sub
+
     Private Sub db_connection()
         con.ConnectionString = Funkruf.con_text
         cmd.Connection = con
