@@ -97,32 +97,6 @@ Public Class ClientTests
     End Sub
 
     ''' <summary>
-    ''' CFG-12: the data importer (for members; the flag is set here) takes every object of a CSV
-    ''' into Objektverzeichnis; the check for an existing object binds the row's own values.
-    ''' </summary>
-    <Fact>
-    Public Sub CSV_Import_der_Objekte_nimmt_jede_Zeile()
-        Vorbereiten()
-        Funkruf.Dispo_Name = "Max Muster"
-        Dim Datei As String = Path.Combine(Application.StartupPath, "Objekte.csv")
-        File.WriteAllText(Datei, "Name;Art;Nr" & vbCrLf & "Rathaus;Behörde;1" & vbCrLf & "Grundschule;Schule;2" & vbCrLf, Text.Encoding.UTF8)
-        Programm.Forms.Funkruf.gültige_Mitgliedschaft = True
-        Programm.Forms.Funkruf.DatenimporterToolStripMenuItem.PerformClick()
-        Dim D As DataImportDialog = Application.OpenForms.OfType(Of DataImportDialog).Single()
-        Antwort = Dateiwahl(Datei)
-        D.TXBOXDelimiter.Text = ";"
-        D.BTNOpenFile.PerformClick()
-        D.CMBBOXSelectImportTarget.SelectedItem = "Objektverzeichnis"
-        For Each Zeile As DataGridViewRow In D.DGVAllocateCSVToDatabase.Rows
-            Zeile.Cells(1).Value = {"Objekt", "Objektart", "Nummer"}(Zeile.Index)
-        Next
-        D.BTNCheckData.PerformClick()
-        Antwort = Sub(f) DirectCast(f, ESVImportResultDialog).BTNOkImportMore.PerformClick()
-        D.BTNStartImport.PerformClick()
-        Assert.Equal("Rathaus|Grundschule", Wert("SELECT group_concat(Objekt, '|') FROM Objektverzeichnis"))
-    End Sub
-
-    ''' <summary>
     ''' Issue 6: every window of the client opens and closes (after the start, so that there is an
     ''' incident): each form that can be made without arguments, the map tab and the message pad, as My.Forms'
     ''' default instance where there is one, and the hazardous-goods window of the main incident. Errors the program

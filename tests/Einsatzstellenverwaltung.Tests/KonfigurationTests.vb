@@ -225,6 +225,32 @@ Public Class KonfigurationTests
     End Sub
 
     ''' <summary>
+    ''' CFG-12: the data importer (for members; the flag is set here) takes every object of a CSV
+    ''' into Objektverzeichnis; the check for an existing object binds the row's own values.
+    ''' </summary>
+    <Fact>
+    Public Sub CSV_Import_der_Objekte_nimmt_jede_Zeile()
+        Vorbereiten()
+        Funkruf.Dispo_Name = "Max Muster"
+        Dim Datei As String = Path.Combine(Application.StartupPath, "Objekte.csv")
+        File.WriteAllText(Datei, "Name;Art;Nr" & vbCrLf & "Rathaus;Behörde;1" & vbCrLf & "Grundschule;Schule;2" & vbCrLf, Text.Encoding.UTF8)
+        Programm.Forms.Funkruf.gültige_Mitgliedschaft = True
+        Programm.Forms.Funkruf.DatenimporterToolStripMenuItem.PerformClick()
+        Dim D As DataImportDialog = Application.OpenForms.OfType(Of DataImportDialog).Single()
+        Antwort = Dateiwahl(Datei)
+        D.TXBOXDelimiter.Text = ";"
+        D.BTNOpenFile.PerformClick()
+        D.CMBBOXSelectImportTarget.SelectedItem = "Objektverzeichnis"
+        For Each Zeile As DataGridViewRow In D.DGVAllocateCSVToDatabase.Rows
+            Zeile.Cells(1).Value = {"Objekt", "Objektart", "Nummer"}(Zeile.Index)
+        Next
+        D.BTNCheckData.PerformClick()
+        Antwort = Sub(f) DirectCast(f, ESVImportResultDialog).BTNOkImportMore.PerformClick()
+        D.BTNStartImport.PerformClick()
+        Assert.Equal("Rathaus|Grundschule", Wert("SELECT group_concat(Objekt, '|') FROM Objektverzeichnis"))
+    End Sub
+
+    ''' <summary>
     ''' CFG-13/15/16: Verwaltung›"Konfigurationmenü öffnen" (shown after the Konfigurator's login)
     ''' opens the window with the stored settings and the licence, counts vehicles and streets,
     ''' and "Einstellungen überprüfen" reports the error log's lines.
@@ -845,29 +871,6 @@ Public Class KonfigurationTests
         Befehl.CommandText = "ALTER DATABASE PASSWORD [" & Kennwort & "] []"
         Befehl.ExecuteNonQuery()
         c.Close()
-    End Sub
-
-    ''' <summary>
-    ''' IFC-03: two alarm addresses deleted one after the other in Konfiguration›Alarmadressen: the
-    ''' second deletion writes back only its own vehicles' lists, not a list changed since the first.
-    ''' </summary>
-    <Fact>
-    Public Sub Alarmadressen_nacheinander_löschen()
-        Vorbereiten()
-        Wert("INSERT INTO Alarmweg (Anbieter, Bezeichnung, APIKey, LizenzID, Alarmtext) VALUES ('Divera24/7', 'Wache', 'k', 0, '$FZ')")
-        Wert("INSERT INTO Alarmadresse (Alarmweg, Bezeichnung, Alarmlabel) VALUES (1, 'Zug 1', '1'), (1, 'Zug 2', '2'), (1, 'Zug 3', '3')")
-        Wert("INSERT INTO Funkruf (Funkruf, Alarmadresse) VALUES ('Florian 1', '$1'), ('Florian 2', '$2')")
-        Dim K As Konfiguration = Konfiguration_öffnen()
-        K.TabControlKonfig.SelectedTab = K.Schnittstellen_RTB
-        For Each Adresse In {"Zug 1", "Zug 2"}
-            Dim Zeile As Integer = K.Alarmadresse_DGV.Rows.Cast(Of DataGridViewRow).Single(Function(r) r.Cells(1).Value.ToString = Adresse).Index
-            Klicken(K.Alarmadresse_DGV, K.Alarmadresse_DGV.GetCellDisplayRectangle(1, Zeile, False))
-            K.Alarmadressen_TSM_LOESCHEN.PerformClick()
-            ' Between the two, Florian 1 gets Zug 3, as the vehicle overview assigns it.
-            If Adresse = "Zug 1" Then Wert("UPDATE Funkruf SET Alarmadresse = '$3' WHERE Funkruf = 'Florian 1'")
-        Next
-        Assert.Equal("Florian 1=$3,Florian 2=", Wert("SELECT group_concat(Funkruf || '=' || Alarmadresse) FROM (SELECT * FROM Funkruf ORDER BY Funkruf)"))
-        Assert.Empty(Ausnahmen)
     End Sub
 
     ''' <summary>A button of the configuration window pressed: its tab is chosen first, as Mono presses only what can be seen.</summary>

@@ -174,6 +174,28 @@ Public Class SchnittstellenTests
     End Sub
 
     ''' <summary>
+    ''' IFC-03: two alarm addresses deleted one after the other in Konfiguration›Alarmadressen: the
+    ''' second deletion writes back only its own vehicles' lists, not a list changed since the first.
+    ''' </summary>
+    <Fact>
+    Public Sub Alarmadressen_nacheinander_löschen()
+        Vorbereiten()
+        Wert("INSERT INTO Alarmweg (Anbieter, Bezeichnung, APIKey, LizenzID, Alarmtext) VALUES ('Divera24/7', 'Wache', 'k', 0, '$FZ')")
+        Wert("INSERT INTO Alarmadresse (Alarmweg, Bezeichnung, Alarmlabel) VALUES (1, 'Zug 1', '1'), (1, 'Zug 2', '2'), (1, 'Zug 3', '3')")
+        Wert("INSERT INTO Funkruf (Funkruf, Alarmadresse) VALUES ('Florian 1', '$1'), ('Florian 2', '$2')")
+        Dim K As Konfiguration = Konfiguration_öffnen()
+        K.TabControlKonfig.SelectedTab = K.Schnittstellen_RTB
+        For Each Adresse In {"Zug 1", "Zug 2"}
+            Zeile_wählen(K.Alarmadresse_DGV, K.Alarmadresse_DGV.Rows.Cast(Of DataGridViewRow).Single(Function(r) r.Cells(1).Value.ToString = Adresse).Index)
+            K.Alarmadressen_TSM_LOESCHEN.PerformClick()
+            ' Between the two, Florian 1 gets Zug 3, as the vehicle overview assigns it.
+            If Adresse = "Zug 1" Then Wert("UPDATE Funkruf SET Alarmadresse = '$3' WHERE Funkruf = 'Florian 1'")
+        Next
+        Assert.Equal("Florian 1=$3,Florian 2=", Wert("SELECT group_concat(Funkruf || '=' || Alarmadresse) FROM (SELECT * FROM Funkruf ORDER BY Funkruf)"))
+        Assert.Empty(Ausnahmen)
+    End Sub
+
+    ''' <summary>
     ''' IFC-04/06/07: Einsatzübersicht›"Einheiten alarmieren" (with the membership, set here): the
     ''' incident chosen, both its units moved over and alarmed; the login that the setting asks for
     ''' refuses a wrong password, then the alarm goes to Divera (one alarm for both units' RIC, kept
