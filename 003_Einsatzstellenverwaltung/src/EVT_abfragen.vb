@@ -241,15 +241,10 @@ Module EVT_abfragen
         If EVT_haupt <> "" Then
             ' Only exact list entries are removed (as in FZentfernen), and Trim strips a leftover
             ' edge comma. Example: "A,B,C" minus B gives "A,C"; minus C gives "A,B".
-            If EVT_haupt.Contains(EVT & ",") Then
-                EVT_haupt = FZ_aus_Liste(EVT_haupt, EVT)
-                ' The removed name is appended to alteEVT, so the row keeps a record of units that
-                ' left it.
-                ALT_EVT_haupt_neu = ALT_EVT_haupt_neu & "," & EVT
-            Else
-                EVT_haupt = FZ_aus_Liste(EVT_haupt, EVT)
-                ALT_EVT_haupt_neu = ALT_EVT_haupt_neu & "," & EVT
-            End If
+            EVT_haupt = FZ_aus_Liste(EVT_haupt, EVT)
+            ' The removed name is appended to alteEVT, so the row keeps a record of units that
+            ' left it.
+            ALT_EVT_haupt_neu = ALT_EVT_haupt_neu & "," & EVT
 
             EVT_haupt = EVT_haupt.Trim(",")
             ALT_EVT_haupt_neu = ALT_EVT_haupt_neu.Trim(",")
@@ -263,13 +258,8 @@ Module EVT_abfragen
         ' Comparing a String with Nothing treats Nothing as "", so this checks that an incident
         ' was found.
         If ENR <> Nothing And EVT_neu <> "" Then
-            If EVT_neu.Contains(EVT & ",") Then
-                EVT_neu = FZ_aus_Liste(EVT_neu, EVT)
-                ALT_EVT_neu = ALT_EVT_neu & "," & EVT
-            Else
-                EVT_neu = FZ_aus_Liste(EVT_neu, EVT)
-                ALT_EVT_neu = ALT_EVT_neu & "," & EVT
-            End If
+            EVT_neu = FZ_aus_Liste(EVT_neu, EVT)
+            ALT_EVT_neu = ALT_EVT_neu & "," & EVT
             EVT_neu = EVT_neu.Trim(",")
             ALT_EVT_neu = ALT_EVT_neu.Trim(",")
             con.Open()

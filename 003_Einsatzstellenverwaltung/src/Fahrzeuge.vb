@@ -348,13 +348,8 @@ Module Fahrzeuge
             ' Only exact list entries are removed, and Trim drops a leftover edge
             ' comma. Removing B from "A,B,C" gives "A,C". Removing C gives "A,B".
             ' An empty altefz becomes ",C" and then "C".
-            If alt_FZh.Contains(FZ & ",") Then
-                alt_FZh = FZ_aus_Liste(alt_FZh, FZ)
-                alteFZaltH = alteFZaltH & "," & FZ
-            Else
-                alt_FZh = FZ_aus_Liste(alt_FZh, FZ)
-                alteFZaltH = alteFZaltH & "," & FZ
-            End If
+            alt_FZh = FZ_aus_Liste(alt_FZh, FZ)
+            alteFZaltH = alteFZaltH & "," & FZ
 
             alt_FZh = alt_FZh.Trim(",")
             alteFZaltH = alteFZaltH.Trim(",")
@@ -374,15 +369,8 @@ Module Fahrzeuge
         If alt_ENR <> Nothing And alt_FZ <> "" Then
 
             ' Same removal pattern as for the main incident.
-            If alt_FZ.Contains(FZ & ",") Then
-                alt_FZ = FZ_aus_Liste(alt_FZ, FZ)
-                alteFZalt = alteFZalt & "," & FZ
-
-            Else
-                alt_FZ = FZ_aus_Liste(alt_FZ, FZ)
-                alteFZalt = alteFZalt & "," & FZ
-
-            End If
+            alt_FZ = FZ_aus_Liste(alt_FZ, FZ)
+            alteFZalt = alteFZalt & "," & FZ
 
             alt_FZ = alt_FZ.Trim(",")
             alteFZalt = alteFZalt.Trim(",")
