@@ -9,34 +9,38 @@ Module meldungen
         Con.ConnectionString = Funkruf.con_text
         Com.Connection = Con
         Con.Close()
-        Con.Open()
+        Try
+            Con.Open()
 
-        If Order_Zeit <> "" Then
-            ' OleDb binds the ? placeholders by position, not by name, so the AddWithValue calls
-            ' below must follow the column order of whichever statement is chosen here. CInt(True)
-            ' is -1, so editable is stored as '-1' or '0'.
-            Com.CommandText = "insert into " & Variable.Einsatz_aktuell & " (Von, An, Meldung, Zeit, Disponent,Typ, ENR, editable, created, order_zeit, Verweis) values (?, ?, ?, ?, ?, ?, ?, '" & CInt(editable) & "','" & System.DateTime.Now.ToString & "', ?, ?)"
-        Else
-            Com.CommandText = "insert into " & Variable.Einsatz_aktuell & " (Von, An, Meldung, Zeit, Disponent,Typ, ENR, editable, created, Verweis) values (?, ?, ?, ?, ?, ?, ?, '" & CInt(editable) & "','" & System.DateTime.Now.ToString & "', ?)"
-        End If
-        ' Nothing arguments are stored as empty strings.
-        Com.Parameters.AddWithValue("@von", If(von, ""))
-        Com.Parameters.AddWithValue("@an", If(an, ""))
-        Com.Parameters.AddWithValue("@meldung", If(Meldung, ""))
-        Com.Parameters.AddWithValue("@zeit", If(zeit, ""))
-        Com.Parameters.AddWithValue("@disponent", If(Disponent, ""))
-        Com.Parameters.AddWithValue("@typ", If(typ, ""))
-        Com.Parameters.AddWithValue("@enr", If(enr, ""))
-        ' Added only when the first statement, with its order_zeit placeholder, was chosen;
-        ' otherwise Verweis would shift into the wrong slot.
-        If Order_Zeit <> "" Then
-            Com.Parameters.AddWithValue("@order_zeit", Order_Zeit)
-        End If
-        Com.Parameters.AddWithValue("@verweis", If(Verweis, ""))
-        Com.ExecuteNonQuery()
-        Con.Close()
-        Con.Dispose()
-        Com.Dispose()
+            If Order_Zeit <> "" Then
+                ' OleDb binds the ? placeholders by position, not by name, so the AddWithValue
+                ' calls below must follow the column order of whichever statement is chosen here.
+                ' CInt(True) is -1, so editable is stored as '-1' or '0'.
+                Com.CommandText = "insert into " & Variable.Einsatz_aktuell & " (Von, An, Meldung, Zeit, Disponent,Typ, ENR, editable, created, order_zeit, Verweis) values (?, ?, ?, ?, ?, ?, ?, '" & CInt(editable) & "','" & System.DateTime.Now.ToString & "', ?, ?)"
+            Else
+                Com.CommandText = "insert into " & Variable.Einsatz_aktuell & " (Von, An, Meldung, Zeit, Disponent,Typ, ENR, editable, created, Verweis) values (?, ?, ?, ?, ?, ?, ?, '" & CInt(editable) & "','" & System.DateTime.Now.ToString & "', ?)"
+            End If
+            ' Nothing arguments are stored as empty strings.
+            Com.Parameters.AddWithValue("@von", If(von, ""))
+            Com.Parameters.AddWithValue("@an", If(an, ""))
+            Com.Parameters.AddWithValue("@meldung", If(Meldung, ""))
+            Com.Parameters.AddWithValue("@zeit", If(zeit, ""))
+            Com.Parameters.AddWithValue("@disponent", If(Disponent, ""))
+            Com.Parameters.AddWithValue("@typ", If(typ, ""))
+            Com.Parameters.AddWithValue("@enr", If(enr, ""))
+            ' Added only when the first statement, with its order_zeit placeholder, was chosen;
+            ' otherwise Verweis would shift into the wrong slot.
+            If Order_Zeit <> "" Then
+                Com.Parameters.AddWithValue("@order_zeit", Order_Zeit)
+            End If
+            Com.Parameters.AddWithValue("@verweis", If(Verweis, ""))
+            Com.ExecuteNonQuery()
+        Finally
+            Con.Close()
+            Con.Dispose()
+            Com.Dispose()
+        End Try
+        Return True
 
     End Function
     Public Function Meldungen_aussortieren(stärke As Boolean, status As Boolean, standort As Boolean, Atemschutzüberwachung As Boolean, Einsatzmeldung As Boolean, Hunde As Boolean, Taucher As Boolean, info As Boolean, Alarmierung As Boolean) As String
