@@ -125,27 +125,30 @@ Class Patientenübersicht_drucken
         Dim Wetter = ""
         Dim fteinsatzFont As New Font("Arial", 12)
         con.Open()
-        reader = cmd.ExecuteReader
-        While reader.Read
-            Einsatzort = reader("Straße").ToString
-            Einsatzdatum = CDate(reader("Einsatzbeginn")).ToString("dd.MM.yyyy")
-            Einsatzbeginn = CDate(reader("Einsatzbeginn")).ToString("HH:mm | dd.MM.yyyy")
-            If IsDBNull(reader("Einsatzende").ToString) Then
-                Einsatzende = ""
-            Else
-                ' A DBNull end time turns into an empty string, so an open deployment prints no
-                ' end.
-                If reader("Einsatzende").ToString = "" Then
+        Try
+            reader = cmd.ExecuteReader
+            While reader.Read
+                Einsatzort = reader("Straße").ToString
+                Einsatzdatum = CDate(reader("Einsatzbeginn")).ToString("dd.MM.yyyy")
+                Einsatzbeginn = CDate(reader("Einsatzbeginn")).ToString("HH:mm | dd.MM.yyyy")
+                If IsDBNull(reader("Einsatzende").ToString) Then
                     Einsatzende = ""
                 Else
-                    Einsatzende = CDate(reader("Einsatzende")).ToString("HH:mm | dd.MM.yyyy")
+                    ' A DBNull end time turns into an empty string, so an open deployment prints no
+                    ' end.
+                    If reader("Einsatzende").ToString = "" Then
+                        Einsatzende = ""
+                    Else
+                        Einsatzende = CDate(reader("Einsatzende")).ToString("HH:mm | dd.MM.yyyy")
+                    End If
                 End If
-            End If
-            Einsatzleiter = reader("Einsatzleiter").ToString
-            Wetter = reader("Witterung").ToString
-        End While
-        reader.Close()
-        con.Close()
+                Einsatzleiter = reader("Einsatzleiter").ToString
+                Wetter = reader("Witterung").ToString
+            End While
+        Finally
+            If reader IsNot Nothing Then reader.Close()
+            con.Close()
+        End Try
         'begin with printing the headers
 
         'Einsatzdaten
