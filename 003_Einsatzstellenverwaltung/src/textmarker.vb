@@ -106,6 +106,7 @@ Public Class textmarker
         Adminlog(Me.Name.ToString, "Textmarker " & dgvMarker.SelectedRows(0).Cells(1).Value.ToString & " " & dgvMarker.SelectedRows(0).Cells(2).Value.ToString & " gelöscht")
 
         Löschen_BTN.Enabled = False
+        bearbeiten_BTN.Enabled = False
         DatenFuellen()
 
     End Sub
@@ -192,6 +193,7 @@ Public Class textmarker
         Neu_BTN.Visible = False
         Speichern_BTN.Visible = True
         bearbeiten_BTN.Enabled = False
+        Löschen_BTN.Enabled = False
         ' The grid is locked while editing so the selected row, whose ID Speichern uses, cannot
         ' change.
         dgvMarker.Enabled = False
@@ -233,6 +235,11 @@ Public Class textmarker
                 Löschen_BTN.Enabled = True
             End If
         End If
+    End Sub
+
+    Private Sub Textmarker_FormClosed(sender As Object, e As FormClosedEventArgs) Handles MyBase.FormClosed
+        RemoveHandler Funkruf.update_DB_Pfad, AddressOf db_connection
+        RemoveHandler Funkruf.Event_get_koordinate, AddressOf get_koordinate
     End Sub
 
 End Class
