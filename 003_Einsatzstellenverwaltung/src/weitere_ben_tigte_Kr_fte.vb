@@ -45,47 +45,50 @@ Public Class weitere_benötigte_Kräfte
 
         con.Close()
 
-        'Datenbank öffnen
-        con.Open()
-        ' OleDb binds ? placeholders by position, not by name, so the AddWithValue calls must
-        ' follow the order of the ? marks.
-        cmd.Parameters.Clear()
-        ' When örtlich is set, the list comes from the Funkruf table filtered by the city read
-        ' from the XML settings; otherwise it comes from the current operation's vehicle table.
-        If Funkruf.örtlich = True Then
-            cmd.CommandText = "select * from Funkruf where Stadt = ? and BOS = ? order by Funkruf"
-            cmd.Parameters.AddWithValue("@Stadt", XML_Verarbeitung.XML_lesen("Stadt", False))
-            cmd.Parameters.AddWithValue("@BOS", Organisation)
-        Else
-            cmd.CommandText = "select * from " & Variable.Einsatz_aktuell & "_Fahrzeuge where BOS = ? order by Funkruf"
-            cmd.Parameters.AddWithValue("@BOS", Organisation)
-        End If
-
-        reader = cmd.ExecuteReader()
-        Do While reader.Read()
-
-            ' Each row is one vehicle, so types, cities and units repeat; Contains keeps each list
-            ' entry unique.
-            If Typ_TXT.Items.Contains(reader("Typ").ToString()) = False Then
-                Typ_TXT.Items.Add(reader("Typ").ToString())
+        Try
+            'Datenbank öffnen
+            con.Open()
+            ' OleDb binds ? placeholders by position, not by name, so the AddWithValue calls must
+            ' follow the order of the ? marks.
+            cmd.Parameters.Clear()
+            ' When örtlich is set, the list comes from the Funkruf table filtered by the city read
+            ' from the XML settings; otherwise it comes from the current operation's vehicle table.
+            If Funkruf.örtlich = True Then
+                cmd.CommandText = "select * from Funkruf where Stadt = ? and BOS = ? order by Funkruf"
+                cmd.Parameters.AddWithValue("@Stadt", XML_Verarbeitung.XML_lesen("Stadt", False))
+                cmd.Parameters.AddWithValue("@BOS", Organisation)
+            Else
+                cmd.CommandText = "select * from " & Variable.Einsatz_aktuell & "_Fahrzeuge where BOS = ? order by Funkruf"
+                cmd.Parameters.AddWithValue("@BOS", Organisation)
             End If
 
-            If Stadt_CB.Items.Contains(reader("Stadt").ToString()) = False Then
-                Stadt_CB.Items.Add(reader("Stadt").ToString())
-            End If
+            reader = cmd.ExecuteReader()
+            Do While reader.Read()
 
-            If Ortswehr_txt.Items.Contains(reader("ortswehr").ToString()) = False Then
-                Ortswehr_txt.Items.Add(reader("ortswehr").ToString())
-            End If
-            ' Rows without a standby group add no blank entry.
-            If reader("Bereitschaft").ToString() <> "" And Bereitschaft_CB.Items.Contains(reader("Bereitschaft").ToString()) = False Then
-                Bereitschaft_CB.Items.Add(reader("Bereitschaft").ToString())
-            End If
-        Loop
+                ' Each row is one vehicle, so types, cities and units repeat; Contains keeps each list
+                ' entry unique.
+                If Typ_TXT.Items.Contains(reader("Typ").ToString()) = False Then
+                    Typ_TXT.Items.Add(reader("Typ").ToString())
+                End If
 
-        con.Close()
+                If Stadt_CB.Items.Contains(reader("Stadt").ToString()) = False Then
+                    Stadt_CB.Items.Add(reader("Stadt").ToString())
+                End If
 
-        reader.Close()
+                If Ortswehr_txt.Items.Contains(reader("ortswehr").ToString()) = False Then
+                    Ortswehr_txt.Items.Add(reader("ortswehr").ToString())
+                End If
+                ' Rows without a standby group add no blank entry.
+                If reader("Bereitschaft").ToString() <> "" And Bereitschaft_CB.Items.Contains(reader("Bereitschaft").ToString()) = False Then
+                    Bereitschaft_CB.Items.Add(reader("Bereitschaft").ToString())
+                End If
+            Loop
+
+        Finally
+            con.Close()
+
+            If reader IsNot Nothing Then reader.Close()
+        End Try
 
     End Sub
 
