@@ -131,27 +131,30 @@ Class einsatzkräfte_drucken
         Dim einsatzwetter As String = ""
         Dim drucktext_schrift As New Font("Arial", 12)
         con.Open()
-        reader = cmd.ExecuteReader
-        While reader.Read
-            einsatzort = reader("Straße").ToString
+        Try
+            reader = cmd.ExecuteReader
+            While reader.Read
+                einsatzort = reader("Straße").ToString
 
-            ' Einsatzbeginn must hold a date; CDate throws on DBNull or on text that is not a
-            ' date.
-            einsatzdatum = CDate(reader("Einsatzbeginn")).ToString("dd.MM.yyyy")
-            einsatzbeginn_time = CDate(reader("Einsatzbeginn")).ToString("HH:mm | dd.MM.yyyy")
-            If IsDBNull(reader("Einsatzende").ToString()) Then
-                einsatzende_time = ""
-            ElseIf reader("Einsatzende").ToString() = "" Then
-                einsatzende_time = ""
-            Else
-                einsatzende_time = CDate(reader("Einsatzende")).ToString("HH:mm | dd.MM.yyyy")
-            End If
+                ' Einsatzbeginn must hold a date; CDate throws on DBNull or on text that is not a
+                ' date.
+                einsatzdatum = CDate(reader("Einsatzbeginn")).ToString("dd.MM.yyyy")
+                einsatzbeginn_time = CDate(reader("Einsatzbeginn")).ToString("HH:mm | dd.MM.yyyy")
+                If IsDBNull(reader("Einsatzende").ToString()) Then
+                    einsatzende_time = ""
+                ElseIf reader("Einsatzende").ToString() = "" Then
+                    einsatzende_time = ""
+                Else
+                    einsatzende_time = CDate(reader("Einsatzende")).ToString("HH:mm | dd.MM.yyyy")
+                End If
 
-            einsatzleiter = reader("Einsatzleiter").ToString
-            einsatzwetter = reader("Witterung").ToString
-        End While
-        reader.Close()
-        con.Close()
+                einsatzleiter = reader("Einsatzleiter").ToString
+                einsatzwetter = reader("Witterung").ToString
+            End While
+        Finally
+            If reader IsNot Nothing Then reader.Close()
+            con.Close()
+        End Try
         ' m_Pages is still 0 only while the first page is being drawn, because PrintRows
         ' increments it afterwards.
         If m_Pages = 0 Then
