@@ -128,27 +128,30 @@ Friend Class ASÜ_drucken
 
         con.Open()
 
-        reader = cmd.ExecuteReader
-        While reader.Read
-            Ort = reader.Item("Straße").ToString
-            ' Einsatzbeginn must hold a date. A DBNull value makes the cast throw.
-            Datum = CType(reader.Item("Einsatzbeginn"), Date).ToString("dd.MM.yyyy")
+        Try
+            reader = cmd.ExecuteReader
+            While reader.Read
+                Ort = reader.Item("Straße").ToString
+                ' Einsatzbeginn must hold a date. A DBNull value makes the cast throw.
+                Datum = CType(reader.Item("Einsatzbeginn"), Date).ToString("dd.MM.yyyy")
 
-            beginn = CType(reader.Item("Einsatzbeginn"), Date).ToString("HH:mm | dd.MM.yyyy")
-            If IsDBNull(reader.Item("Einsatzende").ToString) Then
-                ende = ""
-            ElseIf reader.Item("Einsatzende").ToString = "" Then
-                ende = ""
-            Else
-                ende = CType(reader.Item("Einsatzende"), Date).ToString("HH:mm | dd.MM.yyyy")
-            End If
-            EL = reader.Item("Einsatzleiter").ToString
-            Witterung = reader.Item("Witterung").ToString
+                beginn = CType(reader.Item("Einsatzbeginn"), Date).ToString("HH:mm | dd.MM.yyyy")
+                If IsDBNull(reader.Item("Einsatzende").ToString) Then
+                    ende = ""
+                ElseIf reader.Item("Einsatzende").ToString = "" Then
+                    ende = ""
+                Else
+                    ende = CType(reader.Item("Einsatzende"), Date).ToString("HH:mm | dd.MM.yyyy")
+                End If
+                EL = reader.Item("Einsatzleiter").ToString
+                Witterung = reader.Item("Witterung").ToString
 
 
-        End While
-        reader.Close()
-        con.Close()
+            End While
+        Finally
+            If reader IsNot Nothing Then reader.Close()
+            con.Close()
+        End Try
 
         ' The first page carries location, incident leader, weather and start/end times. Later
         ' pages show only location and date.
