@@ -153,27 +153,30 @@ Class Betroffenenübersicht_drucken
         Dim ftStandFont As New Font("Arial", 12) ' Schriftart für die Fußzeile
 
         con.Open()
-        reader = cmd.ExecuteReader
+        Try
+            reader = cmd.ExecuteReader
 
-        ' If several rows match, the last one wins; if none match, the page prints with empty
-        ' fields.
-        While reader.Read
-            Einsatzort = reader.Item("Straße").ToString
-            ' Einsatzbeginn must hold a date, or CDate throws.
-            Datum = CDate(reader.Item("Einsatzbeginn")).ToString("dd.MM.yyyy")
-            Beginn = CDate(reader.Item("Einsatzbeginn")).ToString("HH:mm | dd.MM.yyyy")
-            If IsDBNull(reader.Item("Einsatzende").ToString) Then
-                Ende = ""
-            ElseIf reader.Item("Einsatzende").ToString = "" Then
-                Ende = ""
-            Else
-                Ende = CDate(reader.Item("Einsatzende")).ToString("HH:mm | dd.MM.yyyy")
-            End If
-            Einsatzleiter = reader.Item("Einsatzleiter").ToString
-            Wetter = reader.Item("Witterung").ToString
-        End While
-        reader.Close()
-        con.Close()
+            ' If several rows match, the last one wins; if none match, the page prints with empty
+            ' fields.
+            While reader.Read
+                Einsatzort = reader.Item("Straße").ToString
+                ' Einsatzbeginn must hold a date, or CDate throws.
+                Datum = CDate(reader.Item("Einsatzbeginn")).ToString("dd.MM.yyyy")
+                Beginn = CDate(reader.Item("Einsatzbeginn")).ToString("HH:mm | dd.MM.yyyy")
+                If IsDBNull(reader.Item("Einsatzende").ToString) Then
+                    Ende = ""
+                ElseIf reader.Item("Einsatzende").ToString = "" Then
+                    Ende = ""
+                Else
+                    Ende = CDate(reader.Item("Einsatzende")).ToString("HH:mm | dd.MM.yyyy")
+                End If
+                Einsatzleiter = reader.Item("Einsatzleiter").ToString
+                Wetter = reader.Item("Witterung").ToString
+            End While
+        Finally
+            If reader IsNot Nothing Then reader.Close()
+            con.Close()
+        End Try
 
         ' Einsatzinfo drucken für Seite 1 (Alarmzeit)
         If m_Pages = 0 Then
