@@ -128,25 +128,28 @@ Class Einsätze_drucken
         Dim EinsatzinfoFont As New Font("Arial", 12)
 
         con.Open()
-        reader = cmd.ExecuteReader
-        While reader.Read
-            Einsatzort = reader.Item("Straße").ToString
-            Einsatzdatum = CType(reader.Item("Einsatzbeginn"), Date).ToString("dd.MM.yyyy")
-            einsatzbeginn = CType(reader.Item("Einsatzbeginn"), Date).ToString("HH:mm | dd.MM.yyyy")
-            If IsDBNull(reader.Item("Einsatzende").ToString) Then
-                einsatzende = ""
-            ElseIf reader.Item("Einsatzende").ToString = "" Then
-                einsatzende = ""
-            Else
-                einsatzende = CType(reader.Item("Einsatzende"), Date).ToString("HH:mm | dd.MM.yyyy")
-            End If
+        Try
+            reader = cmd.ExecuteReader
+            While reader.Read
+                Einsatzort = reader.Item("Straße").ToString
+                Einsatzdatum = CType(reader.Item("Einsatzbeginn"), Date).ToString("dd.MM.yyyy")
+                einsatzbeginn = CType(reader.Item("Einsatzbeginn"), Date).ToString("HH:mm | dd.MM.yyyy")
+                If IsDBNull(reader.Item("Einsatzende").ToString) Then
+                    einsatzende = ""
+                ElseIf reader.Item("Einsatzende").ToString = "" Then
+                    einsatzende = ""
+                Else
+                    einsatzende = CType(reader.Item("Einsatzende"), Date).ToString("HH:mm | dd.MM.yyyy")
+                End If
 
-            Einsatzleiter = reader.Item("Einsatzleiter").ToString
-            wetter = reader.Item("Witterung").ToString
-        End While
+                Einsatzleiter = reader.Item("Einsatzleiter").ToString
+                wetter = reader.Item("Witterung").ToString
+            End While
 
-        reader.Close()
-        con.Close()
+        Finally
+            If reader IsNot Nothing Then reader.Close()
+            con.Close()
+        End Try
         If m_Pages = 0 Then
             Einsatzinfo = "Einsatzort: " & Einsatzort & vbNewLine & "Einsatzleiter: " & Einsatzleiter & vbNewLine & "Wetter: " & wetter
             ' Drawn 25 units above the top margin. With default 100 margins, the begin and end
