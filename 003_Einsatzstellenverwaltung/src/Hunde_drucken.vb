@@ -118,26 +118,29 @@ Class Hunde_drucken
         Dim standFont As Font = New Font("Arial", 12)
 
         con.Open()
-        reader = cmd.ExecuteReader()
+        Try
+            reader = cmd.ExecuteReader()
 
 
-        While reader.Read()
-            strort = reader("Straße").ToString
-            strdatum = CDate(reader("Einsatzbeginn")).ToString("dd.MM.yyyy")
-            strEinsatzbgn = CDate(reader("Einsatzbeginn")).ToString("HH:mm | dd.MM.yyyy")
-            If IsDBNull(reader("Einsatzende").ToString) Then
-                strEinsatzende = ""
-            ElseIf reader("Einsatzende").ToString = "" Then
-                strEinsatzende = ""
-            Else
-                ' An operation with no end time prints a blank end line.
-                strEinsatzende = CDate(reader("Einsatzende")).ToString("HH:mm | dd.MM.yyyy")
-            End If
-            Einsatzleiter = reader("Einsatzleiter").ToString
-            Wetter = reader("Witterung").ToString
-        End While
-        reader.Close()
-        con.Close()
+            While reader.Read()
+                strort = reader("Straße").ToString
+                strdatum = CDate(reader("Einsatzbeginn")).ToString("dd.MM.yyyy")
+                strEinsatzbgn = CDate(reader("Einsatzbeginn")).ToString("HH:mm | dd.MM.yyyy")
+                If IsDBNull(reader("Einsatzende").ToString) Then
+                    strEinsatzende = ""
+                ElseIf reader("Einsatzende").ToString = "" Then
+                    strEinsatzende = ""
+                Else
+                    ' An operation with no end time prints a blank end line.
+                    strEinsatzende = CDate(reader("Einsatzende")).ToString("HH:mm | dd.MM.yyyy")
+                End If
+                Einsatzleiter = reader("Einsatzleiter").ToString
+                Wetter = reader("Witterung").ToString
+            End While
+        Finally
+            If reader IsNot Nothing Then reader.Close()
+            con.Close()
+        End Try
 
         If m_Pages = 0 Then
             Dim strorteinsatzauswertung As String = "Einsatzort: " & strort & vbNewLine & "Einsatzleiter: " & Einsatzleiter & vbNewLine & "Wetter: " & Wetter
