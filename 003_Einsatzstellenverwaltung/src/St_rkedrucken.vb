@@ -145,26 +145,29 @@ Public Class Stärkedrucken
         Dim iFont As New Font("Arial", 12)
 
         con.Open()
-        reader = cmd.ExecuteReader
-        ' Only the last matching row is kept.
-        Do While reader.Read
+        Try
+            reader = cmd.ExecuteReader
+            ' Only the last matching row is kept.
+            Do While reader.Read
 
 
-            Einsatzort = reader.Item("Straße").ToString
-            datum = CDate(reader.Item("Einsatzbeginn")).ToString("dd.MM.yyyy")
-            Einsatzbeginn = CDate(reader.Item("Einsatzbeginn")).ToString("HH:mm | dd.MM.yyyy")
-            ' An unset end time reads as an empty string and is printed blank rather than passed
-            ' to CDate.
-            If reader.Item("Einsatzende").ToString = "" Then
-                Einsatzende = ""
-            Else
-                Einsatzende = CDate(reader.Item("Einsatzende")).ToString("HH:mm | dd.MM.yyyy")
-            End If
-            Einsatzleiter = reader.Item("Einsatzleiter").ToString
-            Wetter = reader.Item("Witterung").ToString
-        Loop
-        reader.Close()
-        con.Close()
+                Einsatzort = reader.Item("Straße").ToString
+                datum = CDate(reader.Item("Einsatzbeginn")).ToString("dd.MM.yyyy")
+                Einsatzbeginn = CDate(reader.Item("Einsatzbeginn")).ToString("HH:mm | dd.MM.yyyy")
+                ' An unset end time reads as an empty string and is printed blank rather than passed
+                ' to CDate.
+                If reader.Item("Einsatzende").ToString = "" Then
+                    Einsatzende = ""
+                Else
+                    Einsatzende = CDate(reader.Item("Einsatzende")).ToString("HH:mm | dd.MM.yyyy")
+                End If
+                Einsatzleiter = reader.Item("Einsatzleiter").ToString
+                Wetter = reader.Item("Witterung").ToString
+            Loop
+        Finally
+            If reader IsNot Nothing Then reader.Close()
+            con.Close()
+        End Try
 
         ' Only the first page shows leader, weather and times. Later pages show place and date
         ' only, which is why the header and rows start 50 units higher there.
