@@ -103,28 +103,31 @@ Friend Class Verbrauch_drucken
         Dim Wetter As String = ""
         Dim Font12 As New Drawing.Font("Arial", 12)
         con.Open()
-        reader = cmd.ExecuteReader
-        ' If several rows match, the last one wins. If none match, all the fields stay empty.
-        Do While reader.Read
-            Strasse = reader("Straße").ToString
-            datum2 = CDate(reader("Einsatzbeginn")).ToString("dd.MM.yyyy")
-            datum = CDate(reader("Einsatzbeginn")).ToString("HH:mm | dd.MM.yyyy")
-            If IsDBNull(reader("Einsatzende").ToString) = True Then
-                Ende = ""
-            Else
-                ' A DBNull end turns into "", so an operation that has not ended prints a blank
-                ' end time.
-                If reader("Einsatzende").ToString = "" Then
+        Try
+            reader = cmd.ExecuteReader
+            ' If several rows match, the last one wins. If none match, all the fields stay empty.
+            Do While reader.Read
+                Strasse = reader("Straße").ToString
+                datum2 = CDate(reader("Einsatzbeginn")).ToString("dd.MM.yyyy")
+                datum = CDate(reader("Einsatzbeginn")).ToString("HH:mm | dd.MM.yyyy")
+                If IsDBNull(reader("Einsatzende").ToString) = True Then
                     Ende = ""
                 Else
-                    Ende = CDate(reader("Einsatzende")).ToString("HH:mm | dd.MM.yyyy")
+                    ' A DBNull end turns into "", so an operation that has not ended prints a blank
+                    ' end time.
+                    If reader("Einsatzende").ToString = "" Then
+                        Ende = ""
+                    Else
+                        Ende = CDate(reader("Einsatzende")).ToString("HH:mm | dd.MM.yyyy")
+                    End If
                 End If
-            End If
-            Einsatzleiter = reader("Einsatzleiter").ToString
-            Wetter = reader("Witterung").ToString
-        Loop
-        reader.Close()
-        con.Close()
+                Einsatzleiter = reader("Einsatzleiter").ToString
+                Wetter = reader("Witterung").ToString
+            Loop
+        Finally
+            If reader IsNot Nothing Then reader.Close()
+            con.Close()
+        End Try
         If m_Pages = 0 Then
             Dim Kopftext As String = "Einsatzort: " + Strasse + vbCrLf + "Einsatzleiter: " + Einsatzleiter + vbCrLf + "Wetter: " + Wetter
             e.Graphics.DrawString(Kopftext, m_fteinsatzFont, Brushes.Black, m_PrintDoc.DefaultPageSettings.Margins.Left, m_PrintDoc.DefaultPageSettings.Margins.Top - 25)
