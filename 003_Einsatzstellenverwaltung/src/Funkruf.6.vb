@@ -277,6 +277,7 @@ Partial Public Class Funkruf
             stream_DB.Close()
             streamw_DB.Close()
             streamr_DB.Close()
+            Return True
         Catch ex As Exception
 
         End Try
@@ -296,6 +297,7 @@ Partial Public Class Funkruf
             stream.Close()
             streamw.Close()
             streamr.Close()
+            Return True
         Catch ex As Exception
 
         End Try
