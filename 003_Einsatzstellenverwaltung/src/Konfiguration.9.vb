@@ -701,6 +701,7 @@ Partial Public Class Konfiguration
         cmd2.CommandText = "delete from " & TargetTableName & ""
         cmd2.ExecuteNonQuery()
         con2.Close()
+        Return True
 
     End Function
 
