@@ -464,6 +464,7 @@ Partial Public Class Objektverzeichnis
             Objektart_laden()
             Filter_GB.Enabled = False
             Objekt_LV.Enabled = False
+            LöschenToolStripMenuItem.Enabled = False
         End If
     End Sub
 
