@@ -353,6 +353,7 @@ Partial Public Class Objektverzeichnis
         Erstellt_LBL.Text = "-"
         Datum_LBL.Text = "-"
         Dateien_LB.Items.Clear()
+        LöschenToolStripMenuItem.Enabled = True
 
         'ändern
 
