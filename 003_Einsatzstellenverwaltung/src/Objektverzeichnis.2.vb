@@ -37,6 +37,7 @@ Partial Public Class Objektverzeichnis
         RemoveHandler Funkruf.angemeldet_event, AddressOf angemeldet
         RemoveHandler Funkruf.update_DB_Pfad, AddressOf db_connection
         RemoveHandler Funkruf.Ansicht, AddressOf Hintergrundfarbe
+        RemoveHandler Funkruf.Event_get_koordinate, AddressOf get_koordinate
     End Sub
     Private Sub Objektverzeichnis_KeyDown(sender As Object, e As KeyEventArgs) Handles MyBase.KeyDown
         If e.KeyCode = Keys.P And e.Control Then
