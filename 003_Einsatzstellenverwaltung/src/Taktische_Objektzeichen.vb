@@ -50,6 +50,7 @@ Public Class Taktische_Objektzeichen
 
     Private Sub Taktische_Objektzeichen_FormClosed(sender As Object, e As FormClosedEventArgs) Handles MyBase.FormClosed
         RemoveHandler Funkruf.update_DB_Pfad, AddressOf db_connection
+        RemoveHandler Funkruf.Event_get_koordinate, AddressOf get_koordinate
     End Sub
 
     Private Sub db_connection()
