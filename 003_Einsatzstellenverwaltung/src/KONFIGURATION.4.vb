@@ -281,6 +281,7 @@ Partial Public Class Konfiguration
         ' The disabled grid keeps the loaded row selected, and the update reads its ID from that
         ' row.
         Hydranten_DGV.Enabled = False
+        Hydranten_löschen_TSMI.Enabled = False
         Hydranten_Daten_ändern_löschen()
     End Sub
 
@@ -335,6 +336,7 @@ Partial Public Class Konfiguration
         Hydrant_Bemerkung_TXT.Text = ""
         Hydrant_Info_TXT.Text = ""
         Hydranten_DGV.Enabled = True
+        Hydranten_löschen_TSMI.Enabled = True
     End Sub
 
     Private Sub Hydrant_Typ_CB_SelectedIndexChanged(sender As Object, e As EventArgs) Handles Hydrant_Typ_CB.SelectedIndexChanged
