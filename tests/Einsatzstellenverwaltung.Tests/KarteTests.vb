@@ -169,6 +169,19 @@ Public Class KarteTests
         Assert.Equal(1, t.dgvMarker.Rows.Count)
         k.btnKarteNeuLaden.PerformClick()
         Assert.Equal(New PointLatLng(50.1, 8.6), Ebene(k, "overlayMarker").Markers.Single().Position)
+        ' Logged in: while the marker is edited delete is off, and save stores the change; after a
+        ' delete no row is selected, so edit is off too.
+        Programm.Forms.Funkruf.angemeldet = True
+        Klicken(t.dgvMarker, t.dgvMarker.GetRowDisplayRectangle(0, False))
+        t.bearbeiten_BTN.PerformClick()
+        t.Löschen_BTN.PerformClick()
+        t.Name_TXT.Text = "Treffpunkt"
+        t.Speichern_BTN.PerformClick()
+        Assert.Equal("Treffpunkt", Wert("SELECT Name FROM Marker"))
+        Klicken(t.dgvMarker, t.dgvMarker.GetRowDisplayRectangle(0, False))
+        t.Löschen_BTN.PerformClick()
+        t.bearbeiten_BTN.PerformClick()
+        Assert.Equal(0L, Wert("SELECT COUNT(*) FROM Marker"))
         Assert.Empty(Ausnahmen)
     End Sub
 
