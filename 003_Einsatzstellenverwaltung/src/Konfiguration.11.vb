@@ -21,6 +21,7 @@ Partial Public Class Konfiguration
             ' The save step reads the ID from SelectedRows(0) at click time. Disabling the grid
             ' keeps that selection from moving while the panel is open.
             Straßenverzeichnis_DGV.Enabled = False
+            Straßenverzeichnis_Löschen_Menü.Enabled = False
 
         End If
     End Sub
@@ -226,6 +227,7 @@ Partial Public Class Konfiguration
         Ortsteil_CB.Text = ""
         Straßenbearbeitung_PNL.Visible = False
         Straßenverzeichnis_DGV.Enabled = True
+        Straßenverzeichnis_Löschen_Menü.Enabled = True
     End Sub
 
     Private Sub Straße_var_BTN_Click(sender As Object, e As EventArgs) Handles Straße_var_BTN.Click
@@ -240,6 +242,7 @@ Partial Public Class Konfiguration
         Ortsteil_CB.Text = ""
         Straßenbearbeitung_PNL.Visible = False
         Straßenverzeichnis_DGV.Enabled = True
+        Straßenverzeichnis_Löschen_Menü.Enabled = True
         ' Clearing the selection forces a fresh choice before the next change or delete.
         Straßenverzeichnis_DGV.ClearSelection()
 
@@ -299,6 +302,7 @@ Partial Public Class Konfiguration
             Besatzung4_MB.Text = Besatzung_DGV.SelectedRows(0).Cells(5).Value.ToString
 
             Besatzung_DGV.Enabled = False
+            Besatzung_Löschen_STMI.Enabled = False
             modus = "change"
         End If
     End Sub
@@ -450,6 +454,7 @@ Partial Public Class Konfiguration
         Besatzung4_MB.Text = ""
         Besatzung_Bearbeitung_PNL.Visible = False
         Besatzung_DGV.Enabled = True
+        Besatzung_Löschen_STMI.Enabled = True
     End Sub
 
     Private Sub Besatzung_abbruch_BTN_Click(sender As Object, e As EventArgs) Handles Besatzung_abbruch_BTN.Click
@@ -465,6 +470,7 @@ Partial Public Class Konfiguration
         Besatzung4_MB.Text = ""
         Besatzung_Bearbeitung_PNL.Visible = False
         Besatzung_DGV.Enabled = True
+        Besatzung_Löschen_STMI.Enabled = True
     End Sub
 
 
@@ -509,6 +515,7 @@ Partial Public Class Konfiguration
             Arbeitsdiagnose_CB.Text = Arbeitsdiagnosen_DGV.SelectedRows(0).Cells(1).Value.ToString
 
             Arbeitsdiagnosen_DGV.Enabled = False
+            Arbeitsdiagnosen_Löschen_TSM.Enabled = False
             modus = "change"
         End If
     End Sub
@@ -646,6 +653,7 @@ Partial Public Class Konfiguration
         Arbeitsdiagnose_CB.Text = ""
         Arbeitsdiagnosen_bearbeitung_PNL.Visible = False
         Arbeitsdiagnosen_DGV.Enabled = True
+        Arbeitsdiagnosen_Löschen_TSM.Enabled = True
     End Sub
 
     Private Sub Arbeitsdiagnosen_Abbrechen_BTN_Click(sender As Object, e As EventArgs) Handles Arbeitsdiagnosen_Abbrechen_BTN.Click
@@ -655,6 +663,7 @@ Partial Public Class Konfiguration
         Arbeitsdiagnose_CB.Text = ""
         Arbeitsdiagnosen_bearbeitung_PNL.Visible = False
         Arbeitsdiagnosen_DGV.Enabled = True
+        Arbeitsdiagnosen_Löschen_TSM.Enabled = True
         ' The selection is cleared so that a following change or delete must pick a row again.
         Arbeitsdiagnosen_DGV.ClearSelection()
     End Sub
