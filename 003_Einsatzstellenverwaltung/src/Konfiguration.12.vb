@@ -304,6 +304,7 @@ Partial Public Class Konfiguration
         Alarmweg_Alarmtexteditor_BTN.Visible = False
         'aktiviert den Alarmweg-Datagridview
         Alarmweg_DGV.Enabled = True
+        Alarmwege_TSM_loeschen.Enabled = True
         ' modus is shared with the Alarmadresse editor. An empty value means browse mode, and
         ' clearing either editor resets it for both.
         modus = ""
@@ -338,6 +339,7 @@ Partial Public Class Konfiguration
         If Alarmweg_DGV.SelectedRows.Count <> 0 Then
             'Eingabemaske aktivieren
             Alarmweg_DGV.Enabled = False
+            Alarmwege_TSM_loeschen.Enabled = False
             Alarmweg_Drittanbieter_CB.Enabled = True
             Alarmweg_Bezeichnung_TXT.Enabled = True
             Alarmweg_API_Schlüssel_TXT.Enabled = True
@@ -557,8 +559,8 @@ Partial Public Class Konfiguration
                 "', LizenzID = '" & Alarmweg_OrganisationsID_TXT.Text.Replace("'", "''") &
                 "', Alarmtext = '" & Alarmweg_Alarmtext_TXT.Text.Replace("'", "''") &
                 "'  where ID = " & Alarmweg_DGV.SelectedRows(0).Cells(0).Value.ToString & ""
-            ' Relies on the row selected when Ändern was clicked. The grid is disabled while
-            ' editing, so that selection cannot change.
+            ' Relies on the row selected when Ändern was clicked. The grid and Löschen are
+            ' disabled while editing, so that selection cannot change.
             cmd.ExecuteNonQuery()
             Dim info2 As New Info_Dialog("Alarmweg geändert", Color.Green)
             info2.Show()
@@ -603,6 +605,7 @@ Partial Public Class Konfiguration
         Alarmadressen_abbruch_BTN.Visible = False
         'aktiviert den Alarmadresse-Datagridview
         Alarmadresse_DGV.Enabled = True
+        Alarmadressen_TSM_LOESCHEN.Enabled = True
         ' The trigger label is hidden again together with the emptied fields.
         Alarmadresse_Ausloesen_LBL.Visible = False
         modus = ""
