@@ -47,9 +47,10 @@ Partial Public Class Konfiguration
             Alarmadressen_speichern_BTN.Text = "Ändern"
             modus = "Change"
 
-            ' The selected row stays the edit target because the grid is locked until save or
-            ' cancel.
+            ' The selected row stays the edit target because the grid and Löschen are locked
+            ' until save or cancel.
             Alarmadresse_DGV.Enabled = False
+            Alarmadressen_TSM_LOESCHEN.Enabled = False
 
         End If
     End Sub
