@@ -96,6 +96,7 @@ Public Class Alarmadressen_EL
         Alarmadressen_speichern_BTN.Visible = False
         Alarmadressen_abbruch_BTN.Visible = False
         Alarmadresse_DGV.Enabled = True
+        Alarmadressen_TSM_LOESCHEN.Enabled = True
         Alarmadresse_Ausloesen_LBL.Visible = False
         modus = ""
 
@@ -165,8 +166,8 @@ Public Class Alarmadressen_EL
                 Next
                 con.Close()
                 con.Open()
-                ' The row to update is the current selection. Keeping the grid disabled during
-                ' editing stops that selection from changing.
+                ' The row to update is the current selection. Keeping the grid and Löschen disabled
+                ' during editing stops that selection from changing.
                 Parameter_setzen(CInt(AlarmwegID_ueber_Bezeichnung(Alarmadresse_Alarmweg_CB.Text)), Alarmadresse_Bezeichnung_TXT.Text, Alarmadresse_Ausloesung_TXT.Text, CInt(Alarmadresse_DGV.SelectedRows(0).Cells(0).Value.ToString))
                 cmd.CommandText = "update Alarmadresse set Alarmweg = ?, Bezeichnung = ?, Alarmlabel = ? where ID = ?"
                 cmd.ExecuteNonQuery()
@@ -207,6 +208,7 @@ Public Class Alarmadressen_EL
             Alarmadressen_speichern_BTN.Text = "Ändern"
             modus = "Change"
             Alarmadresse_DGV.Enabled = False
+            Alarmadressen_TSM_LOESCHEN.Enabled = False
         End If
     End Sub
 
