@@ -165,6 +165,7 @@ Partial Public Class Konfiguration
         Funktion_bearbeiten_PNL.Visible = False
         Funktion_CB.Text = ""
         Funktion_DGV.Enabled = True
+        Funktion_löschen_TSM.Enabled = True
     End Sub
 
     Private Sub Funktion_Abbrechen_BTN_Click(sender As Object, e As EventArgs) Handles Funktion_Abbrechen_BTN.Click
@@ -175,6 +176,7 @@ Partial Public Class Konfiguration
         Funktion_bearbeiten_PNL.Visible = False
         Funktion_CB.Text = ""
         Funktion_DGV.Enabled = True
+        Funktion_löschen_TSM.Enabled = True
         Funktion_DGV.ClearSelection()
     End Sub
 
@@ -196,6 +198,7 @@ Partial Public Class Konfiguration
             ' The grid is locked so the selected row, whose ID the update uses, cannot change
             ' while the panel is open.
             Funktion_DGV.Enabled = False
+            Funktion_löschen_TSM.Enabled = False
         End If
     End Sub
 
@@ -307,6 +310,7 @@ Partial Public Class Konfiguration
             Verbrauch_Patienten_CB.Checked = Verbrauch_DGV.SelectedRows(0).Cells(3).Value.ToString
             Verbrauch_Betroffene_CB.Checked = Verbrauch_DGV.SelectedRows(0).Cells(4).Value.ToString
             Verbrauch_DGV.Enabled = False
+            Verbrauch_Löschen_TSM.Enabled = False
             modus = "change"
         End If
     End Sub
@@ -448,6 +452,7 @@ Partial Public Class Konfiguration
         Verbrauch_Betroffene_CB.Checked = False
         Verbrauch_bearbeitung_PNL.Visible = False
         Verbrauch_DGV.Enabled = True
+        Verbrauch_Löschen_TSM.Enabled = True
 
         If neuladen Then
             Verbrauch_laden()
