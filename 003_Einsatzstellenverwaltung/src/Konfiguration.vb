@@ -90,6 +90,7 @@ Partial Public Class Konfiguration
             Alarmstichworte_CB.Text = Alarmstichworte_DGV.SelectedRows(0).Cells(1).Value.ToString
             ' The grid is locked so the row whose ID the update uses stays selected.
             Alarmstichworte_DGV.Enabled = False
+            LöschenToolStripMenuItem.Enabled = False
             Alarmstichwort_Bearbeitung_PNL.Visible = True
         End If
     End Sub
@@ -199,6 +200,7 @@ Partial Public Class Konfiguration
         Alarmstichworte_CB.Text = ""
         Alarmstichwort_Bearbeitung_PNL.Visible = False
         Alarmstichworte_DGV.Enabled = True
+        LöschenToolStripMenuItem.Enabled = True
     End Sub
 
 #End Region
