@@ -246,6 +246,7 @@ Public Class Telefonnummern
                 ' The list stays disabled while editing so the selection, whose ID the update in
                 ' variabel_Click uses, cannot change.
                 Nummern_LV.Enabled = False
+                LöschenToolStripMenuItem.Enabled = False
                 Datensatz_ändern_laden()
             End If
         End If
@@ -539,6 +540,7 @@ Public Class Telefonnummern
         Filter_GB.Enabled = True
         Online_suchen_GB.Enabled = True
         Nummern_LV.Enabled = True
+        LöschenToolStripMenuItem.Enabled = True
         modus = "read"
     End Sub
     Private Sub Ort_TXT_KeyDown(sender As Object, e As KeyEventArgs) Handles Ort_TXT.KeyDown, Straße_TXT.KeyDown
