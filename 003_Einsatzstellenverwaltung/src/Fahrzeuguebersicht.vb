@@ -198,6 +198,7 @@ Partial Public Class Fahrzeugübersicht
             status_CB.Enabled = False
             besatzung_txt.Enabled = False
             LV_Fahrzeugliste.Enabled = True
+            LöschenToolStripMenuItem.Enabled = True
 
             ' The configuration view is refreshed only if it has been created, so its statistics
             ' and call address list show the change.
@@ -249,6 +250,7 @@ Partial Public Class Fahrzeugübersicht
         FMS_GB.Visible = False
         Pflichtfelder_einfärben(SystemColors.Window)
         LV_Fahrzeugliste.Enabled = True
+        LöschenToolStripMenuItem.Enabled = True
     End Sub
 
     ''' <summary>
@@ -275,6 +277,7 @@ Partial Public Class Fahrzeugübersicht
             End If
             fz_daten_anzeigen(LV_Fahrzeugliste.SelectedItems(0).Text)
             Fahrzeug_variabel_BTN.Text = "Ändern"
+            LöschenToolStripMenuItem.Enabled = False
         Else
             FZlist_leeren()
             Fahrzeug_variabel_BTN.Text = "Hinzufügen"
