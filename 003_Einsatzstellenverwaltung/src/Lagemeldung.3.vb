@@ -385,6 +385,14 @@ Partial Public Class Lagemeldung
 
     End Sub
 
+    ''' <summary>
+    ''' Counts one more open request form; the handler is added only for the first.
+    ''' </summary>
+    Private Sub Nachforderung_abonnieren()
+        If Nachforderung_offen = 0 Then AddHandler Funkruf.Event_Nachforderung, AddressOf Nachforderung
+        Nachforderung_offen += 1
+    End Sub
+
     Private Sub Lagemeldung_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
         RemoveHandler Funkruf.Event_Nachforderung, AddressOf Nachforderung
     End Sub
@@ -396,8 +404,7 @@ Partial Public Class Lagemeldung
         If Feuerwehr_CB.Checked = True Then
             Dim FW = New weitere_benötigte_Kräfte("Feuerwehr")
             FW.Show(Me)
-            If Nachforderung_offen = 0 Then AddHandler Funkruf.Event_Nachforderung, AddressOf Nachforderung
-            Nachforderung_offen += 1
+            Nachforderung_abonnieren()
         End If
     End Sub
 
@@ -405,8 +412,7 @@ Partial Public Class Lagemeldung
         If RD_CB.Checked = True Then
             Dim RD = New weitere_benötigte_Kräfte("Rettungsdienst")
             RD.Show(Me)
-            If Nachforderung_offen = 0 Then AddHandler Funkruf.Event_Nachforderung, AddressOf Nachforderung
-            Nachforderung_offen += 1
+            Nachforderung_abonnieren()
         End If
     End Sub
 
@@ -414,8 +420,7 @@ Partial Public Class Lagemeldung
         If THW_CB.Checked = True Then
             Dim THW = New weitere_benötigte_Kräfte("THW")
             THW.Show(Me)
-            If Nachforderung_offen = 0 Then AddHandler Funkruf.Event_Nachforderung, AddressOf Nachforderung
-            Nachforderung_offen += 1
+            Nachforderung_abonnieren()
         End If
     End Sub
 
@@ -423,8 +428,7 @@ Partial Public Class Lagemeldung
         If DLRG_CB.Checked = True Then
             Dim DLRG = New weitere_benötigte_Kräfte("DLRG")
             DLRG.Show(Me)
-            If Nachforderung_offen = 0 Then AddHandler Funkruf.Event_Nachforderung, AddressOf Nachforderung
-            Nachforderung_offen += 1
+            Nachforderung_abonnieren()
         End If
     End Sub
 
@@ -432,8 +436,7 @@ Partial Public Class Lagemeldung
         If Rettungshundestaffel_CB.Checked = True Then
             Dim RHS = New weitere_benötigte_Kräfte("Rettungshundestaffel")
             RHS.Show(Me)
-            If Nachforderung_offen = 0 Then AddHandler Funkruf.Event_Nachforderung, AddressOf Nachforderung
-            Nachforderung_offen += 1
+            Nachforderung_abonnieren()
         End If
     End Sub
 
@@ -441,8 +444,7 @@ Partial Public Class Lagemeldung
         If Wasserwacht_CB.Checked = True Then
             Dim WW = New weitere_benötigte_Kräfte("Wasserwacht")
             WW.Show(Me)
-            If Nachforderung_offen = 0 Then AddHandler Funkruf.Event_Nachforderung, AddressOf Nachforderung
-            Nachforderung_offen += 1
+            Nachforderung_abonnieren()
         End If
     End Sub
 
