@@ -5,4 +5,4 @@
 set -e
 [ -n "$1" ] || { echo "usage: $0 TARGET [SCHEMA]" >&2; exit 2; }
 [ ! -e "$1" ] || { echo "$1 exists already" >&2; exit 1; }
-sqlite3 "$1" < "${2:-$(dirname "$0")/../../003_Einsatzstellenverwaltung/src/Schema.sql}"
+sqlite3 "$1" < "${2:-$(dirname "$0")/../../Einsatzstellenverwaltung/src/Schema.sql}"
