@@ -2,7 +2,7 @@
 # Registers the Access engine replacement (the OleDb provider on SQLite in this folder) in Mono's
 # registry as the engine's installer does on Windows: a product key under
 # HKLM\SOFTWARE\Classes\Installer\Products whose product name contains "Access database engine",
-# which 002's DBEngineCheckHelper.CheckForAccessDBEngine() looks for at start.
+# which ESV1.Core's DBEngineCheckHelper.CheckForAccessDBEngine() looks for at start.
 # Mono keeps HKLM in files: $MONO_REGISTRY_PATH (default /etc/mono/registry)/LocalMachine, one
 # folder per key (in lower case), its values in values.xml. The value is named PRODUCTNAME because
 # Mono finds value names only with their case and the check reads the upper-cased name.

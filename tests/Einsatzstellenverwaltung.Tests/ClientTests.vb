@@ -97,7 +97,7 @@ Public Class ClientTests
     End Sub
 
     ''' <summary>
-    ''' Issue 6: every window of the client opens and closes (after the start, so that there is an
+    ''' Every window of the client opens and closes (after the start, so that there is an
     ''' incident): each form that can be made without arguments, the map tab and the message pad, as My.Forms'
     ''' default instance where there is one, and the hazardous-goods window of the main incident. Errors the program
     ''' catches and writes to Fehlerlog.log count as well.

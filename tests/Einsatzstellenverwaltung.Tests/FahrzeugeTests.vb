@@ -3,7 +3,7 @@ Imports Microsoft.VisualBasic.ApplicationServices
 Imports Einsatzstellenverwaltung
 Imports Programm = Einsatzstellenverwaltung.My.MyProject
 
-''' <summary>Vehicles, vehicle tiles, containers, breathing apparatus, dog teams and divers (issue 14, RES-01…RES-60).</summary>
+''' <summary>Vehicles, vehicle tiles, containers, breathing apparatus, dog teams and divers (RES-01…RES-60).</summary>
 Public Class FahrzeugeTests
     Inherits Umgebung
 
@@ -118,7 +118,7 @@ Public Class FahrzeugeTests
     End Sub
 
     ''' <summary>
-    ''' RES-01, issue 22 case 1: "R" typed into the type filter (auto-complete from its list) and Enter
+    ''' RES-01: "R" typed into the type filter (auto-complete from its list) and Enter
     ''' search, although Mono's ComboBox hands the keys of a text with matches to its auto-complete.
     ''' </summary>
     <Fact>
@@ -210,7 +210,7 @@ Public Class FahrzeugeTests
     End Sub
 
     ''' <summary>
-    ''' RES-04, issue 26: grouping again while the rows are in groups (Typ, then Stadt, Wehr / OV
+    ''' RES-04: grouping again while the rows are in groups (Typ, then Stadt, Wehr / OV
     ''' and Typ again) puts every vehicle under the header of its own value; Mono's Groups.Clear
     ''' left the rows in the removed groups, and the next grouping threw IndexOutOfRange.
     ''' </summary>
@@ -218,7 +218,7 @@ Public Class FahrzeugeTests
     Public Sub Fahrzeuge_mehrmals_umgruppieren()
         Wie_beim_Start()
         Einsatz_mit_Fahrzeugen()
-        ' Five vehicles in three towns and types as in the issue; with the fixture's three the fault does not show.
+        ' Five vehicles in three towns and types; with the fixture's three the fault does not show.
         For Each z In {"'Rotkreuz 83-2','RTW','Anderdorf','West'", "'Florian 10-1','HLF 20','Anderdorf','West'"}
             Wert("INSERT INTO [1_Fahrzeuge] (Funkruf, Typ, Stadt, Ortswehr, Status, Standort, Trägerfahrzeug, TrägerfahrzeugAnhänger) VALUES (" & z & ",'2','Wache',0,0)")
         Next
@@ -235,7 +235,7 @@ Public Class FahrzeugeTests
     End Sub
 
     ''' <summary>
-    ''' RES-06 (list), X25: the status worker writes status, location, the status log and the radio
+    ''' RES-06 (list): the status worker writes status, location, the status log and the radio
     ''' log for the selected vehicles; the windows it opens (the carrier's container dialog at
     ''' status 3, the emergency call at status 0) open on the UI thread.
     ''' </summary>

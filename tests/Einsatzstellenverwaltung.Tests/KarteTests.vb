@@ -144,7 +144,7 @@ Public Class KarteTests
 
     ''' <summary>
     ''' MAP-07, MAP-23: the text-marker form waits for a coordinate; a right click on the map in
-    ''' pick mode hands it over (X18); the new marker is stored and shown as a pin after a refresh.
+    ''' pick mode hands it over; the new marker is stored and shown as a pin after a refresh.
     ''' </summary>
     <Fact>
     Public Sub Koordinate_aus_der_Karte_für_einen_Textmarker()
