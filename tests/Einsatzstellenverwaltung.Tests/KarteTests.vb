@@ -982,7 +982,7 @@ Public Class KarteTests
     ''' </summary>
     Private Shared Function Webdienst() As IDisposable
         Dim Port As Integer = Freier_Port()
-        Dim p As Process = Standin_starten("Webdienste.exe", Port & " Token-4711")
+        Dim p As Process = Standin_starten("Webdienste.exe", Port & " " & Standins.Schlüssel)
         Dim Adresse As String = "http://127.0.0.1:" & Port
         XML_Verarbeitung.XML_Speichern("internet", True)
         XML_Verarbeitung.XML_Speichern("Internet_Host", "127.0.0.1")

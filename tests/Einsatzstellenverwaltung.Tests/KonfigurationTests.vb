@@ -846,7 +846,7 @@ Public Class KonfigurationTests
         Next
         Daten(Path.Combine(Ordner, "Webdienste.Daten"))
         Dim Port As Integer = Freier_Port()
-        Dim Dienst As Process = Standin_starten(Path.Combine(Ordner, "Webdienste.exe"), Port & " Token-4711",
+        Dim Dienst As Process = Standin_starten(Path.Combine(Ordner, "Webdienste.exe"), Port & " " & Standins.Schlüssel,
                                                 Sub(Zeile)
                                                     SyncLock Protokoll
                                                         Protokoll.Add(Zeile)

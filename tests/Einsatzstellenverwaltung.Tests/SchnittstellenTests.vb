@@ -63,7 +63,7 @@ Public Class SchnittstellenTests
             K.Alarmwege_TSM_Neu.PerformClick()
             K.Alarmweg_Drittanbieter_CB.SelectedItem = Weg(0)
             K.Alarmweg_Bezeichnung_TXT.Text = Weg(1)
-            K.Alarmweg_API_Schlüssel_TXT.Text = "Token-4711"
+            K.Alarmweg_API_Schlüssel_TXT.Text = Standins.Schlüssel
             If Weg(2) <> "" Then K.Alarmweg_OrganisationsID_TXT.Text = Weg(2)
             K.Alarmweg_speichern_BTN.PerformClick()
         Next
