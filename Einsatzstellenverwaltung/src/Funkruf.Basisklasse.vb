@@ -1,3 +1,0 @@
-Partial Public Class Funkruf
-    Inherits System.Windows.Forms.Form
-End Class
