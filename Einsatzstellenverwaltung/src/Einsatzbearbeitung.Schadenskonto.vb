@@ -118,7 +118,7 @@ Partial Public Class Einsatzbearbeitung
 
     End Sub
 
-    Private Sub Einsatzliste_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub Einsatzbearbeitung_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         mehrfachverwendet.Tasten_durchlassen(Pat_Nr_CB, Schäden_Filter_CB, Transportziel_CB, verfügbar_Funkruf_txt, zugeteilt_Funkruf_txt, verfügbar_Bereitschaft_Funkruf_CB, Zugeteilt_Bereitschaft_Funkruf_CB)
         ' These handlers keep the connection string and the background colour in step with
         ' later changes made in Funkruf.

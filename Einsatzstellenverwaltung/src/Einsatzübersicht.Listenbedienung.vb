@@ -76,7 +76,7 @@ Partial Public Class Einsatzübersicht
 #Region "Fahrzeugliste DGV_Fahrzeuge"
 
 
-    Private Sub ArtikelDataGridView_CellPainting(sender As Object, e As DataGridViewCellPaintingEventArgs) Handles DGV_Fahrzeuge.CellPainting
+    Private Sub DGV_Fahrzeuge_CellPainting(sender As Object, e As DataGridViewCellPaintingEventArgs) Handles DGV_Fahrzeuge.CellPainting
         ' Selected cells keep default painting so the selection highlight stays visible.
         If (e.State And DataGridViewElementStates.Selected) = DataGridViewElementStates.Selected Then Exit Sub
         Dim grid As DataGridView = DirectCast(sender, DataGridView)

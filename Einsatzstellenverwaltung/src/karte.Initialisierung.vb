@@ -24,7 +24,7 @@ Partial Public Class karte
 
 #Region "Initialisierung"
 
-    Private Sub Form1_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub karte_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' Event Funkruf initialisieren
         AddHandler Funkruf.Update_Event_Karte, AddressOf KarteAktualisieren
         AddHandler Funkruf.Karte_GoTo_Adresse, AddressOf anfliegen

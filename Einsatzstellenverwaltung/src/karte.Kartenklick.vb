@@ -21,7 +21,7 @@ Partial Public Class karte
     ''' Left clicks while a marker is being moved only record the start pixel and set dragmap; no
     ''' symbol is placed and no database access happens.
     ''' </summary>
-    Private Sub map1_MouseDown(sender As Object, e As MouseEventArgs) Handles Lagekarte_map.MouseDown
+    Private Sub Lagekarte_map_MouseDown(sender As Object, e As MouseEventArgs) Handles Lagekarte_map.MouseDown
         If isDraggingMarker = True Then
             If e.Button = MouseButtons.Left Then
                 move_x = e.X
@@ -402,7 +402,7 @@ Partial Public Class karte
 
 
 
-    Private Sub map1_OnMarkerClick(ByVal item As GMapMarker, ByVal e As MouseEventArgs) Handles Lagekarte_map.OnMarkerClick
+    Private Sub Lagekarte_map_OnMarkerClick(ByVal item As GMapMarker, ByVal e As MouseEventArgs) Handles Lagekarte_map.OnMarkerClick
 
         ' All menu items are hidden first and then shown only for the overlays that contain the
         ' clicked marker.
