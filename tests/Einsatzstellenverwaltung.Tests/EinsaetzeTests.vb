@@ -677,7 +677,7 @@ Public Class EinsaetzeTests
 
     ''' <summary>
     ''' INC-25/30: with the MANV stages never saved, a situation report with 2 injured raises no
-    ''' MANV, as the main window's own check (Funkruf.5.vb manvAuslesen) skips unset stages, and
+    ''' MANV, as the main window's own check (Funkruf.Programmstart.vb manvAuslesen) skips unset stages, and
     ''' its print shows none.
     ''' </summary>
     <Fact>

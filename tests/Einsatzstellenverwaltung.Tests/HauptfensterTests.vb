@@ -340,7 +340,7 @@ Public Class HauptfensterTests
     ''' </summary>
     <Fact>
     Public Sub About_und_Changelog()
-        ' As the start does without a licence (Funkruf.5.vb:46).
+        ' As the start does without a licence (Funkruf.Programmstart.vb:46).
         Seriennummer.Prog_Sperren("Demo")
         Dim h As Funkruf = Hauptfenster
         h.AboutToolStripMenuItem.PerformClick()

@@ -30,7 +30,7 @@ Public Class KarteTests
         Return Modul(Programm.Forms.Funkruf.get_lagekarte())
     End Function
 
-    ''' <summary>A private layer of the map tab (karte.2.vb), e.g. "overlayEinsätze".</summary>
+    ''' <summary>A private layer of the map tab (karte.Konstruktor.vb), e.g. "overlayEinsätze".</summary>
     Private Shared Function Ebene(k As karte, Name As String) As GMapOverlay
         Return GetType(karte).GetField(Name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(k)
     End Function
@@ -199,7 +199,7 @@ Public Class KarteTests
         Next
     End Sub
 
-    ''' <summary>Right click in the Lat box, "Auf Koordinate warten", then a coordinate read off the map (karte.6.vb:224).</summary>
+    ''' <summary>Right click in the Lat box, "Auf Koordinate warten", then a coordinate read off the map (karte.Kartenklick.vb:224).</summary>
     Private Sub Koordinate_aus_der_Karte(Lat As TextBox, Lng As TextBox, Menü As ContextMenuStrip, Warten As ToolStripMenuItem)
         Rechtsklick(Lat)
         Assert.Empty(Ausnahmen)

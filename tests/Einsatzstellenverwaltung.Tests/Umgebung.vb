@@ -86,10 +86,10 @@ Public MustInherit Class Umgebung
         Next
     End Sub
 
-    ''' <summary>The connection string as Funkruf_Load builds it (Funkruf.5.vb:78), up to the database's password.</summary>
+    ''' <summary>The connection string as Funkruf_Load builds it (Funkruf.Programmstart.vb:84), up to the database's password.</summary>
     Protected Shared ReadOnly Verbindung As String = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & Datenbankdatei & ";Persist Security Info=False;Jet OLEDB:Database Password="
 
-    ''' <summary>The connection string set as Funkruf.6.vb:549 does; the fresh database has no password.</summary>
+    ''' <summary>The connection string set as set_DB_CON_Text (Funkruf.Anmeldung.vb:485) does; the fresh database has no password.</summary>
     Protected Shared Sub Verbinden()
         Programm.Forms.Funkruf.set_DB_CON_Text(Verbindung)
     End Sub
@@ -200,7 +200,7 @@ Public MustInherit Class Umgebung
     End Function
 
     ''' <summary>
-    ''' What the start leaves behind (Funkruf.5.vb:24-86): the settings file, the database at
+    ''' What the start leaves behind (Funkruf.Programmstart.vb:24-86): the settings file, the database at
     ''' Pfadeb and Pfad, connected and brought up to date.
     ''' </summary>
     Protected Shared Sub Vorbereiten()
