@@ -1,14 +1,18 @@
-using ESV1.Core.Model;
-
-namespace ESV1.Core.Controller.Contract;
-
-public interface IWindowController
+namespace ESV1.Core.Controller.Contract
 {
+    using ESV1.Core.Model;
 
-	/// <summary>
-	/// Returns the dialog's Organisation once it closes; edit mode expects an organisation.
-	/// </summary>
-	public Organisation ShowOrganisationWindow(bool isEditMode = false, Organisation? organisation = null);
-
-	public void ShowStammdatenWindow();
+    //Controller für Handling von Windowysteminteraktionen
+    interface IWindowController
+    {
+        /// <summary>
+        /// Each method returns the edited entity, or null when the dialog was cancelled, as the
+        /// caller shows.
+        /// </summary>
+        Organisation ShowOrganisationWindow(bool isEditMode = false, Organisation organisation = null);
+        Fahrzeug ShowFahrzeugWindow(bool isEditMode = false, Fahrzeug organisation = null);
+        Kontakt ShowKontaktWindow(bool isEditMode = false, Kontakt organisation = null);
+        Wache ShowWacheWindow(bool isEditMode = false, Wache organisation = null);
+        void ShowStammdatenWindow();
+    }
 }
