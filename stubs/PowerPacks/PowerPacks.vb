@@ -40,23 +40,9 @@ Namespace Microsoft.VisualBasic.PowerPacks
 
         Protected Overrides Sub OnPaint(e As PaintEventArgs)
             MyBase.OnPaint(e)
-            Vs.ShapePainter.Zeichnen(e.Graphics, Shapes, ForeColor)
-        End Sub
-    End Class
-
-End Namespace
-
-Namespace Microsoft.VisualBasic.PowerPacks.Vs
-
-    ''' <summary>Draws a list of shapes with a one-pixel pen.</summary>
-    Public NotInheritable Class ShapePainter
-        Private Sub New()
-        End Sub
-
-        Public Shared Sub Zeichnen(g As Graphics, shapes As IEnumerable(Of Shape), farbe As Color)
-            Using stift As New Pen(farbe)
-                For Each s As Shape In shapes
-                    s.Zeichnen(g, stift)
+            Using stift As New Pen(ForeColor)
+                For Each s As Shape In Shapes
+                    s.Zeichnen(e.Graphics, stift)
                 Next
             End Using
         End Sub
