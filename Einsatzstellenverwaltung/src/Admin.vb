@@ -112,7 +112,7 @@ Public Class Admin
     ''' <summary>
     ''' Clicking the background image closes the dialog.
     ''' </summary>
-    Private Sub PictureBox1_Click(sender As Object, e As EventArgs) Handles Admin_BG_PB.Click
+    Private Sub Admin_BG_PB_Click(sender As Object, e As EventArgs) Handles Admin_BG_PB.Click
         Me.Close()
     End Sub
 End Class

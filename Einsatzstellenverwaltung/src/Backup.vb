@@ -19,7 +19,7 @@ Public Class Backup
         timer.Enabled = True
         timer.Start()
     End Sub
-    Private Sub Timer1_Tick(ByVal Sender As Object, ByVal e As EventArgs) Handles timer.Tick
+    Private Sub timer_Tick(ByVal Sender As Object, ByVal e As EventArgs) Handles timer.Tick
         av(False)
     End Sub
     ''' <summary>

@@ -201,7 +201,7 @@ Public Class BarcodeKonfig
     Private Sub DataGridView1_DataError(sender As Object, e As DataGridViewDataErrorEventArgs) Handles DataGridView1.DataError
         MessageBox.Show("Fehler bei der Eingabe! Es sind nur Zahlen erlaubt!", "Warnung", MessageBoxButtons.OK, MessageBoxIcon.Question)
     End Sub
-    Private Sub Konfig1_FormClosing(sender As System.Object, e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
+    Private Sub BarcodeKonfig_FormClosing(sender As System.Object, e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
         ' Only Yes and No are offered, so closing cannot be cancelled here.
         Select Case MsgBox("Änderungen Speichern?", MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2 + MsgBoxStyle.Question, "Änderungen Speichern?")
             Case vbYes

@@ -219,7 +219,7 @@ Public Class Durchsagen
             PlaylistabspielenBTN.Text = "Playlist pausieren"
         End If
     End Sub
-    Private Sub VScrollBar1_Scroll(sender As Object, e As EventArgs) Handles Volume.Scroll
+    Private Sub Volume_Scroll(sender As Object, e As EventArgs) Handles Volume.Scroll
         player.volumeLevel = Volume.Value
     End Sub
     Private Sub Track_Scroll(sender As Object, e As EventArgs) Handles Track.Scroll

@@ -75,7 +75,7 @@ Public Class Einsatz
         Me.Close()
     End Sub
 
-    Private Sub Form1_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub Einsatz_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         ' This runs only when nothing was chosen or created and no incident is current. A False
         ' from Verbindungen_schließen keeps the dialog open.
         If formResult = "exit" And Variable.Einsatz_aktuell = "" Then

@@ -660,7 +660,7 @@ Public Class Fahrzeugpanel
         End If
     End Sub
 
-    Private Sub Panel1_DragDrop(ByVal sender As Object, ByVal e As DragEventArgs) Handles Fahrzeug_PNL.DragDrop
+    Private Sub Fahrzeug_PNL_DragDrop(ByVal sender As Object, ByVal e As DragEventArgs) Handles Fahrzeug_PNL.DragDrop
         Dim cw As Fahrzeugpanel_Fahrzeug = DirectCast(e.Data.GetData(Me.dragtype), Fahrzeugpanel_Fahrzeug)
         Dim ziel As New Point()
         ' Drop point in scrolled content coordinates. AutoScrollPosition is zero or negative, so
@@ -877,7 +877,7 @@ Public Class Fahrzeugpanel
 
 
             If Me.DGV_Fahrzeugauswahl.SelectedRows.Count = 1 Then
-                ' The tile is in no container yet. Panel1_DragDrop adds it and inserts its row
+                ' The tile is in no container yet. Fahrzeug_PNL_DragDrop adds it and inserts its row
                 ' when it is dropped.
                 Neue_kachel.Tag = "NEW"
                 Neue_kachel.Funkrufname = DGV_Fahrzeugauswahl.SelectedRows(0).Cells(0).Value.ToString

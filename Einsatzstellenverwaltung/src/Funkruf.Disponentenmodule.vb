@@ -336,7 +336,7 @@ Partial Public Class Funkruf
 
     Private DragStartPosition As Point = Point.Empty
 
-    Private Sub TabControl1_MouseMove(sender As Object, e As MouseEventArgs) Handles Hauptform.MouseMove
+    Private Sub Hauptform_MouseMove(sender As Object, e As MouseEventArgs) Handles Hauptform.MouseMove
         If e.Button <> Windows.Forms.MouseButtons.Left Then Return
         ' A drag starts only when the pointer leaves a DragSize area around the press point, so a
         ' plain click still selects the tab. If DragSize is 4×4, Inflate spans from 4 px left and

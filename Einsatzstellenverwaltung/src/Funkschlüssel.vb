@@ -221,7 +221,7 @@ Public Class Funkschlüssel
     ''' <summary>
     ''' The boxes are filled from the database; if no row matches, they keep their previous values.
     ''' </summary>
-    Private Sub ListView1_SelectedIndexChanged(sender As Object, e As EventArgs) Handles Funkschlüssellist.SelectedIndexChanged
+    Private Sub Funkschlüssellist_SelectedIndexChanged(sender As Object, e As EventArgs) Handles Funkschlüssellist.SelectedIndexChanged
         If Funkschlüssellist.SelectedItems.Count > 0 Then
             Try
                 cmd.Parameters.Clear()

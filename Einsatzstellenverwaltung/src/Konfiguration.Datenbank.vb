@@ -441,7 +441,7 @@ Partial Public Class Konfiguration
         End If
     End Sub
 
-    Private Sub DataGridView1_MouseClick(ByVal sender As Object, ByVal e As MouseEventArgs) Handles DB_in_export_DGV.MouseClick
+    Private Sub DB_in_export_DGV_MouseClick(ByVal sender As Object, ByVal e As MouseEventArgs) Handles DB_in_export_DGV.MouseClick
         '## Buttons freigeben
         If DB_in_export_DGV.SelectedRows.Count > 0 Then
             DB_Import_Löschen_BTN.Enabled = True

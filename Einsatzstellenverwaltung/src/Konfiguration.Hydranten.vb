@@ -269,7 +269,7 @@ Partial Public Class Konfiguration
         Hydranten_leeren()
     End Sub
 
-    Private Sub ÄndernToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles Hydranten_ändern_TSMI.Click
+    Private Sub Hydranten_ändern_TSMI_Click(sender As Object, e As EventArgs) Handles Hydranten_ändern_TSMI.Click
         If Hydranten_DGV.SelectedRows.Count = 0 Then
             Dim meldung As New Info_Dialog("Hydrant auswählen und dann auf ""ändern"" klicken", Color.Red)
             meldung.Show()
@@ -285,7 +285,7 @@ Partial Public Class Konfiguration
         Hydranten_Daten_ändern_löschen()
     End Sub
 
-    Private Sub LöschenToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles Hydranten_löschen_TSMI.Click
+    Private Sub Hydranten_löschen_TSMI_Click(sender As Object, e As EventArgs) Handles Hydranten_löschen_TSMI.Click
         If Hydranten_DGV.SelectedRows.Count = 0 Then
             Dim meldung As New Info_Dialog(" Hydrant auswählen und dann auf ""löschen"" klicken", Color.Red)
             meldung.Show()

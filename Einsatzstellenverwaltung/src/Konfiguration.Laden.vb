@@ -55,7 +55,7 @@ Partial Public Class Konfiguration
             ' With left-aligned tabs the two ItemSize values are swapped, so each tab is 25 pixels
             ' tall and 150 pixels wide.
             .ItemSize = New Size(25, 150)
-            ' Owner drawing makes TabControl1_DrawItem paint the captions, so they run
+            ' Owner drawing makes TabControlKonfig_DrawItem paint the captions, so they run
             ' horizontally in the wide left-hand tabs.
             .DrawMode = TabDrawMode.OwnerDrawFixed
         End With
@@ -245,7 +245,7 @@ Partial Public Class Konfiguration
         modus = "read"
     End Sub
 
-    Private Sub TabControl1_DrawItem(ByVal sender As Object, ByVal e As System.Windows.Forms.DrawItemEventArgs) Handles TabControlKonfig.DrawItem
+    Private Sub TabControlKonfig_DrawItem(ByVal sender As Object, ByVal e As System.Windows.Forms.DrawItemEventArgs) Handles TabControlKonfig.DrawItem
         Dim g As Graphics = e.Graphics
         Dim sb As Brush
         Dim sf As StringFormat

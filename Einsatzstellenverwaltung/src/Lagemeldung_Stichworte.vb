@@ -247,7 +247,7 @@ Public Class Lagemeldung_Stichworte
         End Try
 
     End Sub
-    Private Sub TreeView1_AfterSelect(sender As Object, e As TreeViewEventArgs) Handles TV_Übersicht.AfterSelect
+    Private Sub TV_Übersicht_AfterSelect(sender As Object, e As TreeViewEventArgs) Handles TV_Übersicht.AfterSelect
         listview_laden()
 
     End Sub
@@ -293,14 +293,14 @@ Public Class Lagemeldung_Stichworte
             Log.Fehlerlog(ex.Message, System.Reflection.MethodBase.GetCurrentMethod().Name, Me.Name)
         End Try
     End Sub
-    Private Sub Treeview1_ItemDrag(sender As Object, e As ItemDragEventArgs) Handles TV_Übersicht.ItemDrag
+    Private Sub TV_Übersicht_ItemDrag(sender As Object, e As ItemDragEventArgs) Handles TV_Übersicht.ItemDrag
         ' Do the initial set-up for the drag
         TV_Übersicht.DoDragDrop(e.Item, DragDropEffects.Move)
     End Sub
-    Private Sub Treeview1_DragEnter(sender As Object, e As DragEventArgs) Handles TV_Übersicht.DragEnter
+    Private Sub TV_Übersicht_DragEnter(sender As Object, e As DragEventArgs) Handles TV_Übersicht.DragEnter
         e.Effect = DragDropEffects.Move
     End Sub
-    Private Sub Treeview1_DragDrop(sender As Object, e As DragEventArgs) Handles TV_Übersicht.DragDrop
+    Private Sub TV_Übersicht_DragDrop(sender As Object, e As DragEventArgs) Handles TV_Übersicht.DragDrop
         Dim ptNodePos As Point = CType(sender, TreeView).PointToClient(New Point(e.X, e.Y))
         Dim MovedNode As Windows.Forms.TreeNode = CType(e.Data.GetData(GetType(TreeNode)), TreeNode)
         Dim DroppedNode As Windows.Forms.TreeNode = CType(sender, TreeView).GetNodeAt(ptNodePos)
@@ -340,7 +340,7 @@ Public Class Lagemeldung_Stichworte
         cmd.ExecuteNonQuery()
         con.Close()
     End Sub
-    Private Sub NeuToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles NeuToolStripMenuItem_LV.Click
+    Private Sub NeuToolStripMenuItem_LV_Click(sender As Object, e As EventArgs) Handles NeuToolStripMenuItem_LV.Click
         If TV_Übersicht.SelectedNode IsNot Nothing Then
             Dim sb As New Lagemeldung_Stichwortbearbeitung
             sb.ShowDialog()
@@ -367,7 +367,7 @@ Public Class Lagemeldung_Stichworte
         End If
     End Sub
 
-    Private Sub ÄndernToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles ÄndernToolStripMenuItem_LV.Click
+    Private Sub ÄndernToolStripMenuItem_LV_Click(sender As Object, e As EventArgs) Handles ÄndernToolStripMenuItem_LV.Click
         If Stichworte_LV.SelectedItems.Count > 0 Then
             Dim sb As New Lagemeldung_Stichwortbearbeitung
             sb.Freitext = get_freitext(Stichworte_LV.SelectedItems(0).Tag.ToString)

@@ -28,7 +28,7 @@ Public Class News
         End Try
     End Sub
 
-    Private Sub Timer1_Tick(sender As Object, e As EventArgs) Handles News_Timer.Tick
+    Private Sub News_Timer_Tick(sender As Object, e As EventArgs) Handles News_Timer.Tick
         If Not Netzwerk.internet(True) Then
             Funkruf.Internet_status_ico.Image = My.Resources.getrennt
             Me.Close()

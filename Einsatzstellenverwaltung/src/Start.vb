@@ -39,7 +39,7 @@ Public Class Start
     End Sub
 #End Region
 #Region "Form Events"
-    Private Sub Form1_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub Start_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         c.Stop()
 
         ' Only a close without a chosen mode tries to close connections; if that fails, the dialog

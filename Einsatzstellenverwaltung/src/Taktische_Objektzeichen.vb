@@ -109,7 +109,7 @@ Public Class Taktische_Objektzeichen
 #End Region
 
 
-    Private Sub TreeView1_AfterSelect(sender As Object, e As System.Windows.Forms.TreeViewEventArgs) Handles TV_Takt_Zeichen.AfterSelect
+    Private Sub TV_Takt_Zeichen_AfterSelect(sender As Object, e As System.Windows.Forms.TreeViewEventArgs) Handles TV_Takt_Zeichen.AfterSelect
         LV_Takt_Zeichen.Items.Clear()
         ListSonstige.Images.Clear()
         Filter_CB.Items.Clear()

@@ -148,7 +148,7 @@ Public Class downloader
 
     End Sub
 
-    Private Sub Form1_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
+    Private Sub downloader_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
         If form_close = False Then
             MessageBox.Show("Schließen nicht möglich!" & vbNewLine & "Erst Download abbrechen", "Fehler", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
             e.Cancel = True

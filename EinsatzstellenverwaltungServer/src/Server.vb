@@ -352,7 +352,7 @@ Public Class Server
 
     End Sub
 
-    Private Sub Timer1_Tick(sender As Object, e As EventArgs) Handles Timer_IP.Tick
+    Private Sub Timer_IP_Tick(sender As Object, e As EventArgs) Handles Timer_IP.Tick
         chatter.SendStr(My.Computer.Name)
         If user_LV.Items.Count = 0 Then
             count_leer += 1
@@ -436,7 +436,7 @@ Public Class Server
     Private Sub Server_close_BTN_Click(sender As Object, e As EventArgs) Handles Server_close_BTN.Click
         beenden()
     End Sub
-    Private Sub Form1_FormClosing(sender As Object, e As FormClosingEventArgs) Handles MyClass.FormClosing
+    Private Sub Server_FormClosing(sender As Object, e As FormClosingEventArgs) Handles MyClass.FormClosing
         If Not shutdown Then
             e.Cancel = True 'abfrage bricht ab
             beenden()

@@ -768,7 +768,7 @@ Public Class FahrzeugeTests
             Dim Ablegen = Sub(Gezogen As Fahrzeugpanel_Fahrzeug, Spalte As Integer)
                               Dim Breite As Integer = GetType(Fahrzeugpanel).GetField("PNL_Breite", Felder).GetValue(p)
                               Dim Ziel As Point = p.Fahrzeug_PNL.PointToScreen(New Point(5 + (Spalte - 1) * (Breite + 5) + Gezogen.Width \ 2, 5 + Gezogen.Height \ 2))
-                              GetType(Fahrzeugpanel).GetMethod("Panel1_DragDrop", Felder).Invoke(p, {p.Fahrzeug_PNL, New DragEventArgs(New DataObject(Gezogen), 0, Ziel.X, Ziel.Y, DragDropEffects.Move, DragDropEffects.Move)})
+                              GetType(Fahrzeugpanel).GetMethod("Fahrzeug_PNL_DragDrop", Felder).Invoke(p, {p.Fahrzeug_PNL, New DragEventArgs(New DataObject(Gezogen), 0, Ziel.X, Ziel.Y, DragDropEffects.Move, DragDropEffects.Move)})
                           End Sub
             Dim Neu As New Fahrzeugpanel_Fahrzeug With {.Tag = "NEW", .Funkrufname = "Florian 46-1", .Typ = "HLF 20"}
             Ablegen(Neu, 1)
