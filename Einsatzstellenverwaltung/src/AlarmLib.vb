@@ -194,7 +194,7 @@ Public Module AlarmLib
             Dim LesereEinsatzdaten As OleDb.OleDbDataReader
 
             Try
-            LesereEinsatzdaten = Verbindung.ExecQuery("select * from " & Variable.Einsatz_aktuell & "_Einsatz  where ENR = " & einsatzNr)
+            LesereEinsatzdaten = Verbindung.ExecQuery("select * from " & Variable.Einsatz_aktuell & "_Einsatz  where ENR = ?", einsatzNr)
             While LesereEinsatzdaten.Read()
                 enr_p = LesereEinsatzdaten("ENR").ToString()
                 stichwort_p = LesereEinsatzdaten("Alarmstichwort").ToString()

@@ -18,10 +18,14 @@ Namespace DbHelper
             Return New OleDbCommand(sql, con)
         End Function
 
-        ''' <summary>Runs a query; the reader is returned and kept in Reader.</summary>
-        Public Function ExecQuery(sql As String) As OleDbDataReader
+        ''' <summary>Runs a query, Werte filling its "?" parameters in order; the reader is returned and kept in Reader.</summary>
+        Public Function ExecQuery(sql As String, ParamArray Werte() As Object) As OleDbDataReader
             If Reader IsNot Nothing AndAlso Not Reader.IsClosed Then Reader.Close()
-            Reader = Befehl(sql).ExecuteReader()
+            Dim cmd As OleDbCommand = Befehl(sql)
+            For Each Wert In Werte
+                cmd.Parameters.AddWithValue("?", Wert)
+            Next
+            Reader = cmd.ExecuteReader()
             Return Reader
         End Function
 
