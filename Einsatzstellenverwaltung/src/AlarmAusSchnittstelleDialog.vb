@@ -86,7 +86,7 @@ Public Class AlarmAusSchnittstelleDialog
             Next
 
             dbreader = db.ExecQuery("SELECT * FROM ExterneAlarmierungen AS ea INNER JOIN Alarmweg AS aw ON ea.AlarmwegID = aw.ID WHERE ea.Ignored = 0 ORDER BY ea.StartDate ASC")
-            Dim alarmID_dictionary As New Dictionary(Of String, String) 'Dictionary wird initialisiert, um festzustellen, ob sowohl AlarmID als auch APIKey übereinstimmen
+            Dim alarmID_dictionary As New HashSet(Of KeyValuePair(Of String, String)) 'Menge der Paare wird initialisiert, um festzustellen, ob sowohl AlarmID als auch APIKey übereinstimmen
             While dbreader.Read = True
                 Dim incoming_date = tz.ToLocalTime(Date.Parse(dbreader.Item("StartDate").ToString()))
                 Dim api_bezeichnung As String = dbreader.Item("Bezeichnung").ToString
@@ -107,7 +107,7 @@ Public Class AlarmAusSchnittstelleDialog
                     item.SubItems.Add(alarm_stichwort)
                     item.SubItems.Add(einsatz_ort)
                     offene_Alarmierungen_LV.Items.Add(item) 'hier wird der Eintrag in die Listview eingespeist
-                    alarmID_dictionary.Add(alarm_id, api_key)
+                    alarmID_dictionary.Add(New KeyValuePair(Of String, String)(alarm_id, api_key))
                 End If
 
 
@@ -190,7 +190,7 @@ Public Class AlarmAusSchnittstelleDialog
             Next
 
             dbreader = db.ExecQuery("SELECT * FROM ExterneAlarmierungen AS ea INNER JOIN Alarmweg AS aw ON ea.AlarmwegID = aw.ID WHERE ea.Ignored = true ORDER BY ea.StartDate ASC")
-            Dim alarmID_dictionary As New Dictionary(Of String, String) 'Dictionary wird initialisiert, um festzustellen, ob sowohl AlarmID als auch APIKey übereinstimmen
+            Dim alarmID_dictionary As New HashSet(Of KeyValuePair(Of String, String)) 'Menge der Paare wird initialisiert, um festzustellen, ob sowohl AlarmID als auch APIKey übereinstimmen
             While dbreader.Read = True
                 Dim incoming_date = tz.ToLocalTime(Date.Parse(dbreader.Item("StartDate").ToString()))
                 Dim api_bezeichnung As String = dbreader.Item("Bezeichnung").ToString
@@ -216,7 +216,7 @@ Public Class AlarmAusSchnittstelleDialog
                     item.SubItems.Add(änderungs_grund)
                     item.SubItems.Add(änderungs_zeit)
                     bearbeitete_Alarmierungen_LV.Items.Add(item) 'hier wird der Eintrag in die Listview eingespeist
-                    alarmID_dictionary.Add(alarm_id, api_key)
+                    alarmID_dictionary.Add(New KeyValuePair(Of String, String)(alarm_id, api_key))
                 End If
 
 

@@ -308,6 +308,24 @@ Public Class SchnittstellenTests
     End Sub
 
     ''' <summary>
+    ''' The list rule behind IFC-09: alarms of two services that carry the same alarm ID are both
+    ''' listed, the open ones and the hidden ones.
+    ''' </summary>
+    <Fact>
+    Public Sub Gleiche_AlarmID_zweier_Dienste()
+        Vorbereiten()
+        Wert("INSERT INTO Alarmweg (Anbieter, Bezeichnung, APIKey, LizenzID, Alarmtext) VALUES ('GroupAlarm', 'Kreis', 'A', 21, '$FZ'), ('Divera24/7', 'Wache', 'B', 0, '$FZ')")
+        For Each Zeile In {"1, 5, 0, '2026-01-01T10:01", "2, 5, 0, '2026-01-01T10:02", "1, 8, 0, '2026-01-01T10:03", "1, 7, -1, '2026-01-01T10:04", "2, 7, -1, '2026-01-01T10:05"}
+            Wert("INSERT INTO ExterneAlarmierungen (AlarmwegID, AlarmID, Ignored, StartDate, EventID, ESV_ENR, Offen, HaupteinsatzID, AbrufDate, Alarmmeldung) VALUES (" & Zeile & ":00Z', 6, -1, -1, -1, '2026-01-01T10:10:00Z', 'Brand')")
+        Next
+        Dim D As AlarmAusSchnittstelleDialog = Programm.Forms.AlarmAusSchnittstelleDialog
+        D.Show()
+        Assert.Equal({"5", "5", "8"}, D.offene_Alarmierungen_LV.Items.Cast(Of ListViewItem).Select(Function(i) i.Text))
+        Assert.Equal({"7", "7"}, D.bearbeitete_Alarmierungen_LV.Items.Cast(Of ListViewItem).Select(Function(i) i.Text))
+        Assert.Empty(Meldungen)
+    End Sub
+
+    ''' <summary>
     ''' IFC-08: a poll that the service refuses on every try (a GroupAlarm route with a wrong key)
     ''' keeps the alarms taken in before; none is deleted as vanished.
     ''' </summary>
