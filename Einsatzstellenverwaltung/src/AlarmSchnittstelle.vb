@@ -454,12 +454,12 @@ Public Class AlarmSchnittstelle
                     err = True
                 End If
             End Try
-            If Not err Then
-                Return True
-            Else
-                Return False
-            End If
         End While
+        If Not err Then
+            Return True
+        Else
+            Return False
+        End If
     End Function
 
 End Class

@@ -377,6 +377,23 @@ Public Class SchnittstellenTests
     End Sub
 
     ''' <summary>
+    ''' The rule behind IFC-10: an incident alarmed through GroupAlarm, closed, and alarmed again
+    ''' has a second event; closing its alarms again closes that event too.
+    ''' </summary>
+    <Fact>
+    Public Sub Wieder_alarmierter_Einsatz_schließt_sein_neues_Event()
+        Einsatz_mit_Alarmwegen()
+        Wert("INSERT INTO Alarmweg (Anbieter, Bezeichnung, APIKey, LizenzID, Alarmtext) VALUES ('GroupAlarm', 'Kreis', '" & Standins.Schlüssel & "', 12, '$FZ')")
+        Dim Einheit As New List(Of Vehicle) From {New Vehicle With {.Funkruf = "Florian 1"}}
+        For Each Runde In {1, 2}
+            Assert.True(New GroupAlarmSchnittstelle().CreateGroupAlarmAlarm("B2", "1", "B2", "Hauptstraße 1, Musterstadt", "52,52", "13,405",
+                New Alarmierungen.GroupAlarmAlarmierung(Standins.Schlüssel, "12", "Kreis", New List(Of String) From {"7"}, New List(Of String) From {"Florian 1"}, Einheit, "1", "3", "")))
+            Assert.True(New AlarmSchnittstelle().closeAlarms("1"))
+        Next
+        Assert.Equal(2L, Wert("SELECT COUNT(DISTINCT EventID) FROM Alarmierungen WHERE NOT Offen"))
+    End Sub
+
+    ''' <summary>
     ''' IFC-13/14: Menü›"Nach Update suchen" without the updater library offers its download; the
     ''' download window fetches it from the update server into the program folder, and the update
     ''' check it then runs reads the update information: the demo looks at alpha releases only,
