@@ -350,6 +350,9 @@ Public Class BarcodeDrucken
                     End If
 
                 Catch ex As Exception
+                    ' A label that fails ends the job: the record would fail again on every
+                    ' further line and page.
+                    DatensatzEnde = Datensatz
                     Exit For
                 End Try
             Next

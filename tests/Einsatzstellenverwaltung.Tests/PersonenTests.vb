@@ -437,6 +437,40 @@ Public Class PersonenTests
         Assert.Matches("Wasser +Liter", Text)
     End Sub
 
+    ''' <summary>
+    ''' PPL-21/24: the label window left open from the helper labels (with organisation) and
+    ''' reused for consumables, whose grid has no such column: the job ends after one page.
+    ''' </summary>
+    <Fact>
+    Public Sub Etikettendruck_endet_nach_fehlerhaftem_Etikett()
+        Dim H = Helfergruppe()
+        H.ckb_drucken_organisation.Checked = True
+        Hauptfenster.KonfigurierenToolStripMenuItem.PerformClick()
+        Programm.Forms.BarcodeKonfig.Dispose()
+        H.btn_Drucken_barcode.PerformClick()
+        Wert("insert into Verbrauch (Name, Einheit) values ('Wasser', 'Liter')")
+        Hauptfenster.VerbrauchToolStripMenuItem.PerformClick()
+        Dim V As Barcode128VerbrauchDrucken = Programm.Forms.Barcode128VerbrauchDrucken
+        Antwort = Eingeben("Löschzug")
+        V.btn_gruppe_hinzufügen.PerformClick()
+        V.cmb_gruppierung.SelectedIndex = 0
+        V.cmb_helfer.SelectedIndex = 0
+        V.btn_verbrauch_hinzufügen.PerformClick()
+        V.btn_Drucken_barcode.PerformClick()
+        Dim B As BarcodeDrucken = Programm.Forms.BarcodeDrucken
+        Dim Dokument As Printing.PrintDocument = GetType(BarcodeDrucken).GetField("_printDoc", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(B)
+        Dokument.PrintController = New Printing.PreviewPrintController()
+        ' Counted after the form's own handler; more than 5 pages are cut off so that no run hangs.
+        Dim Seiten As Integer = 0
+        AddHandler Dokument.PrintPage, Sub(s, e)
+                                           Seiten += 1
+                                           If Seiten = 5 Then e.HasMorePages = False
+                                       End Sub
+        Antwort = Sub(f As Form) CType(f.AcceptButton, Button).PerformClick()
+        B.btn_Drucken.PerformClick()
+        Assert.Equal(1, Seiten)
+    End Sub
+
     ''' <summary>Master data of the patient module: a hospital, a working diagnosis, a material for patients, a treatment station (UHS).</summary>
     Private Shared Sub Patientenstammdaten()
         Wert("insert into Telefon (Organisation, Name, Telefon, Ort) values ('Krankenhäuser', 'Klinikum Mitte', '112', 'Musterstadt')")
