@@ -492,7 +492,8 @@ Partial Public Class Betroffenendokumentation
             Loop
             con.Close()
             reader.Close()
-            speichern_BTN.Enabled = True
+            ' A record locked by another dispatcher stays read-only.
+            speichern_BTN.Enabled = Not gesperrt_status
             Betroffenendokumentation_Drucken_BTN.Enabled = True
             Betr_Bearbeitung_li_PNL.Enabled = True
             Verbrauch_PNL.Enabled = True

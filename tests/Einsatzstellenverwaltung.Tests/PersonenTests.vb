@@ -773,6 +773,16 @@ Public Class PersonenTests
         Assert.Equal("0", Wert("select Status from [1_Wecker]").ToString())
     End Sub
 
+    ''' <summary>PPL-48: a person locked by another dispatcher opens read-only.</summary>
+    <Fact>
+    Public Sub Betroffener_gesperrt_nur_lesen()
+        Dim B = Zwei_Betroffene()
+        Wert("update [1_gesperrt] set Name = 'Kollege', Status = -1 where ID = 'Betroffenendokumentation1'")
+        Zeile_öffnen(B, B.Betroffenen_DGV, 0)
+        Assert.Equal("Berg", B.PatNameTB.Text)
+        Assert.False(B.speichern_BTN.Enabled)
+    End Sub
+
     ''' <summary>PPL-61: Ctrl+S pressed in the Name field saves the affected person as Speichern does.</summary>
     <Fact>
     Public Sub Betroffene_Strg_S_im_Namensfeld_speichert()
