@@ -662,10 +662,10 @@ Public Class Checklist
         'Funker / Funktion in Datenbank eintragen
 
         Dim funkerstring As String = ""
-        ' The new-row placeholder is skipped. Every other row needs both cells filled, because
-        ' both values are converted with ToString.
+        ' The new-row placeholder is skipped. An empty cell, such as a name without a function,
+        ' is stored as an empty string.
         For X As Integer = 0 To Funker_DGV.Rows.Count - 2
-            funkerstring = funkerstring + Funker_DGV.Rows(X).Cells(0).Value.ToString + "/" + Funker_DGV.Rows(X).Cells(1).Value.ToString + "$"
+            funkerstring = funkerstring & Funker_DGV.Rows(X).Cells(0).Value & "/" & Funker_DGV.Rows(X).Cells(1).Value & "$"
         Next
         ' This drops the trailing "$". An empty grid stores an empty string.
         funkerstring = funkerstring.Trim("$"c)

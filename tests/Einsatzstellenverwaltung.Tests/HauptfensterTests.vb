@@ -758,4 +758,20 @@ Public Class HauptfensterTests
             Assert.Equal(1L, Wert("SELECT COUNT(*) FROM [1] WHERE Von = 'Florian Musterstadt 1/10-1' AND An = 'Leitstelle' AND Typ = 'Info' AND Meldung = '" & Meldung & "'"))
         Next
     End Sub
+
+    ''' <summary>MAIN-23: a crew name entered without a function is saved, with an empty function, when an item is ticked.</summary>
+    <Fact>
+    Public Sub Checkliste_speichert_Besatzung_ohne_Funktion()
+        Einsatz_offen()
+        Antwort = Sub(f As Form)
+                      Dim c As Checklist = f
+                      c.Funkruf_TXT.Text = "Florian Musterstadt 1/10-1"
+                      c.Funker_DGV.Rows.Add("externer Disponent")
+                      c.LeitstelleinformiertCB.Checked = True
+                      c.Close()
+                  End Sub
+        Hauptfenster.ChecklistToolStripMenuItem.PerformClick()
+        Assert.Empty(Ausnahmen)
+        Assert.Equal("externer Disponent/", Wert("SELECT Funker FROM Checklist WHERE ID = 1"))
+    End Sub
 End Class
