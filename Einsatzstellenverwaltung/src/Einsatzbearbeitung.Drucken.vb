@@ -179,7 +179,9 @@ Partial Public Class Einsatzbearbeitung
             End If
 
             'Zeichnen der Fahrzeuge auf dem Einsatzbericht
-            If Alle_FZ_DGV.RowCount >= 1 Then ' wenn Fahrzeuge vorhanden sind -> Fahrzeuge Print
+            ' Fahrzeuge_printed is the page on which the table ended (or the next page while it
+            ' runs on), so pages of remarks after it print no vehicles again.
+            If Alle_FZ_DGV.RowCount >= 1 And nummer <= Fahrzeuge_printed Then ' wenn Fahrzeuge vorhanden sind -> Fahrzeuge Print
                 PrintHeader(e.Graphics, y)
                 PrintRows(e, y + 30)
 

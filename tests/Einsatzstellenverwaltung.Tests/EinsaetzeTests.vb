@@ -489,6 +489,20 @@ Public Class EinsaetzeTests
         Assert.Equal("Zufahrt über den Hof", Wert("SELECT Bemerkungen FROM [1_Einsatz] WHERE ENR = 2"))
     End Sub
 
+    ''' <summary>INC-22: remarks that run on past the page of the finished vehicle table go on without the table again.</summary>
+    <Fact>
+    Public Sub Einsatzbericht_Bemerkungen_über_mehrere_Seiten()
+        XML_Verarbeitung.XML_Speichern("Standarddrucker", True)
+        Untereinsatz(2, "läuft", "Florian 1/44-1", "Druckerweg 23")
+        Dim E As New Einsatzbearbeitung(2)
+        E.Show()
+        E.Koordinaten_ermitteln_CB.Checked = False
+        E.Bemerkungen_RTB.Text = String.Join(vbLf, Enumerable.Range(1, 50).Select(Function(i) "Bemerkung " & i))
+        Dim Seiten As String() = Gedruckt(AddressOf E.Einsatzdrucken_BTN.PerformClick, "Druckerweg 23", Einfach:=True).Split(CChar(vbFormFeed))
+        Assert.Contains("Bemerkung 50", Seiten(1))
+        Assert.Equal(1, Seiten.Count(Function(s) s.Contains("Florian 1/44-1")))
+    End Sub
+
     ''' <summary>INC-24: the main incident's editor offers the closing report; it counts incidents, patients and responders and asks the open overview to print.</summary>
     <Fact>
     Public Sub Abschlussbericht()
