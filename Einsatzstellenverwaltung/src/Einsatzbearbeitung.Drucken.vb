@@ -309,8 +309,8 @@ Partial Public Class Einsatzbearbeitung
             y += 30
 
             ' Page units are hundredths of an inch. With the default 100 bottom margin, rows stop
-            ' once y passes 1050.
-            If (y > 1150 - PrintDocument1.DefaultPageSettings.Margins.Bottom) Then
+            ' once y passes 1050, unless this was the last row.
+            If (y > 1150 - PrintDocument1.DefaultPageSettings.Margins.Bottom) And r < rowmax Then
                 e.HasMorePages = True
                 ' Row index where the table resumes on the next PrintPage call.
                 Me.m_intRowsToPrint = r + 1
@@ -320,8 +320,9 @@ Partial Public Class Einsatzbearbeitung
                 Exit For
 
             End If
-            ' Reached after each row that fits. After the last row this leaves the state reset for
-            ' the next print job and marks this page as the one where the table ended.
+            ' Reached after each row that fits and after the last row. After the last row this
+            ' leaves the state reset for the next print job and marks this page as the one where
+            ' the table ended.
             e.HasMorePages = False
             Me.m_intRowsToPrint = 0
             Fahrzeuge_printed = nummer

@@ -503,6 +503,23 @@ Public Class EinsaetzeTests
         Assert.Equal(1, Seiten.Count(Function(s) s.Contains("Florian 1/44-1")))
     End Sub
 
+    ''' <summary>INC-22: a vehicle table whose last row fills the first page is printed in full again the second time, with the remarks.</summary>
+    <Fact>
+    Public Sub Einsatzbericht_zweimal_mit_voller_Fahrzeugseite()
+        XML_Verarbeitung.XML_Speichern("Standarddrucker", True)
+        Dim Fahrzeuge As String() = Enumerable.Range(10, 14).Select(Function(i) "Florian 2/" & i).ToArray()
+        Wert("INSERT INTO [1_Fahrzeuge] (Funkruf, Typ, Status) VALUES " & String.Join(", ", Fahrzeuge.Select(Function(f) "('" & f & "', 'LF', '3')")))
+        Untereinsatz(2, "läuft", String.Join(",", Fahrzeuge), "Druckerweg 24")
+        Dim E As New Einsatzbearbeitung(2)
+        E.Show()
+        E.Koordinaten_ermitteln_CB.Checked = False
+        E.Bemerkungen_RTB.Text = "Zufahrt über den Hof"
+        Gedruckt(AddressOf E.Einsatzdrucken_BTN.PerformClick, "Druckerweg 24", Einfach:=True)
+        Dim Text As String = Gedruckt(AddressOf E.Einsatzdrucken_BTN.PerformClick, "Druckerweg 24", Einfach:=True)
+        Assert.Contains("Florian 2/10", Text)
+        Assert.Contains("Zufahrt über den Hof", Text)
+    End Sub
+
     ''' <summary>INC-24: the main incident's editor offers the closing report; it counts incidents, patients and responders and asks the open overview to print.</summary>
     <Fact>
     Public Sub Abschlussbericht()
