@@ -214,7 +214,9 @@ Partial Public Class Fahrzeugübersicht
     ''' </summary>
     Public Sub Fahrzeug_aktualisieren(Optional FZ As String = "")
         For Each F In Split(FZ, ";")
-            Dim Eintrag = LV_Fahrzeugliste.FindItemWithText(F)
+            ' The row whose call sign is F itself: FindItemWithText would also take a longer call
+            ' sign that begins with F.
+            Dim Eintrag = LV_Fahrzeugliste.Items.Cast(Of ListViewItem).FirstOrDefault(Function(i) i.Text = F)
             If Not Eintrag Is Nothing Then
                 Dim Index = Eintrag.Index
                 cmd.CommandText = ("select * from " & Einsatz_aktuell + "_Fahrzeuge where Funkruf = '" + F.Replace("'", "''") + "'")

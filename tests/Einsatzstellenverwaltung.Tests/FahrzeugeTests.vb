@@ -71,6 +71,20 @@ Public Class FahrzeugeTests
         Assert.Empty(Ausnahmen)
     End Sub
 
+    ''' <summary>RES-01: a refresh line updates the vehicle's own row, also where a longer call sign beginning with it stands above it.</summary>
+    <Fact>
+    Public Sub Fahrzeug_aktualisieren_trifft_die_eigene_Zeile()
+        Einsatz_mit_Fahrzeugen()
+        Wert("INSERT INTO [1_Fahrzeuge] (Funkruf, Typ, Stadt, Status) VALUES ('Florian 46-11', 'MTW', 'Musterstadt', '2')")
+        Dim ü = Übersicht()
+        ' The call sign column clicked once more: descending, Florian 46-11 above Florian 46-1.
+        Auslösen(ü.LV_Fahrzeugliste, "OnColumnClick", New ColumnClickEventArgs(0))
+        Wert("UPDATE [1_Fahrzeuge] SET Status = '3' WHERE Funkruf = 'Florian 46-1'")
+        Programm.Forms.Funkruf.DB_Update_Senden("Fahrzeug$Florian 46-1;")
+        Assert.Equal({"HLF 20", "3"}, {Zeile(ü, "Florian 46-1").SubItems(1).Text, Zeile(ü, "Florian 46-1").SubItems(5).Text})
+        Assert.Equal({"MTW", "2"}, {Zeile(ü, "Florian 46-11").SubItems(1).Text, Zeile(ü, "Florian 46-11").SubItems(5).Text})
+    End Sub
+
     ''' <summary>
     ''' RES-02: Enter in a filter field searches (type, organisation, call sign parts); an organisation
     ''' not in the list is refused and searched over all; no match says so and lists all again.
