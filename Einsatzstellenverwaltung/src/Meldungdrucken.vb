@@ -578,6 +578,9 @@ Public Class Meldungdrucken
                         m_intRowsToPrint = j + 1
                     End If
                     Exit Sub
+                ElseIf m_meldung_Text = "" Then
+                    ' The last row is done at the page end too, so a signature page does not print it again.
+                    m_intRowsToPrint = j + 1
                 End If
             Else
                 If m_meldung_Text = "" Then

@@ -850,6 +850,23 @@ Public Class EinsaetzeTests
         Assert.Contains("Max Muster", Text)
     End Sub
 
+    ''' <summary>
+    ''' INC-38: the last message of the log ends at the foot of a page: the page that follows holds the dispatchers'
+    ''' signature boxes alone, the message is printed once.
+    ''' </summary>
+    <Fact>
+    Public Sub Funkprotokoll_letzte_Meldung_am_Seitenende()
+        XML_Verarbeitung.XML_Speichern("Standarddrucker", True)
+        Wert("INSERT INTO Disponent (Name, Kürzel) VALUES ('Max Muster', 'MM')")
+        For i = 1 To 5
+            Meldung_Funkptrotokoll_eintragen("Florian 1/44-1", "Leitstelle", "Lagepunkt " & i, "01.03.2024 08:0" & i & ":00", "MM", "Meldung", "", True)
+        Next
+        Meldung_Funkptrotokoll_eintragen("Florian 1/44-1", "Leitstelle", "Schlussmeldung am Seitenende" & String.Concat(Enumerable.Repeat(vbNewLine & "Abschnitt", 8)), "01.03.2024 08:09:00", "MM", "Meldung", "", True)
+        Dim Seiten As String() = Gedruckt(AddressOf Programm.Forms.Funkruf.DruckenToolStripMenuItem.PerformClick, "Schlussmeldung am Seitenende", Einfach:=True).Split(vbFormFeed)
+        Assert.Single(Seiten.Where(Function(s) s.Contains("Schlussmeldung am Seitenende")))
+        Assert.Contains("Max Muster", Seiten(1))
+    End Sub
+
     ''' <summary>INC-39: all radio-log entries are deleted with a role password; the deletion is the only entry left.</summary>
     <Fact>
     Public Sub Alle_Funksprüche_löschen()
