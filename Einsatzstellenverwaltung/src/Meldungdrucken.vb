@@ -490,10 +490,13 @@ Public Class Meldungdrucken
                                 End If
                             End If
                         Loop While m_meldung_Text.Length > 0
-                        ' The last partial line is drawn only if it fits with 10 points to spare.
+                        ' The last partial line is drawn only if it fits with 10 points to spare. If the text ran
+                        ' out above the page end without it, that line is kept for the next page.
                         If intCurrentY + 10 < m_intPageHeight - 30 Then
                             e.Graphics.DrawString(Zeile.ToString().Trim(" "c), m_fttabelleFont, Brushes.Black, intCurrentX, intCurrentY)
                             m_meldung_Text = ""
+                        ElseIf intCurrentY <= m_intPageHeight - 30 Then
+                            m_meldung_Text = Zeile.ToString()
                         End If
                     Else
 

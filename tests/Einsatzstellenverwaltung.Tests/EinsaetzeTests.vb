@@ -867,6 +867,21 @@ Public Class EinsaetzeTests
         Assert.Contains("Max Muster", Seiten(1))
     End Sub
 
+    ''' <summary>
+    ''' INC-38: a message whose last line falls at the foot of a page keeps that line: it begins the next page.
+    ''' </summary>
+    <Fact>
+    Public Sub Funkprotokoll_letzte_Zeile_am_Seitenfuß()
+        XML_Verarbeitung.XML_Speichern("Standarddrucker", True)
+        For i = 1 To 12
+            Meldung_Funkptrotokoll_eintragen("Florian 1/44-1", "Leitstelle", "Lagepunkt " & i, "01.03.2024 08:" & i.ToString("00") & ":00", "MM", "Meldung", "", True)
+        Next
+        Meldung_Funkptrotokoll_eintragen("Florian 1/44-1", "Leitstelle", "Lagebericht Seitenfuß" & String.Concat(Enumerable.Repeat(vbNewLine & "Abschnitt", 9)) & vbNewLine & "Schlusszeile Seitenfuß", "01.03.2024 08:13:00", "MM", "Meldung", "", True)
+        Meldung_Funkptrotokoll_eintragen("Florian 1/44-1", "Leitstelle", "Lagepunkt 14", "01.03.2024 08:14:00", "MM", "Meldung", "", True)
+        Dim Text As String = Gedruckt(AddressOf Programm.Forms.Funkruf.DruckenToolStripMenuItem.PerformClick, "Lagebericht Seitenfuß", Einfach:=True)
+        Assert.Contains("Schlusszeile Seitenfuß", Text)
+    End Sub
+
     ''' <summary>INC-39: all radio-log entries are deleted with a role password; the deletion is the only entry left.</summary>
     <Fact>
     Public Sub Alle_Funksprüche_löschen()
