@@ -376,6 +376,9 @@ Public Class Meldungdrucken
                         Zeile = New System.Text.StringBuilder()
                         speechern += 1
                         intCurrentY += 15
+                        If intCurrentY > m_intPageHeight - 30 Then
+                            Exit Do
+                        End If
                     Else
                         Zeile.Append(m_meldung_Text.Chars(0))
                         m_meldung_Text = m_meldung_Text.Remove(0, 1)
@@ -400,7 +403,8 @@ Public Class Meldungdrucken
                         End If
                     End If
                 Loop While m_meldung_Text.Length > 0
-                If Not intCurrentY >= m_intPageHeight - m_PrintDoc.DefaultPageSettings.Margins.Bottom - 30 Then
+                ' Unless the loop stopped at the page end, the text is used up and its last line goes here.
+                If Not intCurrentY > m_intPageHeight - 30 Then
                     e.Graphics.DrawString(Zeile.ToString().Trim(" "c), m_fttabelleFont, Brushes.Black, intCurrentX, intCurrentY)
                     m_meldung_Text = ""
                     ' The carried-over message is finished, so the next page starts after this

@@ -882,6 +882,18 @@ Public Class EinsaetzeTests
         Assert.Contains("Schlusszeile Seitenfuß", Text)
     End Sub
 
+    ''' <summary>
+    ''' INC-38: a message too long for two pages goes on over three, every line of it printed once.
+    ''' </summary>
+    <Fact>
+    Public Sub Funkprotokoll_Meldung_über_drei_Seiten()
+        XML_Verarbeitung.XML_Speichern("Standarddrucker", True)
+        Meldung_Funkptrotokoll_eintragen("Florian 1/44-1", "Leitstelle", String.Join(vbNewLine, Enumerable.Range(1, 74).Select(Function(i) "Langbericht Zeile " & i)), "01.03.2024 08:01:00", "MM", "Meldung", "", True)
+        Meldung_Funkptrotokoll_eintragen("Florian 1/44-1", "Leitstelle", "Lagepunkt danach", "01.03.2024 08:02:00", "MM", "Meldung", "", True)
+        Dim Druck As String = Gedruckt(AddressOf Programm.Forms.Funkruf.DruckenToolStripMenuItem.PerformClick, "Langbericht Zeile 1", Einfach:=True)
+        Assert.Equal(Enumerable.Range(1, 74), Text.RegularExpressions.Regex.Matches(Druck, "Langbericht Zeile (\d+)").Cast(Of Text.RegularExpressions.Match).Select(Function(m) CInt(m.Groups(1).Value)))
+    End Sub
+
     ''' <summary>INC-39: all radio-log entries are deleted with a role password; the deletion is the only entry left.</summary>
     <Fact>
     Public Sub Alle_Funksprüche_löschen()
