@@ -283,9 +283,7 @@ Partial Public Class Meldung
 
         ' Rufname der Gegenstelle
         Schreiben(g, "Rufname der Gegenstelle:", New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, 27.52, 57.15)
-        ' An item must be selected. SelectedItem is Nothing otherwise, this call throws, and the
-        ' page is not finished.
-        Schreiben(g, Funkruf_txt.SelectedItem.ToString, New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, 70.2, 57.15)
+        Schreiben(g, Funkruf_txt.Text, New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, 70.2, 57.15)
 
         Schreiben(g, "Spruchkopf:", New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, 27.52, 63.15)
         Schreiben(g, Spruchkopf_TXT.Text, New Font("Courier New", 2.82, GraphicsUnit.Millimeter), Brushes.Black, 48.33, 63.15)

@@ -954,6 +954,20 @@ Public Class EinsaetzeTests
     End Sub
 
     ''' <summary>
+    ''' INC-40: a message whose counterpart is typed in, not one of the listed call signs, prints with that counterpart.
+    ''' </summary>
+    <Fact>
+    Public Sub Meldungsvordruck_mit_eingetippter_Gegenstelle()
+        XML_Verarbeitung.XML_Speichern("Standarddrucker", True)
+        Dim M = Modul(New Meldung)
+        M.neu_BTN.PerformClick()
+        M.Funkruf_txt.Text = "Pumpe Nord"
+        M.Inhalt_RTB.Text = "Löschwasserförderung Nord steht"
+        Dim Druck As String = Gedruckt(AddressOf M.Meldung_Drucken_BTN.PerformClick, "Löschwasserförderung Nord", Einfach:=True)
+        Assert.Contains("Pumpe Nord", Druck)
+    End Sub
+
+    ''' <summary>
     ''' INC-40: a stored message loaded and marked as read, then "Felder leeren": the message stays
     ''' as it is, and the next Senden stores a new message with its radio-log row.
     ''' </summary>
