@@ -184,7 +184,12 @@ Public Class Datenbank
         cmd.Parameters.Clear()
         cmd.CommandText = "update System set Version = ?"
         cmd.Parameters.AddWithValue("@Version", version)
-        cmd.ExecuteNonQuery()
+        ' A System table without a row (as DB_Update creates it) gets its row here, else the
+        ' version is never stored and every start runs the whole chain again.
+        If cmd.ExecuteNonQuery() = 0 Then
+            cmd.CommandText = "insert into System (Version) values (?)"
+            cmd.ExecuteNonQuery()
+        End If
         cmd.Parameters.Clear()
         con.Close()
         Log.Updatelog(" ", " ", "neue Datenbankversion: " & version)

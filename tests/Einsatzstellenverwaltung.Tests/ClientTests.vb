@@ -46,6 +46,16 @@ Public Class ClientTests
         Assert.Equal(1L, Wert("SELECT COUNT(*) FROM pragma_table_info('Einsatz') WHERE name = 'koord_abfrage'"))
     End Sub
 
+    ''' <summary>CFG-09: a database without the System table keeps the version that the chain reached, so the next start runs no step again.</summary>
+    <Fact>
+    Public Sub Datenbankupdate_ohne_Systemtabelle_speichert_die_Version()
+        Verbinden()
+        Wert("DROP TABLE System")
+        Dim DB As New Datenbank
+        DB.DB_Update()
+        Assert.Equal("1.2.1.1", DB.get_version())
+    End Sub
+
     ''' <summary>INC-02: a new incident gets its row in Einsatz, its main incident and its own tables.</summary>
     <Fact>
     Public Sub Neuer_Einsatz_legt_Einsatz_und_Tabellen_an()
