@@ -191,7 +191,9 @@ Partial Public Class Funkruf
                     Connected = True
                 Else
                     If MessageBox.Show("Zugriff auf Datenbank nicht möglich.", "Datenbank-Fehler", MessageBoxButtons.RetryCancel, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1) = DialogResult.Cancel Then
+                        RemoveHandler FormClosing, AddressOf Form_FormClosing
                         Application.Exit()
+                        Exit Sub
                     End If
                 End If
             End If

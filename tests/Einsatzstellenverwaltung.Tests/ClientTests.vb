@@ -34,6 +34,27 @@ Public Class ClientTests
         Assert.Empty(Ausnahmen)
     End Sub
 
+    ''' <summary>MAIN-01: a database out of reach at Weiter, and Cancel in the error that follows, ends the start without the Start dialog again.</summary>
+    <Fact>
+    Public Sub Datenbankfehler_abgebrochen_endet_den_Start()
+        Dim Hauptfenster As Funkruf = Programm.Forms.Funkruf
+        Dim Starts As Integer = 0
+        ' The messages get OK, Cancel and Yes; a second Start dialog is closed.
+        Antwort = Sub(f As Form)
+                      If TypeOf f Is Start Then Starts += 1
+                      If TypeOf f Is Start AndAlso Starts = 1 Then
+                          XML_Verarbeitung.XML_Speichern("Pfadeb", Path.Combine(Application.StartupPath, "fehlt.mdb"))
+                          DirectCast(f, Start).einzelbenutzersystemRB.Checked = True
+                          DirectCast(f, Start).BTN_Weiter.PerformClick()
+                      Else
+                          f.Close()
+                      End If
+                  End Sub
+        Hauptfenster.Show()
+        Assert.True(Hauptfenster.IsDisposed)
+        Assert.Equal(1, Starts)
+    End Sub
+
     ''' <summary>CFG-09: the upgrade chain brings the shipped schema to the program's version.</summary>
     <Fact>
     Public Sub Datenbankupdate_bringt_die_Datenbank_auf_die_Programmversion()
