@@ -67,11 +67,11 @@ Public Class ClientTests
         Assert.Equal(1L, Wert("SELECT COUNT(*) FROM pragma_table_info('Einsatz') WHERE name = 'koord_abfrage'"))
     End Sub
 
-    ''' <summary>CFG-09: a database without the System table keeps the version that the chain reached, so the next start runs no step again.</summary>
+    ''' <summary>CFG-09: a database whose System table holds no row keeps the version that the chain reached, so the next start runs no step again.</summary>
     <Fact>
-    Public Sub Datenbankupdate_ohne_Systemtabelle_speichert_die_Version()
+    Public Sub Datenbankupdate_ohne_Versionszeile_speichert_die_Version()
         Verbinden()
-        Wert("DROP TABLE System")
+        Wert("DELETE FROM System")
         Dim DB As New Datenbank
         DB.DB_Update()
         Assert.Equal("1.2.1.1", DB.get_version())
