@@ -43,36 +43,37 @@ Partial Public Class Konfiguration
                 Dim vergleich1_feld As String = ""
                 Dim vergleich2 As String = ""
                 Dim vergleich2_feld As String = ""
+                Dim vergleich1_zelle, vergleich2_zelle As Integer
 
                 ' Each branch sets the check query, the grid cell holding the key and the column
                 ' to compare it with. For a table name not listed here, check_befehl stays empty.
                 If DB_Tabelle = "Funkruf" Then
                     check_befehl = "select Funkruf from Funkruf"
-                    vergleich1 = DB_in_export_DGV.Rows(0).Cells(4).Value.ToString()
+                    vergleich1_zelle = 4
                     vergleich1_feld = "Funkruf"
                 End If
 
                 If DB_Tabelle = "Funktion" Then
                     check_befehl = "select Funktion from Funktion"
-                    vergleich1 = DB_in_export_DGV.Rows(0).Cells(1).Value.ToString()
+                    vergleich1_zelle = 1
                     vergleich1_feld = "Funktion"
                 End If
 
                 If DB_Tabelle = "Verbrauch" Then
                     check_befehl = "select Name as Verbrauch from Verbrauch"
-                    vergleich1 = DB_in_export_DGV.Rows(0).Cells(2).Value.ToString()
+                    vergleich1_zelle = 2
                     vergleich1_feld = "Verbrauch"
                 End If
 
                 If DB_Tabelle = "AB" Then
                     check_befehl = "select AB from AB"
-                    vergleich1 = DB_in_export_DGV.Rows(0).Cells(0).Value.ToString()
+                    vergleich1_zelle = 0
                     vergleich1_feld = "AB"
                 End If
 
                 If DB_Tabelle = "Alarmstichworte" Then
                     check_befehl = "select Alarmstichwort from Alarmstichworte"
-                    vergleich1 = DB_in_export_DGV.Rows(0).Cells(0).Value.ToString()
+                    vergleich1_zelle = 0
                     vergleich1_feld = "Alarmstichwort"
                 End If
 
@@ -80,55 +81,55 @@ Partial Public Class Konfiguration
                     ' Two-field tables select all columns because both vergleich fields are read
                     ' from the reader.
                     check_befehl = "select * from Hydranten"
-                    vergleich1 = DB_in_export_DGV.Rows(0).Cells(0).Value.ToString()
+                    vergleich1_zelle = 0
                     vergleich1_feld = "lat"
 
-                    vergleich2 = DB_in_export_DGV.Rows(0).Cells(1).Value.ToString()
+                    vergleich2_zelle = 1
                     vergleich2_feld = "lng"
                 End If
 
                 If DB_Tabelle = "Funkschlüssel" Then
                     check_befehl = "select Code from Funkschlüssel"
-                    vergleich1 = DB_in_export_DGV.Rows(0).Cells(0).Value.ToString()
+                    vergleich1_zelle = 0
                     vergleich1_feld = "Code"
                 End If
 
                 If DB_Tabelle = "Helfer" Then
                     check_befehl = "select Name from Helfer"
-                    vergleich1 = DB_in_export_DGV.Rows(0).Cells(1).Value.ToString()
+                    vergleich1_zelle = 1
                     vergleich1_feld = "Name"
                 End If
 
                 If DB_Tabelle = "Telefon" Then
                     check_befehl = "select Name from Telefon"
-                    vergleich1 = DB_in_export_DGV.Rows(0).Cells(1).Value.ToString()
+                    vergleich1_zelle = 1
                     vergleich1_feld = "Name"
                 End If
 
                 If DB_Tabelle = "Objektverzeichnis" Then
                     check_befehl = "select * from Objektverzeichnis"
-                    vergleich1 = DB_in_export_DGV.Rows(0).Cells(2).Value.ToString()
+                    vergleich1_zelle = 2
                     vergleich1_feld = "Objektart"
 
-                    vergleich2 = DB_in_export_DGV.Rows(0).Cells(1).Value.ToString()
+                    vergleich2_zelle = 1
                     vergleich2_feld = "Objekt"
                 End If
 
                 If DB_Tabelle = "Straßenverzeichnis" Then
                     check_befehl = "select * from Straßenverzeichnis"
-                    vergleich1 = DB_in_export_DGV.Rows(0).Cells(1).Value.ToString()
+                    vergleich1_zelle = 1
                     vergleich1_feld = "Straße"
 
-                    vergleich2 = DB_in_export_DGV.Rows(0).Cells(3).Value.ToString()
+                    vergleich2_zelle = 3
                     vergleich2_feld = "Ortsteil"
                 End If
 
                 If DB_Tabelle = "Marker" Then
                     check_befehl = "select * from Marker"
-                    vergleich1 = DB_in_export_DGV.Rows(0).Cells(1).Value.ToString()
+                    vergleich1_zelle = 1
                     vergleich1_feld = "lat"
 
-                    vergleich2 = DB_in_export_DGV.Rows(0).Cells(2).Value.ToString()
+                    vergleich2_zelle = 2
                     vergleich2_feld = "lng"
                 End If
 
@@ -142,6 +143,8 @@ Partial Public Class Konfiguration
                     con.Close()
                     con.Open()
                     cmd.CommandText = check_befehl
+                    vergleich1 = dg_row.Cells(vergleich1_zelle).Value.ToString()
+                    If vergleich2_feld <> "" Then vergleich2 = dg_row.Cells(vergleich2_zelle).Value.ToString()
                     reader = cmd.ExecuteReader
                     While reader.Read = True
                         ' An empty vergleich2 switches to single-field matching. For the two-field

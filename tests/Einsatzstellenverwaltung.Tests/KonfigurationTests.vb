@@ -691,7 +691,8 @@ Public Class KonfigurationTests
 
     ''' <summary>
     ''' CFG-33: from an exchange database of the same version the roles are imported (refused
-    ''' until the kind of saving is chosen), and the helpers are exported into it.
+    ''' until the kind of saving is chosen; appended, refused while a row is there already, until
+    ''' that row is removed), and the helpers are exported into it.
     ''' </summary>
     <Fact>
     Public Sub Austauschdatenbank_Import_und_Export()
@@ -714,6 +715,10 @@ Public Class KonfigurationTests
         Assert.False(K.DB_Datenbankimport_Übersicht_PNL.Visible)
         K.DB_Tabelle_importieren_hinzufügen_RB.Checked = True
         Drücken(K.DB_Tabelle_importieren_BTN)
+        Wert("INSERT INTO Funktion (Funktion) VALUES ('" & K.DB_in_export_DGV.Rows(1).Cells(1).Value.ToString() & "')")
+        Drücken(K.DB_Import_in_DB_speichern_BTN)
+        Assert.Equal(1L, Wert("SELECT COUNT(*) FROM Funktion"))
+        Drücken(K.DB_Import_Löschen_BTN)
         Drücken(K.DB_Import_in_DB_speichern_BTN)
         Assert.Equal("Gruppenführer,Zugführer", Wert("SELECT group_concat(Funktion) FROM (SELECT Funktion FROM Funktion ORDER BY Funktion)"))
         K.DB_exportieren_RB.Checked = True
