@@ -327,6 +327,10 @@ Partial Public Class Konfiguration
                     info.Show()
                 Else
                     If Computer_RB.Checked = True Then
+                        ' Only the backup files go: the chosen folder may hold other data.
+                        For Each Datei As String In IO.Directory.GetFiles(Computerpfad_TXT.Text, "*.backup", IO.SearchOption.AllDirectories)
+                            IO.File.Delete(Datei)
+                        Next
                         Dim info As Info_Dialog = New Info_Dialog("Es wurden Alle Backups erfolgreich gelöscht", Color.Green)
                         info.Show()
                     End If

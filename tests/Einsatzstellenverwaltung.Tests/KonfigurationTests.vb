@@ -580,7 +580,7 @@ Public Class KonfigurationTests
     ''' <summary>
     ''' CFG-26: "Backup jetzt" without a chosen place is refused; in the program folder it copies
     ''' the database into the day's folder, lists it, logs it in the backup log the tab opens, and
-    ''' deletes it again.
+    ''' deletes it again; in a chosen folder "alle löschen" behind the password removes every backup.
     ''' </summary>
     <Fact>
     Public Sub Datenbank_sichern_anzeigen_löschen()
@@ -605,6 +605,16 @@ Public Class KonfigurationTests
         Assert.Equal(Path.GetFileNameWithoutExtension(Sicherung).Replace("Backup", "").Replace("_", ":"), K.Backup_übersicht_LV.Items(0).Text)
         Drücken(K.Backup_löschen_BTN)
         Assert.False(File.Exists(Sicherung))
+        Dim Anderswo As String = Path.Combine(Path.GetTempPath(), "Backups-" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(Anderswo)
+        K.Computerpfad_TXT.Text = Anderswo
+        K.Computer_RB.Checked = True
+        Drücken(K.Backupjetzt_BTN)
+        K.TreeView1.SelectedNode = K.TreeView1.Nodes(0)
+        Antwort = Anmeldung("Konfigurator")
+        Drücken(K.Alle_Backup_löschen_BTN)
+        Assert.Empty(Directory.GetFiles(Anderswo, "*.backup", SearchOption.AllDirectories))
+        Directory.Delete(Anderswo, True)
         Assert.Empty(Ausnahmen)
     End Sub
 
