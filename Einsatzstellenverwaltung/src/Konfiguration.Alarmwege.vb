@@ -32,6 +32,7 @@ Partial Public Class Konfiguration
                         txtNachname.Enabled = False
                         txtEMail.Enabled = False
                         Eula_CB.Enabled = False
+                        Datenschutz_CB.Enabled = False
                         Datenschutz_CB.Checked = False
                         Kontaktperson_ändern_BTN.Text = "bearbeiten"
                         Kontaktperson_ändern_BTN.Enabled = True

@@ -779,7 +779,8 @@ Public Class KonfigurationTests
     ''' <summary>
     ''' CFG-23/38/39/40 against the web stand-in (stubs/Webdienste), which here serves a rescue-card
     ''' archive: opening the window reads the contact person and the feedback; a contact change is
-    ''' refused for a bad e-mail address, then confirmed behind the Konfigurator's password (the
+    ''' refused for a bad e-mail address and for a wrong password (the form locks again, to be
+    ''' edited anew), then confirmed behind the Konfigurator's password (the
     ''' demo's licence ID 0 sends nothing, as for feedback, trial and membership); the trial is
     ''' refused; the rescue cards are downloaded, unpacked beside the program and counted, and the
     ''' CSV template is downloaded.
@@ -820,6 +821,18 @@ Public Class KonfigurationTests
                 Drücken(K.Kontaktperson_ändern_BTN)
                 Assert.False(Angemeldet)
                 K.txtEMail.Text = "anna.alt@beispiel.de"
+                Dim Kontakt_Antwort As Action(Of Form) = Antwort
+                Antwort = Anmeldung("falsch")
+                Drücken(K.Kontaktperson_ändern_BTN)
+                Assert.Equal("bearbeiten", K.Kontaktperson_ändern_BTN.Text)
+                Assert.True(K.Kontaktperson_ändern_BTN.Enabled And Not K.Datenschutz_CB.Enabled)
+                Drücken(K.Kontaktperson_ändern_BTN)
+                K.txtVorname.Text = "Anna"
+                K.txtNachname.Text = "Alt"
+                K.txtEMail.Text = "anna.alt@beispiel.de"
+                K.Eula_CB.Checked = True
+                K.Datenschutz_CB.Checked = True
+                Antwort = Kontakt_Antwort
                 Drücken(K.Kontaktperson_ändern_BTN)
                 Assert.True(Angemeldet)
                 Assert.Equal("bearbeiten", K.Kontaktperson_ändern_BTN.Text)
