@@ -998,8 +998,8 @@ Public Class KarteTests
     ''' <summary>
     ''' MAP-42, MAP-01, MAP-03, MAP-04 online: incidents without coordinates are geocoded from
     ''' street and town (an unknown address gets the code's message and no place); home flies to
-    ''' the configured address, an unknown one leaves the map where it is; an address typed into
-    ''' the map is flown to.
+    ''' the configured address (an English UI on German numbers geocodes it alike), an unknown one
+    ''' leaves the map where it is; an address typed into the map is flown to.
     ''' </summary>
     <Fact>
     Public Sub Geocoding_der_Einsätze_Startposition_und_Adresse()
@@ -1014,6 +1014,14 @@ Public Class KarteTests
             XML_Verarbeitung.XML_Speichern("Karte", "Am Markt 1, Musterstadt")
             k.btn_home.PerformClick()
             Assert.Equal(New PointLatLng(52.5198, 13.4069), k.Lagekarte_map.Position)
+            ' An English UI on German number settings: the geocoder's decimal point is read as the latter.
+            Dim Oberfläche As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentUICulture
+            Threading.Thread.CurrentThread.CurrentUICulture = New Globalization.CultureInfo("en-US")
+            Try
+                Assert.Equal(New PointLatLng(52.5198, 13.4069), Geocoding.Geocode("Am Markt 1, Musterstadt").Value)
+            Finally
+                Threading.Thread.CurrentThread.CurrentUICulture = Oberfläche
+            End Try
             XML_Verarbeitung.XML_Speichern("Karte", "Nirgendwo 9, Musterstadt")
             k.btn_home.PerformClick()
             Assert.Equal(New PointLatLng(52.5198, 13.4069), k.Lagekarte_map.Position)
