@@ -324,8 +324,8 @@ Public Class AlarmAusSchnittstelleDialog
 
         If latitude = "" Or latitude Is Nothing Then 'falls von der Alarmschnittstelle keine Koordinaten geliefert wurden
             If geo_location IsNot Nothing Then
-                latitude = geo_location.Latitude.Replace(".", System.Globalization.CultureInfo.CurrentUICulture.NumberFormat.NumberDecimalSeparator)
-                longitude = geo_location.Longitude.Replace(".", System.Globalization.CultureInfo.CurrentUICulture.NumberFormat.NumberDecimalSeparator)
+                latitude = geo_location.Latitude.Replace(".", System.Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator)
+                longitude = geo_location.Longitude.Replace(".", System.Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator)
             End If
         End If
 

@@ -246,7 +246,8 @@ Public Class SchnittstellenTests
     ''' IFC-09: after the main window's poll has taken in two GroupAlarm alarms of another station on
     ''' an address marked for it, Einsatzübersicht›"Alarm aus Schnittstelle" (shown and blinking;
     ''' with the membership) lists them; one is hidden with its reason and shown again; the other is
-    ''' taken over: its address found by the geocoder fills a new incident, whose saving hides the
+    ''' taken over (sent without coordinates; under an English UI on German number settings): its
+    ''' address and coordinates found by the geocoder fill a new incident, whose saving hides the
     ''' alarm and closes the list.
     ''' </summary>
     <Fact>
@@ -260,7 +261,7 @@ Public Class SchnittstellenTests
         Wert("INSERT INTO Alarmweg (Anbieter, Bezeichnung, APIKey, LizenzID, Alarmtext) VALUES ('GroupAlarm', 'Kreis', '" & Standins.Schlüssel & "', 21, '$FZ')")
         Wert("INSERT INTO Alarmadresse (Alarmweg, Bezeichnung, Alarmlabel, ExterneAlarmierung) VALUES (1, 'Zug 1', '7', -1)")
         Wert("INSERT INTO Alarmstichworte (Alarmstichwort) VALUES ('B3')")
-        For Each Alarm In {({"Brand Wohnhaus", "Hauptstraße 1, Musterstadt", "0"}), ({"Ölspur", "Am Markt 1, Musterstadt", "52.5198"})}
+        For Each Alarm In {({"Brand Wohnhaus", "Hauptstraße 1, Musterstadt", "null"}), ({"Ölspur", "Am Markt 1, Musterstadt", "52.5198"})}
             Senden("/api/v1/alarm", "{""organizationID"":21,""eventName"":""" & Alarm(0) & """,""message"":""" & Alarm(0) & """,""alarmResources"":{""labels"":[{""labelID"":7,""amount"":-1}]}," &
                           """optionalContent"":{""address"":""" & Alarm(1) & """,""latitude"":" & Alarm(2) & ",""longitude"":" & Alarm(2) & "}}")
         Next
@@ -293,9 +294,15 @@ Public Class SchnittstellenTests
         D.Alarmdialog_TP.SelectedTab = D.TabPage1
 
         D.offene_Alarmierungen_LV.Items(0).Selected = True
-        D.Einsatz_uebernahme_BTN.PerformClick()
+        Dim Oberfläche As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentUICulture
+        Threading.Thread.CurrentThread.CurrentUICulture = New Globalization.CultureInfo("en-US")
+        Try
+            D.Einsatz_uebernahme_BTN.PerformClick()
+        Finally
+            Threading.Thread.CurrentThread.CurrentUICulture = Oberfläche
+        End Try
         Dim E As Einsatzbearbeitung = Application.OpenForms.OfType(Of Einsatzbearbeitung).Single()
-        Assert.Equal({"1", "Hauptstraße 1", "Musterstadt", "Brand Wohnhaus"}, {E.Einsatznummer_TXT.Text, E.Straße_TXT.Text, E.Einsatzort_txt.Text, E.Alarmmeldung_lbl.Text})
+        Assert.Equal({"1", "Hauptstraße 1", "Musterstadt", "Brand Wohnhaus", "52,52"}, {E.Einsatznummer_TXT.Text, E.Straße_TXT.Text, E.Einsatzort_txt.Text, E.Alarmmeldung_lbl.Text, E.Lat_TXT.Text})
         E.BTNübernehmen.PerformClick()
         Assert.Equal({"Bitte Eingaben überprüfen"}, Hinweise_schließen())
         E.Prio_CB.Text = "hoch"
