@@ -189,11 +189,11 @@ Partial Public Class Einsatzbearbeitung
             Dim geo As New GeocodingAPI()
             Dim result As GeocodingAPI.Location = geo.Search(Straße_TXT.Text & "," & Einsatzort_txt.Text)
             If result IsNot Nothing Then
-                ' The geocoder returns dot-separated numbers. These are converted to the UI
+                ' The geocoder returns dot-separated numbers. These are converted to the current
                 ' culture's separator, so under de-DE "52.52" becomes "52,52", matching the check
                 ' above.
-                lat_ = result.Latitude.Replace(".", CultureInfo.CurrentUICulture.NumberFormat.NumberDecimalSeparator)
-                lng_ = result.Longitude.Replace(".", CultureInfo.CurrentUICulture.NumberFormat.NumberDecimalSeparator)
+                lat_ = result.Latitude.Replace(".", CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator)
+                lng_ = result.Longitude.Replace(".", CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator)
             End If
 
         End If

@@ -246,9 +246,9 @@ Public Class SchnittstellenTests
     ''' IFC-09: after the main window's poll has taken in two GroupAlarm alarms of another station on
     ''' an address marked for it, Einsatzübersicht›"Alarm aus Schnittstelle" (shown and blinking;
     ''' with the membership) lists them; one is hidden with its reason and shown again; the other is
-    ''' taken over (sent without coordinates; under an English UI on German number settings): its
-    ''' address and coordinates found by the geocoder fill a new incident, whose saving hides the
-    ''' alarm and closes the list.
+    ''' taken over (sent without coordinates; taken and saved under an English UI on German number
+    ''' settings): its address and coordinates found by the geocoder fill a new incident, whose
+    ''' saving hides the alarm and closes the list.
     ''' </summary>
     <Fact>
     Public Sub Alarm_aus_der_Schnittstelle_übernehmen()
@@ -298,16 +298,16 @@ Public Class SchnittstellenTests
         Threading.Thread.CurrentThread.CurrentUICulture = New Globalization.CultureInfo("en-US")
         Try
             D.Einsatz_uebernahme_BTN.PerformClick()
+            Dim E As Einsatzbearbeitung = Application.OpenForms.OfType(Of Einsatzbearbeitung).Single()
+            Assert.Equal({"1", "Hauptstraße 1", "Musterstadt", "Brand Wohnhaus", "52,52"}, {E.Einsatznummer_TXT.Text, E.Straße_TXT.Text, E.Einsatzort_txt.Text, E.Alarmmeldung_lbl.Text, E.Lat_TXT.Text})
+            E.BTNübernehmen.PerformClick()
+            Assert.Equal({"Bitte Eingaben überprüfen"}, Hinweise_schließen())
+            E.Prio_CB.Text = "hoch"
+            E.Alarmstichwort_CB.Text = "B3"
+            E.BTNübernehmen.PerformClick()
         Finally
             Threading.Thread.CurrentThread.CurrentUICulture = Oberfläche
         End Try
-        Dim E As Einsatzbearbeitung = Application.OpenForms.OfType(Of Einsatzbearbeitung).Single()
-        Assert.Equal({"1", "Hauptstraße 1", "Musterstadt", "Brand Wohnhaus", "52,52"}, {E.Einsatznummer_TXT.Text, E.Straße_TXT.Text, E.Einsatzort_txt.Text, E.Alarmmeldung_lbl.Text, E.Lat_TXT.Text})
-        E.BTNübernehmen.PerformClick()
-        Assert.Equal({"Bitte Eingaben überprüfen"}, Hinweise_schließen())
-        E.Prio_CB.Text = "hoch"
-        E.Alarmstichwort_CB.Text = "B3"
-        E.BTNübernehmen.PerformClick()
         Assert.Equal("Hauptstraße 1|Musterstadt|B3|52,52", Wert("SELECT Straße || '|' || Ort || '|' || Alarmstichwort || '|' || Lat FROM [1_Einsatz] WHERE ENR = 1"))
         Assert.Equal("Erstellung Einsatz Nr. 1 - 1", Wert("SELECT Grund FROM ExterneAlarmierungen WHERE Alarmmeldung = 'Brand Wohnhaus' AND Ignored"))
         Assert.True(D.IsDisposed)
