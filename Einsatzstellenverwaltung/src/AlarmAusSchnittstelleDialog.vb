@@ -295,7 +295,7 @@ Public Class AlarmAusSchnittstelleDialog
                 Dim ausgabe = EO.Split(","c)
                 If ausgabe.Count = 3 Then
                     stadt = ausgabe(1) & ", " & ausgabe(2)
-                Else
+                ElseIf ausgabe.Count > 1 Then ' ohne Komma ist der ganze Ort die Straße
                     stadt = ausgabe(1)
                 End If
                 strasse = ausgabe(0)

@@ -333,6 +333,30 @@ Public Class SchnittstellenTests
     End Sub
 
     ''' <summary>
+    ''' The fallback behind IFC-09: an alarm place that the geocoder does not find and that holds
+    ''' no comma (or nothing) is taken over as the street, without a town, after the warning.
+    ''' </summary>
+    <Fact>
+    Public Sub Ungefundener_Ort_ohne_Komma_wird_übernommen()
+        Vorbereiten()
+        Einsatz_anlegen()
+        Variable.Einsatz_aktuell = "1"
+        Wert("INSERT INTO Alarmweg (Anbieter, Bezeichnung, APIKey, LizenzID, Alarmtext) VALUES ('GroupAlarm', 'Kreis', 'A', 21, '$FZ')")
+        Wert("INSERT INTO ExterneAlarmierungen (AlarmwegID, AlarmID, Ignored, StartDate, EventID, ESV_ENR, Offen, HaupteinsatzID, AbrufDate, Alarmmeldung, EO) VALUES " &
+             "(1, 5, 0, '2026-01-01T10:01:00Z', 6, -1, -1, -1, '2026-01-01T10:10:00Z', 'Brand', 'Waldweg 7'), (1, 8, 0, '2026-01-01T10:02:00Z', 6, -1, -1, -1, '2026-01-01T10:10:00Z', 'Brand', '')")
+        Dim D As AlarmAusSchnittstelleDialog = Programm.Forms.AlarmAusSchnittstelleDialog
+        D.Show()
+        For Each Zeile In {0, 1}
+            D.offene_Alarmierungen_LV.Items(Zeile).Selected = True
+            D.Einsatz_uebernahme_BTN.PerformClick()
+            D.offene_Alarmierungen_LV.Items(Zeile).Selected = False
+        Next
+        Assert.Equal({"Waldweg 7|", "|"}, Application.OpenForms.OfType(Of Einsatzbearbeitung).Select(Function(E) E.Straße_TXT.Text & "|" & E.Einsatzort_txt.Text))
+        Assert.Equal(2, Meldungen.Where(Function(m) m.StartsWith("ACHTUNG")).Count)
+        Assert.Empty(Ausnahmen)
+    End Sub
+
+    ''' <summary>
     ''' IFC-08: a poll that the service refuses on every try (a GroupAlarm route with a wrong key)
     ''' keeps the alarms taken in before; none is deleted as vanished.
     ''' </summary>
