@@ -106,6 +106,7 @@ Public Class AlarmAusSchnittstelleDialog
                     item.SubItems.Add(time_as_string)
                     item.SubItems.Add(alarm_stichwort)
                     item.SubItems.Add(einsatz_ort)
+                    item.Tag = api_key 'der APIKey unterscheidet gleiche Alarm-IDs verschiedener Dienste bei der Übernahme
                     offene_Alarmierungen_LV.Items.Add(item) 'hier wird der Eintrag in die Listview eingespeist
                     alarmID_dictionary.Add(New KeyValuePair(Of String, String)(alarm_id, api_key))
                 End If
@@ -274,7 +275,7 @@ Public Class AlarmAusSchnittstelleDialog
         Dim latitude As String = Nothing
         Dim longitude As String = Nothing
         Dim alarm_zeitpunkt As String = Nothing
-        Dim dbreader As OleDbDataReader = db.ExecQuery("select * from ExterneAlarmierungen where Alarmid = '" & ausgewaehlte_AlarmID.Replace("'", "''") & "'")
+        Dim dbreader As OleDbDataReader = db.ExecQuery("select * from ExterneAlarmierungen where Alarmid = '" & ausgewaehlte_AlarmID.Replace("'", "''") & "' and AlarmwegID in (select ID from Alarmweg where APIKey = ?)", offene_Alarmierungen_LV.SelectedItems(0).Tag)
         While dbreader.Read
             Dim incoming_date = tz.ToLocalTime(Date.Parse(dbreader.Item("StartDate").ToString()))
             alarm_datum = incoming_date.ToString("dd.MM.yyyy")

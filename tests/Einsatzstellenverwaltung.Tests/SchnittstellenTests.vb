@@ -333,6 +333,29 @@ Public Class SchnittstellenTests
     End Sub
 
     ''' <summary>
+    ''' The takeover behind IFC-09: of two alarms with the same alarm ID from two services, the one
+    ''' chosen fills the new incident.
+    ''' </summary>
+    <Fact>
+    Public Sub Gleiche_AlarmID_zweier_Dienste_übernehmen()
+        Vorbereiten()
+        Einsatz_anlegen()
+        Variable.Einsatz_aktuell = "1"
+        Wert("INSERT INTO Alarmweg (Anbieter, Bezeichnung, APIKey, LizenzID, Alarmtext) VALUES ('GroupAlarm', 'Kreis', 'A', 21, '$FZ'), ('Divera24/7', 'Wache', 'B', 0, '$FZ')")
+        Wert("INSERT INTO ExterneAlarmierungen (AlarmwegID, AlarmID, Ignored, StartDate, EventID, ESV_ENR, Offen, HaupteinsatzID, AbrufDate, Alarmmeldung, EO) VALUES " &
+             "(1, 5, 0, '2026-01-01T10:01:00Z', 6, -1, -1, -1, '2026-01-01T10:10:00Z', 'Brand', 'Hauptstraße 1, Musterstadt'), (2, 5, 0, '2026-01-01T10:02:00Z', 6, -1, -1, -1, '2026-01-01T10:10:00Z', 'Ölspur', 'Am Markt 1, Musterstadt')")
+        Dim D As AlarmAusSchnittstelleDialog = Programm.Forms.AlarmAusSchnittstelleDialog
+        D.Show()
+        For Each Zeile In {0, 1}
+            D.offene_Alarmierungen_LV.Items(Zeile).Selected = True
+            D.Einsatz_uebernahme_BTN.PerformClick()
+            D.offene_Alarmierungen_LV.Items(Zeile).Selected = False
+        Next
+        Assert.Equal({"Hauptstraße 1 Brand", "Am Markt 1 Ölspur"}, Application.OpenForms.OfType(Of Einsatzbearbeitung).Select(Function(E) E.Straße_TXT.Text & " " & E.Alarmmeldung_lbl.Text))
+        Assert.Empty(Ausnahmen)
+    End Sub
+
+    ''' <summary>
     ''' The fallback behind IFC-09: an alarm place that the geocoder does not find and that holds
     ''' no comma (or nothing) is taken over as the street, without a town, after the warning.
     ''' </summary>
