@@ -117,13 +117,12 @@ Public Class Dispowechsel
                     insertCmd.Parameters.AddWithValue("@Kuerzel", Kürzeltxt.Text)
                     insertCmd.ExecuteNonQuery()
                 End Using
+                Dim Info_Dialog1 As New Info_Dialog("Disponent erfolgreich hinzugefügt", Color.Green)
+                Info_Dialog1.Show()
+                Log.Adminlog(Me.Name.ToString, "Disponent " & Nametxt.Text & " hinzugefügt")
             Catch ex As Exception
-                If Funkruf.debug = True Then MsgBox(ex.Message)
+                MsgBox(ex.Message)
             End Try
-
-            Dim Info_Dialog1 As New Info_Dialog("Disponent erfolgreich hinzugefügt", Color.Green)
-            Info_Dialog1.Show()
-            Log.Adminlog(Me.Name.ToString, "Disponent " & Nametxt.Text & " hinzugefügt")
         End If
 
         '#########################################################

@@ -181,6 +181,29 @@ Public Class KonfigurationTests
         Assert.Empty(Ausnahmen)
     End Sub
 
+    ''' <summary>CFG-11: a new dispatcher whose insert the database refuses is neither reported as added nor logged.</summary>
+    <Fact>
+    Public Sub Disponent_den_die_Datenbank_abweist()
+        Vorbereiten()
+        Dim H As Funkruf = Programm.Forms.Funkruf
+        H.angemeldet = True
+        Dim Gezeigt As List(Of String) = Nothing
+        Antwort = Sub(f)
+                      Dim D As Dispowechsel = DirectCast(f, Dispowechsel)
+                      Wert("CREATE TRIGGER Abweisen BEFORE INSERT ON Disponent BEGIN SELECT RAISE(ABORT, 'Datenbank gesperrt'); END")
+                      D.NeuToolStripMenuItem.PerformClick()
+                      D.Nametxt.Text = "Anna Alt"
+                      D.Kürzeltxt.Text = "AA"
+                      D.variabel.PerformClick()
+                      Gezeigt = Hinweise()
+                      D.Close()
+                  End Sub
+        H.DisponentenwechselToolStripMenuItem.PerformClick()
+        Assert.DoesNotContain("Disponent erfolgreich hinzugefügt", Gezeigt)
+        Assert.Equal(0L, Wert("SELECT COUNT(*) FROM Adminlog WHERE Info LIKE 'Disponent%'"))
+        Assert.Empty(Ausnahmen)
+    End Sub
+
     ''' <summary>
     ''' CFG-12: the data importer (for members; the flag is set here) refuses to open without a
     ''' separator, then reads a CSV of streets, maps its columns, checks and imports it: the new
