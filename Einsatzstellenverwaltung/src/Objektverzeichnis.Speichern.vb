@@ -277,11 +277,11 @@ Partial Public Class Objektverzeichnis
                         Dim abc4 = New Info_Dialog("Objekt gelöscht", Color.Green)
                         abc4.Show()
                         con.Close()
+                        Adminlog(Me.Name.ToString, "Objekt " & Objekt_LV.SelectedItems(0).SubItems.Item(2).Text & " ( " & Objekt_LV.SelectedItems(0).SubItems.Item(1).Text & " )  gelöscht")
                     Catch ex As Exception
-
+                        MsgBox(ex.Message)
                     End Try
                     cmd.Parameters.Clear()
-                    Adminlog(Me.Name.ToString, "Objekt " & Objekt_LV.SelectedItems(0).SubItems.Item(2).Text & " ( " & Objekt_LV.SelectedItems(0).SubItems.Item(1).Text & " )  gelöscht")
                 End If
                 ' Every mode ends here. The form returns to read mode, and the filter and list are
                 ' reloaded, so the list shows the saved state and the selection is dropped.
