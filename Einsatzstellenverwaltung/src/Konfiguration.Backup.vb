@@ -485,14 +485,19 @@ Partial Public Class Konfiguration
                         'Zu aendernWindow wechseln, bei offenem Fenster.
                         Dim aendern_Window As aendern = New aendern(CInt(Einsatzliste_DGV.SelectedRows(0).Cells(0).Value.ToString))
                         ' Modal, so the update below runs only after the edit window is closed.
-                        ' The values tested in this loop are the ones read before the edit.
                         aendern_Window.ShowDialog(Me)
                     Else
                         con.Close()
                         Exit Sub
                     End If
-                    If reader("Straße").ToString <> "" And reader("ort").ToString <> "" And reader("Einsatzbeginn").ToString <> "" And reader("Einsatzende").ToString <> "" And reader("Einsatzleiter").ToString <> "" Then
-
+                    ' The row is read again after the edit: an incident still incomplete (or
+                    ' deleted there) stays open, as when the user declines.
+                    reader.Close()
+                    reader = cmd.ExecuteReader
+                    If Not reader.Read() OrElse (reader("Straße").ToString = "" Or reader("ort").ToString = "" Or reader("Einsatzbeginn").ToString = "" Or reader("Einsatzende").ToString = "" Or reader("Einsatzleiter").ToString = "") Then
+                        reader.Close()
+                        con.Close()
+                        Exit Sub
                     End If
                 Else
                 End If

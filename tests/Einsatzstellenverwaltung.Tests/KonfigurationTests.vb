@@ -681,9 +681,10 @@ Public Class KonfigurationTests
     End Sub
 
     ''' <summary>
-    ''' CFG-27: in the running program a second incident, still without its end, is closed (the
-    ''' edit window is offered for the missing data), released again, closed again and then opened
-    ''' from the closed list: the main window shows that incident.
+    ''' CFG-27: in the running program a second incident, still without its end, stays open while
+    ''' the edit window offered for the missing data is closed without it, and is closed once its end
+    ''' is entered there; released again, closed again and then opened from the closed list: the main
+    ''' window shows that incident.
     ''' </summary>
     <Fact>
     Public Sub Einsätze_abschließen_freigeben_öffnen()
@@ -705,6 +706,14 @@ Public Class KonfigurationTests
         Assert.Equal("1,2", Liste())
         Wählen("2")
         Assert.Equal("aendern", Dialog_bei(Sub() Drücken(K.Einsatz_abgeschlossen_var_BTN)).GetType().Name)
+        Assert.Equal("1,2", Liste())
+        Wählen("2")
+        Antwort = Sub(f)
+                      DirectCast(f, aendern).eende.Text = Date.Now.ToString("dd.MM.yyyy HH:mm")
+                      DirectCast(f, aendern).übernehmen.PerformClick()
+                  End Sub
+        Drücken(K.Einsatz_abgeschlossen_var_BTN)
+        Antwort = Nothing
         Assert.Equal("1", Liste())
         K.abgeschlossene_Einsätze_RB.Checked = True
         Assert.Equal("2", Liste())
