@@ -353,14 +353,12 @@ Partial Public Class Konfiguration
     End Sub
 
     Private Sub Hydrantenübersicht_VAR_BTN_Click(sender As Object, e As EventArgs) Handles Hydrantenübersicht_VAR_BTN.Click
-        ' If lat or the type is empty, no row is written. The message is only shown when a hydrant
-        ' type also lacks a diameter.
-        If Hydrant_position__lat_TXT.Text = Nothing Or Hydrant_Typ_CB.Text = Nothing Then
-            If Hydrant_Typ_CB.Text.Contains("hydrant") And Hydrant_Durchmesser_CB.Text = Nothing Then
-                Dim meldung As New Info_Dialog("Eingaben überprüfen", Color.Red)
-                meldung.Show()
-                Exit Sub
-            End If
+        ' If lat or the type is empty, or a hydrant type lacks its diameter, no row is written and
+        ' the message is shown; the form keeps the input.
+        If Hydrant_position__lat_TXT.Text = Nothing Or Hydrant_Typ_CB.Text = Nothing Or (Hydrant_Typ_CB.Text.Contains("hydrant") And Hydrant_Durchmesser_CB.Text = Nothing) Then
+            Dim meldung As New Info_Dialog("Eingaben überprüfen", Color.Red)
+            meldung.Show()
+            Exit Sub
         Else
             ' Stops the placeholder text from the wait mode from being stored as a coordinate.
             If Hydrant_position__lat_TXT.Text = "warte auf Koordinate" Or Hydrant_position__lng_TXT.Text = "warte auf Koordinate" Then

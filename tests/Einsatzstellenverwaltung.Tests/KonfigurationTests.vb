@@ -469,6 +469,29 @@ Public Class KonfigurationTests
     End Sub
 
     ''' <summary>
+    ''' CFG-21: a hydrant with its coordinate but without a diameter, and one with a diameter but no
+    ''' coordinate, get the form's "Eingaben überprüfen": nothing is stored and the form keeps the input.
+    ''' </summary>
+    <Fact>
+    Public Sub Hydrant_ohne_Durchmesser_oder_Koordinate()
+        Vorbereiten()
+        Dim K As Konfiguration = Konfiguration_öffnen()
+        K.TabControlKonfig.SelectedTab = K.Hydrantenübersicht
+        K.Hydranten_neu_TSMI.PerformClick()
+        K.Hydrant_Typ_CB.SelectedItem = "Unterflurhydrant"
+        K.Hydranten_AufKoordinateWartenToolStripMenuItem.PerformClick()
+        Programm.Forms.Funkruf.set_koordinate("52,52000", "13,40500")
+        Drücken(K.Hydrantenübersicht_VAR_BTN)
+        Assert.Equal(0L, Wert("SELECT COUNT(*) FROM Hydranten"))
+        K.Hydrant_position__lat_TXT.Text = ""
+        K.Hydrant_Durchmesser_CB.SelectedItem = "DN 80"
+        Drücken(K.Hydrantenübersicht_VAR_BTN)
+        Assert.Equal("Unterflurhydrant|DN 80", K.Hydrant_Typ_CB.Text & "|" & K.Hydrant_Durchmesser_CB.Text)
+        Assert.Equal(2, Hinweise().Where(Function(h) h = "Eingaben überprüfen").Count())
+        Assert.Empty(Ausnahmen)
+    End Sub
+
+    ''' <summary>
     ''' CFG-22: the map tab lists the incident's vehicle types; a chosen image becomes the symbol
     ''' of a type in the chosen folder; the start point and map style are saved and the map starts
     ''' there with that style.
