@@ -128,12 +128,17 @@ Public Class Netzwerk
         ' Example: get_Einsatz with Parameter "7" sends "get_Einsatz7<EOF>".
         Dim msg As Byte() = System.Text.Encoding.UTF8.GetBytes(Data.ToString & Parameter & "<EOF>")
         Dim bytesSent As Integer = sender.Send(msg)
-        ' A single Receive call into 1025 bytes, so a longer reply comes back cut short.
+        ' The server closes the connection after its reply: read until Receive gives 0, then decode.
+        Dim Antwort As New System.IO.MemoryStream
         Dim bytesRec As Integer = sender.Receive(bytes)
+        While bytesRec > 0
+            Antwort.Write(bytes, 0, bytesRec)
+            bytesRec = sender.Receive(bytes)
+        End While
 
         sender.Shutdown(System.Net.Sockets.SocketShutdown.Both)
         sender.Close()
-        Return System.Text.Encoding.UTF8.GetString(bytes, 0, bytesRec)
+        Return System.Text.Encoding.UTF8.GetString(Antwort.ToArray())
 
     End Function
 

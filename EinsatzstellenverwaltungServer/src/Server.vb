@@ -251,10 +251,13 @@ Public Class Server
             While Not shutdown
                 Dim client As Socket = listener.Accept()
                 data = Nothing
+                ' The decoder keeps the bytes of a character that a receive splits until the next one.
+                Dim dekoder As Decoder = Encoding.UTF8.GetDecoder()
+                Dim zeichen As Char() = New Char(1024) {}
                 While True
                     buffer = New Byte(1024) {}
                     Dim bytesrec As Integer = client.Receive(buffer)
-                    data += Encoding.UTF8.GetString(buffer, 0, bytesrec)
+                    data += New String(zeichen, 0, dekoder.GetChars(buffer, 0, bytesrec, zeichen, 0))
                     If data.IndexOf("<EOF>") > -1 Then
                         Exit While
                     End If

@@ -220,6 +220,24 @@ Public Class ServerModusTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' SRV-12: a database path longer than one receive buffer (1025 bytes) is stored by the server
+    ''' and handed back to the station whole.
+    ''' </summary>
+    <Fact>
+    Public Sub Übergabe_liefert_einen_langen_Datenbankpfad_ganz()
+        Dim server = ServerTests.Server_starten()
+        Try
+            ServerTests.Station_verbinden("Station_B (Funker)").Close()
+            ' Its request has an "Ü" at bytes 1024-1025, across the end of the server's first receive.
+            Dim Pfad = "/srv/Leitung/" & String.Join("/", Enumerable.Repeat("Einsätze Übungsgelände", 50)) & "/Einsatzstellenverwaltung.mdb"
+            Assert.Equal("OK", Netzwerk.Server_sync("127.0.0.1", Netzwerk.Data.set_Database, "$" & Pfad))
+            Assert.Equal(Pfad, Netzwerk.Server_sync("127.0.0.1", Netzwerk.Data.get_Database))
+        Finally
+            ServerTests.Server_beenden(server)
+        End Try
+    End Sub
+
     ''' <summary>The status bar's Client item; the address box is answered with Adresse (Nothing: as offered).</summary>
     Private Sub Client_wählen(Adresse As String)
         Antwort = Eingeben(Adresse)
