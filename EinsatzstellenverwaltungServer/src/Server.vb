@@ -257,6 +257,11 @@ Public Class Server
                 While True
                     buffer = New Byte(1024) {}
                     Dim bytesrec As Integer = client.Receive(buffer)
+                    If bytesrec = 0 Then
+                        ' The peer closed before its end marker: its request is incomplete and not carried out.
+                        data = ""
+                        Exit While
+                    End If
                     data += New String(zeichen, 0, dekoder.GetChars(buffer, 0, bytesrec, zeichen, 0))
                     If data.IndexOf("<EOF>") > -1 Then
                         Exit While

@@ -77,6 +77,27 @@ Public Class ServerTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' SRV-02: a station that closes its hand-over connection (TCP 11000) in the middle of its request
+    ''' leaves that request undone and the server answering the next one.
+    ''' </summary>
+    <Fact>
+    Public Sub Übergabe_antwortet_nach_einer_abgebrochenen_Anfrage()
+        Dim server = Server_starten()
+        Try
+            Station_verbinden("Station_A").Close()
+            Using Abbruch As New TcpClient("127.0.0.1", 11000)
+                Dim Teil = Text.Encoding.UTF8.GetBytes("set_Database$/srv/Einsätze/Einsatz")
+                Abbruch.GetStream().Write(Teil, 0, Teil.Length)
+            End Using
+            Dim Übergabe = Tasks.Task.Run(Function() Einsatzstellenverwaltung.Netzwerk.Server_sync("127.0.0.1", Einsatzstellenverwaltung.Netzwerk.Data.get_Data))
+            Assert.True(Übergabe.Wait(20000))
+            Assert.Equal("set_database/password", Übergabe.Result)
+        Finally
+            Server_beenden(server)
+        End Try
+    End Sub
+
     ''' <summary>The server's window in this process, shown as its program shows it (My.Forms), its log new.</summary>
     Friend Shared Function Serverfenster_öffnen() As Server
         ' The relay port must be free (another run's server may hold it): else the window's own error
