@@ -609,16 +609,20 @@ Public Class Telefonnummern
         If (e.KeyCode = Keys.Enter) Then
             ' FindItemWithText with one argument also searches subitems and matches on prefix, so
             ' a name finds its row although the item text is the organisation. It returns the
-            ' first match.
-            Nummern_LV.FindItemWithText(Filter_Name_CB.Text).Selected = True
-            Nummern_LV.FindItemWithText(Filter_Name_CB.Text).EnsureVisible()
+            ' first match; a text that matches no row finds nothing.
+            Dim gefunden As ListViewItem = Nummern_LV.FindItemWithText(Filter_Name_CB.Text)
+            If gefunden IsNot Nothing Then
+                gefunden.Selected = True
+                gefunden.EnsureVisible()
+            End If
         End If
     End Sub
     Private Sub Filter_Grupe_CB_KeyDown(sender As Object, e As KeyEventArgs) Handles Filter_Gruppe_CB.KeyDown
         If (e.KeyCode = Keys.Enter) Then
             ' The item text is the organisation, so this scrolls to the first entry whose group
-            ' starts with the typed text. Nothing is selected.
-            Nummern_LV.FindItemWithText(Filter_Gruppe_CB.Text).EnsureVisible()
+            ' starts with the typed text, if one does. Nothing is selected.
+            Dim gefunden As ListViewItem = Nummern_LV.FindItemWithText(Filter_Gruppe_CB.Text)
+            If gefunden IsNot Nothing Then gefunden.EnsureVisible()
         End If
     End Sub
     Private Sub Online_suchen_BTN_Click(sender As Object, e As EventArgs) Handles Online_suchen_BTN.Click

@@ -315,6 +315,26 @@ Public Class HauptfensterTests
     End Sub
 
     ''' <summary>
+    ''' MAIN-16: in the phone book that F9 opens, a name and then a group typed into the filter
+    ''' that match no entry, each with Enter, find nothing and select nothing.
+    ''' </summary>
+    <Fact>
+    Public Sub Telefonbuch_Filter_ohne_Treffer()
+        Einsatz_offen()
+        Wert("INSERT INTO Telefon (Organisation, Name, Telefon, Ort) VALUES ('Behörden', 'Ordnungsamt', '0451 9988', 'Musterstadt')")
+        XML_Verarbeitung.XML_Speichern("telefonnummern", True.ToString)
+        Hauptfenster.Menü_und_Module_laden()
+        Taste(Keys.F9)
+        Dim B As Telefonnummern = Programm.Forms.Telefonnummern
+        B.Filter_Name_CB.Text = "Niemand"
+        Taste(B.Filter_Name_CB, Keys.Enter)
+        B.Filter_Gruppe_CB.Text = "Keine"
+        Taste(B.Filter_Gruppe_CB, Keys.Enter)
+        Assert.Equal(1, B.Nummern_LV.Items.Count)
+        Assert.Empty(B.Nummern_LV.SelectedItems)
+    End Sub
+
+    ''' <summary>
     ''' MAIN-22: Menü›Nachschlagewerk›"Status Bedeutung" lists the ten statuses, each in the colour
     ''' that Konfiguration stored for it.
     ''' </summary>
