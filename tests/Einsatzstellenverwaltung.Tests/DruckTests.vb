@@ -33,6 +33,18 @@ Public Class DruckTests
         Assert.Equal(1, Regex.Matches(Seiten, "<page ").Count)
     End Sub
 
+    ''' <summary>
+    ''' PPL-08: in the printed registration list each header stands over its column's data, also
+    ''' after the grid's column Stadt, which the print leaves out.
+    ''' </summary>
+    <Fact>
+    Public Sub Spaltenköpfe_über_ihren_Daten()
+        Dim Wörter As Match() = Regex.Matches(Registrierliste_gedruckt(1), "<word xMin=""([\d.]+)"".*?>(.*?)</word>").Cast(Of Match).ToArray()
+        Dim Links = Function(Muster As String) Double.Parse(Wörter.First(Function(w) Regex.IsMatch(w.Groups(2).Value, "^" & Muster & "$")).Groups(1).Value, Globalization.CultureInfo.InvariantCulture)
+        Assert.All({({"Name", "Helfer01"}), ({"Funktion", "TF"}), ({"Fahrzeug", "HLF"}), ({"Wehr", "Mitte"}), ({"Organisation", "FF"}), ({"Registrierung", "\d\d\.\d\d\.\d\d"})},
+                   Sub(Paar) Assert.InRange(Links(Paar(1)), Links(Paar(0)) - 1, Links(Paar(0)) + 1))
+    End Sub
+
     ''' <summary>The registration list of as many helpers as given, all registered and printed; the PDF's words with their boxes.</summary>
     Private Function Registrierliste_gedruckt(Anzahl As Integer) As String
         Verbinden()
