@@ -401,9 +401,9 @@ Public Class Telefonnummern
         If Nummern_LV.SelectedItems.Count > 0 Then
             con.Close()
             con.Open()
-            ' Art decides which table holds the row. Object rows have no Organisation, Name or
-            ' Bemerkung, so below they read Objektart and Objekt and show the fixed remark
-            ' "Objekt".
+            ' Art decides which table holds the row. Object rows have no Organisation, Name,
+            ' Bemerkung or EMail, so below they read Objektart and Objekt, show the fixed remark
+            ' "Objekt" and no e-mail address.
             If Nummern_LV.SelectedItems(0).SubItems(3).Text <> "Objekt" Then
                 cmd.CommandText = "select * from Telefon where ID = ?"
             Else
@@ -426,6 +426,7 @@ Public Class Telefonnummern
                     Gruppe_LBL.Text = reader("Objektart").ToString
                     Name_LBL.Text = reader("Objekt").ToString
                     Bemerkung_LBL.Text = "Objekt"
+                    E_Mail_LBL.Text = ""
                 Else
                     Gruppe_LBL.Text = reader("Organisation").ToString
                     Name_LBL.Text = reader("Name").ToString

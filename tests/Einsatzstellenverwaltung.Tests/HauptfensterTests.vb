@@ -335,6 +335,27 @@ Public Class HauptfensterTests
     End Sub
 
     ''' <summary>
+    ''' MAIN-16: in the phone book with its objects shown, an object chosen after an entry with an
+    ''' e-mail address shows no address, not the entry's.
+    ''' </summary>
+    <Fact>
+    Public Sub Telefonbuch_Objekt_ohne_fremde_EMail()
+        Einsatz_offen()
+        Wert("INSERT INTO Telefon (Organisation, Name, Telefon, Ort, EMail) VALUES ('Behörden', 'Ordnungsamt', '0451 9988', 'Musterstadt', 'amt@musterstadt.de')")
+        Wert("INSERT INTO Objektverzeichnis (Objekt, Objektart, Telefon, Telefon2, Handy, Fax, Ort) VALUES ('Schule Nord', 'Schule', '0451 1111', '', '', '', 'Musterstadt')")
+        XML_Verarbeitung.XML_Speichern("telefonnummern", True.ToString)
+        Hauptfenster.Menü_und_Module_laden()
+        Taste(Keys.F9)
+        Dim B As Telefonnummern = Programm.Forms.Telefonnummern
+        B.Filter_Objekte_CB.Checked = True
+        Dim Eintrag = Function(Name As String) B.Nummern_LV.Items.Cast(Of ListViewItem).Single(Function(i) i.SubItems(1).Text = Name)
+        Eintrag("Ordnungsamt").Selected = True
+        Assert.Equal("amt@musterstadt.de", B.E_Mail_LBL.Text)
+        Eintrag("Schule Nord").Selected = True
+        Assert.Equal("Schule Nord 0451 1111 ", String.Join(" ", B.Name_LBL.Text, B.Nummer1_LBL.Text, B.E_Mail_LBL.Text))
+    End Sub
+
+    ''' <summary>
     ''' MAIN-22: Menü›Nachschlagewerk›"Status Bedeutung" lists the ten statuses, each in the colour
     ''' that Konfiguration stored for it.
     ''' </summary>
