@@ -38,8 +38,11 @@ Partial Public Class Taucherübersicht
             EndeZeit = ""
         End If
 
-        ' The status fields are only assigned here, so a diver with neither radio button checked
-        ' keeps the value from the previous save.
+        ' A diver with neither radio button checked is stored with an empty status, as the loader
+        ' reads it back (no button checked).
+        E1Status = ""
+        E2Status = ""
+        STStatus = ""
         If E1_einstieg_RB.Checked = True Then
             E1Status = "einstieg"
         End If

@@ -1295,6 +1295,20 @@ Public Class FahrzeugeTests
         Assert.Empty(Ausnahmen)
     End Sub
 
+    ''' <summary>RES-51: a new team whose first diver has neither entry nor exit checked is stored without a status, not with the status of the team saved before.</summary>
+    <Fact>
+    Public Sub Tauchtrupp_ohne_Taucherstatus_nach_einem_mit()
+        Einsatz_mit_Fahrzeugen()
+        Dim t = Taucher()
+        Tauchtrupp_anlegen(t, "Tauchtrupp Nord", "Bereitstellung")
+        Team_öffnen(t.Taucher_Übersicht_LV, "Tauchtrupp Nord")
+        t.E1_einstieg_RB.Checked = True
+        t.speichern_BTN.PerformClick()
+        Tauchtrupp_anlegen(t, "Tauchtrupp Süd", "Bereitstellung")
+        Assert.Equal({"einstieg", ""}, {Wert("SELECT ET1STatus FROM [1_Taucher] WHERE Truppname = 'Tauchtrupp Nord'"), Wert("SELECT ET1STatus FROM [1_Taucher] WHERE Truppname = 'Tauchtrupp Süd'")})
+        Assert.Empty(Ausnahmen)
+    End Sub
+
     ''' <summary>RES-59, RES-58, RES-55: a radio-log reference opens the team; the reminder opens for it; a logged-in dispatcher deletes it with its lock.</summary>
     <Fact>
     Public Sub Tauchtrupp_Verweis_Wecker_löschen()
