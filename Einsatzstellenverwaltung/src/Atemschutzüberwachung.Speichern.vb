@@ -581,7 +581,13 @@ Partial Public Class Atemschutzüberwachung
     End Sub
 
     Private Sub AGT_Strip_Opening(sender As Object, e As CancelEventArgs) Handles AGT_Strip.Opening
-        ' Expects a selected row. Its SubItems(1) names the team in the menu text.
+        ' Mono opens the attached menu on a right click into an empty part of the list, which has
+        ' cleared the selection; without a selected row the menu stays closed.
+        If AGT_Übersicht_LV.SelectedItems.Count = 0 Then
+            e.Cancel = True
+            Exit Sub
+        End If
+        ' The selected row's SubItems(1) names the team in the menu text.
         AtemschnotfallToolStripMenuItem.Text = "Atemschutznotfall von " & AGT_Übersicht_LV.SelectedItems(0).SubItems(1).Text & " quittieren"
     End Sub
 

@@ -1063,6 +1063,30 @@ Public Class FahrzeugeTests
         Assert.Empty(Ausnahmen)
     End Sub
 
+    ''' <summary>
+    ''' RES-21: a right click into the empty part of the overview, after the menu was attached to a
+    ''' finished team, leaves the menu closed instead of failing on the empty selection.
+    ''' </summary>
+    <Fact>
+    Public Sub Atemschutzmenü_ohne_gewählten_Trupp()
+        Einsatz_mit_Fahrzeugen()
+        Dim a = Atemschutz()
+        Trupp_anlegen(a, "Team Nord", "Angriffstrupp")
+        Trupp_öffnen(a, "Team Nord")
+        a.Einsatzende_RB.Checked = True
+        a.TF_Ende_Txt.Text = "60"
+        a.TM1_Ende_Txt.Text = "50"
+        a.speichern_BTN.PerformClick()
+        Trupp_öffnen(a, "Team Nord", MouseButtons.Right)
+        ' As Mono gives the right click below the rows: the selection cleared, then WM_CONTEXTMENU.
+        a.AGT_Übersicht_LV.SelectedItems.Clear()
+        Dim Punkt = a.AGT_Übersicht_LV.PointToScreen(New Point(50, a.AGT_Übersicht_LV.Height - 20))
+        Dim m As Message = Message.Create(a.AGT_Übersicht_LV.Handle, &H7B, a.AGT_Übersicht_LV.Handle, New IntPtr(Punkt.Y << 16 Or Punkt.X))
+        GetType(Control).GetMethod("WndProc", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(a.AGT_Übersicht_LV, {m})
+        Assert.False(a.AGT_Strip.Visible)
+        Assert.Empty(Ausnahmen)
+    End Sub
+
     ''' <summary>RES-25, RES-26: with the default printer set, the team sheet and the overview go to the printer (CUPS-PDF) with their data.</summary>
     <Fact>
     Public Sub Atemschutz_drucken()
