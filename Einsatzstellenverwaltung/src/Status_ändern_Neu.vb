@@ -66,11 +66,11 @@ Public Class Status_ändern_Neu
             Dim Standort As String = ""
             ENR = ""
 
+            ' An FMS vehicle's status counts as sent by "FMS"; the others keep the dispatcher of
+            ' the change.
+            Dim Fahrzeug_Disponent As String = Disponent
             If u.FMS = True Then
-                ' This overwrites the public Disponent property. From the first FMS vehicle
-                ' onward, every later vehicle in the batch and every later call counts as
-                ' FMS-dispatched.
-                Disponent = "FMS"
+                Fahrzeug_Disponent = "FMS"
             End If
             ' Asks the operator only for FMS vehicles marked "Fragen" that have no operation and
             ' send a status other than 1 to 4.
@@ -98,7 +98,7 @@ Public Class Status_ändern_Neu
                     Standort = "Wache"
                     Im_UI_Thread(Sub() FZentfernen(u.Funkrufname, False, ""))
                 Case 3, 4
-                    If (u.FMS = True And FMS_Auswertung(u.Funkrufname) <> "nein") Or Disponent <> "FMS" Then
+                    If (u.FMS = True And FMS_Auswertung(u.Funkrufname) <> "nein") Or Fahrzeug_Disponent <> "FMS" Then
                         If StatusWache <> "" Then
                             Im_UI_Thread(Sub() FZzuordnen(u.Funkrufname, u.FMS, StatusWache, True, u.Status, u.FMS, FMS_Auswertung(u.Funkrufname)))
                         Else
@@ -160,8 +160,8 @@ Public Class Status_ändern_Neu
             If CInt(u.Status) < 10 Then
                 ' For FMS reports, the status is logged only when evaluation is "ja" or the
                 ' vehicle already has an operation.
-                If (Disponent = "FMS" And FMS_Auswertung(u.Funkrufname) = "ja") Or (Disponent <> "FMS") Or (ENR <> "") Then
-                    Meldung_Funkptrotokoll_eintragen(u.Funkrufname, "Leitstelle", u.Funkrufname & " sendet Status " & CInt(u.Status), Statuszeit, Disponent, "Status", ENR, False, "", "")
+                If (Fahrzeug_Disponent = "FMS" And FMS_Auswertung(u.Funkrufname) = "ja") Or (Fahrzeug_Disponent <> "FMS") Or (ENR <> "") Then
+                    Meldung_Funkptrotokoll_eintragen(u.Funkrufname, "Leitstelle", u.Funkrufname & " sendet Status " & CInt(u.Status), Statuszeit, Fahrzeug_Disponent, "Status", ENR, False, "", "")
                     condoppelt.Close()
                     condoppelt.Open()
                     cmddoppelt.CommandText = "insert into " & Einsatznummer & "_Status (Funkrufname, Status, Uhrzeit, ENR) values (?, ?, ?, ?)"
@@ -173,7 +173,7 @@ Public Class Status_ändern_Neu
                     cmddoppelt.ExecuteNonQuery()
                     condoppelt.Close()
                     If Standort <> "" Then
-                        Meldung_Funkptrotokoll_eintragen(u.Funkrufname, "Leitstelle", u.Funkrufname & " sendet Standort " & Standort, Statuszeit, Disponent, "Standort", ENR, False, "", "")
+                        Meldung_Funkptrotokoll_eintragen(u.Funkrufname, "Leitstelle", u.Funkrufname & " sendet Standort " & Standort, Statuszeit, Fahrzeug_Disponent, "Standort", ENR, False, "", "")
                     End If
                 End If
 

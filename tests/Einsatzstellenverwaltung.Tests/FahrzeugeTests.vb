@@ -307,6 +307,18 @@ Public Class FahrzeugeTests
         Assert.Equal("", Wert("SELECT ENR FROM [1_Status] WHERE Funkrufname = 'Rotkreuz 83-1'"))
     End Sub
 
+    ''' <summary>RES-06: in one status change, a manually set vehicle after an FMS vehicle is logged with the change's dispatcher, not filtered and logged as an FMS report.</summary>
+    <Fact>
+    Public Sub Status_nach_einem_FMS_Fahrzeug_mit_dem_Disponenten()
+        Einsatz_mit_Fahrzeugen()
+        Dim Statuswechsel As New Status_ändern_Neu With {._Con = Funkruf.con_text, .Disponent = Funkruf.Dispo_Kürzel, .Einsatznummer = Variable.Einsatz_aktuell}
+        Statuswechsel.items.Add(New Status_ändern_Neu.cls_Fahrzeuge With {.Funkrufname = "Florian 46-1", .Status = "6", .FMS = True})
+        Statuswechsel.items.Add(New Status_ändern_Neu.cls_Fahrzeuge With {.Funkrufname = "Florian 62-1", .Status = "6", .FMS = False})
+        Statuswechsel.status_ändern()
+        Assert.Equal({"FMS", "ext"}, {Wert("SELECT Disponent FROM [1] WHERE Meldung = 'Florian 46-1 sendet Status 6'"), Wert("SELECT Disponent FROM [1] WHERE Meldung = 'Florian 62-1 sendet Status 6'")})
+        Assert.Empty(Ausnahmen)
+    End Sub
+
     ''' <summary>RES-07 (list): a location typed into the context menu goes to every selected vehicle with a log row; an empty one is refused.</summary>
     <Fact>
     Public Sub Standort_aus_der_Liste()
