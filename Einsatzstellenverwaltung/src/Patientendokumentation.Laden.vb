@@ -505,8 +505,10 @@ Partial Public Class Patientendokumentation
             'Geschlecht
             If reader("Geschlecht").ToString = "weiblich" Then
                 GeschlWRB.Checked = True
-            Else
+            ElseIf reader("Geschlecht").ToString = "männlich" Then
                 GeschlMRB.Checked = True
+            ElseIf reader("Geschlecht").ToString = "unbekannt" Then
+                GeschlUnbekannt.Checked = True
             End If
 
             PatStrTB.Text = reader("Straße").ToString

@@ -853,6 +853,22 @@ Public Class PersonenTests
         Assert.True(P.speichern_BTN.Enabled)
     End Sub
 
+    ''' <summary>PPL-57: an affected person of unknown gender taken into the patient documentation has "unbekannt" checked, not "männlich".</summary>
+    <Fact>
+    Public Sub Betroffener_unbekannten_Geschlechts_als_Patient()
+        XML_Verarbeitung.XML_Speichern("patientendokumentation", "True")
+        Dim P = Modul(New Patientendokumentation)
+        Dim B = Modul(New Betroffenendokumentation)
+        B.Neu_BTN.PerformClick()
+        B.Einsatz_CB.SelectedIndex = 0
+        B.Nummer_automatisch_RB.Checked = True
+        B.PatNameTB.Text = "Berg" : B.PatVornameTB.Text = "Lena" : B.GeschlUnbekannt.Checked = True
+        B.speichern_BTN.PerformClick()
+        B.Betroffenen_DGV.Rows(0).Selected = True
+        B.Vorlage_PatientendokumentationToolStripMenuItem.PerformClick()
+        Assert.Equal("Berg True False", String.Join(" ", P.PatNameTB.Text, P.GeschlUnbekannt.Checked, P.GeschlMRB.Checked))
+    End Sub
+
     ''' <summary>
     ''' PPL-43/62/63/64/59: the search from the patient tab lists the patients with their triage
     ''' colours, refuses an empty search, finds by name part and by scanned barcode, and shows the
