@@ -161,8 +161,10 @@ Partial Public Class Patientendokumentation
                         ' This flag is what keeps a row off the following pages.
                         line.printed = True
                         Zeilenanzahl += 1
-                        If pointer > m_intPageHeight - PrintDocument1.DefaultPageSettings.Margins.Bottom - 30 Then
+                        ' Rows left that would start below the page's end wait for the next page.
+                        If y > m_intPageHeight - PrintDocument1.DefaultPageSettings.Margins.Bottom - 30 AndAlso query.Any() Then
                             e.HasMorePages = True
+                            Exit For
                         Else
                             e.HasMorePages = False
                         End If

@@ -631,6 +631,15 @@ Public Class PersonenTests
         Assert.Matches("2 +I \| rot +unbekannt +unbekannt", Text)
     End Sub
 
+    ''' <summary>PPL-33: of a patient's 30 material rows, those that don't fit on the first page are printed on the second.</summary>
+    <Fact>
+    Public Sub Patient_mit_langer_Materialliste_drucken()
+        Dim P = Zwei_Patienten()
+        Wert("update [1_Patientendokumentation] set verbrauch = '" & String.Join("$", Enumerable.Range(1, 30).Select(Function(i) i & "§Stück§Verband " & i & "§01.01.2026 10:00§ext")) & "' where PatID = 1")
+        Dim Seiten As String() = Gedruckt(AddressOf P.alle_Patienten_drucken_BTN.PerformClick, "Verband 1 ").Split(ChrW(12))
+        Assert.Matches("Verband 30\s", Seiten(1))
+    End Sub
+
     ''' <summary>
     ''' PPL-35: the refusal declaration is printed in German and English; the patient's remark and
     ''' destination record the refusal and the radio log gets a message.
