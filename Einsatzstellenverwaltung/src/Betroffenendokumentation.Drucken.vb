@@ -211,8 +211,10 @@ Partial Public Class Betroffenendokumentation
 
                                 iCounter = iCounter + 1
 
-                                If Start > m_intPageHeight - BETR_DRUCK.DefaultPageSettings.Margins.Bottom - 30 Then
+                                ' Rows left that would start below the page's end wait for the next page.
+                                If iYcoord > m_intPageHeight - BETR_DRUCK.DefaultPageSettings.Margins.Bottom - 30 AndAlso btb.Any() Then
                                     e.HasMorePages = True
+                                    Exit For
                                 Else
                                     e.HasMorePages = False
                                 End If

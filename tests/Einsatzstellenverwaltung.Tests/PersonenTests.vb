@@ -837,6 +837,15 @@ Public Class PersonenTests
         Assert.Matches("2 +Weber +Paul", Text)
     End Sub
 
+    ''' <summary>PPL-52: of an affected person's 30 material rows, those that don't fit on the first page are printed on the second.</summary>
+    <Fact>
+    Public Sub Betroffener_mit_langer_Materialliste_drucken()
+        Dim B = Zwei_Betroffene()
+        Wert("update [1_Betroffenendokumentation] set verbrauch = '" & String.Join("$", Enumerable.Range(1, 30).Select(Function(i) i & "§Stück§Wolldecke " & i & "§01.01.2026 10:00§ext")) & "' where PatID = 1")
+        Dim Seiten As String() = Gedruckt(AddressOf B.alle_betroffene_drucken_BTN.PerformClick, "Wolldecke 1 ").Split(ChrW(12))
+        Assert.Matches("Wolldecke 30\s", Seiten(1))
+    End Sub
+
     ''' <summary>
     ''' PPL-42/57: a patient taken over into the affected-person documentation (the main window
     ''' opens its tab and hands the patient to the open module) as a new unsaved record; saved, and
