@@ -61,13 +61,14 @@ Public Class BarcodeDrucken
     Private Shared myButtons(Buttonanzahl) As Button
 
     Private Sub btn_druckenVorschau_Click(sender As Object, e As EventArgs) Handles btn_Druckvorschau.Click
-        ' CType throws on an empty box. The KeyPress filters block typed non-digits but not pasted
+        ' Start and end are hidden boxes that Load fills. An empty copy count reads as 0 (Val) and
+        ' gets the message for 0 labels. The KeyPress filters block typed non-digits but not pasted
         ' text.
         If CType(txt_DatensatzStart.Text, Integer) > AnzahlDatensätze Then
             MessageBox.Show("Der Start Datensatz ist größer als die vorhandenen Datensätze!!", "Fehler", MessageBoxButtons.OK, MessageBoxIcon.Error)
         ElseIf CType(txt_DatensatzEnde.Text, Integer) > AnzahlDatensätze Then
             MessageBox.Show("Der End Datensatz ist größer als die vorhandenen Datensätze!!", "Fehler", MessageBoxButtons.OK, MessageBoxIcon.Error)
-        ElseIf CType(txt_DruckAnzahl.Text, Integer) < 1 Then
+        ElseIf Val(txt_DruckAnzahl.Text) < 1 Then
             MessageBox.Show("0 Etiketten Drucken? - Druck Anzahl erhöhen!", "Fehler", MessageBoxButtons.OK, MessageBoxIcon.Error)
         Else
             ' Preview runs the same PrintPage handler as printing, so it moves the same shared
@@ -92,10 +93,10 @@ Public Class BarcodeDrucken
     ' Die PrintPage-Ereignishandlerfunktion die Bilder auf die zu druckende Seite zeichnet.
 
     Private Sub PrintImage(ByVal sender As Object, ByVal e As Printing.PrintPageEventArgs) Handles printDoc.PrintPage
-        ' Margins and copy count are re-read from the text boxes on every page. An empty box makes
-        ' CType throw here.
-        LinksRand = CType(txt_AbstandLinks.Text, Integer)
-        ObenRand = CType(txt_AbstandOben.Text, Integer)
+        ' Margins and copy count are re-read from the text boxes on every page. An empty margin
+        ' box reads as 0 (Val).
+        LinksRand = CInt(Val(txt_AbstandLinks.Text))
+        ObenRand = CInt(Val(txt_AbstandOben.Text))
         Druckanzahlsoll = CType(txt_DruckAnzahl.Text, Integer)
         Dim TabellenOptione As Integer = 0
         Try
@@ -654,7 +655,7 @@ Public Class BarcodeDrucken
             MessageBox.Show("Der Start Datensatz ist größer als die vorhandenen Datensätze!!", "Fehler", MessageBoxButtons.OK, MessageBoxIcon.Error)
         ElseIf CType(txt_DatensatzEnde.Text, Integer) > AnzahlDatensätze Then
             MessageBox.Show("Der End Datensatz ist größer als die vorhandenen Datensätze!!", "Fehler", MessageBoxButtons.OK, MessageBoxIcon.Error)
-        ElseIf CType(txt_DruckAnzahl.Text, Integer) < 1 Then
+        ElseIf Val(txt_DruckAnzahl.Text) < 1 Then
             MessageBox.Show("0 Etiketten Drucken? - Druck Anzahl erhöhen!", "Fehler", MessageBoxButtons.OK, MessageBoxIcon.Error)
         Else
             PrintDialog1.Document = printDoc

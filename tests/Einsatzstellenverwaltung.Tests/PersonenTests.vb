@@ -471,6 +471,17 @@ Public Class PersonenTests
         Assert.Equal(1, Seiten)
     End Sub
 
+    ''' <summary>PPL-21: a cleared number of labels gets the window's answer to 0 labels (a message): no preview, no crash.</summary>
+    <Fact>
+    Public Sub Etiketten_ohne_Anzahl()
+        Dim H = Helfergruppe()
+        Hauptfenster.KonfigurierenToolStripMenuItem.PerformClick()
+        Programm.Forms.BarcodeKonfig.Dispose()
+        H.btn_Drucken_barcode.PerformClick()
+        Programm.Forms.BarcodeDrucken.txt_DruckAnzahl.Text = ""
+        Assert.Null(Dialog_bei(AddressOf Programm.Forms.BarcodeDrucken.btn_Druckvorschau.PerformClick))
+    End Sub
+
     ''' <summary>Master data of the patient module: a hospital, a working diagnosis, a material for patients, a treatment station (UHS).</summary>
     Private Shared Sub Patientenstammdaten()
         Wert("insert into Telefon (Organisation, Name, Telefon, Ort) values ('Krankenhäuser', 'Klinikum Mitte', '112', 'Musterstadt')")
