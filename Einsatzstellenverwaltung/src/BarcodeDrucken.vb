@@ -75,7 +75,11 @@ Public Class BarcodeDrucken
             ' counters.
             PrintPreviewDialog1 = New PrintPreviewDialog()
             PrintPreviewDialog1.Document = printDoc
+            ' Mono: the preview leaves its own print controller on the document, so a print after it
+            ' went to the preview only. The controller from before is put back.
+            Dim Druckersteuerung As PrintController = printDoc.PrintController
             PrintPreviewDialog1.ShowDialog()
+            printDoc.PrintController = Druckersteuerung
         End If
     End Sub
     'Beispiel:
