@@ -199,8 +199,11 @@ Public Class BarcodeDrucken
             End If
         End If
 
-        For Spalte = SpalteStart To AnzahlSpalte
-            For Reihe = ReiheStart To AnzahlReihe
+        ' The chosen start applies to the first page of each job and stays chosen, so a print after
+        ' the preview starts at the same label.
+        Dim ReiheAb As Integer = If(eprint, 1, ReiheStart)
+        For Spalte = If(eprint, 1, SpalteStart) To AnzahlSpalte
+            For Reihe = ReiheAb To AnzahlReihe
                 Try
                     ' DatensatzEnde is exclusive. Start 2 and end 5 print rows 2, 3 and 4. This
                     ' Exit For leaves only the inner loop, so each later line hits the same check
@@ -363,7 +366,7 @@ Public Class BarcodeDrucken
             Next
             ' Only the first line of the first page starts mid-line. Every following line starts
             ' at position 1 and the left margin.
-            ReiheStart = 1
+            ReiheAb = 1
             XIst = XStart + LinksRand
             YIst = YIst + EtikettenHoehe + AbstandObenUnten
         Next
@@ -378,8 +381,6 @@ Public Class BarcodeDrucken
             DatensatzStart = 0
         Else
             ' Continuation pages always fill from the first label.
-            SpalteStart = 1
-            ReiheStart = 1
             e.HasMorePages = True
             eprint = True
         End If
@@ -506,6 +507,9 @@ Public Class BarcodeDrucken
                 MessageBox.Show("Kein Datensatz übergeben!", "Warnung", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 Me.Close()
             End If
+            ' The start is the first label, as button 1 shows, not one chosen in an earlier window.
+            SpalteStart = 1
+            ReiheStart = 1
             Try
                 ' Lays out AnzahlReihe buttons per row, 50 px apart, starting at (250, 60), in the
                 ' same order the labels are printed.

@@ -482,6 +482,30 @@ Public Class PersonenTests
         Assert.Null(Dialog_bei(AddressOf Programm.Forms.BarcodeDrucken.btn_Druckvorschau.PerformClick))
     End Sub
 
+    ''' <summary>PPL-21: the second label chosen as start and the preview looked at, the print starts at the second label.</summary>
+    <Fact>
+    Public Sub Etiketten_ab_gewähltem_Etikett_nach_Vorschau()
+        Dim H = Helfergruppe()
+        H.ckb_drucken_name.Checked = True
+        H.ckb_drucken_funktion.Checked = True
+        Hauptfenster.KonfigurierenToolStripMenuItem.PerformClick()
+        Programm.Forms.BarcodeKonfig.Dispose()
+        H.btn_Drucken_barcode.PerformClick()
+        Dim B As BarcodeDrucken = Programm.Forms.BarcodeDrucken
+        B.Controls.OfType(Of Button).Single(Function(k) k.Text = "2").PerformClick()
+        ' The preview drawn (its pages are made as it paints), then closed.
+        Antwort = Sub(f As Form)
+                      CType(f, PrintPreviewDialog).PrintPreviewControl.Refresh()
+                      f.Close()
+                  End Sub
+        B.btn_Druckvorschau.PerformClick()
+        Antwort = Sub(f As Form) CType(f.AcceptButton, Button).PerformClick()
+        Gedruckt(AddressOf B.btn_Drucken.PerformClick, "Meier, GF")
+        ' Siegel LA210: the second barcode 81 to 140 mm from the left, 22 to 39 mm from the top.
+        Gedruckten_Barcode_scannen(79 / 25.4F, 142 / 25.4F, 30.5F / 25.4F)
+        Assert.Equal("hel.0.2", Code128Logic.BarcodeLesen(True, False, "hel"))
+    End Sub
+
     ''' <summary>Master data of the patient module: a hospital, a working diagnosis, a material for patients, a treatment station (UHS).</summary>
     Private Shared Sub Patientenstammdaten()
         Wert("insert into Telefon (Organisation, Name, Telefon, Ort) values ('Krankenhäuser', 'Klinikum Mitte', '112', 'Musterstadt')")
