@@ -463,8 +463,6 @@ Partial Public Class Einsatzbearbeitung
 
     End Sub
     Private Sub abbrechen_Click(sender As Object, e As EventArgs) Handles abbrechen_BTN.Click
-        ' The flag is set before close_form runs.
-        abbrechenB = True
         close_form()
 
     End Sub

@@ -619,6 +619,8 @@ Partial Public Class Einsatzbearbeitung
                 gesperrte_Einträge.Sperre_Entfernen(gesperrt_id)
             End If
 
+            ' Set only once confirmed, so the close started here does not ask again.
+            abbrechenB = True
             Me.Close()
         End If
 

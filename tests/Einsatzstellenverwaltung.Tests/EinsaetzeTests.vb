@@ -370,6 +370,28 @@ Public Class EinsaetzeTests
         Assert.Equal({"2"}, Spalte0(Ü.DGV_Einsatzlaeuftlst))
     End Sub
 
+    ''' <summary>INC-15: the editor's cancel answered No keeps the editor open; closed then by its window, it asks again and, confirmed, gives up its lock.</summary>
+    <Fact>
+    Public Sub Einsatzbearbeitung_Abbrechen_verneint_dann_schließen()
+        Untereinsatz(2, "offen", "", "Am Markt 2")
+        Dim E As New Einsatzbearbeitung(2)
+        E.Show()
+        Assert.Equal(-1L, Wert("SELECT Status FROM [1_Gesperrt] WHERE ID = 'Einsatzbearbeitung2'"))
+        ' No to "Abbrechen?": posted before the click, it runs first in the message box's own loop, before the fixture answers Yes.
+        Dim Verneint As Boolean = False
+        E.BeginInvoke(New Action(Sub()
+                                     Dim Box As Form = Application.OpenForms.Cast(Of Form).First(Function(x) x.GetType().Name = "MessageBoxForm")
+                                     Box.Controls.OfType(Of Button).First(Function(b) b.Text = "No").PerformClick()
+                                     Verneint = True
+                                 End Sub))
+        E.abbrechen_BTN.PerformClick()
+        Assert.True(Verneint)
+        Assert.True(E.Visible)
+        E.Close()
+        Assert.False(E.Visible)
+        Assert.Equal(0L, Wert("SELECT Status FROM [1_Gesperrt] WHERE ID = 'Einsatzbearbeitung2'"))
+    End Sub
+
     ''' <summary>INC-17: a new incident from the overview needs its address; then it is stored with its vehicle, logged and locked.</summary>
     <Fact>
     Public Sub Neuen_Untereinsatz_anlegen()
