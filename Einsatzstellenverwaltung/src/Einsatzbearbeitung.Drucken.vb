@@ -15,9 +15,8 @@ Partial Public Class Einsatzbearbeitung
         Dim tempfilepath As String = Nothing
 
         If gesperrt_status = False Then 'wenn Einsatz nicht gesperrt ist
-            If speichern(False) = True Then
-            End If
-            ' Runs whenever the operation is not locked, whether or not speichern returned True.
+            ' A refused save (its hint is shown) ends the print: the edits stay in the form, a new incident stays new.
+            If speichern(False) = False Then Exit Sub
             Daten_laden() 'nach dem speichern, daten aus der Datenbank neu laden, diese könnten sich geändert haben
             If Einsatzstatus_CB.Text <> "abgeschlossen" Then
                 Alte_FZ_laden() 'wenn Einsatz nicht abgeschlossen ist FZ laden

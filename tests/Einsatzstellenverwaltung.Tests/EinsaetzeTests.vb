@@ -542,6 +542,23 @@ Public Class EinsaetzeTests
         Assert.Contains("Zufahrt über den Hof", Text)
     End Sub
 
+    ''' <summary>INC-22: printing an incident whose save is refused (its place emptied) prints nothing and keeps the edits in the editor.</summary>
+    <Fact>
+    Public Sub Einsatzbericht_drucken_ohne_Pflichtfeld()
+        XML_Verarbeitung.XML_Speichern("Standarddrucker", True)
+        Untereinsatz(2, "läuft", "Florian 1/44-1", "Druckerweg 25")
+        Dim E As New Einsatzbearbeitung(2)
+        E.Show()
+        E.Koordinaten_ermitteln_CB.Checked = False
+        E.Straße_TXT.Text = "Neue Gasse 7"
+        E.Einsatzort_txt.Text = ""
+        E.Einsatzdrucken_BTN.PerformClick()
+        Assert.Contains("Bitte Eingaben überprüfen", Hinweise())
+        Assert.DoesNotContain("Druckauftrag gestartet", Hinweise())
+        Assert.Equal("Neue Gasse 7", E.Straße_TXT.Text)
+        Assert.Equal("Druckerweg 25", Wert("SELECT Straße FROM [1_Einsatz] WHERE ENR = 2"))
+    End Sub
+
     ''' <summary>INC-24: the main incident's editor offers the closing report; it counts incidents, patients and responders and asks the open overview to print.</summary>
     <Fact>
     Public Sub Abschlussbericht()
