@@ -20,6 +20,8 @@ Partial Public Class Funkruf
     Public Sub test(Fahrzeug As String)
         Dim ENR As Integer = 1
         Try
+            ' Closing first lets Open succeed when an earlier failed call left the shared connection open.
+            con.Close()
             con.Open()
             cmd.CommandText() = "select max(ENR) from " & Einsatz_aktuell & "_Einsatz"
             ' An empty table yields DBNull, CInt throws and the catch leaves ENR at 1; otherwise

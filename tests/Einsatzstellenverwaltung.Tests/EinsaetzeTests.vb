@@ -495,6 +495,22 @@ Public Class EinsaetzeTests
         Assert.Equal("Musterstadt", E.Einsatzort_txt.Text)
     End Sub
 
+    ''' <summary>A new running incident for a vehicle (Funkruf.test) gets the next free number, also when the main window's shared connection was left open by an earlier failed call.</summary>
+    <Fact>
+    Public Sub Neuer_Einsatz_für_Fahrzeug_bei_offener_Verbindung()
+        Untereinsatz(5, "offen", "", "Am Markt 5")
+        Dim F As Funkruf = Programm.Forms.Funkruf
+        Dim Verbindung As Object = GetType(Funkruf).GetField("con", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(F)
+        Verbindung.Open()
+        Dim Nummer As String = Nothing
+        Antwort = Sub(w As Form)
+                      Nummer = DirectCast(w, Einsatzbearbeitung).Einsatznummer_TXT.Text
+                      w.Close()
+                  End Sub
+        F.test("Florian 1/44-1")
+        Assert.Equal("6", Nummer)
+    End Sub
+
     ''' <summary>INC-22: the editor saves the incident and prints its record with vehicles and remarks.</summary>
     <Fact>
     Public Sub Einsatzbericht_drucken()
