@@ -785,6 +785,29 @@ Public Class EinsaetzeTests
         Assert.DoesNotContain("MANV", Druck)
     End Sub
 
+    ''' <summary>INC-30: printed together, a sub-incident's report after a main-incident report with a MANV stage shows no MANV.</summary>
+    <Fact>
+    Public Sub Lagemeldungen_drucken_MANV_nur_beim_Haupteinsatz()
+        XML_Verarbeitung.XML_Speichern("Standarddrucker", True)
+        Eingerichtet()
+        Untereinsatz(1, "offen", "", "Am Markt 1")
+        Dim L As New Lagemeldung(0, "")
+        L.Show()
+        For i = 0 To 1
+            If i = 1 Then L.Einsatz_CB.SelectedIndex = 1
+            L.Neu_BTN.PerformClick()
+            L.Meldungvon_CB.Text = "Florian 1/44-1"
+            L.Meldungzeit_MB.Text = "10:0" & i & ":00"
+            L.Stichwort_CB.SelectedItem = "B2"
+            L.verletzt_TXT.Text = "3"
+            L.Lagetext_TXT.Text = "Manvprobe " & i
+            L.übernehmen_BTN.PerformClick()
+        Next
+        Dim Seiten As String() = Gedruckt(AddressOf Programm.Forms.Funkruf.AlleLagemeldungenToolStripMenuItem.PerformClick, "Manvprobe 1", Einfach:=True).Split(vbFormFeed)
+        Assert.Contains("MANV 1", Seiten.Single(Function(s) s.Contains("Manvprobe 0")))
+        Assert.DoesNotContain("MANV", Seiten.Single(Function(s) s.Contains("Manvprobe 1")))
+    End Sub
+
     ''' <summary>
     ''' INC-31/32/33: the radio log tab shows a message entered with Enter (sender and receiver alike are refused);
     ''' the message is corrected (a new row in its time, the old one shown as changed) and deleted (marked), its details shown;
