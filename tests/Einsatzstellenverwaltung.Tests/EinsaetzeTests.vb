@@ -511,14 +511,20 @@ Public Class EinsaetzeTests
         Assert.Equal("6", Nummer)
     End Sub
 
-    ''' <summary>INC-22: the editor saves the incident and prints its record with vehicles and remarks.</summary>
-    <Fact>
-    Public Sub Einsatzbericht_drucken()
+    ''' <summary>The editor of the running sub-incident 2 at Straße, printing to the default printer without a dialog.</summary>
+    Private Shared Function Bericht_im_Editor(Straße As String, Optional Fahrzeuge As String = "Florian 1/44-1") As Einsatzbearbeitung
         XML_Verarbeitung.XML_Speichern("Standarddrucker", True)
-        Untereinsatz(2, "läuft", "Florian 1/44-1", "Druckerweg 22")
+        Untereinsatz(2, "läuft", Fahrzeuge, Straße)
         Dim E As New Einsatzbearbeitung(2)
         E.Show()
         E.Koordinaten_ermitteln_CB.Checked = False
+        Return E
+    End Function
+
+    ''' <summary>INC-22: the editor saves the incident and prints its record with vehicles and remarks.</summary>
+    <Fact>
+    Public Sub Einsatzbericht_drucken()
+        Dim E As Einsatzbearbeitung = Bericht_im_Editor("Druckerweg 22")
         E.Bemerkungen_RTB.Text = "Zufahrt über den Hof"
         Dim Text As String = Gedruckt(AddressOf E.Einsatzdrucken_BTN.PerformClick, "Druckerweg 22", Einfach:=True)
         Assert.Contains("Einsatznummer: 2", Text)
@@ -530,11 +536,7 @@ Public Class EinsaetzeTests
     ''' <summary>INC-22: remarks that run on past the page of the finished vehicle table go on without the table again.</summary>
     <Fact>
     Public Sub Einsatzbericht_Bemerkungen_über_mehrere_Seiten()
-        XML_Verarbeitung.XML_Speichern("Standarddrucker", True)
-        Untereinsatz(2, "läuft", "Florian 1/44-1", "Druckerweg 23")
-        Dim E As New Einsatzbearbeitung(2)
-        E.Show()
-        E.Koordinaten_ermitteln_CB.Checked = False
+        Dim E As Einsatzbearbeitung = Bericht_im_Editor("Druckerweg 23")
         E.Bemerkungen_RTB.Text = String.Join(vbLf, Enumerable.Range(1, 50).Select(Function(i) "Bemerkung " & i))
         Dim Seiten As String() = Gedruckt(AddressOf E.Einsatzdrucken_BTN.PerformClick, "Druckerweg 23", Einfach:=True).Split(CChar(vbFormFeed))
         Assert.Contains("Bemerkung 50", Seiten(1))
@@ -544,13 +546,9 @@ Public Class EinsaetzeTests
     ''' <summary>INC-22: a vehicle table whose last row fills the first page is printed in full again the second time, with the remarks.</summary>
     <Fact>
     Public Sub Einsatzbericht_zweimal_mit_voller_Fahrzeugseite()
-        XML_Verarbeitung.XML_Speichern("Standarddrucker", True)
         Dim Fahrzeuge As String() = Enumerable.Range(10, 14).Select(Function(i) "Florian 2/" & i).ToArray()
         Wert("INSERT INTO [1_Fahrzeuge] (Funkruf, Typ, Status) VALUES " & String.Join(", ", Fahrzeuge.Select(Function(f) "('" & f & "', 'LF', '3')")))
-        Untereinsatz(2, "läuft", String.Join(",", Fahrzeuge), "Druckerweg 24")
-        Dim E As New Einsatzbearbeitung(2)
-        E.Show()
-        E.Koordinaten_ermitteln_CB.Checked = False
+        Dim E As Einsatzbearbeitung = Bericht_im_Editor("Druckerweg 24", String.Join(",", Fahrzeuge))
         E.Bemerkungen_RTB.Text = "Zufahrt über den Hof"
         Gedruckt(AddressOf E.Einsatzdrucken_BTN.PerformClick, "Druckerweg 24", Einfach:=True)
         Dim Text As String = Gedruckt(AddressOf E.Einsatzdrucken_BTN.PerformClick, "Druckerweg 24", Einfach:=True)
@@ -561,11 +559,7 @@ Public Class EinsaetzeTests
     ''' <summary>INC-22: printing an incident whose save is refused (its place emptied) prints nothing and keeps the edits in the editor.</summary>
     <Fact>
     Public Sub Einsatzbericht_drucken_ohne_Pflichtfeld()
-        XML_Verarbeitung.XML_Speichern("Standarddrucker", True)
-        Untereinsatz(2, "läuft", "Florian 1/44-1", "Druckerweg 25")
-        Dim E As New Einsatzbearbeitung(2)
-        E.Show()
-        E.Koordinaten_ermitteln_CB.Checked = False
+        Dim E As Einsatzbearbeitung = Bericht_im_Editor("Druckerweg 25")
         E.Straße_TXT.Text = "Neue Gasse 7"
         E.Einsatzort_txt.Text = ""
         E.Einsatzdrucken_BTN.PerformClick()

@@ -930,6 +930,19 @@ Public Class FahrzeugeTests
         Return Modul(New Atemschutzüberwachung)
     End Function
 
+    ''' <summary>The overview with team Nord (Angriffstrupp) entered and finished, then right-clicked, which attaches its menu.</summary>
+    Private Function Beendeter_Trupp_Nord() As Atemschutzüberwachung
+        Dim a = Atemschutz()
+        Trupp_anlegen(a, "Team Nord", "Angriffstrupp")
+        Trupp_öffnen(a, "Team Nord")
+        a.Einsatzende_RB.Checked = True
+        a.TF_Ende_Txt.Text = "60"
+        a.TM1_Ende_Txt.Text = "50"
+        a.speichern_BTN.PerformClick()
+        Trupp_öffnen(a, "Team Nord", MouseButtons.Right)
+        Return a
+    End Function
+
     ''' <summary>A new team as the dispatcher enters it: Neu, incident, vehicle, names, pressures, stage, save.</summary>
     Private Shared Sub Trupp_anlegen(a As Atemschutzüberwachung, Teamname As String, Trupp As String)
         a.Neu_BTN.PerformClick()
@@ -1045,14 +1058,7 @@ Public Class FahrzeugeTests
         Dim Hauptfenster = Programm.Forms.Funkruf
         Hauptfenster.angemeldet = True
         Try
-            Dim a = Atemschutz()
-            Trupp_anlegen(a, "Team Nord", "Angriffstrupp")
-            Trupp_öffnen(a, "Team Nord")
-            a.Einsatzende_RB.Checked = True
-            a.TF_Ende_Txt.Text = "60"
-            a.TM1_Ende_Txt.Text = "50"
-            a.speichern_BTN.PerformClick()
-            Trupp_öffnen(a, "Team Nord", MouseButtons.Right)
+            Dim a = Beendeter_Trupp_Nord()
             Assert.True(a.TruppdatenAlsVorlageToolStripMenuItem.Available)
             a.TruppdatenAlsVorlageToolStripMenuItem.PerformClick()
             Assert.Equal({"Team Nord", "Meier", "Schulz", "Florian 46-1", "1"}, {a.Teamname_TXT.Text, a.Name_TF_CB.Text, a.Name_TM1_CB.Text, a.Funkruftxt.Text, a.speichern_BTN.Tag.ToString()})
@@ -1082,14 +1088,7 @@ Public Class FahrzeugeTests
     <Fact>
     Public Sub Atemschutzmenü_ohne_gewählten_Trupp()
         Einsatz_mit_Fahrzeugen()
-        Dim a = Atemschutz()
-        Trupp_anlegen(a, "Team Nord", "Angriffstrupp")
-        Trupp_öffnen(a, "Team Nord")
-        a.Einsatzende_RB.Checked = True
-        a.TF_Ende_Txt.Text = "60"
-        a.TM1_Ende_Txt.Text = "50"
-        a.speichern_BTN.PerformClick()
-        Trupp_öffnen(a, "Team Nord", MouseButtons.Right)
+        Dim a = Beendeter_Trupp_Nord()
         ' As Mono gives the right click below the rows: the selection cleared, then WM_CONTEXTMENU.
         a.AGT_Übersicht_LV.SelectedItems.Clear()
         Dim Punkt = a.AGT_Übersicht_LV.PointToScreen(New Point(50, a.AGT_Übersicht_LV.Height - 20))

@@ -338,20 +338,9 @@ Public Class SchnittstellenTests
     ''' </summary>
     <Fact>
     Public Sub Gleiche_AlarmID_zweier_Dienste_übernehmen()
-        Vorbereiten()
-        Einsatz_anlegen()
-        Variable.Einsatz_aktuell = "1"
-        Wert("INSERT INTO Alarmweg (Anbieter, Bezeichnung, APIKey, LizenzID, Alarmtext) VALUES ('GroupAlarm', 'Kreis', 'A', 21, '$FZ'), ('Divera24/7', 'Wache', 'B', 0, '$FZ')")
-        Wert("INSERT INTO ExterneAlarmierungen (AlarmwegID, AlarmID, Ignored, StartDate, EventID, ESV_ENR, Offen, HaupteinsatzID, AbrufDate, Alarmmeldung, EO) VALUES " &
-             "(1, 5, 0, '2026-01-01T10:01:00Z', 6, -1, -1, -1, '2026-01-01T10:10:00Z', 'Brand', 'Hauptstraße 1, Musterstadt'), (2, 5, 0, '2026-01-01T10:02:00Z', 6, -1, -1, -1, '2026-01-01T10:10:00Z', 'Ölspur', 'Am Markt 1, Musterstadt')")
-        Dim D As AlarmAusSchnittstelleDialog = Programm.Forms.AlarmAusSchnittstelleDialog
-        D.Show()
-        For Each Zeile In {0, 1}
-            D.offene_Alarmierungen_LV.Items(Zeile).Selected = True
-            D.Einsatz_uebernahme_BTN.PerformClick()
-            D.offene_Alarmierungen_LV.Items(Zeile).Selected = False
-        Next
-        Assert.Equal({"Hauptstraße 1 Brand", "Am Markt 1 Ölspur"}, Application.OpenForms.OfType(Of Einsatzbearbeitung).Select(Function(E) E.Straße_TXT.Text & " " & E.Alarmmeldung_lbl.Text))
+        Dim Editoren = Beide_Alarme_übernehmen("('GroupAlarm', 'Kreis', 'A', 21, '$FZ'), ('Divera24/7', 'Wache', 'B', 0, '$FZ')",
+            "(1, 5, 0, '2026-01-01T10:01:00Z', 6, -1, -1, -1, '2026-01-01T10:10:00Z', 'Brand', 'Hauptstraße 1, Musterstadt'), (2, 5, 0, '2026-01-01T10:02:00Z', 6, -1, -1, -1, '2026-01-01T10:10:00Z', 'Ölspur', 'Am Markt 1, Musterstadt')")
+        Assert.Equal({"Hauptstraße 1 Brand", "Am Markt 1 Ölspur"}, Editoren.Select(Function(E) E.Straße_TXT.Text & " " & E.Alarmmeldung_lbl.Text))
         Assert.Empty(Ausnahmen)
     End Sub
 
@@ -361,20 +350,9 @@ Public Class SchnittstellenTests
     ''' </summary>
     <Fact>
     Public Sub Ungefundener_Ort_ohne_Komma_wird_übernommen()
-        Vorbereiten()
-        Einsatz_anlegen()
-        Variable.Einsatz_aktuell = "1"
-        Wert("INSERT INTO Alarmweg (Anbieter, Bezeichnung, APIKey, LizenzID, Alarmtext) VALUES ('GroupAlarm', 'Kreis', 'A', 21, '$FZ')")
-        Wert("INSERT INTO ExterneAlarmierungen (AlarmwegID, AlarmID, Ignored, StartDate, EventID, ESV_ENR, Offen, HaupteinsatzID, AbrufDate, Alarmmeldung, EO) VALUES " &
-             "(1, 5, 0, '2026-01-01T10:01:00Z', 6, -1, -1, -1, '2026-01-01T10:10:00Z', 'Brand', 'Waldweg 7'), (1, 8, 0, '2026-01-01T10:02:00Z', 6, -1, -1, -1, '2026-01-01T10:10:00Z', 'Brand', '')")
-        Dim D As AlarmAusSchnittstelleDialog = Programm.Forms.AlarmAusSchnittstelleDialog
-        D.Show()
-        For Each Zeile In {0, 1}
-            D.offene_Alarmierungen_LV.Items(Zeile).Selected = True
-            D.Einsatz_uebernahme_BTN.PerformClick()
-            D.offene_Alarmierungen_LV.Items(Zeile).Selected = False
-        Next
-        Assert.Equal({"Waldweg 7|", "|"}, Application.OpenForms.OfType(Of Einsatzbearbeitung).Select(Function(E) E.Straße_TXT.Text & "|" & E.Einsatzort_txt.Text))
+        Dim Editoren = Beide_Alarme_übernehmen("('GroupAlarm', 'Kreis', 'A', 21, '$FZ')",
+            "(1, 5, 0, '2026-01-01T10:01:00Z', 6, -1, -1, -1, '2026-01-01T10:10:00Z', 'Brand', 'Waldweg 7'), (1, 8, 0, '2026-01-01T10:02:00Z', 6, -1, -1, -1, '2026-01-01T10:10:00Z', 'Brand', '')")
+        Assert.Equal({"Waldweg 7|", "|"}, Editoren.Select(Function(E) E.Straße_TXT.Text & "|" & E.Einsatzort_txt.Text))
         Assert.Equal(2, Meldungen.Where(Function(m) m.StartsWith("ACHTUNG")).Count)
         Assert.Empty(Ausnahmen)
     End Sub
@@ -542,6 +520,26 @@ Public Class SchnittstellenTests
             Uhren.AddRange(CType(Schlange.GetType().GetField("timer_list", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Schlange), ArrayList).Cast(Of Windows.Forms.Timer))
         Next
         Return Uhren.Where(Function(u) u.Interval = 5 * 60000).ToList()
+    End Function
+
+    ''' <summary>
+    ''' The routes and the two open alarms given (SQL value lists) stored in incident 1; the alarm
+    ''' dialog's two rows taken over one after the other, as the user picks each; the editors opened.
+    ''' </summary>
+    Private Shared Function Beide_Alarme_übernehmen(Alarmwege As String, Alarme As String) As IEnumerable(Of Einsatzbearbeitung)
+        Vorbereiten()
+        Einsatz_anlegen()
+        Variable.Einsatz_aktuell = "1"
+        Wert("INSERT INTO Alarmweg (Anbieter, Bezeichnung, APIKey, LizenzID, Alarmtext) VALUES " & Alarmwege)
+        Wert("INSERT INTO ExterneAlarmierungen (AlarmwegID, AlarmID, Ignored, StartDate, EventID, ESV_ENR, Offen, HaupteinsatzID, AbrufDate, Alarmmeldung, EO) VALUES " & Alarme)
+        Dim D As AlarmAusSchnittstelleDialog = Programm.Forms.AlarmAusSchnittstelleDialog
+        D.Show()
+        For Each Zeile In {0, 1}
+            D.offene_Alarmierungen_LV.Items(Zeile).Selected = True
+            D.Einsatz_uebernahme_BTN.PerformClick()
+            D.offene_Alarmierungen_LV.Items(Zeile).Selected = False
+        Next
+        Return Application.OpenForms.OfType(Of Einsatzbearbeitung)
     End Function
 
     ''' <summary>
