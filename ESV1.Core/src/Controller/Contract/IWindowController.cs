@@ -6,8 +6,8 @@ namespace ESV1.Core.Controller.Contract
     interface IWindowController
     {
         /// <summary>
-        /// Each method returns the edited entity, or null when the dialog was cancelled, as the
-        /// caller shows.
+        /// Each method returns the edited entity once its dialog closes, or null when the dialog
+        /// was cancelled, as the caller shows; edit mode expects the entity to edit.
         /// </summary>
         Organisation ShowOrganisationWindow(bool isEditMode = false, Organisation organisation = null);
         Fahrzeug ShowFahrzeugWindow(bool isEditMode = false, Fahrzeug organisation = null);
