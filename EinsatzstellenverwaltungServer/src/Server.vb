@@ -18,6 +18,7 @@ Public Class Server
     Dim Einsatz As String = ""
     Dim count_leer As Integer = 0
     Dim serversettings_xml As XDocument
+    Dim log_sperre As New Object
 
     Private Structure Connection
         Dim stream As NetworkStream
@@ -149,14 +150,16 @@ Public Class Server
     Public Function LOG(Text As String) 'Übermittlung von LOG_TEXT
         Dim vorhandeneeintrage As String = Nothing
         Dim neu As String
-        If File.Exists(Environment.CurrentDirectory & "\Serverlog.log") = True Then
-            vorhandeneeintrage = File.ReadAllText(Environment.CurrentDirectory & "\Serverlog.log")
-            neu = vorhandeneeintrage & vbNewLine & Text
-        Else
-            neu = Text
-        End If
+        SyncLock log_sperre
+            If File.Exists(Environment.CurrentDirectory & "\Serverlog.log") = True Then
+                vorhandeneeintrage = File.ReadAllText(Environment.CurrentDirectory & "\Serverlog.log")
+                neu = vorhandeneeintrage & vbNewLine & Text
+            Else
+                neu = Text
+            End If
 
-        System.IO.File.WriteAllText(Environment.CurrentDirectory & "\Serverlog.log", neu)
+            System.IO.File.WriteAllText(Environment.CurrentDirectory & "\Serverlog.log", neu)
+        End SyncLock
         Return Text
     End Function
 
