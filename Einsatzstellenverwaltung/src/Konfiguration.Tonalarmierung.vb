@@ -531,9 +531,10 @@ Partial Public Class Konfiguration
 
     Private Sub Schleifenübersicht_LV_MouseDoubleClick(sender As Object, e As EventArgs) Handles Schleifenübersicht_LV.MouseDoubleClick
         ' And binds tighter than Or, so this reads as (rows present And selection present And
-        ' modus = "ChangeSchleife") Or modus = "NewSchleife". VB's And and Or evaluate both sides.
+        ' modus = "ChangeSchleife" or "delSchleife") Or modus = "NewSchleife". VB's And and Or
+        ' evaluate both sides.
         If Schleifenübersicht_LV.Items.Count > 0 And Schleifenübersicht_LV.SelectedItems.Count > 0 And
-            modus = "ChangeSchleife" Or modus = "NewSchleife" Then
+            (modus = "ChangeSchleife" Or modus = "delSchleife") Or modus = "NewSchleife" Then
             Name_TXT.Text = Schleifenübersicht_LV.SelectedItems(0).Text
             Schleifen_TXT.Text = Schleifenübersicht_LV.SelectedItems(0).SubItems(1).Text
         End If

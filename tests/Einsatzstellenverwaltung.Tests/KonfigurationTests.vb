@@ -624,6 +624,26 @@ Public Class KonfigurationTests
     End Sub
 
     ''' <summary>
+    ''' CFG-24: Schleife›"Löschen", the row chosen by a double click, "Löschen" removes it. The tab
+    ''' that Load removes is put back first, so the window shows what the code offers.
+    ''' </summary>
+    <Fact>
+    Public Sub Schleife_per_Doppelklick_löschen()
+        Vorbereiten()
+        Wert("INSERT INTO Schleifen (Name, Schleife) VALUES ('FF Musterstadt', '12345')")
+        Dim K As Konfiguration = Konfiguration_öffnen()
+        K.TabControlKonfig.TabPages.Add(K.ton_Alarmierung)
+        K.TabControlKonfig.SelectedTab = K.ton_Alarmierung
+        K.Schleife_Löschen_ToolStripMenuItem.PerformClick()
+        K.Schleifenübersicht_LV.Items(0).Selected = True
+        Auslösen(K.Schleifenübersicht_LV, "OnMouseDoubleClick", New MouseEventArgs(MouseButtons.Left, 2, 5, 5, 0))
+        Drücken(K.alarmierung_var_BTN)
+        Assert.Equal(0L, Wert("SELECT COUNT(*) FROM Schleifen"))
+        Assert.Contains("Schleife gelöscht", Hinweise())
+        Assert.Empty(Ausnahmen)
+    End Sub
+
+    ''' <summary>
     ''' CFG-26: "Backup jetzt" without a chosen place is refused; in the program folder it copies
     ''' the database into the day's folder, lists it, logs it in the backup log the tab opens, and
     ''' deletes it again; in a chosen folder "alle löschen" behind the password removes every backup.
