@@ -577,9 +577,9 @@ Public Class Meldungdrucken
             intCurrentY += 30
 
             ' m_intRowsToPrint advances only once the message is complete, so a message cut at the
-            ' page end resumes at the same row.
+            ' page end resumes at the same row, the last row too.
             If intCurrentY > m_intPageHeight - 30 Then
-                If m_intRowsToPrint < RowMax Then
+                If m_intRowsToPrint < RowMax Or m_meldung_Text <> "" Then
                     e.HasMorePages = True
                     If m_meldung_Text = "" Then
                         m_intRowsToPrint = j + 1

@@ -955,6 +955,21 @@ Public Class EinsaetzeTests
     End Sub
 
     ''' <summary>
+    ''' INC-38: the last message of a log without signature boxes ends with its last line at the foot of a page: that
+    ''' line begins the next page.
+    ''' </summary>
+    <Fact>
+    Public Sub Funkprotokoll_letzte_Meldung_letzte_Zeile_am_Seitenfuß()
+        XML_Verarbeitung.XML_Speichern("Standarddrucker", True)
+        For i = 1 To 12
+            Meldung_Funkptrotokoll_eintragen("Florian 1/44-1", "Leitstelle", "Lagepunkt " & i, "01.03.2024 08:" & i.ToString("00") & ":00", "MM", "Meldung", "", True)
+        Next
+        Meldung_Funkptrotokoll_eintragen("Florian 1/44-1", "Leitstelle", "Lagebericht Seitenfuß" & String.Concat(Enumerable.Repeat(vbNewLine & "Abschnitt", 9)) & vbNewLine & "Schlusszeile Seitenfuß", "01.03.2024 08:13:00", "MM", "Meldung", "", True)
+        Dim Text As String = Gedruckt(AddressOf Programm.Forms.Funkruf.DruckenToolStripMenuItem.PerformClick, "Lagebericht Seitenfuß", Einfach:=True)
+        Assert.Contains("Schlusszeile Seitenfuß", Text)
+    End Sub
+
+    ''' <summary>
     ''' INC-38: a message too long for two pages goes on over three, every line of it printed once.
     ''' </summary>
     <Fact>
