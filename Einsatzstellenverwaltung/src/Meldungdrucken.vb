@@ -220,9 +220,10 @@ Public Class Meldungdrucken
     End Sub
     Public Sub Preview()
         Dim PVD As New PrintPreviewDialog
-        ' Swaps the width and height of the current paper to lay the page out in landscape.
+        ' Swaps the width and height of the current paper to lay the page out in landscape; the page
+        ' is not turned as well, which would make it portrait again.
         m_PrintDoc.DefaultPageSettings.PaperSize = New Printing.PaperSize("A4 Q", m_PrintDoc.DefaultPageSettings.PaperSize.Height, m_PrintDoc.DefaultPageSettings.PaperSize.Width)
-        m_PrintDoc.DefaultPageSettings.Landscape = True
+        m_PrintDoc.DefaultPageSettings.Landscape = False
         m_TotalPages = Total_Pages(m_PrintDoc.PrinterSettings)
         PVD.Document = m_PrintDoc
         PVD.WindowState = FormWindowState.Maximized

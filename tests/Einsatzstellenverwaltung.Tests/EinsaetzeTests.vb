@@ -969,6 +969,15 @@ Public Class EinsaetzeTests
         Assert.Contains("Schlusszeile Seitenfuß", Text)
     End Sub
 
+    ''' <summary>INC-38: the preview from the main menu lays the radio log out on a landscape page, as the print does.</summary>
+    <Fact>
+    Public Sub Funkprotokoll_Vorschau_quer()
+        Funksprüche()
+        Dim Vorschau As PrintPreviewDialog = Dialog_bei(AddressOf Programm.Forms.Funkruf.MeldungenVorschauTSMI.PerformClick)
+        Dim Seite As Rectangle = Vorschau.Document.DefaultPageSettings.Bounds
+        Assert.True(Seite.Width > Seite.Height, Seite.ToString())
+    End Sub
+
     ''' <summary>
     ''' INC-38: a message too long for two pages goes on over three, every line of it printed once.
     ''' </summary>
