@@ -85,6 +85,9 @@ Public Class WebHelper
 
                 ' No Timeout is set, so the framework default of 100 seconds applies.
                 Dim request As WebRequest = WebRequest.Create(url)
+                ' A GET carries no body: GetRequestStream refuses it, and a Content-Length without it
+                ' leaves the server waiting. The GET goes out without the body.
+                body = Nothing
                 If body IsNot Nothing Then request.ContentLength = body.Length
                 request.ContentType = contentType
                 request.Method = "GET"

@@ -140,6 +140,15 @@ Public Class WebdiensteTests
         Assert.Equal("", Wert("SELECT IFNULL(lat, '') FROM [2_Einsatz] WHERE ENR = 0"))
     End Sub
 
+    ''' <summary>A GET given a body is still sent (without it) and its answer returned.</summary>
+    <Fact>
+    Public Sub SendGet_mit_Inhalt_schickt_den_GET()
+        Dim r As WebHelper.WebResponse = New WebHelper.Web().SendGet(Dienste.Adresse & "/maps/api/geocode/xml?address=Hauptstraße+1+Musterstadt", Text.Encoding.UTF8.GetBytes("x"), "text/plain")
+        Assert.NotNull(r)
+        Assert.Equal(200, r.StatusCode)
+        Assert.Contains("<status>OK</status>", r.Body)
+    End Sub
+
     ''' <summary>IFC-17: a support ticket is checked (a missing first name is marked), stored by the helpdesk and listed when the window opens again.</summary>
     <Fact>
     Public Sub Supportticket_wird_gespeichert_und_gelistet()
