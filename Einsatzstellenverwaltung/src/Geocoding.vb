@@ -91,7 +91,8 @@ Friend Module Geocoding
                 Dim results = From xe In m_Dom.<GeocodeResponse>.<result>...<address_component>
                               Where xe.<type>.Value = "postal_code"
                               Select xe
-                adresse = results.<short_name>.Value
+                ' A result without a postal code component (e.g. only the town) keeps the passed one.
+                adresse = If(results.<short_name>.Value, plz)
             Else
                 MessageBox.Show("Keine Postleitzahl gefunden!")
             End If

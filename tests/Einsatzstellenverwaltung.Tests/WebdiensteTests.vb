@@ -140,6 +140,23 @@ Public Class WebdiensteTests
         Assert.Equal("", Wert("SELECT IFNULL(lat, '') FROM [2_Einsatz] WHERE ENR = 0"))
     End Sub
 
+    ''' <summary>A geocoder answer that finds only the town (no postal code component) leaves the given postal code.</summary>
+    <Fact>
+    Public Sub Postleitzahl_bleibt_wenn_nur_der_Ort_gefunden_wird()
+        ' The address table always has a postal code; this answer, in Google's form, is the test's own.
+        Dim Datei As String = Path.GetTempFileName()
+        File.WriteAllText(Datei, "<GeocodeResponse><status>OK</status><result><type>locality</type><type>political</type>" &
+            "<address_component><long_name>Musterstadt</long_name><short_name>Musterstadt</short_name><type>locality</type><type>political</type></address_component>" &
+            "<address_component><long_name>Deutschland</long_name><short_name>DE</short_name><type>country</type><type>political</type></address_component>" &
+            "<geometry><location><lat>52.52</lat><lng>13.405</lng></location></geometry></result></GeocodeResponse>")
+        Try
+            XML_Verarbeitung.XML_Speichern("URL_Geocoding", New Uri(Datei).AbsoluteUri & "?address=")
+            Assert.Equal("12345", Geocoding.PLZ_suchen("Hauptstraße 1", "Musterstadt", "12345"))
+        Finally
+            File.Delete(Datei)
+        End Try
+    End Sub
+
     ''' <summary>A GET given a body is still sent (without it) and its answer returned.</summary>
     <Fact>
     Public Sub SendGet_mit_Inhalt_schickt_den_GET()
