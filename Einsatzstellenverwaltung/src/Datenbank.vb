@@ -1907,16 +1907,17 @@ Public Class Datenbank
                 oColumns = Spalte_vorhanden_in_Tabelle(reader.Item("Einsatznummer").ToString & "_tblTaktZeichen")
                 If Not oColumns.Contains("Typ") Then
                     con_work.Open()
-                    cmd_work.CommandText = "CREATE TABLE " & Variable.Einsatz_aktuell & "_tblTaktZeichen (Typ Varchar(255), Name Varchar(255), Bild Varchar(255), lat Varchar(255), lng Varchar(255))"
+                    cmd_work.CommandText = "CREATE TABLE " & reader.Item("Einsatznummer").ToString & "_tblTaktZeichen (Typ Varchar(255), Name Varchar(255), Bild Varchar(255), lat Varchar(255), lng Varchar(255))"
 
                     cmd_work.ExecuteNonQuery()
-
+                    con_work.Close()
                 End If
 
                 oColumns.Clear()
                 oColumns = Spalte_vorhanden_in_Tabelle(reader.Item("Einsatznummer").ToString & "_tblMarker")
                 If Not oColumns.Contains("Marker") Then
-                    cmd_work.CommandText = "CREATE TABLE " & Variable.Einsatz_aktuell & "_tblMarker (Marker Varchar(255), Beschreibung Varchar(255), lat Varchar(255), lng Varchar(255))"
+                    con_work.Open()
+                    cmd_work.CommandText = "CREATE TABLE " & reader.Item("Einsatznummer").ToString & "_tblMarker (Marker Varchar(255), Beschreibung Varchar(255), lat Varchar(255), lng Varchar(255))"
                     cmd_work.ExecuteNonQuery()
                     con_work.Close()
                 End If

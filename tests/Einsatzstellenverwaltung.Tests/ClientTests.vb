@@ -77,6 +77,49 @@ Public Class ClientTests
         Assert.Equal("1.2.1.1", DB.get_version())
     End Sub
 
+    ''' <summary>
+    ''' CFG-09: a database of 0.5.0.0 with two incidents that lack _tblTaktZeichen and _tblMarker
+    ''' (and what later steps add: the reporter columns, koord_abfrage) comes up to the program's
+    ''' version without a message: V0510 makes the tables of each incident, not of the incident
+    ''' open (none at the start), and closes its work connection again. V10 then deletes both
+    ''' incidents, each with all its tables.
+    ''' </summary>
+    <Fact>
+    Public Sub Datenbankupdate_mit_zwei_alten_Einsätzen()
+        Verbinden()
+        Call New Datenbank().DB_Update()
+        Einsatz_anlegen()
+        Call New Create_Einsatz With {._Con = Funkruf.con_text, .ENR = "2", .Straße = "Am Markt 2", .Ort = "Musterstadt", .koord_abfrage = True}.create()
+        For Each n In {"1", "2"}
+            Wert("DROP TABLE [" & n & "_tblTaktZeichen]")
+            For Each Spalte In {"melder", "telefonnummer", "abschnittsleiter"}
+                Wert("ALTER TABLE [" & n & "_Einsatz] DROP COLUMN " & Spalte)
+            Next
+        Next
+        Wert("ALTER TABLE Einsatz DROP COLUMN koord_abfrage")
+        Wert("UPDATE System SET Version = '0.5.0.0'")
+        Assert.Empty(Meldungen_bei(Sub() Call New Datenbank().DB_Update()))
+        Assert.Equal("1.2.1.1", Wert("SELECT Version FROM System"))
+        Assert.Equal("", Wert("SELECT ifnull(group_concat(name), '') FROM sqlite_master WHERE name LIKE '1%' OR name LIKE '2%' OR name LIKE '\_%' ESCAPE '\'"))
+    End Sub
+
+    ''' <summary>The texts of the message boxes that Tun shows (the fixture answers them).</summary>
+    Private Shared Function Meldungen_bei(Tun As Action) As List(Of String)
+        Dim Texte As New List(Of String)
+        Dim Feld As FieldInfo = GetType(Form).Assembly.GetTypes().First(Function(t) t.Name = "MessageBoxForm").GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
+        Dim Gesehen As New HashSet(Of Form)
+        Using Uhr As New Windows.Forms.Timer With {.Interval = 10}
+            AddHandler Uhr.Tick, Sub()
+                                     For Each f In Application.OpenForms.Cast(Of Form).Where(Function(x) x.GetType() Is Feld.DeclaringType AndAlso Gesehen.Add(x))
+                                         Texte.Add(CStr(Feld.GetValue(f)))
+                                     Next
+                                 End Sub
+            Uhr.Start()
+            Tun()
+        End Using
+        Return Texte
+    End Function
+
     ''' <summary>INC-02: a new incident gets its row in Einsatz, its main incident and its own tables.</summary>
     <Fact>
     Public Sub Neuer_Einsatz_legt_Einsatz_und_Tabellen_an()
