@@ -127,10 +127,10 @@ Public Class Datenbank
         If OldDBVersion.CompareTo(Softwareversion) < 0 Then
             Progress_form.meldung = "Datenbank Update wird durchgeführt"
             Log.Updatelog(" ", " ", "aktuelle Datenbankversion: " & DBVersion)
-            ' Only OleDbException is caught, and the call then returns normally without a message.
-            ' When one escapes a step, set_version is skipped, so the stored version stays at its
-            ' old value and the next call starts again from the same threshold. Other exception
-            ' types reach the caller.
+            ' Only OleDbException is caught; its message is shown and the call then returns
+            ' normally. When one escapes a step, set_version is skipped, so the stored version stays
+            ' at its old value and the next call starts again from the same threshold. Other
+            ' exception types reach the caller.
             Try
                 If OldDBVersion < New Version("1.0.0.0") Then V0510()
                 If OldDBVersion < New Version("1.1.0.0") Then V110()
@@ -150,7 +150,7 @@ Public Class Datenbank
 
             Catch ex As OleDb.OleDbException
                 Dim myerror As OleDb.OleDbErrorCollection = ex.Errors
-
+                MsgBox(ex.Message)
             End Try
         End If
 

@@ -103,6 +103,21 @@ Public Class ClientTests
         Assert.Equal("", Wert("SELECT ifnull(group_concat(name), '') FROM sqlite_master WHERE name LIKE '1%' OR name LIKE '2%' OR name LIKE '\_%' ESCAPE '\'"))
     End Sub
 
+    ''' <summary>
+    ''' CFG-09: a database error in a step is shown, and the version stays where it was: started
+    ''' with "-version" and 1.2.1.0 typed on a database of 1.2.1.1 (Funkruf.Programmstart.vb:91-92),
+    ''' V1211 adds koord_abfrage to Einsatz once more.
+    ''' </summary>
+    <Fact>
+    Public Sub Datenbankupdate_zeigt_den_Fehler_eines_Schritts()
+        Verbinden()
+        Dim DB As New Datenbank
+        DB.DB_Update()
+        DB.set_version("1.2.1.0")
+        Assert.Contains(Meldungen_bei(Sub() DB.DB_Update("-1")), Function(m) m.Contains("koord_abfrage"))
+        Assert.Equal("1.2.1.0", DB.get_version())
+    End Sub
+
     ''' <summary>The texts of the message boxes that Tun shows (the fixture answers them).</summary>
     Private Shared Function Meldungen_bei(Tun As Action) As List(Of String)
         Dim Texte As New List(Of String)
