@@ -2095,8 +2095,9 @@ Public Class Datenbank
         Else
             con.ConnectionString = Funkruf.con_text
         End If
-        ' This reassigns the shared cmd to the local connection, and it stays assigned after the
-        ' method returns.
+        ' A command of its own on the local connection: the shared cmd stays on con for
+        ' get_version, set_version and DropTable.
+        Dim cmd As New OleDb.OleDbCommand
         cmd.Connection = con
         Dim pars_string As String = ""
         Dim vals_string As String = ""
@@ -2116,8 +2117,8 @@ Public Class Datenbank
 
         cmd.Parameters.Clear()
         cmd.CommandText = "insert into " & Table & " (" & pars_string & ") values (" & vals_string & ");"
-        ' The caller's parameter objects stay in cmd.Parameters until the next Clear. ADO.NET
-        ' refuses to add a parameter that already belongs to another collection.
+        ' The caller's parameter objects stay in this command's Parameters. ADO.NET refuses to
+        ' add a parameter that already belongs to another collection, so each call takes new ones.
         cmd.Parameters.AddRange(Parameter)
         cmd.ExecuteNonQuery()
         con.Close()

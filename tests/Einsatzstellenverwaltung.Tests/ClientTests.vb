@@ -118,6 +118,22 @@ Public Class ClientTests
         Assert.Equal("1.2.1.0", DB.get_version())
     End Sub
 
+    ''' <summary>CFG-33: after Insert_into (the street directory's import) the same instance still reads its version.</summary>
+    <Fact>
+    Public Sub Insert_into_dann_get_version()
+        Verbinden()
+        Dim DB As New Datenbank
+        DB.DB_Update()
+        ' The program's own OleDbParameter (stubs/OleDb), not System.Data's.
+        Dim Typ As Type = GetType(Funkruf).Assembly.GetType("System.Data.OleDb.OleDbParameter")
+        Dim Werte As Array = Array.CreateInstance(Typ, 2)
+        Werte.SetValue(Activator.CreateInstance(Typ, "Straße", "Am Markt"), 0)
+        Werte.SetValue(Activator.CreateInstance(Typ, "Stadt", "Musterstadt"), 1)
+        CObj(DB).Insert_into("Straßenverzeichnis", Werte)
+        Assert.Equal("Am Markt", Wert("SELECT Straße FROM Straßenverzeichnis WHERE Stadt = 'Musterstadt'"))
+        Assert.Equal("1.2.1.1", DB.get_version())
+    End Sub
+
     ''' <summary>The texts of the message boxes that Tun shows (the fixture answers them).</summary>
     Private Shared Function Meldungen_bei(Tun As Action) As List(Of String)
         Dim Texte As New List(Of String)
