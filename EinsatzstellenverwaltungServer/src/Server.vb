@@ -253,110 +253,115 @@ Public Class Server
 
             While Not shutdown
                 Dim client As Socket = listener.Accept()
-                data = Nothing
-                ' The decoder keeps the bytes of a character that a receive splits until the next one.
-                Dim dekoder As Decoder = Encoding.UTF8.GetDecoder()
-                Dim zeichen As Char() = New Char(1024) {}
-                While True
-                    buffer = New Byte(1024) {}
-                    Dim bytesrec As Integer = client.Receive(buffer)
-                    If bytesrec = 0 Then
-                        ' The peer closed before its end marker: its request is incomplete and not carried out.
-                        data = ""
-                        Exit While
-                    End If
-                    data += New String(zeichen, 0, dekoder.GetChars(buffer, 0, bytesrec, zeichen, 0))
-                    If data.IndexOf("<EOF>") > -1 Then
-                        Exit While
-                    End If
-                End While
-
-                Dim sendback As String = ""
-
-                data = data.Replace("<EOF>", "") 'damit man nicht sowas erhält: "end<EOF>"
-                Select Case True
-                    Case data = "get_Data"
-
-                        If DB_Path = "" And DB_PW = "" Then
-                            sendback = "set_database/password"
-                        ElseIf DB_Path = "" And DB_PW <> "" Then
-                            sendback = "set_database"
-                        ElseIf DB_Path <> "" And DB_PW = "" Then
-                            sendback = "set_password"
+                Try
+                    data = Nothing
+                    ' The decoder keeps the bytes of a character that a receive splits until the next one.
+                    Dim dekoder As Decoder = Encoding.UTF8.GetDecoder()
+                    Dim zeichen As Char() = New Char(1024) {}
+                    While True
+                        buffer = New Byte(1024) {}
+                        Dim bytesrec As Integer = client.Receive(buffer)
+                        If bytesrec = 0 Then
+                            ' The peer closed before its end marker: its request is incomplete and not carried out.
+                            data = ""
+                            Exit While
                         End If
+                        data += New String(zeichen, 0, dekoder.GetChars(buffer, 0, bytesrec, zeichen, 0))
+                        If data.IndexOf("<EOF>") > -1 Then
+                            Exit While
+                        End If
+                    End While
 
-                    Case data = "get_Database"
-                        'Clients den Datenbankspfad geben
+                    Dim sendback As String = ""
 
-                        If DB_Path = "" Then
-                            sendback = "set_database"
+                    data = data.Replace("<EOF>", "") 'damit man nicht sowas erhält: "end<EOF>"
+                    Select Case True
+                        Case data = "get_Data"
 
-                        Else
-                            sendback = DB_Path
+                            If DB_Path = "" And DB_PW = "" Then
+                                sendback = "set_database/password"
+                            ElseIf DB_Path = "" And DB_PW <> "" Then
+                                sendback = "set_database"
+                            ElseIf DB_Path <> "" And DB_PW = "" Then
+                                sendback = "set_password"
+                            End If
+
+                        Case data = "get_Database"
+                            'Clients den Datenbankspfad geben
+
+                            If DB_Path = "" Then
+                                sendback = "set_database"
+
+                            Else
+                                sendback = DB_Path
+                                Me.Invoke(Sub()
+                                              Server_Meldungen_LV.Items.Add(DateTime.Now.ToString("HH:mm:ss") & " sende Datenbankpfad: " & DB_Path)
+                                          End Sub)
+                            End If
+
+
+                        Case data = "get_Password"
+                            'Clients das Datenbankpasswort geben
+
+                            If DB_PW = "" Then
+                                sendback = "set_password"
+
+                            Else
+                                sendback = DB_PW
+                                Me.Invoke(Sub()
+                                              Server_Meldungen_LV.Items.Add(DateTime.Now.ToString("HH:mm:ss") & " sende Datenbankpasswort (verschlüsselt)")
+                                          End Sub)
+                            End If
+
+
+                        Case data = "get_Einsatz" 'Clients den aktuellen Einsatz geben
+
+                            sendback = Einsatz
                             Me.Invoke(Sub()
-                                          Server_Meldungen_LV.Items.Add(DateTime.Now.ToString("HH:mm:ss") & " sende Datenbankpfad: " & DB_Path)
+                                          Server_Meldungen_LV.Items.Add(DateTime.Now.ToString("HH:mm:ss") & " sende Einsatz: " & Einsatz)
                                       End Sub)
-                        End If
 
 
-                    Case data = "get_Password"
-                        'Clients das Datenbankpasswort geben
 
-                        If DB_PW = "" Then
-                            sendback = "set_password"
+                        Case data.StartsWith("set_Database")
 
-                        Else
-                            sendback = DB_PW
+
+                            DB_Path = data.Replace("set_Database$", "")
+                            sendback = "OK"
                             Me.Invoke(Sub()
-                                          Server_Meldungen_LV.Items.Add(DateTime.Now.ToString("HH:mm:ss") & " sende Datenbankpasswort (verschlüsselt)")
+                                          Server_Meldungen_LV.Items.Add(DateTime.Now.ToString("HH:mm:ss") & " Datenbankpfad festgelegt: " & DB_Path)
                                       End Sub)
-                        End If
+
+                        Case data.StartsWith("set_Password")
 
 
-                    Case data = "get_Einsatz" 'Clients den aktuellen Einsatz geben
-
-                        sendback = Einsatz
-                        Me.Invoke(Sub()
-                                      Server_Meldungen_LV.Items.Add(DateTime.Now.ToString("HH:mm:ss") & " sende Einsatz: " & Einsatz)
-                                  End Sub)
-
-
-
-                    Case data.StartsWith("set_Database")
+                            DB_PW = data.Replace("set_Password$", "")
+                            sendback = "OK"
+                            Me.Invoke(Sub()
+                                          Server_Meldungen_LV.Items.Add(DateTime.Now.ToString("HH:mm:ss") & " Datenbankpasswort festgelegt")
+                                      End Sub)
+                        Case data.StartsWith("set_Einsatz")
 
 
-                        DB_Path = data.Replace("set_Database$", "")
-                        sendback = "OK"
-                        Me.Invoke(Sub()
-                                      Server_Meldungen_LV.Items.Add(DateTime.Now.ToString("HH:mm:ss") & " Datenbankpfad festgelegt: " & DB_Path)
-                                  End Sub)
+                            Einsatz = data.Replace("set_Einsatz$", "")
 
-                    Case data.StartsWith("set_Password")
-
-
-                        DB_PW = data.Replace("set_Password$", "")
-                        sendback = "OK"
-                        Me.Invoke(Sub()
-                                      Server_Meldungen_LV.Items.Add(DateTime.Now.ToString("HH:mm:ss") & " Datenbankpasswort festgelegt")
-                                  End Sub)
-                    Case data.StartsWith("set_Einsatz")
-
-
-                        Einsatz = data.Replace("set_Einsatz$", "")
-
-                        sendback = "OK"
-                        Me.Invoke(Sub()
-                                      Server_Meldungen_LV.Items.Add(DateTime.Now.ToString("HH:mm:ss") & " Einsatz festgelegt: " & Einsatz)
-                                  End Sub)
-                End Select
+                            sendback = "OK"
+                            Me.Invoke(Sub()
+                                          Server_Meldungen_LV.Items.Add(DateTime.Now.ToString("HH:mm:ss") & " Einsatz festgelegt: " & Einsatz)
+                                      End Sub)
+                    End Select
 
 
 
 
-                Dim message As Byte() = Encoding.UTF8.GetBytes(sendback)
-                client.Send(message)
-                client.Shutdown(SocketShutdown.Both)
-                client.Close()
+                    Dim message As Byte() = Encoding.UTF8.GetBytes(sendback)
+                    client.Send(message)
+                    client.Shutdown(SocketShutdown.Both)
+                    client.Close()
+                Catch ex As SocketException
+                    ' A station that resets its connection ends only its own request, not the hand-over.
+                    client.Close()
+                End Try
             End While
         Catch ex As SocketException
         End Try

@@ -98,6 +98,26 @@ Public Class ServerTests
         End Try
     End Sub
 
+    ''' <summary>SRV-03: a station that resets its hand-over connection mid-request leaves the server answering the next one.</summary>
+    <Fact>
+    Public Sub Übergabe_antwortet_nach_einer_zurückgesetzten_Verbindung()
+        Dim server = Server_starten()
+        Try
+            Station_verbinden("Station_A").Close()
+            Dim Abbruch As New Socket(AddressFamily.InterNetwork, SocketType.Stream, ProtocolType.Tcp)
+            Abbruch.Connect("127.0.0.1", 11000)
+            Abbruch.Send(Text.Encoding.UTF8.GetBytes("set_Database$/srv/Einsätze/Einsatz"))
+            ' Closed without lingering (and without a shutdown first): the connection is reset.
+            Abbruch.LingerState = New LingerOption(True, 0)
+            Abbruch.Close()
+            Dim Übergabe = Tasks.Task.Run(Function() Einsatzstellenverwaltung.Netzwerk.Server_sync("127.0.0.1", Einsatzstellenverwaltung.Netzwerk.Data.get_Data))
+            Assert.True(Übergabe.Wait(20000))
+            Assert.Equal("set_database/password", Übergabe.Result)
+        Finally
+            Server_beenden(server)
+        End Try
+    End Sub
+
     ''' <summary>The server's window in this process, shown as its program shows it (My.Forms), its log new.</summary>
     Friend Shared Function Serverfenster_öffnen() As Server
         ' The relay port must be free (another run's server may hold it): else the window's own error
