@@ -68,7 +68,9 @@ Public Class Server
                                   farbe()
                               End Sub)
 
-                    connections.Remove(con)
+                    SyncLock connections
+                        connections.Remove(con)
+                    End SyncLock
                     Userlist()
                     Exit While
                 End If
@@ -94,7 +96,9 @@ Public Class Server
                                   farbe()
                               End Sub)
                     LOG(DateTime.Now.ToString("HH:mm:ss") & " " & con.nick & " verlässt den Server.")
-                    connections.Remove(con)
+                    SyncLock connections
+                        connections.Remove(con)
+                    End SyncLock
                     Userlist()
                 End If
                 Exit While
@@ -104,47 +108,51 @@ Public Class Server
     Sub Userlist()
         Dim EinzelUser As String = ""
 
-        For Each con In connections
-            EinzelUser += con.nick.ToString & "§"
-        Next
+        SyncLock connections
+            For Each con In connections
+                EinzelUser += con.nick.ToString & "§"
+            Next
+        End SyncLock
         meldungsenden("/u " & EinzelUser)
     End Sub
     Sub meldungsenden(tmp As String, Optional nick As String = Nothing)
 
-        For Each con As Connection In connections 'hier wird NICHT serialisiert
+        SyncLock connections
+            For Each con As Connection In connections 'hier wird NICHT serialisiert
 
-            If nick <> Nothing And tmp = "KICK" Then
+                If nick <> Nothing And tmp = "KICK" Then
 
-                If con.nick = nick Then
+                    If con.nick = nick Then
+                        Try
+                            With con
+                                .streamw.WriteLine(tmp)
+                                .streamw.Flush()
+                            End With
+                            connections.Remove(con)
+                            user_LV.Items.RemoveByKey(nick)
+                            Server_Meldungen_LV.Items.Add(DateTime.Now.ToString("HH:mm:ss") & " " & nick & " wurde vom Server entfernt")
+                            farbe()
+                            LOG(DateTime.Now.ToString("HH:mm:ss") & " " & nick & " wurde vom Server entfernt")
+                            Userlist()
+                            Exit For
+                        Catch
+
+                        End Try
+                    End If
+
+                Else
                     Try
                         With con
                             .streamw.WriteLine(tmp)
                             .streamw.Flush()
                         End With
-                        connections.Remove(con)
-                        user_LV.Items.RemoveByKey(nick)
-                        Server_Meldungen_LV.Items.Add(DateTime.Now.ToString("HH:mm:ss") & " " & nick & " wurde vom Server entfernt")
-                        farbe()
-                        LOG(DateTime.Now.ToString("HH:mm:ss") & " " & nick & " wurde vom Server entfernt")
-                        Userlist()
-                        Exit For
                     Catch
 
                     End Try
                 End If
 
-            Else
-                Try
-                    With con
-                        .streamw.WriteLine(tmp)
-                        .streamw.Flush()
-                    End With
-                Catch
-
-                End Try
-            End If
-
-        Next
+            Next
+        End SyncLock
     End Sub
 
     Public Function LOG(Text As String) 'Übermittlung von LOG_TEXT
@@ -223,7 +231,9 @@ Public Class Server
 
                               End Sub)
 
-                    connections.Add(con)
+                    SyncLock connections
+                        connections.Add(con)
+                    End SyncLock
                     Me.Invoke(Sub()
                                   Server_Meldungen_LV.Items.Add(DateTime.Now.ToString("HH:mm:ss") & " " & con.nick & " betritt den Server.")
                               End Sub)
@@ -465,18 +475,20 @@ Public Class Server
             shutdown = True
 
             LOG(DateTime.Now.ToString("HH:mm:ss") & " Server wird beendet.")
-            For Each con As Connection In connections
-                Try
-                    LOG(DateTime.Now.ToString("HH:mm:ss") & " " & con.nick & " wurde vom Server entfernt. Grund: Server ausgeschaltet")
-                    con.streamw.WriteLine("EXIT")
-                    con.streamw.Flush()
-                Catch
+            SyncLock connections
+                For Each con As Connection In connections
+                    Try
+                        LOG(DateTime.Now.ToString("HH:mm:ss") & " " & con.nick & " wurde vom Server entfernt. Grund: Server ausgeschaltet")
+                        con.streamw.WriteLine("EXIT")
+                        con.streamw.Flush()
+                    Catch
 
-                End Try
-                con.streamw.Close()
-                con.stream.Close()
-                con.streamr.Close()
-            Next
+                    End Try
+                    con.streamw.Close()
+                    con.stream.Close()
+                    con.streamr.Close()
+                Next
+            End SyncLock
 
 
             Tray_icon.Visible = False
