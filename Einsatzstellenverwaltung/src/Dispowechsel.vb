@@ -461,6 +461,9 @@ Public Class Dispowechsel
             Info_Dialog.Show()
             Funktion_CB.BackColor = Color.Yellow
             Exit Sub
+        ElseIf Disponenten_DGV.SelectedRows.Count() = 0 Then
+            Dim Info_Dialog As New Info_Dialog("Erst Disponent wählen und dann auf ""Auswählen""", Color.Red)
+            Info_Dialog.Show()
         Else
 
             ' Choosing the current dispatcher with the same role aborts. The same person with a

@@ -94,6 +94,35 @@ Public Class HauptfensterTests
     End Sub
 
     ''' <summary>
+    ''' MAIN-05, logged in: a dispatcher added while a row was selected reloads the list with none
+    ''' selected; Auswählen then asks for a dispatcher and keeps the window open.
+    ''' </summary>
+    <Fact>
+    Public Sub Disponentenwechsel_nach_Neu_ohne_Auswahl()
+        Verbinden()
+        Call New Datenbank().DB_Update()
+        Anmelden_als("Einsatzleitung")
+        Dim Offen As Boolean
+        Antwort = Sub(f As Form)
+                      Dim d As Dispowechsel = f
+                      Klicken(d.Disponenten_DGV, d.Disponenten_DGV.GetCellDisplayRectangle(1, 0, False))
+                      d.NeuToolStripMenuItem.PerformClick()
+                      d.Nametxt.Text = "Anna Muster"
+                      d.Kürzeltxt.Text = "AM"
+                      d.variabel.PerformClick()
+                      d.Funktion_CB.Text = "S2"
+                      d.Auswählen_BTN.PerformClick()
+                      Offen = d.Visible
+                      d.Close()
+                  End Sub
+        Hauptfenster.DisponentenwechselToolStripMenuItem.PerformClick()
+        Assert.Empty(Ausnahmen)
+        Assert.True(Offen)
+        Assert.Contains("Erst Disponent wählen und dann auf ""Auswählen""", Hinweise())
+        Assert.Equal(2L, Wert("SELECT COUNT(*) FROM Disponent"))
+    End Sub
+
+    ''' <summary>
     ''' MAIN-06/07/08: Verwaltung›Anmelden as Einsatzleitung offers "Alle Sperren aufheben", which
     ''' frees every lock of the incident, and "5 Ton Alarmierung"›"Alle alarmierten Schleifen
     ''' löschen", which asks for the password again (a wrong one deletes nothing), deletes the
