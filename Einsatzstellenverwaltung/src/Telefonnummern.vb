@@ -278,7 +278,7 @@ Public Class Telefonnummern
                     ' and the log text still reads the selected item's name.
                     Adminlog(Me.Name.ToString, "Telefonnummer " & Nummern_LV.SelectedItems(0).SubItems(1).Text & " gelöscht")
                     Funkruf.DB_Update_Senden("Telefonbuch")
-                    Nummern_laden()
+                    Nummern_laden(Filter_Objekte_CB.Checked)
                 End If
             End If
         End If
@@ -384,7 +384,7 @@ Public Class Telefonnummern
                 End If
             End If
             Funkruf.DB_Update_Senden("Telefonbuch")
-            Nummern_laden()
+            Nummern_laden(Filter_Objekte_CB.Checked)
             ' leeren also resets modus to "read" and switches back to the view panel, so it runs
             ' after the reload.
             leeren()
@@ -463,7 +463,7 @@ Public Class Telefonnummern
                 If Anzahl > 0 Then
                     Dim Infoline As New Info_Dialog("Es wurden " & Anzahl & " Telefonbucheinträge gelöscht", Color.Green)
                     Infoline.Show()
-                    Nummern_LV.Items.Clear()
+                    Nummern_laden(Filter_Objekte_CB.Checked)
                 End If
                 con.Close()
                 Adminlog(Me.Name.ToString, "Alle Telefonnummern gelöscht")

@@ -385,6 +385,40 @@ Public Class HauptfensterTests
     End Sub
 
     ''' <summary>
+    ''' MAIN-16, logged in: in the phone book with its objects shown, an entry added, deleted, and
+    ''' then all entries deleted by the Konfigurator each leave the objects in the list.
+    ''' </summary>
+    <Fact>
+    Public Sub Telefonbuch_behält_Objekte_nach_Speichern_und_Löschen()
+        Einsatz_offen()
+        Wert("INSERT INTO Objektverzeichnis (Objekt, Objektart, Telefon, Telefon2, Handy, Fax, Ort) VALUES ('Schule Nord', 'Schule', '0451 1111', '', '', '', 'Musterstadt')")
+        XML_Verarbeitung.XML_Speichern("telefonnummern", True.ToString)
+        Hauptfenster.Menü_und_Module_laden()
+        Anmelden_als("Einsatzleitung")
+        Hauptfenster.Konfigurator = True
+        Taste(Keys.F9)
+        Dim B As Telefonnummern = Programm.Forms.Telefonnummern
+        Dim Namen = Function() B.Nummern_LV.Items.Cast(Of ListViewItem).Select(Function(i) i.SubItems(1).Text).ToArray()
+        B.Filter_Objekte_CB.Checked = True
+        For Each Schritt In {1, 2}
+            B.NeuToolStripMenuItem.PerformClick()
+            B.organisation_CB.Text = "Behörden"
+            B.Name_TXT.Text = "Ordnungsamt"
+            B.Tel1_TXT.Text = "04519988"
+            B.variabel.PerformClick()
+            Assert.Equal({"Ordnungsamt", "Schule Nord"}, Namen())
+            If Schritt = 1 Then
+                B.Nummern_LV.Items(0).Selected = True
+                B.LöschenToolStripMenuItem.PerformClick()
+            Else
+                Antwort = Anmeldung("Konfigurator")
+                B.ALLEEinträgeLöschenToolStripMenuItem.PerformClick()
+            End If
+            Assert.Equal({"Schule Nord"}, Namen())
+        Next
+    End Sub
+
+    ''' <summary>
     ''' MAIN-22: Menü›Nachschlagewerk›"Status Bedeutung" lists the ten statuses, each in the colour
     ''' that Konfiguration stored for it.
     ''' </summary>
