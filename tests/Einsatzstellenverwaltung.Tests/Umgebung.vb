@@ -393,14 +393,12 @@ Public MustInherit Class Umgebung
         Loop Until Frei = Alle OrElse Date.Now > Ende
     End Sub
 
-    ''' <summary>Whether the control holds a radio log.</summary>
-    Private Shared Function Mit_Funkprotokoll(c As Control) As Boolean
-        Return TypeOf c Is Funkprotokoll OrElse c.Controls.Cast(Of Control).Any(AddressOf Mit_Funkprotokoll)
-    End Function
-
     Public Sub Dispose() Implements IDisposable.Dispose
         Antwort = Nothing
-        Dim Funkprotokoll_offen As Boolean = Application.OpenForms.Cast(Of Form).Any(AddressOf Mit_Funkprotokoll)
+        ' Funkruf has no Dispose of its own that disposes its designer components, and Mono lets the timers of a
+        ' disposed form tick on: SchnittstelleAbrufen_Timer (30 s) then polled the alarms on a pool thread against a
+        ' later test's database not yet brought up to date, and that unhandled exception aborted Mono (mono-error.c:222).
+        If Programm.Forms.m_Funkruf IsNot Nothing Then CType(GetType(Funkruf).GetField("components", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Programm.Forms.m_Funkruf), IDisposable).Dispose()
         ' Closing the main window asks whether to end the program; the answer is Yes.
         For Each f As Form In Application.OpenForms.Cast(Of Form).Reverse().ToList()
             f.Close()
@@ -409,13 +407,6 @@ Public MustInherit Class Umgebung
         ' Takes up a quit message left by Application.Exit, which would end the next test's first dialog.
         Application.DoEvents()
         Hintergrund_abwarten()
-        ' A radio log ends each load from a one-shot timer on a pool thread a second later
-        ' (funkprotokoll_auslesen); met by the next test's start, that aborted Mono (mono-error.c:222)
-        ' in about one HauptfensterTests run in three. The timer runs out here.
-        If Funkprotokoll_offen Then
-            Warten(Function() False, 2)
-            Hintergrund_abwarten()
-        End If
         Takt.Dispose()
         RemoveHandler Application.ThreadException, Ausnahme
     End Sub
