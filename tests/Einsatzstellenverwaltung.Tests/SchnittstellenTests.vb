@@ -106,7 +106,7 @@ Public Class SchnittstellenTests
         Wert("INSERT INTO Funkruf (Funkruf, Alarmadresse) VALUES ('Florian 1', '$1$2'), ('Florian 2', '$12$1')")
         XML_Verarbeitung.XML_Speichern("ELAlarmadressen", True)
         ' The role login of the menu, which the demo does not offer: a main window not yet loaded.
-        Programm.Forms.Funkruf = Nothing
+        Hauptfenster_verwerfen()
         Antwort = Anmeldung("Einsatzleitung")
         Dim H As Funkruf = Programm.Forms.Funkruf
         H.AnmeldenToolStripMenuItem.PerformClick()

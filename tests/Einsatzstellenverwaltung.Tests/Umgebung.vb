@@ -393,12 +393,24 @@ Public MustInherit Class Umgebung
         Loop Until Frei = Alle OrElse Date.Now > Ende
     End Sub
 
+    ''' <summary>
+    ''' Funkruf has no Dispose of its own that disposes its designer components, and Mono lets the timers of a
+    ''' disposed form tick on: SchnittstelleAbrufen_Timer (30 s) then polled the alarms on a pool thread against a
+    ''' later test's database not yet brought up to date, and that unhandled exception aborted Mono (mono-error.c:222).
+    ''' </summary>
+    Private Shared Sub Zeitgeber_anhalten()
+        If Programm.Forms.m_Funkruf IsNot Nothing Then CType(GetType(Funkruf).GetField("components", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Programm.Forms.m_Funkruf), IDisposable).Dispose()
+    End Sub
+
+    ''' <summary>The main window gives way to a new one within a test; its timers stop first.</summary>
+    Protected Shared Sub Hauptfenster_verwerfen()
+        Zeitgeber_anhalten()
+        Programm.Forms.Funkruf = Nothing
+    End Sub
+
     Public Sub Dispose() Implements IDisposable.Dispose
         Antwort = Nothing
-        ' Funkruf has no Dispose of its own that disposes its designer components, and Mono lets the timers of a
-        ' disposed form tick on: SchnittstelleAbrufen_Timer (30 s) then polled the alarms on a pool thread against a
-        ' later test's database not yet brought up to date, and that unhandled exception aborted Mono (mono-error.c:222).
-        If Programm.Forms.m_Funkruf IsNot Nothing Then CType(GetType(Funkruf).GetField("components", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Programm.Forms.m_Funkruf), IDisposable).Dispose()
+        Zeitgeber_anhalten()
         ' Closing the main window asks whether to end the program; the answer is Yes.
         For Each f As Form In Application.OpenForms.Cast(Of Form).Reverse().ToList()
             f.Close()
