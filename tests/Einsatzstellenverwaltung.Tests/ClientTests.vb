@@ -98,7 +98,9 @@ Public Class ClientTests
         Next
         Wert("ALTER TABLE Einsatz DROP COLUMN koord_abfrage")
         Wert("UPDATE System SET Version = '0.5.0.0'")
-        Assert.Empty(Meldungen_bei(Sub() Call New Datenbank().DB_Update()))
+        Meldungen.Clear()
+        Call New Datenbank().DB_Update()
+        Assert.Empty(Meldungen)
         Assert.Equal("1.2.1.1", Wert("SELECT Version FROM System"))
         Assert.Equal("", Wert("SELECT ifnull(group_concat(name), '') FROM sqlite_master WHERE name LIKE '1%' OR name LIKE '2%' OR name LIKE '\_%' ESCAPE '\'"))
     End Sub
@@ -114,7 +116,8 @@ Public Class ClientTests
         Dim DB As New Datenbank
         DB.DB_Update()
         DB.set_version("1.2.1.0")
-        Assert.Contains(Meldungen_bei(Sub() DB.DB_Update("-1")), Function(m) m.Contains("koord_abfrage"))
+        DB.DB_Update("-1")
+        Assert.Contains(Meldungen, Function(m) m.Contains("koord_abfrage"))
         Assert.Equal("1.2.1.0", DB.get_version())
     End Sub
 
@@ -133,23 +136,6 @@ Public Class ClientTests
         Assert.Equal("Am Markt", Wert("SELECT Straße FROM Straßenverzeichnis WHERE Stadt = 'Musterstadt'"))
         Assert.Equal("1.2.1.1", DB.get_version())
     End Sub
-
-    ''' <summary>The texts of the message boxes that Tun shows (the fixture answers them).</summary>
-    Private Shared Function Meldungen_bei(Tun As Action) As List(Of String)
-        Dim Texte As New List(Of String)
-        Dim Feld As FieldInfo = GetType(Form).Assembly.GetTypes().First(Function(t) t.Name = "MessageBoxForm").GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
-        Dim Gesehen As New HashSet(Of Form)
-        Using Uhr As New Windows.Forms.Timer With {.Interval = 10}
-            AddHandler Uhr.Tick, Sub()
-                                     For Each f In Application.OpenForms.Cast(Of Form).Where(Function(x) x.GetType() Is Feld.DeclaringType AndAlso Gesehen.Add(x))
-                                         Texte.Add(CStr(Feld.GetValue(f)))
-                                     Next
-                                 End Sub
-            Uhr.Start()
-            Tun()
-        End Using
-        Return Texte
-    End Function
 
     ''' <summary>INC-02: a new incident gets its row in Einsatz, its main incident and its own tables.</summary>
     <Fact>

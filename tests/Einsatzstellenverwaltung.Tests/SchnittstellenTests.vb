@@ -29,20 +29,8 @@ Public Class SchnittstellenTests
         Next
     End Sub
 
-    ''' <summary>The texts of the message boxes shown, in their order.</summary>
-    Private ReadOnly Meldungen As New List(Of String)
-    Private ReadOnly Gesehen As New HashSet(Of Form)
-    Private WithEvents Mitschrift As New Windows.Forms.Timer With {.Interval = 20, .Enabled = True}
-
-    Private Sub Mitschrift_Tick(sender As Object, e As EventArgs) Handles Mitschrift.Tick
-        For Each f In Application.OpenForms.Cast(Of Form).Where(Function(x) x.GetType().Name = "MessageBoxForm" AndAlso Gesehen.Add(x)).ToList()
-            Meldungen.Add(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f))
-        Next
-    End Sub
-
     ''' <summary>A role login or a loaded main window reaches no later test.</summary>
     Private Shadows Sub Dispose() Implements IDisposable.Dispose
-        Mitschrift.Dispose()
         MyBase.Dispose()
         Programm.Forms.Funkruf = Nothing
         Funkruf.ErsterAbrufErfolgt = False

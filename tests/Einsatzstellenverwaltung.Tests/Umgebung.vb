@@ -23,6 +23,8 @@ Public MustInherit Class Umgebung
     ''' <summary>A message box gets the first of these buttons that it has.</summary>
     Private ReadOnly Knöpfe As String() = {"Yes", "OK", "Cancel", "Abort"}
     Private ReadOnly Beantwortet As New Dictionary(Of Form, Integer)
+    ''' <summary>The texts of the message boxes answered, in their order.</summary>
+    Protected ReadOnly Meldungen As New List(Of String)
     Private WithEvents Takt As New Windows.Forms.Timer With {.Interval = 100, .Enabled = True}
     Private ReadOnly Ausnahme As ThreadExceptionEventHandler = Sub(s, e) Ausnahmen.Add(e.Exception)
 
@@ -70,6 +72,7 @@ Public MustInherit Class Umgebung
             ElseIf f.Modal Then
                 Beantwortet(f) = 0
                 If f.GetType().Name = "MessageBoxForm" Then
+                    Meldungen.Add(CStr(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)))
                     Dim Knopf As Button = Knöpfe.Select(Function(k) f.Controls.OfType(Of Button).FirstOrDefault(Function(b) b.Text = k)).First(Function(b) b IsNot Nothing)
                     f.BeginInvoke(New Action(AddressOf Knopf.PerformClick))
                 Else
