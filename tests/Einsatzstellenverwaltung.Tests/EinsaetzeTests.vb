@@ -944,11 +944,7 @@ Public Class EinsaetzeTests
     ''' </summary>
     <Fact>
     Public Sub Funkprotokoll_letzte_Zeile_am_Seitenfuß()
-        XML_Verarbeitung.XML_Speichern("Standarddrucker", True)
-        For i = 1 To 12
-            Meldung_Funkptrotokoll_eintragen("Florian 1/44-1", "Leitstelle", "Lagepunkt " & i, "01.03.2024 08:" & i.ToString("00") & ":00", "MM", "Meldung", "", True)
-        Next
-        Meldung_Funkptrotokoll_eintragen("Florian 1/44-1", "Leitstelle", "Lagebericht Seitenfuß" & String.Concat(Enumerable.Repeat(vbNewLine & "Abschnitt", 9)) & vbNewLine & "Schlusszeile Seitenfuß", "01.03.2024 08:13:00", "MM", "Meldung", "", True)
+        Bis_zum_Seitenfuß()
         Meldung_Funkptrotokoll_eintragen("Florian 1/44-1", "Leitstelle", "Lagepunkt 14", "01.03.2024 08:14:00", "MM", "Meldung", "", True)
         Dim Text As String = Gedruckt(AddressOf Programm.Forms.Funkruf.DruckenToolStripMenuItem.PerformClick, "Lagebericht Seitenfuß", Einfach:=True)
         Assert.Contains("Schlusszeile Seitenfuß", Text)
@@ -960,13 +956,18 @@ Public Class EinsaetzeTests
     ''' </summary>
     <Fact>
     Public Sub Funkprotokoll_letzte_Meldung_letzte_Zeile_am_Seitenfuß()
+        Bis_zum_Seitenfuß()
+        Dim Text As String = Gedruckt(AddressOf Programm.Forms.Funkruf.DruckenToolStripMenuItem.PerformClick, "Lagebericht Seitenfuß", Einfach:=True)
+        Assert.Contains("Schlusszeile Seitenfuß", Text)
+    End Sub
+
+    ''' <summary>Twelve short messages, then one whose last line falls at the foot of the first page.</summary>
+    Private Shared Sub Bis_zum_Seitenfuß()
         XML_Verarbeitung.XML_Speichern("Standarddrucker", True)
         For i = 1 To 12
             Meldung_Funkptrotokoll_eintragen("Florian 1/44-1", "Leitstelle", "Lagepunkt " & i, "01.03.2024 08:" & i.ToString("00") & ":00", "MM", "Meldung", "", True)
         Next
         Meldung_Funkptrotokoll_eintragen("Florian 1/44-1", "Leitstelle", "Lagebericht Seitenfuß" & String.Concat(Enumerable.Repeat(vbNewLine & "Abschnitt", 9)) & vbNewLine & "Schlusszeile Seitenfuß", "01.03.2024 08:13:00", "MM", "Meldung", "", True)
-        Dim Text As String = Gedruckt(AddressOf Programm.Forms.Funkruf.DruckenToolStripMenuItem.PerformClick, "Lagebericht Seitenfuß", Einfach:=True)
-        Assert.Contains("Schlusszeile Seitenfuß", Text)
     End Sub
 
     ''' <summary>INC-38: the preview from the main menu lays the radio log out on a landscape page, as the print does.</summary>

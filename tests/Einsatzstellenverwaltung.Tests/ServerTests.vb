@@ -83,33 +83,33 @@ Public Class ServerTests
     ''' </summary>
     <Fact>
     Public Sub Übergabe_antwortet_nach_einer_abgebrochenen_Anfrage()
-        Dim server = Server_starten()
-        Try
-            Station_verbinden("Station_A").Close()
-            Using Abbruch As New TcpClient("127.0.0.1", 11000)
-                Dim Teil = Text.Encoding.UTF8.GetBytes("set_Database$/srv/Einsätze/Einsatz")
-                Abbruch.GetStream().Write(Teil, 0, Teil.Length)
-            End Using
-            Dim Übergabe = Tasks.Task.Run(Function() Einsatzstellenverwaltung.Netzwerk.Server_sync("127.0.0.1", Einsatzstellenverwaltung.Netzwerk.Data.get_Data))
-            Assert.True(Übergabe.Wait(20000))
-            Assert.Equal("set_database/password", Übergabe.Result)
-        Finally
-            Server_beenden(server)
-        End Try
+        Übergabe_nach(Sub()
+                          Using Abbruch As New TcpClient("127.0.0.1", 11000)
+                              Dim Teil = Text.Encoding.UTF8.GetBytes("set_Database$/srv/Einsätze/Einsatz")
+                              Abbruch.GetStream().Write(Teil, 0, Teil.Length)
+                          End Using
+                      End Sub)
     End Sub
 
     ''' <summary>SRV-03: a station that resets its hand-over connection mid-request leaves the server answering the next one.</summary>
     <Fact>
     Public Sub Übergabe_antwortet_nach_einer_zurückgesetzten_Verbindung()
+        Übergabe_nach(Sub()
+                          Dim Abbruch As New Socket(AddressFamily.InterNetwork, SocketType.Stream, ProtocolType.Tcp)
+                          Abbruch.Connect("127.0.0.1", 11000)
+                          Abbruch.Send(Text.Encoding.UTF8.GetBytes("set_Database$/srv/Einsätze/Einsatz"))
+                          ' Closed without lingering (and without a shutdown first): the connection is reset.
+                          Abbruch.LingerState = New LingerOption(True, 0)
+                          Abbruch.Close()
+                      End Sub)
+    End Sub
+
+    ''' <summary>The server running with one station known, a hand-over request broken off by Abbrechen, then the next one answered.</summary>
+    Private Shared Sub Übergabe_nach(Abbrechen As Action)
         Dim server = Server_starten()
         Try
             Station_verbinden("Station_A").Close()
-            Dim Abbruch As New Socket(AddressFamily.InterNetwork, SocketType.Stream, ProtocolType.Tcp)
-            Abbruch.Connect("127.0.0.1", 11000)
-            Abbruch.Send(Text.Encoding.UTF8.GetBytes("set_Database$/srv/Einsätze/Einsatz"))
-            ' Closed without lingering (and without a shutdown first): the connection is reset.
-            Abbruch.LingerState = New LingerOption(True, 0)
-            Abbruch.Close()
+            Abbrechen()
             Dim Übergabe = Tasks.Task.Run(Function() Einsatzstellenverwaltung.Netzwerk.Server_sync("127.0.0.1", Einsatzstellenverwaltung.Netzwerk.Data.get_Data))
             Assert.True(Übergabe.Wait(20000))
             Assert.Equal("set_database/password", Übergabe.Result)
